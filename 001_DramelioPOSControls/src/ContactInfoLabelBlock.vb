@@ -1,0 +1,92 @@
+Imports Dramelio.Common
+Public Class ContactInfoLabelBlock
+    Inherits System.Windows.Forms.UserControl
+
+    Private m_info As AddressBook
+
+    Public Property Item() As AddressBook
+        Get
+            Return m_info
+        End Get
+        Set(ByVal Value As AddressBook)
+            m_info = Value
+            ' Nothing is stored, but it does not reach the binding source.
+            If Not Value Is Nothing Then
+                Me.ContactInfoItemBindingSource1.DataSource = Value
+            End If
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ShowFax() As Boolean
+        Get
+            ' Visible reads False while this control or any parent is hidden, so this can return
+            ' False after being set to True.
+            Return Me.txtFax.Visible
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.txtFax.Visible = Value
+        End Set
+    End Property
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ShowPhone() As Boolean
+        Get
+            Return Me.txtPhone.Visible
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.txtPhone.Visible = Value
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ShowEmail() As Boolean
+        Get
+            Return Me.txtEmail.Visible
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.txtEmail.Visible = Value
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ShowAddress() As Boolean
+        Get
+            ' The getter reads only the address row, but the setter also switches city, state and
+            ' zip.
+            Return Me.txtAddress.Visible
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.txtAddress.Visible = Value
+            Me.txtCity.Visible = Value
+            Me.txtState.Visible = Value
+            Me.txtZip.Visible = Value
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ShowNotes() As Boolean
+        Get
+            Return Me.txtNotes.Visible
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.txtNotes.Visible = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Collapses a hidden field's row to height 0 so the rows below move up, and gives a shown row
+    ''' 25. This also runs when the block's own visibility changes.
+    ''' </summary>
+    Private Sub txtName_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAddress.VisibleChanged, txtCity.VisibleChanged, txtName.VisibleChanged, txtEmail.VisibleChanged, txtNotes.VisibleChanged, txtPhone.VisibleChanged, txtState.VisibleChanged, txtZip.VisibleChanged, txtFax.VisibleChanged
+
+        Dim iRow As Integer = Me.TableLayoutPanel1.GetRow(sender)
+        ' Senders without a row position in the panel are skipped.
+        If iRow > -1 Then
+            If CType(sender, Control).Visible Then
+                Me.TableLayoutPanel1.RowStyles(iRow).Height = 25
+            Else
+                Me.TableLayoutPanel1.RowStyles(iRow).Height = 0
+            End If
+        End If
+    End Sub
+End Class

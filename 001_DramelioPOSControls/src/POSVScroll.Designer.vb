@@ -1,0 +1,7 @@
+Partial Class POSVScroll
+    Inherits POSBaseScroll
+
+    Friend WithEvents btnMoveUp As Dramelio.POS.UI.POSButton
+    Friend WithEvents btnMoveDown As Dramelio.POS.UI.POSButton
+
+End Class

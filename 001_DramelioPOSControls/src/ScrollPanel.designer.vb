@@ -1,0 +1,4 @@
+Partial Class ScrollPanel
+    Inherits System.Windows.Forms.FlowLayoutPanel
+
+End Class

@@ -1,0 +1,137 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AdminMenuMultiSelector
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ItemsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblCat = New System.Windows.Forms.Label()
+        Me.cboLineItem = New Dramelio.Controls.GaComboBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.lblUOM = New System.Windows.Forms.Label()
+        Me.cboCategory = New System.Windows.Forms.CheckedListBox()
+        CType(Me.ItemsBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 3
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 81.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 0.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.lblCat, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.cboLineItem, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label1, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblUOM, 2, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.cboCategory, 1, 0)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 2
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 0.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(367, 108)
+        Me.TableLayoutPanel1.TabIndex = 1
+        '
+        'lblCat
+        '
+        Me.lblCat.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.lblCat.AutoSize = True
+        Me.lblCat.Location = New System.Drawing.Point(3, 47)
+        Me.lblCat.Name = "lblCat"
+        Me.lblCat.Size = New System.Drawing.Size(52, 13)
+        Me.lblCat.TabIndex = 9
+        Me.lblCat.Text = "Category:"
+        '
+        'cboLineItem
+        '
+        Me.cboLineItem.DataSource = Me.ItemsBindingSource
+        Me.cboLineItem.DisplayMember = "Name"
+        Me.cboLineItem.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cboLineItem.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboLineItem.FocussedColor = System.Drawing.Color.Transparent
+        Me.cboLineItem.FocussedForeColor = System.Drawing.Color.Transparent
+        Me.cboLineItem.FormattingEnabled = True
+        Me.cboLineItem.Location = New System.Drawing.Point(82, 109)
+        Me.cboLineItem.Margin = New System.Windows.Forms.Padding(1)
+        Me.cboLineItem.Name = "cboLineItem"
+        Me.cboLineItem.NotFocussedColor = System.Drawing.Color.Transparent
+        Me.cboLineItem.NotFocussedForeColor = System.Drawing.Color.Transparent
+        Me.cboLineItem.Size = New System.Drawing.Size(284, 21)
+        Me.cboLineItem.TabIndex = 10
+        Me.cboLineItem.UseFocusColors = True
+        Me.cboLineItem.ValueMember = "ID"
+        '
+        'Label1
+        '
+        Me.Label1.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(3, 108)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(53, 1)
+        Me.Label1.TabIndex = 11
+        Me.Label1.Text = "Line Item:"
+        '
+        'lblUOM
+        '
+        Me.lblUOM.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.lblUOM.AutoSize = True
+        Me.lblUOM.Location = New System.Drawing.Point(370, 108)
+        Me.lblUOM.Name = "lblUOM"
+        Me.lblUOM.Size = New System.Drawing.Size(0, 1)
+        Me.lblUOM.TabIndex = 12
+        '
+        'cboCategory
+        '
+        Me.cboCategory.CheckOnClick = True
+        Me.cboCategory.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.cboCategory.FormattingEnabled = True
+        Me.cboCategory.Location = New System.Drawing.Point(84, 3)
+        Me.cboCategory.Name = "cboCategory"
+        Me.cboCategory.Size = New System.Drawing.Size(280, 102)
+        Me.cboCategory.TabIndex = 13
+        '
+        'AdminMenuMultiSelector
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Name = "AdminMenuMultiSelector"
+        Me.Size = New System.Drawing.Size(367, 108)
+        CType(Me.ItemsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.TableLayoutPanel1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ItemsBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblCat As System.Windows.Forms.Label
+    Protected Friend WithEvents cboLineItem As Dramelio.Controls.GaComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblUOM As System.Windows.Forms.Label
+    Friend WithEvents cboCategory As System.Windows.Forms.CheckedListBox
+
+End Class

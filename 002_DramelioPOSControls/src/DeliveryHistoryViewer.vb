@@ -1,0 +1,24 @@
+Imports Dramelio.POS.Tables
+
+Public Class DeliveryHistoryViewer
+
+    Private m_ClientID As Integer
+
+    Public Property ClientID() As Integer
+        Get
+            Return m_ClientID
+        End Get
+        Set(ByVal value As Integer)
+            m_ClientID = value
+            ' Zero or negative IDs skip the search and leave earlier orders shown.
+            If m_ClientID > 0 Then
+                Dim Orders As POSOrders
+                Dim Param As New Dramelio.Order.JobCaseSearchParms
+                Param.ClientID.Value = m_ClientID
+                Orders = POSOrders.Search(Param)
+                ' Item and charge grids follow this source's current order.
+                POSOrderBindingSource.DataSource = Orders
+            End If
+        End Set
+    End Property
+End Class

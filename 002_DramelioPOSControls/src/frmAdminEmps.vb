@@ -1,0 +1,15 @@
+Imports System.Windows.Forms
+
+Imports Dramelio.POS
+Public Class frmAdminEmps
+
+    Public Sub New()
+        InitializeComponent()
+        DisposeForm = False
+    End Sub
+
+    Public Sub RefreshReports()
+        ' Passes the refresh to the employee panel docked to fill the window.
+        Me.ECenter.RefreshReports()
+    End Sub
+End Class

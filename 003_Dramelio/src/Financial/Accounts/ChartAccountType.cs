@@ -1,0 +1,39 @@
+namespace Dramelio.Financial.Accounts
+{
+    /// <summary>
+    /// The values jump from 4 to 22 and skip several numbers, so new members must not reuse a
+    /// number that is already stored. Casting an unknown number to this enum does not throw an
+    /// error.
+    /// </summary>
+    public enum ChartAccountType
+    {
+        Income = 0,
+        OtherIncome = 1,
+        Expenses = 2,
+        OtherExpense = 3,
+        GoodsCost = 4,
+        OtherCurrentAssets = 22,
+        InventoryAsset = 23,
+        OtherAsset = 24,
+        FixedAsset = 25,
+        CreditCard = 26,
+        PayrollLiability = 27,
+        CurrentLiability = 28,
+        LongTermLiability = 29,
+        Equity = 30,
+        CreditCardTips = 35,
+        CashTips = 36,
+        Bank = 37,
+        Payable = 38,
+        PettyCash =39,
+        Check = 40,
+        Assets = 41,
+        CurrentAssets = 42,
+        InterestIncome = 44,
+        ShippingIncome = 45,
+        SalesDiscountIncome = 46,
+        FinanceAccount = 47,
+        Recievable = 50
+
+    }
+}

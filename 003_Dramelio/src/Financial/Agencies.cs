@@ -1,0 +1,58 @@
+using System;
+using System.Collections.Generic;
+using Dramelio.Financial;
+using Dramelio.Data.Tools;
+using Dramelio.Data;
+using System.Xml.Serialization;
+using Dramelio.Common;
+using Dramelio.Common.SQLS;
+
+namespace Dramelio.Financial
+{
+    public class Agencies : List<Agency>
+    {
+         /// <summary>
+         /// Condition may carry its own "where" or be a bare predicate, in which case " where " is
+         /// prepended; a blank condition loads without extra filtering. Condition must not be null,
+         /// since it is trimmed first.
+         /// </summary>
+         public  void Load( string  Condition)
+        {
+            string Query =  "Select * from Agencies and " + Sqls.CompanyConstraint;
+
+
+            if (!string.IsNullOrEmpty(Condition.Trim()))
+            {
+                if (Condition.ToLower().IndexOf("where ") == -1)
+                    Query = Query + " where " + Condition;
+                else
+                    Query = Query + Condition;
+
+            }
+
+
+             using (var DataReader = DbTools.ExecuteReader(Query , null, DataCon.ConnectionString))
+            {
+                while (DataReader.Read())
+                {
+                    Agency ag = new Agency();
+                    ag.Fill(DataReader);
+                    base.Add(ag);
+                    
+                }
+            }
+
+
+        }
+
+         public static  Agencies GetAgency(AgencyType Type)
+         {
+             Agencies AgenciesResult = new Agencies();
+             // The enum is appended by name through its ToString form, not its numeric value.
+             AgenciesResult.Load(" Type=" + Type); 
+
+             return AgenciesResult;
+
+         }
+    }
+}

@@ -1,0 +1,101 @@
+using System;
+using System.Collections.Generic;
+using System.Data;
+
+using Dramelio.Common;
+using Dramelio.Data;
+using Dramelio.Data.Tools;
+
+using Dramelio.Model.Employees;
+
+namespace Dramelio.Financial.Payrolls
+{
+    public class PayRollCollection : List<Payroll>
+    {
+        /// <summary>
+        /// Inserts only when the employee has no PayRollEmployees row yet. If they already belong
+        /// to any payroll, PayrollID is ignored and the existing row stays as it is.
+        /// </summary>
+        public static void SetEmployee(Int32 EmployeeID, Int32 PayrollID)
+        {
+            Object obj = DbTools.ExecuteScaller("Select EmployeeID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
+            if (AConv.IsDBNull(obj) || obj == null)
+            {
+                DbTools.ExecuteNonQuery("Insert Into PayRollEmployees (EmployeeID , PayRollID ) Values(" + EmployeeID + "," + PayrollID + ")", DataCon.ConnectionString);
+            }
+        }
+
+        public static void RemoveEmployee(Int32 EmployeeID, Int32 PayrollID)
+        {
+            DbTools.ExecuteNonQuery("Delete From PayRollEmployees Where EmployeeID = " + EmployeeID + " and PayRollID =" + PayrollID, DataCon.ConnectionString);
+        }
+
+        public static Int32 GetEmployeePayroll(Int32 EmployeeID)
+        {
+            // The direct cast throws if the employee has no payroll row, or if the value is
+            // DBNull.
+            Int32 ID = (Int32)DbTools.ExecuteScaller("Select PayrollID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
+            return ID;
+        }
+
+
+        public static PayRollCollection GetPayrolls()
+        {
+            PayRollCollection col = new PayRollCollection();
+            col.Load("");
+            return col;
+        }
+
+        public void Load(String Condition)
+        {
+            string sql = "Select * from Payrolls ";
+
+            if (!String.IsNullOrEmpty(Condition))
+            {
+                // The match ignores case and needs a trailing space. Input with no "where " gets
+                // the keyword prepended. Otherwise it is appended as given, so it must supply its
+                // own leading space.
+                if (Condition.ToLower().IndexOf("where ") == -1) {
+                    sql += " where " + Condition;
+                } else {
+                    sql += Condition;
+                }
+            }
+
+            using (IDataReader rdr = DbTools.ExecuteReader(sql, null, DataCon.ConnectionString))
+            {
+                while (rdr.Read())
+                {
+                    Payroll Item = new Payroll();
+                    Item.Fill(rdr);
+                    this.Add(Item);
+                }
+            }
+
+            // The default payroll is only created on an unfiltered load that returns nothing, so a
+            // filter that matches no rows never creates one. The new payroll is not added to this
+            // collection, so it stays empty after this call.
+            if (String.IsNullOrEmpty(Condition) && this.Count == 0)
+            {
+                CreateDefaults();
+            }
+        }
+
+        private static void CreateDefaults()
+        {
+            Payroll payroll = new Payroll();
+            payroll.Name = "Default Payroll";
+            payroll.Frequently = PayRollFrequencyType.Weekly;
+            payroll.Status = ObjectStatus.Active;
+            payroll.Save();
+
+            EmployeeCollection col = new EmployeeCollection();
+            col.Load("");
+            foreach (Employee e in col)
+            {
+                // PayrollID is read after Save, on the assumption that Save has filled it in.
+                SetEmployee(e.ID, payroll.PayrollID);
+            }
+        }
+    }
+}

@@ -1,0 +1,281 @@
+using System;
+using System.Collections.Generic;
+using System.Text;
+using System.Data;
+using Dramelio.Common;
+using Dramelio.Data;
+using Dramelio.Data.Tools;
+using Dramelio.Reporting;
+using System.Xml.Serialization;
+using Dramelio.Data.OleDB;
+using Dramelio.Data.SQL;
+using System.Data.SqlClient;
+using Dramelio.Tools;
+using Microsoft.Win32;
+using Dramelio.Data.Attributes;
+using Dramelio.Design;
+using Dramelio.Data.UserDefined;
+using Dramelio.Reports;
+using Dramelio.Tools.Xml;
+
+namespace Dramelio.Inventory
+{
+    public class WarehouseAnalyzer : Warehouse
+    {
+        enum analItemType
+        {
+            /// <summary>
+            /// Date of the last job
+            /// </summary>
+            LastJobDate=0,
+            GuestCount,
+            AllGuestCount,
+            HisOrderCount,
+            AllOrderCount,
+            HisOrderValue,
+            AllOrderValue
+
+        }
+
+
+        #region constructors
+        public WarehouseAnalyzer(int WareHouseID)
+            : base(WareHouseID)
+        {
+        }
+        public WarehouseAnalyzer()
+        {
+        }
+        #endregion
+        #region private methods
+        private object GetObjValue(analItemType type)
+        {
+            object val = null;
+            string Sql = null;
+            switch (type)
+            {
+                case analItemType.LastJobDate:
+                    // Returns rows newest first; the scalar call takes the first column of the
+                    // first row, so this yields the latest OpenDate among cases the warehouse
+                    // created or is linked to.
+                    Sql = "Select OpenDate from Cases Inner Join CasesUsers CS on Cases.ID = Cs.CaseID where CreatorID = "
+                    + WareHouseID + " or UserID=" + WareHouseID + " Order By OpenDate Desc";
+                    break;
+                case analItemType.GuestCount:
+                    Sql = "select Sum(Cast(Value as int)) from CasesUdfs where Title='GuestCount' and UserID= "
+                        + WareHouseID;
+                    break;
+                case analItemType.AllGuestCount:
+                    Sql = "select Sum(Cast(Value as int)) from CasesUdfs where Title='GuestCount'  ";
+                    break;
+                case analItemType.HisOrderCount:
+                    Sql = "select Sum(qty) from caseItems   ";
+                    Sql += " where price >0 and ItemStatus = " + 0 + " and CreatorID = "
+                         +WareHouseID ;
+                    break;
+                case analItemType.AllOrderCount:
+                    Sql = "select Sum(qty) from caseItems where price >0 and ItemStatus =  "+ 0 ;
+                    break;
+                case analItemType.HisOrderValue:
+                    Sql = "Select Sum(Price)  from CaseItems where CreatorID=" + WareHouseID;
+                    break;
+                case analItemType.AllOrderValue:
+                    Sql = "Select Sum(Price)  from CaseItems ";
+                    break;
+            }
+            // If the type matches no case, Sql stays null and is passed on as is.
+            val = DbTools.ExecuteScaller(Sql, null, DataCon.ConnectionString);
+            // A missing row or a SQL NULL (for example SUM over no rows) both come back as null,
+            // so callers only need one check.
+            return (((val != null) && !AConv.IsDBNull(val)) ? val : null);
+        }
+        #endregion
+        #region override methods
+        #endregion
+        #region public methods
+
+        /// <summary>
+        /// FromDate and toDate are not used in the filter; every bill for this warehouse is loaded.
+        /// </summary>
+        public Bills GetBills(DateTime FromDate, DateTime toDate)
+        {
+            Bills bl = new Bills();
+            bl.Load(" WareHouseID=" + WareHouseID);
+            return bl;
+        }
+
+        public SortBList<ItemAnalysisItem> GetItemsBalance()
+        {
+            SortBList<ItemAnalysisItem> l;
+            string Sql = "select Name ,OnHandQty,ReOrderQty from WareHouseItemBalance where WareHouseID = " + WareHouseID;
+            List<ItemAnalysisItem> l1 = new List<ItemAnalysisItem>();
+            using (IDataReader r = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString))
+            {
+                while (r.Read())
+                {
+                    // GetString throws on a NULL name, so every balance row is expected to carry a
+                    // Name.
+                    ItemAnalysisItem obj = new ItemAnalysisItem(r.GetString(0));
+                    if (!r.IsDBNull(1))
+                        obj.OnHandQty = (decimal)r.GetInt32(1);
+                    if (!r.IsDBNull(2))
+                        obj.ReorderQty = r.GetInt32(2).ToString();
+                    l1.Add(obj);
+
+                }
+            }
+            l = new SortBList<ItemAnalysisItem>(l1);
+            return l;
+        }
+
+        public SortBList<ItemAnalysisItem> GetItemsImports()
+        {
+            SortBList<ItemAnalysisItem> l;
+            string Sql = "Select   LineItems.Name ,vb.Qty,vb.UnitMeasureId From (";
+
+            // Count(QTy) counts the non-null bill lines per item and unit, not the sum of their
+            // quantities: three lines of 5 give 3.
+            Sql +=" select  VendorBillItems.UnitMeasureID ,Count(QTy) QTY,VendorBillItems.WareHouseID,LineItemID from VendorBillItems ";
+            Sql+=" where(Status = 0)   And WareHouseID="+ WareHouseID;
+            Sql+=" Group By VendorBillItems.UnitMeasureID , VendorBillItems.WareHouseID ,LineItemID";
+            Sql+= ") vb Inner Join LineItems On vb.LineItemID = LineItems.ID";
+            List<ItemAnalysisItem> l1 = new List<ItemAnalysisItem>();
+            using (IDataReader r = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString))
+            {
+                while (r.Read())
+                {
+                    ItemAnalysisItem obj = new ItemAnalysisItem(r.GetString(0));
+                    if (!r.IsDBNull(1))
+                    {
+                        // Count returns int, which matches GetInt32 here.
+                        int qty = r.GetInt32(1);
+                        obj.ImportedQty = qty.ToString();
+                    }
+                    if (!r.IsDBNull(2))
+                    {
+                        int qty = r.GetInt32(2);
+                        // The unit measure id is stored as text even though it is read as an int.
+                        obj.UnitMeasureID = qty.ToString();
+                    }
+                    l1.Add(obj);
+
+                }
+            }
+            l = new SortBList<ItemAnalysisItem>(l1);
+            return l;
+        }
+
+        public SortBList<ItemAnalysisItem> GetItemsSales()
+        {
+            SortBList<ItemAnalysisItem> l;
+            string Sql = null;
+            Sql = "Select   LineItems.Name ,vb.Qty From (";
+            // As with imports, this counts sale lines per item rather than adding up quantities.
+            Sql +=" select Count(QTy) qty ,WareHouseID,LineItemID from CaseItems ";
+            // Only lines with Itemstatus 0 are counted.
+            Sql+="             where  (Itemstatus = 0)  And WareHouseID=" + WareHouseID;
+            Sql+=" Group By   WareHouseID ,LineItemID";
+            Sql+=" ) vb Inner Join LineItems On vb.LineItemID = LineItems.ID";
+            List<ItemAnalysisItem> l1 = new List<ItemAnalysisItem>();
+            using (IDataReader r = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString))
+            {
+                while (r.Read())
+                {
+                    ItemAnalysisItem obj = new ItemAnalysisItem(r.GetString(0));
+                    if (!r.IsDBNull(1))
+                        obj.SalesQty = r.GetInt32(1);
+                    l1.Add(obj);
+
+                }
+            }
+            l = new SortBList<ItemAnalysisItem>(l1);
+            return l;
+
+
+        }
+
+
+
+        #endregion
+    }
+
+
+    #region Collections
+    public class Warehouses : GBindingList<Warehouse>
+    {
+        #region public methods
+        public static Warehouses GetActiveWareHouses()
+        {
+            Warehouses mycol = new Warehouses();
+            // Status 0 marks an active warehouse in this query.
+            mycol.PopulateFromReader("Select * from Warehouses where status=" + 0, null);
+            return mycol;
+        }
+        private void PopulateFromReader(string Sql, System.Data.SqlClient.SqlParameter[] Parms)
+        {
+            // The reader is disposed in finally so the connection is released even if Fill throws
+            // partway through.
+            System.Data.IDataReader r = DbTools.ExecuteReader(Sql, Parms, DataCon.ConnectionString);
+            try
+            {
+                while (r.Read())
+                {
+                    Warehouse wr = new Warehouse();
+                    wr.Fill(r);
+                    // Adds through the base list, so rows read before a failure stay in the
+                    // collection.
+                    base.Add(wr);
+                }
+            }
+            finally
+            {
+                if (r != null)
+                    r.Dispose();
+            }
+
+        }
+        public static Warehouses GetWarehouses()
+        {
+            Warehouses mycol = new Warehouses();
+            mycol.PopulateFromReader("Select * from Warehouses ", null);
+            return mycol;
+        }
+
+
+
+        /// <summary>
+        /// Every item goes into one InventoryTransfer and is saved in a single Save call; an empty
+        /// list still calls Save.
+        /// </summary>
+        public static void Transfer(List<BillItem> Items, int FromWareHouseID, int ToWareHouseID)
+        {
+
+
+            InventoryTransfer it = new InventoryTransfer();
+            foreach (BillItem bi in Items)
+            {
+                it.AddItem(FromWareHouseID, ToWareHouseID, bi.UnitMeasureID, bi.LineItemID, bi.Qty);
+            }
+            // Marked dirty so Save writes the transfer rather than skipping it.
+            it.dirty = true;
+
+            try
+            {
+                it.Save();
+            }
+            catch (Exception)
+            {
+
+                // Rethrows with the original stack trace intact.
+                throw;
+            }
+        }
+
+        #endregion
+
+
+    }
+
+
+    #endregion
+}

@@ -1,0 +1,327 @@
+using System;
+using System.Collections.Generic;
+using System.Text;
+using System.Threading;
+using Dramelio.Data;
+using System.Data;
+using Dramelio.Common;
+using Dramelio.Common.SQLS;
+using Dramelio.Data.Tools;
+using Dramelio.Utils;
+using VELROVAN.LoggingProviderService;
+using Dramelio.Common.Logging;
+
+namespace Dramelio.Logging
+{
+    [Serializable]
+    public class LogItems : List<LogItem>, ILogger
+    {
+        public delegate void LogChangedEventHandler();
+
+        [NonSerialized]
+        private static LogItems _items;
+
+
+        private static readonly Dictionary<int, int> MChangeCaseIdList;
+
+        /// <summary>
+        /// The LogEngine handler is attached once per AppDomain, before any entry can be added.
+        /// </summary>
+        static LogItems()
+        {
+            MChangeCaseIdList = new Dictionary<int, int>();
+
+            LogChanged += LogEngine.LogChanged;
+        }
+
+
+        /// <summary>
+        /// Lazily created shared buffer. The check-then-assign is not locked, so two threads
+        /// arriving first may each create an instance, and one is then replaced.
+        /// </summary>
+        internal static LogItems Items
+        {
+            get
+            {
+                LogItems items = _items;
+                if (items == null)
+                {
+                    items = new LogItems();
+                    _items = items;
+                }
+                return items;
+            }
+        }
+
+        private static LogChangedEventHandler si;
+        /// <summary>
+        /// Lock-free add and remove: the handler is swapped with CompareExchange and retried until
+        /// no other thread has changed it in between.
+        /// </summary>
+        public static event LogChangedEventHandler LogChanged
+        {
+            add
+            {
+                LogChangedEventHandler handler2;
+                LogChangedEventHandler logChanged = si;
+                do
+                {
+                    handler2 = logChanged;
+                    LogChangedEventHandler handler3 = (LogChangedEventHandler)Delegate.Combine(handler2, value);
+                    logChanged = Interlocked.CompareExchange(ref si, handler3, handler2);
+                }
+                while (logChanged != handler2);
+            }
+            remove
+            {
+                LogChangedEventHandler handler2;
+                LogChangedEventHandler logChanged = si;
+                do
+                {
+                    handler2 = logChanged;
+                    LogChangedEventHandler handler3 = (LogChangedEventHandler)Delegate.Remove(handler2, value);
+                    logChanged = Interlocked.CompareExchange(ref si, handler3, handler2);
+                }
+                while (logChanged != handler2);
+            }
+        }
+
+        private static void RaiseLogChangedEvent()
+        {
+            // Raised after every accepted Add. Rejected duplicates raise nothing.
+            if (si != null)
+            {
+                si();
+            }
+        }
+
+        public static void ChangeCaseLog( int FromCaseID ,int toCaseID)
+        {
+            // Dictionary.Add throws ArgumentException if FromCaseID is already queued before the
+            // next Save. Renumberings are applied in dictionary order, not chained.
+            MChangeCaseIdList.Add(FromCaseID,toCaseID);
+        }
+
+        public static void Add(string Log, ActionType Action)
+        {
+            LogItem i = new LogItem(Log, Action, 0, GADocumentType.Unspesified, 0);
+
+            if (!IsValid(i))
+            {
+                return;
+            }
+            Items.Add(i);
+            RaiseLogChangedEvent();
+        }
+
+        public static void Add(string Log, ActionType Action, int CaseID)
+        {
+            LogItem i = new LogItem(Log, Action, 0, GADocumentType.Unspesified, CaseID);
+
+            if (!IsValid(i))
+            {
+                return;
+            }
+            Items.Add(i);
+            RaiseLogChangedEvent();
+        }
+
+        public static void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType)
+        {
+            LogItem i = new LogItem(Log, Action, ObjectID, ObjectType, 0);
+            if (!IsValid(i))
+            {
+                return;
+            }
+            Items.Add(i);
+            RaiseLogChangedEvent();
+        }
+
+        public static void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType, int CaseID)
+        {
+            LogItem i = new LogItem(Log, Action, ObjectID, ObjectType, CaseID);
+            if (!IsValid(i))
+            {
+                return;
+            }
+            Items.Add(i);
+            RaiseLogChangedEvent();
+        }
+
+        /// <summary>
+        /// This is an instance method, but it still adds to the shared Items buffer rather than to
+        /// this instance.
+        /// </summary>
+        public void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType, int CaseID, int UserID, DateTime ActionTime)
+        {
+            LogItem i = new LogItem(UserID, Log, Action, ObjectID, ObjectType, CaseID, ActionTime);
+            
+            if (!IsValid(i))
+            {
+                return;
+            }
+            Items.Add(i);
+            RaiseLogChangedEvent();
+        }
+
+        /// <summary>
+        /// Rejects an entry that March reports as matching one already buffered, so a repeated
+        /// action is recorded only once until the buffer is saved.
+        /// </summary>
+        private static bool IsValid(LogItem NewItem)
+        {
+            lock (typeof(LogItems))
+            {
+                for (int i = 0; i <= Items.Count - 1; i++)
+                {
+                    //is it same as this?
+                    LogItem exists = Items[i];
+                    if (!exists.March(NewItem))
+                        continue;
+                    return false;
+                }
+            }
+            return true;
+        }
+
+        public void Save()
+        {
+            Save(null);
+        }
+
+        /// <summary>
+        /// Returns false for an empty buffer, so Save opens no connection when there is nothing to
+        /// write.
+        /// </summary>
+        bool IsDirty() {
+            
+            if (Count == 0)
+                return false;
+            bool res;
+            lock (this)
+            {
+                for (int i = 0; i <= Count - 1; i++)
+                {
+                    if (this[i].ISSaved == false)
+                    {
+                        res = true;
+                        return res;
+                    }
+                }
+            }
+            res = false;
+            return res;
+        }
+
+
+        public void Save(DataCon Dcon) {
+            if (!IsDirty())
+                return;
+            bool ownedConnection = true;
+
+            // With no connection passed in, this method creates the connection, commits it and
+            // closes it. A connection passed in by the caller is left open and uncommitted here.
+            if (Dcon == null)
+            {
+                ownedConnection = false;
+                Dcon = new DataCon(DataCon.ConnectionString);
+            }
+            try
+            {
+                LogItem i;
+                lock (this)
+                {
+                    int tmpCount = Count;
+                    tmpCount.ToString();
+                    // Items are saved and removed from the front one at a time, so the buffer only
+                    // ever holds entries that are not yet written. If a save throws, the failed
+                    // entry and everything after it stay buffered.
+                    while (Count > 0)
+                    {
+                        i = this[0];
+                        if (i.ISSaved == false)
+                        {
+                            //save to database
+                            i.Save(Dcon);
+                            i.ISSaved = true;
+                            i.SetSaved(true);
+                        }
+                        this.RemoveAt(0);
+                    }
+                }
+                lock (MChangeCaseIdList)
+                {
+                    foreach (KeyValuePair<int, int> pair in MChangeCaseIdList)
+                    {
+                        // Case renumbering runs after the buffered entries are written, so entries
+                        // just saved under an old case number are moved to the new number as well.
+                        Dcon.CommandText = "Update LogActions Set CaseID=" + pair.Value + " where CaseID=" + pair.Key;
+                        Dcon.ExecuteNonQuery();
+                    }
+                    // The pending renumberings are cleared only after every update has run. On an
+                    // exception they remain queued for the next Save.
+                    MChangeCaseIdList.Clear();
+                }
+                if (!ownedConnection)
+                {
+                    Dcon.Commit();
+                }
+            }
+            catch (Exception)
+            {
+                Dcon.RollBack();
+                throw;
+            }
+            finally
+            {
+                if (!ownedConnection)
+                {
+                    Dcon.Close();
+                }
+            }
+        }
+
+        public static GBindingList<LogItemReturn> GetCaseLog(int CaseID)
+        {
+            GBindingList<LogItemReturn> logLt = new GBindingList<LogItemReturn>();
+            String Sql = Sqls.GetIt(SQPE.LogBaseActionMerged) + " where CaseID =" + CaseID;
+            IDataReader dr = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString);
+            try
+            {
+                while (dr.Read())
+                {
+                    LogItemReturn logItem;
+                    // Rows with five or fewer columns use the short layout with a nullable int in
+                    // column 4. Wider rows have the time in column 0 and nullable values in
+                    // columns 4 and 5, read as "" and 0.
+                    if (dr.FieldCount <= 5 )
+                    {
+                        logItem = new LogItemReturn(dr.GetString(0), dr.GetString(1), dr.GetString(2), dr.GetString(3), (dr.IsDBNull(4)) ? 0 : dr.GetInt32(4));
+                    }
+                    else
+                    {
+                        logItem = new LogItemReturn(
+                            dr.GetString(1),
+                            dr.GetString(2),
+                            (dr.IsDBNull(4)) ? "" : dr.GetString(4),
+                            dr.GetDateTime(0),
+                            dr.GetString(3),
+                            (dr.IsDBNull(5)) ? 0 : dr.GetInt32(5)
+                            );
+                    }
+                    
+                    logLt.Add(logItem);
+                }
+            }
+            finally
+            {
+                if (dr != null)
+                {
+                    dr.Dispose();
+                }
+            }
+            return logLt;
+        }
+
+    }
+}

@@ -1,0 +1,22 @@
+using Dramelio.Financial.Accounts;
+using Dramelio.Data;
+using Dramelio.Framework.Tools;
+using Dramelio.ControlPanel;
+using Dramelio.Framework.Services;
+using Dramelio.Interfaces;
+using Dramelio.Exceptions;
+
+namespace Dramelio.Model.Employees
+{
+   /// <summary>
+   /// Values are explicit. Unspesified is 4 rather than zero, so zero reads as SystemUser.
+   /// </summary>
+   public enum EmployeeType
+    {
+        SystemUser = 0,
+        Translation = 1,
+        H1 = 2,
+        Field =3,
+        Unspesified =4
+    }
+}

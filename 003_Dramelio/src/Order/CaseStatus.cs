@@ -1,0 +1,24 @@
+namespace Dramelio.Order
+{
+    /// <summary>
+    /// The XML attributes give the serialized root element the name OrdersStatus. Value 10 is
+    /// skipped, so MultiCases is stored as 11.
+    /// </summary>
+    [System.Xml.Serialization.XmlType(AnonymousType = true)]
+    [System.Xml.Serialization.XmlRoot("OrdersStatus", Namespace = "", IsNullable = false)]
+    public enum CaseStatus
+    {
+        Opened = 0,
+        Closed = 1,
+        WFD = 2,
+        Canceled = 3,
+        Deleted = 4,
+        Printed =5,
+        Unprinted = 6,
+        UnSpecified = 7,
+        WaitingForApproval =8,
+        WaitingForReview =9,
+        MultiCases =11
+    }
+
+}

@@ -1,0 +1,131 @@
+using System;
+using Dramelio.Data;
+using Dramelio.Data.Tools;
+using System.ComponentModel;
+using Dramelio.Interfaces;
+using Dramelio.Security;
+
+namespace Dramelio
+{
+    [Serializable]
+    public abstract class TORVARABase : GaBase , IBusinessObject, IDbChanges, IGaBase
+    {
+        string _LastError;
+        int clid = 0;
+
+        public virtual string LastError 
+        { 
+            get { return _LastError; } 
+            set { _LastError = value; } 
+        }
+
+        public virtual int CrClientID
+        {
+            get
+            {
+                return clid;
+            }
+            set
+            {
+                clid = value;
+            }
+        }
+
+        public virtual new DataCon DBContext
+        {
+            get
+            {
+                return DataHandler;
+            }
+
+            set
+            {
+                DataHandler = value;
+            }
+        }
+
+        [Browsable(false)]
+        public virtual new bool dirty
+        {
+            get
+            {
+                return base.dirty;
+            }
+
+            set
+            {
+                base.dirty = value;
+            }
+        }
+
+        public virtual  void AuthorizationCheck(ActionType action, Type ObjectType)
+        {
+            AuthorizationCheck(action, ObjectType.Name, -1);
+        }
+
+        public virtual void AuthorizationCheck(ActionType action, Type ObjectType , int ObjectID)
+        {
+            AuthorizationCheck(action, ObjectType.Name,ObjectID);
+        }
+
+        /// <summary>
+        /// Empty by default, so every action is allowed unless a subclass overrides this; the
+        /// one-type overload passes ObjectID -1.
+        /// </summary>
+        public virtual void AuthorizationCheck(ActionType action, string ObjectCode, int ObjectID)
+        {
+        }
+        public virtual new void  UpdateField(string fldname, object value)
+        {
+              base.UpdateField (fldname , value);
+        }
+
+        public virtual new void UpdateField(string fldname, object value, DataCon dcn)
+        {
+            base.UpdateField(fldname, value, dcn);
+        }
+
+        private void CheckNullablity(RoleAttribute att, PropertyDescriptor prop)
+        {
+            object val = prop.GetValue(this);
+            // The cast throws InvalidCastException when the property value is not a string or
+            // null.
+            CheckNullablity(att, prop.Name, (string)val , prop.PropertyType);
+        }
+
+        private void CheckNullablity(RoleAttribute att, string propName, string propValue, Type propType)
+        {
+            // A missing property type falls back to string before the limits are converted to it.
+            if (propType == null)
+                propType = typeof(string);
+
+            object val;
+
+            // LimitValue is an inclusive upper bound: with a limit of 10, 10 passes and 10.5
+            // throws.
+            if (att.LimitValue != null)
+            {
+                // Limits are converted to the property's type first, then both sides are compared
+                // as doubles, so string and numeric properties share one check.
+                val = Convert.ChangeType(att.LimitValue, propType);
+                if (propValue.ToDouble() > val.ToDouble())
+                {
+                        throw (new Exception(propName + " cannot be greater then " + val.ToString()));
+                }
+            }
+
+            // MinValue is an inclusive lower bound, checked after the upper bound, so a value over
+            // the limit reports that error first.
+            if (att.MinValue != null)
+            {
+                val = Convert.ChangeType(att.MinValue, propType);
+                if (propValue.ToDouble() < val.ToDouble())
+                {
+                    throw (new Exception(propName + " cannot be less than " + val.ToString()));
+                }
+
+            }
+        }
+
+    }
+}

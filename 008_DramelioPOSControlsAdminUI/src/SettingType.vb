@@ -1,0 +1,23 @@
+''' <summary>
+''' Values follow declaration order, so inserting or reordering renumbers later members.
+''' </summary>
+Public Enum SettingType
+	SalesTax
+	ServiceCharge
+	DiscountFrom
+	PaymentOption
+	AddPaymentOption
+	DefaultCCmachine
+	DefaultDrawer
+	DefaultWarehouse
+	DefaultSafe
+	QbPath
+	DeliveryCharge
+	DefaultPrinter
+	CloseTimeOut
+	StartColor
+	EndColor
+	AutoClockIn
+	FirstDayOfTheWeek
+	WeekVacationDays
+End Enum

@@ -1,0 +1,61 @@
+Imports Dramelio.Inventory
+Imports Dramelio.POS.UI.Forms
+
+Public Class invBills
+    Private th As System.Threading.Thread
+    ''' <summary>
+    ''' The range starts at the last three months up to today, until the options control reports new
+    ''' dates.
+    ''' </summary>
+    Private stDate As Date = Today.AddMonths(-3)
+    Private EdDate As Date = Today
+
+Public Sub New()
+
+    ' This call is required by the Windows Form Designer.
+    InitializeComponent()
+
+    ' Add any initialization after the InitializeComponent() call.
+End Sub
+
+    Public Sub RefreshReports()
+        Try
+            gvBills.IsLoadingMode = True
+            th = New System.Threading.Thread(AddressOf LoadBills)
+            th.Start()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub LoadBills()
+        Try
+            ' If GetBills throws, nothing is bound and the error is dropped.
+            BaseControl.SetDataSource(gvBills, Bills.GetBills(stDate, EdDate), BillsBindingSource)
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub ReporterOptionsV21_ParametersChanged(ByVal sender As Object, ByVal e As Dramelio.POS.Controls.ReportParameters) Handles ReporterOptionsV21.ParametersChanged
+        stDate = e.StartDate
+        EdDate = e.EndDate
+
+        ' This loads on the UI thread, while RefreshReports runs the same load on a new thread.
+        LoadBills()
+    End Sub
+
+    Private Sub btnAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNew.Click
+        Dim sl As New SelectorBLK
+        sl.AdminMode = True
+        sl.Type = Dramelio.POS.UI.SelectionListType.SUPPLIERS
+
+        If sl.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' Opens receiving for the chosen supplier, dated today.
+            POSTools.ShowRecieveItem(sl.ItemID, Today)
+        End If
+    End Sub
+
+    Private Sub gvBills_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvBills.CellClick
+    End Sub
+End Class

@@ -1,0 +1,144 @@
+''' <summary>
+''' Base screen for the point-of-sale windows. Show and Hide are shadowed rather than overridden, so
+''' screen tracking only happens when they are called through a frmBase-typed reference. A call
+''' through a Form reference reaches the plain Form methods.
+''' </summary>
+Public Class frmBase
+
+    Public Property ExcludeFromList() As Boolean
+    Public Property DisableFixedSize() As Boolean
+
+
+    Public Property SuspendLoggOff() As Boolean
+
+    Private FirstWP As Boolean
+    Protected prevSize, prevClSize As Size
+
+
+    Private Sub baseShow()
+        MyBase.Show()
+    End Sub
+
+    Private Sub baseHide()
+        MyBase.Hide()
+    End Sub
+
+
+    ''' <summary>
+    ''' Pôvodné Show povinné volanie
+    ''' </summary>
+    Public Shadows Sub Show()
+
+        If Me.IsDisposed Then
+            Exit Sub
+        End If
+
+        ' Tracking applies only inside a frmBaseMDI parent. Any other form is simply shown.
+        If IsMdiChild AndAlso TypeOf Me.MdiParent Is frmBaseMDI Then
+            Dim t As frmBaseMDI = Me.MdiParent
+
+            If Me.MdiParent.ActiveMdiChild IsNot Nothing AndAlso Me.MdiParent.ActiveMdiChild IsNot Me Then
+                Me.MdiParent.ActiveMdiChild.Hide()
+            End If
+
+            If t.CurrentForm IsNot Me AndAlso t.CurrentForm IsNot Nothing AndAlso Not t.CurrentForm.IsDisposed Then
+
+                ' An excluded form opens over the current screen without replacing it, so the
+                ' current screen is kept visible. A listed form hides the current screen instead.
+                If Me.ExcludeFromList Then
+                    If Not t.CurrentForm.Visible Then
+                        ' baseShow and baseHide go straight to the Form methods, so the other
+                        ' form's shadowed Show/Hide logic, including EnsureFormVisible, is not
+                        ' re-entered.
+                        t.CurrentForm.baseShow()
+                    End If
+                Else
+                    t.CurrentForm.baseHide()
+                End If
+            End If
+
+            If SuspendLoggOff Then
+                CommonPOSTools.RaiseLoggOffTimerChanged(Me, False)
+            End If
+
+            MyBase.Show()
+            Me.BringToFront()
+
+            ' CurrentForm must be read before it is reassigned. PreviousForm changes even for
+            ' excluded forms, but only listed forms become CurrentForm.
+            t.PreviousForm = t.CurrentForm
+            If Not Me.ExcludeFromList Then
+                t.CurrentForm = Me
+            End If
+
+        Else
+            MyBase.Show()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Překrýva pôvodný Hide metódu
+    '''  vrátane zaistenia toho aby sme neprevrtli
+    ''' </summary>
+    Public Shadows Sub Hide()
+
+        If Me.IsMdiChild Then
+            ' Hide first, so that EnsureFormVisible sees this form as hidden.
+            MyBase.Hide()
+            If SuspendLoggOff Then
+                CommonPOSTools.RaiseLoggOffTimerChanged(Me, True)
+            End If
+            If Not Me.ParentForm Is Nothing AndAlso TypeOf Me.ParentForm Is frmBaseMDI Then
+                CType(Me.ParentForm, frmBaseMDI).EnsureFormVisible()
+            End If
+        Else
+            MyBase.Hide()
+        End If
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Overkíl kvôli chybe VStudia
+    ''' </summary>
+    Protected Overrides Sub OnClientSizeChanged(ByVal e As System.EventArgs)
+        ' skip change if same size
+        If prevClSize.Equals(ClientSize) Then
+        Else
+            prevClSize = ClientSize
+            MyBase.OnClientSizeChanged(e)
+        End If
+    End Sub
+
+    Protected Overrides Sub OnSizeChanged(ByVal e As System.EventArgs)
+        ' At the preferred size, an MDI child raises no SizeChanged, and prevSize keeps its old
+        ' value.
+        If IsMdiChild AndAlso Me.Size = POSForms.GetPreferedFormSize() Then
+            Return
+        End If
+
+        ' skip change if same size
+        If prevSize.Equals(Size) Then
+        Else
+            prevSize = Size
+            MyBase.OnSizeChanged(e)
+        End If
+    End Sub
+
+
+    Protected Overrides ReadOnly Property DefaultSize() As System.Drawing.Size
+        Get
+            Return POSForms.GetPreferedFormSize()
+        End Get
+    End Property
+
+    Public Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+
+    End Sub
+
+End Class

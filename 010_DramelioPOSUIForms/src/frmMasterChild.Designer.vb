@@ -1,0 +1,40 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMasterChild
+    Inherits frmBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'frmMasterChild
+        '
+        Me.MdiParent = POSForms.m_GlobalMDIParent
+        Me.Size = POSForms.GetPreferedFormSize
+        Me.ClientSize = POSForms.GetPreferedFormSize
+        Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
+        Me.Name = "frmMasterChild"
+        Me.DoubleBuffered = True
+
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

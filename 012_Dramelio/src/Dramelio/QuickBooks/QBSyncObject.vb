@@ -1,0 +1,24 @@
+Namespace Dramelio.QuickBooks
+	Public Interface IQBSyncObject
+		''' <summary>
+		''' Caller supplies the QuickBooks session; other sync methods take none.
+		''' </summary>
+		Sub SyncQB(ByVal SM As QBFC7Lib.QBSessionManager)
+		Sub SyncMSAcc()
+		Sub SyncSAP()
+		ReadOnly Property SyncedItems As Int32
+		ReadOnly Property FailedItems As Int32
+		Event SyncStart(ByVal sender As Object, ByVal ItemsCount As Int32)
+		''' <summary>
+		''' ItemIndex and ItemsCount allow per-item progress reporting.
+		''' </summary>
+		Event SyncingItem(ByVal sender As Object, ByVal ItemIndex As Int32, ByVal ItemsCount As Int32, ByVal text As String)
+		Event SyncFinished(ByVal sender As Object)
+	End Interface
+	Public Enum SyncType
+		SyncTwoWaysQBMaster
+		SyncTwoWaysDBMaster
+		QBMaster
+		DBMaster
+	End Enum
+End Namespace

@@ -38,6 +38,21 @@ namespace Dramelio.Data
         Blob,
         Unspesified,
         Ntext,
-        Image
+        Image,
+        /// <summary>
+        /// Store bit
+        /// </summary>
+        Bool,
+        /// <summary>
+        /// Other names the callers give the members above.
+        /// </summary>
+        Currency = Money,
+        DecimalType = Float,
+        GADataTypeInteger = Int,
+        Number = Int,
+        NumericType = Int,
+        Str = String,
+        TextType = Text,
+        LogicalType = Bool
     }
 }

@@ -33,6 +33,11 @@ namespace Dramelio.Data.Attributes
 
 		#region Constructors
 
+		public DBField(string fieldName, SqlDbType dataType)
+			: this(fieldName, dataType, true)
+		{
+		}
+
 		public DBField(string fieldName, SqlDbType dataType, bool nullAble)
 			: this(fieldName, dataType, nullAble, false, false)
 		{

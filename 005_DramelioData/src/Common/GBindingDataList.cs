@@ -19,6 +19,10 @@ namespace Dramelio.Data.Common
 		private bool IsBusyInDbTxn;
 		private bool savingConIsShard;
 
+		public GBindingDataList() { }
+
+		public GBindingDataList(System.Collections.Generic.IList<T> list) : base(list) { }
+
 		/// <summary>
 		/// Explicit transaction in the current scope.
 		/// </summary>

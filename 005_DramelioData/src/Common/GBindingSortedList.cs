@@ -11,6 +11,10 @@ namespace Dramelio.Data.Common
     ListSortDirection sortDirection;
     PropertyDescriptor sortProperty;
 
+    public GBindingSortedList() { }
+
+    public GBindingSortedList(IList<T> list) : base(list) { }
+
     /// <summary>
     /// Enables sorting requests, for example from bound grids clicking column headers.
     /// </summary>

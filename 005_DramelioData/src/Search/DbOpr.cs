@@ -20,7 +20,23 @@ namespace Dramelio.Data.Search
         EndWith,
         IsDbNull,
         IsNotDbNull,
-        Between
+        Between,
+        GreaterThanOrEqualTo,
+        Like,
+        LikeFront,
+        LikeEnd,
+        LeftLike,
+        RightLike,
+        Likely,
+        IsNot,
+        NotGreaterThen,
+        NotLesserThen,
+        /// <summary>
+        /// Other names the callers give the members above.
+        /// </summary>
+        NotEqual = Notequal,
+        GreaterThan = GreaterThen,
+        IsNull = IsDbNull
     }
 
     /// <summary>

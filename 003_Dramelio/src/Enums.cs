@@ -36,7 +36,8 @@ namespace Dramelio
         VendorCheck = 21,
         AdjustmentCheck = 22,
         OtherCheck = 23,
-        Deposit = 24
+        Deposit = 24,
+        RefundCheck = 25
     }
 
     public enum TableType

@@ -108,7 +108,7 @@ namespace Dramelio
                 // Limits are converted to the property's type first, then both sides are compared
                 // as doubles, so string and numeric properties share one check.
                 val = Convert.ChangeType(att.LimitValue, propType);
-                if (propValue.ToDouble() > val.ToDouble())
+                if (AConv.ToDouble(propValue) > AConv.ToDouble(val))
                 {
                         throw (new Exception(propName + " cannot be greater then " + val.ToString()));
                 }
@@ -119,7 +119,7 @@ namespace Dramelio
             if (att.MinValue != null)
             {
                 val = Convert.ChangeType(att.MinValue, propType);
-                if (propValue.ToDouble() < val.ToDouble())
+                if (AConv.ToDouble(propValue) < AConv.ToDouble(val))
                 {
                     throw (new Exception(propName + " cannot be less than " + val.ToString()));
                 }

@@ -31,6 +31,7 @@ Public Interface IFadedBase
     Property RoundSize() As Integer
     Property CornerSize() As Integer
     Property IsRounded() As Boolean
+    ReadOnly Property Image() As Image
 
     Sub ApplyStyle()
     Sub Refresh()
@@ -93,6 +94,7 @@ Public Interface IFadeControl
     ''' Takes the concrete BaseFadeLabel rather than this interface.
     ''' </summary>
     Sub CopyFrom(ByVal Control As BaseFadeLabel)
+    ReadOnly Property FadeApperance() As FadedApperance
 
 End Interface
 
@@ -104,6 +106,7 @@ Public Interface IFadeSelectorControl
     Inherits IFadeControl
     Property Checked As Boolean
     Property Appearance As Appearance
+    Shadows ReadOnly Property FadeApperance() As SelectionFlatApperance
 End Interface
 
 Public Interface IGControl
@@ -124,4 +127,14 @@ Public Interface IGControl
     Sub InvPaint(ByVal c As Control, ByVal e As System.Windows.Forms.PaintEventArgs)
 
     Property Focusable() As Boolean
+    ReadOnly Property Parameters() As DefaultRenderParameters
+End Interface
+
+''' <summary>
+''' The check and radio counterpart of IGControl: the same members, with the checked/unchecked
+''' render parameters in place of the normal ones.
+''' </summary>
+Public Interface IGCheckControl
+    Inherits IGControl
+    Shadows ReadOnly Property Parameters() As CheckedRenderParameters
 End Interface

@@ -19,6 +19,12 @@ Public Class KeyBoardButtonClickedEventArgs
         m_KeyValue = key.KeyCode
         m_ActiveControl = key.ActiveControl
     End Sub
+    Public Sub New(ByVal key As KeyBoatdButton)
+        MyBase.New()
+        m_KeyValue = key.KeyCode
+        m_ActiveControl = key.ActiveControl
+        m_KeyBtn = key
+    End Sub
     Private m_KeyValue As Keys
     Private m_KeyBtn As KeyBoatdButton
     Private m_ActiveControl As Control

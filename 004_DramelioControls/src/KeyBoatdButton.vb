@@ -16,7 +16,7 @@ Public Class KeyBoatdButton : Inherits GAButton
     Friend m_FunctionKeyWords As ArrayList
     Friend m_EnterKeyWords As ArrayList
     Friend m_CancelKeyWords As ArrayList
-    Private m_KeyPadStyle As GAKeyPad.ControlAttachType
+    Private m_KeyPadStyle As gKeyPad.ControlAttachType
 
     Private m_SendMainFunctionKeys As Boolean = False
     Private m_CurControl As Control
@@ -294,12 +294,12 @@ Public Class KeyBoatdButton : Inherits GAButton
 
 #Region " Methods "
 
-    <DefaultValue(GetType(GAKeyPad.ControlAttachType), "0")>
-    Public Property Style() As GAKeyPad.ControlAttachType
+    <DefaultValue(GetType(gKeyPad.ControlAttachType), "0")>
+    Public Property Style() As gKeyPad.ControlAttachType
         Get
             Return Me.m_KeyPadStyle
         End Get
-        Set(value As GAKeyPad.ControlAttachType)
+        Set(value As gKeyPad.ControlAttachType)
             m_KeyPadStyle = value
         End Set
     End Property
@@ -336,16 +336,16 @@ Public Class KeyBoatdButton : Inherits GAButton
         ' In Attached style the key goes to the text box or label and then also continues to
         ' SendKeys below. Otherwise, labels receive the key and nothing is sent as a
         ' keystroke.
-        If Style = GAKeyPad.ControlAttachType.Attached Then
+        If Style = gKeyPad.ControlAttachType.Attached Then
             If UseLabels Then
-                GaLabel.SendToLabel(Me, Me.KeyCode)
+                gLabel.SendToLabel(Me, Me.KeyCode)
             Else
                 GATextBox.SendToTextBox(Me, Me.KeyCode)
             End If
 
         Else
             If UseLabels Then
-                GaLabel.SendToLabel(Me, Me.KeyCode)
+                gLabel.SendToLabel(Me, Me.KeyCode)
                 Exit Sub
             End If
         End If

@@ -4,7 +4,7 @@ Public Class PAColumnBounds
     Private _CurrentPage As Integer = 1
     Private _RightExtents As Integer
 
-    Public Shadows Function Add(ByVal ColumnBound As ColumnBound) As Integer
+    Public Shadows Function Add(ByVal ColumnBound As PAColumnBound) As Integer
         ' CInt rounds the sum. For example, Left 10.4 plus Width 20.3 gives 30.7, which is stored
         ' as 31.
         If (ColumnBound.Left + ColumnBound.Width) > _RightExtents Then

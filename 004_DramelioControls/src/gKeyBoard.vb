@@ -146,4 +146,339 @@ Partial Public Class gKeyBoard
     ''' </summary>
     Private crStyle As Integer
     Private m_Toggled As Boolean
+#Region " Keys "
+
+    ''' <summary>
+    ''' Lays the keys out in five rows like KeyBoard: digits, three letter rows with Caps, Enter
+    ''' and Shift, then the toggle key, Ctrl, Space and Alt; pcMin covers the whole keyboard while
+    ''' it is folded.
+    ''' </summary>
+    Private Sub InitializeComponent()
+        SuspendLayout()
+        TBALL = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 1, .RowCount = 5}
+        Dim rows As String()() = {
+            New String() {"Esc", "1", "2", "3", "4", "5", "6", "7", "8", "9", "0", "=", "BK"},
+            New String() {"Q", "W", "E", "R", "T", "Y", "U", "I", "O", "P", "[", "]"},
+            New String() {"Caps", "A", "S", "D", "F", "G", "H", "J", "K", "L", ";", "Enter"},
+            New String() {"Shift", "Z", "X", "C", "V", "B", "N", "M", ".", "/", "\"},
+            New String() {"Toggler", "Ctrl", "Space", "Alt"}}
+        For r As Integer = 0 To rows.Length - 1
+            TBALL.RowStyles.Add(New RowStyle(SizeType.Percent, 20.0F))
+            Dim row As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = rows(r).Length, .RowCount = 1, .Margin = New Padding(0)}
+            For c As Integer = 0 To rows(r).Length - 1
+                Dim cap As String = rows(r)(c)
+                row.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, If(cap = "Space", 60.0F, 10.0F)))
+                Dim k As New gKeyboardButton With {.Dock = DockStyle.Fill, .Margin = New Padding(1), .RenderType = ButtonRenderType.Fade}
+                If cap = "Esc" OrElse cap = "BK" OrElse cap = "Toggler" Then k.Tag = cap Else k.Text = cap
+                Select Case cap
+                    Case "Esc" : btnEsc = k
+                    Case "BK" : btnBackSpace = k
+                    Case "Caps" : btnCaps = k
+                    Case "Enter" : btnEnter = k
+                    Case "Shift" : btnShift = k
+                    Case "Space" : btnSpace = k
+                    Case "Toggler" : btnToggle = k
+                End Select
+                row.Controls.Add(k, c, 0)
+            Next
+            TBALL.Controls.Add(row, 0, r)
+        Next
+        pcMin = New gKeyboardButton With {.Dock = DockStyle.Fill, .Tag = "Toggler"}
+        Controls.Add(TBALL)
+        Controls.Add(pcMin)
+        Size = New Size(904, 212)
+        ResumeLayout(False)
+    End Sub
+
+
+    Public Sub New()
+        InitializeComponent()
+        Dim keys As New List(Of Control)
+        CollectKeys(Me, keys)
+        m_BtnCtls = keys.ToArray()
+        For Each k As gKeyboardButton In m_BtnCtls
+            AddHandler k.MouseUp, AddressOf Key_MouseUp
+            AddHandler k.ActiveControlChanged, AddressOf Key_ActiveControlChanged
+        Next
+        m_ShowToggle = True : m_ShowEnter = True
+        pcMin.Visible = False
+        SetLetterCase()
+    End Sub
+
+    Private Shared Sub CollectKeys(ByVal parent As Control, ByVal keys As List(Of Control))
+        For Each c As Control In parent.Controls
+            If TypeOf c Is gKeyboardButton Then keys.Add(c) Else CollectKeys(c, keys)
+        Next
+    End Sub
+
+    Private Shared Function KeyName(ByVal k As gKeyboardButton) As String
+        If k.Tag IsNot Nothing AndAlso k.Tag.ToString <> "" Then Return k.Tag.ToString.Trim.ToLower
+        Return k.Text.Trim.ToLower
+    End Function
+
+    Private Shared Function IsLetterKey(ByVal k As Control) As Boolean
+        Return k.Text.Length = 1 AndAlso Char.IsLetter(k.Text(0))
+    End Function
+
+    ''' <summary>
+    ''' Letters show (and so type) in upper case while exactly one of Caps and Shift is on.
+    ''' </summary>
+    Private Sub SetLetterCase()
+        Dim upper As Boolean = m_Caps Xor m_Shift
+        For Each k As Control In m_BtnCtls
+            If IsLetterKey(k) Then k.Text = If(upper, k.Text.ToUpper, k.Text.ToLower)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' After the key has done its work (gKeyboardButton.OnMouseUp): Caps and Shift change the
+    ''' letters, a toggle key folds or unfolds the keyboard, a letter ends a Shift. Then the click
+    ''' is reported.
+    ''' </summary>
+    Private Sub Key_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim k As gKeyboardButton = DirectCast(sender, gKeyboardButton)
+        Select Case KeyName(k)
+            Case "caps"
+                m_Caps = Not m_Caps
+                SetLetterCase()
+            Case "shift"
+                m_Shift = Not m_Shift
+                SetLetterCase()
+            Case "toggler"
+                Toggled = Not Toggled
+                RaiseEvent ToggleClicked(Me, EventArgs.Empty)
+            Case Else
+                If m_Shift AndAlso IsLetterKey(k) Then
+                    m_Shift = False
+                    SetLetterCase()
+                End If
+        End Select
+        ApplyKeyColors()
+        Dim args As New KeyBoardButtonClickedEventArgs(k)
+        If k.IsNumricKey Then
+            RaiseEvent KeyNumricClicked(Me, args)
+        ElseIf k.IsFunctionKey Then
+            RaiseEvent KeyFunctionClicked(Me, args)
+        End If
+        RaiseEvent KeyClicked(Me, args)
+    End Sub
+
+    Private Sub Key_ActiveControlChanged(ByVal sender As Object, ByVal e As KeyBoardButtonClickedEventArgs)
+        RaiseEvent ActiveControlChanged(Me, e)
+    End Sub
+
+    ''' <summary>
+    ''' Gives the keys the keyboard's colours: function keys the function colours, the others the
+    ''' key colours with KeysTransparentPercentage taken off their opacity, Caps and Shift the
+    ''' checked or unchecked colour. Colours left empty keep the key's own.
+    ''' </summary>
+    Private Sub ApplyKeyColors()
+        If m_BtnCtls Is Nothing Then Return
+        Dim alpha As Integer = Math.Max(0, Math.Min(255, CInt(255 * (100 - m_KeysTransparentPercentage) / 100)))
+        For Each k As gKeyboardButton In m_BtnCtls
+            Dim fn As Boolean = k.IsFunctionKey OrElse KeyName(k) = "toggler"
+            Dim c1 As Color = If(fn, m_KeysFunctionColor1, m_KeysBackColor)
+            Dim c2 As Color = If(fn, m_KeysFunctionColor2, m_KeysBackColor2)
+            If Not fn AndAlso m_KeysTransparentPercentage > 0 Then
+                If Not c1.IsEmpty Then c1 = Color.FromArgb(Math.Min(alpha, CInt(c1.A)), c1)
+                If Not c2.IsEmpty Then c2 = Color.FromArgb(Math.Min(alpha, CInt(c2.A)), c2)
+            End If
+            If KeyName(k) = "caps" OrElse KeyName(k) = "shift" Then
+                Dim cc As Color = If(If(KeyName(k) = "caps", m_Caps, m_Shift), m_KeysCheckedColor, m_KeysUnCheckedColor)
+                If Not cc.IsEmpty Then c1 = cc
+            End If
+            If Not c1.IsEmpty Then k.Parameters.Colors.BackColors = If(c2.IsEmpty, {c1}, {c1, c2})
+            If Not m_KeysForeColor.IsEmpty Then k.ForeColor = m_KeysForeColor
+            If m_KeysFont IsNot Nothing Then k.Font = m_KeysFont
+            k.SendMainFunctionKeys = m_SendMainFunctionKeys
+            k.UseLabels = m_UseLabels
+        Next
+    End Sub
+
+#End Region
+
+#Region " Properties "
+
+    ''' <summary>
+    ''' True folds the keyboard into the single toggle key that covers it.
+    ''' </summary>
+    <System.ComponentModel.DefaultValue(False)> _
+    Public Property Toggled() As Boolean
+        Get
+            Return m_Toggled
+        End Get
+        Set(ByVal value As Boolean)
+            m_Toggled = value
+            TBALL.Visible = Not value
+            pcMin.Visible = value
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ShowToggle() As Boolean
+        Get
+            Return m_ShowToggle
+        End Get
+        Set(ByVal value As Boolean)
+            m_ShowToggle = value
+            btnToggle.Visible = value
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ShowEnter() As Boolean
+        Get
+            Return m_ShowEnter
+        End Get
+        Set(ByVal value As Boolean)
+            m_ShowEnter = value
+            btnEnter.Visible = value
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(False)> _
+    Public Property ShowColorChanger() As Boolean
+        Get
+            Return m_ShowColorChanger
+        End Get
+        Set(ByVal value As Boolean)
+            m_ShowColorChanger = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Enter and Esc send their keystrokes too.
+    ''' </summary>
+    <System.ComponentModel.DefaultValue(False)> _
+    Public Property SendMainFunctionKeys() As Boolean
+        Get
+            Return m_SendMainFunctionKeys
+        End Get
+        Set(ByVal value As Boolean)
+            m_SendMainFunctionKeys = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(GetType(FadedColorStyle), "0")> _
+    Public Property ColorStyle() As FadedColorStyle
+        Get
+            Return m_ColorStyle
+        End Get
+        Set(ByVal value As FadedColorStyle)
+            m_ColorStyle = value
+            For Each k As gKeyboardButton In m_BtnCtls
+                If Not k.IsFunctionKey Then k.Parameters.ColorStyle = value
+            Next
+            RaiseEvent KeyBoardColorChanged(Me, EventArgs.Empty)
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(GetType(FadedColorStyle), "0")> _
+    Public Property FunctionsColorStyle() As FadedColorStyle
+        Get
+            Return m_FunctionColorStyle
+        End Get
+        Set(ByVal value As FadedColorStyle)
+            m_FunctionColorStyle = value
+            For Each k As gKeyboardButton In m_BtnCtls
+                If k.IsFunctionKey Then k.Parameters.ColorStyle = value
+            Next
+            RaiseEvent KeyBoardColorChanged(Me, EventArgs.Empty)
+        End Set
+    End Property
+
+    Public Property KeysBackColor() As Color
+        Get
+            Return m_KeysBackColor
+        End Get
+        Set(ByVal value As Color)
+            m_KeysBackColor = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    Public Property KeysBackColor2() As Color
+        Get
+            Return m_KeysBackColor2
+        End Get
+        Set(ByVal value As Color)
+            m_KeysBackColor2 = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    Public Property KeysCheckedColor() As Color
+        Get
+            Return m_KeysCheckedColor
+        End Get
+        Set(ByVal value As Color)
+            m_KeysCheckedColor = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    Public Property KeysUnCheckedColor() As Color
+        Get
+            Return m_KeysUnCheckedColor
+        End Get
+        Set(ByVal value As Color)
+            m_KeysUnCheckedColor = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    Public Property KeysForeColor() As Color
+        Get
+            Return m_KeysForeColor
+        End Get
+        Set(ByVal value As Color)
+            m_KeysForeColor = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    Public Property KeysFunctionColor1() As Color
+        Get
+            Return m_KeysFunctionColor1
+        End Get
+        Set(ByVal value As Color)
+            m_KeysFunctionColor1 = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    Public Property KeysFunctionColor2() As Color
+        Get
+            Return m_KeysFunctionColor2
+        End Get
+        Set(ByVal value As Color)
+            m_KeysFunctionColor2 = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(0)> _
+    Public Property KeysTransparentPercentage() As Integer
+        Get
+            Return m_KeysTransparentPercentage
+        End Get
+        Set(ByVal value As Integer)
+            m_KeysTransparentPercentage = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+    Public Property KeysFont() As Font
+        Get
+            Return m_KeysFont
+        End Get
+        Set(ByVal value As Font)
+            m_KeysFont = value
+            ApplyKeyColors()
+        End Set
+    End Property
+
+#End Region
+
 End Class

@@ -7,23 +7,23 @@ Imports Dramelio.Common
 ''' before the net total.
 ''' </summary>
 Public Class POSFinaSettings 'physcially repersent the location where the setting is savd
-    Inherits System.Collections.Generic.List(Of Financial.FinancialSettingItem)
+    Inherits System.Collections.Generic.List(Of Dramelio.Financial.FinancialSettingItem)
     Implements POSFinaSettings.IPOSFinancialSetting
     ''' <summary>
     ''' Shared by all callers and keyed per apply type; nothing here removes entries, so database
     ''' changes after the first load are not seen.
     ''' </summary>
-    Private Shared cachedFinSettings As Dictionary(Of String, Financial.IFinancialSettings)
+    Private Shared cachedFinSettings As Dictionary(Of String, Dramelio.Financial.IFinancialSettings)
 
     Public Interface IPOSFinancialSetting
-        Inherits Financial.IFinancialSettings
+        Inherits Dramelio.Financial.IFinancialSettings
 
 
-        Function GetTotals(ByVal job As Tables.IPOSOrder, ByVal AddItems As Financial.FinancialSettingCollection) As Generic.List(Of Templates.ItemObject)
+        Function GetTotals(ByVal job As Tables.IPOSOrder, ByVal AddItems As Dramelio.Financial.FinancialSettingCollection) As Generic.List(Of Templates.ItemObject)
 
     End Interface
-    Public Shared Function GetFinancialItems(ByVal ApplyType As Financial.SettingApplyType) As Financial.IFinancialSettings
-        If cachedFinSettings Is Nothing Then cachedFinSettings = New Dictionary(Of String, Financial.IFinancialSettings)
+    Public Shared Function GetFinancialItems(ByVal ApplyType As Dramelio.Financial.SettingApplyType) As Dramelio.Financial.IFinancialSettings
+        If cachedFinSettings Is Nothing Then cachedFinSettings = New Dictionary(Of String, Dramelio.Financial.IFinancialSettings)
         ' The first request for an apply type reads the database; later requests return the same
         ' cached instance.
         If Not cachedFinSettings.ContainsKey(ApplyType) Then
@@ -39,23 +39,23 @@ Public Class POSFinaSettings 'physcially repersent the location where the settin
     ''' Builds a new list and leaves the cached settings untouched; a type with no matches yields an
     ''' empty list.
     ''' </summary>
-    Public Function GetITemsByType(ByVal type As Catalog.LineItemType) As Financial.IFinancialSettings Implements Financial.IFinancialSettings.GetITemsByType
+    Public Function GetITemsByType(ByVal type As Catalog.LineItemType) As Dramelio.Financial.IFinancialSettings Implements Dramelio.Financial.IFinancialSettings.GetITemsByType
         Dim filteredFin As New POSFinaSettings
         Dim cnt As Integer = Me.Count
         For i As Integer = 0 To cnt - 1
             If Me.Item(i).ItemType = type Then
-                filteredFin.Add(CType(Me.Item(i).Clone, Financial.FinancialSettingItem))
+                filteredFin.Add(CType(Me.Item(i).Clone, Dramelio.Financial.FinancialSettingItem))
             End If
         Next
         Return filteredFin
     End Function
-    Public Function GetSalesTaxesItems() As Financial.IFinancialSettings Implements Financial.IFinancialSettings.GetSalesTaxesItems
-        Return GetITemsByType(Catalog.LineItemType.Tax)
+    Public Function GetSalesTaxesItems() As Dramelio.Financial.IFinancialSettings Implements Dramelio.Financial.IFinancialSettings.GetSalesTaxesItems
+        Return GetITemsByType(Catalog.LineItemType.SalesTaxItem)
     End Function
-    Public Function GetTaxesItems() As Financial.IFinancialSettings Implements Financial.IFinancialSettings.GetTaxesItems
-        Return GetITemsByType(Catalog.LineItemType.TotalTax)
+    Public Function GetTaxesItems() As Dramelio.Financial.IFinancialSettings Implements Dramelio.Financial.IFinancialSettings.GetTaxesItems
+        Return GetITemsByType(Catalog.LineItemType.TaxesItem)
     End Function
-    Public Function GetTotals(ByVal job As Interfaces.IJobCase, ByVal AddItems As Financial.FinancialSettingCollection) As Generic.List(Of Templates.ItemObject) Implements Financial.IFinancialSettings.GetTotals
+    Public Function GetTotals(ByVal job As Interfaces.IJobCase, ByVal AddItems As Dramelio.Financial.FinancialSettingCollection) As Generic.List(Of Templates.ItemObject) Implements Dramelio.Financial.IFinancialSettings.GetTotals
         Try
             ' A job that is not an IPOSOrder fails this cast, and the exception propagates
             ' unchanged.
@@ -65,7 +65,7 @@ Public Class POSFinaSettings 'physcially repersent the location where the settin
         End Try
     End Function
 #Region "oldcode"
-    Public Function GetTotals(ByVal job As Tables.IPOSOrder, ByVal AddItems As Financial.FinancialSettingCollection) As Generic.List(Of Templates.ItemObject) Implements IPOSFinancialSetting.GetTotals
+    Public Function GetTotals(ByVal job As Tables.IPOSOrder, ByVal AddItems As Dramelio.Financial.FinancialSettingCollection) As Generic.List(Of Templates.ItemObject) Implements IPOSFinancialSetting.GetTotals
         Dim arr As New Generic.List(Of Templates.ItemObject)
         Dim net As Decimal = 0.0
         For i As Integer = 0 To Me.Count - 1
@@ -76,28 +76,28 @@ Public Class POSFinaSettings 'physcially repersent the location where the settin
                 Select Case .ValueType
                     Case Dramelio.Financial.SettingValueType.Fixed
                         ' Tax and SubTotal settings still print a 00.00 line but never add to net.
-                        If .ItemType = Catalog.LineItemType.Tax Then
+                        If .ItemType = Catalog.LineItemType.SalesTaxItem Then
                             res = 0
-                        ElseIf .ItemType = Catalog.LineItemType.SubTotal Then
+                        ElseIf .ItemType = Catalog.LineItemType.SubTotalItem Then
                             res = 0
                         Else
                             res = .Value
                             net += res
                         End If
-                    Case Dramelio.Financial.SettingValueType.Percentage
-                        If .ItemType = Catalog.LineItemType.Tax Then
+                    Case Dramelio.Financial.SettingValueType.SubTotalPrecentage
+                        If .ItemType = Catalog.LineItemType.SalesTaxItem Then
                             res = 0
-                        ElseIf .ItemType = Catalog.LineItemType.SubTotal Then
+                        ElseIf .ItemType = Catalog.LineItemType.SubTotalItem Then
                             res = 0
                         Else
                             ' Example: Value 8 on a subtotal of 50 gives 4.00.
                             res = (.Value * job.SubTotal) / 100
                             net += res
                         End If
-                    Case Dramelio.Financial.SettingValueType.SourceitemType
-                        If .ItemType = Catalog.LineItemType.Tax Then
+                    Case Dramelio.Financial.SettingValueType.OtherItemPrecentage
+                        If .ItemType = Catalog.LineItemType.SalesTaxItem Then
                             res = 0
-                        ElseIf .ItemType = Catalog.LineItemType.SubTotal Then
+                        ElseIf .ItemType = Catalog.LineItemType.SubTotalItem Then
                             res = 0
                         Else
                             ' This is a percentage of only the items of SourceValueItemType; for
@@ -123,16 +123,16 @@ Public Class POSFinaSettings 'physcially repersent the location where the settin
         ' Extra items are not checked for Tax or SubTotal type, so each one adds to net.
         If Not AddItems Is Nothing Then
             For i As Integer = 0 To AddItems.Count - 1
-                Dim sfc As Financial.FinancialSettingItem = AddItems.Item(i)
+                Dim sfc As Dramelio.Financial.FinancialSettingItem = AddItems.Item(i)
                 Dim res As Decimal = -1
                 Select Case sfc.ValueType
-                    Case Financial.SettingValueType.Fixed
+                    Case Dramelio.Financial.SettingValueType.Fixed
                         res = sfc.Value
                         net += res
-                    Case Financial.SettingValueType.Percentage
+                    Case Dramelio.Financial.SettingValueType.SubTotalPrecentage
                         res = (sfc.Value * job.SubTotal) / 100
                         net += res
-                    Case Financial.SettingValueType.SourceitemType
+                    Case Dramelio.Financial.SettingValueType.OtherItemPrecentage
                         res = (sfc.Value * job.Items.GetTotalByType(sfc.SourceValueItemType)) / 100
                         net += res
                 End Select
@@ -144,7 +144,7 @@ Public Class POSFinaSettings 'physcially repersent the location where the settin
             Next
         End If
         ' Net Total is always the last line.
-        arr.Add(New Templates.ItemObject("Net Total", net.ToString("00.00"), Dramelio.Catalog.LineItemType.NetTotal))
+        arr.Add(New Templates.ItemObject("Net Total", net.ToString("00.00"), Dramelio.Catalog.LineItemType.NetTotalItem))
         Return arr
     End Function
 #End Region

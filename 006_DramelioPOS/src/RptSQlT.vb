@@ -4,4 +4,6 @@
 Public Enum RptSQlT
     OpenCases
     PaymmentValue
+    [Default]
+    PaymentTypeReport
 End Enum

@@ -41,30 +41,30 @@ Public Class SetupChecker
         ' built.
         If noCharges Then
             With New Order.Expenses.CaseExpenseType
-                .ExpenseCalcFrom = CalculationFromType.lineSum
+                .ExpenseCalcFrom = CalculationFromType.SubTotal
                 .Title = "Sub Total"
                 .TableTypes = -1
                 .Factor = 100
-                .ExpenseCalcType = CalculationType.percent
-                .ItemType = Catalog.CaseExpenseItemType.Sub_Total
+                .ExpenseCalcType = CalculationType.Precentage
+                .ItemType = Catalog.CaseExpenseItemType.SubTotal
                 .Save()
             End With
             With New Order.Expenses.CaseExpenseType
                 .Title = "Net Total"
-                .ExpenseCalcFrom = CalculationFromType.NetSum
+                .ExpenseCalcFrom = CalculationFromType.NetTotal
                 .TableTypes = -1
                 .Factor = 100
-                .ExpenseCalcType = CalculationType.percent
-                .ItemType = Catalog.CaseExpenseItemType.Net_Total
+                .ExpenseCalcType = CalculationType.Precentage
+                .ItemType = Catalog.CaseExpenseItemType.NetTotal
                 .SortOrder = 10000
                 .Save()
             End With
             With New Order.Expenses.CaseExpenseType
                 .Title = "Discount"
-                .ExpenseCalcFrom = CalculationFromType.NetSum
+                .ExpenseCalcFrom = CalculationFromType.NetTotal
                 .TableTypes = -1
                 .Factor = 100
-                .ExpenseCalcType = CalculationType.percent
+                .ExpenseCalcType = CalculationType.Precentage
                 .ItemType = Catalog.CaseExpenseItemType.Discount
                 ' Discount sorts at 999, below Net Total at 10000. Sub Total leaves SortOrder
                 ' unset.
@@ -228,7 +228,7 @@ Public Class SetupChecker
             With New Dramelio.Financial.Accounts.Account(Common.thisMachineSettings.SafeAccountID)
                 If .AccountID = 0 Then Return False
             End With
-            With Common.thisMachineSettings
+            With New Common.thisMachineSettings
                 'Station and store installed 
                 If .RecieptStationID <= 0 Then Return False
                 If .WareHouseID <= 0 Then Return False

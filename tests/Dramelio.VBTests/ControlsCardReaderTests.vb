@@ -3,18 +3,33 @@ Imports Xunit
 
 Public Class ControlsCardReaderTests
 
-    <Fact>
-    Public Sub SwipedTracksGiveCardNumberNameAndExpiry()
-        Dim e As New CardReaderEventArgs("%B4111111111111111^DOE/JOHN^25121010000000000000?;4111111111111111=25121010000000000000?")
-        Assert.Equal("4111111111111111", e.CreditCardNumber)
-        Assert.Equal("DOE", e.LastName)
-        Assert.Equal("JOHN", e.FirstName)
-        Assert.Equal(2025, e.ExpirationDate.Year)
-        Assert.Equal(12, e.ExpirationDate.Month)
+    ''' <summary>
+    ''' A keyboard-wedge reader types the swipe into the form, ending with Enter.
+    ''' </summary>
+    Private Shared Sub Swipe(ByVal f As Form, ByVal tracks As String)
+        For Each ch As Char In tracks & ChrW(13)
+            Raise(f, "OnKeyPress", New KeyPressEventArgs(ch))
+        Next
     End Sub
 
     <Fact>
-    Public Sub MalformedSwipeIsRefused()
-        Assert.ThrowsAny(Of Exception)(Function() New CardReaderEventArgs("??"))
+    Public Sub TypedSwipeGivesCardDataAndABadTrackIsRefused()
+        Dim cr As New CardReader
+        Dim swiped As New List(Of CardReaderEventArgs), errors As New List(Of String)
+        AddHandler cr.CardSwiped, Sub(raw, e) swiped.Add(e)
+        AddHandler cr.CardError, Sub(msg) errors.Add(msg)
+        Using f As Form = ShowOnForm(cr)
+            cr.Invalidate()
+            Application.DoEvents()
+            Swipe(f, "%B4111111111111111^DOE/JOHN^4912101000?;4111111111111111=4912101000?")
+            Swipe(f, "%B^DOE/JOHN^4912?;=4912?")
+
+            Dim e As CardReaderEventArgs = Assert.Single(swiped)
+            Assert.Equal("4111111111111111", e.CreditCardNumber)
+            Assert.Equal("DOE", e.LastName)
+            Assert.Equal("JOHN", e.FirstName)
+            Assert.Equal(New Date(2049, 12, 31), e.ExpirationDate)
+            Assert.Single(errors)
+        End Using
     End Sub
 End Class

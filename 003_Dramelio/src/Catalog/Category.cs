@@ -26,6 +26,7 @@ namespace Dramelio.Catalog
         #region Variables
 
         
+        private Dramelio.Financial.Accounts.Account _account;
         public virtual Account Account
         {
             get

@@ -8,12 +8,10 @@ using Dramelio;
 using Dramelio.Common;
 using Dramelio.UserDefinedFields;
 using Dramelio.Data;
-using Dramelio.SQLDatabase;
 using Dramelio.Data.Tools;
 using Dramelio.Common.SQLS;
 using System.Collections.Generic;
 using Dramelio.Exceptions;
-using StarComm;
 
 namespace Dramelio.Catalog
 {   
@@ -252,7 +250,7 @@ namespace Dramelio.Catalog
 
             if (ActiveOnly)
             {
-                SQL += " And LineItems.Active=" + (int) ObjectStatus.Enabled;
+                SQL += " And LineItems.Active=" + (int) ObjectStatus.Active;
             }
             SQL += " And CompanyID = " +  Services.CurrentCompanyID ; 
             SQL += @" Order By SortOrder , Name ";
@@ -263,7 +261,7 @@ namespace Dramelio.Catalog
             SQLRelation = Sqls.GetIt(SQPE.ItemsRelation);
             if (ActiveOnly)
             {
-                SQLRelation += " And LI.Active=" + (int)ObjectStatus.Enabled;
+                SQLRelation += " And LI.Active=" + (int)ObjectStatus.Active;
             }
             SQLRelation += " Order  by Li.SortOrder , LI.Name";
 
@@ -463,7 +461,7 @@ namespace Dramelio.Catalog
                         " And Lr.ParentLineItemID =  " + ParentID;
                 }
                 strSQL += " Left Join UdfItems CA On Ca.ObjectID=LineItems.ID " + 
-                          " and Active  <> " +  (int)ObjectStatus.Disabled ;
+                          " and Active  <> " +  (int)ObjectStatus.InActive ;
                 strSQL += " left Join UDF Da On Ca.UDFID = DA.UDFID " + 
                           " And DA.ObjectCode='Item'  ";
                 strSQL += " where " + Cond;
@@ -707,7 +705,7 @@ namespace Dramelio.Catalog
                 return defaultItems[itemType];
             }
             LineItem li = null;
-            using (IDataReader dr = DbTools.ExecuteReader(Sqls.GetIt(SQPE.BaseItemsSQL) + "  Where Type=" + itemType, null, DataCon.ConnectionString))
+            using (IDataReader dr = DbTools.ExecuteReader(Sqls.GetIt(SQPE.BaseItemsSQL) + "  Where Type=" + (int)itemType, null, DataCon.ConnectionString))
             {
 
                 while (dr.Read())

@@ -1,19 +1,15 @@
 namespace Dramelio.Catalog
 {
-    using Dramelio.Catalog.Maintenance;
     using Dramelio.Common;
     using Dramelio.Common.Caching;
     using Dramelio.Common.SQLS;
     using Dramelio.Companies;
-    using Dramelio.Corp;
-    using Dramelio.Corp.Reporting;
     using Dramelio.Data;
     using Dramelio.Data.Attributes;
     using Dramelio.Data.Extensions;
     using Dramelio.Data.Tools;
     using Dramelio.Logging;
     using Dramelio.Model.Employees;
-    using Dramelio.Model.Reports;
     using Dramelio.Order;
     using Dramelio.Order.OrderItems;
     using Dramelio.Templates;

@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.Data.SqlClient;
-using Dramelio.Common.NETS;
+using Dramelio.Common;
 using System.Xml.Serialization;
 using Dramelio.Common.SQLS;
 using Dramelio.Data;

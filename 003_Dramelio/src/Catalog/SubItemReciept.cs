@@ -6,7 +6,6 @@ using Dramelio.Data.Attributes;
 using System.Data.SqlClient;
 using Dramelio.Data.Tools;
 using System.Data;
-using Dramelio.Pricing.PriceKeys;
 
 namespace Dramelio.Catalog
 {

@@ -270,6 +270,7 @@ namespace Dramelio.Clients
         }
 
 
+        private Dramelio.Financial.Accounts.Account _account;
         public virtual Account Account
         {
             get
@@ -368,7 +369,7 @@ namespace Dramelio.Clients
            Dramelio.Data.DataCon.ConnectionString,dcon);
                     if (ReturnOBJ != null)
                     {
-                        if (!(ReturnOBJ.IsDBNull()))
+                        if (!(AConv.IsDBNull(ReturnOBJ)))
                             Cnt = (int)ReturnOBJ;
                     }
                     if (ID == 0)

@@ -13,7 +13,8 @@ namespace Dramelio.Common
         Voided,
         HiddenToUser,
         SystemItem,
-        Unspesified = 6
+        Unspesified = 6,
+        Deleted = 7
     }
     public enum DbImageType
     {

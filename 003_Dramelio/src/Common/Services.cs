@@ -650,7 +650,7 @@ namespace Dramelio.Common
 
       private static void Services_UserLoggedIn(int UserID)
       {
-        Security.RoleAttribute.UseLoggedIn(UserID);
+        Security.Roles.ResetCache(UserID);
       }
     }
 }

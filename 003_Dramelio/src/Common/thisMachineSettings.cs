@@ -5,8 +5,6 @@ using Dramelio.Common.Caching;
 using System.Drawing;
 using Dramelio.Data;
 using Dramelio.Catalog;
-using Dramelio.Data.DataCache;
-using Dramelio.Common.Service.Settings;
 using Dramelio.Pricing;
 using System.Linq;
 using Microsoft.VisualBasic;

@@ -1,7 +1,6 @@
 using System;
 using System.Xml.Serialization;
 using Dramelio.Data.Attributes;
-using Dramelio.Data.Interfaces;
 using Dramelio.Data;
 
 namespace Dramelio.Companies

@@ -35,7 +35,15 @@ namespace Dramelio.Companies
         protected CompanyBusinessObject()
             : base()
         {
+            // A saved object is tied to the current company (CreateCompanyLink), as the company
+            // filters of the queries expect.
+            Saving += SaveCompanyLink;
+        }
 
+        private void SaveCompanyLink(Dramelio.Data.DataCon dcon)
+        {
+            if (MyType != CompanyObjectType.Unspesified && Key > 0)
+                CompanyLink.CreateLink(MyType, Key, dcon);
         }
     }
 }

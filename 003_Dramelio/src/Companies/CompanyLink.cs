@@ -4,8 +4,6 @@ using Dramelio.Data;
 using System.Data;
 using Dramelio.Common;
 using Dramelio.Exceptions;
-using Dramelio.Data.GaBase;
-using Dramelio.Data.Interfaces;
 using Dramelio.Data.Extensions;
 
 namespace Dramelio.Companies

@@ -4,7 +4,6 @@ using System.Collections;
 using Dramelio.Data;
 using Dramelio.Common;
 using System.Data;
-using Dramelio.Data.GaBase;
 
 namespace Dramelio.Companies
 {

@@ -1,6 +1,5 @@
 using Dramelio.Common;
 using Dramelio.Common.Caching;
-using Dramelio.Features;
 using Dramelio.Infrastructure;
 
 namespace Dramelio.Companies

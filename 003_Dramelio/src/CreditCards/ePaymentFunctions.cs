@@ -7,7 +7,6 @@ namespace Dramelio.CreditCards
     using Dramelio.Interfaces;
     using Dramelio.Order;
     using Dramelio.Payments;
-    using Dramelio.POS.BLL;
     using Dramelio.POS.Tables;
     using Microsoft.VisualBasic;
     using System;

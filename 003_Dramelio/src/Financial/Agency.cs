@@ -105,6 +105,7 @@ namespace Dramelio.Financial
             return 1;
         }
 
+        private Dramelio.Financial.Accounts.Account _account;
         public virtual Account Account
         {
             get

@@ -5,25 +5,18 @@ using System.ComponentModel;
 using System.Data;
 using System.Data.OleDb;
 using System.Linq;
-using Dramelio.Aispects;
-using Dramelio.Collections;
 using Dramelio.Common;
 using Dramelio.Companies;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
-using Dramelio.Data.BSE;
 using Dramelio.Data.Extensions;
 using Dramelio.Data.Tools;
-using Dramelio.Delegat;
 using Dramelio.Exceptions;
 using Dramelio.Financial.Accounts;
 using Dramelio.Financial.Txns;
-using Dramelio.Lookup;
 using Dramelio.Model.Employees;
 using Dramelio.Interfaces;
-using Dramelio.MServer;
 using Dramelio.Model.Employees.Commissions;
-using Dramelio.Model.Employees.Payroll;
 using Dramelio.Order;
 using Dramelio.Payments;
 using Dramelio.Common.SQLS;
@@ -379,7 +372,7 @@ namespace Dramelio.Financial
             // becomes Timeout=5000000, and that part is added at the end when no such part exists.
             // For example, "Data Source=x;Connect Timeout=30" becomes "Data
             // Source=x;Timeout=5000000;".
-            string[] sa = strcon.Split(System.Convert.ToChar(";"), System.StringSplitOptions.RemoveEmptyEntries);
+            string[] sa = strcon.Split(new[] { System.Convert.ToChar(";") }, System.StringSplitOptions.RemoveEmptyEntries);
             string strconn = "";
             bool timeout = false;
             for (int i = 0; i <= sa.Length - 1; i++)
@@ -425,8 +418,8 @@ namespace Dramelio.Financial
                 IList<ISystemAccount> drawers = Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount);
                 IList<ISystemAccount> safes = Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.SafeBoxAccount);
                 IList<ISystemAccount> ccMachines = Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.CCMachineAccount);
-                ISystemAccount undepositedCash = Accountant.GetSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.UndepositedFundsCash);
-                ISystemAccount undepositedCC = Accountant.GetSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.UndepositedFundsCreditCard);
+                ISystemAccount undepositedCash = Accountant.GetDefaultSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.UndepositedFundsCash);
+                ISystemAccount undepositedCC = Accountant.GetDefaultSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.UndepositedFundsCreditCard);
 
                 foreach (IDrawerAccount d in drawers)
                 {

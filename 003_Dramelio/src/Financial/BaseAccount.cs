@@ -34,5 +34,7 @@ namespace Dramelio.Financial
         }
         #endregion
 
+        public abstract Dramelio.Financial.Accounts.Account Account { get; }
+
     }
 }

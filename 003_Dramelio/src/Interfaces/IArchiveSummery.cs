@@ -1,4 +1,3 @@
-using Dramelio.Reporting;
 
 namespace Dramelio.Interfaces
 {

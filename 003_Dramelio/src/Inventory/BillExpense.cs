@@ -217,10 +217,10 @@ namespace Dramelio.Inventory
 					case LineItemType.Discount:
 						AuthorizationCheck(ActionType.ChangeDiscount, GetType());
 						break;
-					case LineItemType.Feature:
+					case LineItemType.ServiceChargeItem:
 						AuthorizationCheck(ActionType.ChangeJobCharges, GetType());
 						break;
-					case LineItemType.Tax:
+					case LineItemType.TaxesItem:
 					case LineItemType.SalesTaxItem:
 						AuthorizationCheck(ActionType.ChangeTaxes, GetType());
 						break;

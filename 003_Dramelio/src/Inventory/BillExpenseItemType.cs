@@ -10,6 +10,7 @@ namespace Dramelio.Inventory
         Discount = 6,
         ServiceCharge = 8,
         Tax = 9,
+        Tip = 10,
         NetTotal = 13,
         DeliveryCharge = 15,
         Custom1 = 16,

@@ -1,8 +1,7 @@
 using System;
-using System.Data.OleDb; using System.Collections; using System.Data; using Dramelio.Data; using System.Xml.Serialization; using Dramelio.Data.Providers;
-using System.Collections.Generic; using StarComm; using Dramelio.Financial.Txns; using Dramelio.Common; using Dramelio.Data.Extensions;
-using StarComm.Controllers; using Dramelio.Common.Caching; using Dramelio.Catalog;
-using Dramelio.Common.Extensions;
+using System.Data.OleDb; using System.Collections; using System.Data; using Dramelio.Data; using System.Xml.Serialization;
+using System.Collections.Generic; using Dramelio.Financial.Txns; using Dramelio.Common; using Dramelio.Data.Extensions;
+using Dramelio.Common.Caching; using Dramelio.Catalog;
 namespace Dramelio.Inventory
 {
     [XmlRoot("BillsExpensess"), Serializable]

@@ -226,7 +226,7 @@ namespace Dramelio.Inventory
                 case BillExpenseItemType.Discount:
                     SortOrder = 0;
                     break;
-                case BillExpenseItemType.Surcharge:
+                case BillExpenseItemType.ServiceCharge:
                 case BillExpenseItemType.Tip:
                     SortOrder = 9999;
                     break;

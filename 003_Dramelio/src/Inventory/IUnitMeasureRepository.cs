@@ -1,4 +1,3 @@
-using Dramelio.Framework.Data;
 using Dramelio.Infrastructure;
 
 namespace Dramelio.Inventory

@@ -8,7 +8,6 @@ using Dramelio.Common;
 using Dramelio.Data.Extensions;
 using Dramelio.Data.Tools;
 using System.Data.SqlClient;
-using Dramelio.Common.Other;
 
 namespace Dramelio.Inventory
 {

@@ -1,7 +1,6 @@
 using System;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
-using Dramelio.BussinessBase;
 using System.Data;
 using System.Data.SqlClient;
 using System.Xml.Serialization;

@@ -1,7 +1,6 @@
 using System.Collections.Generic;
 using System.Linq;
 using Dramelio.Data;
-using Dramelio.BussinessBase;
 using ConversionExtension = Dramelio.Data.Extensions.ConversionExtension;
 using Dramelio.Data.Tools;
 using System.Data;

@@ -7,7 +7,6 @@ using System.Windows.Forms;
 using System.Windows;
 using Dramelio;
 using Dramelio.Common;
-using Dramelio.Collections;
 using Dramelio.Data;
 using Dramelio.Data.Tools;
 using Dramelio.Data.Attributes;
@@ -20,8 +19,6 @@ using Dramelio.Security;
 using Dramelio.Financial.Checks;
 using Dramelio.Financial.Accounts;
 using Dramelio.Inventory;
-using Dramelio.Configuration;
-using Dramelio.APIManager;
 using Dramelio.Sync;
 
 namespace Dramelio.Inventory
@@ -860,7 +857,7 @@ namespace Dramelio.Inventory
             return retResult;
         }
 
-        private static string TotalSQl = "(SELECT SUM(value) FROM BillsExpenses WHERE ItemType =" + BillExpenseItemType.NetTotal + " )";
+        private static string TotalSQl = "(SELECT SUM(value) FROM BillsExpenses WHERE ItemType =" + (int)BillExpenseItemType.NetTotal + " )";
 
         private static string GetTotalSQL(int VendorID)
         {
@@ -873,7 +870,7 @@ namespace Dramelio.Inventory
             }
 
             string returnvalue = "(SELECT SUM(value) FROM BillsExpenses  INNER JOIN dbo.VendorBills VB ON VB.BillID = BillsExpenses.BillID And    VendorID="
-                + VendorID + "  AND ItemType =" + BillExpenseItemType.NetTotal + " )";
+                + VendorID + "  AND ItemType =" + (int)BillExpenseItemType.NetTotal + " )";
             return returnvalue;
         }
 
@@ -884,7 +881,7 @@ namespace Dramelio.Inventory
             string SQL = null;
             // Open bills are those with a positive net total and a payment status other than Paid.
             SQL = Bill.BaseSelSql + " where " + GetTotalSQL(this.VendorID)
-                    + "  > 0 and  PaymentStatus <>" + BillPaymentStatus.Paid + " and VendorID=" + VendorID;
+                    + "  > 0 and  PaymentStatus <>" + (int)BillPaymentStatus.Paid + " and VendorID=" + VendorID;
             IDataReader reader = DbTools.ExecuteReader(SQL);
             try
             {

@@ -143,7 +143,7 @@ namespace Dramelio.Inventory
             List<BillExpense> exp =new List<BillExpense>(sender);
 
             for (int x = 0; x <= exp.Count - 1; x++)
-                if (exp[x].ItemType == type)
+                if ((int)exp[x].ItemType == (int)type)
                     TotalByType += exp[x].Value;
                
             return TotalByType;
@@ -196,7 +196,7 @@ namespace Dramelio.Inventory
         {
             // The value depends only on the bill's items; the expense collection itself is not
             // read.
-            decimal subtotal = parentVendorBill.BillItems.Total();
+            decimal subtotal = parentVendorBill.BillItems.Total;
             return subtotal;
         }
 
@@ -258,7 +258,7 @@ namespace Dramelio.Inventory
             // Returns the first non-null item of the type, or null when there is none.
             List<BillExpense> exp =new List<BillExpense>(sender);
             for (int x = 0; x <= (sender.Count - 1); x++)
-                if (exp[x] != null && exp[x].ItemType == itemType)
+                if (exp[x] != null && (int)exp[x].ItemType == (int)itemType)
                     return exp[x];
 
             return null;
@@ -314,7 +314,7 @@ namespace Dramelio.Inventory
                 // The subtotal is always reset from the bill's own line items, whatever value it
                 // held before. For example, items of 40 and 60 give 100.
                 subTotal.ExpenseCalcType = CalculationType.Dynamically;
-                subTotal.Value = ParentVendorBill.BillItems.Total();
+                subTotal.Value = ParentVendorBill.BillItems.Total;
                 subTotal._jobBill = ParentVendorBill;
                 subTotal.ItemType = BillExpenseItemType.SubTotal;
 

@@ -5,18 +5,11 @@ using System.Data;
 using Dramelio.Common;
 using Dramelio.Data;
 using Dramelio.Data.Tools;
-using Dramelio.Reporting;
 using System.Xml.Serialization;
-using Dramelio.Data.OleDB;
-using Dramelio.Data.SQL;
 using System.Data.SqlClient;
-using Dramelio.Tools;
 using Microsoft.Win32;
 using Dramelio.Data.Attributes;
-using Dramelio.Design;
-using Dramelio.Data.UserDefined;
 using Dramelio.Reports;
-using Dramelio.Tools.Xml;
 
 namespace Dramelio.Inventory
 {

@@ -4,7 +4,6 @@ using Dramelio.Data;
  using Dramelio.Data.Tools;
 using System.Xml;
 using System.Xml.Serialization;
-using Dramelio.Design; 
  namespace Dramelio.Invoices { 
  /// <summary>
  /// Serializable and XML-rooted so billing details can round-trip as an InvoiceBillingInfo element.

@@ -1,4 +1,3 @@
-using Dramelio.Framework.Components;
 using System;
 
 namespace Dramelio.Logging

@@ -2,7 +2,6 @@ using System;
 using System.Threading;
 using Dramelio.Common;
 using Dramelio.Data;
-using StarComm;
 
 namespace Dramelio.Logging
 {

@@ -1,7 +1,6 @@
 using System;
 using System.Web;
 using Dramelio.Data;
-using StarComm;
 
 namespace Dramelio.Logging
 {

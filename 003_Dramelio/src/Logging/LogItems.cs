@@ -7,9 +7,6 @@ using System.Data;
 using Dramelio.Common;
 using Dramelio.Common.SQLS;
 using Dramelio.Data.Tools;
-using Dramelio.Utils;
-using VELROVAN.LoggingProviderService;
-using Dramelio.Common.Logging;
 
 namespace Dramelio.Logging
 {

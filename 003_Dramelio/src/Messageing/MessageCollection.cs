@@ -2,8 +2,6 @@ using System;
 using Dramelio.Messageing;
 using Dramelio.Common;
 using Dramelio.Common.SQLS;
-using Dramelio.Data.DataTools;
-using Dramelio.Data.DataTools.Queries;
 using Dramelio.Data;
 using System.Data;
 using Dramelio.Data.Tools;

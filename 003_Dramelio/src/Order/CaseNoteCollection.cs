@@ -10,7 +10,6 @@ using Dramelio.Data;
 using System.Data.SqlClient;
 using Dramelio.Model.Employees;
 using System.Linq;
-using Dramelio.Data.Collections;
 using Dramelio.Data.Extensions;
 namespace Dramelio.Order
 {
@@ -105,7 +104,7 @@ namespace Dramelio.Order
 			if (!(Dirty)) {
 				return true;
 			}
-			APIBridge.CheckConnection(ref dcon, ref managedCon, null, null);
+			APIBridge.CheckConnection(ref dcon, out managedCon, null, null);
 
 			// Removed notes are deleted before the remaining notes are saved.
 			foreach (CaseNote cNote in removedList) {
@@ -136,7 +135,7 @@ namespace Dramelio.Order
 		internal void Load(DataTable Dt)
 		{
 			Clear();
-			foreach (CaseNote Uss in (from dr in Dt.Rows.Cast<DataRow>() where !dr["CaseNoteID"].IsDBNull() select new CaseNote {
+			foreach (CaseNote Uss in (from dr in Dt.Rows.Cast<DataRow>() where !Dramelio.Data.AConv.IsDBNull(dr["CaseNoteID"]) select new CaseNote {
 				ID = dr["CaseNoteID"].ToInt(),
 				CaseID = dr["ID"].ToInt(),
 				Note = dr["Note"].ToString(),

@@ -18,7 +18,10 @@ namespace Dramelio.Order
         UnSpecified = 7,
         WaitingForApproval =8,
         WaitingForReview =9,
-        MultiCases =11
+        MultiCases =11,
+        ReadyToCallPhone = 12,
+        ReadyToCallCustomer = 13,
+        Invoiced = 14
     }
 
 }

@@ -96,7 +96,7 @@ namespace Dramelio.Order
 				while (reader.Read()) {
 					// Rows with a null AddDate are skipped. A CaseItemID already in the list is
 					// added only once.
-					if (!reader["AddDate"].IsDBNull()) {
+					if (!Dramelio.Data.AConv.IsDBNull(reader["AddDate"])) {
 						bool found = false;
 						foreach (CaseItem cNext in this) {
 							if (cNext.ID == AConv.ToInt(reader["CaseItemID"])) {

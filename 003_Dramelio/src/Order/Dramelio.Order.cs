@@ -5,7 +5,6 @@ using System.Web;
 using Dramelio.Data.Search;
 using  Dramelio.Data;
 using Dramelio.Common;
-using Dramelio.Users;
 using Dramelio.Invoices;
 using Dramelio.API;
 namespace Dramelio.Order

@@ -1,6 +1,4 @@
-using Dramelio.Framework.Services;
 using Dramelio.Data;
-using Dramelio.Injections;
 
 namespace Dramelio.Order
 {

@@ -1,6 +1,5 @@
 using Dramelio.Clients;
 using Dramelio.Common;
-using Dramelio.Framework.Services;
 using Dramelio.Infrastructure;
 using Dramelio.Infrastructure.Services;
 using Dramelio.Interfaces;
@@ -11,7 +10,6 @@ using Dramelio.Order;
 using Dramelio.Order.Expenses;
 using Dramelio.Order.OrderItems;
 using Dramelio.POS.Tables;
-using Dramelio.Settings;
 using System.Collections.Generic;
 using System.Linq.Expressions;
 

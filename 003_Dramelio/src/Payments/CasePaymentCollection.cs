@@ -6,14 +6,10 @@ using System.Xml.Serialization;
 using Dramelio.CreditCards;
 using Dramelio.Data;
 using Dramelio.Common;
-using Dramelio.Financial.GAAcountant;
 using Dramelio.Financial.Txns;
 using Dramelio.Order;
 using Dramelio.Security;
 using Dramelio.CreditCards;
-using Dramelio.UI.Dialogs;
-using Dramelio.Financial.CompanyBooks.Items;
-using Dramelio.Financial.CompanyBooks;
 using Dramelio.Exceptions;
 
 
@@ -452,7 +448,7 @@ namespace Dramelio.Payments
 							    return base[i];
 							}
 							break;
-						case PaymentOptionType.AnyCash:
+						case PaymentOptionType.AnyCashPMT:
 							if (base[i].IsCash())
 							{
 								return base[i];
@@ -498,7 +494,7 @@ namespace Dramelio.Payments
 						    total+=base[i].Amount;							 
 						}
 						break;
-					case PaymentOptionType.AnyCash:
+					case PaymentOptionType.AnyCashPMT:
 						if (base[i].IsCash())
 						{
 							total+=base[i].Amount;							 

@@ -2,6 +2,7 @@ using System;
 using System.Data;
 using Dramelio.Data;
 using Dramelio.Order;
+using Dramelio.Common;
 
 namespace Dramelio.Payments
 {

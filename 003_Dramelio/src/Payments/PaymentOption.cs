@@ -6,21 +6,16 @@ using System.Text;
 using Dramelio.Common;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
-using Dramelio.Data.DataAccess;
 using Dramelio.Data.Tools;
-using Dramelio.Contexts;
 using Dramelio.Common.Caching;
 using Dramelio.Model.Employees.Commissions;
 using Dramelio.Model.Employees;
-using Dramelio.Preferences;
 using Dramelio.Financial.Accounts;
 using Dramelio.Sync;
 using Dramelio.Interfaces;
 using System.ComponentModel;
-using Dramelio.Financial.Items.POSItems; 
 using Dramelio.Payments;
 using System.Xml.Serialization;
-using Dramelio.Model.Items;
 
 namespace Dramelio.Payments
 {
@@ -69,6 +64,7 @@ namespace Dramelio.Payments
         }
         #endregion
         #region cto
+        private Dramelio.Financial.Accounts.Account _account;
         public virtual Account Account
         {
             // Loaded lazily by PaymentOptionID, since that is also the ID of the linked account.

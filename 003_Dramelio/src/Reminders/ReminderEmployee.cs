@@ -5,7 +5,6 @@ using System.Xml.Serialization;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
 using Dramelio.Data.Tools;
-using Dramelio.Data.Tools.Loaders;
 using Dramelio.Model.Employees;
 namespace Dramelio.Reminders
 {

@@ -4,7 +4,6 @@ using System.Xml.Serialization;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
 using Dramelio.Data.Tools;
-using Dramelio.Data.Tools.Loaders;
 
 namespace Dramelio.Reminders
 {

@@ -92,8 +92,8 @@ namespace Dramelio.Reminders
             // The check query text must end where a condition can follow, because this bracketed
             // action filter is appended straight after it.
             string par = "( ";
-            par += " action = " + ReminderAction.Unspesified;
-            par += " or action = " + ReminderAction.Rescheduled;
+            par += " action = " + (int)ReminderAction.Unspesified;
+            par += " or action = " + (int)ReminderAction.Rescheduled;
             par += " )";
 
             string sql = null;

@@ -35,7 +35,11 @@ namespace Dramelio.Reports
         EmployeesComission = 14,
         BestSellingTime = 15,
         SlowSellingTime = 16,
-        QuickReport = 17
+        QuickReport = 17,
+        DelaySampleBatchReport = 18,
+        ExpenseStatement = 19,
+        BestSplit = 20,
+        SlowSplit = 21
 
     }
 
@@ -60,6 +64,7 @@ namespace Dramelio.Reports
         /// <summary>
         /// Numbering starts at 1, so a default-initialized field holds 0, which matches no group.
         /// </summary>
+        Undefined = 0,
         Inventory = 1,
         Employees = 2,
         Vendors = 3,
@@ -68,7 +73,8 @@ namespace Dramelio.Reports
         Statistics = 6,
         Transactions = 7,
         Custom = 8,
-        CreditCards = 9
+        CreditCards = 9,
+        admn = 10
     }
 
     /// <summary>
@@ -84,7 +90,10 @@ namespace Dramelio.Reports
         CurrentCsUDFs = 4,
         SalesCategories = 5,
         SalesEmployees = 6,
-        SalesItemsHourly = 7
+        SalesItemsHourly = 7,
+        ChekCases = 8,
+        ChekCasesItemsFoxPro = 9,
+        GetReceiptText = 10
     }
 
     /// <summary>

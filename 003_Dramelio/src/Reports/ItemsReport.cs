@@ -356,10 +356,8 @@ namespace Dramelio.Reports
 
                         if (!reader.IsDBNull(2)) item.Value = reader.GetDecimal(2);
 
-                        // The value is unboxed straight to decimal, so this column must come back
-                        // as a SQL decimal here, while the slow-selling path reads the same
-                        // position with GetInt32.
-                        if (!reader.IsDBNull(3)) item.SalesQty = (decimal)reader.GetValue(3);
+                        // Converted, so an int or a decimal quantity column both read.
+                        if (!reader.IsDBNull(3)) item.SalesQty = AConv.ToDecimal(reader.GetValue(3));
 
                         if (IsHourly && reader.FieldCount > 4 && !reader.IsDBNull(4)) item.OrderHour = reader.GetInt32(4);
                         tot1 += item.SalesQty;

@@ -91,7 +91,7 @@ namespace Dramelio.Reports
         {
           Report r = new Report();
 
-          r.Fill(dr2);
+          r.Fill(dr2, false);
           this.Add(r);
         }
       }

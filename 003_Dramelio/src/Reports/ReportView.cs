@@ -5,13 +5,10 @@ using System.Xml.Serialization;
 using System.ComponentModel;
 using Dramelio.Common;
 using Dramelio.Common.Caching;
-using Dramelio.Communication;
-using Dramelio.Web;
 using Dramelio.Data;
 using Dramelio.Data.Tools;
 using Dramelio.Data.Attributes;
 using Dramelio.Companies;
-using Dramelio.Companies.ERP;
 
 namespace Dramelio.Reports
 {

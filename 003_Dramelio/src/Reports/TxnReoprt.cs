@@ -15,7 +15,7 @@ namespace Dramelio.Reports
     /// Builds sales reports from SalesItems for the current Type. Each report query fills rows
     /// through Clear and a reader loop; results are not added to ReportList in the code here.
     /// </summary>
-    public class TxnReoprt : Reporter, Dramelio.Common.IReporter
+    public class TxnReoprt : Reporter, IReporter
     {
 
         private List<Financial.Txns.Txn> _ReportList;
@@ -95,9 +95,9 @@ namespace Dramelio.Reports
         {
             switch (this.Type)
             {
-                case ReportType.BestSellingItem:
-                case ReportType.BestSellingCategory:
-                case ReportType.BestSellingEmployee:
+                case ReportType.BestSellingItems:
+                case ReportType.BestSellingCategories:
+                case ReportType.BestSellingEmployees:
                 case ReportType.BestSellingTime:
                     {
                         GetBestSellingReport();
@@ -108,9 +108,9 @@ namespace Dramelio.Reports
                         GetItemsInventory();
                         break;
                     }
-                case ReportType.SlowSellingItem:
-                case ReportType.SlowSellingCategory:
-                case ReportType.SlowSellingEmployee:
+                case ReportType.SlowSellingItems:
+                case ReportType.SlowSellingCategories:
+                case ReportType.SlowSellingEmployees:
                 case ReportType.SlowSellingTime:
                     {
                         GetWorstSellingReport();
@@ -157,17 +157,17 @@ namespace Dramelio.Reports
                     ItemAnalysisItem item = new ItemAnalysisItem(reader.GetString(0));
                     switch (this.Type)
                     {
-                        case ReportType.SlowSellingEmployee:
+                        case ReportType.SlowSellingEmployees:
                             {
                                 item.EmployeeID = reader.GetInt32(1);
                                 break;
                             }
-                        case ReportType.SlowSellingCategory:
+                        case ReportType.SlowSellingCategories:
                             {
                                 item.CategoryID = reader.GetInt32(1);
                                 break;
                             }
-                        case ReportType.SlowSellingItem:
+                        case ReportType.SlowSellingItems:
                             {
                                 item.ItemID = reader.GetInt32(1);
                                 break;
@@ -297,22 +297,22 @@ namespace Dramelio.Reports
             // Inner joins drop sales whose key has no matching row.
             switch (this.Type)
             {
-                case ReportType.BestSellingEmployee:
-                case ReportType.SlowSellingEmployee:
+                case ReportType.BestSellingEmployees:
+                case ReportType.SlowSellingEmployees:
                     {
                         big = "  EmployeeID ";
                         JoinsWTabls = " Inner Join Employees Emps on Vb.EmployeeID = Emps.ID ";
                         break;
                     }
-                case ReportType.BestSellingCategory:
-                case ReportType.SlowSellingCategory:
+                case ReportType.BestSellingCategories:
+                case ReportType.SlowSellingCategories:
                     {
                         big = "  CategoryID ";
                         JoinsWTabls = " Inner Join Categories Cats on Vb.CategoryID = Cats.ID ";
                         break;
                     }
-                case ReportType.BestSellingItem:
-                case ReportType.SlowSellingItem:
+                case ReportType.BestSellingItems:
+                case ReportType.SlowSellingItems:
                     {
                         big = " ID ";
                         JoinsWTabls = " Inner Join LineItems Lits on Vb.ID = Lits.ID ";
@@ -388,17 +388,17 @@ namespace Dramelio.Reports
                     ItemAnalysisItem item = new ItemAnalysisItem(reader.GetString(0));
                     switch (this.Type)
                     {
-                        case ReportType.BestSellingEmployee:
+                        case ReportType.BestSellingEmployees:
                             {
                                 item.EmployeeID = reader.GetInt32(1);
                                 break;
                             }
-                        case ReportType.BestSellingCategory:
+                        case ReportType.BestSellingCategories:
                             {
                                 item.CategoryID = reader.GetInt32(1);
                                 break;
                             }
-                        case ReportType.BestSellingItem:
+                        case ReportType.BestSellingItems:
                             {
                                 item.ItemID = reader.GetInt32(1);
                                 break;

@@ -5,7 +5,6 @@ using System.Linq;
 using Dramelio.Common;
 using Dramelio.Data;
 using Dramelio.Data.Tools;
-using Dramelio.Common.Web;
 using System.Web;
 using System.Data.SqlClient;
 using Dramelio.Common.Caching;

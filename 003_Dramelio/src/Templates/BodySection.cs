@@ -147,14 +147,14 @@ namespace Dramelio.Templates
 
                         }
 
-                        StrIndex = @base.IndexOf(Constants.FIELD_TAG_START, StrIndex);
+                        StrIndex = @base.IndexOf(BodyField.StartTag, StrIndex);
                         if ((StrIndex == -1))
                         {
                             break;
 
                         }
 
-                        EndIndex = @base.IndexOf(BodyField.EndTag, StrIndex + Constants.FIELD_TAG_START.Length);
+                        EndIndex = @base.IndexOf(BodyField.EndTag, StrIndex + BodyField.StartTag.Length);
                         // A start tag with no end tag is skipped and the scan moves on from the
                         // next character.
                         if ((StrIndex != -1) & (EndIndex != -1))

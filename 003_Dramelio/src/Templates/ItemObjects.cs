@@ -3,8 +3,6 @@ using System.Data.Objects;
 using System.Data.Objects.DataClasses;
 using System.Data;
 using Dramelio.Data;
-using Dramelio.Localization;
-using Dramelio.Data.MetaData;
 using Dramelio.Catalog;
 using Dramelio.Exceptions;
 #pragma warning disable 1591

@@ -1,10 +1,6 @@
 using Dramelio.Data;
 using Dramelio.Security;
 using Dramelio.Common;
-using Dramelio.Data.MetaData;
-using Dramelio.Data.Security;
-using Dramelio.Localization;
-using Dramelio.Localization.MetaData;
 using Dramelio.Exceptions;
 using Dramelio.Catalog;
 #pragma warning disable 1591

@@ -6,11 +6,8 @@ using Microsoft.VisualBasic.CompilerServices;
 using System.Windows;
 using System.Drawing;
 using System.Windows.Forms;
-using Dramelio.Localization;
-using Dramelio.Printer;
 using Microsoft.VisualBasic;
 using Dramelio.Security;
-using Dramelio.Data.Security;
 using System.Web;
 #pragma warning disable 1591
 
@@ -418,7 +415,7 @@ namespace Dramelio.Templates
         {
         	var Accl = new PrinterFunctions() ; 
             // check permission 
-            Accl.AuthorizationCheck(Security.ActionType.Open  , Accl.GetType());
+            Accl.AuthorizationCheck(ActionType.Open  , Accl.GetType());
             if (Common.thisMachineSettings.RecieptStationID == -1)
                 throw new Exception("No Reciept Printer Set Up");
             if (Common.thisMachineSettings.RecieptStationID == -1)

@@ -5,7 +5,6 @@ using Microsoft;
 using Microsoft.VisualBasic.Devices;
 using Microsoft.VisualBasic.CompilerServices;
 using Microsoft.VisualBasic;
-using Dramelio.Localization;
 using Dramelio.Common;
 
 namespace Dramelio.Templates

@@ -4,7 +4,6 @@ using Dramelio.Exceptions;
 using Dramelio.Data.Tools;
 using Dramelio.UserDefinedFields;
 using Dramelio.Security;
-using Dramelio.Data.Security;
 using System.Xml.Serialization;
 
 #pragma warning disable 1591

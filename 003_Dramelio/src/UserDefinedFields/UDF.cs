@@ -6,13 +6,10 @@ using Dramelio.Common.SQLS;
 using Dramelio.Companies;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
-using Dramelio.Data.Core;
-using Dramelio.Data.DataAccess;
 using Dramelio.Data.Tools;
 using System.Data.SqlClient;
 using System.Data;
 using System.Data.Objects.DataClasses;
-using Dramelio.MetaManagement;
 using System.ComponentModel;
 
 namespace Dramelio.UserDefinedFields

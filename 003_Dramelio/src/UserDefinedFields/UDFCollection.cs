@@ -6,7 +6,6 @@ using System.Linq;
 using Dramelio.Common.SQLS;
 using Dramelio.Companies;
 using Dramelio.Data;
-using Dramelio.Features;
 
 namespace Dramelio.UserDefinedFields
 {

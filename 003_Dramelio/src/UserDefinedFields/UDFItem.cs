@@ -251,7 +251,7 @@ namespace Dramelio.UserDefinedFields
         public virtual void Delete()
         {
             // The base deletion runs first; the title then marks this instance as deleted.
-            base.Delete();
+            base.Delete(null, "");
             this.Title = "DELETED";
         }
 

@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using Dramelio.Data;
-using Dramelio.Data.HardCoded;
 using System.Collections;
 using System.Linq;
 using System.Windows.Forms;

@@ -1,6 +1,5 @@
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
-Imports System.Windows.Forms.VisualStyles
 Imports System.Windows.Forms
 Imports System.Collections.Generic
 Imports System.Drawing

@@ -25,22 +25,21 @@ Namespace Reporting
             End If
             Select Case DateGroupType
 
-                Case GaDateGroupType.Days
+                Case Dramelio.Reminders.DateFrequentlyType.Daily
                     Sql = "  Day(ARC.BusinessDate) "
 
-                Case GaDateGroupType.Weeks
+                Case Dramelio.Reminders.DateFrequentlyType.Weekly
                     ' Shifts the date back by datepart(dw) days modulo 7. For example, dw 3 gives
                     ' -3, so three days earlier, while dw 7 gives -7 % 7 = 0, so no shift.
                     Sql = " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw, ARC.BusinessDate)) % 7 , ARC.BusinessDate)) "
 
-                Case GaDateGroupType.BiWeeks
+                Case Dramelio.Reminders.DateFrequentlyType.Biweekly
 
-                Case GaDateGroupType.Months
+                Case Dramelio.Reminders.DateFrequentlyType.Monthly
                     Sql = "  Month(ARC.BusinessDate) "
 
-                Case GaDateGroupType.Quarters
 
-                Case GaDateGroupType.Year
+                Case Dramelio.Reminders.DateFrequentlyType.Yearly
                     Sql = "  Year(ARC.BusinessDate) "
                 Case Else
                     Sql = " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw, ARC.BusinessDate)) % 7 , ARC.BusinessDate)) "
@@ -60,7 +59,7 @@ Namespace Reporting
             Dim qSql = ""
             Dim SQLL As String
             Dim OrderSQL As String
-            Type = Dramelio.Reports.ReportType.EmployeeComissionReport
+            Type = Dramelio.Reports.ReportType.EmployeesComission
             If IsValuesExist() Then
                 If GroupByDate Then
                     SQLL = "select Emps.Name , sum(CCom.Value) ,Emps.ID ," & GetDateSQL() & " from CaseCommissions CCom Inner join Employees Emps On CCom.EmployeeID = Emps.ID"
@@ -127,7 +126,7 @@ Namespace Reporting
         Private Function IsValuesExist() As Boolean
             For Each cParm As GASearchParm In FilterParms.Values
                 Select Case cParm.DbType
-                    Case GADbType.SearchDate, GADbType.SearchStat
+                    Case DbType.DateTime, DbType.Date
                         ' Dates default to Date.MinValue, which equals Nothing, and ints need to
                         ' be above 0. So the default from, to and employee filters never count as
                         ' values.
@@ -135,7 +134,7 @@ Namespace Reporting
 
                             Return True
                         End If
-                    Case GADbType.SearchInt, GADbType.SearchDecimal, GADbType.SearchFactor, GADbType.SearchRange
+                    Case DbType.Int32, DbType.Decimal
                         If Val(cParm.Value) > 0 Then
 
                             Return True
@@ -146,7 +145,7 @@ Namespace Reporting
             Return False
         End Function
 
-        Private Function Fill(ByVal parms() As DbParameter) As Object Implements IReporter.Generate
+        Private Function Fill(ByVal parms() As System.Data.Common.DbParameter) As Object Implements IReporter.Generate
             Return Search(parms)
         End Function
 
@@ -242,10 +241,10 @@ Namespace Reporting
                 If m_FiltParms Is Nothing Then
                     m_FiltParms = New Dictionary(Of String, GASearchParm)
 
-                    m_FiltParms.Add("fromdate", New GASearchParm("fromdate", Date.MinValue, DocumentType.Payment, GaControlType.Date))
-                    m_FiltParms.Add("todate", New GASearchParm("todate", Date.MinValue, DocumentType.Payment, GaControlType.Date))
+                    m_FiltParms.Add("fromdate", New GASearchParm("fromdate", Date.MinValue, DocumentType.Payment, GaControlType.DateTimePicker))
+                    m_FiltParms.Add("todate", New GASearchParm("todate", Date.MinValue, DocumentType.Payment, GaControlType.DateTimePicker))
 
-                    m_FiltParms.Add("employeeid", New GASearchParm("employeeid", -1, DocumentType.Payment, GaControlType.DropDown))
+                    m_FiltParms.Add("employeeid", New GASearchParm("employeeid", -1, DocumentType.Payment, GaControlType.ComboBox))
 
                 End If
                 Return m_FiltParms
@@ -273,7 +272,7 @@ Namespace Reporting
         Public Property ReportType() As Dramelio.Reports.ReportType
             Get
                 ' The type is fixed, and the setter ignores any value.
-                Return Dramelio.Reports.ReportType.EmployeeComissionReport
+                Return Dramelio.Reports.ReportType.EmployeesComission
             End Get
             Set(ByVal value As Dramelio.Reports.ReportType)
             End Set

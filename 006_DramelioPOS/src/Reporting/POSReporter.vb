@@ -4,7 +4,7 @@ Imports Dramelio.Data.Search
 Imports Dramelio.Common
 Imports Dramelio.Common.Caching
 Imports Dramelio.Common.Services
-Imports TORVARA = Dramelio.API
+Imports TORVARA = Dramelio
 Imports Dramelio.Data.Common
 Imports Dramelio.Catalog
 Imports Dramelio.Reports
@@ -167,7 +167,7 @@ Namespace Reporting
                             sSQL = sSQL & " and "
                         End If
                         ' GetArchiveSQLPart reads crTableType, so it must be set before that call.
-                        ' After this function returns, crTableType is left as TableType.All, or as
+                        ' After this function returns, crTableType is left as TableType.Unspesified, or as
                         ' the last type when SkipTotal returns early.
                         crTableType = rptTypes(i)
                         Dim Realsql As String = sSQL & GetArchiveSQLPart() & CloseSQL
@@ -212,7 +212,7 @@ Namespace Reporting
                 Else
                     sSQL = sSQL & " and "
                 End If
-                crTableType = TableType.All
+                crTableType = TableType.Unspesified
                 sSQL = sSQL & GetArchiveSQLPart() & CloseSQL
                 If StartDate > Date.MinValue And EndDate > Date.MinValue Then
                     parms = New SqlClient.SqlParameter() {New SqlClient.SqlParameter("startDate", StartDate), New SqlClient.SqlParameter("enddate", EndDate)}
@@ -262,10 +262,10 @@ Namespace Reporting
             Else 'mean Archive
                 strRet = "    CS.ArchiveID= " & ArchiveID
             End If
-            If CaseStatusRp <> CaseStatus.All Then
+            If CaseStatusRp <> CaseStatus.UnSpecified Then
                 strRet = strRet & " and    CS.Status =" & CaseStatusRp
             End If
-            If crTableType <> TableType.All Then
+            If crTableType <> TableType.Unspesified Then
                 ' Concatenating an enum with & in VB yields its numeric value, which is what these
                 ' SQL fragments compare against.
                 strRet = strRet & " and  Tbs.TableType = " & crTableType
@@ -333,7 +333,7 @@ Namespace Reporting
             Dim caseTypes As DbFieldCompareType
             Dim CaseStatVal As Integer
             Select Case Me.Type
-                Case ReportType.CurrentCases
+                Case ReportType.OpenCases
                     tmpp = DataCon.GetNullValue(SqlDbType.Int)
                     caseTypes = DbFieldCompareType.isnull
                     CaseStatVal = CaseStatus.Opened
@@ -341,7 +341,7 @@ Namespace Reporting
                     caseTypes = DbFieldCompareType.isnull
                     tmpp = DataCon.GetNullValue(SqlDbType.Int)
                     CaseStatVal = CaseStatus.Closed
-                Case ReportType.Archive
+                Case ReportType.ArchivedCases
                     caseTypes = DbFieldCompareType.Equal
                     CaseStatVal = CaseStatus.Closed
             End Select
@@ -370,16 +370,16 @@ Namespace Reporting
             If ArchiveID > 0 Then
                 prms.Add(New SqlClient.SqlParameter("ArchiveID", ArchiveID))
             End If
-            If CaseStatusRp <> CaseStatus.All Then
+            If CaseStatusRp <> CaseStatus.UnSpecified Then
                 Tsql = Tsql & " and Status=" & CaseStatusRp
             End If
             strGuestSql = " Select Tbs.DisplayName  ,Tbs.EnumValue"
             strGuestSql = strGuestSql & ",(Select Sum(GuestCount) from (  " & GetView(RptSqlViewType.ChekCases, prms.ToArray(GetType(SqlClient.SqlParameter))) & ") CEMP Where CEMP.TableType =Tbs.EnumValue   " & Tsql & ") PPL"
-            strGuestSql = strGuestSql & ",(Select Sum(Value) from (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.Item & Tsql & ") SubTotal"
-            strGuestSql = strGuestSql & ",(Select Sum(Value) from (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.StateTax & Tsql & ") SalesTax"
-            strGuestSql = strGuestSql & ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ") CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.Staxincinprice & Tsql & ") ServiceCharge"
+            strGuestSql = strGuestSql & ",(Select Sum(Value) from (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.SubTotalItem & Tsql & ") SubTotal"
+            strGuestSql = strGuestSql & ",(Select Sum(Value) from (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.SalesTaxItem & Tsql & ") SalesTax"
+            strGuestSql = strGuestSql & ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ") CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.ServiceChargeItem & Tsql & ") ServiceCharge"
             strGuestSql = strGuestSql & ",(Select Sum(Value) from (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.Discount & Tsql & ") Discount"
-            strGuestSql = strGuestSql & ",(Select Sum(Value) from (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.TotalP & Tsql & ") NetTotal" & _
+            strGuestSql = strGuestSql & ",(Select Sum(Value) from (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where Cemp.TableType =Tbs.EnumValue And CEMP.ItemType =" & LineItemType.NetTotalItem & Tsql & ") NetTotal" & _
                 " from TableTypes  Tbs"
             Dim Ds As New DataTable
             DbTools.Fill(Ds, strGuestSql, GetConnectionString(), parMS)
@@ -389,11 +389,11 @@ Namespace Reporting
             ' from the GuestCount column summed per type. The total therefore need not equal the
             ' sum of the type columns.
             strGuestSql = "Select (Select Sum(Cast(Value as int)) from  (" & GetView(RptSqlViewType.GetReceiptText, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where  CEMP.Title='GuestCount'  " & Tsql & ") PPL" & _
-                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where  CEMP.ItemType =" & LineItemType.Item & Tsql & ") SubTotal" & _
-                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where   CEMP.ItemType =" & LineItemType.StateTax & Tsql & ") SalesTax" & _
-                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where  CEMP.ItemType =" & LineItemType.Staxincinprice & Tsql & ") ServiceCharge" & _
+                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where  CEMP.ItemType =" & LineItemType.SubTotalItem & Tsql & ") SubTotal" & _
+                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where   CEMP.ItemType =" & LineItemType.SalesTaxItem & Tsql & ") SalesTax" & _
+                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where  CEMP.ItemType =" & LineItemType.ServiceChargeItem & Tsql & ") ServiceCharge" & _
                 ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where  CEMP.ItemType =" & LineItemType.Discount & Tsql & ") Discount" & _
-                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where   CEMP.ItemType =" & LineItemType.TotalP & Tsql & ") NetTotal"
+                ",(Select Sum(Value) from  (" & GetView(RptSqlViewType.ChekCasesItemsFoxPro, prms.ToArray(GetType(SqlClient.SqlParameter))) & ")  CEMP Where   CEMP.ItemType =" & LineItemType.NetTotalItem & Tsql & ") NetTotal"
             DbTools.Fill(DsTotals, strGuestSql, GetConnectionString(), parMS)
             AddItem("PPL. Count", Ds, DsTotals.Rows(0), "PPL")
             AddItem("Sub Total", Ds, DsTotals.Rows(0), "SubTotal")
@@ -408,7 +408,7 @@ Namespace Reporting
             End If
 
             Dim ItGuestCount As New ItemObject("Guest Count", 0)
-            If (Me.Type = ReportType.ClosedCases Or Me.Type = ReportType.Archive) Then
+            If (Me.Type = ReportType.ClosedCases Or Me.Type = ReportType.ArchivedCases) Then
                 ' GetExpenseTotals adds its three expense rows here, so they come before N.Total.
                 ' The row order is: Quantity, six sales rows, three expense rows, N.Total, Cash,
                 ' Credit Card, Cash Tips, CC. Tips.
@@ -448,7 +448,7 @@ Namespace Reporting
                 SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
                 ReportList.Add(ItGuestCount)
 
-                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CreditCard)
+                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.OtherCreditCard)
                 Dim parmS2() As SqlClient.SqlParameter = Nothing
                 ' Each query gets new SqlParameter objects with the same names and values, because
                 ' a SqlParameter cannot belong to two SqlParameterCollections at once.
@@ -466,7 +466,7 @@ Namespace Reporting
                 ReportList.Add(ItGuestCount)
 
 
-                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CashTips)
+                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCash)
                 If Not parMS Is Nothing Then
                     ReDim parmS2(parMS.Length - 1)
                     For I = 0 To parMS.Length - 1
@@ -480,7 +480,7 @@ Namespace Reporting
                 ItGuestCount = New ItemObject("Cash Tips", Nothing)
                 SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
                 ReportList.Add(ItGuestCount)
-                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CCTips)
+                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard)
 
                 If Not parMS Is Nothing Then
                     ReDim parmS2(parMS.Length - 1)
@@ -513,7 +513,7 @@ Namespace Reporting
             Dim caseTypes As DbFieldCompareType
             Dim CaseStatVal As Integer
             Select Case Me.Type
-                Case ReportType.CurrentCases
+                Case ReportType.OpenCases
                     tmpp = DataCon.GetNullValue(SqlDbType.Int)
                     caseTypes = DbFieldCompareType.isnull
                     CaseStatVal = CaseStatus.Opened
@@ -521,7 +521,7 @@ Namespace Reporting
                     caseTypes = DbFieldCompareType.isnull
                     tmpp = DataCon.GetNullValue(SqlDbType.Int)
                     CaseStatVal = CaseStatus.Closed
-                Case ReportType.Archive
+                Case ReportType.ArchivedCases
                     caseTypes = DbFieldCompareType.Equal
                     CaseStatVal = CaseStatus.Closed
             End Select
@@ -555,8 +555,8 @@ Namespace Reporting
             ReDim ChkPmts(ChkPmts.Length + 2)
 
 
-            ChkPmts = New PaymentOptionType() {PaymentOptionType.CashTips, PaymentOptionType.CCTips, PaymentOptionType.Cash, PaymentOptionType.CreditCard}
-            taSql = " Select Distinct UserId  ,UserName from CasesUsers CUS " & SQLS.Sqls.GetObjJoin("Cus.UserID", CompanyObjectType.Profit) & "  Inner Join " & CaseTableName & "  Cas on Cas.ID = CUs.CaseID  "
+            ChkPmts = New PaymentOptionType() {PaymentOptionType.TipCash, PaymentOptionType.TipCard, PaymentOptionType.Cash, PaymentOptionType.OtherCreditCard}
+            taSql = " Select Distinct UserId  ,UserName from CasesUsers CUS " & SQLS.Sqls.GetObjJoin("Cus.UserID", CompanyObjectType.Account) & "  Inner Join " & CaseTableName & "  Cas on Cas.ID = CUs.CaseID  "
             ' In VB a Nothing string compares equal to "", so the open-shift case adds no WHERE
             ' clause.
             If taSqlClose <> "" Then
@@ -582,18 +582,18 @@ Namespace Reporting
                 ' card, cash tips and CC tips. theType is passed as the employee ID.
                 For i = 0 To ReportList.Count - 1
                     ReportList(i).theValue = GetUdfSumValue(ReportList(i).theType, Parms)
-                    ReportList(i).theValue2 = GetExpenseValue(LineItemType.Item, ReportList(i).theType, Parms)
-                    ReportList(i).theValue3 = GetExpenseValue(LineItemType.StateTax, ReportList(i).theType, Parms)
-                    ReportList(i).theValue4 = GetExpenseValue(LineItemType.Staxincinprice, ReportList(i).theType, Parms)
-                    ReportList(i).theValue5 = GetExpenseValue(LineItemType.TotalP, ReportList(i).theType, Parms)
+                    ReportList(i).theValue2 = GetExpenseValue(LineItemType.SubTotalItem, ReportList(i).theType, Parms)
+                    ReportList(i).theValue3 = GetExpenseValue(LineItemType.SalesTaxItem, ReportList(i).theType, Parms)
+                    ReportList(i).theValue4 = GetExpenseValue(LineItemType.ServiceChargeItem, ReportList(i).theType, Parms)
+                    ReportList(i).theValue5 = GetExpenseValue(LineItemType.NetTotalItem, ReportList(i).theType, Parms)
                     Dim PMTID As Integer
                     PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.Cash).PaymentOptionID
                     ReportList(i).theValue6 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CreditCard).PaymentOptionID
+                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.OtherCreditCard).PaymentOptionID
                     ReportList(i).theValue7 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CashTips).PaymentOptionID
+                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCash).PaymentOptionID
                     ReportList(i).theValue8 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CCTips).PaymentOptionID
+                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard).PaymentOptionID
                     ReportList(i).theValue9 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
                 Next
             Catch ex As Exception
@@ -615,7 +615,7 @@ Namespace Reporting
             Dim sSQl As String = "select sum(Credit) from Txns Inner Join TxnEntries On  TxnEntries.EntryID = Txns.EntryID "
             ' Only positive credits count, and only on vendor bills, refund checks or entries with
             ' a check.
-            Dim cthe As String = " where AccountID In " & strAcc & " and Credit>0 And (Txns.DocumentType = " & DocumentType.VendorBill & "  or Txns.DocumentType=" & DocumentType.RefundCheck & "  or CheckID Is Not Null) "
+            Dim cthe As String = " where AccountID In " & strAcc & " and Credit>0 And (Txns.DocumentType = " & GADocumentType.VendorBill & "  or Txns.DocumentType=" & GADocumentType.RefundCheck & "  or CheckID Is Not Null) "
 
             If ArchiveID = 0 Then
                 cthe = cthe & " and TxnEntries.archiveid is null"
@@ -638,7 +638,7 @@ Namespace Reporting
             tmpp = ArchiveID
             Dim sSQl As String = "select AccountName ,Credit, Te.Memo ,Te.CheckID ,Te.EntryID from Txns Inner Join TxnEntries TE  On   TE.EntryID = Txns.EntryID "
             sSQl = sSQl & " Inner Join Accounts On Txns.AccountID = Accounts.AccountID Left Outer join Archives On Archives.ArchiveID = TE.ArchiveID "
-            sSQl = sSQl & " where (Txns.DocumentType = " & DocumentType.VendorBill & "  or Txns.DocumentType=" & DocumentType.RefundCheck & "  or CheckID Is Not Null) And credit > 0  and "
+            sSQl = sSQl & " where (Txns.DocumentType = " & GADocumentType.VendorBill & "  or Txns.DocumentType=" & GADocumentType.RefundCheck & "  or CheckID Is Not Null) And credit > 0  and "
             If ArchiveID = 0 Then
                 tmpp = DataCon.GetNullValue(SqlDbType.Int)
                 caseTypes = DbFieldCompareType.isnull
@@ -699,8 +699,8 @@ Namespace Reporting
         Private Function GetExpenseTotals(ByVal rptTypes() As TableType) As Decimal
             Dim total As Decimal = 0
             Dim parms() As SqlClient.SqlParameter = Nothing
-            Dim Acc As List(Of ISystemAccount) = Accountant.GetSysAccounts(DefaultAccountType.CashBox)
-            Acc.AddRange(Accountant.GetSysAccounts(DefaultAccountType.Drawer))
+            Dim Acc As List(Of ISystemAccount) = Accountant.GetSysAccounts(DefaultAccountType.Cash)
+            Acc.AddRange(Accountant.GetSysAccounts(DefaultAccountType.DrawerAccount))
             If Not (StartDate = Date.MinValue OrElse EndDate = Date.MinValue) Then
                 parms = New SqlClient.SqlParameter() {New SqlClient.SqlParameter("startdate", StartDate), New SqlClient.SqlParameter("enddate", EndDate)}
             Else
@@ -716,18 +716,18 @@ Namespace Reporting
             total = IIf(IsDBNull(ValExp), 0, ValExp)
             Dim Title As String = "Drawer(s) Expenses"
             ' Each expense row puts its value in the totals column, rptTypes.Length + 1.
-            AddItem(Title, IIf(IsDBNull(ValExp), 0, ValExp), rptTypes.Length, Catalog.ItemsCollection.GetDefaultItem(LineItemType.Item).ID)
+            AddItem(Title, IIf(IsDBNull(ValExp), 0, ValExp), rptTypes.Length, Catalog.ItemsCollection.GetDefaultItem(LineItemType.SubTotalItem).ID)
             Title = "Safe Box(s) Expenses"
-            Acc = Accountant.GetSysAccounts(DefaultAccountType.OperatingAcc)
+            Acc = Accountant.GetSysAccounts(DefaultAccountType.SafeBoxAccount)
             If Not (StartDate = Date.MinValue OrElse EndDate = Date.MinValue) Then
                 parms = New SqlClient.SqlParameter() {New SqlClient.SqlParameter("startdate", StartDate), New SqlClient.SqlParameter("enddate", EndDate)}
             Else
                 parms = New SqlClient.SqlParameter() {New SqlClient.SqlParameter("archiveid", ArchiveID)}
             End If
             ValExp = DbTools.ExecuteScaller(GetExpenseAccountsSQL(Acc, (parms)), parms, GetConnectionString())
-            AddItem(Title, IIf(IsDBNull(ValExp), 0, ValExp), rptTypes.Length, Catalog.ItemsCollection.GetDefaultItem(LineItemType.Item).ID)
+            AddItem(Title, IIf(IsDBNull(ValExp), 0, ValExp), rptTypes.Length, Catalog.ItemsCollection.GetDefaultItem(LineItemType.SubTotalItem).ID)
             Title = "Bank Acc.(s) Expenses"
-            Acc = Accountant.GetSysAccounts(DefaultAccountType.CheckingAccounts)
+            Acc = Accountant.GetSysAccounts(DefaultAccountType.BankAccount)
             If Not (StartDate = Date.MinValue OrElse EndDate = Date.MinValue) Then
                 parms = New SqlClient.SqlParameter() {New SqlClient.SqlParameter("startdate", StartDate), New SqlClient.SqlParameter("enddate", EndDate)}
             Else
@@ -735,7 +735,7 @@ Namespace Reporting
             End If
 
             ValExp = DbTools.ExecuteScaller(GetExpenseAccountsSQL(Acc, (parms)), parms, GetConnectionString())
-            AddItem(Title, IIf(IsDBNull(ValExp), 0, ValExp), rptTypes.Length, Catalog.ItemsCollection.GetDefaultItem(LineItemType.Item).ID)
+            AddItem(Title, IIf(IsDBNull(ValExp), 0, ValExp), rptTypes.Length, Catalog.ItemsCollection.GetDefaultItem(LineItemType.SubTotalItem).ID)
 
             Return total
         End Function
@@ -824,7 +824,7 @@ Namespace Reporting
         ''' </summary>
         Public Shared Function GetReportTableTypes() As TableType()
             If types Is Nothing Then
-                Dim DefTypes As String = TableType.PickUp & "," & TableType.DineIn & "," & TableType.Drivein & "," & TableType.Delivery
+                Dim DefTypes As String = TableType.ToGo & "," & TableType.DinnerInHouse & "," & TableType.DinnerOutHouse & "," & TableType.Delivery
                 ' RemoveEmptyEntries drops empty items, so "3,,5," yields two types. An empty
                 ' preference yields a zero-length array.
                 Dim rawtypestr As String() = PrefItem.getValue("MainReportTypes", GADataType.Str, Services.CurrentCompanyID, DefTypes).Value.Split(New Char() {Convert.ToChar(",")}, StringSplitOptions.RemoveEmptyEntries)
@@ -927,7 +927,7 @@ Namespace Reporting
                     m_FiltParms = New Dictionary(Of String, GASearchParm)
                     m_FiltParms.Add("startdate", New GASearchParm("startdate", Today))
                     m_FiltParms.Add("enddate", New GASearchParm("enddate", Today))
-                    m_FiltParms.Add("archiveid", New GASearchParm("archiveid", -1, , Common.Caching.GaControlType.Search))
+                    m_FiltParms.Add("archiveid", New GASearchParm("archiveid", -1, DocumentType.Invalid, Common.Caching.GaControlType.ComboBox))
 
                 End If
                 Return m_FiltParms
@@ -1043,16 +1043,16 @@ Namespace Reporting
             End Select
         End Sub
         Private Shared Sub ResetCache(ByVal itemtype As CacheItemStatusType)
-            If itemtype = CacheItemStatusType.PreferencesItem Then
+            If itemtype = CacheItemStatusType.Preferences Then
                 ' Only a preferences reset clears types, and the next GetReportTableTypes call
                 ' re-reads MainReportTypes.
                 types = Nothing
             End If
         End Sub
-        Public Function Search() As Object Implements Dramelio.Reports.IReporter.Search
+        Public Function Search() As Object
             Return Search(Nothing)
         End Function
-        Public Function Search(ByVal parms() As IDataParameter) As ItemObjects Implements Dramelio.Reports.IReporter.Search
+        Public Function Search(ByVal parms() As IDataParameter) As ItemObjects
             baseParms = parms
             StartDate = Date.MinValue
             EndDate = Date.MinValue
@@ -1074,11 +1074,11 @@ Namespace Reporting
                 ArchiveID = Nothing
             End If
             Select Case Type
-                Case ReportType.CurrentCases, ReportType.ClosedCases, ReportType.Archive
+                Case ReportType.OpenCases, ReportType.ClosedCases, ReportType.ArchivedCases
                     ' The shared types array is only filled by GetReportTableTypes, and ResetCache
                     ' clears it. It must have been loaded before a cases report runs, or
                     ' types.Length raises NullReferenceException in AddItem.
-                    GetCasesReoprt(types)
+                    GetCasesReoprt(GetReportTableTypes())
                 Case ReportType.Expenses
                     GetExpensesReport()
                 Case ReportType.Employees

@@ -25,7 +25,7 @@ namespace Dramelio.Common.Caching
         Reports,
         BillExpenses,
         TablesBillExpenses,
-        PriceList,
+        PriceLists,
         TableDisplays,
         ReportViews,
         UOMTypes,

@@ -17,7 +17,6 @@ using Dramelio.Order.GuestComment;
 using Dramelio.Common.SQLS;
 using Dramelio.Order;
 using Dramelio.Catalog;
-using Dramelio.UI;
 using Dramelio.Common;
 using Dramelio.Pricing;
 using Dramelio.POS.Tables;
@@ -67,22 +66,22 @@ namespace Dramelio.Common.Caching
         static CacheStorage()
         {
             SetItem(CacheItemStatusType.Employees, DoRetrieveEmployees);
-            SetItem(CacheItemStatusType.BillExpenseTypes, DoRetrieveBillTypeExpenses);
+            SetItem(CacheItemStatusType.BillExpenses, DoRetrieveBillTypeExpenses);
             SetItem(CacheItemStatusType.Reports, DoReportCollection);
-            SetItem(CacheItemStatusType.CardTypes, DoCardTypeCollection);
+            SetItem(CacheItemStatusType.PaymentOptions, DoCardTypeCollection);
             SetItem(CacheItemStatusType.GuestComments, DoCaseStatusCollection);
-            SetItem(CacheItemStatusType.LocationAreas, DoStations);
+            SetItem(CacheItemStatusType.Stations, DoStations);
 
             SetItem(CacheItemStatusType.PriceLists, DoPriceListCollection);
-            SetItem(CacheItemStatusType.JobExpenseTypes, DoCaseTypeExpenses);
-            SetItem(CacheItemStatusType.JobExpenseTypes1, DoCaseTableExpenses);
-            SetItem(CacheItemStatusType.MainCategories, DoMainCategories);
+            SetItem(CacheItemStatusType.CaseExpenses, DoCaseTypeExpenses);
+            SetItem(CacheItemStatusType.TablesCaseExpenses, DoCaseTableExpenses);
+            SetItem(CacheItemStatusType.Categories, DoMainCategories);
             SetItem(CacheItemStatusType.ReportViews, DoGetReportViews);
-            SetItem(CacheItemStatusType.TableNames, DoTableNamess);
+            SetItem(CacheItemStatusType.TableDisplays, DoTableNamess);
             SetItem(CacheItemStatusType.Tables, DoTables);
-            SetItem(CacheItemStatusType.UnitMeaserTypes, DoGetUnitTypes);
-            SetItem(CacheItemStatusType.Categories, DoRetrieveCategoryImages);
-            SetItem(CacheItemStatusType.LineItems, DoRetrieveLineItemImages);
+            SetItem(CacheItemStatusType.UOMTypes, DoGetUnitTypes);
+            SetItem(CacheItemStatusType.CategoriesImages, DoRetrieveCategoryImages);
+            SetItem(CacheItemStatusType.LineItemsImages, DoRetrieveLineItemImages);
 
            }
 

@@ -45,7 +45,7 @@ namespace Dramelio.Common.Caching
         {
             if (baseParm == null)
             {
-                baseParm = DBLayer.GetParameter(ParmName, Value);
+                baseParm = (IDbDataParameter)DBLayer.GetParameter(ParmName, Value);
             }
         }
 

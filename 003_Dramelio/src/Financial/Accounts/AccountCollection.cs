@@ -77,7 +77,7 @@ namespace Dramelio.Financial.Accounts
                 // itself create and save the parent default account first.
                 switch (ChartType)
                 {
-                    case ChartAccountType.FixedAssets:
+                    case ChartAccountType.FixedAsset:
                         Account.ParentID = GetDefaultAccount(ChartAccountType.Assets,DocumentType.Financial). AccountID;
                         break;
                     case ChartAccountType.BankFixed:
@@ -85,7 +85,7 @@ namespace Dramelio.Financial.Accounts
                         break;
                     case ChartAccountType.AccunlatedDepreciation:
                         Account.ParentID = GetDefaultAccount(ChartAccountType.CurrentAssets,DocumentType.Financial) .AccountID;break;
-                    case ChartAccountType.Expense:
+                    case ChartAccountType.Expenses:
                         Account.ParentID =Accountant.accIncome. AccountID; break;
                     case ChartAccountType.Income:
                         Account.ParentID = Accountant.accIncome.AccountID; break;
@@ -93,7 +93,7 @@ namespace Dramelio.Financial.Accounts
                         Account.ParentID = Accountant.accIncome.AccountID; break;
                     case ChartAccountType.ContraIncome:
                         Account.ParentID = Accountant.accIncome.AccountID; break;
-                    case ChartAccountType.Inventory:
+                    case ChartAccountType.InventoryAsset:
                         Account.ParentID = GetDefaultAccount(ChartAccountType.Assets, DocumentType.Financial).AccountID;break;
                     case ChartAccountType.SpecialInventory:
                         Account.ParentID =Accountant.accIncome. AccountID; break;

@@ -33,7 +33,16 @@ namespace Dramelio.Financial.Accounts
         ShippingIncome = 45,
         SalesDiscountIncome = 46,
         FinanceAccount = 47,
-        Recievable = 50
+        Recievable = 50,
+        BankFixed = 51,
+        AccunlatedDepreciation = 52,
+        ContraExpense = 53,
+        ContraIncome = 54,
+        SpecialInventory = 55,
+        Installments = 56,
+        TrackertInstallments = 57,
+        FreeInstallments = 58,
+        PreviousPayable = 59
 
     }
 }

@@ -21,7 +21,8 @@ namespace Dramelio.Financial.Accounts
         Employee = 13,
         Category =14,
         Check =15,
-        eCheck =16
+        eCheck =16,
+        Payment = 17
     }
 
 }

@@ -102,6 +102,7 @@ namespace Dramelio.Financial.Accounts
 
 
 
+        private Dramelio.Financial.Accounts.Account _account;
         public virtual Account Account
         {
             get

@@ -28,15 +28,14 @@ namespace Dramelio.Financial.Checks
             string st = "";
             SqlParameter[] parms = null;
             
-            // Notset disables the type filter. The type is written into the query through its
-            // ToString form.
+            // Notset disables the type filter. The type is written into the query as its number.
             if(CheckType!=CheckType.Notset)
             {
                 if (!string.IsNullOrEmpty(st))
                 {
                     st += " and ";
                 }
-                st += "   Type=" + CheckType;
+                st += "   Type=" + (int)CheckType;
             }
 
             if (FromAccountID > 0)

@@ -14,7 +14,6 @@ using System.Xml.Serialization;
     using Dramelio.Inventory;
     using Dramelio.Model.Employees;
     using Dramelio.Templates;
-    using StarComm;
 
 
 

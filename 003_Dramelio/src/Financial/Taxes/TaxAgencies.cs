@@ -7,7 +7,7 @@ namespace Dramelio.Financial.Taxes
     /// <summary>
     /// Collection of TaxAgency class with additional methods.
     /// </summary>
-    public class TaxAgencies : GList<TaxAgency> 
+    public class TaxAgencies : GList<Agency> 
     {
         public void Load() 
         {

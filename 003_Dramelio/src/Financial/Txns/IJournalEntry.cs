@@ -1,5 +1,4 @@
 using System;
-using Dramelio.Framework.Tools;
 
 namespace Dramelio.Financial.Txns
 {

@@ -1,6 +1,4 @@
 using Dramelio.Financial.Accounts;
-using Dramelio.Framework.Data;
-using Dramelio.Injections;
 using Dramelio.Interfaces;
 using System.Collections.Generic;
 

@@ -183,7 +183,7 @@ namespace Dramelio.Model.Employees
         /// </summary>
         public static Employee  GetSysUser()
         {
-            object obj = DbTools.ExecuteScaller("Select ID from Employees where EmployeeType="+(int)EmployeeType.System, null, DataCon.ConnectionString);
+            object obj = DbTools.ExecuteScaller("Select ID from Employees where EmployeeType="+(int)EmployeeType.SystemUser, null, DataCon.ConnectionString);
             Employee Emp = new Employee();
             // A missing, DBNull or zero ID is treated as "no system user yet".
             if (obj == null || AConv.IsDBNull(obj) || AConv.ToInt( AConv.ToInt(obj))== 0)//NEw
@@ -261,7 +261,7 @@ namespace Dramelio.Model.Employees
         public static EmployeeCollection NotifyErrorUsers()
         {
             EmployeeCollection employeeCollection = new EmployeeCollection();
-            System.Data.DataSet dt = Common.Services.FillDataSet(@"Select ID from Employees Where active =1 and  Mailerrors=1");
+            System.Data.DataSet dt = Common.Services.FillDataSet(@"Select ID from Employees Where active =1 and  Mailerrors=1", false);
             foreach (System.Data.DataRow dr in dt.Tables[0].Rows)
             {
                 Employee e = new Employee();
@@ -276,7 +276,7 @@ namespace Dramelio.Model.Employees
         public static EmployeeCollection NotfiyNewCaseUsers()
         {
             EmployeeCollection employeeCollection = new EmployeeCollection();
-            System.Data.DataSet dt = Common.Services.FillDataSet(@"Select ID from Employees Where active =1 and  MailNotifiyNewCases=1");
+            System.Data.DataSet dt = Common.Services.FillDataSet(@"Select ID from Employees Where active =1 and  MailNotifiyNewCases=1", false);
             foreach (System.Data.DataRow dr in dt.Tables[0].Rows)
             {
                 Employee e = new Employee();
@@ -336,7 +336,7 @@ namespace Dramelio.Model.Employees
         }
         void LoadSynced()
         {
-            string st = "Select * from Employees Inner Join Accounts On EMployees.ID  = Accounts.AccountID  where Accounts.SyncStatus=0 and EmployeeType <>" + (int)EmployeeType.System;
+            string st = "Select * from Employees Inner Join Accounts On EMployees.ID  = Accounts.AccountID  where Accounts.SyncStatus=0 and EmployeeType <>" + (int)EmployeeType.SystemUser;
             PopulateFromReader(st, null);
         }
         public static EmployeeCollection GetUnSynced()

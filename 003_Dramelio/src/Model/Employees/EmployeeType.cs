@@ -1,8 +1,5 @@
 using Dramelio.Financial.Accounts;
 using Dramelio.Data;
-using Dramelio.Framework.Tools;
-using Dramelio.ControlPanel;
-using Dramelio.Framework.Services;
 using Dramelio.Interfaces;
 using Dramelio.Exceptions;
 

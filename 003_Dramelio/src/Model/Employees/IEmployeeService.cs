@@ -1,5 +1,4 @@
 using Dramelio.Data;
-using Dramelio.Framework.Services;
 using Dramelio.Interfaces;
 using Dramelio.Model.Employees.Commissions;
 using Dramelio.Order;

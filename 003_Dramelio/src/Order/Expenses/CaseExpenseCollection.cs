@@ -9,7 +9,6 @@ namespace Dramelio.Order.Expenses
     using System.Xml;
     using System.Xml.Serialization;
 
-    using Dramelio.Accessors;
     using Dramelio.Catalog;
     using Dramelio.Common;
     using Dramelio.Common.Caching;

@@ -5,7 +5,6 @@ using System.Data;
 using System.Xml.Serialization;
 
 using Dramelio.Data;
-using Dramelio.Data.Order.Expenses;
 using Dramelio.Data.Tools;
 using Dramelio.Catalog;
 using Dramelio.Common.SQLS;

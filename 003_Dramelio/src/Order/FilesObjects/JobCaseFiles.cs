@@ -4,19 +4,11 @@ using System.Xml.Serialization;
 using System.IO;
 
 using Dramelio.Data;
-using Dramelio.Data.Order.FilesObjects;
 using Dramelio.Data.Tools;
 using Dramelio.Data.Common;
-using Dramelio.Data.Interfaces;
 using Dramelio.Interfaces;
 using Dramelio.Common.SQLS;
 using Dramelio.Common;
-using Dramelio.Common.Bases;
-using Dramelio.Common.Interfaces;
-using Dramelio.Settings.Common;
-using Dramelio.Common.Infos;
-using Dramelio.Common.Enums;
-using Dramelio.Common.Documents;
 
 
 namespace Dramelio.Order.FilesObjects

@@ -2,7 +2,6 @@ namespace Dramelio.Order.OrderItems
 {
     using System;
     using System.Collections.Generic;
-	using Dramelio.Order.LineItems;
 	using System.Data;
 	using System.Xml;
 	using System.Data.Common;
@@ -10,9 +9,7 @@ namespace Dramelio.Order.OrderItems
 	using Dramelio.Common;
 	using Dramelio.Data;
 	using Dramelio.Data.Tools;
-	using Dramelio.Order.Reports;
     using Dramelio.Data.Extensions;
-	using Dramelio.DataBase;
 	using Dramelio.Interfaces;
 	using Dramelio.Logging;
 	using Dramelio.Catalog;

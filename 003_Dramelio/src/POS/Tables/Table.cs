@@ -5,7 +5,6 @@ using System.Text;
 using Dramelio.Data.Attributes;
 using System.Drawing;
 using System.Xml.Serialization;
-using Dramelio.CollectionsLoader;
 using System.Data;
 using Dramelio.Data.Tools;
 using Dramelio.Order;

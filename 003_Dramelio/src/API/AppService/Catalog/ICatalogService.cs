@@ -22,8 +22,8 @@ namespace Dramelio.API.AppService.Catalog
         /// One version reads from the cache and one from the database, both filtered by status and
         /// category.
         /// </summary>
-        List<LineItem> GetCachedItemsByStatus(Common.ObjectStatus ItemStatus, int CategoryID);
-        List<LineItem> GetItemsByStatus(Common.ObjectStatus ItemStatus, int CategoryID);
+        List<LineItem> GetCachedItemsByStatus(Dramelio.Common.ObjectStatus ItemStatus, int CategoryID);
+        List<LineItem> GetItemsByStatus(Dramelio.Common.ObjectStatus ItemStatus, int CategoryID);
         decimal GetItemBalance(int itemID);
         /// <summary>
         /// Returns true when the item is in any of the given categories.

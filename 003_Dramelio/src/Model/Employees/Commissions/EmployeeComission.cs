@@ -428,7 +428,7 @@ namespace Dramelio.Model.Employees.Commissions
         /// </summary>
         public virtual void Delete()
         {
-            base.Delete();
+            base.Delete(null, "");
         }
 
         /// <summary>

@@ -41,7 +41,7 @@ namespace Dramelio.Model.Employees.Groups
             foreach (var item in this)
             {
                 item.GroupID = GroupID;
-                item.Save();
+                item.Save(null);
             }
             foreach (ExtendedGroupRuleItem item in removedItems)
                 Services.ExecuteQuery("Delete From ExtenedGpRuleItems where ID =" + item.ID);

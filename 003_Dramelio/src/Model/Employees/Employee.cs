@@ -1,0 +1,442 @@
+using System;
+using System.Collections.Generic;
+using System.Data;
+using System.Data.SqlClient;
+using System.Security.Cryptography;
+using System.Text;
+using System.Xml.Serialization;
+using Dramelio.Common;
+using Dramelio.Data;
+using Dramelio.Data.Attributes;
+using Dramelio.Data.Tools;
+using Dramelio.Exceptions;
+using Dramelio.Financial.Accounts;
+using Dramelio.Financial.Checks;
+using Dramelio.Interfaces;
+using Dramelio.Security;
+using Dramelio.Sync;
+
+namespace Dramelio.Model.Employees
+{
+    /// <summary>
+    /// An employee. Its ID is the ID of its ledger account (Accounts.AccountID). It logs in by
+    /// user name and password or by its code (PIN); both secrets are stored only as salted hashes.
+    /// </summary>
+    [Serializable]
+    [XmlRoot("Employees")]
+    [DBTable("Employees", new string[] { "ID" }, "", "FillPricekey", true)]
+    public class Employee : SyncListBASE, IBaseAccount
+    {
+        public const string Suffix = "EMP";
+        Account _account;
+        AddressBook _info;
+        EmployeeSettingCollection _settings;
+        List<RoleAttribute> _rolesAttributes;
+        int _companyID = -1;
+        bool _credentialChanged;
+        string _code;
+        string _password;
+
+        public Employee()
+        {
+            Name = "";
+            Email = "";
+            UserName = "";
+            Active = true;
+            EmployeeType = EmployeeType.Unspesified;
+        }
+
+        public Employee(int EmployeeID, bool Load) : this()
+        {
+            if (Load && EmployeeID > 0) this.Load(EmployeeID);
+            else ID = EmployeeID;
+        }
+
+        [DBField("ID", SqlDbType.Int, false, false)]
+        public virtual int ID { get; protected set; }
+
+        [DBField("Name", SqlDbType.VarChar, false, false)]
+        public virtual string Name { get; set; }
+
+        [DBField("Email", SqlDbType.VarChar, true, false)]
+        public virtual string Email { get; set; }
+
+        [DBField("Active", SqlDbType.Bit, false, false)]
+        public virtual bool Active { get; set; }
+
+        [DBField("EmployeeType", SqlDbType.Int, false, false)]
+        public virtual EmployeeType EmployeeType { get; set; }
+
+        [DBField("UserName", SqlDbType.VarChar, true, false)]
+        public virtual string UserName { get; set; }
+
+        [DBField("HourlyRate", SqlDbType.Decimal, false, false)]
+        public virtual decimal HourlyRate { get; set; }
+
+        [DBField("Mailerrors", SqlDbType.Bit, false, false)]
+        public virtual bool Mailerrors { get; set; }
+
+        [DBField("MailNotifiyNewCases", SqlDbType.Bit, false, false)]
+        public virtual bool MailNotifiyNewCases { get; set; }
+
+        [DBField("LastLogin", SqlDbType.DateTime, true, false)]
+        public virtual DateTime LastLogin { get; protected set; }
+
+        public virtual int EmployeeID { get { return ID; } }
+
+        /// <summary>
+        /// The code (PIN) as typed at login or set for saving; the database keeps only its hash.
+        /// </summary>
+        public virtual string Code { get { return _code; } set { _code = value; _credentialChanged = true; } }
+
+        public virtual string Password { get { return _password; } set { _password = value; _credentialChanged = true; } }
+
+        /// <summary>
+        /// True once the employee has passed AuthnicateUser.
+        /// </summary>
+        public virtual bool LoggedIn { get; protected set; }
+
+        public virtual int CompanyID
+        {
+            get
+            {
+                if (_companyID == -1)
+                    _companyID = ID == 0 ? 0 : AConv.ToInt(DbTools.ExecuteScaller("Select CompanyID from CompaniesAccounts Where CompanyAccountID=" + ID, null, DataCon.ConnectionString));
+                return _companyID;
+            }
+        }
+
+        public virtual Account Account { get { return _account ?? (_account = new Account(ID)); } }
+
+        public virtual AddressBook Info { get { return _info ?? (_info = new AddressBook(ID, ContactInfoType.Employee, AddressType.General, null)); } }
+
+        public virtual EmployeeSettingCollection EmployeeSettings
+        {
+            get
+            {
+                if (_settings == null)
+                {
+                    _settings = new EmployeeSettingCollection();
+                    if (ID > 0) _settings.Load(ID);
+                }
+                return _settings;
+            }
+        }
+
+        /// <summary>
+        /// The attributes of the active roles given to this employee.
+        /// </summary>
+        public virtual List<RoleAttribute> RolesAttributes
+        {
+            get
+            {
+                if (_rolesAttributes == null)
+                {
+                    _rolesAttributes = new List<RoleAttribute>();
+                    using (IDataReader reader = DbTools.ExecuteReader("Select SrA.* from SecuirtyRoleAttributes SrA Inner Join " + RoleObject.TableName + " sor On sor.RoleID = SrA.RoleID Inner Join SecuirtyRoles R On R.RoleID = SrA.RoleID Where R.Active=1 and sor.EmployeeID=" + ID, null, DataCon.ConnectionString))
+                        while (reader.Read())
+                        {
+                            RoleAttribute att = new RoleAttribute();
+                            att.Fill(reader);
+                            _rolesAttributes.Add(att);
+                        }
+                }
+                return _rolesAttributes;
+            }
+        }
+
+        /// <summary>
+        /// True when one of the employee's roles grants the action on the object. The built-in
+        /// system user may do everything.
+        /// </summary>
+        public virtual bool IsAuthorized(ActionType action, string ObjectCode)
+        {
+            if (EmployeeType == EmployeeType.SystemUser) return true;
+            return RolesAttributes.Exists(a => a.Valid && a.Action == action && string.Equals(a.ObjectCode, ObjectCode, StringComparison.OrdinalIgnoreCase));
+        }
+
+        public override void AuthorizationCheck(ActionType action, string ObjectCode, int ObjectID)
+        {
+            if (!IsAuthorized(action, ObjectCode))
+                throw new GAInvalidOperation(Name + " is not allowed to " + action + " " + ObjectCode);
+        }
+
+        #region Load and save
+
+        public virtual bool Load(int EmployeeID)
+        {
+            bool found = false;
+            using (IDataReader reader = DbTools.ExecuteReader("Select * from Employees Where ID=@ID", new IDataParameter[] { new SqlParameter("ID", EmployeeID) }, DataCon.ConnectionString))
+                while (reader.Read())
+                {
+                    Fill(reader);
+                    found = true;
+                }
+            return found;
+        }
+
+        /// <summary>
+        /// Reads the columns the reader has, so the wider employee queries fill it too.
+        /// </summary>
+        public virtual new void Fill(IDataReader reader)
+        {
+            Dictionary<string, int> columns = new Dictionary<string, int>(StringComparer.OrdinalIgnoreCase);
+            for (int i = reader.FieldCount - 1; i >= 0; i--) columns[reader.GetName(i)] = i;
+            foreach (KeyValuePair<string, DBField> kv in gType.DataColumns)
+                if (columns.ContainsKey(kv.Key)) kv.Value.SetValue(this, reader.GetValue(columns[kv.Key]));
+            _account = null;
+            _settings = null;
+            _rolesAttributes = null;
+            _companyID = -1;
+            MarkClean();
+        }
+
+        public virtual int Save()
+        {
+            return Save(null);
+        }
+
+        /// <summary>
+        /// A new employee gets its ledger account first and takes its ID.
+        /// </summary>
+        public override int Save(DataCon dcon)
+        {
+            bool own = dcon == null;
+            if (own) dcon = new DataCon(DataCon.ConnectionString);
+            try
+            {
+                DBContext = dcon;
+                if (ID == 0)
+                {
+                    ID = AccountCollection.CreateObjectAccount(0, Suffix, Name, "0-" + Suffix, DocumentType.Employee, ChartAccountType.PayrollLiability, 0, 0, dcon).AccountID;
+                    dcon.Parameters.Clear();
+                    dcon.Parameters.AddWithValue("ID", ID);
+                    dcon.Parameters.AddWithValue("Name", Name ?? "");
+                    dcon.CommandText = "Insert Into Employees (ID, Name, Active, EmployeeType) Values (@ID, @Name, 1, " + (int)EmployeeType + ")";
+                    dcon.ExecuteNonQuery();
+                    dirty = true;
+                }
+                int ret = base.Save(dcon);
+                if (_credentialChanged) SaveCredential(dcon);
+                if (_info != null) _info.Save(ID, ContactInfoType.Employee, AddressType.General, dcon);
+                if (own) dcon.Commit();
+                return ret;
+            }
+            catch (Exception)
+            {
+                if (own) dcon.RollBack();
+                throw;
+            }
+            finally
+            {
+                if (own) dcon.Close();
+                DBContext = null;
+            }
+        }
+
+        public virtual void SaveCredential()
+        {
+            SaveCredential(null);
+        }
+
+        /// <summary>
+        /// Stores the user name and the hashes of the password and code that are set.
+        /// </summary>
+        public virtual void SaveCredential(DataCon dcon)
+        {
+            if (ID == 0) throw new GAInvalidOperation("Save the employee before its credential");
+            List<IDataParameter> parms = new List<IDataParameter> { new SqlParameter("ID", ID), new SqlParameter("UserName", (object)UserName ?? DBNull.Value) };
+            string sql = "Update Employees Set UserName=@UserName";
+            if (_password != null) { sql += ", Password=@Password"; parms.Add(new SqlParameter("Password", Hash(ID, _password))); }
+            if (_code != null) { sql += ", Code=@Code"; parms.Add(new SqlParameter("Code", Hash(ID, _code))); }
+            DbTools.ExecuteNonQuery(sql + " Where ID=@ID", DataCon.ConnectionString, parms.ToArray(), dcon);
+            _credentialChanged = false;
+        }
+
+        static string Hash(int id, string secret)
+        {
+            using (SHA256 sha = SHA256.Create())
+                return Convert.ToBase64String(sha.ComputeHash(Encoding.UTF8.GetBytes(id + ":" + secret.Trim())));
+        }
+
+        #endregion
+
+        #region Login
+
+        /// <summary>
+        /// Logs in the employee whose code (PIN) this is and makes it the current user.
+        /// </summary>
+        public static Employee AuthnicateUser(string Code)
+        {
+            if (string.IsNullOrEmpty(Code)) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InvalidLoginCredintail);
+            return Login("Select ID, Code, Active from Employees Where Code Is Not Null", null, Code);
+        }
+
+        /// <summary>
+        /// Logs in by user name and password and makes the employee the current user.
+        /// </summary>
+        public static Employee AuthnicateUser(string UserName, string Password)
+        {
+            if (string.IsNullOrEmpty(UserName) || Password == null) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InvalidLoginCredintail);
+            return Login("Select ID, Password, Active from Employees Where UserName=@UserName", new IDataParameter[] { new SqlParameter("UserName", UserName) }, Password);
+        }
+
+        static Employee Login(string sql, IDataParameter[] parms, string secret)
+        {
+            int found = 0;
+            bool active = false;
+            using (IDataReader reader = DbTools.ExecuteReader(sql, parms, DataCon.ConnectionString))
+                while (found == 0 && reader.Read())
+                {
+                    int id = AConv.ToInt(reader[0]);
+                    if (!reader.IsDBNull(1) && reader.GetValue(1).ToString() == Hash(id, secret))
+                    {
+                        found = id;
+                        active = AConv.ToBool(reader[2], false);
+                    }
+                }
+            if (found == 0) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InvalidLoginCredintail);
+            if (!active) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InactiveEmployee);
+            Employee emp = new Employee(found, true);
+            emp._code = parms == null ? secret : null;
+            emp._password = parms == null ? null : secret;
+            emp.LoggedIn = true;
+            emp.LastLogin = DateTime.Now;
+            DbTools.ExecuteNonQuery("Update Employees Set LastLogin=@Now Where ID=@ID", DataCon.ConnectionString,
+                new IDataParameter[] { new SqlParameter("Now", emp.LastLogin), new SqlParameter("ID", found) }, null);
+            emp.MarkClean();
+            Services._currentUser = emp;
+            return emp;
+        }
+
+        /// <summary>
+        /// The built-in system user, created when missing.
+        /// </summary>
+        public static Employee GetDefSysUser()
+        {
+            object id = DbTools.ExecuteScaller("Select ID from Employees Where EmployeeType=" + (int)EmployeeType.SystemUser, null, DataCon.ConnectionString);
+            if (AConv.ToInt(id) > 0) return new Employee(AConv.ToInt(id), true);
+            return EmployeeCollection.GetSysUser();
+        }
+
+        public virtual Employee GetDefaultSysOnlineUser()
+        {
+            return GetDefSysUser();
+        }
+
+        #endregion
+
+        #region Time sheet and pay
+
+        DataCon TimeCon(out bool own)
+        {
+            own = DBContext == null;
+            return DBContext ?? new DataCon(DataCon.ConnectionString);
+        }
+
+        public virtual bool IsClockedIn
+        {
+            get
+            {
+                return AConv.ToInt(DbTools.ExecuteScaller("Select Count(*) from EmployeesTimeSheet Where EmployeeID=" + ID + " and ArchiveID Is Null and ClockIn Is Not Null and ClockOut Is Null", null, DataCon.ConnectionString)) > 0;
+            }
+        }
+
+        public virtual void ClockIn()
+        {
+            if (IsClockedIn) return;
+            bool own;
+            DataCon dcon = TimeCon(out own);
+            DbTools.ExecuteNonQuery("Insert Into EmployeesTimeSheet (EmployeeID, ClockIn, TotalHours) Values (@ID, @Now, 0)", DataCon.ConnectionString,
+                new IDataParameter[] { new SqlParameter("ID", ID), new SqlParameter("Now", DateTime.Now) }, dcon);
+            if (own) { dcon.Commit(); dcon.Close(); }
+        }
+
+        /// <summary>
+        /// Closes the open time entries at the present time and stores their hours.
+        /// </summary>
+        public virtual void ClockOut()
+        {
+            bool own;
+            DataCon dcon = TimeCon(out own);
+            try
+            {
+                DateTime now = DateTime.Now;
+                List<KeyValuePair<int, DateTime>> open = new List<KeyValuePair<int, DateTime>>();
+                using (IDataReader reader = DbTools.ExecuteReader("Select EmployeeTimeSheetID, ClockIn from EmployeesTimeSheet Where EmployeeID=" + ID + " and ArchiveID Is Null and ClockIn Is Not Null and ClockOut Is Null", null, DataCon.ConnectionString, dcon))
+                    while (reader.Read())
+                        open.Add(new KeyValuePair<int, DateTime>(reader.GetInt32(0), reader.GetDateTime(1)));
+                foreach (KeyValuePair<int, DateTime> entry in open)
+                    DbTools.ExecuteNonQuery("Update EmployeesTimeSheet Set ClockOut=@Now, TotalHours=@Hours Where EmployeeTimeSheetID=@EntryID", DataCon.ConnectionString,
+                        new IDataParameter[] { new SqlParameter("Now", now), new SqlParameter("Hours", Math.Round((decimal)(now - entry.Value).TotalHours, 2)), new SqlParameter("EntryID", entry.Key) }, dcon);
+                if (own) dcon.Commit();
+            }
+            finally
+            {
+                if (own) dcon.Close();
+            }
+        }
+
+        /// <summary>
+        /// Prices the hours of the entries not yet paid, of the open day or of the archive, at the
+        /// hourly rate.
+        /// </summary>
+        public virtual void CalculateCurrentSalary(DataCon dcon, int ArchiveID)
+        {
+            bool own = dcon == null;
+            if (own) dcon = new DataCon(DataCon.ConnectionString);
+            try
+            {
+                DbTools.ExecuteNonQuery("Update EmployeesTimeSheet Set SalaryValue = TotalHours * @Rate Where EmployeeID=@ID and PayrollPaymentID Is Null and (ArchiveID Is Null or ArchiveID=@ArchiveID)",
+                    DataCon.ConnectionString, new IDataParameter[] { new SqlParameter("Rate", HourlyRate), new SqlParameter("ID", ID), new SqlParameter("ArchiveID", ArchiveID) }, dcon);
+                if (own) dcon.Commit();
+            }
+            finally
+            {
+                if (own) dcon.Close();
+            }
+        }
+
+        /// <summary>
+        /// Pays the employee by check from an account: credit the account, debit the employee.
+        /// </summary>
+        public virtual Check MakePayment(int FromAccountID, decimal Amount, string Memo, string CheckNum)
+        {
+            Check chk = new Check(FromAccountID, ID, Amount, CheckType.EmployeeCheck, Name, DateTime.Today, DateTime.MinValue);
+            chk.CheckNum = CheckNum;
+            chk.Memo = Memo;
+            chk.Expenses.Add(Accountant.accEmployeeExpense.AccountID, Amount, 0, Memo);
+            chk.Save();
+            return chk;
+        }
+
+        public virtual void AdjustAccount(decimal AdjustmentAmount)
+        {
+            Accountant.AdjustAccount(ID, AdjustmentAmount);
+        }
+
+        #endregion
+
+        public override string ToString()
+        {
+            return Name;
+        }
+    }
+
+    /// <summary>
+    /// The settings of one employee, read and written by name.
+    /// </summary>
+    [Serializable]
+    public class EmployeeSettingCollection : List<EmployeeSetting>
+    {
+        public virtual string GetValue(string SettingName, string defaultValue)
+        {
+            return EmployeeSettingExtenstion.GetValue(this, SettingName, defaultValue);
+        }
+
+        public virtual void SetValue(int ID, string SettingName, string SettingValue)
+        {
+            EmployeeSettingExtenstion.SetValue(this, ID, SettingName, SettingValue);
+        }
+    }
+}

@@ -463,8 +463,14 @@ namespace Dramelio.Data
                 aff_rows = (AConv.ToInt(identity)  <= 0 && string.IsNullOrEmpty (identity.ToString ())==false ? 0 : 1);
             }
             else aff_rows = DbTools.ExecuteNonQuery(statment, DataCon.ConnectionString, dcon.GetParmaters(), dcon   );
+            // Without an identity column the object sets its key itself (e.g. the ID of the account made for it), so before its first save the update finds no row: insert it.
+            if (insOrUpd == DataCon.ExceCom.Update && aff_rows == 0 && string.IsNullOrEmpty(gType.Table.IdentityColumn) && !_markAsDeleted)
+            {
+                DbTools.AssignParameters(this, DataCon.ExceCom.Insert);
+                aff_rows = DbTools.ExecuteNonQuery(InsertStatment, DataCon.ConnectionString, dcon.GetParmaters(), dcon);
+            }
 
-            if ((insOrUpd == DataCon.ExceCom.Insert && (!(identity is DBNull)))) //If it is insert and the  object have identity
+            if ((insOrUpd == DataCon.ExceCom.Insert && identity != null && (!(identity is DBNull)))) //If it is insert and the  object have identity
             {
                 gType.SetPrimaryKey(this, identity);
             }

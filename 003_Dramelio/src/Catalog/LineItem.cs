@@ -132,13 +132,8 @@ namespace Dramelio.Catalog
         /// The price as a share of the sold item's price, for items sold that way (QuickBooks
         /// price percent).
         /// </summary>
-        [DBField("PricePercent", SqlDbType.Decimal, false)]
-        [Browsable(false)]
+        [Browsable(false), XmlIgnore]
         public virtual decimal PricePercent { get; set; }
-
-        [DBField("CompanyID", SqlDbType.Int, false)]
-        [Browsable(false)]
-        public virtual int CompanyID { get; set; }
         #endregion
 
         #region Properties
@@ -413,11 +408,8 @@ namespace Dramelio.Catalog
                     }
                     int parentAccount = CategoryID > 0 ? CategoryID : AccountCollection.GetDefaultAccount(ChartAccountType.Income, DocumentType.Financial).AccountID;
                     ID = AccountCollection.CreateObjectAccount(0, Suffix, Name, Name, docType, ChartAccountType.Income, 0, parentAccount, dcn).AccountID;
-                    if (CompanyID == 0) CompanyID = Services.CurrentCompanyID;
-                    InsertRow(dcn);
                 }
-                else if (dirty)
-                    base.Save(dcn);
+                if (dirty) base.Save(dcn);
                 if (_SItems != null) _SItems.Save(ID, dcn);
                 if (_Reciepts != null)
                 {
@@ -443,20 +435,6 @@ namespace Dramelio.Catalog
                 EndDbTxn();
             }
             return 1;
-        }
-
-        /// <summary>
-        /// Inserts the row with the ID the item already has.
-        /// </summary>
-        private void InsertRow(DataCon dcn)
-        {
-            DBContext = dcn;
-            DbTools.AssignParameters(this, DataCon.ExceCom.Insert);
-            dcn.Open(IsolationLevel.ReadCommitted);
-            dcn.CommandText = InsertStatment;
-            dcn.CommandType = CommandType.Text;
-            dcn.ExecuteNonQuery();
-            MarkClean();
         }
 
         /// <summary>

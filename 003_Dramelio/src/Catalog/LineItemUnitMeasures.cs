@@ -133,8 +133,7 @@ public class LineItemUnitMeasures : Dramelio.Common.GList<LineItemUnitMeasure>
      public void Load(int LineItemID)
      {
 
-         // Selects by the ParentLineItemID column of LineItemUnitMeasures.
-         IDataReader reader = DbTools.ExecuteReader("Select * from LineItemUnitMeasures  where ParentLineItemID=" + LineItemID, null, DataCon.ConnectionString);
+         IDataReader reader = DbTools.ExecuteReader("Select * from LineItemUnitMeasures  where LineItemID=" + LineItemID, null, DataCon.ConnectionString);
          try
          {
              while (reader.Read())

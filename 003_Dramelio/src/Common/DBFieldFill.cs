@@ -30,7 +30,11 @@ namespace Dramelio.Common
         private static void Set(GaBase target, PropertyInfo prop, object value)
         {
             Type type = prop.PropertyType;
-            prop.SetValue(target, type.IsEnum ? Enum.ToObject(type, value) : Convert.ChangeType(value, type), null);
+            if (type.IsEnum)
+                value = value is string ? Enum.Parse(type, (string)value, true) : Enum.ToObject(type, value);
+            else
+                value = Convert.ChangeType(value, type);
+            prop.SetValue(target, value, null);
         }
 
         /// <summary>

@@ -221,7 +221,9 @@ namespace Dramelio.Common
                 {
                     return _WareHouseID;
                 }
-                Interaction.SaveSetting(AppName, SecName, "WareHouseID", WareHouseID.ToString());
+                // Otherwise the first active warehouse becomes this machine's.
+                _WareHouseID = souralWarehouses[0].WareHouseID;
+                Interaction.SaveSetting(AppName, SecName, "WareHouseID", _WareHouseID.ToString());
                 return _WareHouseID;
             }
             set
@@ -373,9 +375,8 @@ namespace Dramelio.Common
             }
             set
             {
-                // The comparison uses the cached field, which is only current after a previous get
-                // or set.
-                if (_RecieptStationID == value)
+                // Compared with the stored setting, which the getter reads.
+                if (RecieptStationID == value)
                     return;
                 _RecieptStationID = value;
                 SaveRegSet("RecieptStationID", value);

@@ -12,8 +12,8 @@ using Dramelio.Data.Tools;
 namespace Dramelio.CreditCards
 {
     /// <summary>
-    /// A client's card (table CC). The number and the security code are kept encrypted with the
-    /// cards' key (CreditCardCollection.PKey), the last four digits in the clear; the holder's
+    /// A client's card (table CC). The number is kept encrypted with the cards' key
+    /// (CreditCardCollection.PKey), the last four digits in the clear; the holder's
     /// name and address are the card's billing address book entry. Swiped track data are only
     /// held for the charge, never stored.
     /// </summary>
@@ -60,7 +60,7 @@ namespace Dramelio.CreditCards
         [DBField("Type", SqlDbType.Int, false)]
         public virtual CreditCardType Type { get; set; }
 
-        [DBField("ValidCode", SqlDbType.VarChar, true, true)]
+        [DBField("ValidCode", SqlDbType.VarChar, true)]
         public virtual string ValidCode { get; set; }
 
         [DBField("DefaultCard", SqlDbType.Bit, false)]
@@ -112,13 +112,12 @@ namespace Dramelio.CreditCards
         }
 
         /// <summary>
-        /// Reads a stored card, decrypting its number and code.
+        /// Reads a stored card, decrypting its number.
         /// </summary>
         public virtual void Fill(IDataReader reader)
         {
             this.FillFields(reader);
             CCno = EncProvider.DCPTString(CCno, CreditCardCollection.PKey);
-            ValidCode = EncProvider.DCPTString(ValidCode, CreditCardCollection.PKey);
             _CardBillingInfo = null;
             MarkClean();
         }

@@ -108,7 +108,7 @@ namespace Dramelio.CreditCards
 		/// <param name="CredtiCardBarchID">批次ID</param>
 		public virtual bool Load(int CredtiCardBarchID)
 		{
-			return base.Load(" Where CreditCardBarchID =" + CredtiCardBarchID);
+			return base.Load(" Where BarchID =" + CredtiCardBarchID);
 		}
 
 		public virtual bool Save()

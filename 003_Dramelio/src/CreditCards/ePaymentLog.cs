@@ -157,7 +157,10 @@ namespace Dramelio.CreditCards
             NameValueCollection request = new NameValueCollection();
             request.Add("x_login", GAApplicationSettings.GatewayLogin);
             request.Add("x_tran_key", GAApplicationSettings.GatewayTxnKey);
-            request.Add("x_version", GAApplicationSettings.GatewayVersion);
+            // The AIM reply is the card-present layout CCTxnResponse.ParseAIM reads, asked for by
+            // x_cpversion; SIM replies in the x_version layout.
+            if (APIType == AuthorizeNetAPIType.AIM) request.Add("x_cpversion", "1.0");
+            else request.Add("x_version", GAApplicationSettings.GatewayVersion);
             request.Add("x_delim_data", "TRUE");
             request.Add("x_delim_char", delim);
             request.Add("x_relay_response", "FALSE");

@@ -369,9 +369,10 @@ namespace Dramelio.Financial
             
             string strcon = Dramelio.Common.Services.ConnectionString;
             // The connection string is rebuilt part by part so that any part mentioning "timeout"
-            // becomes Timeout=5000000, and that part is added at the end when no such part exists.
+            // becomes Timeout=2000000, and that part is added at the end when no such part exists.
             // For example, "Data Source=x;Connect Timeout=30" becomes "Data
-            // Source=x;Timeout=5000000;".
+            // Source=x;Timeout=2000000;". (Mono's SqlClient never logs in when the timeout in
+            // milliseconds passes Int32.MaxValue, as 5000000 seconds did.)
             string[] sa = strcon.Split(new[] { System.Convert.ToChar(";") }, System.StringSplitOptions.RemoveEmptyEntries);
             string strconn = "";
             bool timeout = false;
@@ -381,13 +382,13 @@ namespace Dramelio.Financial
                 if (s.ToLower().IndexOf("timeout") != -1)
                 {
                     timeout = true;
-                    s = "Timeout=5000000";
+                    s = "Timeout=2000000";
                 }
 
                 strconn = strconn + s + ";";
             }
 
-            if (!timeout) strconn = strconn + "Timeout=5000000;";
+            if (!timeout) strconn = strconn + "Timeout=2000000;";
             
             RaiseStartOperation(-1, "Validating ....");
             DataCon dcn = null;

@@ -80,9 +80,6 @@ namespace Dramelio.Inventory
         [DBField("SyncDate", SqlDbType.DateTime, true, false)]
         public virtual DateTime SyncDate { get; set; }
 
-        [DBField("CreateDate", SqlDbType.DateTime, false, false)]
-        public virtual DateTime CreateDate { get; protected set; }
-
         [DBField("CreateBy", SqlDbType.Int, false, false)]
         public virtual int CreateBy { get; protected set; }
 
@@ -165,7 +162,6 @@ namespace Dramelio.Inventory
             try
             {
                 DBContext = dcon;
-                if (CreateDate == DateTime.MinValue) CreateDate = DateTime.Now;
                 if (CreateBy == 0 && Common.Services.IsEmployeeLoggedIn()) CreateBy = Common.Services.CurrentUser.ID;
                 int inventoryAccountID = Accountant.accInventoryAssets.AccountID;
                 decimal net = NetTotal;

@@ -23,7 +23,7 @@ namespace Dramelio.Inventory
 {
 	[Serializable]
 	[XmlRoot(" BillsExpenses ")]
-	[DBTable(" BillsExpenses  ", new string[] { "BillExpenseID" }, "BillExpenseID", "FillPricekey", false)]
+	[DBTable("BillsExpenses", new string[] { "BillExpenseID" }, "BillExpenseID", "FillPricekey", false)]
 	public class BillExpense :  TORVARABase
 	{
 		#region Fields

@@ -193,23 +193,21 @@ namespace Dramelio.Inventory
         internal void Load(int BillID, int TableID)
         {
             this.Clear(); string strQuery = null;
-            // Cached default lines and stored lines are read only for a bill id of 0. The block
-            // repeats until at least one line is present.
-            if (BillID == 0)
-            {
+            // A new bill (id 0) takes the cached default lines, a stored bill its stored lines. For a
+            // new bill the block repeats until a line is present, creating the default types when none exist.
                 do
                 {
+                    if (BillID == 0)
                     foreach (BillExpense item in CacheStorage.GetItem<BillExpenses>(CacheItemStatusType.BillExpenses))
                     { this.Add(item.Clone(this.ParentBill)); item.BillID = BillID; }
                     strQuery = "  Select  CE.BillExpenseTypeID ,CE.BillExpenseID , CE.BillID, CE.Value,CE.ExpenseCalcType,Ce.Factor ,ce.AutoCalc,Ce.TaxAgencyID  from   "
                     + TableName + "  CE     where BillID= " + BillID;
                     using (IDataReader reader = Dramelio.Data.Tools.DbTools.ExecuteReader(strQuery, null, DataCon.ConnectionString))
                     { while (reader.Read()) { BillExpense item = new BillExpense(this.ParentBill); item.ValueChanged += new BillExpense.ValueChangedEventHandler(Ite_ValueChanged); item.FillFromCache(reader); this.Add(item); } }
-                    if (this.Count == 0) { continue; }
+                    if (this.Count == 0 && BillID == 0) { this.CreateDefaults(); continue; }
                     break;
                 }
                 while (true);
-            }
             this.ProcessExpenses();
         }
 

@@ -17,7 +17,7 @@ namespace Dramelio.Inventory
     /// </summary>
     [Serializable]
     [XmlRoot("InventorySummary")]
-    [DBTable("InventoryAdjustment", new string[] {"ID"}, "ID", "FillPricekey")]
+    [DBTable("InventoryAdjustment", new string[] {"InventoryAdjEntryID"}, "InventoryAdjEntryID", "FillPricekey")]
     public class InventoryAdjEntry : TORVARABase
     {
         public InventoryAdjEntry() : this(0)

@@ -397,6 +397,8 @@ namespace Dramelio.Inventory
                 {
                     dcon.Close();
                     dcon.Dispose();
+                    // Later reads (balance, unpaid amount) open their own connection.
+                    this.DBContext = null;
                 }
 
             }

@@ -399,7 +399,8 @@ namespace Dramelio.Inventory
             bill.TableTypes = Order.Expenses.ApplyTableType.All;
             bill.Title = NetTotalTitle;
             bill.SortOrder = -1;
-            bill.Save();
+            // Saving the sales tax type above already made the amount due type when none existed.
+            if (BillExpenseTypes.GetExpense(BillExpenseItemType.NetTotal) == null) bill.Save();
 
         }
 

@@ -26,13 +26,13 @@ namespace Dramelio.Order
     /// <summary>
     /// A case (order, ticket): a client's lines (Items), the charges worked on them (Expenses),
     /// the payments applied to it and the invoices (bills) made of it. Cases are kept in Cases;
-    /// a POS order (POSOrder) works on CurrentCases, the cases not yet archived. A case's ID is
-    /// given when it is made (CreateNewPOSCase, or the next number), not by the table, so a case
-    /// copied under a new ID is written as new (NewCase). The parts are read on first use.
+    /// a POS order (POSOrder) works on CurrentCases, the cases not yet archived. A new case takes
+    /// the table's next ID (a POS order is made by CreateNewPOSCase); a case copied under an ID of
+    /// its own is written as new with that ID (NewCase). The parts are read on first use.
     /// </summary>
     [Serializable]
     [XmlRoot("Cases")]
-    [DBTable("Cases", new string[] { "ID" }, "", null, true)]
+    [DBTable("Cases", new string[] { "ID" }, "ID", null, true)]
     public class JobCase : TORVARABase, IJobCase
     {
         private CaseItemCollection _Items;
@@ -217,6 +217,7 @@ namespace Dramelio.Order
         /// <summary>
         /// When the guests came in; the open date until it is set.
         /// </summary>
+        [DBField("TimeIn", SqlDbType.DateTime, true)]
         public virtual DateTime TimeIn
         {
             get { return _TimeIn == DateTime.MinValue ? OpenDate : _TimeIn; }
@@ -481,8 +482,7 @@ namespace Dramelio.Order
 
         /// <summary>
         /// Writes the case and the parts that were read, in one transaction (the caller's when
-        /// dcn is given); changed charges and payments are posted to the books. A case with no ID
-        /// yet takes the next free number.
+        /// dcn is given); changed charges and payments are posted to the books.
         /// </summary>
         public override int Save(DataCon dcn)
         {
@@ -493,11 +493,10 @@ namespace Dramelio.Order
                 if (ID > 0 && !NewCase) IsSaveable(ID, dcn);
                 if (ID == 0 || NewCase)
                 {
-                    if (ID == 0)
-                        ID = AConv.ToInt(DbTools.ExecuteScaller("Select IsNull(Max(ID),0) + 1 from Cases", null, DataCon.ConnectionString, dcn));
                     if (CompanyID == 0) CompanyID = Services.CurrentCompanyID;
                     if (CreatorID == 0 && Services.CurrentUser != null) CreatorID = Services.CurrentUser.ID;
-                    InsertRow(dcn);
+                    if (ID == 0) base.Save(dcn);
+                    else InsertRow(dcn);
                     NewCase = false;
                 }
                 else if (dirty)
@@ -541,8 +540,11 @@ namespace Dramelio.Order
         {
             DBContext = dcn;
             DbTools.AssignParameters(this, DataCon.ExceCom.Insert);
+            dcn.Parameters.AddWithValue("@ID", ID);
             dcn.Open(IsolationLevel.ReadCommitted);
-            dcn.CommandText = InsertStatment;
+            string sql = InsertStatment;
+            sql = sql.Insert(sql.IndexOf('(') + 1, "[ID], ");
+            dcn.CommandText = sql.Insert(sql.IndexOf("Values(", StringComparison.Ordinal) + 7, "@ID, ");
             dcn.CommandType = CommandType.Text;
             dcn.ExecuteNonQuery();
             MarkClean();

@@ -101,14 +101,15 @@ namespace Dramelio.Payments
                 _ePaymentID = value;
             }
         }
-        /// <summary>
-        /// The change handed back on a cash payment.
-        /// </summary>
-        [DBField("Change", SqlDbType.Decimal, false)]
-        public virtual decimal Change { get; set; }
         #endregion
 
         #region Properties
+        /// <summary>
+        /// The change handed back on a cash payment, while the payment is on screen.
+        /// </summary>
+        [Browsable(false), XmlIgnore]
+        public virtual decimal Change { get; set; }
+
         /// <summary>
         /// The amount paid.
         /// </summary>
@@ -205,6 +206,16 @@ namespace Dramelio.Payments
                     return true;
             }
             return false;
+        }
+
+        /// <summary>
+        /// The status written straight to the row (ePaymentFunctions.Charge) is the payment's too,
+        /// so saving the case later keeps it.
+        /// </summary>
+        public override void UpdateField(string fldname, object value)
+        {
+            base.UpdateField(fldname, value);
+            if (fldname == "Status") Status = (ObjectStatus)AConv.ToInt(value);
         }
 
         /// <summary>

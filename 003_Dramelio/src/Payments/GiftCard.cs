@@ -110,7 +110,7 @@ namespace Dramelio.Payments
             string sql = "Select Sum(CP.Amount) from CasePayments CP Inner Join Cases On Cases.ID = CP.CaseID where CP.PaymentAccountID=@ID and CP.Status=@Active";
             if (from != DateTime.MinValue) sql += " and Cases.OpenDate >= @From";
             return AConv.ToDecimal(DbTools.ExecuteScaller(sql, new IDataParameter[] { new SqlParameter("ID", GiftCardID),
-                new SqlParameter("Active", (int)ObjectStatus.Active), new SqlParameter("From", from == DateTime.MinValue ? DateTime.Today : from) },
+                new SqlParameter("Active", (object)(int)ObjectStatus.Active), new SqlParameter("From", from == DateTime.MinValue ? DateTime.Today : from) },
                 DataCon.ConnectionString, dcon));
         }
 

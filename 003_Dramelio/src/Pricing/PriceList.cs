@@ -339,6 +339,7 @@ namespace Dramelio.Pricing
                 xcommand.Parameters["@Price"].DbType = DbType.Decimal;
                 xcommand.Parameters["@Price"].Scale = 2;
                 xcommand.Parameters.AddWithValue("@PriceType", "");
+                xcommand.Parameters["@PriceType"].Size = 50;
 
                 xcommand.CommandType = CommandType.StoredProcedure;
 

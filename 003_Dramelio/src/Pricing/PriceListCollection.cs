@@ -45,19 +45,16 @@ namespace Dramelio.Pricing
         }
 
         /// <summary>
-        /// The name of the list an order without a fixed list is priced by now: the first active
-        /// list, by priority, that is not assigned to clients or kept as the default and whose
-        /// schedule is on now; else the default list.
+        /// The name of the list an order without a fixed list is priced by now (as GetItemPrice
+        /// picks it for no client): the first active list, by priority, that is selected by its
+        /// schedule and whose schedule is on now; else the default list.
         /// </summary>
         public static string GetCurrentPriceListName()
         {
             PriceListCollection all = new PriceListCollection();
             all.Load();
-            PriceList current = all.FirstOrDefault(pl => pl.Status == ObjectStatus.Active
-                && pl.AssignedTo != PriceListAssignType.Clients
-                && pl.AssignedTo != PriceListAssignType.DefaultPriceList
-                && pl.Schedule.IsAvaNow)
-                ?? all.FirstOrDefault(pl => pl.AssignedTo == PriceListAssignType.DefaultPriceList);
+            PriceList current = all.FirstOrDefault(pl => pl.Status == ObjectStatus.Active && pl.AutoSelect && pl.Schedule.IsAvaNow)
+                ?? all.FirstOrDefault(pl => pl.Status == ObjectStatus.Active && pl.AssignedTo == PriceListAssignType.DefaultPriceList);
             return current == null ? "" : current.Name;
         }
     }

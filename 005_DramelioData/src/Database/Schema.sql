@@ -154,7 +154,7 @@ CREATE TABLE Employees (
     Name nvarchar(100) NULL,
     Active bit NOT NULL DEFAULT 1,
     EmployeeType int NOT NULL DEFAULT 0,
-    Code int NULL,
+    Code nvarchar(50) NULL,
     UserName nvarchar(50) NULL,
     Password nvarchar(100) NULL,
     Email nvarchar(100) NULL,
@@ -552,9 +552,9 @@ GO
 CREATE TABLE Clients (
     ID int NOT NULL PRIMARY KEY,
     Name nvarchar(100) NOT NULL,
-    QBName nvarchar(100) NOT NULL,
+    QBName nvarchar(100) NULL,
     Active bit NOT NULL,
-    OfficialName nvarchar(100) NOT NULL,
+    OfficialName nvarchar(100) NULL,
     Type int NOT NULL,
     SyncStatus int NOT NULL DEFAULT 0
 )
@@ -576,6 +576,7 @@ CREATE TABLE ClientLineItems (
     ClientLineItemID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     ClientID int NOT NULL,
     LineItemID int NOT NULL,
+    SubItemID int NULL,
     Price decimal(18,2) NULL
 )
 GO
@@ -688,7 +689,8 @@ GO
 CREATE TABLE CasesUsers (
     CaseID int NOT NULL,
     UserID int NOT NULL,
-    UserName nvarchar(100) NULL
+    UserName nvarchar(100) NULL,
+    MainUser bit NOT NULL DEFAULT 0
 )
 GO
 
@@ -720,7 +722,7 @@ SELECT * FROM CaseItems
 GO
 
 CREATE TABLE CasesExpenseTypes (
-    CaseExpenseTypeID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    CaseExpenseTypeID int NOT NULL PRIMARY KEY,
     Title nvarchar(100) NOT NULL,
     ItemType int NOT NULL DEFAULT 0,
     ExpenseCalcType int NOT NULL DEFAULT 0,
@@ -828,6 +830,35 @@ CREATE TABLE PaymentOptions (
     UseGateway bit NOT NULL,
     Status int NOT NULL,
     PaymentType int NOT NULL
+)
+GO
+
+CREATE TABLE GiftCards (
+    GiftCardID int NOT NULL PRIMARY KEY,
+    Code nvarchar(50) NOT NULL,
+    CardName nvarchar(100) NULL,
+    PhoneNumber nvarchar(50) NULL,
+    OpenBalance decimal(18,2) NOT NULL,
+    MaxUsageDaily decimal(18,2) NOT NULL,
+    MaxUsageWeekly decimal(18,2) NOT NULL,
+    MaxUsageMonthly decimal(18,2) NOT NULL,
+    MaxUsageYearly decimal(18,2) NOT NULL,
+    MinSubTotal decimal(18,2) NOT NULL,
+    ExpireDate datetime NOT NULL
+)
+GO
+
+CREATE TABLE Reservations (
+    ReservationID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    ClientID int NOT NULL,
+    Name nvarchar(100) NULL,
+    Phone nvarchar(50) NULL,
+    PplCount int NOT NULL,
+    Comment nvarchar(500) NULL,
+    Deposit decimal(18,2) NOT NULL,
+    ReservationTime datetime NOT NULL,
+    Hour nvarchar(20) NULL,
+    CompanyID int NOT NULL
 )
 GO
 
@@ -1493,7 +1524,7 @@ BEGIN
     INSERT INTO Cases (CompanyID, TableID, ClientID, PriceListID, GuestCount, Status, Source, OpenDate, TimeIn, CreatorID)
         VALUES (@CompanyID, @TableID, @ClientID, @PriceListID, @GuestCount, 0, 3, GETDATE(), GETDATE(), @CreatorID)
     SET @mxID = SCOPE_IDENTITY()
-    INSERT INTO CasesUsers (CaseID, UserID, UserName) VALUES (@mxID, @CreatorID, @UserName)
+    INSERT INTO CasesUsers (CaseID, UserID, UserName, MainUser) VALUES (@mxID, @CreatorID, @UserName, 1)
 END
 GO
 
@@ -1530,7 +1561,7 @@ INSERT INTO Accounts (AccountName, AccountNumber, DocumentType, ChartAccountType
     VALUES ('Admin', '', 13, 27, 0, 0, 1, GETDATE())
 SET @AdminID = SCOPE_IDENTITY()
 UPDATE Accounts SET AccountNumber = CAST(@AdminID AS nvarchar(20)) + '-EMP' WHERE AccountID = @AdminID
-INSERT INTO Employees (ID, Name, Active, EmployeeType, Code, UserName) VALUES (@AdminID, 'Admin', 1, 3, 1, 'admin')
+INSERT INTO Employees (ID, Name, Active, EmployeeType, Code, UserName) VALUES (@AdminID, 'Admin', 1, 3, '1', 'admin')
 INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @AdminID)
 GO
 

@@ -95,7 +95,7 @@ namespace Dramelio.Data.Tools
         /// <summary>
         /// Puts on obj's DataHandler one parameter per column of obj's InsertStatment or
         /// UpdateStatment: @Field for each field but the identity and timestamp columns (a typed
-        /// null when the value is null), and for an update @original_PK_Key for each key and
+        /// null when the value is null, or 0 or DateTime.MinValue in a nullable field), and for an update @original_PK_Key for each key and
         /// @Timestamp when the object was loaded with one.
         /// </summary>
         public static void AssignParameters(GaBase obj, DataCon.ExceCom updateType)
@@ -108,6 +108,9 @@ namespace Dramelio.Data.Tools
                 var fi = kv.Value;
                 if (fi.FieldName == type.Table.IdentityColumn) continue;
                 var value = fi.Encrypt ? fi.GetEncryptedValue(obj) : fi.GetValue(obj);
+                // A nullable column's unset int (0) or date (MinValue) is stored as NULL, as the
+                // "Is Null" queries and DataCon.GetNullValue callers expect.
+                if (fi.Nullable && (0.Equals(value) || DateTime.MinValue.Equals(value))) value = null;
                 if (fi.DataType != SqlDbType.Timestamp)
                     parms.AddWithValue(DbLayerConstant.ParmApprev + fi.FieldName, value ?? fi.GetNullValue());
                 else if (updateType == DataCon.ExceCom.Update && value != null)

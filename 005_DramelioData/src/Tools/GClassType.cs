@@ -20,6 +20,7 @@ namespace Dramelio.Data.Tools
         /// </summary>
         private static readonly Dictionary<string, GClassType> Cached = new Dictionary<string, GClassType>();
         [NonSerialized] private List<DBField> _keyfields;
+        private string _selectSql;
 
         public DBTable Table { get; set; }
 
@@ -88,14 +89,17 @@ namespace Dramelio.Data.Tools
         {
             GClassType me;
             var Key = input.GetType().FullName;
-            // On a cache hit InitDataColumns does not run, so input.SelectSql is only set for the
-            // first instance of each type.
+            // On a cache hit InitDataColumns does not run, so the column list it made is handed on.
             if (Cached.ContainsKey(Key))
+            {
                 me = Cached[Key].Clone();
+                input.SelectSql = me._selectSql;
+            }
             else
             {
                 me = new GClassType();
                 me.InitDataColumns(input);
+                me._selectSql = input.SelectSql;
                 // A clone is cached so the instance returned to this caller is not itself the
                 // cached object.
                 Cached.Add(Key, me.Clone());

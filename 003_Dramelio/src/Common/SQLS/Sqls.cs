@@ -134,7 +134,7 @@ namespace Dramelio.Common.SQLS
                 case SQPE.ArchivesBaseLoad:
                     return "Select ArchiveID, CreateDate, CreateBy, BusinessDate, CompanyID from Archives Where CompanyID = " + Services.CurrentCompanyID + " ";
                 case SQPE.ClientsBase:
-                    return "Select Clients.ID, Clients.Name, Clients.QBName, Clients.Active, Clients.OfficialName, Clients.Type from Clients ";
+                    return "Select Clients.ID, Clients.Name, IsNull(Clients.QBName, '') QBName, Clients.Active, IsNull(Clients.OfficialName, '') OfficialName, Clients.Type from Clients ";
                 case SQPE.ReminderBase:
                     return "Select ReminderID, ReminderName, Frequently, Status, CreateDate, CreateBy, Type, Description, StartDate from Reminders ";
                 case SQPE.ReminderItemBase:

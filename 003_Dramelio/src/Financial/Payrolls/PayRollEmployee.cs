@@ -47,12 +47,12 @@ namespace Dramelio.Financial.Payrolls
         public PayRollEmployee()
         {
             // -1 makes PaymentAmount follow TotalAmount until a value is assigned.
-            PaymentAmount = -1;
+            _PaymentAmount = -1;
         }
         public PayRollEmployee(Payroll Parent)
         {
             ParentPayroll = Parent;
-            PaymentAmount = -1;
+            _PaymentAmount = -1;
         }
 
         [DBField("PayRollEmployeeID", SqlDbType.Int, false,false)]
@@ -509,6 +509,7 @@ namespace Dramelio.Financial.Payrolls
             
                 foreach(PayRollEmployee item in this )
                 {
+                    item.PayrollID = parentPayRoll.PayrollID;
                     item.Save(Dcon);
                 }
             

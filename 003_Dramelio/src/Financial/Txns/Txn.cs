@@ -129,7 +129,7 @@ namespace Dramelio.Financial.Txns
         public override int Save(DataCon dcon)
         {
             if (TxnDate == DateTime.MinValue) TxnDate = DateTime.Now;
-            if (CompanyID == 0 && Common.Services.IsEmployeeLoggedIn()) CompanyID = Common.Services.CurrentCompanyID;
+            if (CompanyID == 0 && Common.Services._currentUser != null) CompanyID = Common.Services.CurrentCompanyID;
             EquivCredit = Credit * EquivRate;
             EquivDebit = Debit * EquivRate;
             int ret = base.Save(dcon);

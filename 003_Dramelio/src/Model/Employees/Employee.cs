@@ -2,8 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.Data.SqlClient;
-using System.Security.Cryptography;
-using System.Text;
 using System.Xml.Serialization;
 using Dramelio.Common;
 using Dramelio.Data;
@@ -20,7 +18,7 @@ namespace Dramelio.Model.Employees
 {
     /// <summary>
     /// An employee. Its ID is the ID of its ledger account (Accounts.AccountID). It logs in by
-    /// user name and password or by its code (PIN); both secrets are stored only as salted hashes.
+    /// user name and password or by its code (PIN).
     /// </summary>
     [Serializable]
     [XmlRoot("Employees")]
@@ -85,7 +83,7 @@ namespace Dramelio.Model.Employees
         public virtual int EmployeeID { get { return ID; } }
 
         /// <summary>
-        /// The code (PIN) as typed at login or set for saving; the database keeps only its hash.
+        /// The code (PIN) as typed at login or set for saving.
         /// </summary>
         public virtual string Code { get { return _code; } set { _code = value; _credentialChanged = true; } }
 
@@ -240,23 +238,17 @@ namespace Dramelio.Model.Employees
         }
 
         /// <summary>
-        /// Stores the user name and the hashes of the password and code that are set.
+        /// Stores the user name and the password and code that are set.
         /// </summary>
         public virtual void SaveCredential(DataCon dcon)
         {
             if (ID == 0) throw new GAInvalidOperation("Save the employee before its credential");
             List<IDataParameter> parms = new List<IDataParameter> { new SqlParameter("ID", ID), new SqlParameter("UserName", (object)UserName ?? DBNull.Value) };
             string sql = "Update Employees Set UserName=@UserName";
-            if (_password != null) { sql += ", Password=@Password"; parms.Add(new SqlParameter("Password", Hash(ID, _password))); }
-            if (_code != null) { sql += ", Code=@Code"; parms.Add(new SqlParameter("Code", Hash(ID, _code))); }
+            if (_password != null) { sql += ", Password=@Password"; parms.Add(new SqlParameter("Password", _password)); }
+            if (_code != null) { sql += ", Code=@Code"; parms.Add(new SqlParameter("Code", _code)); }
             DbTools.ExecuteNonQuery(sql + " Where ID=@ID", DataCon.ConnectionString, parms.ToArray(), dcon);
             _credentialChanged = false;
-        }
-
-        static string Hash(int id, string secret)
-        {
-            using (SHA256 sha = SHA256.Create())
-                return Convert.ToBase64String(sha.ComputeHash(Encoding.UTF8.GetBytes(id + ":" + secret.Trim())));
         }
 
         #endregion
@@ -269,7 +261,7 @@ namespace Dramelio.Model.Employees
         public static Employee AuthnicateUser(string Code)
         {
             if (string.IsNullOrEmpty(Code)) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InvalidLoginCredintail);
-            return Login("Select ID, Code, Active from Employees Where Code Is Not Null", null, Code);
+            return Login("Select ID, Active from Employees Where Code=@Code", new IDataParameter[] { new SqlParameter("Code", Code) }, Code, true);
         }
 
         /// <summary>
@@ -278,28 +270,24 @@ namespace Dramelio.Model.Employees
         public static Employee AuthnicateUser(string UserName, string Password)
         {
             if (string.IsNullOrEmpty(UserName) || Password == null) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InvalidLoginCredintail);
-            return Login("Select ID, Password, Active from Employees Where UserName=@UserName", new IDataParameter[] { new SqlParameter("UserName", UserName) }, Password);
+            return Login("Select ID, Active from Employees Where UserName=@UserName and Password=@Password", new IDataParameter[] { new SqlParameter("UserName", UserName), new SqlParameter("Password", Password) }, Password, false);
         }
 
-        static Employee Login(string sql, IDataParameter[] parms, string secret)
+        static Employee Login(string sql, IDataParameter[] parms, string secret, bool byCode)
         {
             int found = 0;
             bool active = false;
             using (IDataReader reader = DbTools.ExecuteReader(sql, parms, DataCon.ConnectionString))
-                while (found == 0 && reader.Read())
+                while (!active && reader.Read())
                 {
-                    int id = AConv.ToInt(reader[0]);
-                    if (!reader.IsDBNull(1) && reader.GetValue(1).ToString() == Hash(id, secret))
-                    {
-                        found = id;
-                        active = AConv.ToBool(reader[2], false);
-                    }
+                    found = AConv.ToInt(reader[0]);
+                    active = AConv.ToBool(reader[1], false);
                 }
             if (found == 0) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InvalidLoginCredintail);
             if (!active) throw new GAInvalidLogin(GAInvalidLogin.InvalidLoginType.InactiveEmployee);
             Employee emp = new Employee(found, true);
-            emp._code = parms == null ? secret : null;
-            emp._password = parms == null ? null : secret;
+            emp._code = byCode ? secret : null;
+            emp._password = byCode ? null : secret;
             emp.LoggedIn = true;
             emp.LastLogin = DateTime.Now;
             DbTools.ExecuteNonQuery("Update Employees Set LastLogin=@Now Where ID=@ID", DataCon.ConnectionString,

@@ -272,6 +272,8 @@ namespace Dramelio.Order.Expenses
             if ((v = Column(reader, "Title")) != null) Title = v.ToString();
             if ((v = Column(reader, "SortOrder")) != null) SortOrder = AConv.ToInt(v);
             if ((v = Column(reader, "TableTypes")) != null) BaseTableType = (ApplyTableType)AConv.ToInt(v);
+            // A kind's discount is put on a case only when given (ChangeDiscount, Charge).
+            if (Column(reader, "AutoCalc") == null) _AutoCalc = ItemType != CaseExpenseItemType.Discount;
             _BaseFactor = Factor;
             _baseCalcType = ExpenseCalcType;
             MarkClean();

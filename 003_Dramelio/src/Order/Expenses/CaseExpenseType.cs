@@ -171,18 +171,6 @@ namespace Dramelio.Order.Expenses
             }
             CaseExpenseTypeID = AccountCollection.CreateObjectAccount(0, AccountSuffix, Title, Title, DocumentType.Financial, chart, 0,
                 Accountant.GetDefaultSysAccount(parent).AccountID, dcon).AccountID;
-            InsertRow(dcon);
-        }
-
-        private void InsertRow(DataCon dcon)
-        {
-            DBContext = dcon;
-            DbTools.AssignParameters(this, DataCon.ExceCom.Insert);
-            dcon.Open(IsolationLevel.ReadCommitted);
-            dcon.CommandText = InsertStatment;
-            dcon.CommandType = CommandType.Text;
-            dcon.ExecuteNonQuery();
-            MarkClean();
         }
 
         public virtual bool Save()
@@ -196,9 +184,8 @@ namespace Dramelio.Order.Expenses
             if (owned) dcon = new DataCon(DataCon.ConnectionString);
             try
             {
-                bool isNew = CaseExpenseTypeID == 0;
                 SaveMe(dcon);
-                if (!isNew) base.Save(dcon);
+                base.Save(dcon);
                 if (_Tables != null) _Tables.Save(CaseExpenseTypeID, dcon);
                 if (owned) dcon.Commit();
             }

@@ -15,12 +15,12 @@ namespace Dramelio.Order.Expenses
     /// </summary>
     [Serializable]
     [XmlRoot("TableCaseExpenseTypes")]
-    [DBTable("TableCaseExpenseTypes", new[] { "TableCaseExpenseID" }, "TableCaseExpenseID")]
+    [DBTable("TableCaseExpenseTypes", new[] { "TableCaseExpenseTypeID" }, "TableCaseExpenseTypeID")]
     public class TableCaseExpenseType : TORVARABase
     {
         private string _TableName;
 
-        [DBField("TableCaseExpenseID", SqlDbType.Int, false)]
+        [DBField("TableCaseExpenseTypeID", SqlDbType.Int, false)]
         public virtual int TableCaseExpenseID { get; set; }
 
         [DBField("CaseExpenseTypeID", SqlDbType.Int, false)]

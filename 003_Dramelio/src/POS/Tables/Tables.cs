@@ -65,7 +65,7 @@ namespace Dramelio.POS.Tables
         {
             Tables tables = new Tables();
             using (IDataReader reader = DbTools.ExecuteReader("Select TableID , ID , Status from CurrentCases where Status In (@Opened , @Waiting) Order By TableID , ID",
-                new IDataParameter[] { new SqlParameter("Opened", (int)CaseStatus.Opened), new SqlParameter("Waiting", (int)CaseStatus.WaitingForApproval) },
+                new IDataParameter[] { new SqlParameter("Opened", (object)(int)CaseStatus.Opened), new SqlParameter("Waiting", (int)CaseStatus.WaitingForApproval) },
                 DataCon.ConnectionString))
                 while (reader.Read())
                 {

@@ -116,16 +116,20 @@ namespace Dramelio.Model.Employees.Commissions
         /// <param name="ExpenseTypeID"></param>
         /// <param name="dcn"></param>
         /// <returns></returns>
+        [ThreadStatic]
+        static bool inCachedComission;
         public static List<EmployeeComission> GetComission(this IList<EmployeeComission> sender, int ExpenseTypeID, DataCon dcn)
         {
             // The first cached expense with a matching type wins; the database is read only when
-            // none matches.
-            var cached = CacheStorage.GetItem<CaseExpenseCollection>(CacheItemStatusType.CaseExpenses);
+            // none matches, or for that cached expense itself (its Comissions comes back here).
+            var cached = inCachedComission ? new CaseExpenseCollection() : CacheStorage.GetItem<CaseExpenseCollection>(CacheItemStatusType.CaseExpenses);
             foreach (CaseExpense item in cached)
             {
                 if (item.CaseExpenseTypeID == ExpenseTypeID)
                 {
-                    return item.Comissions;
+                    inCachedComission = true;
+                    try { return item.Comissions; }
+                    finally { inCachedComission = false; }
                 }//if(item.ExpenseTypeID==ExpenseTypeID)
             }//foreach(item in collection)
             //Not found in cache.

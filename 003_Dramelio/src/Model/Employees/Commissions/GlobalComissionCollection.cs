@@ -348,7 +348,7 @@ namespace Dramelio.Model.Employees.Commissions
 
         public static GlobalComission GetEmployeeGlobalComission(int EmployeeID)
         {
-            object ComID = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select ComissionID from GlobalComissionEmployees where EmployeeID = " + EmployeeID , null, DataCon.ConnectionString);
+            object ComID = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select EmployeeComissionID from GlobalComissionEmployees where EmployeeID = " + EmployeeID , null, DataCon.ConnectionString);
             // Returns null when there is no row, the value is DBNull, or the ID is not positive.
             if ((!(ComID == null)) && !(AConv.IsDBNull(ComID)) && AConv.ToInt(ComID) > 0)
             {
@@ -386,7 +386,7 @@ namespace Dramelio.Model.Employees.Commissions
 
         public static int GetEmployeeGlobalComissionID(int EmployeeID)
         {
-            object ComID = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select ComissionID from GlobalComissionEmployees where EmployeeID = " + EmployeeID , null, DataCon.ConnectionString);
+            object ComID = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select EmployeeComissionID from GlobalComissionEmployees where EmployeeID = " + EmployeeID , null, DataCon.ConnectionString);
             // Returns 0 when there is no row or the value is DBNull.
             if ((!(ComID == null)) && !(AConv.IsDBNull(ComID)))
             {

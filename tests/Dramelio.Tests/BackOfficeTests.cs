@@ -1,0 +1,158 @@
+using System;
+using System.Collections;
+using System.Linq;
+using Dramelio.Data;
+using Dramelio.Catalog;
+using Dramelio.Exceptions;
+using Dramelio.Financial.Accounts;
+using Dramelio.Financial;
+using Dramelio.Financial.Payrolls;
+using Dramelio.Inventory;
+using Dramelio.Messageing;
+using Dramelio.Reminders;
+using Dramelio.Model.Employees;
+using Dramelio.Order;
+using Dramelio.Payments;
+using Dramelio.POS.Tables;
+using Dramelio.Security;
+using Xunit;
+
+namespace Dramelio.Tests
+{
+    /// <summary>
+    /// The back office of 003 (issue 7) over the SQL Server stand-in.
+    /// </summary>
+    [Collection("db")]
+    public class BackOfficeTests : DbTest
+    {
+        Employee NewEmployee(string code = null)
+        {
+            var emp = new Employee { Name = Unique("e"), Code = code, HourlyRate = 10 };
+            emp.Save();
+            return emp;
+        }
+
+        [Fact]
+        public void EmployeeLogsInByPinAndItsRoleAllowsOnlyItsActions()
+        {
+            string pin = new Random().Next(100000, 999999).ToString();
+            Employee emp = NewEmployee(pin);
+            Assert.Equal(emp.ID, Employee.AuthnicateUser(pin).ID);
+            Assert.Throws<GAInvalidLogin>(() => Employee.AuthnicateUser(pin + "9"));
+
+            var role = new Role { RoleName = Unique("r"), Active = true };
+            role.Save();
+            role.Attributes.Add(new RoleAttribute { Action = ActionType.Print, ObjectCode = "POSOrder", Valid = true });
+            role.RoleEmployees.Add(role.NewRoleObject(emp.ID, 0));
+            role.Save();
+
+            Assert.Equal(role.RoleID, Roles.GetRoles(emp.ID, 0, "POSOrder", ActionType.Print, true).Single().RoleID);
+            Employee loggedIn = Employee.AuthnicateUser(pin);
+            Assert.True(loggedIn.IsAuthorized(ActionType.Print, "POSOrder"));
+            Assert.False(loggedIn.IsAuthorized(ActionType.Delete, "POSOrder"));
+            Assert.Throws<GAInvalidOperation>(() => loggedIn.AuthorizationCheck(ActionType.Delete, "POSOrder", 0));
+
+            emp.Active = false;
+            emp.Save();
+            Assert.Throws<GAInvalidLogin>(() => Employee.AuthnicateUser(pin));
+        }
+
+        [Fact]
+        public void ClockingInAndOutRecordsTheHours()
+        {
+            Employee emp = NewEmployee();
+            emp.ClockIn();
+            Assert.True(emp.IsClockedIn);
+            Scalar("Update EmployeesTimeSheet Set ClockIn=@p0 Where EmployeeID=@p1", DateTime.Now.AddHours(-2), emp.ID);
+            emp.ClockOut();
+            Assert.False(emp.IsClockedIn);
+            Assert.Equal(2m, Math.Round(AConv.ToDecimal(Scalar("Select TotalHours from EmployeesTimeSheet Where EmployeeID=@p0", emp.ID)), 1));
+        }
+    
+        [Fact]
+        public void VendorBillRaisesTheBalanceAndACheckPaymentLowersIt()
+        {
+            var vendor = new Vendor { Name = Unique("v") };
+            vendor.Save();
+            var bill = new Bill { VendorID = vendor.VendorID };
+            bill.BillItems.Add(new BillItem(bill) { UnitCost = 50, Qty = 2 });
+            bill.Save();
+            // 100 of items and the default sales tax (8.375 %) give 108.38 due.
+            Assert.Equal(108.38m, vendor.Balance);
+
+            vendor.MakePayment(Accountant.accUndepositedFundAcc.AccountID, bill.BillID, 60, "first part", "101");
+            Assert.Equal(48.38m, new Vendor(vendor.VendorID).Balance);
+            Assert.Equal(48.38m, new Bill(bill.BillID).UnPaidAmount);
+        }
+    
+        [Fact]
+        public void PayrollPaysHoursAndCommissionsAndClaimsThem()
+        {
+            Employee emp = NewEmployee();
+            emp.ClockIn();
+            Scalar("Update EmployeesTimeSheet Set ClockIn=@p0 Where EmployeeID=@p1", DateTime.Now.AddHours(-2), emp.ID);
+            emp.ClockOut();
+            Scalar("Insert Into CaseCommissions (CaseID, EmployeeID, Value) Values (0, @p0, 5)", emp.ID);
+
+            var payroll = new Payroll { Name = Unique("p") };
+            payroll.Employees.Add(new PayRollEmployee(payroll) { EmployeeID = emp.ID });
+            payroll.ProceedPayroll(null);
+            Assert.Equal(emp.ID, new Payroll(payroll.PayrollID).Employees.Single().EmployeeID);
+
+            // 2 hours at 10 and 5 of commission.
+            Assert.Equal(25m, AConv.ToDecimal(Scalar("Select Value from PayrollPayments Where EmployeeID=@p0", emp.ID)));
+            Assert.Equal(0, AConv.ToInt(Scalar("Select Count(*) from EmployeesTimeSheet Where EmployeeID=@p0 and PayrollPaymentID Is Null", emp.ID)));
+            Assert.Equal(0, AConv.ToInt(Scalar("Select Count(*) from CaseCommissions Where EmployeeID=@p0 and PayrollPaymentID Is Null", emp.ID)));
+            Assert.Equal(-25m, Accountant.GetAccountBalance(emp.ID));
+        }
+
+        [Fact]
+        public void TaskAndMessageAreSavedAndFoundAgain()
+        {
+            Employee emp = NewEmployee();
+            var group = new TaskGroup { GroupName = Unique("g") };
+            group.Save();
+            new Task(group) { TaskName = Unique("t"), AssignedTo = emp.ID }.Save();
+            Assert.Equal(emp.ID, new TaskGroup(group.GroupID).Tasks.Single().AssignedTo);
+
+            string subject = Unique("m");
+            MessageCollection.SendMessage(Admin.ID, new ArrayList { emp.ID }, new ArrayList(), new ArrayList(), subject, "hello");
+            Assert.Equal(1, MessageCollection.GetNewMessagesCount(emp.ID));
+            Assert.Equal(subject, MessageCollection.GetNewMessages(emp.ID).Single().Subject);
+        }
+    
+        [Fact]
+        public void SaleIsPostedBalancedAndTheDayCloseArchivesItWithTheBalances()
+        {
+            var item = new LineItem { Name = Unique("i"), BasePrice = 10, Type = LineItemType.NonInventoryItem };
+            item.Save();
+            var table = new Table { Name = Unique("t"), TableType = TableType.DinnerInHouse };
+            table.Save();
+            POSOrder order = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, null);
+            order.Items.Add(item.ID, 0, 2, false, 0);
+            order.Save();
+            int bill = order.BillCase().ID;
+            PaymentOption cash = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.Cash);
+            if (cash == null)
+            {
+                cash = new PaymentOption { Name = "Cash", PaymentType = PaymentOptionType.Cash };
+                cash.Save();
+            }
+            order.AppliedPayments.Add(new CasePayment(order) { CaseID = order.ID, InvoiceID = bill, Amount = order.NetTotal, PaymentOptionID = cash.PaymentOptionID });
+            order.Save();
+            order.SetStatus(CaseStatus.Closed);
+
+            // The charges (client to income and the charge accounts) and the payment (client to cash).
+            Assert.Equal(0m, AConv.ToDecimal(Scalar("Select Sum(Debit - Credit) from Txns Where CaseID=@p0", order.ID)));
+            Assert.Equal(20m, AConv.ToDecimal(Scalar("Select Sum(Credit) from Txns Where CaseID=@p0 and AccountID=@p1", order.ID, Accountant.accIncome.AccountID)));
+            Assert.Equal(order.NetTotal, AConv.ToDecimal(Scalar("Select Sum(Debit) from Txns Where CaseID=@p0 and AccountID=@p1", order.ID, cash.PaymentOptionID)));
+
+            // The day close refuses open checks: the other tests' checks are closed first.
+            Scalar("Update Cases Set Status=@p0 Where ArchiveID Is Null and Status=@p1", (int)CaseStatus.Closed, (int)CaseStatus.Opened);
+            new Archive { BusinessDate = DateTime.Today }.ArchiveToNow(null);
+            Assert.True(AConv.ToInt(Scalar("Select ArchiveID from Cases Where ID=@p0", order.ID)) > 0);
+            Assert.Equal(Accountant.GetAccountBalance(cash.PaymentOptionID), Accountant.GetAccountBalance(cash.PaymentOptionID, false));
+            Assert.Throws<Exception>(() => new Archive { BusinessDate = DateTime.Today }.ArchiveToNow(null));
+        }
+    }
+}

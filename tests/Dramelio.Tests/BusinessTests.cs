@@ -1,0 +1,183 @@
+using System;
+using System.Data;
+using System.Linq;
+using Dramelio.Catalog;
+using Dramelio.Common;
+using Dramelio.Companies;
+using Dramelio.Data;
+using Dramelio.Data.Search;
+using Dramelio.Data.Tools;
+using Dramelio.Financial.Accounts;
+using Dramelio.Interfaces;
+using Dramelio.Inventory;
+using Dramelio.Model.Employees;
+using Dramelio.Order.Expenses;
+using Dramelio.POS.Tables;
+using Dramelio.POS;
+using Dramelio.Reports;
+using Dramelio.Security;
+using Xunit;
+
+namespace Dramelio.Tests
+{
+    /// <summary>
+    /// The business layer (003) over the SQL Server stand-in (POS_CONNECTION_STRING), as the seeded
+    /// administrator (code 1) of company 1. The tests share the logged-in user, so they run one by one.
+    /// </summary>
+    [CollectionDefinition("db", DisableParallelization = true)]
+    public class DbCollection { }
+
+    public abstract class DbTest
+    {
+        protected readonly Employee Admin;
+
+        protected DbTest()
+        {
+            DataCon.ConnectionString = Environment.GetEnvironmentVariable("POS_CONNECTION_STRING");
+            Services.ConnectionString = DataCon.ConnectionString;
+            Services.CurrentCompanyID = 1;
+            Admin = Employee.AuthnicateUser("1");
+        }
+
+        protected static string Unique(string prefix)
+        {
+            return prefix + Guid.NewGuid().ToString("N").Substring(0, 8);
+        }
+
+        protected static object Scalar(string sql, params object[] values)
+        {
+            var parms = new IDataParameter[values.Length];
+            for (int i = 0; i < values.Length; i++) parms[i] = new System.Data.SqlClient.SqlParameter("p" + i, values[i]);
+            return DbTools.ExecuteScaller(sql, parms, DataCon.ConnectionString);
+        }
+    }
+
+    [Collection("db")]
+    public class DataLayerEntityTests : DbTest
+    {
+        [Fact]
+        public void WarehouseIsInsertedLoadedUpdatedAndDeleted()
+        {
+            var w = new Warehouse { Name = Unique("w"), Code = Unique("c") };
+            w.Save();
+            Assert.True(w.WareHouseID > 0);
+            Assert.Equal(1, AConv.ToInt(Scalar("Select Count(*) from CompaniesObjects Where CompanyID=1 and CompanyObjectID=@p0 and CompanyObjectType=@p1", w.WareHouseID, (int)CompanyObjectType.Warehouse)));
+
+            var loaded = new Warehouse(w.WareHouseID);
+            Assert.Equal(w.Name, loaded.Name);
+            Assert.Equal(Admin.ID, loaded.CreateByID);
+            loaded.Name = Unique("renamed");
+            loaded.Save();
+            Assert.Equal(loaded.Name, new Warehouse(w.WareHouseID).Name);
+
+            loaded.Delete(null, "");
+            Assert.False(new Warehouse().Load(w.WareHouseID));
+        }
+
+        [Fact]
+        public void SearchEngineJoinsAndFiltersWithParameters()
+        {
+            var emp = new Employee { Name = Unique("s") };
+            emp.Save();
+            var engine = new SearchEngine("Employees", "e");
+            engine.AddFields("Name", "Employees", "e");
+            engine.AddFields("AccountNumber", "Accounts", "a");
+            engine.AddJoin("Accounts", "a", TableJoinType.Inner, "a.AccountID = e.ID");
+            engine.AddParameter("Name", "Employees", emp.Name.Substring(0, 6), DbFieldCompareType.StartWith);
+            engine.AddParameter("Active", "Accounts", true, DbFieldCompareType.Equal);
+
+            DataTable rows = engine.GetDataTable(null);
+            Assert.Single(rows.Rows);
+            Assert.Equal(emp.ID + "-" + Employee.Suffix, rows.Rows[0]["AccountNumber"]);
+        }
+    }
+
+    /// <summary>
+    /// The statements of Sqls (issue 5) as their callers run them, and a report over inserted sales.
+    /// </summary>
+    [Collection("db")]
+    public class QueryTests : DbTest
+    {
+        [Fact]
+        public void CatalogQueriesFindTheCompanysItemsCategoriesAndStations()
+        {
+            var category = new Category { Name = Unique("c"), Code = Unique("k"), Type = CategoryType.SalesItems };
+            category.Save(null);
+            var item = new LineItem { Name = Unique("i"), BasePrice = 3, CategoryID = category.CategoryID, Type = LineItemType.NonInventoryItem };
+            item.Save();
+            var station = new Station { StationName = Unique("s"), PrinterPath = Unique("p"), LineWidth = 40 };
+            station.Save();
+
+            Assert.Contains(ItemsCollection.GetItems(true).Cast<LineItem>(), i => i.ID == item.ID);
+            Assert.Contains(CategoriesCollection.GetAll(true, CategoryType.SalesItems).Cast<Category>(), c => c.CategoryID == category.CategoryID);
+            Assert.DoesNotContain(CategoriesCollection.GetAll(true, CategoryType.BuyingItems).Cast<Category>(), c => c.CategoryID == category.CategoryID);
+            Assert.Equal(station.StationID, Stations.GetStationByPrinter(station.PrinterPath).Cast<Station>().Single().StationID);
+        }
+
+        [Fact]
+        public void EmployeeAndExpenseTypeQueriesFindTheirRows()
+        {
+            var emp = new Employee { Name = Unique("e") };
+            emp.Save();
+            emp.ClockIn();
+            Assert.Contains(EmployeeCollection.GetClockedInEmployeesID().Cast<Employee>(), e => e.ID == emp.ID);
+            emp.ClockOut();
+            Assert.DoesNotContain(EmployeeCollection.GetClockedInEmployeesID().Cast<Employee>(), e => e.ID == emp.ID);
+
+            var type = new CaseExpenseType { Title = Unique("x"), Factor = 0, ExpenseCalcType = CalculationType.Precentage, TableTypes = ApplyTableType.All };
+            type.Save();
+            var types = new CaseExpenseTypeCollection();
+            types.Load();
+            Assert.Contains(types, t => t.CaseExpenseTypeID == type.CaseExpenseTypeID);
+        }
+
+        [Fact]
+        public void BestSellingItemsReportSumsAndRanksTheOpenShiftSales()
+        {
+            var top = new LineItem { Name = Unique("top"), BasePrice = 4, Type = LineItemType.NonInventoryItem };
+            top.Save();
+            var table = new Table { Name = Unique("t"), TableType = TableType.DinnerInHouse };
+            table.Save();
+            POSOrder order = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, null);
+            order.Items.Add(top.ID, 0, 50, false, 0);
+            order.Save();
+
+            var report = new ItemsReport(ReportType.BestSellingItems, 0);
+            report.Search(null);
+            ItemAnalysisItem row = report.ReportList.Single(i => i.ItemID == top.ID);
+            Assert.Equal(50, row.SalesQty);
+            Assert.Equal(200m, row.Value);
+            Assert.Equal(report.ReportList.Max(i => i.SalesQty), report.ReportList[0].SalesQty);
+        }
+
+        [Fact]
+        public void SetupIsCompleteOnlyOnceThisMachineIsSetUpToo()
+        {
+            new Role { RoleName = Unique("r"), Active = true }.Save();
+            new Table { Name = Unique("t"), TableType = TableType.Bar }.Save();
+            new Vendor { Name = Unique("v") }.Save();
+            var warehouse = new Warehouse { Name = Unique("w"), Code = Unique("c") };
+            warehouse.Save();
+            var category = new Category { Name = Unique("c"), Code = Unique("k") };
+            category.Save(null);
+            new LineItem { Name = Unique("i"), CategoryID = category.CategoryID }.Save();
+            var station = new Station { StationName = Unique("s"), PrinterPath = Unique("p"), LineWidth = 40 };
+            station.Save();
+            var accounts = new[] { DefaultAccountType.BankAccount, DefaultAccountType.DrawerAccount, DefaultAccountType.SafeBoxAccount }.Select(type =>
+            {
+                ISystemAccount account = Accountant.CreateNewSysAccount(type);
+                account.Name = Unique(type.ToString());
+                Accountant.SaveAccount(account);
+                return account.AccountID;
+            }).ToArray();
+            thisMachineSettings.DrawerAccountID = accounts[1];
+            thisMachineSettings.SafeAccountID = accounts[2];
+            thisMachineSettings.WareHouseID = warehouse.WareHouseID;
+            thisMachineSettings.RecieptStationID = -1;
+            Assert.False(SetupChecker.IsAllGood());
+            thisMachineSettings.RecieptStationID = station.StationID;
+            try { Assert.True(SetupChecker.IsAllGood()); }
+            finally { thisMachineSettings.DrawerAccountID = thisMachineSettings.SafeAccountID = thisMachineSettings.RecieptStationID = -1; }
+        }
+    }
+}

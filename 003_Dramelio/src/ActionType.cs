@@ -50,6 +50,16 @@ namespace Dramelio
         /// <summary>
         /// New actions are appended with the next number so existing values keep their meaning.
         /// </summary>
-        ChargeCCManualy = 41
+        ChargeCCManualy = 41,
+        AddDiscount = ChangeDiscount, ChangeService = ChangeJobCharges, CloseTable = CloseCash,
+        CloseTableCC = CloseCreditCard, SplitMerge = Split, ReopenTable = Reopen, PrintCommand = Open,
+        EditOtherEmployeeChecks = EditOtherObjects, ChangeEmployeeOrder = EditOtherObjects,
+        ViewOtherEmployeeChecks = ViewOtherObjects, ViewEmployeeOrder = ViewOtherObjects, Modify = Edit,
+        AssignEmployee = Edit, Transfer = Edit, Revise = View, Read = View, ReportCollections = View, Write = Save,
+        Navigate = Save, ChangeSettings = Save, Create = Add, Purchase = Add, Void = Delete, Change = Delete,
+        Send = Save, InsertItems = Delete, Hold = Print, Exit = 42, FinalArchives = Exit, Fire = 43,
+        CloseDrawer = 44, DatasourceChanged = 45, Null = 46, ChangeTip = 47, CompOrder = 48, ChargeManualy = 49,
+        ChargeUsingGiftCard = 50, Export = 51, Action = 52, Error = 53, Eror = 54, Exception = 55, FormError = 56,
+        Interface = 57, SystemError = 58, UIError = 59, UnHandledException = 60
     }
 }

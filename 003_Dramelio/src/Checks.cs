@@ -21,7 +21,8 @@ namespace Dramelio
         /// <summary>
         /// Notset is -1, so default(CheckType) is 0, which is not a named member.
         /// </summary>
-        Notset =-1
+        Notset =-1,
+        BillPayment = BillPaymentCheck, RecievePayment = 28, SendPayment = 29, Check = 30
 
     }
 

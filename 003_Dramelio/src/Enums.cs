@@ -37,7 +37,8 @@ namespace Dramelio
         AdjustmentCheck = 22,
         OtherCheck = 23,
         Deposit = 24,
-        RefundCheck = 25
+        RefundCheck = 25,
+        Adjustment = Adjustments, JournalEntry = 26, NOTSET = 27
     }
 
     public enum TableType
@@ -53,7 +54,11 @@ namespace Dramelio
         Delivery = 5,
         Custom1 = 6,
         Custom2 = 7,
-        Custom3 = 8
+        Custom3 = 8,
+        BarTable = 9, DineInTable = 10, DineOutTable = 11, ToGoTable = 12, DeliveryTable = 13, Custom1Table = 14,
+        Custom2Table = 15, DriveThru = 16, AllTableTypes = 17, Carry = 18, Dine_In = 19, WholeSale = 20,
+        TakeOut = 21, DeliveryCase = 22, InDoor = 23, Outdoor = 24, Quick = 25, IncomingCall = 26, Retail = 27,
+        None = 28, Cash = 29, EndOfDay = 30, Void = 31, SalesOutlet = 32
     }
 
     /// <summary>

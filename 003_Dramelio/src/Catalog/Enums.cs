@@ -14,14 +14,21 @@ namespace Dramelio.Catalog
         DeliveryCharge = 15,
         Custom1 = 16,
         Custom2 = 17,
-        Custom3 = 18
+        Custom3 = 18,
+        ServiceChanrge = ServiceCharge, Delivery = DeliveryCharge, DiscountFrom = Discount, TaxGroup = SalesTax,
+        Dollar = 19, Percentage = 20, Tip = 21, Comp = 22, OpenTotal = 23, LineItem = 24, Check_Included = 25,
+        NonTax_Included = 26, SubTotal_Included_Negative = 27, CaseItemProduct = 28, CaseItemService = 29, FEE = 30,
+        StatusReceived = 31, CourtFiling = 32, Faxation = 33, HourlyLabor = 34, MailPostage = 35, CopyFax = 36
     }
 
     public enum CategoryType
     {
         SalesItems = 0,
         BuyingItems = 1,
-        Both = 2
+        Both = 2,
+        Drilldown = 3, Gift = 4, ITEM = 5, Inventory = 6, InventoryItems = 7, ItemInventoryAssemblyCategory = 8,
+        MenuItems = 9, Modifiers = 10, Order = 11, POS = 12, Package = 13, Product = 14, Symbol = 15, Unknown = 16,
+        Warehouse = 17
     }
 
     public enum PrinterCodeType

@@ -19,6 +19,12 @@ namespace Dramelio.Catalog
         TipCredit = 11,
         ItemKit = 12,
         NetTotalItem = 13,
-        Unspesified = 14
+        Unspesified = 14,
+        Tax = SalesTaxItem, ServiceCharge = ServiceChargeItem, Deduction = Discount, AmountDue = NetTotalItem,
+        Service = ServiceItem, NonInventory = NonInventoryItem, Kit = ItemKit, Inventory = InventoryItem,
+        PurchaseItem = InventoryItem, Goods = 15, Item = 16, Product = 17, VendorProduct = 18, CaseItemProduct = 19,
+        CaseItemService = 20, ProductExpense = 21, ProductOrder = 22, ServiceExpense = 23, ServiceOrder = 24,
+        OtherExpense = 25, SubTaxe = 26, Bundle = 27, SetItem = 28, InventoryGroup = 29, FeeItem = 30, TaxGroup = 31,
+        OtherKit = 32, CaseExpense = 33, Transaction = 34
     }
 }

@@ -6,7 +6,8 @@ namespace Dramelio.Clients
     public enum ClientType
     {
         WalkIn = 0,
-        Website = 1
+        Website = 1,
+        Default = 2, RentalLimousinesAndSUVCars = 3
     }
 
     /// <summary>

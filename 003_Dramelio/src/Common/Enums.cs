@@ -14,14 +14,17 @@ namespace Dramelio.Common
         HiddenToUser,
         SystemItem,
         Unspesified = 6,
-        Deleted = 7
+        Deleted = 7,
+        All = Unspesified, Unknown = Unspesified, Hold = OnHold, NotActive = InActive, NotSet = 8, Fired = 9,
+        Available = 10, Suspended = 11, Terminated = 12, CorrectionInvoice = 13, CorrectionPayment = 14
     }
     public enum DbImageType
     {
         DefaultTables = 0,
         Tables = 1,
         LineItems = 2,
-        Categories = 3
+        Categories = 3,
+        SalesItem = LineItems, Thumbnail = Categories
     }
 
     public enum AddressType
@@ -33,7 +36,8 @@ namespace Dramelio.Common
         Shipping = 1,
         General = 3,
         Office = 4,
-        Home = 5
+        Home = 5,
+        CompanyAddress = 6, Business = CompanyAddress
     }
     public enum NotificationType
     {
@@ -59,7 +63,8 @@ namespace Dramelio.Common
         Company = 9,
         ApplicationCompany = 10,
         ReservationClient = 11,
-        GiftCard =12
+        GiftCard =12,
+        CompanyInfo = 13, Business = CompanyInfo, Customer = Client, Supplier = Vendor, Contact = 14, Shipper = 15
 
     }
 

@@ -46,7 +46,8 @@ namespace Dramelio.CreditCards
         PRIOR_AUTH_CAPTURE = 2,
         CREDIT = 3,
         CAPTURE_ONLY = 4,
-        VOID = 5
+        VOID = 5,
+        Sale = 6
     }
     /// <summary>
     /// Each member names the address-verification result it stands for.
@@ -103,7 +104,8 @@ namespace Dramelio.CreditCards
         Waiting = 0,
         Approved =1,
         Declined=2,
-        ErrorResponse=3
+        ErrorResponse=3,
+        Approvedr_Transaction_Approved = Approved
     }
 
     public enum CardVerificationType

@@ -8,7 +8,8 @@ namespace Dramelio.Financial
         NotSet=0,
         Payroll=1,
         Taxes =2,
-        Financial = 3
+        Financial = 3,
+        PayrollAgency = Payroll, atVendor = 4
     }
     
     public enum ArchiveSummeryType

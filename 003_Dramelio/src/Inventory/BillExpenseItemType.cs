@@ -15,6 +15,7 @@ namespace Dramelio.Inventory
         DeliveryCharge = 15,
         Custom1 = 16,
         Custom2 = 17,
-        Custom3 = 18
+        Custom3 = 18,
+        CASH_DISCOUNT = 19, FINANCE_CHARGE = 20, ITEM_ADJUSTMENT = 21
     }
 }

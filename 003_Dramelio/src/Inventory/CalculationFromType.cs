@@ -7,6 +7,7 @@ namespace Dramelio.Inventory
     {
         SubTotal = 0,
         NetTotal = 1,
-        Item = 2
+        Item = 2,
+        Total = NetTotal, Manually = 3, SpecificamountAxis = 4, Check_Connected = 5, InventoryProfit = 6
     }
 }

@@ -10,6 +10,8 @@ namespace Dramelio.Inventory
         Fixed = 2,
         Precentage = 3,
         Divided = 4,
-        Dynamically = 5
+        Dynamically = 5,
+        Factor = Precentage, percentage = Precentage, Amount = Fixed, Dollar_Amount = Fixed, value = Fixed,
+        Percent = 6
     }
 }

@@ -8,5 +8,6 @@ namespace Dramelio.Messageing
         Normal = 0,
         CC = 1,
         BC = 2,
+        ToAddress = Normal, BCC = BC
     }
 }

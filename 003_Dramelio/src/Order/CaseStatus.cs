@@ -21,7 +21,11 @@ namespace Dramelio.Order
         MultiCases =11,
         ReadyToCallPhone = 12,
         ReadyToCallCustomer = 13,
-        Invoiced = 14
+        Invoiced = 14,
+        Active = Opened, NewOrder = Opened, OpeningTask = Opened, CloseOrder = Closed, CloseTask = Closed,
+        Archive = UnSpecified, Settled = 15, CreditCardWait = Settled, Serviced = 16, Paid_Ready_To_Track = 17,
+        Open = 18, Unknown = 19, Available = 20, Ordering = 21, MultiCase = 22, WorkInProgress = 23,
+        WaitingForApprove = 24
     }
 
 }

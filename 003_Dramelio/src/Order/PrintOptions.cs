@@ -9,6 +9,7 @@ namespace Dramelio.Order
         Bills = 1,
         CoverPages = 2,
         BillsAndCoverPages = 3,
-        BillsWithHeader = 4
+        BillsWithHeader = 4,
+        Bill = Bills, Coverpage = CoverPages, Bill_CoverPage = BillsAndCoverPages
     }
 }

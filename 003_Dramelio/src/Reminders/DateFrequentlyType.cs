@@ -15,7 +15,9 @@ namespace Dramelio.Reminders
         Yearly = 6,
         Biyearly,
         Custom,
-        Once
+        Once,
+        Years = Yearly, Year = 10, HalfYear = 11, None = 12, NormalDate = 13, Other = 14, Final = 15,
+        MySQLCronEntry = 16
 
     }
 }

@@ -654,7 +654,8 @@ namespace Dramelio.Reminders
         Incomplete = 0,
         Done = 1,
         InProgress = 2,
-        UnSpesifed = 6
+        UnSpesifed = 6,
+        Completed = Done, Complete = Done
     }
 
     public enum ReminderAction
@@ -663,7 +664,8 @@ namespace Dramelio.Reminders
         Notdone = 1,
         Done = 2,
         Suspended = 3,
-        Rescheduled = 4
+        Rescheduled = 4,
+        Reschediled = Rescheduled, Later = 5
     }
 
     #endregion //enums

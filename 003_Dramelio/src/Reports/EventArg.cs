@@ -39,7 +39,13 @@ namespace Dramelio.Reports
         DelaySampleBatchReport = 18,
         ExpenseStatement = 19,
         BestSplit = 20,
-        SlowSplit = 21
+        SlowSplit = 21,
+        ItemSellingFrequently = BestSellingItems, SalesByItem = BestSellingItems, SalesbyItems = BestSellingItems,
+        TopSalesClerk = BestSellingEmployees, SalesByEmployees = BestSellingEmployees,
+        SalesbyEMP = BestSellingEmployees, SalesbyCategory = BestSellingCategories,
+        SalesReportbyHour = BestSellingTime, ReorderLevel = ItemsInventory, Daily = 22,
+        GroupedDatedTransactionsSummary = 23, ItemAnalysis = 24, ItemVoidFrequently = 25,
+        OrderItemBuyFrequently = 26, StaffReport = 27
 
     }
 
@@ -53,7 +59,8 @@ namespace Dramelio.Reports
         OverStock = 2,
         StockToOrder = 3,
         StockByWareHouse = 4,
-        InventoryAdjustment = 5
+        InventoryAdjustment = 5,
+        CustomersBalance = 6, EndValueAnalysis = 7, ItemStatus = 8, TransactionReport = 9
     }
 
     /// <summary>
@@ -74,7 +81,9 @@ namespace Dramelio.Reports
         Transactions = 7,
         Custom = 8,
         CreditCards = 9,
-        admn = 10
+        admn = 10,
+        Accounts = 11, Balance = 12, DateTotals = 13, General = 14, Reports = 15, StandardReports = 16,
+        TransTypes = 17
     }
 
     /// <summary>

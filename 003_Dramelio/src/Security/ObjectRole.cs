@@ -5,7 +5,7 @@ namespace Dramelio.Security
     /// <summary>
     /// Values are explicit from 0, so GAObjects is also the default.
     /// </summary>
-    public enum RoleType { GAObjects = 0, Employees = 1, Clients = 2 }
+    public enum RoleType { GAObjects = 0, Employees = 1, Clients = 2, Custom = 3 }
     /// <summary>
     /// the role check type
     /// </summary>
@@ -13,7 +13,8 @@ namespace Dramelio.Security
     {
         Field,
         OnObject,
-        OnAction
+        OnAction,
+        StaticGrant = 3
     }
     /// <summary>
     /// what role apply to

@@ -7,6 +7,7 @@ namespace Dramelio.Templates
     {
         Center,
         Left,
-        Right
+        Right,
+        PrintCenter = Center, PrintToLeft = Left, PrintToRight = Right
     }
 }

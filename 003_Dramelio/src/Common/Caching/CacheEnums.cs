@@ -41,6 +41,10 @@ namespace Dramelio.Common.Caching
         /// Set to -1 so it stays outside the numbered sequence.
         /// </summary>
         ApplicationSettings = -1,
+        CategoriesCollection = Categories, Category = Categories, CategoryListAll = Categories,
+        WhenStart = Categories, Table = Tables, GuestComment = GuestComments, Current_POS = GuestComments,
+        MeasureUnitType = UOMTypes, DictionaryOfTableTypeString = TableDisplays, Menu = 29, EmployeeTimeCard = 30,
+        CompanyInfo = 31
     }
 
 

@@ -13,7 +13,8 @@ namespace Dramelio.Common.Scheduler
         Thursday = 4,
         Friday = 5,
         Saturday = 6,
-        All = -1
+        All = -1,
+        AnyDay = 7, None = 8, NotSpecified = 9
     }
 
     public enum ScdObjectType

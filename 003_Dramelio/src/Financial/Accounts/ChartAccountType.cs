@@ -42,7 +42,14 @@ namespace Dramelio.Financial.Accounts
         Installments = 56,
         TrackertInstallments = 57,
         FreeInstallments = 58,
-        PreviousPayable = 59
+        PreviousPayable = 59,
+        Accounts_Payable = Payable, Accounts_Receivable = Recievable, Cost_Of_Goods_Sold = GoodsCost,
+        Credit_Card = CreditCard, Current_Asset = CurrentAssets, Current_Liability = CurrentLiability,
+        Expense = Expenses, Fixed_Asset = FixedAsset, Long_Term_Liabilty = LongTermLiability,
+        Other_Asset = OtherAsset, Other_Current_Asset = OtherCurrentAssets, Other_Expense = OtherExpense,
+        Other_Income = OtherIncome, Revenue = Income, Capital = Equity, Cash = 60, Accrued_Liability = 61,
+        Non_Current_Asset = 62, Non_Posting = 63, Other_Current_Liability = 64, Other_Non_Current_Asset = 65,
+        Other_Receivable = 66, NotDefined = 67
 
     }
 }

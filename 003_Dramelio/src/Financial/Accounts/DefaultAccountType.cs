@@ -52,7 +52,19 @@ namespace Dramelio.Financial.Accounts
         AdjustmentCash =51,
         GiftCards = 52,
         PaymentAccount = 53,
-        AdjustmentCC = 54
+        AdjustmentCC = 54,
+        Drawer = DrawerAccount, CashDrawers = DrawerAccount, GeneralDrawer = DrawerAccount,
+        daCashBox = DrawerAccount, Safe = SafeBoxAccount, SafeBox = SafeBoxAccount, CashSafeBox = SafeBoxAccount,
+        CreditCardMachine = CCMachineAccount, CreditMachine = CCMachineAccount,
+        CreditcardsMachine = CCMachineAccount, MerchantService = CCMachineAccount, COGS = CostOfGoods,
+        COSTOFGOODSSOLD = CostOfGoods, Cost_of_Sales = CostOfGoods, INVENTORY_ASSETS = InventoryAssets,
+        SALES_TAX = SalesTaxPayable, Accounts_Receivable = Receivable, CashAccount = Cash, Bank = BankAccount,
+        BankAccounts = BankAccount, CreditCard = ComapnyCreditCardAccount, Credit_Card = ComapnyCreditCardAccount,
+        daCreditcardAccount = ComapnyCreditCardAccount, Expense = GeneralExpense, Expences = GeneralExpense,
+        ExpensAccount = GeneralExpense, ExpensesAccount = GeneralExpense, ExpensesAccounts = GeneralExpense,
+        ExpensesType = GeneralExpense, daExpenses = GeneralExpense, Asset = 55, daAssetsAccounts = Asset,
+        SystemChecking = 56, DirectBank = 57, daDebitAccount = 58, daPayrollAccount = 59, Adjustment = 60,
+        AllCashFlowAccounts = 61, OtherIncome = 62, Raw_Material = 63, COST_OTHER_LABOR = 64
 
     }
 }

@@ -7,6 +7,7 @@ namespace Dramelio.Financial.Payrolls
     {
         Notset = 0,
         Deduction = 1,
-        Addition = 2
+        Addition = 2,
+        ptAddition = Addition, ptDeduction = Deduction
     }
 }

@@ -15,7 +15,8 @@ namespace Dramelio.Order.Expenses
         Custom1 =6,
         Custom2 =7,
         Custom3 =8,
-        All = -1
+        All = -1,
+        ApplyToSpecficGroups = 9
             
     }
 }

@@ -119,8 +119,8 @@ Public Class BasePOSTools
     ''' <summary>
     ''' The entry must have at least one txn on the requested side; only the first one is read.
     ''' </summary>
-    Protected Friend Shared Function GetEntryAccountID(ByVal jEntry As Financial.Txns.JournalEntry, ByVal Debit As Boolean) As Integer
-        Dim Trxn As Financial.Txns.Txn
+    Protected Friend Shared Function GetEntryAccountID(ByVal jEntry As Dramelio.Financial.Txns.JournalEntry, ByVal Debit As Boolean) As Integer
+        Dim Trxn As Dramelio.Financial.Txns.Txn
         If Debit Then
             Trxn = jEntry.GetDebitTxns()(0)
         Else
@@ -137,7 +137,7 @@ Public Class BasePOSTools
             Throw New Exception("There is no Check with this #" & EntryID)
         End If
 
-        Dim JEntry As New Financial.Txns.JournalEntry(EntryID)
+        Dim JEntry As New Dramelio.Financial.Txns.JournalEntry(EntryID)
 
         ' Only users allowed to delete Expenses may edit. Everyone else returns without a message.
         If Common.Services.CurrentUser.IsAuthorized(ActionType.Delete, "Expenses") Then
@@ -333,7 +333,7 @@ Public Class BasePOSTools
     Private Shared empAddPmt As Employee
 
     Public Shared Sub EditExpense(ByVal EntryID As Integer)
-        Dim JEntry As New Financial.Txns.JournalEntry(EntryID)
+        Dim JEntry As New Dramelio.Financial.Txns.JournalEntry(EntryID)
         Dim frm As New SpecialEntryBlock
         frm.Mode = SpecialEntryBlock.SpecialEntryMode.EditEntry
         frm.txtComment.Text = JEntry.Memo
@@ -365,7 +365,7 @@ Public Class BasePOSTools
 
     End Sub
     Public Shared Sub EditGeneralExpense(ByVal EntryID As Integer)
-        Dim JEntry As New Financial.Txns.JournalEntry(EntryID)
+        Dim JEntry As New Dramelio.Financial.Txns.JournalEntry(EntryID)
         Dim frm As New SpecialEntryBlock
         frm.Mode = SpecialEntryBlock.SpecialEntryMode.EditEntry
 
@@ -408,14 +408,14 @@ Public Class BasePOSTools
         End If
         Dim dateNow As DateTime = Now
 
-        Dim Chk As New Financial.Checks.Check(ChkID)
+        Dim Chk As New Dramelio.Financial.Checks.Check(ChkID)
         dateNow = Chk.PrintDate
 
         ' Same Delete permission on Expenses as for entries; others return silently.
         If Services.CurrentUser.IsAuthorized(ActionType.Delete, "Expenses") Then
             Dim frm As New SpecialEntryBlock
             frm.Mode = SpecialEntryBlock.SpecialEntryMode.EditCheck
-            frm.AccountName = Financial.Accounts.Accountant.GetAccountName(Chk.ToAccount)
+            frm.AccountName = Dramelio.Financial.Accounts.Accountant.GetAccountName(Chk.ToAccount)
             frm.EditCheckID = ChkID
             frm.txtComment.Text = Chk.Memo
             frm.AccountID = Chk.ToAccount

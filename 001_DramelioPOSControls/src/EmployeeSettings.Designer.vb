@@ -23,11 +23,11 @@ Partial Class EmployeeSettings
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
-        Me.txtOldCode = New Dramelio.POS.UI.Forms.LabelTextBox
+        Me.txtOldCode = New Dramelio.POS.Controls.LabelTextBox
         Me.XpCaption2 = New Dramelio.Controls.gLabel
-        Me.txtUserName = New Dramelio.POS.UI.Forms.LabelTextBox
-        Me.txtPassword = New Dramelio.POS.UI.Forms.LabelTextBox
-        Me.txtNewCode = New Dramelio.POS.UI.Forms.LabelTextBox
+        Me.txtUserName = New Dramelio.POS.Controls.LabelTextBox
+        Me.txtPassword = New Dramelio.POS.Controls.LabelTextBox
+        Me.txtNewCode = New Dramelio.POS.Controls.LabelTextBox
         Me.chkClosing = New Dramelio.Controls.gCheckBox
         Me.rdFlpRight = New Dramelio.Controls.gRadioButton
         Me.rdFlpLeft = New Dramelio.Controls.gRadioButton
@@ -268,10 +268,10 @@ Partial Class EmployeeSettings
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents XpCaption2 As Dramelio.Controls.gLabel
-    Friend WithEvents txtUserName As Dramelio.POS.UI.Forms.LabelTextBox
-    Friend WithEvents txtPassword As Dramelio.POS.UI.Forms.LabelTextBox
-    Friend WithEvents txtNewCode As Dramelio.POS.UI.Forms.LabelTextBox
-    Friend WithEvents txtOldCode As Dramelio.POS.UI.Forms.LabelTextBox
+    Friend WithEvents txtUserName As Dramelio.POS.Controls.LabelTextBox
+    Friend WithEvents txtPassword As Dramelio.POS.Controls.LabelTextBox
+    Friend WithEvents txtNewCode As Dramelio.POS.Controls.LabelTextBox
+    Friend WithEvents txtOldCode As Dramelio.POS.Controls.LabelTextBox
     Friend WithEvents chkClosing As Dramelio.Controls.gCheckBox
     Friend WithEvents rdFlpRight As Dramelio.Controls.gRadioButton
     Friend WithEvents rdFlpLeft As Dramelio.Controls.gRadioButton

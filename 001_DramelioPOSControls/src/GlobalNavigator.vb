@@ -93,6 +93,21 @@ Partial Public Class GlobalNavigator
         AccountingCCMachines = 46
         AccountingSafes = 47
         EmployeeEdit = 48
+        ' The navigator centers' icon lookup uses these names for the same entries.
+        ccards = CreditCardTxnLog
+        Commissions = EmployeesCommissions
+        CommissionRules = EmployeesGlobalCommissions
+        EMP_Types = EmployeesRoles
+        invAdjust = InvAdjustStock
+        invtransfer = InvTransferStock
+        MaintainInventoryUnitMeasure = InvUnitMeasures
+        Personnell = Employees
+        pmtmaint = Payments
+        stationsmaint = StationsList
+        stationstations = StationsList
+        tables = TablesList
+        End_of_day = DailySummary
+        inv = InvSummary
 
     End Enum
 #End Region
@@ -493,7 +508,7 @@ Partial Public Class GlobalNavigator
     Private Sub GaRadioButton5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GRadioButton5.Click
         ' This button opens print preview through the MDI switcher instead of changing the
         ' selection.
-        Dramelio.POS.UI.MDISwitcher.RaiseButtonClicked(sender, POS.UI.CommonHeaderButtonType.GPrintPreview)
+        Dramelio.POS.Controls.MDISwitcher.RaiseButtonClicked(sender, POS.UI.CommonHeaderButtonType.GPrintPreview)
     End Sub
     Private Sub GaRadioButton6_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GRadioButton6.Click
         ChangeSelection(NavSelType.SettingsNavCenter)

@@ -8,4 +8,37 @@ Public Enum LayoutMode
     ''' </summary>
     NotSet
     ExtraPanelMode
+    Assign
+    View
+    Manage
+    Items
+    Item
+    Grid
+    tbl
+    Tools
+    ChooseOnly
+    MenusOnly
+    KeyboardSelector
+    Customer
+    CustomerPicker
+    Catgories
+    Custom
+    Action
+    Save
+    NotAssigned
+    Transaction
+    None
+    ''' <summary>
+    ''' Names the table and menu screens use for the values above: a table layout in Normal mode
+    ''' opens checks, in Selection mode reports the picked table, in Admin mode edits tables; the
+    ''' order header's extra mode is the menu selector's tools panel.
+    ''' </summary>
+    UseTable = Normal
+    SelectTables = Selection
+    SelectTable = Selection
+    [Select] = Selection
+    Move = Selection
+    ManageTables = Admin
+    EditMode = Admin
+    ExtraMode = Tools
 End Enum

@@ -26,12 +26,16 @@ Public Class MDISwitcher
         InitializeComponent()
         Me.btnExit.Image = My.Resources.Close_32
         Me.btnExitAll.Image = My.Resources.CloseAll_32
-        menuMore.Renderer = New POSToolStripRender()
+        menuMore.Renderer = New Dramelio.Controls.TSPProffessionalRender()
         SetProperites(menuMore)
         ' Every login runs ReBuildInterface on this instance. That rebuild also closes the open
         ' forms.
         AddHandler Services.UserLoggedIn, AddressOf EmployeeChanged
         Me.PricelistManagerTSMITEM.Image = My.Resources.PriceManager_48
+        ' The unread-message button takes the header's last column.
+        tbAllControls.ColumnCount = 5
+        tbAllControls.ColumnStyles(4).Width = 70
+        tbAllControls.Controls.Add(New InboxButton With {.Dock = DockStyle.Fill}, 4, 0)
         Me.MdiSwitcherPanel1.IsVertical = False
         Dim col1 As Color = Color.FromArgb(178, 211, 255)
         Dim col2 As Color = Color.FromArgb(221, 236, 255)
@@ -344,7 +348,7 @@ HideNow:
                 If ((att.Action = ActionType.Revise) And (att.ObjectCode = GetType(Dramelio.Inventory.InventoryTransfer).Name) And (att.Valid = True)) Then
                     InventoryToolStripMenuItem.Visible = True
                 End If
-                If ((att.Action = ActionType.Revise) And (att.ObjectCode = GetType(Financial.Accounts.Account).Name) And (att.Valid = True)) Then
+                If ((att.Action = ActionType.Revise) And (att.ObjectCode = GetType(Dramelio.Financial.Accounts.Account).Name) And (att.Valid = True)) Then
                     mnuAcc.Visible = True
                 End If
                 If ((att.Action = ActionType.Create) And (att.ObjectCode = "Expenses") And (att.Valid = True)) Then

@@ -72,8 +72,8 @@ Public Class SalesReportChart
             End If
         End Try
         crit1 = " where " _
-                         & " (Txns.DocumentType = " & TxnDocumentType.CreditDocument _
-                         & "  or Txns.DocumentType=" & TxnDocumentType.Invoice _
+                         & " (Txns.DocumentType = " & GADocumentType.CreditMemo _
+                         & "  or Txns.DocumentType=" & GADocumentType.Invoice _
                          & "  or CheckID Is Not Null) And credit > 0    "
 
         Sql = "select * , Cast (ExpDate as DateTime) ExpDate from ("
@@ -84,8 +84,8 @@ Public Class SalesReportChart
         Sql &= " Inner   Join Archives Arcs On Arcs.ArchiveID = TxnEntries.ArchiveID  "
         Sql &= " and Arcs." & SQLS.Sqls.OnlyCompanyConstraint.Trim
         Sql &= "  where" _
-                         & "(Txns.DocumentType = " & TxnDocumentType.CreditDocument _
-                         & "  or Txns.DocumentType=" & TxnDocumentType.Invoice _
+                         & "(Txns.DocumentType = " & GADocumentType.CreditMemo _
+                         & "  or Txns.DocumentType=" & GADocumentType.Invoice _
                          & "  or CheckID Is Not Null) And credit > 0" _
                          & "  And Arcs.BusinessDate Between @StartDate and @EndDate  "
 

@@ -1,5 +1,4 @@
 Imports Dramelio.Controls
-Imports System.Windows.Forms
 Imports Dramelio.POS.UI
 
 Public Class ScrollPanelBlock

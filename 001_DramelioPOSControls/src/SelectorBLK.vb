@@ -395,7 +395,7 @@ Partial Public Class SelectorBLK
                     Next
                 Case SelectionListType.Payroll
                     Me.Caption = "Please Select Payroll " & CStr(IIf(AdminMode, " Or Add New ", ""))
-                    For Each Pay As Financial.Payrolls.Payroll In Financial.Payrolls.PayRollCollection.GetPayrolls()
+                    For Each Pay As Dramelio.Financial.Payrolls.Payroll In Dramelio.Financial.Payrolls.PayRollCollection.GetPayrolls()
                         AddButton(Pay.PayrollID, Pay.Name)
                     Next
                 Case SelectionListType.PayrollAgency

@@ -196,7 +196,7 @@ Public Class SelectorGrid
                         Dim coll As New Dramelio.Inventory.Vendors
                         ' Outside admin mode, only vendors with Active status are listed.
                         If Not (AdminMode) Then
-                            coll.Load(" status=" & Dramelio.Inventory.VendorStatusType.Active)
+                            coll.Load(" status=" & Dramelio.Common.ObjectStatus.Active)
                             Caption = "Please Select Vendor" & IIf(AdminMode, " Or Add New ", "")
                         Else
                             coll.Load("")
@@ -235,11 +235,11 @@ Public Class SelectorGrid
                     Case SelectionListType.CashDrawer
                         Caption = "Please Select Drawer " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
-                        dg.DataSource = Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
+                        dg.DataSource = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
                     Case SelectionListType.SafeBox
                         Caption = "Please Select SafeBox " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
-                        dg.DataSource = Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.SafeBox).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
+                        dg.DataSource = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.SafeBox).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
                     Case SelectionListType.Station
                         Caption = "Please Select Station " & IIf(AdminMode, " Or Add New ", "")
                         Dim sts As New Catalog.Stations
@@ -250,33 +250,33 @@ Public Class SelectorGrid
                     Case SelectionListType.CreditCardMachine
                         Caption = "Please Select Credit Card Machine " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
-                        dg.DataSource = Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.CreditcardsMachine).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
+                        dg.DataSource = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.CreditcardsMachine).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
                     Case SelectionListType.DepostiAccount
                         Caption = "Please Select Deposit Account"
                         ' A deposit can go to a drawer, safe, bank or card machine account, so all
                         ' four lists are joined in that order.
-                        Dim coll = Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Drawer)
-                        coll.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.SafeBox))
-                        coll.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.BankAccount))
-                        coll.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.CreditcardsMachine))
+                        Dim coll = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
+                        coll.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.SafeBox))
+                        coll.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount))
+                        coll.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.CreditcardsMachine))
                         SetColumns()
                         dg.DataSource = coll.AutoCast(GetType(Dramelio.Financial.Accounts.Account))
                     Case SelectionListType.BankAccount
                         Caption = "Please Select BankAccount " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
-                        dg.DataSource = Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
+                        dg.DataSource = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount).AutoCast(GetType(Dramelio.Interfaces.ISystemAccount))
                     Case SelectionListType.PayRoll
                         Caption = "Please Select Payroll " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
-                        dg.DataSource = Financial.Payrolls.PayRollCollection.GetPayrolls
+                        dg.DataSource = Dramelio.Financial.Payrolls.PayRollCollection.GetPayrolls
                     Case SelectionListType.PayRollAgencies
                         Caption = "Please Select Payroll Agency " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
-                        dg.DataSource = Financial.Agencies.GetAgency(Dramelio.Financial.AgencyType.Payroll)
+                        dg.DataSource = Dramelio.Financial.Agencies.GetAgency(Dramelio.Financial.AgencyType.Payroll)
                     Case SelectionListType.ExpenseType
                         Caption = "Please Select Expense Type " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
-                        dg.DataSource = Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.ExpensesType)
+                        dg.DataSource = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.ExpensesType)
                     Case SelectionListType.Reminder
                         Caption = "Please Select Reminder " & IIf(AdminMode, " Or Add New ", "")
                     Case SelectionListType.UnitMeasure

@@ -445,7 +445,7 @@ Public Class SelectorV2
                 Case SelectionListType.PayrollAgency
                     Caption = "Please Select Payroll Agency " & IIf(AdminMode, " Or Add New ", "")
 
-                    For Each ag As Financial.Agency In Financial.Agencies.GetAgency(AgencyType.PayrollAgency)
+                    For Each ag As Dramelio.Financial.Agency In Dramelio.Financial.Agencies.GetAgency(AgencyType.PayrollAgency)
                         AddButton(ag.AgencyID, ag.AgencyName)
                     Next
 
@@ -541,7 +541,7 @@ Public Class SelectorV2
                 ' No caption is set here, so the previous caption stays.
                 Case SelectionListType.DayOfWeek
 
-                    Dim selctions As String() = GetEnumValues(GetType(Dramelio.Common.Scheduler.WeekDayType))
+                    Dim selctions As String() = CommonPOSTools.GetEnumValues(GetType(Dramelio.Common.Scheduler.WeekDayType))
                     For d As Integer = 0 To selctions.Length - 1
                         If selctions(d) = Common.Scheduler.WeekDayType.NotSpecified.ToString Then Continue For
 

@@ -1,4 +1,4 @@
-Partial Class BaseTableLayout
+Partial Public Class BaseTableLayout
     Implements ITableHolder
 
     Private m_mylbl As System.Windows.Forms.Label
@@ -57,7 +57,7 @@ Partial Class BaseTableLayout
         [this].RefreshTotals()
     End Sub
 
-    Public Sub ChangeCurrentTableID(ByVal newTableID As Integer)
+    Public Sub ChangeCurrentTableID(ByVal newTableID As Integer) Implements ITableHolder.ChangeCurrentTableID
         CType(CurrentJob, Dramelio.Order.JobCase).TableID = newTableID
         ' The job is saved with the new table before the name is read from CurrentJob.Table.
         ' Setting TableName raises RefrehTableName.
@@ -67,7 +67,7 @@ Partial Class BaseTableLayout
         Me.GoBack()
     End Sub
     <System.ComponentModel.Browsable(False)> _
-    Public Property TempCS() As Dramelio.Order.OrderItems.CaseItemCollection
+    Public Property TempCS() As Dramelio.Order.OrderItems.CaseItemCollection Implements ITableHolder.TempCS
         Get
             Return m_tempCS
         End Get
@@ -228,7 +228,7 @@ Partial Class BaseTableLayout
     ''' m_TableName is set directly, so RefrehTableName is not raised here. The header is
     ''' refreshed only after the job is set.
     ''' </summary>
-    Public Sub SetJobBlk(ByVal JobCase As Dramelio.POS.Tables.POSOrder, ByVal TbName As String)
+    Public Sub SetJobBlk(ByVal JobCase As Dramelio.POS.Tables.POSOrder, ByVal TbName As String) Implements ITableHolder.SetJobBlk
         m_TableName = TbName
         CurrentJob = JobCase
         [this].Header.RefreshInfo()
@@ -476,7 +476,7 @@ Partial Class BaseTableLayout
     ''' <summary>
     ''' The host form is created once, or again after disposal, and this control moves into it.
     ''' </summary>
-    Public Sub ValidateMyForm()
+    Public Sub ValidateMyForm() Implements ITableHolder.ValidateMyForm
         If myForm Is Nothing OrElse myForm.IsDisposed Then
             myForm = New UI.Forms.frmMasterChild
             myForm.Name = "frmTableHolder"
@@ -499,7 +499,7 @@ Partial Class BaseTableLayout
     ''' Only a modal show with no MDI parent returns the dialog result. Every other path returns
     ''' DialogResult.None, and errors are shown in a message box rather than thrown.
     ''' </summary>
-    Public Function ShowInForm(Optional ByVal modal As Boolean = True, Optional ByVal Dispose As Boolean = True, Optional ByVal tblBtn As Dramelio.POS.Controls.TableButton = Nothing) As System.Windows.Forms.DialogResult
+    Public Function ShowInForm(Optional ByVal modal As Boolean = True, Optional ByVal Dispose As Boolean = True, Optional ByVal tblBtn As Dramelio.POS.Controls.TableButton = Nothing) As System.Windows.Forms.DialogResult Implements ITableHolder.ShowInForm
 
         If myForm Is Nothing OrElse myForm.IsDisposed Then
             ValidateMyForm()
@@ -771,7 +771,7 @@ Partial Class BaseTableLayout
         End If
     End Sub
 
-    Public Sub Void(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub Void(ByVal sender As Object, ByVal e As System.EventArgs) Implements ITableHolder.Void
         If Not IsEmployeeCanChangeOtherChecks Then
             Return
         End If
@@ -856,7 +856,7 @@ Partial Class BaseTableLayout
 
     Private m_IsEmployeeCanViewOtherChecks As Boolean
 
-    Public ReadOnly Property IsEmployeeCanChangeOtherChecks() As Boolean
+    Public ReadOnly Property IsEmployeeCanChangeOtherChecks() As Boolean Implements ITableHolder.IsEmployeeCanChangeOtherChecks
         Get
             Return m_IsEmployeeCanChangeOtherChecks
         End Get
@@ -886,7 +886,7 @@ Partial Class BaseTableLayout
         End If
 
     End Sub
-    Public Sub ShowPaymentComplete()
+    Public Sub ShowPaymentComplete() Implements ITableHolder.ShowPaymentComplete
         ' The drawer opens only for positive totals paid by cash or check. The change window
         ' follows unless the employee setting UseChangeWindow is other than "1".
         If CurrentJob.NetTotal > 0 AndAlso ([this].MultiPMTControl.PayType = Dramelio.Payments.PaymentOptionType.Cash Or [this].MultiPMTControl.PayType = Dramelio.Payments.PaymentOptionType.Check) Then
@@ -914,7 +914,7 @@ Partial Class BaseTableLayout
 
 #End Region
 
-    Public Sub GoBack()
+    Public Sub GoBack() Implements ITableHolder.GoBack
         ' Inline payment panels are sent back so they do not cover the screen next time it is
         ' shown.
         If Me.UseMultiPMTControl Then
@@ -977,7 +977,7 @@ Partial Class BaseTableLayout
     End Sub
 
 
-    Public Overridable ReadOnly Property IsMainFormParent() As Boolean
+    Public Overridable ReadOnly Property IsMainFormParent() As Boolean Implements ITableHolder.IsMainFormParent
 
         Get
 

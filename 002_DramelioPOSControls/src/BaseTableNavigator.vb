@@ -52,7 +52,7 @@ Partial Public Class BaseTableNavigator
         End Set
     End Property
 
-    Public Property IsEmployeeCanChangeOtherChecks() As Boolean
+    Public Property IsEmployeeCanChangeOtherChecks() As Boolean Implements ITableNavigator.IsEmployeeCanChangeOtherChecks
         Get
             Return m_IsEmployeeCanChangeOtherChecks
         End Get
@@ -64,7 +64,7 @@ Partial Public Class BaseTableNavigator
         End Set
     End Property
 
-    Public Property IsSettelableCash() As Boolean
+    Public Property IsSettelableCash() As Boolean Implements ITableNavigator.IsSettelableCash
         Get
             If Not IsEmployeeCanChangeOtherChecks Then Return False
             Return m_IsSettableCash
@@ -74,7 +74,7 @@ Partial Public Class BaseTableNavigator
         End Set
     End Property
 
-    Public Property IsSettelableCC() As Boolean
+    Public Property IsSettelableCC() As Boolean Implements ITableNavigator.IsSettelableCC
         Get
             If Not IsEmployeeCanChangeOtherChecks Then Return False
             Return m_IsSettableCC
@@ -84,7 +84,7 @@ Partial Public Class BaseTableNavigator
         End Set
     End Property
 
-    Public Property IsVoidable() As Boolean
+    Public Property IsVoidable() As Boolean Implements ITableNavigator.IsVoidable
         Get
             If Not IsEmployeeCanChangeOtherChecks Then Return False
             Return m_IsVoidable
@@ -115,6 +115,15 @@ Partial Public Class BaseTableNavigator
         Get
         End Get
         Friend Set(ByVal value As UI.ControlMode)
+        End Set
+    End Property
+
+    Public Shadows Property Enabled() As Boolean Implements ITableNavigator.Enabled
+        Get
+            Return MyBase.Enabled
+        End Get
+        Set(ByVal value As Boolean)
+            MyBase.Enabled = value
         End Set
     End Property
 

@@ -175,9 +175,9 @@ Public Class CaseItemOptions
     Private Sub Btn_SelectionChanged(ByVal sender As Object, ByVal ItemID As Integer, ByVal Status As SubItemButton.ButtonStatus)
         Dim itm As Order.OrderItems.CaseItem = Me.CaseItem.Children.GetItemByLineID(ItemID)
         ' A newly checked button adds one unit with no sub-item; unchecking removes the child.
-        If itm Is Nothing And Status = SubItemButton.ButtonStatus.Checked Then
+        If itm Is Nothing And Status = SubItemButton.ButtonStatus.Selected Then
             CaseItem.Children.Add(ItemID, 0, 1, True, 0)
-        ElseIf Status = SubItemButton.ButtonStatus.Normal Then
+        ElseIf Status = SubItemButton.ButtonStatus.NotSelected Then
             CaseItem.Children.Remove(itm)
         End If
         Me.RefreshPrice()
@@ -191,7 +191,7 @@ Public Class CaseItemOptions
             For Each Ctrl As SubItemButton In Me.flowSUbItems.ControlsPanel.Controls
                 If Ctrl.ItemID = li.LineItemID Then
                     ' Only checks buttons; it never clears a checked one.
-                    Ctrl.Status = SubItemButton.ButtonStatus.Checked
+                    Ctrl.Status = SubItemButton.ButtonStatus.Selected
                 End If
             Next
 

@@ -21,7 +21,7 @@ Imports Dramelio.POS
 #Region " CatalogCategoryViewer "
 <DefaultProperty("CategoryType"), DefaultEvent("CategoryClicked")> _
 Partial Public Class CatalogCategoryViewer
-    Inherits ScrollPanel
+    Inherits Dramelio.Controls.ScrollPanel
 
 #Region " Private Members "
 
@@ -437,6 +437,11 @@ Partial Public Class CatalogCategoryViewer
         Set(ByVal value As Boolean)
             Me.m_Initi = value
         End Set
+    End Property
+    Private ReadOnly Property ItemsControls() As IEnumerable(Of CategoryButton)
+        Get
+            Return scBLK.Controls.OfType(Of CategoryButton)()
+        End Get
     End Property
     Private Sub CatalogCategoryViewer_BackColorChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.BackColorChanged
         Dim mControl As CategoryButton

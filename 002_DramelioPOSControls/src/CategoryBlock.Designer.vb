@@ -27,12 +27,12 @@ Partial Class CategoryBlock
         Dim Label4 As System.Windows.Forms.Label
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.ObjectPreview1 = New Dramelio.POS.Controls.ObjectPreview()
-        Me.txtCategoryCode = New Dramelio.Controls.LabelTextBox()
+        Me.txtCategoryCode = New Dramelio.POS.Controls.LabelTextBox()
         Me.CategoryBS = New System.Windows.Forms.BindingSource(Me.components)
-        Me.txtCategoryName = New Dramelio.Controls.LabelTextBox()
+        Me.txtCategoryName = New Dramelio.POS.Controls.LabelTextBox()
         Me.cboCatStatus = New System.Windows.Forms.ComboBox()
         Me.cboType = New System.Windows.Forms.ComboBox()
-        Me.TextBox1 = New Dramelio.Controls.LabelTextBox()
+        Me.TextBox1 = New Dramelio.POS.Controls.LabelTextBox()
         Label2 = New System.Windows.Forms.Label()
         Label4 = New System.Windows.Forms.Label()
         Me.TableLayoutPanel1.SuspendLayout()
@@ -198,11 +198,11 @@ Partial Class CategoryBlock
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents txtCategoryCode As Dramelio.Controls.LabelTextBox
+    Friend WithEvents txtCategoryCode As Dramelio.POS.Controls.LabelTextBox
     Friend WithEvents cboCatStatus As System.Windows.Forms.ComboBox
     Friend WithEvents CategoryBS As System.Windows.Forms.BindingSource
     Friend WithEvents cboType As System.Windows.Forms.ComboBox
-    Friend WithEvents TextBox1 As Dramelio.Controls.LabelTextBox
-    Friend WithEvents txtCategoryName As Dramelio.Controls.LabelTextBox
+    Friend WithEvents TextBox1 As Dramelio.POS.Controls.LabelTextBox
+    Friend WithEvents txtCategoryName As Dramelio.POS.Controls.LabelTextBox
     Friend WithEvents ObjectPreview1 As Dramelio.POS.Controls.ObjectPreview
 End Class

@@ -21,4 +21,16 @@ Public Class DeliveryHistoryViewer
             End If
         End Set
     End Property
+
+    Private ClientInfo As ContactInfoLabelBlock
+    ''' <summary>
+    ''' The delivery details of the picked order are shown beside its charges.
+    ''' </summary>
+    Private Sub POSOrderBindingSource_CurrentChanged(ByVal sender As Object, ByVal e As EventArgs) Handles POSOrderBindingSource.CurrentChanged
+        If ClientInfo Is Nothing Then
+            ClientInfo = New ContactInfoLabelBlock With {.Dock = DockStyle.Fill}
+            TableLayoutPanel1.Controls.Add(ClientInfo, 0, 2)
+        End If
+        If POSOrderBindingSource.Current IsNot Nothing Then ClientInfo.Item = CType(POSOrderBindingSource.Current, POSOrder).CandiateInfo
+    End Sub
 End Class

@@ -186,12 +186,12 @@ Public Class EmpCenterBlk
 
 
     Private Sub CreatePayrollMenu()
-        Dim Pys As Financial.Payrolls.PayRollCollection
-        Pys = Financial.Payrolls.PayRollCollection.GetPayrolls
+        Dim Pys As Dramelio.Financial.Payrolls.PayRollCollection
+        Pys = Dramelio.Financial.Payrolls.PayRollCollection.GetPayrolls
         ' Clearing also removes the designer's placeholder item. Each rebuilt item carries its
         ' Payroll in Tag, which ProceedPayroll_Click casts back.
         TSpProceedPayroll.DropDownItems.Clear()
-        For Each cp As Financial.Payrolls.Payroll In Pys
+        For Each cp As Dramelio.Financial.Payrolls.Payroll In Pys
             Dim mnuPayroll As New POSStripMenuItem
             mnuPayroll.Text = cp.Name
             mnuPayroll.Tag = cp
@@ -202,7 +202,7 @@ Public Class EmpCenterBlk
     End Sub
 
     Private Sub ProceedPayroll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Payroll As Financial.Payrolls.Payroll = CType(CType(sender, ToolStripItem).Tag, Financial.Payrolls.Payroll)
+        Dim Payroll As Dramelio.Financial.Payrolls.Payroll = CType(CType(sender, ToolStripItem).Tag, Dramelio.Financial.Payrolls.Payroll)
         Dim pe As New Admin.frmAdminPayroll
         pe.CrPayroll = Payroll
         Try

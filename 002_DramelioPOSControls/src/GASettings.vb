@@ -382,7 +382,7 @@ Public Class GASettings
                 If its.theValue Is Nothing Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.ServiceChanrge)
                 Else
-                    ctrl = New CaseExpenseTypeBLK(its.theValue3)
+                    ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
                 End If
 
                 If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
@@ -394,7 +394,7 @@ Public Class GASettings
                 If its.theValue Is Nothing Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.SalesTax)
                 Else
-                    ctrl = New CaseExpenseTypeBLK(its.theValue3)
+                    ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
                 End If
 
                 If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
@@ -405,7 +405,7 @@ Public Class GASettings
                 If its.theValue Is Nothing Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.Delivery)
                 Else
-                    ctrl = New CaseExpenseTypeBLK(its.theValue3)
+                    ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
                 End If
 
                 If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
@@ -436,7 +436,7 @@ Public Class GASettings
                 End If
             ElseIf c > 7 Then
                 '' PAYMENT CONFIG
-                Dim sp As New POS.Controls.Admin.PaymentOptionBLK(its.theValue3)
+                Dim sp As New POS.Controls.Admin.PaymentOptionBLK(CInt(its.theValue3))
                 If sp.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If

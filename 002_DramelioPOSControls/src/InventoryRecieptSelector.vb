@@ -52,6 +52,15 @@ Public Class InventoryRecieptSelector
     End Property
 
 
+    ''' <summary>
+    ''' The recipe lines edited here: the item's own, or a sub-item's in a derived selector.
+    ''' </summary>
+    Protected Overridable ReadOnly Property Reciepts() As Object
+        Get
+            Return Me.CurrentLineLineItem.RecieptCollection
+        End Get
+    End Property
+
 #End Region
 
 #Region "CTOR"
@@ -119,7 +128,7 @@ Public Class InventoryRecieptSelector
         End If
 
 
-        Me.CurrentLineLineItem.RecieptCollection.Add(ItnID, Qty, UOM)
+        Me.Reciepts.Add(ItnID, Qty, UOM)
 
         ' The grid shows the new entry only after this refresh.
         Me.RecieptsBindingSource.ResetBindings(False)
@@ -160,7 +169,7 @@ Public Class InventoryRecieptSelector
 
         ResetSelection()
 
-        Me.RecieptsBindingSource.DataSource = Me.CurrentLineLineItem.RecieptCollection
+        Me.RecieptsBindingSource.DataSource = Me.Reciepts
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -168,7 +177,7 @@ Public Class InventoryRecieptSelector
 
     Private Sub InventoryRecieptSelector_FormActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormActivated
         ' Rebinding on each activation keeps the grid on the current item's collection.
-        Me.RecieptsBindingSource.DataSource = Me.CurrentLineLineItem.RecieptCollection
+        Me.RecieptsBindingSource.DataSource = Me.Reciepts
     End Sub
 
     Private Sub btnFinishAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinishAdd.Click
@@ -190,9 +199,7 @@ Public Class InventoryRecieptSelector
             Try
                 ' MultiSelect is off, so one click removes at most one row.
                 For Each dc As Windows.Forms.DataGridViewRow In Me.gvReciept.SelectedRows
-                    Dim selectedCatalog As LineItemReciept = CType(dc.DataBoundItem, LineItemReciept)
-
-                    Me.CurrentLineLineItem.RecieptCollection.Remove(selectedCatalog)
+                    Me.Reciepts.Remove(dc.DataBoundItem)
                     Me.RecieptsBindingSource.ResetBindings(False)
                 Next
             Catch ex As Exception

@@ -20,7 +20,7 @@ Public Class ItemButtonBase
     ''' </summary>
     Private m_WaterMarkText As String = ""
 
-    Public Property WaterMarkText() As String
+    Public Property WaterMarkText() As String Implements IGCheckControl.WaterMarkText
         Get
             Return m_WaterMarkText
         End Get
@@ -33,7 +33,7 @@ Public Class ItemButtonBase
     ''' Built on first read and then kept, so every caller gets the same instance for the life of
     ''' the button.
     ''' </summary>
-    Public ReadOnly Property Parameters() As CheckedRenderParameters
+    Public ReadOnly Property Parameters() As CheckedRenderParameters Implements IGCheckControl.Parameters
         Get
             If m_FadeHandler Is Nothing Then
                 m_FadeHandler = New CheckedRenderParameters(Me)
@@ -43,7 +43,7 @@ Public Class ItemButtonBase
         End Get
     End Property
 
-    Public Property AutoSize As Boolean
+    Public Property AutoSize As Boolean Implements IGCheckControl.AutoSize
         Get
 
         End Get
@@ -52,7 +52,7 @@ Public Class ItemButtonBase
         End Set
     End Property
 
-    Public Property Focusable As Boolean
+    Public Property Focusable As Boolean Implements IGCheckControl.Focusable
         Get
 
         End Get
@@ -75,7 +75,7 @@ Public Class ItemButtonBase
         End Set
     End Property
 
-    Public Overloads Property Image As System.Drawing.Image
+    Public Overloads Property Image As System.Drawing.Image Implements IGCheckControl.Image
         Get
 
         End Get
@@ -84,7 +84,7 @@ Public Class ItemButtonBase
         End Set
     End Property
 
-    Public Overloads Property ImageAlign As System.Drawing.ContentAlignment
+    Public Overloads Property ImageAlign As System.Drawing.ContentAlignment Implements IGCheckControl.ImageAlign
         Get
 
         End Get
@@ -101,13 +101,13 @@ Public Class ItemButtonBase
 
     End Sub
 
-    Public ReadOnly Property Parameters1 As DefaultRenderParameters Implements IControl.Parameters
+    Public ReadOnly Property Parameters1 As DefaultRenderParameters Implements IGControl.Parameters
         Get
 
         End Get
     End Property
 
-    Public Overloads Property TextAlign As System.Drawing.ContentAlignment
+    Public Overloads Property TextAlign As System.Drawing.ContentAlignment Implements IGCheckControl.TextAlign
         Get
 
         End Get
@@ -116,7 +116,7 @@ Public Class ItemButtonBase
         End Set
     End Property
 
-    Public Overloads Property TextImageRelation As System.Windows.Forms.TextImageRelation
+    Public Overloads Property TextImageRelation As System.Windows.Forms.TextImageRelation Implements IGCheckControl.TextImageRelation
         Get
 
         End Get
@@ -125,7 +125,7 @@ Public Class ItemButtonBase
         End Set
     End Property
 
-    Public Overloads Property UseCompatibletextRendering As Boolean
+    Public Overloads Property UseCompatibletextRendering As Boolean Implements IGCheckControl.UseCompatibletextRendering
         Get
 
         End Get

@@ -218,7 +218,7 @@ Public Class ItemModifierSelector
         Dim l As Dramelio.Order.OrderItems.CaseItem = m_CaseItemCopy.Children.GetItemByLineID(ItemID)
         If l Is Nothing And Status = SubItemButton.ButtonStatus.Selected Then
             m_CaseItemCopy.Children.Add(ItemID, 0, 1, True, 0)
-        ElseIf Status = SubItemButton.ButtonStatus.Unselected Then
+        ElseIf Status = SubItemButton.ButtonStatus.NotSelected Then
             m_CaseItemCopy.Children.Remove(l)
         End If
     End Sub

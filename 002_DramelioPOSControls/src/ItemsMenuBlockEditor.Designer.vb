@@ -35,8 +35,8 @@ Partial Class ItemsMenuBlockEditor
         Me.btnAddMenuCategory = New Dramelio.Controls.gButton
         Me.btnAddItem = New Dramelio.Controls.gButton
         Me.btnEditMenuCategory = New Dramelio.Controls.gButton
-        Me.MenuItems = New Dramelio.POS.UI.POSTabSelectorScroller
-        Me.InventoryItems = New Dramelio.POS.UI.POSTabSelectorScroller
+        Me.MenuItems = New Dramelio.POS.Controls.POSTabSelectorScroller
+        Me.InventoryItems = New Dramelio.POS.Controls.POSTabSelectorScroller
         Me.tblGeneralSEt.SuspendLayout()
         Me.FlatTabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
@@ -219,7 +219,7 @@ Partial Class ItemsMenuBlockEditor
         Me.MenuItems.BackColor = System.Drawing.Color.DimGray
         Me.MenuItems.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.MenuItems.CategoryType = Dramelio.Catalog.CategoryType.MenuItems
-        Me.MenuItems.ColorStyle = Dramelio.POS.UI.POSTabSelectorScroller.TabSelColorStyle.Style2
+        Me.MenuItems.ColorStyle = Dramelio.POS.Controls.POSTabSelectorScroller.TabSelColorStyle.Style2
         Me.MenuItems.crQuantity = 1
         Me.MenuItems.DialogResult = System.Windows.Forms.DialogResult.None
         Me.MenuItems.dirty = False
@@ -231,7 +231,7 @@ Partial Class ItemsMenuBlockEditor
         Me.MenuItems.IsMarked = False
         Me.MenuItems.Location = New System.Drawing.Point(3, 3)
         Me.MenuItems.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.MenuItems.Mode = Dramelio.Catalog.LayoutMode.Items
+        Me.MenuItems.Mode = Dramelio.POS.Controls.LayoutMode.Items
         Me.MenuItems.Name = "MenuItems"
         Me.MenuItems.ShowDelete = False
         Me.MenuItems.ShowSaveClose = True
@@ -246,7 +246,7 @@ Partial Class ItemsMenuBlockEditor
         Me.InventoryItems.BackColor = System.Drawing.Color.DimGray
         Me.InventoryItems.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.InventoryItems.CategoryType = Dramelio.Catalog.CategoryType.MenuItems
-        Me.InventoryItems.ColorStyle = Dramelio.POS.UI.POSTabSelectorScroller.TabSelColorStyle.Style2
+        Me.InventoryItems.ColorStyle = Dramelio.POS.Controls.POSTabSelectorScroller.TabSelColorStyle.Style2
         Me.InventoryItems.crQuantity = 1
         Me.InventoryItems.DialogResult = System.Windows.Forms.DialogResult.None
         Me.InventoryItems.dirty = False
@@ -258,7 +258,7 @@ Partial Class ItemsMenuBlockEditor
         Me.InventoryItems.IsMarked = False
         Me.InventoryItems.Location = New System.Drawing.Point(3, 3)
         Me.InventoryItems.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.InventoryItems.Mode = Dramelio.Catalog.LayoutMode.Items
+        Me.InventoryItems.Mode = Dramelio.POS.Controls.LayoutMode.Items
         Me.InventoryItems.Name = "InventoryItems"
         Me.InventoryItems.ShowDelete = False
         Me.InventoryItems.ShowSaveClose = True
@@ -291,11 +291,11 @@ Partial Class ItemsMenuBlockEditor
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents MenuItems As Dramelio.POS.UI.POSTabSelectorScroller
+    Friend WithEvents MenuItems As Dramelio.POS.Controls.POSTabSelectorScroller
     Friend WithEvents tblGeneralSEt As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents Counter1 As Dramelio.Controls.Counter
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents InventoryItems As Dramelio.POS.UI.POSTabSelectorScroller
+    Friend WithEvents InventoryItems As Dramelio.POS.Controls.POSTabSelectorScroller
     Friend WithEvents FlatTabControl1 As Dramelio.Controls.Containers.FlatTabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage

@@ -86,6 +86,14 @@ Public Class JHeader
             End If
         End Set
     End Property
+    ''' <summary>
+    ''' The guest seat counter is for adding items, so it shows only while the user may change this
+    ''' check (the menus are hidden otherwise), and never in edit mode.
+    ''' </summary>
+    Public Sub SetGuestsVisibility()
+        If ParentController Is Nothing OrElse Mode = ControlMode.EditMode Then Return
+        cntGuestNumber.Visible = ParentController.IsEmployeeCanChangeOtherChecks
+    End Sub
     Public Property CurrentGuestNumber() As Integer
         Get
             Return cntGuestNumber.Value
@@ -120,7 +128,7 @@ Public Class JHeader
             With CType(ParentController, TableHolder4)
                 .TextKeyEntry.SendToBack()
                 .TextKeyEntry.Visible = False
-                .MenuSelector.ExtraModePanel.Visible = False
+                .MenusSelector.ExtraModePanel.Visible = False
 
             End With
         End If
@@ -172,8 +180,8 @@ Public Class JHeader
                 ' times the label is clicked.
                 RemoveHandler .TextKeyEntry.Action, AddressOf ClientName_action
                 AddHandler .TextKeyEntry.Action, AddressOf ClientName_action
-                .MenuSelector.ExtraModePanel.Show()
-                .MenuSelector.ExtraModePanel.BringToFront()
+                .MenusSelector.ExtraModePanel.Show()
+                .MenusSelector.ExtraModePanel.BringToFront()
 
             End With
         End If

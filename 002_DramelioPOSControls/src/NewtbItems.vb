@@ -7,7 +7,8 @@ Imports Dramelio.Common
 
 Public Class NewtbItems
     Inherits BaseTableItems
-    Public ReadOnly Property FunctionButtons() As TableItemsButtons
+    Implements ITableItems
+    Public ReadOnly Property FunctionButtons() As TableItemsButtons Implements ITableItems.FunctionButtons
         Get
             Return TbItemsBtns
         End Get
@@ -215,7 +216,7 @@ Public Class NewtbItems
         ' Outer row 1 holds no control and is collapsed to zero after each binding.
         TableLayoutPanel1.RowStyles.Item(1).Height = 0
     End Sub
-    Public Sub CancelAction()
+    Public Sub CancelAction() Implements ITableItems.CancelAction
         ' Cancel is routed through the button's click so that its handlers run. BaseCancelAction
         ' skips them.
         TbItemsBtns.btnCancel.PerformClick()
@@ -224,7 +225,7 @@ Public Class NewtbItems
         MyBase.CancelAction()
     End Sub
 
-    Public Property SelectedItem() As Dramelio.Order.OrderItems.CaseItem
+    Public Property SelectedItem() As Dramelio.Order.OrderItems.CaseItem Implements ITableItems.SelectedItem
         Get
             For I As Integer = 0 To gvItems.SelectedRows.Count - 1
                 ' MultiSelect is off, so at most one row is selected and the first one is
@@ -243,7 +244,7 @@ Public Class NewtbItems
         End Set
     End Property
 
-    Public Property CurrentItems() As CaseItemCollection
+    Public Property CurrentItems() As CaseItemCollection Implements ITableItems.CurrentItems
         Get
             Return CType(CaseItemsBindingSource.DataSource, CaseItemCollection)
         End Get
@@ -256,7 +257,7 @@ Public Class NewtbItems
             gvTotals.Refresh()
         End Set
     End Property
-    Public Property CurrentExpense() As CaseExpenseCollection
+    Public Property CurrentExpense() As CaseExpenseCollection Implements ITableItems.CurrentExpense
         Get
             Return gvTotals.Expenses
         End Get
@@ -267,13 +268,13 @@ Public Class NewtbItems
 
         End Set
     End Property
-    Public Sub MoveDown()
+    Public Sub MoveDown() Implements ITableItems.MoveDown
         gvItems.MoveDown()
     End Sub
-    Public Sub MoveUp()
+    Public Sub MoveUp() Implements ITableItems.MoveUp
         gvItems.MoveUp()
     End Sub
-    Public Property SelectedIndex() As Integer
+    Public Property SelectedIndex() As Integer Implements ITableItems.SelectedIndex
         Get
             ' Returns -1 when no row is selected.
             If gvItems.SelectedRows.Count = 0 Then Return -1
@@ -298,7 +299,7 @@ Public Class NewtbItems
 
     End Sub
 
-    Public Sub ResetBindings()
+    Public Sub ResetBindings() Implements ITableItems.ResetBindings
         CaseItemsBindingSource.ResetBindings(False)
         ' A hidden totals grid is not repainted.
         If Me.gvTotals.Visible Then gvTotals.Refresh()

@@ -127,7 +127,7 @@ Partial Class POSTabSelectorScroller
         Me.catalog.ItemsType = Nothing
         Me.catalog.Location = New System.Drawing.Point(45, 0)
         Me.catalog.Margin = New System.Windows.Forms.Padding(0)
-        Me.catalog.Mode = Dramelio.POS.UI.LayoutMode.View
+        Me.catalog.Mode = Dramelio.POS.Controls.LayoutMode.View
         Me.catalog.Name = "catalog"
         Me.catalog.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
         Me.catalog.ShowAllButton = False

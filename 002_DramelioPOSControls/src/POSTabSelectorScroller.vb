@@ -479,9 +479,9 @@ Public Class POSTabSelectorScroller
     End Sub
     Private Sub Editor_SaveNew(ByVal sender As Object, ByVal e As System.EventArgs)
         If IsEditCategory Then
-            m_CategoryEditor.PreformSaveNew()
+            m_CategoryEditor.PreformSaveNew(False)
         Else
-            m_ItemEditor.PreformSaveNew()
+            m_ItemEditor.PreformSaveNew(False)
             ' After saving, a fresh blank item opens in the same category, so several items can be
             ' entered in a row.
             Dim itembtn As New ItemButton

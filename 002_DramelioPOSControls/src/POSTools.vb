@@ -406,7 +406,7 @@ Public Class POSTools
     End Sub
 
     Public Shared Sub NewCheck(ByVal tblBtn As TableButton, ByVal MF As Form)
-        If tblBtn.TableType = TableType.MultiPMTControl Then
+        If tblBtn.TableType = TableType.Delivery Then
             Dim DBase As New frmDelveryBase
             ' DialogResult.OK and MsgBoxResult.Ok both have the value 1, so this comparison is
             ' true when the dialog closes with OK.

@@ -155,7 +155,7 @@ Public Class TableButton
 
             ' This reads the getter, so with a parent layout the check uses the layout's mode, not
             ' the value just assigned.
-            If Mode = UI.LayoutMode.ManageTables Then
+            If Mode = LayoutMode.ManageTables Then
                 Dim tmpb As ObjectStatus = GetTableStatus()
                 If tmpb = ObjectStatus.Inactive Then
                     ' Only an inactive table is recoloured here. An active table keeps its current
@@ -226,7 +226,7 @@ Public Class TableButton
             ' so only that mode repaints here.
             If Value = Me.m_TableID Then Exit Property
             m_TableID = Value
-            If Mode = UI.LayoutMode.ManageTables Then Me.SetInterface()
+            If Mode = LayoutMode.ManageTables Then Me.SetInterface()
             If Me.DesignMode Then
             End If
         End Set
@@ -723,7 +723,7 @@ Multi_Case:
                 ' CasesOnly refreshes the open checks in UseTable. In other modes it only marks
                 ' inactive tables.
                 If CasesOnly Then
-                    If Me.Mode = UI.LayoutMode.UseTable Then
+                    If Me.Mode = LayoutMode.UseTable Then
                         Me.CaseIDs = tb.CasesID
                         If ParentLYT Is Nothing Then
                             ParentLYT = Parent
@@ -750,7 +750,7 @@ Multi_Case:
                 Else
                     ' On a full refresh in ManageTables, WorkInProgress marks an inactive table
                     ' and Available marks an active one.
-                    If Me.Mode = UI.LayoutMode.ManageTables Then
+                    If Me.Mode = LayoutMode.ManageTables Then
                         If tb.Status = ObjectStatus.Inactive Then
                             Me.Status = Order.CaseStatus.WorkInProgress
                         Else

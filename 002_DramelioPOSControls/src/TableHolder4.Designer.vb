@@ -13,6 +13,7 @@ Partial Class TableHolder4
             MyBase.Dispose(disposing)
         End Try
     End Sub
+    Private components As System.ComponentModel.IContainer
     Friend WithEvents panelCatalogHolder As System.Windows.Forms.Panel
 
     'NOTE: The following procedure is required by the Windows Form Designer

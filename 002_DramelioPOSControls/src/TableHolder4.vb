@@ -17,6 +17,7 @@ Imports Dramelio.CreditCards
 
 Public Class TableHolder4
     Inherits BaseTableLayout
+    Implements ITableHolder
 
     Public Overrides ReadOnly Property IsMainFormParent() As Boolean
         Get
@@ -25,7 +26,7 @@ Public Class TableHolder4
     End Property
 
     Private m_itemsAlign As HorizontalAlignment = HorizontalAlignment.Left
-    Public Property ItemsAlignment() As HorizontalAlignment
+    Public Property ItemsAlignment() As HorizontalAlignment Implements ITableHolder.ItemsAlignment
         Get
             Return m_itemsAlign
         End Get
@@ -155,7 +156,7 @@ Public Class TableHolder4
             ' this ID, it stays in TempCS without a guest number, default modifiers or a rebind.
             Dim cit = TempCS.Add(ItemID, 0, qty, False, CurrentJob.PriceListID)
             '----------------------------------------------------------
-            Dim AllItems = CacheStorage.GetItem(Of CategoriesCollection)(CacheItemStatusType.All)
+            Dim AllItems = CacheStorage.GetItem(Of CategoriesCollection)(CacheItemStatusType.Categories)
             Dim LItem = AllItems.GetItemByID(ItemID)
             If LItem IsNot Nothing Then
                 cit.GuestNumber = JHeader1.CurrentGuestNumber
@@ -172,7 +173,7 @@ Public Class TableHolder4
                 This.MenusSelector.Customizer.Dock = DockStyle.Fill
                 ' The customizer opens only when the ForceModifiers attribute exists and converts
                 ' to True.
-                If udf IsNot Nothing AndAlso CBool(udf.Value) Then MenuSelector.Customize(cit)
+                If udf IsNot Nothing AndAlso CBool(udf.Value) Then MenusSelector.Customize(cit)
 
                 ' The balance display is turned off across the rebind and turned back on
                 ' afterwards.
@@ -187,7 +188,7 @@ Public Class TableHolder4
     End Sub
 
     Private m_Mode As UI.ControlMode
-    Public Property Mode() As Dramelio.POS.UI.ControlMode
+    Public Property Mode() As Dramelio.POS.UI.ControlMode Implements ITableHolder.Mode
         Get
             Return m_Mode
         End Get
@@ -220,18 +221,18 @@ Public Class TableHolder4
 
         End Set
     End Property
-    Public Overrides ReadOnly Property MenuSelector() As POSTabSelectorScroller
+    Public Overrides ReadOnly Property MenusSelector() As POSTabSelectorScroller
         Get
             Return MenuCatalog
         End Get
     End Property
-    Public ReadOnly Property NavigatorBar() As ITableNavigator
+    Public ReadOnly Property NavigatorBar() As ITableNavigator Implements ITableHolder.NavigatorBar
         Get
             Return Navigator
         End Get
     End Property
     <System.ComponentModel.Browsable(False)> _
-    Public ReadOnly Property ItemsBLK() As ITableItems
+    Public ReadOnly Property ItemsBLK() As ITableItems Implements ITableHolder.ItemsBLK
         Get
             Return ItemsList
         End Get
@@ -246,7 +247,7 @@ Public Class TableHolder4
     ''' <summary>
     ''' Every read sets the keypad Enter key and the void button visible before returning the block.
     ''' </summary>
-    ReadOnly Property WaitSignBlock() As CCSignSlipBlock
+    ReadOnly Property WaitSignBlock() As CCSignSlipBlock Implements ITableHolder.WaitSignBlock
         Get
             CcSignSlipBLK2.KPSign.ShowEnter = True
             CcSignSlipBLK2.btnVoid.Visible = True
@@ -254,7 +255,7 @@ Public Class TableHolder4
 
         End Get
     End Property
-    Sub UpdateCase(ByVal SendItems As Boolean)
+    Sub UpdateCase(ByVal SendItems As Boolean) Implements ITableHolder.UpdateCase
         ' A call made while a save is running does not save. It rolls back pending item changes,
         ' refreshes the list and hides the form.
         If m_isbusy Then
@@ -291,7 +292,7 @@ Public Class TableHolder4
 
     End Sub
     Private m_isbusy As Boolean = False
-    Public ReadOnly Property IsBusy() As Boolean
+    Public ReadOnly Property IsBusy() As Boolean Implements ITableHolder.IsBusy
         Get
             Return m_isbusy
         End Get
@@ -408,7 +409,7 @@ Public Class TableHolder4
             cc.Type = e.CreditCardType
             cc.CardBillingInfo.FirstName = e.FirstName
             cc.CardBillingInfo.MiddleName = e.MiddleName
-            cc.CardBillingInfo.LastName = e.MiddleName
+            cc.CardBillingInfo.LastName = e.LastName
             cc.CardBillingInfo.Notes = e.Notes
             cc.CardBillingInfo.Nationality = e.Nationality
 
@@ -502,6 +503,9 @@ Public Class TableHolder4
 
     End Sub
     Private WithEvents lblError As New Label
+    Private CC As CreditCard
+    Private payItem As PaymentCalculator
+    Private CreationTime As DateTime
     Private Sub JHeader1_GuestNumberChanged(ByVal NewValue As Integer) Handles JHeader1.GuestNumberChanged
         ' A guest number change is applied to the selected item only in Edit mode.
         If Mode = UI.ControlMode.Edit Then
@@ -512,7 +516,7 @@ Public Class TableHolder4
     End Sub
 
     Private m_DiscountControl As JobDiscountBlk
-    Public ReadOnly Property DiscountControl() As JobDiscountBlk
+    Public ReadOnly Property DiscountControl() As JobDiscountBlk Implements ITableHolder.DiscountControl
         Get
             ' This is created on first use and reused afterwards.
             If m_DiscountControl Is Nothing Then
@@ -521,7 +525,7 @@ Public Class TableHolder4
             Return m_DiscountControl
         End Get
     End Property
-    Public ReadOnly Property Header() As JHeader
+    Public ReadOnly Property Header() As JHeader Implements ITableHolder.Header
         Get
             Return JHeader1
 
@@ -529,7 +533,7 @@ Public Class TableHolder4
     End Property
 
     Private m_MultiPMTControl As MultiPaymentsBlock
-    Public ReadOnly Property MultiPMTControl() As MultiPaymentsBlock
+    Public ReadOnly Property MultiPMTControl() As MultiPaymentsBlock Implements ITableHolder.MultiPMTControl
         Get
             ' The block is rebuilt once disposed, so a closed payment block is never handed back.
             If m_MultiPMTControl Is Nothing OrElse m_MultiPMTControl.IsDisposed Then m_MultiPMTControl = New MultiPaymentsBlock(Me)

@@ -32,6 +32,11 @@ Public Class TableItemsButtons
         End Set
     End Property
 
+    ''' <summary>
+    ''' The item list these buttons serve, for its grid and its cancel without the button click.
+    ''' </summary>
+    Friend Property ParentControl() As NewtbItems
+
     Public Sub RefreshInterface()
         btnSendClose.Visible = ParentItems.ParentHolder.NavigatorBar.IsSettelableCash
         btnAddClose.Visible = ParentItems.ParentHolder.NavigatorBar.IsSettelableCC
@@ -182,6 +187,12 @@ Public Class TableItemsButtons
             thItemStock.Name = "Item Stock Thread"
             thItemStock.Start()
         End If
+    End Sub
+    ''' <summary>
+    ''' Runs on the stock thread: the label loads the balance of crItemId on the UI thread.
+    ''' </summary>
+    Private Sub SetLblItemID()
+        lblbalance.ItemID = crItemId
     End Sub
     Public Sub New()
         ' This call is required by the Windows Form Designer.

@@ -880,6 +880,20 @@ Imports Dramelio.POS.UI.Forms
     ' Removing first leaves a single subscription even if this runs twice for one instance.
     RemoveHandler CacheStorage.CacheItemReset, AddressOf CacheReset
     AddHandler CacheStorage.CacheItemReset, AddressOf CacheReset
+    AddTablesMenu()
+  End Sub
+  ''' <summary>
+  ''' The table screen's menu: the reservation book, closed checks to reopen, and the user's own
+  ''' settings. Only the order-taking layout (UseTable) opens it.
+  ''' </summary>
+  Private Sub AddTablesMenu()
+    Dim mnu As New ContextMenuStrip
+    mnu.Items.Add("Reservations", Nothing, Sub() Call New ReservationBook().ShowInMDIMaster())
+    mnu.Items.Add("Reopen Checks", Nothing, Sub() Call New TablesReopenerBlk().ShowDialog())
+    mnu.Items.Add("My Settings", Nothing, Sub() Call New EmployeeSettings().ShowControlInForm("", True))
+    AddHandler mnu.Opening, Sub(s, e) e.Cancel = Me.Mode <> LayoutMode.UseTable
+    Me.ContextMenuStrip = mnu
+    tblTables.ContextMenuStrip = mnu
   End Sub
   ''' <summary>
   ''' Clearing the -1 markers forces PrepareLayout and GetActualMaxPos to recompute from current
@@ -911,7 +925,7 @@ Imports Dramelio.POS.UI.Forms
     End Get
     Set(ByVal value As String)
       m_ThemeObjectKey = value
-      ApplyTheme(Me)
+      ThemeController.ApplyTheme(Me)
     End Set
   End Property
 

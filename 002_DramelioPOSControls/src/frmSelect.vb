@@ -99,9 +99,9 @@ Public Class frmSelect
             ' bank accounts. The caption never gets the Add New suffix.
             Case SelectionListType.DesposieAccount
                 Caption = "Please Select Deposit Account"
-                Dim accs = Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Drawer)
-                accs.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.SafeBox))
-                accs.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.BANK))
+                Dim accs = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
+                accs.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.SafeBox))
+                accs.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.BANK))
 
                 For Each a In accs
                     AddButton(a.AccountID, a.Name)
@@ -109,13 +109,13 @@ Public Class frmSelect
 
             Case SelectionListType.DrawerAccount
                 Caption = "Please Select Drawer " & IIf(AdminMode, " Or Add New ", "")
-                For Each acc In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Drawer)
+                For Each acc In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
                     AddButton(acc.AccountID, acc.Name)
 
                 Next
             Case SelectionListType.SafeBoxAccount
                 Caption = "Please Select SafeBox " & IIf(AdminMode, " Or Add New ", "")
-                For Each acc In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.SafeBox)
+                For Each acc In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.SafeBox)
                     AddButton(acc.AccountID, acc.Name)
 
                 Next
@@ -129,29 +129,29 @@ Public Class frmSelect
                 Next
             Case SelectionListType.CreditCardMachine
                 Caption = "Please Select Credit Card Machine " & IIf(AdminMode, " Or Add New ", "")
-                For Each acc In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Credit_Card)
+                For Each acc In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Credit_Card)
                     AddButton(acc.AccountID, acc.Name)
 
                 Next
             Case SelectionListType.BankAccounts
                 Caption = "Please Select BankAccount " & IIf(AdminMode, " Or Add New ", "")
-                For Each acc In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.BANK)
+                For Each acc In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.BANK)
                     AddButton(acc.AccountID, acc.Name)
 
                 Next
             Case SelectionListType.Payrolls
                 Caption = "Please Select Payroll " & IIf(AdminMode, " Or Add New ", "")
-                For Each Pay In Financial.Payrolls.PayRollCollection.GetPayrolls
+                For Each Pay In Dramelio.Financial.Payrolls.PayRollCollection.GetPayrolls
                     AddButton(Pay.PayrollID, Pay.Name)
                 Next
             Case SelectionListType.PayrollAgencies
                 Caption = "Please Select Payroll Agency " & IIf(AdminMode, " Or Add New ", "")
-                For Each ag In Financial.Agencies.GetAgency(Financial.AgencyType.Payroll)
+                For Each ag In Dramelio.Financial.Agencies.GetAgency(Dramelio.Financial.AgencyType.Payroll)
                     AddButton(ag.AgencyID, ag.AgencyName)
                 Next
             Case SelectionListType.ExpenseType
                 Caption = "Please Select Expense Type " & IIf(AdminMode, " Or Add New ", "")
-                For Each acc In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.EXPENSE)
+                For Each acc In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.EXPENSE)
                     AddButton(acc.AccountID, acc.Name)
 
                 Next
@@ -197,17 +197,17 @@ Public Class frmSelect
                 End If
 
             Case SelectionListType.DrawerAccount
-                Dim acv As New Controls.Admin.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
+                Dim acv As New Controls.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
                 If acv.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
                     LoadControls()
                 End If
             Case SelectionListType.SafeBoxAccount
-                Dim acv As New Controls.Admin.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.SafeBox)
+                Dim acv As New Controls.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.SafeBox)
                 If acv.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
                     LoadControls()
                 End If
             Case SelectionListType.CreditCardMachine
-                Dim acv As New Controls.Admin.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.Credit_Card)
+                Dim acv As New Controls.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.Credit_Card)
                 If acv.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
                     LoadControls()
                 End If
@@ -217,7 +217,7 @@ Public Class frmSelect
                     LoadControls()
                 End If
             Case SelectionListType.BankAccounts
-                Dim acv As New Controls.Admin.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.BANK)
+                Dim acv As New Controls.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.BANK)
                 If acv.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
                     LoadControls()
                 End If
@@ -227,13 +227,13 @@ Public Class frmSelect
                     LoadControls()
                 End If
             Case SelectionListType.PayrollAgencies
-                Dim Pay As New Controls.Admin.AgencyBLK(Financial.AgencyType.Payroll)
+                Dim Pay As New Controls.Admin.AgencyBLK(Dramelio.Financial.AgencyType.Payroll)
                 If Pay.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
                     LoadControls()
                 End If
             Case SelectionListType.ExpenseType
 
-                Dim acv As New Controls.Admin.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.EXPENSE)
+                Dim acv As New Controls.AccountEditBlk(Dramelio.Financial.Accounts.DefaultAccountType.EXPENSE)
                 If acv.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
                     LoadControls()
                 End If

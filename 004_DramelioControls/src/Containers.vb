@@ -212,6 +212,8 @@ End Class
 ''' </summary>
 Public Class GAUserControl
     Inherits GradiantUserControl
+    Public Property Render As ContainerRenders.IGContainerRender
+    Public Property WaterMarkImage As Image
 End Class
 
 ''' <summary>

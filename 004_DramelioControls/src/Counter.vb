@@ -2,6 +2,7 @@ Public Class Counter
     Enum CounterType
         Time = 0
         Numbers = 1
+        Arrows = Numbers : HorizontalArrow = Numbers : Increamentation = Numbers : [Long] = Numbers : Type1 = Numbers
     End Enum
 
     Private m_Type As CounterType

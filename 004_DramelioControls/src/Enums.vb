@@ -56,6 +56,7 @@ Public Enum ButtonRenderType
     WELTEVEL_CXP = 49
     WindowsThemeMode = 50
     XPOrangeStyle = 51
+    Decorated = 52
 End Enum
 
 Public Enum ControlShapeType
@@ -215,6 +216,7 @@ Public Enum FadedColorStyle
     WhiteLeft = 147
     Yellow = 148
     YellowStyle = 149
+    [Default] = 150
 End Enum
 
 Public Enum WeltevelControlType

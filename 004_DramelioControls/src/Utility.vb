@@ -777,7 +777,7 @@ Public Module ISynchronizeInvokeExtensions
     ''' <typeparam name="T">This generic is automatically inferred at compiletime</typeparam>
     ''' <param name="this">The object on which to invoke</param>
     ''' <param name="action">Action to run on main UI thread</param>
-    Public Sub InvokeEx(Of T As ISynchronizeInvoke)(ByVal this As T, ByVal action As Action(Of T))
+    <System.Runtime.CompilerServices.Extension()> Public Sub InvokeEx(Of T As ISynchronizeInvoke)(ByVal this As T, ByVal action As Action(Of T))
         ' For a Control whose handle has not been created, InvokeRequired is False, so the action
         ' runs on the calling thread.
         If this.InvokeRequired Then

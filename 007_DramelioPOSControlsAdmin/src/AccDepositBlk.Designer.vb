@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class AccDepositBlk
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminControl
+    Inherits Dramelio.POS.Controls.BaseAdminControl
 
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -26,8 +26,8 @@ Partial Class AccDepositBlk
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.kpValue = New Dramelio.Controls.gKeyPad()
         Me.btnDone = New Dramelio.POS.UI.POSAdminButton()
-        Me.selTo = New Dramelio.POS.Controls.Admin.SelectorBLK()
-        Me.selFrom = New Dramelio.POS.Controls.Admin.SelectorBLK()
+        Me.selTo = New Dramelio.POS.Controls.SelectorBLK()
+        Me.selFrom = New Dramelio.POS.Controls.SelectorBLK()
         Me.PosLabel1 = New Dramelio.POS.UI.POSLabel()
         Me.PosLabel2 = New Dramelio.POS.UI.POSLabel()
         Me.TableLayoutPanel1.SuspendLayout()
@@ -219,8 +219,8 @@ Partial Class AccDepositBlk
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents selTo As Dramelio.POS.Controls.Admin.SelectorBLK
-    Friend WithEvents selFrom As Dramelio.POS.Controls.Admin.SelectorBLK
+    Friend WithEvents selTo As Dramelio.POS.Controls.SelectorBLK
+    Friend WithEvents selFrom As Dramelio.POS.Controls.SelectorBLK
     Friend WithEvents btnDone As Dramelio.POS.UI.POSAdminButton
     Public WithEvents kpValue As Dramelio.Controls.gKeyPad
     Friend WithEvents PosLabel1 As Dramelio.POS.UI.POSLabel

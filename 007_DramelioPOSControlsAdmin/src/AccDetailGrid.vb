@@ -7,7 +7,7 @@ Imports Dramelio.POS.Reseources
 
 Public Class AccDetailGrid
     Private m_Account As Interfaces.IBaseAccount
-    Private crAcc As Financial.Accounts.Account
+    Private crAcc As Dramelio.Financial.Accounts.Account
     Private crAccID As Int32
     Private m_statType As StatmentType = StatmentType.GeneralAccount
     Private m_ShowChildrens As Boolean
@@ -19,7 +19,7 @@ Public Class AccDetailGrid
 
     Public WithEvents rptOption As ReporterOptionsV2
     Private Sub rptOption_ParametersChanged(ByVal sender As Object, _
-                                              ByVal e As Dramelio.POS.UI.Forms.ReportParameters) Handles rptOption.ParametersChanged
+                                              ByVal e As ReportParameters) Handles rptOption.ParametersChanged
         If Services.ConnectionString = "" Then Exit Sub
         If m_Account Is Nothing Then Exit Sub
         PreformSearch()

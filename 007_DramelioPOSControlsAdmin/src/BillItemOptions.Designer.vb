@@ -23,7 +23,7 @@ Partial Class BillItemOptions
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BillItemOptions))
-        Me.MeasersFLow = New Dramelio.POS.Controls.Admin.SelectorBLK()
+        Me.MeasersFLow = New Dramelio.POS.Controls.SelectorBLK()
         Me.KPQty = New Dramelio.Controls.gKeyPad()
         Me.lblItemName = New Dramelio.Controls.gLabel()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
@@ -146,7 +146,7 @@ Partial Class BillItemOptions
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents MeasersFLow As Dramelio.POS.Controls.Admin.SelectorBLK
+    Friend WithEvents MeasersFLow As Dramelio.POS.Controls.SelectorBLK
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents lblItemName As Dramelio.Controls.gLabel
     Friend WithEvents KPQty As Dramelio.Controls.gKeyPad

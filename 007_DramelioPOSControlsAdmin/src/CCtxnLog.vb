@@ -9,7 +9,7 @@ Public Class CCtxnLog
     End Sub
 
 
-    Private Sub rptOptions_ArchiveChanged(ByVal arc As Dramelio.POS.Financial.Archive) _
+    Private Sub rptOptions_ArchiveChanged(ByVal arc As Dramelio.Financial.Archive) _
          Handles rptOptions.ArchiveChanged
         ' Both dates are MinValue here, so the archive ID alone selects the records.
         Dim sp As New Reports.DateSearchParm(Date.MinValue, Date.MinValue, arc.ArchiveID)

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class EmployeeRole
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminEditControl
+    Inherits Dramelio.POS.Controls.BaseAdminEditControl
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -78,7 +78,7 @@ Partial Class EmployeeRole
         Me.gvEmps = New Dramelio.POS.UI.POSDataGrid()
         Me.EmployeeNameDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.RoleObjectBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.LabelTextBox1 = New Dramelio.POS.Controls.Admin.LabelTextBox()
+        Me.LabelTextBox1 = New Dramelio.POS.Controls.LabelTextBox()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
@@ -993,7 +993,7 @@ Partial Class EmployeeRole
     Friend WithEvents gvEmps As Dramelio.POS.UI.POSDataGrid
     Friend WithEvents EmployeeNameDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents RoleObjectBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents LabelTextBox1 As Dramelio.POS.Controls.Admin.LabelTextBox
+    Friend WithEvents LabelTextBox1 As Dramelio.POS.Controls.LabelTextBox
     Friend WithEvents chkCCChargeManualy As System.Windows.Forms.CheckBox
     Friend WithEvents chkCCVoidTxn As System.Windows.Forms.CheckBox
 

@@ -6,18 +6,18 @@ Imports Dramelio.POS.UI
 
 
 Public Class EmployeeTimeSheetViewer
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminControl
+    Inherits Dramelio.POS.Controls.BaseAdminControl
 
 
     Private Sub PosButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.ParentForm.Dispose()
     End Sub
 
-    Private Sub rptOption_ArchiveChanged(ByVal arc As Dramelio.POS.Financial.Archive) Handles rptOption.ArchiveChanged
+    Private Sub rptOption_ArchiveChanged(ByVal arc As Dramelio.Financial.Archive) Handles rptOption.ArchiveChanged
         Loadreport()
     End Sub
 
-    Private Sub rptOption_ParametersChanged(ByVal sender As Object, ByVal e As Dramelio.POS.UI.ReportParameters) Handles rptOption.ParametersChanged
+    Private Sub rptOption_ParametersChanged(ByVal sender As Object, ByVal e As ReportParameters) Handles rptOption.ParametersChanged
         Loadreport()
     End Sub
     Public Sub RefreshReport()
@@ -110,7 +110,7 @@ Public Class EmployeeTimeSheetViewer
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Try
-            Dim sl As New Admin.SelectorBLK
+            Dim sl As New SelectorBLK
             sl.Type = UI.SelectionListType.Employee
             If sl.ShowInform(True) = Windows.Forms.DialogResult.OK Then
                 If Forms.GAMsgBox.ShowMsgbox("Are you sure you want to add this entry for " + Me.rptOption.StartDate.ToShortDateString + "?" + vbCrLf + "NOTE: The Commission wil be rebuilt for this business day " _
@@ -131,7 +131,7 @@ Public Class EmployeeTimeSheetViewer
         Try
 
             btnReprocess.Text = "Recalculating..."
-            Dim arch As New POS.Financial.Archive()
+            Dim arch As New Dramelio.Financial.Archive()
 
             ' Commissions are archived first; then every employee with a time entry in this
             ' archive is recalculated.

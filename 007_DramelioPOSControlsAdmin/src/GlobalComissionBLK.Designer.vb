@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class GlobalComissionBLK
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminControl
+    Inherits Dramelio.POS.Controls.BaseAdminControl
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -31,7 +31,7 @@ Partial Class InventoryAdjItem
         Me.lblCurrentBalance = New System.Windows.Forms.Label
         Me.lblItemName = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
-        Me.txtAdjreson = New Dramelio.POS.UI.LabelTextBox
+        Me.txtAdjreson = New Dramelio.POS.Controls.LabelTextBox
         Me.cboReasons = New System.Windows.Forms.ComboBox
         Me.TableLayoutPanel1.SuspendLayout()
         CType(Me.InventoryAdjEntryBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -202,6 +202,6 @@ Partial Class InventoryAdjItem
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents InventoryAdjEntryBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents txtAdjreson As Dramelio.POS.UI.LabelTextBox
+    Friend WithEvents txtAdjreson As Dramelio.POS.Controls.LabelTextBox
     Friend WithEvents cboReasons As System.Windows.Forms.ComboBox
 End Class

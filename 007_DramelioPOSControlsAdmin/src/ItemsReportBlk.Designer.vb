@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ItemsReportBlk
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminControl
+    Inherits Dramelio.POS.Controls.BaseAdminControl
 
     'Form 重写 Dispose，以清理组件列表。
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -25,7 +25,7 @@ Partial Class ItemsReportBlk
         Me.components = New System.ComponentModel.Container()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
-        Me.ReporterOptions1 = New Dramelio.POS.Controls.Admin.ReporterOptions()
+        Me.ReporterOptions1 = New Dramelio.POS.UI.ReporterOptions()
         Me.EmployeesCh = New ZedGraph.ZedGraphControl()
         Me.GaDataGrid1 = New Dramelio.POS.UI.POSDataGrid()
         Me.ItemIDDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -69,7 +69,7 @@ Partial Class ItemsReportBlk
         Me.ReporterOptions1.Chart = Me.EmployeesCh
         Me.ReporterOptions1.ChartProv = Nothing
         Me.TableLayoutPanel1.SetColumnSpan(Me.ReporterOptions1, 2)
-        Me.ReporterOptions1.CurrentView = Dramelio.POS.Controls.Admin.ReporterOptions.ReportView.Active
+        Me.ReporterOptions1.CurrentView = Dramelio.POS.UI.ReporterOptions.ReportView.Active
         Me.ReporterOptions1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ReporterOptions1.EndDate = New Date(2008, 11, 1, 23, 59, 59, 0)
         Me.ReporterOptions1.Grid = Me.GaDataGrid1
@@ -87,7 +87,7 @@ Partial Class ItemsReportBlk
         Me.ReporterOptions1.StartDate = New Date(2008, 11, 1, 0, 0, 0, 0)
         Me.ReporterOptions1.TabIndex = 0
         Me.ReporterOptions1.TableBaackColor = System.Drawing.Color.Linen
-        Me.ReporterOptions1.Type = Dramelio.POS.Controls.Admin.ReporterOptions.OptionType.Name
+        Me.ReporterOptions1.Type = Dramelio.POS.UI.ReporterOptions.OptionType.Name
         Me.ReporterOptions1.UseButton = False
         '
         'EmployeesCh
@@ -250,7 +250,7 @@ Partial Class ItemsReportBlk
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents ReporterOptions1 As Dramelio.POS.Controls.Admin.ReporterOptions
+    Friend WithEvents ReporterOptions1 As Dramelio.POS.UI.ReporterOptions
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Public WithEvents GaDataGrid1 As Dramelio.POS.UI.POSDataGrid
     Friend WithEvents EmployeesCh As ZedGraph.ZedGraphControl

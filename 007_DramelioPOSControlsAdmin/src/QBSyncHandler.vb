@@ -107,7 +107,7 @@ Public Class QbSyncHandler
             prog.lblMainEmployee.Text = "Syncing Items  1/" & Clients.Count
             prog.Show()
             ' Items sync in both directions; the client-only sync below only imports.
-            Clients.ItemsSyncType = SyncType.Bidirectional
+            Clients.SyncType = SyncType.Bidirectional
             Clients.SyncQB()
 
             Dim SManager As New SyncManager
@@ -122,10 +122,8 @@ Public Class QbSyncHandler
             AddHandler SManager.SyncingItem, AddressOf Qb_ItemSync
             SManager.StartSync()
 
-            QBs = New InvoicesQB()
-            ' The returned collection replaces the new instance, so the handler must be attached
-            ' after this line.
-            QBs = InvoiceCollection.GetUnExportedInvoices()
+            QBs = New InvoicesQB(Nothing)
+            QBs.LoadUneSyncedInvoices()
             AddHandler QBs.SyncingItem, AddressOf Qb_ItemSync
             BaseString = "Syncing Invoices "
             QBs.SyncQB("1/1/1000", "1/1/1000")
@@ -164,8 +162,8 @@ Public Class QbSyncHandler
     Private Shared Sub SyncingQBs()
         Try
 
-            Dim Qbs As New InvoicesQB()
-            Qbs = InvoiceCollection.GetUnExportedInvoices()
+            Dim Qbs As New InvoicesQB(Nothing)
+            Qbs.LoadUneSyncedInvoices()
             AddHandler Qbs.SyncingItem, AddressOf Qb_ItemSync
             BaseString = "Syncing Invoices "
             prog = New frmProgress

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ReminderEditBlk
-    Inherits Dramelio.POS.UI.Forms.BaseAdminControl
+    Inherits Dramelio.POS.Controls.BaseAdminControl
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -318,7 +318,7 @@ Public Class ReportEditor
 
     End Sub
 
-    Private Sub rptOptions_ArchiveChanged(ByVal arc As Dramelio.POS.Financial.Archive) Handles rptOptions.ArchiveChanged
+    Private Sub rptOptions_ArchiveChanged(ByVal arc As Dramelio.Financial.Archive) Handles rptOptions.ArchiveChanged
         AsyncPreview()
     End Sub
 

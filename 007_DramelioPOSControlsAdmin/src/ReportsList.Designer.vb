@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ReportsList
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminControl
+    Inherits Dramelio.POS.Controls.BaseAdminControl
 
     'UserControl1 overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

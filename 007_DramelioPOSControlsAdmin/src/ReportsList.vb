@@ -22,7 +22,7 @@ Public Class ReportsList
         ' Column 3 is the edit column, by its position in Columns.AddRange. A header click gives
         ' RowIndex -1, so the check skips it.
         If e.ColumnIndex = 3 AndAlso e.RowIndex >= 0 Then
-            Dim ed As New ReportEditor(PosDataGrid1.Rows(e.RowIndex).DataBoundItem)
+            Dim ed As New ReportEditor(CType(PosDataGrid1.Rows(e.RowIndex).DataBoundItem, Dramelio.Reports.Report))
             ' The list reloads only when the editor returns OK.
             If ed.ShowKeyBoardForm = Windows.Forms.DialogResult.OK Then
                 Reload()

@@ -3,7 +3,7 @@ Imports Dramelio.POS.UI.Forms
 
 Public Class RptCenterTotalsPage
 
-    Private m_archive As Archive
+    Private m_archive As Dramelio.Financial.Archive
 
     Private Sub gvExpenses_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles gvExpenses.RowPostPaint
         Try
@@ -61,11 +61,11 @@ Public Class RptCenterTotalsPage
         End Try
     End Sub
 
-    Public Property Archive() As Archive
+    Public Property Archive() As Dramelio.Financial.Archive
         Get
             Return m_archive
         End Get
-        Set(ByVal value As Archive)
+        Set(ByVal value As Dramelio.Financial.Archive)
             m_archive = value
         End Set
     End Property

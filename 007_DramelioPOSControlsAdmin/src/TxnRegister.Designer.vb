@@ -24,7 +24,7 @@ Partial Class TxnRegister
     Private Sub InitializeComponent()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
-        Me.ReporterOptionsV21 = New Dramelio.POS.Controls.Admin.ReporterOptionsV2
+        Me.ReporterOptionsV21 = New Dramelio.POS.UI.ReporterOptionsV2
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
         Me.TxnEntryBlock1 = New Dramelio.POS.Controls.Admin.TxnEntryBlock
         Me.gvTxns = New Dramelio.POS.UI.POSDataGrid
@@ -54,7 +54,7 @@ Partial Class TxnRegister
         '
         Me.ReporterOptionsV21.Chart = Nothing
         Me.ReporterOptionsV21.ChartProv = Nothing
-        Me.ReporterOptionsV21.CurrentView = Dramelio.POS.Controls.Admin.ReporterOptionsV2.ReportView.Table
+        Me.ReporterOptionsV21.CurrentView = Dramelio.POS.UI.ReporterOptionsV2.ReportView.Table
         Me.ReporterOptionsV21.DateCustomFormat = Nothing
         Me.ReporterOptionsV21.DateFont = Nothing
         Me.ReporterOptionsV21.DateFormat = System.Windows.Forms.DateTimePickerFormat.[Short]
@@ -73,7 +73,7 @@ Partial Class TxnRegister
         Me.ReporterOptionsV21.StartDate = New Date(2009, 12, 1, 0, 0, 0, 0)
         Me.ReporterOptionsV21.TabIndex = 1
         Me.ReporterOptionsV21.TableBaackColor = System.Drawing.Color.Linen
-        Me.ReporterOptionsV21.Type = Dramelio.POS.Controls.Admin.ReporterOptionsV2.OptionType.Search
+        Me.ReporterOptionsV21.Type = Dramelio.POS.UI.ReporterOptionsV2.OptionType.Search
         Me.ReporterOptionsV21.UseButton = False
         '
         'SplitContainer1
@@ -147,7 +147,7 @@ Partial Class TxnRegister
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents ReporterOptionsV21 As Dramelio.POS.Controls.Admin.ReporterOptionsV2
+    Friend WithEvents ReporterOptionsV21 As Dramelio.POS.UI.ReporterOptionsV2
     Friend WithEvents TxnEntryBlock1 As Dramelio.POS.Controls.Admin.TxnEntryBlock
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents gvTxns As Dramelio.POS.UI.POSDataGrid

@@ -15,7 +15,7 @@ Public Class TxnRegister
         End Try
     End Sub
 
-    Private Sub ReporterOptionsV21_ArchiveChanged(ByVal arc As Financial.Archive) Handles ReporterOptionsV21.ArchiveChanged
+    Private Sub ReporterOptionsV21_ArchiveChanged(ByVal arc As Dramelio.Financial.Archive) Handles ReporterOptionsV21.ArchiveChanged
         Try
             Dim dt As DataTable
             Dim params As New ArrayList

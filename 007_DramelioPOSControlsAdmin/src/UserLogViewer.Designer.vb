@@ -29,7 +29,7 @@ Partial Class UserLogViewer
         Dim Label2 As System.Windows.Forms.Label
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.gvLog = New Dramelio.POS.UI.POSDataGrid()
-        Me.ReporterOptions1 = New Dramelio.POS.Controls.Admin.ReporterOptions()
+        Me.ReporterOptions1 = New Dramelio.POS.UI.ReporterOptions()
         Me.tblEmpChk = New System.Windows.Forms.TableLayoutPanel()
         Me.cboActionType = New System.Windows.Forms.ComboBox()
         Me.cboCheck = New System.Windows.Forms.ComboBox()
@@ -138,7 +138,7 @@ Partial Class UserLogViewer
         Me.ReporterOptions1.ChartProv = Nothing
         Me.TableLayoutPanel1.SetColumnSpan(Me.ReporterOptions1, 5)
         Me.ReporterOptions1.Controls.Add(Me.tblEmpChk)
-        Me.ReporterOptions1.CurrentView = Dramelio.POS.Controls.Admin.ReporterOptions.ReportView.Grid
+        Me.ReporterOptions1.CurrentView = Dramelio.POS.UI.ReporterOptions.ReportView.Grid
         Me.ReporterOptions1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ReporterOptions1.EndDate = New Date(2009, 2, 1, 23, 59, 59, 0)
         Me.ReporterOptions1.Font = New System.Drawing.Font("Verdana", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -159,7 +159,7 @@ Partial Class UserLogViewer
         Me.ReporterOptions1.StartDate = New Date(2009, 2, 1, 0, 0, 0, 0)
         Me.ReporterOptions1.TabIndex = 8
         Me.ReporterOptions1.TableBaackColor = System.Drawing.Color.Linen
-        Me.ReporterOptions1.Type = Dramelio.POS.Controls.Admin.ReporterOptions.OptionType.Standard
+        Me.ReporterOptions1.Type = Dramelio.POS.UI.ReporterOptions.OptionType.Standard
         Me.ReporterOptions1.UseButton = False
         '
         'tblEmpChk
@@ -252,7 +252,7 @@ Partial Class UserLogViewer
     Friend WithEvents CasesBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents cboEmployees As System.Windows.Forms.ComboBox
     Friend WithEvents cboCheck As System.Windows.Forms.ComboBox
-    Friend WithEvents ReporterOptions1 As Dramelio.POS.Controls.Admin.ReporterOptions
+    Friend WithEvents ReporterOptions1 As Dramelio.POS.UI.ReporterOptions
     Friend WithEvents tblEmpChk As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents cboActionType As System.Windows.Forms.ComboBox
 

@@ -182,7 +182,7 @@ Public Class UserLogViewer
         ParentForm.Dispose()
     End Sub
 
-    Private Sub ReporterOptions1_ParametersChanged(ByVal sender As System.Object, ByVal e As Controls.Admin.ReportParameters) Handles ReporterOptions1.ParametersChanged
+    Private Sub ReporterOptions1_ParametersChanged(ByVal sender As System.Object, ByVal e As ReportParameters) Handles ReporterOptions1.ParametersChanged
         If ParentForm Is Nothing OrElse ParentForm.IsDisposed OrElse ParentForm.Visible Then Exit Sub
         LoadReport()
 

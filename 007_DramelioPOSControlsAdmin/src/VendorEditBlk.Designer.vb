@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class VendorEditBlk
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminEditControl
+    Inherits Dramelio.POS.Controls.BaseAdminEditControl
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -24,9 +24,9 @@ Protected Overrides Sub Dispose(ByVal disposing As Boolean)
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
-        Me.txtOpenBalance = New Dramelio.Controls.LabelTextBox
+        Me.txtOpenBalance = New Dramelio.POS.Controls.LabelTextBox
         Me.VendorBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.txtname = New Dramelio.Controls.LabelTextBox
+        Me.txtname = New Dramelio.POS.Controls.LabelTextBox
         Me.cboStatus = New System.Windows.Forms.ComboBox
         Dim Label3 As System.Windows.Forms.Label
         Label3 = New System.Windows.Forms.Label
@@ -133,8 +133,8 @@ Protected Overrides Sub Dispose(ByVal disposing As Boolean)
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents cboStatus As System.Windows.Forms.ComboBox
-    Friend WithEvents txtname As Dramelio.Controls.LabelTextBox
+    Friend WithEvents txtname As Dramelio.POS.Controls.LabelTextBox
     Friend WithEvents VendorBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents txtOpenBalance As Dramelio.Controls.LabelTextBox
+    Friend WithEvents txtOpenBalance As Dramelio.POS.Controls.LabelTextBox
 
 End Class

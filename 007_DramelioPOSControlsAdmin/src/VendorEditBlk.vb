@@ -20,10 +20,18 @@ Public Enum StatmentType
     ''' </summary>
     ''' <remarks></remarks>
     SystemAccount
+    ''' <summary>
+    ''' 3 statement of a customer's account
+    ''' </summary>
+    CustomerAcc
+    ''' <summary>
+    ''' the system (working) account's transactions
+    ''' </summary>
+    WorkingAcc = SystemAccount
 End Enum
 
 Public Class VendorEditBlk
-    Inherits Dramelio.POS.Controls.Admin.BaseAdminEditControl
+    Inherits Dramelio.POS.Controls.BaseAdminEditControl
 
     Private m_Vendor As Vendor
     Public Property CurrentVendor() As Vendor

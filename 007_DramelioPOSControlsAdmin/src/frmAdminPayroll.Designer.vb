@@ -292,7 +292,7 @@ Partial Class frmAdminPayroll
         '
         'PayRollsBindingSource
         '
-        Me.PayRollsBindingSource.DataSource = GetType(Financial.Payrolls.PayRollCollection)
+        Me.PayRollsBindingSource.DataSource = GetType(Dramelio.Financial.Payrolls.PayRollCollection)
         '
         'TabPage2
         '

@@ -16,8 +16,8 @@ Public Class AdjustmentBlk
         bar.Visible = False
         adjLst = New List(Of ItemObject)
         Dim accs As List(Of Interfaces.ISystemAccount)
-        accs = Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Asset)
-        accs.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Expense))
+        accs = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Asset)
+        accs.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Expense))
         For X = 0 To accs.Count - 1
             Dim item As New ItemObject(accs(X).Account.Name, accs(X).Account.Balance, accs(X).Account.AccountID)
             adjLst.Add(item)
@@ -60,19 +60,19 @@ Public Class AdjustmentBlk
                         ' positive keyed amount is subtracted; that shortfall is debited to
                         ' general expense.
                         If adjLst(X).theValue3 < adjLst(X).theValue Then
-                            jrnl.AddDebitTxn(Financial.Accounts.Accountant.accGeneralExpense.AccountID, adjLst(X).theValue2, GADocumentType.Adjustment)
+                            jrnl.AddDebitTxn(Dramelio.Financial.Accounts.Accountant.accGeneralExpense.AccountID, adjLst(X).theValue2, GADocumentType.Adjustment)
                             jrnl.AddCreditTxn(adjLst(X).theType, adjLst(X).theValue2, GADocumentType.Adjustment)
                         Else
-                            jrnl.AddCreditTxn(Financial.Accounts.Accountant.accGeneralExpense.AccountID, adjLst(X).theValue2, GADocumentType.Adjustment)
+                            jrnl.AddCreditTxn(Dramelio.Financial.Accounts.Accountant.accGeneralExpense.AccountID, adjLst(X).theValue2, GADocumentType.Adjustment)
                             jrnl.AddDebitTxn(adjLst(X).theType, adjLst(X).theValue2, GADocumentType.Adjustment)
                         End If
                     End If
                 End If
             Next
-            Dim arc As New Financial.Archive
+            Dim arc As New Dramelio.Financial.Archive
             AddHandler arc.StepOperation, AddressOf Arc_StepOperation
             AddHandler arc.EndOperation, AddressOf Arc_EndOperation
-            arc.BusinessDate = Financial.Archive.GetFirstBusinessDate
+            arc.BusinessDate = Dramelio.Financial.Archive.GetFirstBusinessDate
             ' The bar starts from zero for each run, and each StepOperation advances it by one
             ' step.
             bar.Value = 0

@@ -26,7 +26,7 @@ Partial Class AdminHomeBLK
         Me.btnCloseDay = New Dramelio.Controls.gButton()
         Me.AhDetailReprtBLK1 = New Dramelio.POS.Controls.Admin.UI.AHDetailReprtBLK()
         Me.DashBoardBlock1 = New Dramelio.POS.Controls.Admin.UI.DashBoardBlock()
-        Me.BestSellingOptions = New Dramelio.POS.Controls.ReporterOptions()
+        Me.BestSellingOptions = New Dramelio.POS.UI.ReporterOptions()
         Me.FlatTabControl1 = New Dramelio.Controls.Containers.FlatTabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
@@ -91,7 +91,7 @@ Partial Class AdminHomeBLK
         '
         Me.BestSellingOptions.Chart = Nothing
         Me.BestSellingOptions.ChartProv = Nothing
-        Me.BestSellingOptions.CurrentView = Dramelio.POS.Controls.ReporterOptions.ReportView.Embedded
+        Me.BestSellingOptions.CurrentView = Dramelio.POS.UI.ReporterOptions.ReportView.Embedded
         Me.BestSellingOptions.Dock = System.Windows.Forms.DockStyle.Fill
         Me.BestSellingOptions.EndDate = New Date(2008, 9, 27, 23, 59, 59, 0)
         Me.BestSellingOptions.Grid = Nothing
@@ -111,7 +111,7 @@ Partial Class AdminHomeBLK
         Me.BestSellingOptions.StartDate = New Date(2008, 9, 27, 0, 0, 0, 0)
         Me.BestSellingOptions.TabIndex = 11
         Me.BestSellingOptions.TableBaackColor = System.Drawing.Color.Linen
-        Me.BestSellingOptions.Type = Dramelio.POS.Controls.ReporterOptions.OptionType.None
+        Me.BestSellingOptions.Type = Dramelio.POS.UI.ReporterOptions.OptionType.None
         Me.BestSellingOptions.UseButton = False
         '
         'FlatTabControl1
@@ -190,7 +190,7 @@ Partial Class AdminHomeBLK
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BestSellingOptions As Dramelio.POS.Controls.ReporterOptions
+    Friend WithEvents BestSellingOptions As Dramelio.POS.UI.ReporterOptions
     Friend WithEvents btnCloseDay As Dramelio.Controls.gButton
     Friend WithEvents DashBoardBlock1 As Dramelio.POS.Controls.Admin.UI.DashBoardBlock
     Friend WithEvents AhDetailReprtBLK1 As Dramelio.POS.Controls.Admin.UI.AHDetailReprtBLK

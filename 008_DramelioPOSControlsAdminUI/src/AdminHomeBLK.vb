@@ -61,7 +61,7 @@ Public Class AdminHomeBLK
         For Each ra As RoleAttribute In Services.CurrentUser.RolesAttributes
             ' The button is shown only when the current user holds a valid final-archives right on
             ' Archives.
-            If ra.Action = ActionType.FinalArchives And ra.ObjectCode = GetType(Archives).Name And ra.Valid Then btnCloseDay.Visible = True
+            If ra.Action = ActionType.FinalArchives And ra.ObjectCode = GetType(Dramelio.Financial.Archives).Name And ra.Valid Then btnCloseDay.Visible = True
             If ra.Action = ActionType.ReportCollections AndAlso ra.ObjectCode = GetType(ReportCollection).Name And ra.Valid Then FlatTabControl1.Visible = True
         Next
 

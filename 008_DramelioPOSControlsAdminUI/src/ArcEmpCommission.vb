@@ -5,7 +5,7 @@ Imports Dramelio.Common.Services
 Public Class ArcEmpCommission
 
     Private Sub RefreshEmpReport()
-        Dim ARC As New Dramelio.POS.Financial.Archive
+        Dim ARC As New Dramelio.Financial.Archive
         Dim EMPCOL As Dramelio.Model.Employees.EmployeeCollection
         Dim CLOCKED As Dramelio.Model.Employees.Commissions.PreviewCommissionReturn = _
             ARC.PreviewEmployeeComissions()

@@ -38,7 +38,7 @@ Public Class BaseCompanyInfo
     End Property
     ''' <summary>
     ''' The drop-down comes from CreditMachineConverter, whose entries have the form
-    ''' "CCMachine-accountname". The setter takes the number before the dash.
+    ''' "AccountID - name". The setter takes the number before the dash.
     ''' </summary>
     <Category("Machine Setting."), TypeConverter(GetType(CreditMachineConverter)), DisplayName("Credit Card Machine")> Public Property CCMachine() As String
         Get
@@ -691,67 +691,4 @@ Public Class BaseCompanyInfo
         SaveTables()
     End Sub
 
-End Class
-''' <summary>
-''' Supplies the Credit Card Machine drop-down from the MostUsedAccounts data rows.
-''' </summary>
-Public Class CreditMachineConverter
-    Inherits System.ComponentModel.TypeConverter
-
-    Public Overrides Function GetStandardValuesSupported(ByVal context As System.ComponentModel.ITypeDescriptorContext) As Boolean
-        ' Return true to indicate that this type converter supports 
-        ' standard values.
-        Return True
-    End Function
-
-    Public Overrides Function GetStandardValues(ByVal context As System.ComponentModel.ITypeDescriptorContext) As System.ComponentModel.TypeConverter.StandardValuesCollection
-        ' Create an ArrayList of the standard includes. This list
-        ' will be used to create a StandardValueCollection
-        Dim lst As ArrayList = New ArrayList()
-        ' The rows must have CCMachine and accountname columns, or the indexer below fails.
-        Dim arr As DataRowCollection = frmBase.GetDataObjects(frmBase.AdminDataObject.MostUsedAccounts).Rows
-        For Each rw As DataRow In arr
-            ' Each entry is "CCMachine-accountname", for example "3-Front". The CCMachine
-            ' setter then parses the leading 3.
-            lst.Add(rw("CCMachine") & "-" & rw("accountname"))
-        Next
-        Return New TypeConverter.StandardValuesCollection(lst)
-    End Function
-    ''' <summary>
-    ''' Returns the value unchanged whatever destinationType is asked for, so the grid shows the
-    ''' entry text as stored.
-    ''' </summary>
-    Public Overrides Function ConvertTo(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, ByVal destinationType As System.Type) As Object
-        Return value
-    End Function
-    ''' <summary>
-    ''' Reports every source type as convertible.
-    ''' </summary>
-    Public Overrides Function CanConvertFrom(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal sourceType As System.Type) As Boolean
-        Return True
-    End Function
-End Class
-''' <summary>
-''' Fixed two-item list for Boolean properties in the grid.
-''' </summary>
-Public Class BoolConverter
-    Inherits System.ComponentModel.TypeConverter
-
-    Public Overrides Function GetStandardValuesSupported(ByVal context As System.ComponentModel.ITypeDescriptorContext) As Boolean
-        ' Return true to indicate that this type converter supports 
-        ' standard values.
-        Return True
-    End Function
-
-    Public Overrides Function GetStandardValues(ByVal context As System.ComponentModel.ITypeDescriptorContext) As System.ComponentModel.TypeConverter.StandardValuesCollection
-        ' The order of this array is the order in the drop-down: True first, then False.
-        Return New StandardValuesCollection(New Object() {True, False})
-    End Function
-
-    Public Overrides Function ConvertTo(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object, ByVal destinationType As System.Type) As Object
-        Return value
-    End Function
-    Public Overrides Function CanConvertFrom(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal sourceType As System.Type) As Boolean
-        Return True
-    End Function
 End Class

@@ -45,6 +45,21 @@ Imports Dramelio.POS.Controls.Reports
         SalesSummary
         GiftCardUsageGrid
         GiftCardUsageChart
+        ' The templates ChartDashBlock and GridDashBlock draw.
+        TopItemsAmount
+        TopSelling
+        TopVoiding
+        TopSalesClerk
+        SalesPaymentsChart
+        TotalSalesChart
+        ItemsBySold
+        StaffBySales
+        ItemSmallestReorder
+        CustomerBalance
+        ItemCurrentBalance
+        ItemSales
+        CustomersByRevenues
+        GoodsReceivableAccore
     End Enum
 
     Public Enum DashColorStyle

@@ -165,10 +165,10 @@ Public Class BaseGridEditor
     Private Sub SetEditControlType()
 
         Select Case m_type
-            Case SelectionListType.UnitMeasure
+            Case SelectionListType.UnitMeasure, SelectionListType.UnitMeasures
                 SetEditControlInterface(New UnitMeasureBLK)
 
-            Case SelectionListType.Account, SelectionListType.ExpenseAccount
+            Case SelectionListType.Account, SelectionListType.ExpenseAccount, SelectionListType.Expenses
                 SetEditControlInterface(New AccountEditBlk(DefaultAccountType.Expense))
 
             Case SelectionListType.COGSAccount
@@ -180,7 +180,16 @@ Public Class BaseGridEditor
             Case SelectionListType.InventoryAccount
                 SetEditControlInterface(New AccountEditBlk(DefaultAccountType.Raw_Material))
 
-            Case SelectionListType.Employee
+            Case SelectionListType.CashDrawer
+                SetEditControlInterface(New AccountEditBlk(DefaultAccountType.DrawerAccount))
+
+            Case SelectionListType.SafeBoxes
+                SetEditControlInterface(New AccountEditBlk(DefaultAccountType.SafeBoxAccount))
+
+            Case SelectionListType.CCMachines
+                SetEditControlInterface(New AccountEditBlk(DefaultAccountType.CCMachineAccount))
+
+            Case SelectionListType.Employee, SelectionListType.EmpEditor
                 SetEditControlInterface(New EmployeeBlock)
 
             Case SelectionListType.Vendor
@@ -189,16 +198,16 @@ Public Class BaseGridEditor
             Case SelectionListType.MenuCategory
                 SetEditControlInterface(New CategoryBlock)
 
-            Case SelectionListType.Comment
+            Case SelectionListType.Comment, SelectionListType.CoGuestComment
                 SetEditControlInterface(New GuestCommentBLK)
 
-            Case SelectionListType.Station
+            Case SelectionListType.Station, SelectionListType.Stations
                 SetEditControlInterface(New StationEditBlock)
 
-            Case SelectionListType.Warehouse
+            Case SelectionListType.Warehouse, SelectionListType.Warehouses
                 SetEditControlInterface(New WareHouseEditBlk)
 
-            Case SelectionListType.SecurityLevel
+            Case SelectionListType.SecurityLevel, SelectionListType.UserRoles
                 SetEditControlInterface(New EmployeeRole)
 
             Case SelectionListType.PriceManager

@@ -34,11 +34,11 @@ Public Class ChartDashBlock
         Me.Chart.DoPrint()
     End Sub
 
-    Private Sub ChartDashBlock_TemplateChanged(ByVal Type As dramelio.pos.Controls.BaseDashBoardBlock.DashBordTemplate) Handles Me.TemplateChanged
+    Private Sub ChartDashBlock_TemplateChanged(ByVal Type As BaseDashBoardBlock.DashBordTemplate) Handles Me.TemplateChanged
         PreformReport()
     End Sub
     Private Sub ApplyCommonTasks(ByVal rpt2 As Dramelio.Reports.ItemsReport)
-        If IntervaluType = Controls.BaseDashBoardBlock.DashBorderPeriodType.AllTimes Then
+        If IntervaluType = BaseDashBoardBlock.DashBorderPeriodType.AllTimes Then
             rpt2.ArchiveID = -2
         Else
             rpt2.ArchiveID = 0
@@ -59,7 +59,7 @@ Public Class ChartDashBlock
 
         Select Case Me.TemplateType
 
-            Case Controls.BaseDashBoardBlock.DashBordTemplate.TopItemsAmount
+            Case BaseDashBoardBlock.DashBordTemplate.TopItemsAmount
                 Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.OrderItemBuyFrequently, 10)
                 Me.ApplyCommonTasks(rpt2)
                 Dim C5 As New AdminChartProvider
@@ -77,7 +77,7 @@ Public Class ChartDashBlock
 
                 C5.CreateCurveItemsChart2(Me.Chart, 1, 0, ZedGraph.AxisType.Linear)
 
-            Case Controls.BaseDashBoardBlock.DashBordTemplate.TopSelling
+            Case BaseDashBoardBlock.DashBordTemplate.TopSelling
                 Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.ItemSellingFrequently, 10)
                 Me.ApplyCommonTasks(rpt2)
 
@@ -85,14 +85,14 @@ Public Class ChartDashBlock
                 C1.ReportList = rpt2.SortableReportList
                 C1.GetPiePane(Me.Chart, False)
 
-            Case Controls.BaseDashBoardBlock.DashBordTemplate.TopVoiding
+            Case BaseDashBoardBlock.DashBordTemplate.TopVoiding
                 Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.ItemVoidFrequently, 10)
                 Me.ApplyCommonTasks(rpt2)
                 Dim C As New ChartProvider
                 C.ReportList = rpt2.SortableReportList
                 C.GetPiePane(Me.Chart, False)
 
-            Case Controls.BaseDashBoardBlock.DashBordTemplate.TopSalesClerk
+            Case BaseDashBoardBlock.DashBordTemplate.TopSalesClerk, BaseDashBoardBlock.DashBordTemplate.BestSellingEmployees
                 Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.TopSalesClerk, 10)
                 Me.ApplyCommonTasks(rpt2)
                 Dim C As New ChartProvider
@@ -100,10 +100,16 @@ Public Class ChartDashBlock
                 C.ReportList = rpt2.SortableReportList
                 C.GetPiePane(Me.Chart, False)
 
-            Case Controls.BaseDashBoardBlock.DashBordTemplate.SalesPaymentsChart
+            Case BaseDashBoardBlock.DashBordTemplate.SalesPaymentsChart
                 rb = Reports.ReportCollection.GetReport(1, Reports.CustomReportGroupType.DateTotals)
                 rb.Search()
-            Case Controls.BaseDashBoardBlock.DashBordTemplate.TotalSalesChart
+            Case BaseDashBoardBlock.DashBordTemplate.BestSellingCategories
+                Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.BestSellingCategories, 10)
+                Me.ApplyCommonTasks(rpt2)
+                Dim C As New ChartProvider
+                C.ReportList = rpt2.SortableReportList
+                C.GetPiePane(Me.Chart, False)
+            Case BaseDashBoardBlock.DashBordTemplate.TotalSalesChart, BaseDashBoardBlock.DashBordTemplate.SalesOverTime
                 rb = Reports.ReportCollection.GetReport(2, Reports.CustomReportGroupType.DateTotals)
                 rb.DateGroupType = Dramelio.Reminders.DateFrequentlyType.Years
                 Dim tbl As DataTable = rb.Search

@@ -106,7 +106,7 @@ Public Class CreditMachineConverter
             ' The accounts are fetched once per converter instance, and later changes to them are
             ' not seen by that instance.
             If (m_acs Is Nothing) Then
-                m_acs = Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.CreditMachine)
+                m_acs = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.CreditMachine)
             End If
             Return m_acs
         End Get
@@ -115,7 +115,7 @@ Public Class CreditMachineConverter
         Dim arr As New ArrayList
         ' The loop casts every item to Account, so each system account returned must be an
         ' Account.
-        For Each acc As Financial.Accounts.Account In Acs
+        For Each acc As Dramelio.Financial.Accounts.Account In Acs
             ' An ID of 7 and a name of "Front" give "7 - Front", so the ID is the text before the
             ' first " - ".
             arr.Add(acc.AccountID & " - " & acc.Name)
@@ -145,14 +145,14 @@ Public Class SafeMachineConverter
     Private ReadOnly Property Acs() As List(Of Interfaces.ISystemAccount)
         Get
             If (m_acs Is Nothing) Then
-                m_acs = Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Safe)
+                m_acs = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Safe)
             End If
             Return m_acs
         End Get
     End Property
     Public Overloads Overrides Function GetStandardValues(ByVal context As ITypeDescriptorContext) As StandardValuesCollection
         Dim arr As New ArrayList
-        For Each acc As Financial.Accounts.Account In Acs
+        For Each acc As Dramelio.Financial.Accounts.Account In Acs
             arr.Add(acc.AccountID & " - " & acc.Name)
         Next
         Return New StandardValuesCollection(arr.ToArray(GetType(String)))
@@ -255,14 +255,14 @@ Public Class DrawerConverter
     Private ReadOnly Property Acs() As List(Of Interfaces.ISystemAccount)
         Get
             If (m_acs Is Nothing) Then
-                m_acs = Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Drawer)
+                m_acs = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
             End If
             Return m_acs
         End Get
     End Property
     Public Overloads Overrides Function GetStandardValues(ByVal context As ITypeDescriptorContext) As StandardValuesCollection
         Dim arr As New ArrayList
-        For Each acc As Financial.Accounts.Account In Acs
+        For Each acc As Dramelio.Financial.Accounts.Account In Acs
             arr.Add(acc.AccountID & " - " & acc.Name)
         Next
         Return New StandardValuesCollection(arr.ToArray(GetType(String)))

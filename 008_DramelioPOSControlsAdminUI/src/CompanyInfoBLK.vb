@@ -15,14 +15,14 @@ Public Class CompanyInfoBLK
 
 #Region "Properties"
 
-    Private m_CompanyInfo As AddressBook
+    Private m_CompanyInfo As Dramelio.Common.AddressBook
     ''' <summary>
     ''' Never returns Nothing: an empty AddressBook is created on first access and kept.
     ''' </summary>
-    Public ReadOnly Property CompanyInfo() As AddressBook
+    Public ReadOnly Property CompanyInfo() As Dramelio.Common.AddressBook
         Get
             If m_CompanyInfo Is Nothing Then
-                m_CompanyInfo = New AddressBook()
+                m_CompanyInfo = New Dramelio.Common.AddressBook()
             End If
             Return m_CompanyInfo
         End Get

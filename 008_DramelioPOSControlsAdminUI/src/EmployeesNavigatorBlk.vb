@@ -22,7 +22,7 @@ Public Class EmployeesNavigatorBlk
     End Sub
     Private Sub btnNewRole_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewRole.Click
         Try
-            Dim ctrl As New UI.EmployeeRole
+            Dim ctrl As New EmployeeRole
             ctrl.IsModal() = True
             ctrl.ShowKeyBoardForm()
         Catch ex As Exception

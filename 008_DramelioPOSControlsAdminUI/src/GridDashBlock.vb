@@ -58,7 +58,7 @@ Public Class GridDashBlock
             Dim report As Dramelio.Reports.Report = Nothing
 
             Select Case TemplateType
-                Case DashBordTemplate.ItemsBySold
+                Case DashBordTemplate.ItemsBySold, DashBordTemplate.BestSellingItems
                     ' No Search is called here. The report object itself is handed to
                     ' SetDataSource.
                     Dim Report1 As New Dramelio.Reports.ItemsReport(ReportType.SalesByItem, 10)
@@ -69,24 +69,24 @@ Public Class GridDashBlock
                     Report1.MaxReturn = MaxReturn
                     Report1.ArchiveID = 0
                     Report1.Search()
-                    SetDataSource(Grid, Report1.SortableReportList)
+                    SetDataSource(Grid, Report1.SortableReportList, Nothing)
                 Case DashBordTemplate.ItemSmallestReorder
                     Dim Report1 As New Dramelio.Reports.ItemsReport(ReportType.ReorderLevel, 10)
                     Report1.MaxReturn = MaxReturn
                     Report1.Search()
                     ' The sorted list is kept only for the reorder template.
                     sortList = Report1.SortableReportList
-                    SetDataSource(Grid, Report1.SortableReportList)
+                    SetDataSource(Grid, Report1.SortableReportList, Nothing)
                 Case DashBordTemplate.CustomerBalance
                     report = ReportCollection.GetReport(CustomReportType.CustomersBalance, CustomReportGroupType.General)
                     If Not report Is Nothing Then
-                        SetDataSource(Grid, report.Search(, , CustomersBalanceReportOptionType.All))
+                        SetDataSource(Grid, report.Search(, , CustomersBalanceReportOptionType.All), Nothing)
                     End If
 
                 Case DashBordTemplate.ItemCurrentBalance
                     report = ReportCollection.GetReport(CustomReportType.EndValueAnalysis, CustomReportGroupType.General)
                     If Not report Is Nothing Then
-                        SetDataSource(Grid, report.Search())
+                        SetDataSource(Grid, report.Search(), Nothing)
                     End If
                 Case DashBordTemplate.ItemSales
                     Dim params As New ArrayList
@@ -97,7 +97,7 @@ Public Class GridDashBlock
                     params.Add(New SqlParameter("WeeksCount", 5))
                     report = ReportCollection.GetReport(8, CustomReportGroupType.General)
                     report.MaxReturn = MaxReturn
-                    SetDataSource(Grid, report.Search(params))
+                    SetDataSource(Grid, report.Search(params), Nothing)
                 Case DashBordTemplate.CustomersByRevenues
                     ' The report picked here depends on whether the period type is CurrentDay.
                     If Me.IntervaluType = DashBorderPeriodType.CurrentDay Then
@@ -106,10 +106,13 @@ Public Class GridDashBlock
                         report = ReportCollection.GetReport(14, CustomReportGroupType.General)
                     End If
                     report.MaxReturn = MaxReturn
-                    SetDataSource(Grid, report.Search())
+                    SetDataSource(Grid, report.Search(), Nothing)
+                Case DashBordTemplate.SalesSummary
+                    report = ReportCollection.GetReport(1, CustomReportGroupType.DateTotals)
+                    SetDataSource(Grid, report.Search(), Nothing)
                 Case DashBordTemplate.GoodsReceivableAccore
                     report = ReportCollection.GetReport(1, CustomReportGroupType.Accounts)
-                    SetDataSource(Grid, report.Search())
+                    SetDataSource(Grid, report.Search(), Nothing)
             End Select
 
             ' The report variable is set only by the branches that fetch from ReportCollection.
@@ -149,7 +152,7 @@ Public Class GridDashBlock
         Catch ex As Exception
             ' Errors are not shown in design mode.
             If Not Me.DesignMode Then
-                ShowMsgbox(ex)
+                GAMsgBox.ShowMsgbox(ex)
             End If
         End Try
 
@@ -196,7 +199,7 @@ Public Class GridDashBlock
     Private Sub PosDataGrid1_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles myGrid.DataBindingComplete
 
         Select Case TemplateType
-            Case DashBordTemplate.ItemsBySold
+            Case DashBordTemplate.ItemsBySold, DashBordTemplate.BestSellingItems
                 Grid.HideColumns("OrderHour", "Description", "OnhandQty", "ReorderQty", "ImportedQty", "Adjustment", "Total")
                 Grid.Columns(0).HeaderText = "Category"
             Case DashBordTemplate.StaffBySales
@@ -226,7 +229,7 @@ Public Class GridDashBlock
         Select Case TemplateType
             ' Only the ItemsReport templates rename "Value" and format it as currency with two
             ' decimals.
-            Case DashBordTemplate.ItemsBySold, DashBordTemplate.StaffBySales, DashBordTemplate.ItemSmallestReorder
+            Case DashBordTemplate.ItemsBySold, DashBordTemplate.StaffBySales, DashBordTemplate.ItemSmallestReorder, DashBordTemplate.BestSellingItems
                 If Not Grid.Columns("Value") Is Nothing Then
                     Grid.Columns("Value").HeaderText = "Amount"
                     Grid.Columns("Value").DefaultCellStyle.Format = "C2"

@@ -24,7 +24,7 @@ Partial Class MultiReportCenter
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MultiReportCenter))
         Me.tblBase = New System.Windows.Forms.TableLayoutPanel
-        Me.rptOptions = New Dramelio.POS.Controls.ReporterOptionsV2
+        Me.rptOptions = New Dramelio.POS.UI.ReporterOptionsV2
         Me.flowLst = New System.Windows.Forms.FlowLayoutPanel
         Me.btnAddReport = New Dramelio.POS.UI.POSButton
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
@@ -61,7 +61,7 @@ Partial Class MultiReportCenter
         '
         Me.rptOptions.Chart = Nothing
         Me.rptOptions.ChartProv = Nothing
-        Me.rptOptions.CurrentView = Dramelio.POS.Controls.ReporterOptionsV2.ReportView.Transaction
+        Me.rptOptions.CurrentView = Dramelio.POS.UI.ReporterOptionsV2.ReportView.Transaction
         Me.rptOptions.DateCustomFormat = Nothing
         Me.rptOptions.DateFont = Nothing
         Me.rptOptions.DateFormat = System.Windows.Forms.DateTimePickerFormat.[Short]
@@ -80,7 +80,7 @@ Partial Class MultiReportCenter
         Me.rptOptions.StartDate = New Date(2009, 7, 23, 0, 0, 0, 0)
         Me.rptOptions.TabIndex = 11
         Me.rptOptions.TableBaackColor = System.Drawing.Color.Linen
-        Me.rptOptions.Type = Dramelio.POS.Controls.ReporterOptionsV2.OptionType.Admin
+        Me.rptOptions.Type = Dramelio.POS.UI.ReporterOptionsV2.OptionType.Admin
         Me.rptOptions.UseButton = False
         '
         'flowLst
@@ -191,7 +191,7 @@ Partial Class MultiReportCenter
 
     End Sub
     Friend WithEvents tblBase As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents rptOptions As Dramelio.POS.Controls.ReporterOptionsV2
+    Friend WithEvents rptOptions As Dramelio.POS.UI.ReporterOptionsV2
     Friend WithEvents flowLst As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents btnAddReport As Dramelio.POS.UI.POSButton
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip

@@ -20,4 +20,15 @@ Public Enum SettingType
 	AutoClockIn
 	FirstDayOfTheWeek
 	WeekVacationDays
+	AccountPreference
+	InventoryNegativeExpenseType
+	InventoryExpenseType
+	NonTaxableInventoryExpenseType
+	GratuityExpenseType
+	' Other names the settings screens use for the members above.
+	Discount = DiscountFrom
+	PaymentOptions = PaymentOption
+	TimeOut = CloseTimeOut
+	CloseTableTimeOut = CloseTimeOut
+	requireAutoEmployeeClockIn = AutoClockIn
 End Enum

@@ -46,7 +46,7 @@ Public Class TaskEditBlock
             ' group list it returns Nothing.
             If Not m_Task Is Nothing OrElse _
                 Not cboGroup.Combo.Items.Count > 0 Then Return m_Task
-            m_Task = New Reminders.Task(cboGroup.SelectedItem)
+            m_Task = New Reminders.Task(CType(cboGroup.SelectedItem, Reminders.TaskGroup))
             RaiseEvent TaskChanged(Nothing, m_Task)
             Return m_Task
         End Get
@@ -92,7 +92,7 @@ Public Class TaskEditBlock
             Task.AssignedTo = cboAssignedTo.Combo.SelectedValue
             Task.Save()
             ' Resets to a new task in the same group so the next entry starts clean.
-            Task = New Reminders.Task(cboGroup.SelectedItem)
+            Task = New Reminders.Task(CType(cboGroup.SelectedItem, Reminders.TaskGroup))
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -27,7 +27,7 @@ Partial Class invBills
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.gvBills = New Dramelio.POS.UI.POSDataGrid
-        Me.ReporterOptionsV21 = New Dramelio.POS.Controls.ReporterOptionsV2
+        Me.ReporterOptionsV21 = New Dramelio.POS.UI.ReporterOptionsV2
         Me.btnAddNew = New Dramelio.POS.UI.POSButton
         Me.BillDateDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.BillIDDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -124,7 +124,7 @@ Partial Class invBills
         Me.ReporterOptionsV21.StartDate = New Date(2009, 8, 1, 0, 0, 0, 0)
         Me.ReporterOptionsV21.TabIndex = 23
         Me.ReporterOptionsV21.TableBaackColor = System.Drawing.Color.Linen
-        Me.ReporterOptionsV21.Type = Dramelio.POS.Controls.ReporterOptionsV2.OptionType.List
+        Me.ReporterOptionsV21.Type = Dramelio.POS.UI.ReporterOptionsV2.OptionType.List
         Me.ReporterOptionsV21.UseButton = False
         '
         'btnAddNew
@@ -251,7 +251,7 @@ Partial Class invBills
     Friend WithEvents TotalDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents UnPaidAmountDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DeliveryDateDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ReporterOptionsV21 As Dramelio.POS.Controls.ReporterOptionsV2
+    Friend WithEvents ReporterOptionsV21 As Dramelio.POS.UI.ReporterOptionsV2
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents btnAddNew As Dramelio.POS.UI.POSButton
 

@@ -37,7 +37,7 @@ End Sub
         End Try
     End Sub
 
-    Private Sub ReporterOptionsV21_ParametersChanged(ByVal sender As Object, ByVal e As Dramelio.POS.Controls.ReportParameters) Handles ReporterOptionsV21.ParametersChanged
+    Private Sub ReporterOptionsV21_ParametersChanged(ByVal sender As Object, ByVal e As ReportParameters) Handles ReporterOptionsV21.ParametersChanged
         stDate = e.StartDate
         EdDate = e.EndDate
 

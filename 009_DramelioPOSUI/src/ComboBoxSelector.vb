@@ -113,7 +113,7 @@ Public Class ComboBoxSelector
                     Dim cts As New Dramelio.Inventory.Vendors
                     ' Same admin rule as employees: non-admin sees only vendors with the Active
                     ' status.
-                    If Me.AdminMode = False Then cts.Load(" status=" & VendorStatus.Active) Else cts.Load("")
+                    If Me.AdminMode = False Then cts.Load(" status=" & Dramelio.Common.ObjectStatus.Active) Else cts.Load("")
                     If m_ShowAllItem Then
                         Dim c As New Dramelio.Inventory.Vendor
                         c.Name = AllItemTitle

@@ -169,7 +169,7 @@ Public Class CommonPOSTools
             SyncLock Dg
                 Try
                     rpt.Search(parm)
-                    Dg.DataSource = rpt.SortableList
+                    Dg.DataSource = rpt.SortableReportList
                 Catch ex As Exception
                     Throw ex
                 Finally
@@ -193,7 +193,7 @@ Public Class CommonPOSTools
             SyncLock Dg
                 Try
                     rpt.Search(parm)
-                    Dg.DataSource = rpt.SortableList
+                    Dg.DataSource = rpt.SortableReportList
                 Catch ex As Exception
                     Throw ex
                 Finally

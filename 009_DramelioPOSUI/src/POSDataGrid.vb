@@ -31,6 +31,11 @@ Partial Public Class POSDataGrid
         LighterDefaultTemplate
         LighterDefaultTemplateNoSel
         DataResult
+        Black = DefaultTemplate
+        White = WhiteTemplate
+        [Default] = DefaultTemplate
+        Tour
+        YellowMrFit
     End Enum
     Dim m_ShowRemoveCln As Boolean
     Private m_GaStyle As GaDataGridTemplateType = GaDataGridTemplateType.None

@@ -40,7 +40,7 @@ Public Class POSLabel
             Try
                 Me.busyKeyboard = True
                 Dim txt As String = Nothing
-                POS.Tools.CommonPOSTools.RaiseRequestLabelKeyBoardValue(Me.KeyboardFormTitle, Me, txt)
+                CommonPOSTools.RaiseRequestLabelKeyBoardValue(Me.KeyboardFormTitle, Me, txt)
                 ' "NAN" keeps the current text. Any other result replaces it, and a result of
                 ' Nothing leaves the label empty.
                 If Not txt = "NAN" Then Me.Text = txt

@@ -186,6 +186,18 @@ Public Class RptDataGrid
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Binds the page to the grid, or to BindSrc when one is given, under the loading overlay.
+    ''' </summary>
+    Private Shared Sub SetDataSource(ByVal Dg As POSDataGrid, ByVal DataSrc As Object, ByVal BindSrc As BindingSource)
+        Try
+            Dg.IsLoadingMode = True
+            If BindSrc IsNot Nothing Then BindSrc.DataSource = DataSrc Else Dg.DataSource = DataSrc
+        Finally
+            Dg.IsLoadingMode = False
+        End Try
+    End Sub
+
     Private Enum DsType
         List
         DatTable

@@ -78,12 +78,18 @@ Public Class basePOSPreferences
 
     Public Shared Sub RaiseLogOffEvent()
         ResetTimer()
+        RaiseEvent LogOffTimeOut()
     End Sub
     Public Shared Sub ResetTimer()
-
+        LogOffCounter = 0
     End Sub
+    ''' <summary>
+    ''' The timer ticks once a minute, so CloseTableTimeOut counts minutes without activity.
+    ''' </summary>
     Public Shared Sub StartTimer()
-
+        If tmrLog Is Nothing Then tmrLog = New Timer With {.Interval = 60000}
+        LogOffCounter = 0
+        tmrLog.Enabled = True
     End Sub
     Public Shared Sub StopTimer()
         tmrLog.Enabled = False
@@ -287,9 +293,9 @@ Public Class basePOSPreferences
             initFlag = True
 
             m_CompanyInfo = New AddressBook(-1, ContactInfoType.Business, AddressType.Business, Nothing)
-            Dramelio.POS.Tables.Table.GetDefaultClient(Tables.TableType.Carry)
-            Dramelio.POS.Tables.Table.GetDefaultClient(Tables.TableType.Dine_In)
-            Dramelio.POS.Tables.Table.GetDefaultClient(Tables.TableType.WholeSale)
+            Dramelio.POS.Tables.Table.GetDefaultClient(TableType.Carry)
+            Dramelio.POS.Tables.Table.GetDefaultClient(TableType.Dine_In)
+            Dramelio.POS.Tables.Table.GetDefaultClient(TableType.WholeSale)
         End If
     End Sub
 

@@ -279,7 +279,7 @@ Public Class SelectorV3
                     Dim vdc As New Inventory.Vendors
                     If Not Me.AdminMode Then
                         ' Outside admin mode only vendors whose status is Active are listed.
-                        vdc.Load(" status=" & Financial.Accounts.AccountStatus.Active)
+                        vdc.Load(" status=" & Dramelio.Common.ObjectStatus.Active)
                         Me.Caption = "Please Select Vendor" & IIf(Me.AdminMode, " Or Add New ", "")
                     Else : vdc.Load("")
                     End If
@@ -319,12 +319,12 @@ Public Class SelectorV3
                     Next
                 Case SelectionListType.Drawer
                     Me.Caption = "Please Select Drawer " & IIf(Me.AdminMode, " Or Add New ", "")
-                    For Each ac As Financial.Accounts.Account In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Drawer)
+                    For Each ac As Dramelio.Financial.Accounts.Account In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
                         Me.AddButton(ac.AccountID, ac.Name)
                     Next
                 Case SelectionListType.Safe
                     Me.Caption = "Please Select SafeBox " & IIf(Me.AdminMode, " Or Add New ", "")
-                    For Each ac As Financial.Accounts.Account In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Safe)
+                    For Each ac As Dramelio.Financial.Accounts.Account In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Safe)
                         Me.AddButton(ac.AccountID, ac.Name)
                     Next
                 Case SelectionListType.Station
@@ -337,38 +337,38 @@ Public Class SelectorV3
                 Case SelectionListType.CCMachine
                     Me.Caption = "Please Select Credit Card Machine " & IIf(Me.AdminMode, " Or Add New ", "")
 
-                    For Each ac As Financial.Accounts.Account In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.CreditCardMachine)
+                    For Each ac As Dramelio.Financial.Accounts.Account In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.CreditCardMachine)
                         Me.AddButton(ac.AccountID, ac.Name)
                     Next
                 Case SelectionListType.DepositAccount
                     Me.Caption = "Please Select Deposit Account"
                     ' Deposit targets merge drawers, safes, bank accounts and card machines, in
                     ' that order.
-                    Dim lstAcs As List(Of Interfaces.ISystemAccount) = Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Drawer)
-                    lstAcs.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.Safe))
-                    lstAcs.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.BankAccount))
-                    lstAcs.AddRange(Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.CreditCardMachine))
-                    For Each ac As Financial.Accounts.Account In lstAcs
+                    Dim lstAcs As List(Of Interfaces.ISystemAccount) = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Drawer)
+                    lstAcs.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.Safe))
+                    lstAcs.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount))
+                    lstAcs.AddRange(Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.CreditCardMachine))
+                    For Each ac As Dramelio.Financial.Accounts.Account In lstAcs
                         Me.AddButton(ac.AccountID, ac.Name)
                     Next
                 Case SelectionListType.BankAccount
                     Me.Caption = "Please Select BankAccount " & IIf(Me.AdminMode, " Or Add New ", "")
-                    For Each ac As Financial.Accounts.Account In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.BankAccount)
+                    For Each ac As Dramelio.Financial.Accounts.Account In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
                         Me.AddButton(ac.AccountID, ac.Name)
                     Next
                 Case SelectionListType.Payroll
                     Me.Caption = "Please Select Payroll " & IIf(Me.AdminMode, " Or Add New ", "")
-                    For Each pyl As Financial.Payrolls.Payroll In Financial.Payrolls.PayRollCollection.GetPayrolls
+                    For Each pyl As Dramelio.Financial.Payrolls.Payroll In Dramelio.Financial.Payrolls.PayRollCollection.GetPayrolls
                         Me.AddButton(pyl.PayrollID, pyl.Name)
                     Next
                 Case SelectionListType.PayrollAgengcy
                     Me.Caption = "Please Select Payroll Agency " & IIf(Me.AdminMode, " Or Add New ", "")
-                    For Each pyl As Financial.Agency In Financial.Agencies.GetAgency(Financial.AgencyType.Payroll)
+                    For Each pyl As Dramelio.Financial.Agency In Dramelio.Financial.Agencies.GetAgency(Dramelio.Financial.AgencyType.Payroll)
                         Me.AddButton(pyl.AgencyID, pyl.AgencyName)
                     Next
                 Case SelectionListType.ExpenseTypes
                     Me.Caption = "Please Select Expense Type " & IIf(Me.AdminMode, " Or Add New ", "")
-                    For Each ac As Financial.Accounts.Account In Financial.Accounts.Accountant.GetSysAccounts(Financial.Accounts.DefaultAccountType.ExpensAccount)
+                    For Each ac As Dramelio.Financial.Accounts.Account In Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.ExpensAccount)
                         Me.AddButton(ac.AccountID, ac.Name)
                     Next
                 Case SelectionListType.Reminder

@@ -12,7 +12,13 @@ Public Class SpecialEntryBlock
         EmployeeExpense
         VendorExpense
         EditCheck
-
+        AddEmployeePayment
+        AddVendorPayment
+        EditEntry
+        AddingStop
+        EditExpense
+        Expense
+        NewJob
     End Enum
     Private m_Mode As SpecialEntryMode
 
@@ -142,7 +148,7 @@ Public Class SpecialEntryBlock
                     ' AccountID. The balance is shown in current-culture currency.
                     If Me.AccountID > 0 Or (Not Me.AccountName Is Nothing) Then
                         accName = AccountName
-                        If accName Is Nothing Then accName = Financial.Accounts.Accountant.GetAccountName(AccountID)
+                        If accName Is Nothing Then accName = Dramelio.Financial.Accounts.Accountant.GetAccountName(AccountID)
                         accName += " " & String.Format("{0:C}", DrameLio.Financial.Accounts.Accountant.GetAccountBalance(Me.AccountID))
 
                         lblTitle.Text = "Pay Check "

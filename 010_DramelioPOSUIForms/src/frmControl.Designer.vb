@@ -79,10 +79,10 @@ Partial Class frmControl
         Me.CloseButton.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.CloseButton.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CloseButton.ForeColor = System.Drawing.Color.Black
-        CType(Me.CloseButton, System.Windows.Forms.Label).FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CloseButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CloseButton.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CloseButton.ForeColor = System.Drawing.Color.Black
-        CType(Me.CloseButton, System.Windows.Forms.Label).Image = Global.Dramelio.POS.UI.Forms.My.Resources.Resources.Close_32
+        Me.CloseButton.Image = Global.Dramelio.POS.UI.Forms.My.Resources.Resources.Close_32
         Me.CloseButton.Location = New System.Drawing.Point(590, 2)
         Me.CloseButton.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
         Me.CloseButton.MinimumSize = New System.Drawing.Size(30, 30)

@@ -326,7 +326,9 @@ Public Class frmMaster
     Private Sub frmMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Me.DesignMode Then Exit Sub
         If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
-            If Not Me.IsMdiChild Then
+            ' Mono also reports UserClosing when a modal dialog closes on its DialogResult; that
+            ' is the dialog's answer, which Windows reports as no close reason, so it may close.
+            If Not Me.IsMdiChild AndAlso Not (Me.Modal AndAlso Me.DialogResult <> DialogResult.None) Then
                 e.Cancel = True
             End If
         End If

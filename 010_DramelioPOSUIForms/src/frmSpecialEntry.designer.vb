@@ -26,7 +26,7 @@ Partial Class frmSpecialEntry
         '
         'spEntry
         '
-        Me.spEntry = New Dramelio.POS.UI.SpecialEntryBlock()
+        Me.spEntry = New Dramelio.POS.UI.Forms.SpecialEntryBlock()
         '
         'frmSpecialEntry
         '
@@ -41,5 +41,5 @@ Partial Class frmSpecialEntry
         Me.ResumeLayout(False)
 
     End Sub
-    Public WithEvents spEntry As Dramelio.POS.UI.SpecialEntryBlock
+    Public WithEvents spEntry As Dramelio.POS.UI.Forms.SpecialEntryBlock
 End Class

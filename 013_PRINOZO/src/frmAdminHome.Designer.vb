@@ -31,7 +31,7 @@ Partial Class frmAdminHome
         Me.GlobalNavigator1.Name = "GlobalNavigator1"
         Me.GlobalNavigator1.Size = New System.Drawing.Size(40, 562)
         Me.GlobalNavigator1.TabIndex = 15
-        Me.GlobalNavigator1.Type = Dramelio.POS.Controls.GlobalNavigator.NavigatorType.Both
+        Me.GlobalNavigator1.Type = Dramelio.POS.Controls.GlobalNavigator.NavigatorType.AdminInventory
         '
         'frmAdminHome
         '

@@ -80,36 +80,36 @@ Public Class frmAdminHome
             If Dramelio.Common.Services.ConnectionString = "" Then Exit Sub
 
             Select Case GlobalNavigator1.SelectedType
-                Case GlobalNavigator.NavSelType.summary
+                Case GlobalNavigator.NavSelType.InvSummary
                     ActivateTabByCtl(Me.pnlSummary)
-                Case GlobalNavigator.NavSelType.WhMgmt
+                Case GlobalNavigator.NavSelType.InvWareHouseList
                     ActivateTabByCtl(Me.WareHouseList)
-                Case GlobalNavigator.NavSelType.vendorcent
+                Case GlobalNavigator.NavSelType.VendorsCenter
                     Me.VendorCent.Refresh()
                     ActivateTabByCtl(Me.VendorCent)
-                Case GlobalNavigator.NavSelType.invStReport
+                Case GlobalNavigator.NavSelType.InvItemsStatus
                     Me.ItemStatusBlck.RefreshReports()
                     ActivateTabByCtl(Me.ItemStatusBlck)
-                Case GlobalNavigator.NavSelType.invAdjustment
+                Case GlobalNavigator.NavSelType.InvAdjustStock
                     Me.AdjustmentBlk.RefreshReports()
                     ActivateTabByCtl(Me.AdjustmentBlk)
-                Case GlobalNavigator.NavSelType.InventoryCenter
+                Case GlobalNavigator.NavSelType.InventoryNavCenter
                     Me.InvCenterNav.Refresh()
                     ActivateTabByCtl(Me.InvCenterNav)
-                Case GlobalNavigator.NavSelType.employeecenter
+                Case GlobalNavigator.NavSelType.EmployeesNavCenter
                     ActivateTabByCtl(Me.EmpCenterNav)
-                Case GlobalNavigator.NavSelType.settingscenter
+                Case GlobalNavigator.NavSelType.SettingsNavCenter
                     Me.SettingCenter.Refresh()
                     ActivateTabByCtl(Me.SettingCenter)
-                Case GlobalNavigator.NavSelType.cctxnlog
+                Case GlobalNavigator.NavSelType.CreditCardTxnLog
                     Me.CCTxnLog.Refresh()
                     ActivateTabByCtl(Me.CCTxnLog)
-                Case GlobalNavigator.NavSelType.pricing
+                Case GlobalNavigator.NavSelType.PriceLists
                     Me.Pricelist.Refresh()
                     ActivateTabByCtl(Me.Pricelist)
-                Case GlobalNavigator.NavSelType.stations
+                Case GlobalNavigator.NavSelType.StationsList
                     ActivateTabByCtl(Me.StationList)
-                Case GlobalNavigator.NavSelType.tables
+                Case GlobalNavigator.NavSelType.TablesList
                     ' Checking the field instead of the TBManager property keeps RefreshLayout for
                     ' an existing manager. A manager that does not exist yet is created by the
                     ' TBManager getter when the next line reads it.
@@ -117,14 +117,14 @@ Public Class frmAdminHome
                         Me.TBManager.RefreshLayout()
                     End If
                     ActivateTabByCtl(Me.TBManager)
-                Case GlobalNavigator.NavSelType.whtransfer
+                Case GlobalNavigator.NavSelType.InvTransferStock
                     ActivateTabByCtl(Me.WhTransferBlk)
-                Case GlobalNavigator.NavSelType.invbills
+                Case GlobalNavigator.NavSelType.InvRecieveItems
                     Me.InvBills.RefreshReports()
                     ActivateTabByCtl(Me.InvBills)
-                Case GlobalNavigator.NavSelType.units
+                Case GlobalNavigator.NavSelType.InvUnitMeasures
                     ActivateTabByCtl(Me.Ums)
-                Case GlobalNavigator.NavSelType.MenuItems
+                Case GlobalNavigator.NavSelType.MenuItemsEditor
                     ' Clearing the field makes the MenuItems getter build a new editor on every
                     ' selection. The old editor's window is not reused, so ActivateTabByCtl hides
                     ' it and opens a new child window.
@@ -134,19 +134,19 @@ Public Class frmAdminHome
                     End If
                     Me.MenuItems.Refresh()
                     ActivateTabByCtl(Me.MenuItems)
-                Case GlobalNavigator.NavSelType.empcomm
+                Case GlobalNavigator.NavSelType.EmployeesGlobalCommissions
                     Me.EmpsCommission.RefreshReports()
                     ActivateTabByCtl(Me.EmpsCommission)
-                Case GlobalNavigator.NavSelType.EmpRoles
+                Case GlobalNavigator.NavSelType.EmployeesRoles
                     Me.EmpsRoles.Refresh()
                     ActivateTabByCtl(Me.EmpsRoles)
-                Case GlobalNavigator.NavSelType.EmpCenter
+                Case GlobalNavigator.NavSelType.Employees
                     Me.EmpCenter.RefreshReports()
                     ActivateTabByCtl(Me.EmpCenter)
-                Case GlobalNavigator.NavSelType.EmpTSheet
+                Case GlobalNavigator.NavSelType.EmployeeTimeSheet
                     Me.EmpsTSheet.RefreshReport()
                     ActivateTabByCtl(Me.EmpsTSheet)
-                Case GlobalNavigator.NavSelType.EmpLogViewer
+                Case GlobalNavigator.NavSelType.EmployeeActivityLog
                     Me.EmpLogViewer.Refresh()
                     ActivateTabByCtl(Me.EmpLogViewer)
                 ' This case is the exception: the panel is shown first, and RefreshReports runs
@@ -157,62 +157,64 @@ Public Class frmAdminHome
                 Case GlobalNavigator.NavSelType.ReportGenerator
                     Me.RptGenerator.Refresh()
                     ActivateTabByCtl(Me.RptGenerator)
-                Case GlobalNavigator.NavSelType.AccountCenter
+                Case GlobalNavigator.NavSelType.Accounting
                     Me.AccCenter.Refresh()
                     ActivateTabByCtl(Me.AccCenter)
-                Case GlobalNavigator.NavSelType.addressbook
+                Case GlobalNavigator.NavSelType.AddressBook
                     Me.AdBook.Refresh()
                     ActivateTabByCtl(Me.AdBook)
-                Case GlobalNavigator.NavSelType.giftcards
+                Case GlobalNavigator.NavSelType.GiftCards
                     Me.GF.Refresh()
                     ActivateTabByCtl(Me.GF)
                 Case GlobalNavigator.NavSelType.Reminders
                     Me.Reminders.Refresh()
                     ActivateTabByCtl(Me.Reminders)
-                Case GlobalNavigator.NavSelType.AccExpenses
+                Case GlobalNavigator.NavSelType.AccountingExpensesTypes
                     Me.AccExpenses.Refresh()
                     ActivateTabByCtl(Me.AccExpenses)
-                Case GlobalNavigator.NavSelType.emps
+                Case GlobalNavigator.NavSelType.EmployeeEdit
                     ActivateTabByCtl(EmpEditor)
-                Case GlobalNavigator.NavSelType.AccCashDrawer
+                Case GlobalNavigator.NavSelType.AccountingDrawers
                     ActivateTabByCtl(Me.AccCashDrawers)
-                Case GlobalNavigator.NavSelType.AccSafeBoxes
+                Case GlobalNavigator.NavSelType.AccountingSafes
                     ActivateTabByCtl(Me.AccSafeBoxes)
-                Case GlobalNavigator.NavSelType.AccCCMachines
+                Case GlobalNavigator.NavSelType.AccountingCCMachines
                     ActivateTabByCtl(Me.AccCCMachines)
-                Case GlobalNavigator.NavSelType.charges
+                Case GlobalNavigator.NavSelType.Charges
                     Me.ChargesBlk.Refresh()
                     ActivateTabByCtl(Me.ChargesBlk)
-                Case GlobalNavigator.NavSelType.guestcomment
+                Case GlobalNavigator.NavSelType.GuestComment
                     Me.GuestCommentBlk.Refresh()
                     ActivateTabByCtl(GuestCommentBlk)
-                Case GlobalNavigator.NavSelType.pmtseditor
+                Case GlobalNavigator.NavSelType.Payments
                     Me.PMTsBlk.Refresh()
                     ActivateTabByCtl(Me.PMTsBlk)
-                Case GlobalNavigator.NavSelType.accountingcenter
+                Case GlobalNavigator.NavSelType.AccountingNavCenter
                     Me.AccCenterNav.Refresh()
                     ActivateTabByCtl(Me.AccCenterNav)
-                Case GlobalNavigator.NavSelType.companyinfo
+                Case GlobalNavigator.NavSelType.AccountingSyncQuickbooks
+                    QbSyncHandler.StartSyncItems()
+                Case GlobalNavigator.NavSelType.CompanyPerferences
                     ActivateTabByCtl(Me.CompanyPref)
-                Case GlobalNavigator.NavSelType.txnregister
+                Case GlobalNavigator.NavSelType.AccountingRegister
                     Me.TxnRegister.Refresh()
                     ActivateTabByCtl(Me.TxnRegister)
-                Case GlobalNavigator.NavSelType.transferfunds
+                Case GlobalNavigator.NavSelType.AccountingTransferFunds
                     Me.AccTransferFunds.Refresh()
                     ActivateTabByCtl(Me.AccTransferFunds)
-                Case GlobalNavigator.NavSelType.splitdaycenter
+                Case GlobalNavigator.NavSelType.AccountingSplitDay
                     ' As with menu items, clearing the field gives a new BussnessDayHandler, and a
                     ' new child window, each time this item is selected.
                     m_SplitDay = Nothing
                     ActivateTabByCtl(Me.SplitDay)
 
-                Case GlobalNavigator.NavSelType.adminTaskgroup
+                Case GlobalNavigator.NavSelType.TaskGroups
                     TaskGroupList.RefreshList()
                     ActivateTabByCtl((Me.TaskGroupList))
-                Case GlobalNavigator.NavSelType.admintaskeditor
+                Case GlobalNavigator.NavSelType.TaskList
                     TaskList.RefreshList()
                     ActivateTabByCtl(TaskList)
-                Case GlobalNavigator.NavSelType.multireportcenter
+                Case GlobalNavigator.NavSelType.MultiReportCenter
                     ' On first use the panel is created here. Later selections call RefreshReport
                     ' on the existing instance. The MultReportCent getter below also replaces an
                     ' instance that has been disposed.
@@ -809,7 +811,7 @@ Public Class frmAdminHome
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.GlobalNavigator1.Type = GlobalNavigator.NavigatorType.Both
+        Me.GlobalNavigator1.Type = GlobalNavigator.NavigatorType.AdminInventory
         ' Publishes this window as the global admin MDI parent. Each new instance replaces the
         ' previous one in that field.
         POSForms.m_GlobalAdminMDIParent = Me

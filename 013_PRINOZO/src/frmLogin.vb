@@ -7,8 +7,8 @@ Public Class frmLogin
 
         pcbBg.Image = My.Resources.Resources.DefaultBackGround
         pcbLogo.Image = My.Resources.Resources.LogoWhite
-        Dramelio.POS.POSFinaSettings.GetFinancialItems(Dramelio.Financial.SettingApplyType.Purchase)
-        Dramelio.POS.POSFinaSettings.GetFinancialItems(Dramelio.Financial.SettingApplyType.Sell)
+        Dramelio.POS.POSFinaSettings.GetFinancialItems(Dramelio.Financial.SettingApplyType.ToInvoice)
+        Dramelio.POS.POSFinaSettings.GetFinancialItems(Dramelio.Financial.SettingApplyType.ToCase)
         ' Rewritten on every start, so the stored path follows the latest launch location.
         SaveSetting("Pos", "General", "Path", Application.StartupPath)
         POSForms.m_Login = Me

@@ -19,8 +19,8 @@ Public Class frmLogin2
         Me.pcbBg.Image = My.Resources.Resources.DefaultBackGround
         Me.pcbLogo.Image = My.Resources.Resources.LogoWhite
         ' Settings are loaded once, at construction, before the form is shown.
-        Call Dramelio.POS.POSFinaSettings.GetFinancialItems(SettingApplyType.POS)
-        Call Dramelio.POS.POSFinaSettings.GetFinancialItems(SettingApplyType.General)
+        Call Dramelio.POS.POSFinaSettings.GetFinancialItems(SettingApplyType.ToCase)
+        Call Dramelio.POS.POSFinaSettings.GetFinancialItems(SettingApplyType.ToInvoice)
         ' Stores the startup path in the per-user VB settings under Pos\General\Path.
         SaveSetting("Pos", "General", "Path", Application.StartupPath)
         Dramelio.POS.UI.Forms.POSForms.m_Login = Me

@@ -339,10 +339,11 @@ namespace Dramelio.Catalog
                 }
             }
 
-            // The result holds the same instances as Items, filtered by an exact match on Active.
+            // The result holds the same instances as Items, filtered by an exact match on Active
+            // (Unspesified takes every item, as the other status filters do).
             foreach (LineItem item in Items)
             {
-                if(item.Active == ItemStatus)
+                if(ItemStatus == ObjectStatus.Unspesified || item.Active == ItemStatus)
                 {
                     tmp1.Add(item);
                 }
@@ -376,7 +377,7 @@ namespace Dramelio.Catalog
 
             foreach (LineItem item in collection)
             {
-                if (item.Active == ItemStatus)
+                if (ItemStatus == ObjectStatus.Unspesified || item.Active == ItemStatus)
                 {
                     tmp1.Add(item);
                 }
@@ -392,6 +393,11 @@ namespace Dramelio.Catalog
         public static ItemsCollection GetItemsByStatus(ObjectStatus ItemStatus, string OrderByExpr, int CategoryID)
         {
             return ItemsCollection.GetItems(ItemStatus,CategoryID, OrderByExpr);
+        }
+
+        public virtual bool Save()
+        {
+            return Save(null);
         }
 
         public virtual bool Save(DataCon dcn)

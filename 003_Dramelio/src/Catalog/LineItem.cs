@@ -23,7 +23,7 @@ namespace Dramelio.Catalog
     /// </summary>
     [Serializable]
     [XmlRoot("LineItems")]
-    [DBTable("LineItems", new string[] { "ID" }, "")]
+    [DBTable("LineItems", new string[] { "ID" }, "", true)]
     public class LineItem : SyncListBASE, ILineItem, IGaBase
     {
         private const string Suffix = "LI";
@@ -127,6 +127,12 @@ namespace Dramelio.Catalog
 
         [DBField("ReorderQty", SqlDbType.Int, false)]
         public virtual int ReorderQTY { get; set; }
+
+        /// <summary>
+        /// The item's ListID in the accounting program, once synced.
+        /// </summary>
+        [DBField("ListID", SqlDbType.VarChar, true)]
+        public virtual string ListID { get; set; }
 
         /// <summary>
         /// The price as a share of the sold item's price, for items sold that way (QuickBooks
@@ -384,7 +390,20 @@ namespace Dramelio.Catalog
 
         public virtual int Save()
         {
-            return Save(null);
+            return Save((DataCon)null);
+        }
+
+        /// <summary>
+        /// Saves the item and sends it to exactly the stations listed ("3,7"; "" for none).
+        /// </summary>
+        public virtual int Save(string Stations)
+        {
+            int result = Save();
+            DbTools.ExecuteNonQuery("Delete from LineItemsStations where LineItemID=@ID", DataCon.ConnectionString, new IDataParameter[] { new SqlParameter("ID", ID) });
+            foreach (string station in (Stations ?? "").Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries))
+                DbTools.ExecuteNonQuery("Insert Into LineItemsStations (LineItemID,StationID) Values(@ID,@StationID)", DataCon.ConnectionString,
+                    new IDataParameter[] { new SqlParameter("ID", ID), new SqlParameter("StationID", AConv.ToInt(station)) });
+            return result;
         }
 
         /// <summary>

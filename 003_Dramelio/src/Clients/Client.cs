@@ -550,9 +550,9 @@ namespace Dramelio.Clients
         {
             ID = reader.GetInt32(0);
             Name = reader.GetString(1);
-            QBName = reader.GetString(2);
+            QBName = reader[2] as string;
             Active = reader.GetBoolean(3);
-            OfficialName = reader.GetString(4);
+            OfficialName = reader[4] as string;
             Type = ((ClientType)(reader.GetInt32(5)));
         }
 

@@ -421,6 +421,12 @@ namespace Dramelio.Common
         {
             return this.ContainsKey(objID) ? this[objID] : null;
         }
+        public static DBImage GetCachedImage(int objid, DbImageType objType)
+        {
+            // Category images have their own cache; the others are item images.
+            return GetCachedImage(objid, objType, objType == DbImageType.Categories ? CacheItemStatusType.CategoriesImages : CacheItemStatusType.LineItemsImages);
+        }
+
         /// <summary>
         /// Returns a DbImage from the cache
         /// </summary>

@@ -40,6 +40,11 @@ namespace Dramelio.CreditCards
             ResponseMsg = "";
         }
 
+        public ePaymentLog(int LogID) : this()
+        {
+            Load(LogID);
+        }
+
         /// <summary>
         /// A request for a charge of Amount on a client's card for a case.
         /// </summary>
@@ -164,7 +169,7 @@ namespace Dramelio.CreditCards
             request.Add("x_delim_data", "TRUE");
             request.Add("x_delim_char", delim);
             request.Add("x_relay_response", "FALSE");
-            request.Add("x_type", Type.ToString());
+            request.Add("x_type", Type == ePTransactionType.Sale ? "AUTH_CAPTURE" : Type.ToString());
             request.Add("x_amount", Math.Round(Amount, 2).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture));
             request.Add("x_description", ServiceDesc ?? "");
             request.Add("x_invoice_num", CaseID.ToString());

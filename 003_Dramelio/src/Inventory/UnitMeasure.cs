@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
+using System.Linq;
 using System.Data.SqlClient;
 using System.Xml.Serialization;
 using Dramelio.Common;
@@ -49,6 +50,19 @@ namespace Dramelio.Inventory
 
         [DBField("UnitMeasureTypeID", SqlDbType.Int, true, false)]
         public virtual int UnitMeasureTypeID { get; set; }
+
+        /// <summary>
+        /// The name of the unit's type, from the cached types; empty when it has none.
+        /// </summary>
+        public virtual string UnitMeaserTypeName
+        {
+            get
+            {
+                UnitMeaserTypeCollection types = Common.Caching.CacheStorage.GetItem<UnitMeaserTypeCollection>(Common.Caching.CacheItemStatusType.UOMTypes);
+                UnitMeaserType type = types == null ? null : types.FirstOrDefault(t => t.UnitMeasureTypeID == UnitMeasureTypeID);
+                return type == null ? "" : type.Name;
+            }
+        }
 
         /// <summary>
         /// The unit cost of the last bill line of an item in this unit, set by GetLastItemPrice.

@@ -46,6 +46,15 @@ namespace Dramelio.Invoices
             if (ParentCase != null) CaseID = ParentCase.ID;
         }
 
+        /// <summary>
+        /// The bill of that code, read whole.
+        /// </summary>
+        public Invoice(string code) : this()
+        {
+            using (var reader = DbTools.ExecuteReader(BaseSelSql + " where Code=@Code", new IDataParameter[] { new SqlParameter("Code", code) }, DataCon.ConnectionString))
+                if (reader.Read()) Fill(reader);
+        }
+
         #region Fields
         [DBField("ID", SqlDbType.Int, false)]
         public virtual int ID { get; set; }

@@ -170,6 +170,11 @@ namespace Dramelio.Reminders
             Load(null);
         }
 
+        public void LoadAll()
+        {
+            Load();
+        }
+
         /// <summary>
         /// Loads every group, each holding only its tasks of the status.
         /// </summary>

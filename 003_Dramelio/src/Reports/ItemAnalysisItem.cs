@@ -27,5 +27,6 @@ namespace Dramelio.Reports
         public string ReorderQty { get; set; }
         public string UnitMeasureID { get; set; }
         public string Description { get; set; }
+        public int Adjustment { get; set; }
     }
 }

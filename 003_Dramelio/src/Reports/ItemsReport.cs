@@ -34,7 +34,7 @@ namespace Dramelio.Reports
         /// <summary>
         /// The parms argument is not used. Queries use BaseParms and the values set on this report.
         /// </summary>
-        public virtual void Search(SqlParameter[] parms)
+        public virtual void Search(SqlParameter[] parms = null)
         {
             switch (Type)
             {

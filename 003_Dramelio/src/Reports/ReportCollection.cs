@@ -133,7 +133,7 @@ namespace Dramelio.Reports
       return ReportsCol;
     }
 
-    public static ReportCollection GetGridReports(ObjectStatus Status)
+    public static ReportCollection GetGridReports(ObjectStatus Status = ObjectStatus.Active)
     {
       ReportCollection ReportsCol = new ReportCollection();
       ReportCollection col = new ReportCollection();
@@ -189,7 +189,7 @@ namespace Dramelio.Reports
       return Temp;
     }
 
-    public static ReportCollection GetChartReports(ObjectStatus Status)
+    public static ReportCollection GetChartReports(ObjectStatus Status = ObjectStatus.Active)
     {
       ReportCollection ReportsCol = new ReportCollection();
       ReportCollection col = new ReportCollection();

@@ -11,6 +11,7 @@ namespace Dramelio.Templates
         InvoiceFull,
         InvoiceWithHeader,
         OnlineCaseNotificationEmail,
-        ItemStationReciept
+        ItemStationReciept,
+        Html
     }
 }

@@ -951,6 +951,15 @@ CREATE TABLE Vendors (
 )
 GO
 
+CREATE TABLE Terms (
+    TermID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Name nvarchar(100) NOT NULL,
+    TermType int NOT NULL DEFAULT 0,
+    IsDefault bit NOT NULL DEFAULT 0,
+    SyncDate datetime NULL
+)
+GO
+
 CREATE TABLE VendorBills (
     BillID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     VendorID int NOT NULL,

@@ -87,6 +87,9 @@ Namespace QBFC7Lib
         ReadOnly Property Quantity As <MarshalAs(UnmanagedType.Interface)> QBFC7Lib.IQBQuanType
         <DispId(11)>
         ReadOnly Property TotalAmount As <MarshalAs(UnmanagedType.Interface)> QBFC7Lib.IQBAmountType
+        ' Read by JobCaseQB as it reads an invoice line.
+        ReadOnly Property ItemRef As QBFC7Lib.IQBBaseRef
+        ReadOnly Property ORRate As QBFC7Lib.IORRate
 
     End Interface
 

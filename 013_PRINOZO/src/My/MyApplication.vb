@@ -36,7 +36,7 @@ Partial Friend Class MyApplication
 #End Region
 
 #Region " My.Application Events"
-    Private Sub BatchOpening()
+    Friend Sub BatchOpening()
 
         ' Customize businessobjects
 
@@ -117,7 +117,7 @@ Partial Friend Class MyApplication
     End Sub
 
     Private Sub CacheInitilization()
-        Dim acc As Account
+        Dim acc As Dramelio.Interfaces.ISystemAccount
         Dim _POSAdminTools As New POSAdminTools
         ' Attached before CheckCache so each cached item type is reported on the splash.
         AddHandler CacheStorage.CachingItem, AddressOf CItems_CachingItem
@@ -239,6 +239,7 @@ Partial Friend Class MyApplication
     End Sub
 
     Private Sub HideSplash()
+        HideProg("")
     End Sub
 
     Private Sub Main()

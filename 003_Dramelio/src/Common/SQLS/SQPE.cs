@@ -123,7 +123,8 @@ namespace Dramelio.Common.SQLS
         /// <summary>
         /// Pinned to 231 so its value does not depend on the members above it.
         /// </summary>
-        TablesOpenedWithTotal = 231
+        TablesOpenedWithTotal = 231,
+        SelectAllEmployeeTimeEntries = 232
     }
 
 

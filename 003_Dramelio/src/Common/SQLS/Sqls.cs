@@ -67,6 +67,8 @@ namespace Dramelio.Common.SQLS
                 // EmployeeTimeEntry.Fill: the time sheet's columns, then the employee's name (8).
                 case SQPE.EmpTimeSheet:
                     return "Select EmployeesTimeSheet.*, Employees.Name EmployeeName from EmployeesTimeSheet Inner Join Employees On Employees.ID = EmployeesTimeSheet.EmployeeID ";
+                case SQPE.SelectAllEmployeeTimeEntries:
+                    return "Select * from EmployeesTimeSheet ";
                 case SQPE.EmpsTimeSheet:
                     return "Select Distinct Employees.* from Employees Inner Join EmployeesTimeSheet On EmployeesTimeSheet.EmployeeID = Employees.ID ";
                 case SQPE.EmpsArchTimeSheet:

@@ -47,9 +47,9 @@ namespace Dramelio.Financial.Accounts
         Credit_Card = CreditCard, Current_Asset = CurrentAssets, Current_Liability = CurrentLiability,
         Expense = Expenses, Fixed_Asset = FixedAsset, Long_Term_Liabilty = LongTermLiability,
         Other_Asset = OtherAsset, Other_Current_Asset = OtherCurrentAssets, Other_Expense = OtherExpense,
-        Other_Income = OtherIncome, Revenue = Income, Capital = Equity, Cash = 60, Accrued_Liability = 61,
+        Other_Income = OtherIncome, Cash = 60, Accrued_Liability = 61,
         Non_Current_Asset = 62, Non_Posting = 63, Other_Current_Liability = 64, Other_Non_Current_Asset = 65,
-        Other_Receivable = 66, NotDefined = 67
+        Other_Receivable = 66, NotDefined = 67, Revenue = 68, Capital = 69
 
     }
 }

@@ -18,7 +18,7 @@ namespace Dramelio.Financial.Accounts
     /// </summary>
     [System.Xml.Serialization.XmlRoot( "SystemAccount" )]
     [System.Serializable]
-    public class SystemAccount : TORVARABase, ISystemAccount, IBaseAccount, IGaBase
+    public class SystemAccount : TORVARABase, ISystemAccount, IBaseAccount, IGaBase, IFinancialAccount
     {
         bool _ExpType;
         int _OtherAccountID;
@@ -115,6 +115,15 @@ namespace Dramelio.Financial.Accounts
                 _account = value;
             }
         }
+
+        // As an account of the chart (an AccountCollection holds it): its ledger account's values.
+        public virtual string AccountNumber { get { return Account.AccountNumber; } set { Account.AccountNumber = value; } }
+        public virtual DocumentType DocumentType { get { return Account.DocumentType; } set { Account.DocumentType = value; } }
+        public virtual ChartAccountType ChartAccountType { get { return Account.ChartAccountType; } set { Account.ChartAccountType = value; } }
+        public virtual int ParentID { get { return Account.ParentID; } set { Account.ParentID = value; } }
+        public virtual bool Active { get { return Account.Active; } set { Account.Active = value; } }
+        public virtual string DisplayName { get { return Account.DisplayName; } }
+        int IBaseAccount.Save(DataCon dcon) { Save(dcon); return 1; }
 
 
 

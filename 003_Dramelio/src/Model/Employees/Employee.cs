@@ -105,6 +105,11 @@ namespace Dramelio.Model.Employees
         }
 
         public virtual Account Account { get { return _account ?? (_account = new Account(ID)); } }
+        public virtual decimal Balance { get { return Account.Balance; } }
+        /// <summary>
+        /// Free text a screen shows beside the employee (not stored).
+        /// </summary>
+        public virtual string Desc { get; set; }
 
         public virtual AddressBook Info { get { return _info ?? (_info = new AddressBook(ID, ContactInfoType.Employee, AddressType.General, null)); } }
 

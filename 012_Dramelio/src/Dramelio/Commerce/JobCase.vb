@@ -195,7 +195,7 @@ Namespace Dramelio.Commerce
                             End If
                             '---
                             If Not CrRet.ORInvoiceLineRetList.GetAt(i) Is Nothing Then
-                                If Not CrRet.ORInvoiceLineRetList.GetAt(i).InvoiceLineGroupRet.Desc.FullName Is Nothing Then
+                                If Not CrRet.ORInvoiceLineRetList.GetAt(i).InvoiceLineGroupRet.Desc Is Nothing Then
                                     If Not CrRet.ORInvoiceLineRetList.GetAt(i).InvoiceLineRet.Desc.GetValue Is Nothing Then
                                         sfQBDesc = CrRet.ORInvoiceLineRetList.GetAt(i).InvoiceLineGroupRet.Desc.GetValue
                                     End If
@@ -218,7 +218,7 @@ Namespace Dramelio.Commerce
                             '-
 
                             If Not CrRet.ORInvoiceLineRetList.GetAt(i) Is Nothing Then
-                                If Not CrRet.ORInvoiceLineRetList.GetAt(i).InvoiceLineGroupRet.TotalAmount.FullName Is Nothing Then
+                                If Not CrRet.ORInvoiceLineRetList.GetAt(i).InvoiceLineGroupRet.TotalAmount Is Nothing Then
                                     dbQBAmt = CrRet.ORInvoiceLineRetList.GetAt(i).InvoiceLineGroupRet.TotalAmount.GetValue
 
                                 End If

@@ -9,7 +9,7 @@ Namespace Dramelio.Common
 
             Dim jc As New Dramelio.Commerce.JobCasesQB
 
-            jc = Dramelio.Order.JobCaseCollection.Search(Today.AddDays(-600), Today, Nothing, 0, "", "", 0, "", 0, CaseStatus.[Nothing], CaseSource.Everything, "", System.Web.UI.WebControls.SortDirection.Descending, False, 10, -1)
+            jc.AddRange(Dramelio.Order.JobCaseDataSource.Search(New Dramelio.Order.JobCaseFilter, 10, 0, "Cases.ID Desc"))
 
             jc.PrintDebugTest("D:\Projects\WebSite\JobCases\invs\SearchCases.pdf", Templates.TemplateType.Html, False, Templates.TemplateExportType.PDF)
 

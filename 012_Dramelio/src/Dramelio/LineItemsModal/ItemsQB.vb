@@ -158,6 +158,7 @@ Namespace Dramelio.LineItemsModal
                         End If
                     End If
                     If Not QBItem.ItemServiceRet.ListID Is Nothing Then
+                        It.ListID = QBItem.ItemServiceRet.ListID.GetValue
                     End If
 
                 Case QBFC7Lib.ENORItemRet.orirItemOtherChargeRet
@@ -187,6 +188,7 @@ Namespace Dramelio.LineItemsModal
                         End If
                     End If
                     If Not QBItem.ItemOtherChargeRet.ListID Is Nothing Then
+                        It.ListID = QBItem.ItemOtherChargeRet.ListID.GetValue
                     End If
                 Case QBFC7Lib.ENORItemRet.orirItemSalesTaxRet
                     itInDb = CheckExist(QBItem)
@@ -212,6 +214,7 @@ Namespace Dramelio.LineItemsModal
                         It.Description = QBItem.ItemSalesTaxRet.ItemDesc.GetValue
                     End If
                     If Not QBItem.ItemSalesTaxRet.ListID Is Nothing Then
+                        It.ListID = QBItem.ItemSalesTaxRet.ListID.GetValue
                     End If
                 Case QBFC7Lib.ENORItemRet.orirItemDiscountRet
 
@@ -233,12 +236,17 @@ Namespace Dramelio.LineItemsModal
                         It.Description = QBItem.ItemDiscountRet.ItemDesc.GetValue
                     End If
                     If Not QBItem.ItemDiscountRet.ListID Is Nothing Then
+                        It.ListID = QBItem.ItemDiscountRet.ListID.GetValue
                     End If
                 Case Else
                     Return Nothing
             End Select
             Return It
         End Function
+        ''' <summary>Without a session: SyncQB opens one itself.</summary>
+        Public Sub SyncQB()
+            SyncQB(Nothing)
+        End Sub
         Public Sub SyncQB(ByVal Sm As QBFC7Lib.QBSessionManager) Implements IQBSync.SyncQB
             Dim res As Integer = 0
             Dim m_Items As Catalog.ItemsCollection
@@ -260,7 +268,7 @@ Namespace Dramelio.LineItemsModal
                 ' A fresh table is filled so that rows from a previous sync are not mixed into
                 ' this one.
                 Catalog.ItemsCollection.AllItems = New DataTable
-                Fill(Catalog.ItemsCollection.AllItems, Sqls.GetIt(Catalog.Catalog.Sqlpe.SelectAll), GetConnectionString)
+                Fill(Catalog.ItemsCollection.AllItems, Sqls.GetIt(SQPE.BaseItemsSQL), GetConnectionString)
                 QbExtraItems = New ArrayList
                 m_Items = New Catalog.ItemsCollection
                 sp = False
@@ -270,11 +278,11 @@ Namespace Dramelio.LineItemsModal
                 Dim _I As Integer = 0
                 ' The total covers both passes. For example, 40 database rows and 25 QuickBooks
                 ' items report 65.
-                RaiseEvent SyncStart(Nothing, Catalog.ItemsCollection.AllItems.Rows.Count + QBItemList.Count)
+                RaiseEvent SyncStart(Nothing, Catalog.ItemsCollection.AllItems.Rows.Count + If(QBItemList IsNot Nothing, QBItemList.Count, 0))
                 ' This splits database rows into those with no QuickBooks match (NewItems) and
                 ' those whose QuickBooks item was found (QBItems).
                 For Each Drw As DataRow In Catalog.ItemsCollection.AllItems.Rows
-                    Qbioritem = CheckExist(Drw("Name"), Drw("ListID"))
+                    Qbioritem = CheckExist(Drw("Name").ToString.ToLower.Trim, Drw("ListID").ToString)
                     _I = _I + 1
                     If Qbioritem Is Nothing Then
                         RaiseEvent SyncingItem(Nothing, _I, Catalog.ItemsCollection.AllItems.Rows.Count, "Adding To Db Items")
@@ -389,11 +397,11 @@ Namespace Dramelio.LineItemsModal
 
                     Next
                     ind = 0
-                    For Each Drw As DataRow In ItemsQbNotInDb
+                    For Each ItDb As QBFC7Lib.IORItemRet In ItemsQbNotInDb
                         ind = ind + 1
                         RaiseEvent SyncingItem(Nothing, ind, ItemsQbNotInDb.Count, "Updating Qb Item")
-                        Dim ItDb = CheckExist(Drw("Name"), Drw("ListID"))
                         Dim Item = GetItemFromQBItem(ItDb)
+                        If Item Is Nothing Then Continue For
                         Item.SyncType = SyncType
                         Item.Save()
                     Next
@@ -445,11 +453,11 @@ Namespace Dramelio.LineItemsModal
                         Next
 
                         ind = 0
-                        For Each Drw As DataRow In ItemsQbNotInDb
+                        For Each ItDb As QBFC7Lib.IORItemRet In ItemsQbNotInDb
                             ind = ind + 1
                             RaiseEvent SyncingItem(Nothing, ind, ItemsQbNotInDb.Count, "Updating Qb Item")
-                            Dim ItDb = CheckExist(Drw("Name"), Drw("ListID"))
                             Dim Item = GetItemFromQBItem(ItDb)
+                            If Item Is Nothing Then Continue For
                             Item.SyncType = SyncType
                             Item.Save()
                         Next
@@ -538,7 +546,7 @@ er:         If Not Silent Then
                     Name = It.ItemSalesTaxRet.Name.GetValue
                     ListID = It.ItemSalesTaxRet.ListID.GetValue
             End Select
-            Dim sql As String = Sqls.GetIt(Catalog.Catalog.Sqlpe.SelectIdentity) & "  where Name =@name or ListID=@ListID"
+            Dim sql As String = Sqls.GetIt(SQPE.BaseItemsSQL) & "  where Name =@name or ListID=@ListID"
             Dim PrmName As New SqlParameter("Name", Name)
             Dim ListIDP As New SqlParameter("ListID", ListID)
             Dim Rd As IDataReader = ExecuteReader(sql, New SqlParameter() {PrmName, ListIDP}, GetConnectionString)

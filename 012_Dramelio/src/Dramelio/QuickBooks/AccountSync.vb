@@ -87,7 +87,7 @@ Public Class AccountSync
         Return Nothing
     End Function
 
-    Public Property SyncType As SyncType
+    Public Property SyncType As SyncType Implements IQBSyncObject.SyncType
         Get
             Return m_SyncType
         End Get
@@ -108,7 +108,7 @@ Public Class AccountSync
         End Get
     End Property
 
-    Public Property SyncLog As String
+    Public Property SyncLog As String Implements IQBSyncObject.SyncLog
         Get
             Return m_SyncLog
         End Get
@@ -322,7 +322,7 @@ Public Class AccountSync
             SyncDBObject(SM, SysAcc)
             ' The total counts both lists, so a later QuickBooks pass continues the same progress
             ' bar. With 5 database accounts and 20 QuickBooks accounts, the total is 25.
-            RaiseEvent SyncingItem(SysAcc, DBAcc.IndexOf(SysAcc), DBAcc.Count + CInt(IIf(QBAcc Is Nothing, 0, QBAcc.Count)), "Syncing Accounts")
+            RaiseEvent SyncingItem(SysAcc, DBAcc.IndexOf(SysAcc), DBAcc.Count + If(QBAcc Is Nothing, 0, QBAcc.Count), "Syncing Accounts")
         Next
         If SyncType = SyncType.DBMaster Then Return
         If QBAcc IsNot Nothing Then

@@ -46,7 +46,7 @@ Namespace Dramelio.QuickBooks
 
         End Sub
 
-        Public Property SyncType As SyncType
+        Public Property SyncType As SyncType Implements IQBSyncObject.SyncType
             Get
                 Return m_SyncType
             End Get
@@ -66,7 +66,7 @@ Namespace Dramelio.QuickBooks
             End Get
         End Property
 
-        Public Property SyncLog As String
+        Public Property SyncLog As String Implements IQBSyncObject.SyncLog
             Get
                 Return m_SyncLog
             End Get

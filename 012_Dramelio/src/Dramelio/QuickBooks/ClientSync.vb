@@ -48,7 +48,7 @@ Public Class ClientSync
         End Get
     End Property
 
-    Public Property SyncLog As String
+    Public Property SyncLog As String Implements IQBSyncObject.SyncLog
         Set(ByVal value As String)
             m_SyncLog = value
         End Set
@@ -57,7 +57,7 @@ Public Class ClientSync
         End Get
     End Property
 
-    Public Property SyncType As SyncType
+    Public Property SyncType As SyncType Implements IQBSyncObject.SyncType
         Set(ByVal value As SyncType)
             m_SyncType = value
         End Set
@@ -211,6 +211,11 @@ Public Class ClientSync
 
     End Sub
 
+    ''' <summary>Without a session: SyncQB opens one itself.</summary>
+    Sub SyncQB()
+        SyncQB(Nothing)
+    End Sub
+
     Sub SyncQB(ByVal SM As QBFC7Lib.QBSessionManager) Implements IQBSync.SyncQB, IQBSyncObject.SyncQB
         MyBase.LoadUnSynced()
         QBManger = SM
@@ -224,10 +229,10 @@ Public Class ClientSync
 
             If SM Is Nothing Then
                 Dim ff As New Guid("FC3C4882-C13E-46E7-96F1-CEE3133207B7")
-                ' When no session manager is passed in, one is created through COM from this class
-                ' ID and opened here.
-                SM = Activator.CreateInstance(Type.GetTypeFromCLSID(ff))
-                QbServices.OpenQBSession(SM)
+                ' When no session manager is passed in, one (the class with this class ID) is
+                ' created and opened here.
+                SM = New QBFC7Lib.QBSessionManager
+                QBManger = QbServices.OpenQBSession(SM)
             End If
 
             QBClients = QbServices.getQBCustomers(Nothing)
@@ -247,8 +252,8 @@ Public Class ClientSync
                 ' Finished label jumps on into the export block, so both directions run in one
                 ' call.
                 Case SyncType.QBMaster, SyncType.SyncTwoWaysQBMaster
-                    If QBClients Is Nothing Then GoTo Finished
 ContinueImport:
+                    If QBClients Is Nothing Then GoTo Finished
                     For i = 0 To QBClients.Count - 1
                         ' Cancelling jumps to Finished, which in two-way QB-master mode still
                         ' enters the export block. There the first pass sees CancelReq and jumps

@@ -14,7 +14,7 @@ Namespace Dramelio.QuickBooks
         Dim DBEmps As Employees.EmployeeCollection
         Dim QBEmps As IEmployeeRetList
         Dim m_SyncLog As String
-        Public Property SyncLog As String
+        Public Property SyncLog As String Implements IQBSyncObject.SyncLog
             Get
                 Return m_SyncLog
             End Get
@@ -297,7 +297,7 @@ Namespace Dramelio.QuickBooks
         End Sub
 
         Dim m_SyncType As SyncType
-        Public Property SyncType As SyncType
+        Public Property SyncType As SyncType Implements IQBSyncObject.SyncType
             Get
                 Return m_SyncType
             End Get

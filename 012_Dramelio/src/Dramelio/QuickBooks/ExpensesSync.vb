@@ -39,7 +39,7 @@ Namespace Dramelio.QuickBooks
         End Sub
 
         Dim m_SyncType As SyncType
-        Public Property SyncType As SyncType
+        Public Property SyncType As SyncType Implements IQBSyncObject.SyncType
             Get
                 Return m_SyncType
             End Get
@@ -49,7 +49,7 @@ Namespace Dramelio.QuickBooks
         End Property
 
         Dim m_SyncLog As String
-        Public Property SyncLog As String
+        Public Property SyncLog As String Implements IQBSyncObject.SyncLog
             Get
                 Return m_SyncLog
             End Get

@@ -303,8 +303,8 @@ Public Class ItemSync
             If Me.Type = Catalog.LineItemType.Bundle Or Me.Type = Catalog.LineItemType.Tax _
              Or Me.Type = Catalog.LineItemType.SetItem Or Type = Catalog.LineItemType.InventoryGroup _
              Or Type = Catalog.LineItemType.FeeItem Then Exit Sub
-            ' Items whose SyncType marks the database as master are not pushed to QuickBooks.
-            If Me.SyncType = QuickBooks.SyncType.DBMaster Or Me.SyncType = QuickBooks.SyncType.SyncTwoWaysDBMaster Then
+            ' Items are not pushed when QuickBooks alone is master.
+            If Me.SyncType = QuickBooks.SyncType.QBMaster Then
                 Exit Sub
             End If
 
@@ -868,7 +868,7 @@ Public Class ItemSync
         Get
             ' The account name is read once and cached. Later changes to CostAccountID are not
             ' reflected.
-            If m_COGSACCOUNT Is Nothing Then m_COGSACCOUNT = (New Financial.Accounts.Account(CostAccountID)).Account.Name
+            If m_COGSACCOUNT Is Nothing Then m_COGSACCOUNT = (New Financial.Accounts.Account(CostAccountID)).Name
             Return m_COGSACCOUNT
         End Get
     End Property

@@ -33,7 +33,7 @@ Public Class JournalEntrySync
         End Try
     End Sub
 
-    Public Property SyncType As SyncType
+    Public Property SyncType As SyncType Implements IQBSyncObject.SyncType
         Get
             Return m_SyncType
         End Get
@@ -54,7 +54,7 @@ Public Class JournalEntrySync
         End Get
     End Property
 
-    Public Property SyncLog As String
+    Public Property SyncLog As String Implements IQBSyncObject.SyncLog
         Get
             Return m_SyncLog
         End Get

@@ -8,6 +8,8 @@ Namespace Dramelio.QuickBooks
 		Sub SyncSAP()
 		ReadOnly Property SyncedItems As Int32
 		ReadOnly Property FailedItems As Int32
+		Property SyncType As SyncType
+		Property SyncLog As String
 		Event SyncStart(ByVal sender As Object, ByVal ItemsCount As Int32)
 		''' <summary>
 		''' ItemIndex and ItemsCount allow per-item progress reporting.
@@ -20,5 +22,27 @@ Namespace Dramelio.QuickBooks
 		SyncTwoWaysDBMaster
 		QBMaster
 		DBMaster
+		Updated_Item
+		DuplicateCheck
+		DeActive
+		Both
+		which_Update
+		AddNew
+		DBtoQB
+		QBtoDB
+		MasterDB
+		Newest
+		Oldest
+		DeleteQuickBooks
+		ModifyQuickBooks
+		FromQbToGA
+		AddQuickbooks
+		UpdateDrameLioToQuickBooks
+		UpdateQbToDramelio
+		UpdateBoth
+		ViewChangedRecords
+		' The admin center's names: an import takes QuickBooks as master, a two-way sync the database.
+		Import = QBMaster
+		Bidirectional = SyncTwoWaysDBMaster
 	End Enum
 End Namespace

@@ -53,7 +53,7 @@ Public Class TxnSync
         RefNumberRangeFilter
     End Enum
 
-    Public Property SyncLog() As String
+    Public Property SyncLog() As String Implements IQBSyncObject.SyncLog
         Get
 
         End Get
@@ -315,7 +315,7 @@ Public Class TxnSync
 
     End Sub
 
-    Public Property SyncType() As SyncType
+    Public Property SyncType() As SyncType Implements IQBSyncObject.SyncType
         Get
 
         End Get

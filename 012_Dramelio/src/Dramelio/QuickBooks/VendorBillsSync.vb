@@ -86,7 +86,7 @@ Namespace Dramelio.QuickBooks
 		''' </summary>
 		''' <value>String</value>
 		''' <returns>String</returns>
-		Public Property SyncLog() As String
+		Public Property SyncLog() As String Implements IQBSyncObject.SyncLog
 			Get
 				Return m_SyncLog
 			End Get
@@ -99,7 +99,7 @@ Namespace Dramelio.QuickBooks
 		''' </summary>
 		''' <value>SyncType</value>
 		''' <returns>SyncType</returns>
-		Public Property SyncType() As SyncType
+		Public Property SyncType() As SyncType Implements IQBSyncObject.SyncType
 			Get
 				Return m_SyncType
 			End Get

@@ -251,7 +251,7 @@ Namespace Dramelio.QuickBooks
 
 #Region "Properties"
 
-		Public Property SyncLog() As String
+		Public Property SyncLog() As String Implements IQBSyncObject.SyncLog
 			Get
 				Return m_SyncLog
 			End Get
@@ -259,7 +259,7 @@ Namespace Dramelio.QuickBooks
 				m_SyncLog = Value
 			End Set
 		End Property
-		Public Property SyncType() As SyncType
+		Public Property SyncType() As SyncType Implements IQBSyncObject.SyncType
 			Get
 				Return m_SyncType
 			End Get
@@ -307,7 +307,7 @@ Namespace Dramelio.QuickBooks
 				SyncDBObject(SM, curEmployee)
 				' The progress total counts both lists, for example 3 database vendors and 5
 				' QuickBooks vendors give 8. Database vendors report positions 0 to 2.
-				RaiseEvent SyncingItem(curEmployee, Me.DBVendors.IndexOf(curEmployee), DBVendors.Count + IIf(QBVendors Is Nothing, 0, QBVendors.Count), "Syncing Vendor")
+				RaiseEvent SyncingItem(curEmployee, Me.DBVendors.IndexOf(curEmployee), DBVendors.Count + If(QBVendors Is Nothing, 0, QBVendors.Count), "Syncing Vendor")
 			Next
 			' For DBMaster, the QuickBooks vendors are not visited.
 			If Me.SyncType = SyncType.DBMaster Then

@@ -26,7 +26,7 @@ Public Class PaymentSync
 
         End Try
     End Sub
-    Public Property SyncType() As SyncType
+    Public Property SyncType() As SyncType Implements IQBSyncObject.SyncType
         Get
             Return m_SyncType
         End Get
@@ -44,7 +44,7 @@ Public Class PaymentSync
             Return m_SyncedItems
         End Get
     End Property
-    Public Property SyncLog() As String
+    Public Property SyncLog() As String Implements IQBSyncObject.SyncLog
         Get
             Return m_SyncLog
         End Get
@@ -277,7 +277,7 @@ Public Class PaymentSync
             ToAccountName = Nothing
             ' The variant ids are the payment id with 5 or 3 appended. For example, payment 12
             ' looks up 125 and 123. When several rows match, the last one read wins.
-            Dim I As IDataReader = Dramelio.Data.Tools.DBFunctions.ExecuteReader("Select AccountName From Txns Inner Join Accounts On Accounts.AccountId = Txns.AccountID where VariantID In(" & CasePaymentID & "5," & CasePaymentID & "3)", Nothing, Dramelio.Common.Services.GetConnectionString)
+            Dim I As IDataReader = Dramelio.Data.Tools.DbTools.ExecuteReader("Select AccountName From Txns Inner Join Accounts On Accounts.AccountId = Txns.AccountID where VariantID In(" & CasePaymentID & "5," & CasePaymentID & "3)", Nothing, Dramelio.Common.Services.GetConnectionString)
             Try
                 While I.Read
                     ToAccountName = I.GetString(0)

@@ -42,9 +42,9 @@ Namespace Dramelio.Commerce.Invoicing
             Try
                 Dim sessionManagerGuid As Guid
                 sessionManagerGuid = New Guid("FC3C4882-C13E-46E7-96F1-CEE3133207B7")
-                ' The session manager is created from its CLSID, so an unregistered SDK fails here
-                ' and is handled by the Catch below.
-                sessionManager = Activator.CreateInstance(Type.GetTypeFromCLSID(sessionManagerGuid))
+                ' The session manager class carries this CLSID; a missing SDK fails here and is
+                ' handled by the Catch below.
+                sessionManager = New QBSessionManager
 
                 QbServices.OpenQBSession(sessionManager)
 
@@ -67,10 +67,10 @@ Namespace Dramelio.Commerce.Invoicing
                 Using RD = ExecuteReader("Select * from SynItems where Synced=0 and txnID <> '' and TxnID <> '0' ", Nothing, GetConnectionString())
                     While (RD.Read())
                         Try
-                            If RD("Action") = SyncAction.QBDeleted Then
+                            If RD("Action") = EnforceSyncAction.Delete Then
                                 Dim QbI = New InvoiceQB(Parent) : QbI.Log += "Enforce QbDeleteting"
                                 If QbI.QBDeleteInvoice(msgSetRequest, sessionManager, RD("TxnID")) Then
-                                    ExecuteNonQuery("Update SynItems Set Synced=1 , SyncDate=@SyncDate", GetConnectionString(), New SqlClient.SqlParameter("SyncDate", Today))
+                                    ExecuteNonQuery("Update SynItems Set Synced=1 , SyncDate=@SyncDate", GetConnectionString(), {New SqlClient.SqlParameter("SyncDate", Today)})
                                     ' The deleted invoice is reloaded by code, marked not exported
                                     ' and added to this collection, so the loop below sends it
                                     ' again.

@@ -1,0 +1,24 @@
+''' <summary>
+''' The accounting window (header Tasks): the accounts summary and the accounting settings list
+''' (drawers, safes, receipt printer, charges, taxes and payment methods) on two pages.
+''' </summary>
+Public Class frmAdminAccountent
+    Inherits Dramelio.POS.UI.Forms.frmMaster
+
+    Friend AccountingCenter As New Admin.AdminAccountingCenter
+    Friend Settings As New GASettings
+
+    Public Sub New()
+        Dim tabs As New TabControl
+        tabs.Dock = DockStyle.Fill
+        tabs.TabPages.Add("Accounting")
+        tabs.TabPages.Add("Settings")
+        AccountingCenter.Dock = DockStyle.Fill
+        Settings.Dock = DockStyle.Fill
+        tabs.TabPages(0).Controls.Add(AccountingCenter)
+        tabs.TabPages(1).Controls.Add(Settings)
+        Controls.Add(tabs)
+        Text = "Accounting"
+        DisposeForm = False
+    End Sub
+End Class

@@ -1,0 +1,72 @@
+Imports Dramelio.Data
+Imports Dramelio.Financial.Accounts
+Imports Dramelio.POS.Controls.Admin
+Imports Xunit
+
+''' <summary>
+''' The accounting panels of the admin center (007) against the SQL Server stand-in.
+''' </summary>
+<Collection("db")>
+Public Class AdminAccountingTests
+
+    Friend Shared Sub UseDatabase()
+        DataCon.ConnectionString = Environment.GetEnvironmentVariable("POS_CONNECTION_STRING")
+        Assert.False(String.IsNullOrEmpty(DataCon.ConnectionString), "POS_CONNECTION_STRING is not set")
+        Dramelio.Common.Services.ConnectionString = DataCon.ConnectionString
+        Dramelio.Common.Services.CurrentCompanyID = 1
+        Dramelio.Model.Employees.Employee.AuthnicateUser("1")
+    End Sub
+
+    ''' <summary>
+    ''' Closes the message box the next action shows, answering with the given button.
+    ''' </summary>
+    Friend Shared Sub AnswerNextMessage(ByVal caption As String)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Dim b As Dramelio.Controls.gButton = FindAll(Of Dramelio.Controls.gButton)(Dramelio.POS.UI.Forms.GAMsgBox.this).First(Function(x) x.Visible AndAlso x.Text.Trim.Equals(caption, StringComparison.OrdinalIgnoreCase))
+                               Raise(b, "OnClick", EventArgs.Empty)
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>
+    ''' The control of a panel by its designer name.
+    ''' </summary>
+    Friend Shared Function Part(Of T As Control)(ByVal panel As Control, ByVal name As String) As T
+        Return DirectCast(DirectCast(panel, Control).Controls.Find(name, True).Single, T)
+    End Function
+
+    Private Shared Function NewAccount() As Integer
+        Dim acc As New Account With {.AccountName = "acc" & Guid.NewGuid.ToString("N").Substring(0, 6), .Active = True}
+        acc.Save()
+        Return acc.AccountID
+    End Function
+
+    ''' <summary>
+    ''' A tap on the picker's button of the item.
+    ''' </summary>
+    Private Shared Sub Pick(ByVal panel As Control, ByVal selector As String, ByVal id As Integer)
+        Part(Of Dramelio.POS.Controls.SelectorBLK)(panel, selector).butn_clicked(New Button With {.Tag = id}, EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub TransferFundsMovesTheAmountFromOneAccountToTheOtherAndNeedsBothAccounts()
+        UseDatabase()
+        Dim accFrom As Integer = NewAccount(), accTo As Integer = NewAccount()
+        Dim blk As New AccDepositBlk
+        Using f As Form = ShowOnForm(blk)
+            ' Only the target picked: the deposit is refused with a message.
+            Pick(blk, "selTo", accTo)
+            AnswerNextMessage("OK")
+            Raise(Part(Of Control)(blk, "btnDone"), "OnClick", EventArgs.Empty)
+            Assert.Equal(0D, Accountant.GetAccountBalance(accTo))
+
+            Pick(blk, "selFrom", accFrom)
+            Part(Of Dramelio.Controls.gKeyPad)(blk, "kpValue").Value = 25D
+            Raise(Part(Of Control)(blk, "btnDone"), "OnClick", EventArgs.Empty)
+            Assert.Equal(25D, Math.Abs(Accountant.GetAccountBalance(accTo)))
+            Assert.Equal(-Accountant.GetAccountBalance(accFrom), Accountant.GetAccountBalance(accTo))
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,38 @@
+Imports Dramelio.Model.Employees
+Imports Dramelio.POS.Controls.Admin
+Imports Xunit
+
+''' <summary>
+''' The employee panels of the admin center (007) against the SQL Server stand-in.
+''' </summary>
+<Collection("db")>
+Public Class AdminEmployeeTests
+
+    <Fact>
+    Public Sub TimeSheetShowsTheHoursTheEmployeeWorked()
+        AdminAccountingTests.UseDatabase()
+        Dim emp As New Employee With {.Name = "ts" & Guid.NewGuid.ToString("N").Substring(0, 6), .HourlyRate = 10}
+        emp.Save()
+        emp.ClockIn()
+        Dramelio.Data.Tools.DbTools.ExecuteNonQuery("Update EmployeesTimeSheet Set ClockIn=@In Where EmployeeID=@ID", Dramelio.Data.DataCon.ConnectionString,
+            New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("In", Now.AddHours(-3)), New System.Data.SqlClient.SqlParameter("ID", emp.ID)})
+        emp.ClockOut()
+
+        Dim viewer As New EmployeeTimeSheetViewer
+        Using f As Form = ShowOnForm(viewer)
+            Dim opt = AdminAccountingTests.Part(Of Dramelio.POS.UI.ReporterOptionsV2)(viewer, "rptOption")
+            opt.Type = Dramelio.POS.UI.ReporterOptions.OptionType.Interval
+            opt.StartDate = Today.AddDays(-1)
+            opt.EndDate = Today
+            ' The current business day: entries no business day holds yet.
+            AdminAccountingTests.Part(Of CheckBox)(viewer, "chkArch").Checked = True
+            AdminAccountingTests.Part(Of ComboBox)(viewer, "cboEmps").SelectedValue = emp.ID
+            Application.DoEvents()
+
+            Dim grid = AdminAccountingTests.Part(Of DataGridView)(viewer, "gvTimeSheet")
+            Dim entry As EmployeeTimeEntry = DirectCast(Assert.Single(grid.Rows.Cast(Of DataGridViewRow)).DataBoundItem, EmployeeTimeEntry)
+            Assert.Equal(emp.ID, entry.EmployeeID)
+            Assert.Equal(3D, Math.Round(entry.TotalHours, 1))
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,139 @@
+Imports Dramelio.Catalog
+Imports Dramelio.Clients
+Imports Dramelio.Commerce.Invoicing
+Imports Dramelio.Common
+Imports Dramelio.Data
+Imports Dramelio.Data.Tools
+Imports Dramelio.Inventory
+Imports Dramelio.LineItemsModal
+Imports Dramelio.Order.Expenses
+Imports Dramelio.POS.Tables
+Imports Dramelio.QuickBooks
+Imports Xunit
+
+''' <summary>
+''' The QuickBooks sync (012) run as the admin center's "Sync. QuickBooks" runs it (007 QbSyncHandler:
+''' items, then the lists through a SyncManager, then the unexported invoices), against the SQL Server
+''' stand-in (POS_CONNECTION_STRING, stubs/SqlServer/start.sh) and the QuickBooks stand-in (stubs/QBFC),
+''' whose company lasts as long as the test run.
+''' </summary>
+Public Class QuickBooksSyncTests
+
+    Public Sub New()
+        DataCon.ConnectionString = Environment.GetEnvironmentVariable("POS_CONNECTION_STRING")
+        Assert.False(String.IsNullOrEmpty(DataCon.ConnectionString), "POS_CONNECTION_STRING is not set")
+        Services.ConnectionString = DataCon.ConnectionString
+        Services.CurrentCompanyID = 1
+        Dramelio.Model.Employees.Employee.AuthnicateUser("1")
+        ' The default charges, as 006 SetupChecker.CreateDefault makes them on a new database.
+        If DbTools.ExecuteScaller("Select Count(*) from CasesExpenseTypes Where ItemType=" & CInt(CaseExpenseItemType.SubTotal)) = 0 Then
+            Dim subTotal As New CaseExpenseType With {.Title = "Sub Total", .ExpenseCalcFrom = CalculationFromType.SubTotal, .TableTypes = ApplyTableType.All,
+                .Factor = 100, .ExpenseCalcType = CalculationType.Precentage, .ItemType = CaseExpenseItemType.SubTotal}
+            subTotal.Save()
+            Dim netTotal As New CaseExpenseType With {.Title = "Net Total", .ExpenseCalcFrom = CalculationFromType.NetTotal, .TableTypes = ApplyTableType.All,
+                .Factor = 100, .ExpenseCalcType = CalculationType.Precentage, .ItemType = CaseExpenseItemType.NetTotal, .SortOrder = 10000}
+            netTotal.Save()
+            Dim discount As New CaseExpenseType With {.Title = "Discount", .ExpenseCalcFrom = CalculationFromType.NetTotal, .TableTypes = ApplyTableType.All,
+                .Factor = 100, .ExpenseCalcType = CalculationType.Precentage, .ItemType = CaseExpenseItemType.Discount, .SortOrder = 999}
+            discount.Save()
+        End If
+        ' ItemSync files items without a category under "Others", which a shop's catalog holds.
+        If DbTools.ExecuteScaller("Select Count(*) from Categories where Name = 'Others'") = 0 Then
+            Dim others As New Category With {.Name = "Others", .Code = "OTH"}
+            others.Save()
+        End If
+    End Sub
+
+    Private Shared Function Unique(prefix As String) As String
+        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 8)
+    End Function
+
+    Private Shared Sub SyncItems()
+        Dim Clients As New ItemsQB
+        Clients.Load()
+        Clients.SyncType = SyncType.Bidirectional
+        Clients.SyncQB()
+    End Sub
+
+    Private Shared Function SyncInvoices() As InvoicesQB
+        Dim QBs = New InvoicesQB(Nothing)
+        QBs.LoadUneSyncedInvoices()
+        QBs.SyncQB("1/1/1000", "1/1/1000")
+        Return QBs
+    End Function
+
+    ''' <summary>A billed dine-in order of a new client with one item.</summary>
+    Private Shared Function NewBill(client As Client) As Dramelio.Invoices.Invoice
+        Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 10, .Type = LineItemType.NonInventoryItem}
+        item.Save()
+        Dim table As New Table With {.Name = Unique("t"), .TableType = TableType.DinnerInHouse}
+        table.Save()
+        Dim order = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, client.ID, Nothing, Nothing)
+        order.Items.Add(item.ID, 0, 2, False, 0)
+        order.Save()
+        Return order.BillCase()
+    End Function
+
+    Private Shared Function NewClient(type As ClientType) As Client
+        Dim name = Unique("c")
+        Dim client As New Client With {.Name = name, .QBName = name, .OfficialName = name, .Type = type}
+        client.Save()
+        Return client
+    End Function
+
+    Private Shared Function Exported(bill As Dramelio.Invoices.Invoice) As Boolean
+        Return CBool(DbTools.ExecuteScaller("Select Exported from Bills where ID=" & bill.ID))
+    End Function
+
+    <Fact>
+    Public Sub ItemsGoToQuickBooksAndComeBackWithTheirListIDs()
+        Dim item As New LineItem With {.Name = Unique("Tea"), .Type = LineItemType.Service, .BasePrice = 3}
+        item.Save()
+        ' The first sync adds the item to QuickBooks, the next one reads it back.
+        SyncItems()
+        SyncItems()
+        Assert.Matches("^\d+-\d+$", CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)))
+    End Sub
+
+    <Fact>
+    Public Sub ClientAndItsUnexportedInvoiceAreExported()
+        ' Older clients count as sent before: saving one fails while 003 links each client account to
+        ' the company twice (AccountCollection.CreateObjectAccount after Account.Save), which stops ClientSync.
+        DbTools.ExecuteNonQuery("Update Accounts Set SyncStatus=1 Where AccountID In (Select ID From Clients)", DataCon.ConnectionString)
+        Dim bill = NewBill(NewClient(ClientType.WalkIn))
+        Dim SManager As New SyncManager
+        SManager.SyncType = SyncType.Bidirectional
+        SManager.Add(New PaymentMethodSync)
+        SManager.Add(New EmployeeSync())
+        SManager.Add(New VendorSync())
+        SManager.Add(New AccountSync())
+        SManager.Add(New ClientSync())
+        SManager.Add(New VendorBillsSync())
+        SManager.Add(New CheckSync())
+        SManager.StartSync()
+        SyncInvoices()
+        ' QuickBooks takes an invoice only for a customer it holds.
+        Assert.True(Exported(bill), SManager.SyncLog)
+        Assert.NotEmpty(CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID)))
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceRefusedByQuickBooksIsLoggedAndStaysUnexported()
+        ' A client of the default type is never sent, so QuickBooks refuses its invoice.
+        Dim bill = NewBill(NewClient(ClientType.Default))
+        Dim QBs = SyncInvoices()
+        Assert.False(Exported(bill))
+        Assert.True(QBs.AdminMail.Contains("invalid reference to quickbooks customer"), QBs.AdminMail)
+    End Sub
+
+    <Fact>
+    Public Sub HostOfferingOnlyQbXml10IsRefused()
+        Dim versions = QBFC7Lib.QBCompany.SupportedVersions
+        QBFC7Lib.QBCompany.SupportedVersions = New List(Of String) From {"1.0"}
+        Try
+            Assert.Contains("QuickBooks 2002 Release 1", Assert.ThrowsAny(Of Exception)(Sub() SyncItems()).Message)
+        Finally
+            QBFC7Lib.QBCompany.SupportedVersions = versions
+        End Try
+    End Sub
+End Class

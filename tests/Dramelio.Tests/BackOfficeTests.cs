@@ -58,6 +58,13 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void SeededAdministratorMayOpenTheRoleEditorAndCloseTheDay()
+        {
+            Assert.True(Admin.IsAuthorized(ActionType.ChangeSettings, typeof(EmployeeCollection).Name));
+            Assert.True(Admin.IsAuthorized(ActionType.FinalArchives, typeof(Archives).Name));
+        }
+
+        [Fact]
         public void ClockingInAndOutRecordsTheHours()
         {
             Employee emp = NewEmployee();

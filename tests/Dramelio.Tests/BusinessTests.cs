@@ -75,6 +75,17 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ClientIsLinkedOnceAndSavedAgainUnderItsOwnName()
+        {
+            var client = new Dramelio.Clients.Client { Name = Unique("cl") };
+            client.Save();
+            client.OfficialName = Unique("o");
+            client.Save();
+            Assert.Equal(1, AConv.ToInt(Scalar("Select Count(*) from CompaniesAccounts Where CompanyAccountID=@p0", client.ID)));
+            Assert.Throws<Exception>(() => new Dramelio.Clients.Client { Name = client.Name }.Save());
+        }
+
+        [Fact]
         public void SearchEngineJoinsAndFiltersWithParameters()
         {
             var emp = new Employee { Name = Unique("s") };

@@ -796,6 +796,11 @@ namespace Dramelio.Catalog
         } 
         #endregion
 
+        public ItemsCollection()
+        {
+            ListChanged += Items_ListChanged;
+        }
+
         #region Items_ListChanged
         private void Items_ListChanged(object sender, System.ComponentModel.ListChangedEventArgs e)
         {

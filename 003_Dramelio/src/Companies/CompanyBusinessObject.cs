@@ -36,13 +36,14 @@ namespace Dramelio.Companies
             : base()
         {
             // A saved object is tied to the current company (CreateCompanyLink), as the company
-            // filters of the queries expect.
+            // filters of the queries expect; accounts are tied where they are made
+            // (AccountCollection.CreateObjectAccount).
             Saving += SaveCompanyLink;
         }
 
         private void SaveCompanyLink(Dramelio.Data.DataCon dcon)
         {
-            if (MyType != CompanyObjectType.Unspesified && Key > 0)
+            if (MyType != CompanyObjectType.Unspesified && MyType != CompanyObjectType.Account && Key > 0)
                 CompanyLink.CreateLink(MyType, Key, dcon);
         }
     }

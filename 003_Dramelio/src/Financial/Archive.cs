@@ -107,6 +107,9 @@ namespace Dramelio.Financial
             get { return this.pCreateDate; }
             set { this.pCreateDate = value; }
         }
+        /// <summary>The day's expenses as its report lists them (filled by ReloadExpenseList in the admin panels).</summary>
+        [System.Xml.Serialization.XmlIgnore]
+        public Dramelio.Templates.ItemObjects ExpensesList { get; set; }
         
         public virtual bool Save(DataCon dcon)
         {

@@ -1572,6 +1572,18 @@ SET @AdminID = SCOPE_IDENTITY()
 UPDATE Accounts SET AccountNumber = CAST(@AdminID AS nvarchar(20)) + '-EMP' WHERE AccountID = @AdminID
 INSERT INTO Employees (ID, Name, Active, EmployeeType, Code, UserName) VALUES (@AdminID, 'Admin', 1, 3, '1', 'admin')
 INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @AdminID)
+-- Its role: the rights (ActionType value, object code) that the admin screens look for before they
+-- show the centres, the role editor and the day close; the role editor grants the rest.
+DECLARE @RoleID int
+INSERT INTO SecuirtyRoles (Active, RoleName, RoleType) VALUES (1, 'Administrator', 3)
+SET @RoleID = SCOPE_IDENTITY()
+INSERT INTO SecuirtyObjectRoles (RoleID, EmployeeID) VALUES (@RoleID, @AdminID)
+INSERT INTO SecuirtyRoleAttributes (RoleID, Action, ObjectCode, Valid, CheckType) VALUES
+    (@RoleID, 11, 'Reporter', 1, 3), (@RoleID, 11, 'ReportCollection', 1, 3), (@RoleID, 11, 'Account', 1, 3),
+    (@RoleID, 11, 'EmployeeCollection', 1, 3), (@RoleID, 17, 'EmployeeCollection', 1, 3),
+    (@RoleID, 11, 'EmployeeComissionReport', 1, 3), (@RoleID, 11, 'InventoryTransfer', 1, 3),
+    (@RoleID, 4, 'InventoryTransfer', 1, 3), (@RoleID, 3, 'Bill', 1, 3), (@RoleID, 11, 'Vendor', 1, 3),
+    (@RoleID, 17, 'Table', 1, 3), (@RoleID, 17, 'POSPreferences', 1, 3), (@RoleID, 42, 'Archives', 1, 3)
 GO
 
 -- Names of the ActionType and TableType values (the user log and the table-type report join them).

@@ -212,12 +212,6 @@ namespace Dramelio.Model.Employees
                 if (ID == 0)
                 {
                     ID = AccountCollection.CreateObjectAccount(0, Suffix, Name, "0-" + Suffix, DocumentType.Employee, ChartAccountType.PayrollLiability, 0, 0, dcon).AccountID;
-                    dcon.Parameters.Clear();
-                    dcon.Parameters.AddWithValue("ID", ID);
-                    dcon.Parameters.AddWithValue("Name", Name ?? "");
-                    dcon.CommandText = "Insert Into Employees (ID, Name, Active, EmployeeType) Values (@ID, @Name, 1, " + (int)EmployeeType + ")";
-                    dcon.ExecuteNonQuery();
-                    dirty = true;
                 }
                 int ret = base.Save(dcon);
                 if (_credentialChanged) SaveCredential(dcon);

@@ -49,6 +49,7 @@ namespace Dramelio.Data
         public static int ToInt(object value)
         {
             object result;
+            if (value is char) value = value.ToString();
             if (TryConvert(value, typeof(int), out result)) return (int)result;
             if (value is string && TryConvert(value, typeof(decimal), out result)) return (int)Math.Round((decimal)result);
             return 0;

@@ -154,7 +154,7 @@ namespace Dramelio.Order.OrderItems
         public virtual int CreatorID { get; set; }
 
         [DBField("ExtraDesc", SqlDbType.VarChar, true)]
-        public virtual string ExtraDesc { get; set; }
+        public virtual string ExtraDesc { get; set; } = "";
 
         [DBField("LineItemDesc", SqlDbType.VarChar, true)]
         public virtual string LineItemDesc { get; set; }

@@ -1,0 +1,74 @@
+using System;
+using System.IO;
+using System.Linq;
+using Dramelio.Catalog;
+using Dramelio.Data;
+using Dramelio.Order.OrderItems;
+using Dramelio.POS.Tables;
+using Dramelio.UserDefinedFields;
+using Xunit;
+
+namespace Dramelio.Tests
+{
+    /// <summary>
+    /// Station printing (issue 14) through the printer stand-in (stubs/WinSpool), which keeps what each
+    /// printer receives in a file named after it, in the folder POS_PRINTER_DIR names.
+    /// </summary>
+    [Collection("db")]
+    public class PrintingTests : DbTest
+    {
+        public PrintingTests()
+        {
+            // The item field that a station's default item carries (Station.GetDefaultItem), as a
+            // database holds it; nothing in the program creates it.
+            if (AConv.ToInt(Scalar("Select Count(*) from UDF Where Title=@p0 and ObjectCode=@p1", "CheckPrint", typeof(LineItem).Name)) == 0)
+                new UDF("CheckPrint", typeof(LineItem).Name).Save();
+        }
+
+        static LineItem NewItem()
+        {
+            var item = new LineItem { Name = Unique("i"), BasePrice = 5, Type = LineItemType.NonInventoryItem };
+            item.Save();
+            return item;
+        }
+
+        /// <summary>
+        /// A station that the item is sent to, as 002's StationEditBlock links a picked item and saves.
+        /// </summary>
+        static Station NewStation(LineItem item)
+        {
+            var station = new Station { StationName = Unique("s"), PrinterPath = Unique("printer"), LineWidth = 40 };
+            var link = new LineItemStation();
+            link.Load(item.ID);
+            station.Items.Add(link);
+            station.Save();
+            return station;
+        }
+
+        [Fact]
+        public void KitchenTicketHoldsTheItemsSentToThatStation()
+        {
+            string dir = Path.Combine(Path.GetTempPath(), Unique("printers"));
+            Environment.SetEnvironmentVariable("POS_PRINTER_DIR", dir);
+            LineItem soup = NewItem(), beer = NewItem();
+            Station kitchen = NewStation(soup);
+            var table = new Table { Name = Unique("t"), TableType = TableType.DinnerInHouse };
+            table.Save();
+            POSOrder order = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, null);
+
+            // As TableHolder4 takes menu picks and
+            // BaseTableLayout.SendTempItems sends them to their stations.
+            var picked = new CaseItemCollection(order);
+            picked.Add(soup.ID, 0, 2, false, order.PriceListID);
+            picked.Add(beer.ID, 0, 1, false, order.PriceListID);
+            Stations stations = Stations.GetItemsStations(picked.Select(i => i.LineItemID.ToString()).ToArray());
+            stations.ExtraPrintFields.Add("table", table.Name);
+            stations.SendToStations(picked);
+
+            string ticket = File.ReadAllText(Path.Combine(dir, kitchen.PrinterPath));
+            Assert.Contains("table " + table.Name, ticket);
+            Assert.Contains("   2 " + soup.Name, ticket);
+            Assert.DoesNotContain(beer.Name, ticket);
+        }
+    }
+}

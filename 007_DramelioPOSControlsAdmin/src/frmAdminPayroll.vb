@@ -12,7 +12,7 @@ Public Class frmAdminPayroll
 
     Private Sub frmAdminPayroll_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            Me.PayRollsBindingSource.DataSource = Dramelio.Financial.Payrolls.PayRollCollection.GetPayrolls
+            If m_CrPayroll Is Nothing Then Me.PayRollsBindingSource.DataSource = Dramelio.Financial.Payrolls.PayRollCollection.GetPayrolls
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

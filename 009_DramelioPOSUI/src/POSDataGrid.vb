@@ -36,6 +36,21 @@ Partial Public Class POSDataGrid
         [Default] = DefaultTemplate
         Tour
         YellowMrFit
+        BlueTheme
+        Red
+        Script
+        Single_SelectionHighlight
+        Tahoma85
+        BlackRed
+        BlackBlue
+        BlackGreen
+        ProtoStarterTemplate
+        Alternative
+        LightGreyBlue
+        GaEmbossedBlue
+        GaBlue
+        CleanNoHeader
+        MideaBlack
     End Enum
     Dim m_ShowRemoveCln As Boolean
     Private m_GaStyle As GaDataGridTemplateType = GaDataGridTemplateType.None
@@ -207,7 +222,7 @@ Partial Public Class POSDataGrid
     ''' Names not found among the columns are skipped, because Columns.Item(String) returns Nothing
     ''' for them.
     ''' </summary>
-    Public Sub HideColumns(ByVal ColumnNames As String())
+    Public Sub HideColumns(ByVal ParamArray ColumnNames As String())
         For i As Integer = 0 To ColumnNames.Length - 1
             If Not Columns.Item(ColumnNames(i)) Is Nothing Then
                 Columns.Item(ColumnNames(i)).Visible = False

@@ -31,13 +31,27 @@ Public Class AdminAccountingTests
     End Sub
 
     ''' <summary>
+    ''' Taps the item's button in the picker that the next action opens.
+    ''' </summary>
+    Friend Shared Sub PickInNextSelector(ByVal id As Integer)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim sel = Application.OpenForms.Cast(Of Form).SelectMany(Function(f) FindAll(Of Dramelio.POS.Controls.SelectorBLK)(f)).FirstOrDefault
+                               If sel Is Nothing Then Exit Sub
+                               t.Stop()
+                               sel.butn_clicked(New Button With {.Tag = id}, EventArgs.Empty)
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>
     ''' The control of a panel by its designer name.
     ''' </summary>
     Friend Shared Function Part(Of T As Control)(ByVal panel As Control, ByVal name As String) As T
         Return DirectCast(DirectCast(panel, Control).Controls.Find(name, True).Single, T)
     End Function
 
-    Private Shared Function NewAccount() As Integer
+    Friend Shared Function NewAccount() As Integer
         Dim acc As New Account With {.AccountName = "acc" & Guid.NewGuid.ToString("N").Substring(0, 6), .Active = True}
         acc.Save()
         Return acc.AccountID

@@ -1,5 +1,6 @@
 Imports Dramelio.Model.Employees
 Imports Dramelio.POS.Controls.Admin
+Imports Dramelio.Security
 Imports Xunit
 
 ''' <summary>
@@ -8,15 +9,23 @@ Imports Xunit
 <Collection("db")>
 Public Class AdminEmployeeTests
 
-    <Fact>
-    Public Sub TimeSheetShowsTheHoursTheEmployeeWorked()
-        AdminAccountingTests.UseDatabase()
+    ''' <summary>
+    ''' A new employee paid 10 an hour who has worked three hours.
+    ''' </summary>
+    Friend Shared Function EmployeeWhoWorked() As Employee
         Dim emp As New Employee With {.Name = "ts" & Guid.NewGuid.ToString("N").Substring(0, 6), .HourlyRate = 10}
         emp.Save()
         emp.ClockIn()
         Dramelio.Data.Tools.DbTools.ExecuteNonQuery("Update EmployeesTimeSheet Set ClockIn=@In Where EmployeeID=@ID", Dramelio.Data.DataCon.ConnectionString,
             New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("In", Now.AddHours(-3)), New System.Data.SqlClient.SqlParameter("ID", emp.ID)})
         emp.ClockOut()
+        Return emp
+    End Function
+
+    <Fact>
+    Public Sub TimeSheetShowsTheHoursTheEmployeeWorked()
+        AdminAccountingTests.UseDatabase()
+        Dim emp As Employee = EmployeeWhoWorked()
 
         Dim viewer As New EmployeeTimeSheetViewer
         Using f As Form = ShowOnForm(viewer)
@@ -34,5 +43,25 @@ Public Class AdminEmployeeTests
             Assert.Equal(emp.ID, entry.EmployeeID)
             Assert.Equal(3D, Math.Round(entry.TotalHours, 1))
         End Using
+    End Sub
+    <Fact>
+    Public Sub ARolesTickedPermissionIsGrantedToItsEmployees()
+        AdminAccountingTests.UseDatabase()
+        Dim emp As New Employee With {.Name = "rl" & Guid.NewGuid.ToString("N").Substring(0, 6), .Active = True}
+        emp.Save()
+        Dim role As New Role With {.RoleName = "cashiers", .Active = True}
+        role.Save()
+        role.RoleEmployees.Add(role.NewRoleObject(emp.ID, 0))
+        role.Save()
+
+        Dim blk As New EmployeeRole
+        Using f As Form = ShowOnForm(blk)
+            blk.Role = New Role(role.RoleID)
+            AdminAccountingTests.Part(Of CheckBox)(blk, "chkAddItems").Checked = True
+            blk.PreformSaveClose(False)
+        End Using
+        Dim saved As New Employee(emp.ID, True)
+        Assert.True(saved.IsAuthorized(ActionType.Add, "CaseItem"))
+        Assert.False(saved.IsAuthorized(ActionType.delete, "CaseItem"))
     End Sub
 End Class

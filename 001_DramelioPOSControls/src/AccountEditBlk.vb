@@ -77,6 +77,8 @@ Public Property Account() As IBaseAccount
         End Get
         Set(ByVal value As IBaseAccount)
             m_account = value
+            ' The fields and SaveClose work on the account through the binding source.
+            AccountBindingSource.DataSource = value
         End Set
     End Property
 

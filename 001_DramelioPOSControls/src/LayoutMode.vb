@@ -28,6 +28,7 @@ Public Enum LayoutMode
     NotAssigned
     Transaction
     None
+    RowFirst
     ''' <summary>
     ''' Names the table and menu screens use for the values above: a table layout in Normal mode
     ''' opens checks, in Selection mode reports the picked table, in Admin mode edits tables; the

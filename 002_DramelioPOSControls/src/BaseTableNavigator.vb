@@ -154,13 +154,12 @@ Partial Public Class BaseTableNavigator
 #Region "Methods"
 
     ''' <summary>
-    ''' Field initializers run before this body, so both TableLayout instances exist when the
-    ''' handlers are attached.
+    ''' Field initializers run before this body, so the TableLayout instance exists when the
+    ''' handler is attached (MergeTable is attached by its Handles clause).
     ''' </summary>
     Public Sub New()
         InitializeComponent()
         AddHandler TableMover.SelectionChanged, AddressOf ChangeCurrentTable
-        AddHandler TableMerger.SelectionChanged, AddressOf MergeTable
     End Sub
 
 #Region "Event Handler"

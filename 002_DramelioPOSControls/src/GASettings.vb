@@ -311,8 +311,9 @@ Public Class GASettings
 
 
         ' Init shaded alternate rows WhiteSmoke, the same colour RowPrePaint gives header rows.
-        ' Clearing it leaves only headers shaded.
-        Me.AlternatingRowsDefaultCellStyle = Nothing
+        ' Clearing it (to a blank style: Mono's grid, unlike Windows, keeps Nothing and fails
+        ' painting row 2) leaves only headers shaded.
+        Me.AlternatingRowsDefaultCellStyle = New DataGridViewCellStyle
     End Sub
 
     Private Sub gvBsItems_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles Me.RowPrePaint

@@ -118,8 +118,8 @@ Public Class NewtbItems
         TbItemsBtns.ParentItems() = Me
         TbItemsBtns.ParentControl() = Me
         ' This clears the alternating style the designer sets, so every row uses the default cell
-        ' style.
-        gvItems.AlternatingRowsDefaultCellStyle = Nothing
+        ' style (a blank style: Mono's grid, unlike Windows, keeps Nothing and fails painting row 2).
+        gvItems.AlternatingRowsDefaultCellStyle = New DataGridViewCellStyle
         gvItems.BorderStyle = Windows.Forms.BorderStyle.None
         lblSubTotal.TextAlign = ContentAlignment.MiddleCenter
         lblTotal.TextAlign = ContentAlignment.MiddleCenter

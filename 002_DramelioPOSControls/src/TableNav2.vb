@@ -45,6 +45,25 @@ Public Class TableNav2
         Controls.Add(pnlButtons)
     End Sub
 
+    Private m_Mode As ControlMode
+
+    ''' <summary>
+    ''' The item list's mode: the order screen hides print, settle and new while items are picked
+    ''' (Edit); leaving that mode shows them again.
+    ''' </summary>
+    Public Overrides Property Mode() As ControlMode
+        Get
+            Return m_Mode
+        End Get
+        Friend Set(ByVal value As ControlMode)
+            m_Mode = value
+            If value = ControlMode.Edit Then Return
+            For Each b As POSButton In New POSButton() {btnPrint, btnSettle, btnSettleNew, btnNew}
+                b.Visible = True
+            Next
+        End Set
+    End Property
+
     Public Overrides Sub BuildInterface()
         MyBase.BuildInterface()
         AuthorizeFunctions()

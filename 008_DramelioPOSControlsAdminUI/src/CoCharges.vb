@@ -99,7 +99,7 @@ Public Class CoCharges
                     If oData.theValue Is Nothing Then
                         vCtl = New CaseExpenseTypeBLK(CaseExpenseItemType.Tax)
                     Else
-                        vCtl = New CaseExpenseTypeBLK(oData.theValue3)
+                        vCtl = New CaseExpenseTypeBLK(CInt(oData.theValue3))
                     End If
                     ' The list reloads only when the dialog returns OK. Cancelling leaves the rows
                     ' unchanged.
@@ -111,7 +111,7 @@ Public Class CoCharges
                     If oData.theValue Is Nothing Then
                         vCtl = New CaseExpenseTypeBLK(CaseExpenseItemType.TaxGroup)
                     Else
-                        vCtl = New CaseExpenseTypeBLK(oData.theValue3)
+                        vCtl = New CaseExpenseTypeBLK(CInt(oData.theValue3))
                     End If
                     If vCtl.ShowControlInForm("", True) = DialogResult.OK Then
                         PreLoad()
@@ -121,7 +121,7 @@ Public Class CoCharges
                     If oData.theValue Is Nothing Then
                         vCtl = New CaseExpenseTypeBLK(CaseExpenseItemType.Delivery)
                     Else
-                        vCtl = New CaseExpenseTypeBLK(oData.theValue3)
+                        vCtl = New CaseExpenseTypeBLK(CInt(oData.theValue3))
                     End If
                     If vCtl.ShowControlInForm("", True) = DialogResult.OK Then
                         PreLoad()

@@ -101,7 +101,7 @@ Public Class CompanyInfoBLK
                     If aIT.theValue Is Nothing Then
                         aFrm = New CaseExpenseTypeBLK(Dramelio.Catalog.CaseExpenseItemType.SubTotal_Included_Negative)
                     Else
-                        aFrm = New CaseExpenseTypeBLK(aIT.theValue3)
+                        aFrm = New CaseExpenseTypeBLK(CInt(aIT.theValue3))
                     End If
                     If aFrm.ShowControlInForm("") = Windows.Forms.DialogResult.OK Then
                         PreLoad()
@@ -112,7 +112,7 @@ Public Class CompanyInfoBLK
                     If aIT.theValue Is Nothing Then
                         aFrm = New CaseExpenseTypeBLK(Dramelio.Catalog.CaseExpenseItemType.Check_Included)
                     Else
-                        aFrm = New CaseExpenseTypeBLK(aIT.theValue3)
+                        aFrm = New CaseExpenseTypeBLK(CInt(aIT.theValue3))
                     End If
                     If aFrm.ShowControlInForm("") = Windows.Forms.DialogResult.OK Then
                         PreLoad()
@@ -123,7 +123,7 @@ Public Class CompanyInfoBLK
                     If aIT.theValue Is Nothing Then
                         aFrm = New CaseExpenseTypeBLK(Dramelio.Catalog.CaseExpenseItemType.NonTax_Included)
                     Else
-                        aFrm = New CaseExpenseTypeBLK(aIT.theValue3)
+                        aFrm = New CaseExpenseTypeBLK(CInt(aIT.theValue3))
                     End If
                     If aFrm.ShowControlInForm("") = Windows.Forms.DialogResult.OK Then
                         PreLoad()

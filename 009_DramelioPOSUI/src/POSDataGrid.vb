@@ -51,6 +51,7 @@ Partial Public Class POSDataGrid
         GaBlue
         CleanNoHeader
         MideaBlack
+        CSDataGrid
     End Enum
     Dim m_ShowRemoveCln As Boolean
     Private m_GaStyle As GaDataGridTemplateType = GaDataGridTemplateType.None

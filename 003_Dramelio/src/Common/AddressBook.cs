@@ -662,6 +662,14 @@ namespace Dramelio.Common
         }
 
         /// <summary>
+        /// Saves under the key the record was loaded or last saved with.
+        /// </summary>
+        public virtual bool Save()
+        {
+            return Save(ItemID, ItemType, Type);
+        }
+
+        /// <summary>
         /// The key is stored even for ItemID 0, which returns false with no query. Once the query
         /// runs the result is true whether or not a row matched. Fill runs once per matching row,
         /// in order.

@@ -34,6 +34,16 @@ namespace Dramelio.CreditCards
             if (CardID > 0) Load(CardID);
         }
 
+        /// <summary>
+        /// The stored card with this number (found by its encrypted text), else a new card (ID 0).
+        /// </summary>
+        public CreditCard(string CardNo) : this()
+        {
+            using (IDataReader reader = DbTools.ExecuteReader("Select * from CC where CCno=@CCno",
+                new IDataParameter[] { new SqlParameter("CCno", EncProvider.ECPTString(CardNo, CreditCardCollection.PKey)) }, DataCon.ConnectionString))
+                while (reader.Read()) Fill(reader);
+        }
+
         #region Fields
         [DBField("ID", SqlDbType.Int, false)]
         public virtual int ID { get; set; }

@@ -295,6 +295,7 @@ namespace Dramelio.Pricing
             // The loaded values are kept so Save can refuse changes to a default or system list.
             _Org_AssignedTo = this.AssignedTo;
             _org_status = this.Status;
+            MarkClean();
         }
 
         // This uses today's date, the current time and no fixed price list.

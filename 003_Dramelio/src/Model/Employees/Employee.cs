@@ -158,10 +158,15 @@ namespace Dramelio.Model.Employees
             return RolesAttributes.Exists(a => a.Valid && a.Action == action && string.Equals(a.ObjectCode, ObjectCode, StringComparison.OrdinalIgnoreCase));
         }
 
+        /// <summary>
+        /// As on the other objects, the check is the logged-in user's (a blank employee, as 001's
+        /// POSPrinter asks on, stands for that user); with nobody logged in, this employee's.
+        /// </summary>
         public override void AuthorizationCheck(ActionType action, string ObjectCode, int ObjectID)
         {
-            if (!IsAuthorized(action, ObjectCode))
-                throw new GAInvalidOperation(Name + " is not allowed to " + action + " " + ObjectCode);
+            Employee user = ID == 0 && Services.CurrentUser != null ? Services.CurrentUser : this;
+            if (!user.IsAuthorized(action, ObjectCode))
+                throw new GAInvalidOperation(user.Name + " is not allowed to " + action + " " + ObjectCode);
         }
 
         #region Load and save

@@ -17,12 +17,12 @@ Public Class CompanyInfoBLK
 
     Private m_CompanyInfo As Dramelio.Common.AddressBook
     ''' <summary>
-    ''' Never returns Nothing: an empty AddressBook is created on first access and kept.
+    ''' The company record that the grid's Company Info. fields edit (baseInfo), kept once read.
     ''' </summary>
     Public ReadOnly Property CompanyInfo() As Dramelio.Common.AddressBook
         Get
             If m_CompanyInfo Is Nothing Then
-                m_CompanyInfo = New Dramelio.Common.AddressBook()
+                m_CompanyInfo = baseInfo.CompanyInfo
             End If
             Return m_CompanyInfo
         End Get

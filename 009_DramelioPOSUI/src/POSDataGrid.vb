@@ -529,6 +529,19 @@ Partial Public Class POSDataGrid
 
 
     ''' <summary>
+    ''' Nothing gives an empty style, as on .NET: Mono keeps the Nothing and its cells then fail to
+    ''' apply it.
+    ''' </summary>
+    Public Shadows Property AlternatingRowsDefaultCellStyle() As DataGridViewCellStyle
+        Get
+            Return MyBase.AlternatingRowsDefaultCellStyle
+        End Get
+        Set(ByVal value As DataGridViewCellStyle)
+            MyBase.AlternatingRowsDefaultCellStyle = If(value, New DataGridViewCellStyle)
+        End Set
+    End Property
+
+    ''' <summary>
     ''' Show/Hide the Up and Down navigation arrows for this grid.
     ''' </summary>
     <System.ComponentModel.DefaultValue(False)> _

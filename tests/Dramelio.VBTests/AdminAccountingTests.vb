@@ -31,17 +31,35 @@ Public Class AdminAccountingTests
     End Sub
 
     ''' <summary>
+    ''' Runs the action on the control or form of the type once a visible form shows it, newest form first.
+    ''' </summary>
+    Friend Shared Sub WhenShown(Of T As Control)(ByVal act As Action(Of T))
+        Dim tm As New Timer With {.Interval = 300}
+        AddHandler tm.Tick, Sub()
+                                Dim found = Application.OpenForms.Cast(Of Form).Reverse.Where(Function(f) f.Visible).SelectMany(Function(f) If(TypeOf f Is T, {DirectCast(CObj(f), T)}.ToList, FindAll(Of T)(f))).FirstOrDefault
+                                If found Is Nothing Then Exit Sub
+                                tm.Stop()
+                                act(found)
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ''' <summary>
     ''' Taps the item's button in the picker that the next action opens.
     ''' </summary>
     Friend Shared Sub PickInNextSelector(ByVal id As Integer)
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               Dim sel = Application.OpenForms.Cast(Of Form).SelectMany(Function(f) FindAll(Of Dramelio.POS.Controls.SelectorBLK)(f)).FirstOrDefault
-                               If sel Is Nothing Then Exit Sub
-                               t.Stop()
-                               sel.butn_clicked(New Button With {.Tag = id}, EventArgs.Empty)
-                           End Sub
-        t.Start()
+        WhenShown(Of Dramelio.POS.Controls.SelectorBLK)(Sub(sel) sel.butn_clicked(New Button With {.Tag = id}, EventArgs.Empty))
+    End Sub
+
+    ''' <summary>
+    ''' Enters the value(s) in the number pad that the next action opens and presses its enter key.
+    ''' </summary>
+    Friend Shared Sub EnterNextNumber(ByVal value As Decimal, Optional ByVal value2 As Decimal = 0)
+        WhenShown(Of Dramelio.Controls.gKeyPad)(Sub(kp)
+                                                    kp.Value = value
+                                                    If value2 <> 0 Then kp.Value2 = value2
+                                                    Raise(KeyOf(Of Dramelio.Controls.gKeyboardButton)(kp, "enter"), "OnClick", EventArgs.Empty)
+                                                End Sub)
     End Sub
 
     ''' <summary>

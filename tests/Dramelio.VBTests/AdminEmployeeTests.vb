@@ -44,11 +44,20 @@ Public Class AdminEmployeeTests
             Assert.Equal(3D, Math.Round(entry.TotalHours, 1))
         End Using
     End Sub
+
     <Fact>
-    Public Sub ARolesTickedPermissionIsGrantedToItsEmployees()
+    Public Sub ANewEmployeeGetsThePermissionTickedForHisRole()
         AdminAccountingTests.UseDatabase()
-        Dim emp As New Employee With {.Name = "rl" & Guid.NewGuid.ToString("N").Substring(0, 6), .Active = True}
-        emp.Save()
+        ' A new employee from the employee editor.
+        Dim eb As New Dramelio.POS.Controls.EmployeeBlock
+        Using f As Form = ShowOnForm(eb)
+            Dim name = FindAll(Of Dramelio.POS.Controls.LabelTextBox)(eb).First(Function(t) t.Title = "Name:")
+            name.Text = "rl" & Guid.NewGuid.ToString("N").Substring(0, 6)
+            name.DataBindings("Text").WriteValue()
+            eb.PreformSaveClose(False)
+        End Using
+        Dim emp As Employee = eb.Employee
+        Assert.True(emp.ID > 0)
         Dim role As New Role With {.RoleName = "cashiers", .Active = True}
         role.Save()
         role.RoleEmployees.Add(role.NewRoleObject(emp.ID, 0))

@@ -383,6 +383,7 @@ namespace Dramelio.Inventory
                 LineItemTxn.ImportQty = ConversionExtension.ToInt(Qty);
                 LineItemTxn.WarehouseID = WareHouseID;
                 LineItemTxn.UnitMeasureID = UnitMeasureID;
+                LineItemTxn.Save(dcon);
             }
             return res;
         }

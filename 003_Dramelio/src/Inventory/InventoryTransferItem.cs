@@ -15,6 +15,7 @@ namespace Dramelio.Inventory
     /// One line of an inventory transfer. A successful save also copies this line's values into its
     /// LineItemTransaction.
     /// </summary>
+    [DBTable("VendorBillItems", new string[] { "BillItemID" }, "BillItemID", "FillPricekey")]
     public class InventoryTransferItem : TORVARABase
     {  
         private decimal _Amount;
@@ -275,6 +276,7 @@ namespace Dramelio.Inventory
             LineItemTxn.ImportQty = (int)this.Qty;
             LineItemTxn.WarehouseID = WareHouseID;
             LineItemTxn.UnitMeasureID = UnitMeasureID;
+            LineItemTxn.Save(dcon);
             return val;
         }
         #region internal methods

@@ -1,0 +1,75 @@
+Imports Dramelio.Catalog
+Imports Dramelio.Inventory
+Imports Dramelio.Reports
+Imports Xunit
+
+''' <summary>
+''' Receiving and paying vendor bills and adjusting stock in the admin center against the SQL
+''' Server stand-in.
+''' </summary>
+<Collection("db")>
+Public Class AdminInventoryTests
+
+    <Fact>
+    Public Sub AReceivedBillKeepsItsItemsPayingItNowSettlesItAndAnEmptyOneIsRefused()
+        AdminAccountingTests.UseDatabase()
+        Dim vendor As New Vendor With {.Name = "v" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+        vendor.Save()
+        Dim item As New LineItem With {.Name = "flour" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.NonInventoryItem}
+        item.Save()
+        Dim bank = Dramelio.Financial.Accounts.Accountant.CreateNewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
+        bank.Name = "bank" & vendor.Name
+        Dramelio.Financial.Accounts.Accountant.SaveAccount(bank)
+
+        Dim blk As New Dramelio.POS.Controls.ReceivedBillBlock(vendor.VendorID, Today)
+        Using f As Form = ShowOnForm(blk)
+            ' An empty bill is refused with a message.
+            AdminAccountingTests.AnswerNextMessage("OK")
+            Raise(AdminAccountingTests.Part(Of Control)(blk, "btnSettleCustom"), "OnClick", EventArgs.Empty)
+            Assert.Empty(Bills.GetBills(Today, Today).Cast(Of Bill).Where(Function(b) b.VendorID = vendor.VendorID))
+            ' Three at 4.00 each on the line's number pad.
+            AdminAccountingTests.EnterNextNumber(3D, 4D)
+            AdminAccountingTests.Part(Of Dramelio.POS.Controls.POSTabSelectorScroller)(blk, "ItemsMenuBlock1").LineItem_Hit(Nothing, item.ID)
+            ' Pay it now, from the first paying account offered.
+            AdminAccountingTests.AnswerNextMessage("Yes")
+            AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.SpecialEntryBlock)(Sub(pay) Raise(AdminAccountingTests.Part(Of Control)(pay, "btnSave"), "OnClick", EventArgs.Empty))
+            Raise(AdminAccountingTests.Part(Of Control)(blk, "btnSettleCustom"), "OnClick", EventArgs.Empty)
+        End Using
+
+        Dim bill As Bill = Bills.GetBills(Today, Today).Cast(Of Bill).Single(Function(b) b.VendorID = vendor.VendorID)
+        Assert.Equal(3D, bill.BillItems.Cast(Of BillItem).Single.Qty)
+        Assert.True(bill.NetTotal >= 12D)
+        Assert.Equal(0D, bill.UnPaidAmount)
+    End Sub
+    <Fact>
+    Public Sub AStockCountNeedsAReasonAndBecomesTheItemsBalance()
+        AdminAccountingTests.UseDatabase()
+        ' The standard report the adjustment panel looks for, as the database ships it.
+        If ReportCollection.GetReport(CustomReportType.InventoryAdjustment, CustomReportGroupType.StandardReports) Is Nothing Then
+            Dramelio.Data.Tools.DbTools.ExecuteNonQuery("Insert Into Reports (ReportTitle, Type, Status, GroupType) Values (@T, @Type, 0, @G)", Dramelio.Data.DataCon.ConnectionString,
+                New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("T", "Inventory adjustment"), New System.Data.SqlClient.SqlParameter("Type", CInt(CustomReportType.InventoryAdjustment)), New System.Data.SqlClient.SqlParameter("G", CInt(CustomReportGroupType.StandardReports))})
+        End If
+        Dim wh As New Warehouse With {.Name = "wh" & Guid.NewGuid.ToString("N").Substring(0, 6), .Code = Guid.NewGuid.ToString("N").Substring(0, 6)}
+        wh.Save()
+        Dim item As New LineItem With {.Name = "sugar" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.InventoryItem}
+        item.Save()
+
+        Dim blk As New Dramelio.POS.Controls.Admin.UI.invAdjustmentBlock
+        Using f As Form = ShowOnForm(blk)
+            blk.CurrentWarehouseID = wh.WareHouseID
+            Dim grid = AdminAccountingTests.Part(Of DataGridView)(blk, "gvAdj")
+            Dim row = Function() grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(DirectCast(r.DataBoundItem, DataRowView)("ID")) = item.ID)
+            AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.Admin.InventoryAdjItem)(
+                Sub(adj)
+                    AdminAccountingTests.Part(Of NumericUpDown)(adj, "NumericUpDown1").Value = 12
+                    ' No reason given: refused with a message, the count stays open.
+                    AdminAccountingTests.AnswerNextMessage("OK")
+                    Raise(AdminAccountingTests.Part(Of Control)(adj.FindForm, "btnOk"), "OnClick", EventArgs.Empty)
+                    AdminAccountingTests.Part(Of Control)(adj, "txtAdjreson").Text = "counted"
+                    Raise(AdminAccountingTests.Part(Of Control)(adj.FindForm, "btnOk"), "OnClick", EventArgs.Empty)
+                End Sub)
+            Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(grid.Columns.Count - 1, row().Index))
+            Assert.Equal(12D, CDec(DirectCast(row().DataBoundItem, DataRowView)("Onhand")))
+        End Using
+    End Sub
+End Class

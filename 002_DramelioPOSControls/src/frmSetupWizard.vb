@@ -87,10 +87,10 @@ Public Class frmSetupWizard
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         ' The caption set in SetbtnNext marks the last page, so renaming "Finish" there stops the
-        ' form from closing.
+        ' form from closing. The OK result ends the dialog (disposing the form inside its own
+        ' ShowDialog left that call waiting under Mono).
         If btnNext.Text = "Finish" Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
-            Me.Dispose()
             Exit Sub
         End If
         tbWz.SelectedIndex += 1

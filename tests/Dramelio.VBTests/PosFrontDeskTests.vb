@@ -1,0 +1,165 @@
+Imports Dramelio.Controls
+Imports Dramelio.POS.Controls
+Imports Dramelio.POS.Tables
+Imports Dramelio.POS.UI.Forms
+Imports Xunit
+
+''' <summary>
+''' Delivery, reservations, the setup wizard and the entries the screens refuse (issue 10), reached
+''' as the program joins them.
+''' </summary>
+<Collection("pos")>
+Public Class PosFrontDeskTests
+
+    ''' <summary>
+    ''' A phone number typed on the cleared phone keypad of the delivery/reservation dialog, each
+    ''' key once the client search it starts has finished; then Enter.
+    ''' </summary>
+    Private Shared Sub Dial(ByVal f As frmDelveryBase, ByVal phone As String)
+        Dim search = CType(GetType(frmDelveryBase).GetProperty("SearchLoader", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), System.ComponentModel.BackgroundWorker)
+        Dim kp = Named(Of gKeyPad)(f, "KPPhone")
+        For Each c In Enumerable.Repeat("BK", kp.Text.Length).Concat(phone.Select(Function(ch) ch.ToString()))
+            KeyOf(Of gKeyboardButton)(Named(Of gKeyPad)(f, "KPPhone"), c).PerformClick()
+            Do While search.IsBusy
+                Application.DoEvents()
+            Loop
+        Next
+        Raise(KeyOf(Of gKeyboardButton)(Named(Of gKeyPad)(f, "KPPhone"), "enter"), "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Type(ByVal box As LabelTextBox, ByVal text As String)
+        box.Text = text
+        For Each b As Binding In box.DataBindings
+            b.WriteValue()
+        Next
+    End Sub
+
+    Private Shared Sub Press(ByVal parent As Control, ByVal caption As String)
+        Click(FindAll(Of Button)(parent).First(Function(b) b.Visible AndAlso b.Text.Trim = caption))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryTableTakesANewClientAndOpensTheirCheck()
+        Run(Sub()
+                Dim tbl = NewTable(Dramelio.TableType.Delivery, 3)
+                Dim phone = CStr(New Random().Next(2000000, 9999999))
+                WhenOpen(Of frmDelveryBase)(Sub(f)
+                                                ' An unknown number asks for the new client's details.
+                                                WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(Sub(k)
+                                                                                    Dim info = FindAll(Of ContactInfoBlock)(k).Single()
+                                                                                    Type(Named(Of LabelTextBox)(info, "txtName"), "Ann Lee")
+                                                                                    Type(Named(Of LabelTextBox)(info, "txtCity"), "Springfield")
+                                                                                    Press(k, "Save And Close")
+                                                                                End Sub)
+                                                Dial(f, phone)
+                                            End Sub)
+                Click(ButtonOf(tbl))
+
+                Dim job = POSOrderDataSource.Load(Holder().CurrentJob.ID)
+                Assert.Equal(tbl.TableID, job.TableID)
+                Dim client = Function(field As String) Dramelio.Data.Tools.DbTools.ExecuteScaller("Select " & field & " from AddressBook where ItemID=@p0", {New System.Data.SqlClient.SqlParameter("p0", job.ClientID)}, Dramelio.Data.DataCon.ConnectionString)
+                Assert.Equal(phone, client("Phone"))
+                Assert.Equal("Springfield", client("City"))
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReservationIsBookedForANewPhoneAndListedInTheBook()
+        Run(Sub()
+                Layout.ContextMenuStrip.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Reservations").PerformClick()
+                Dim book = FindAll(Of ReservationBook)(POSForms.m_GlobalMDIParent).Single(Function(b) b.Visible)
+                Dim phone = CStr(New Random().Next(2000000, 9999999))
+                WhenOpen(Of frmDelveryBase)(Sub(f) Dial(f, phone))
+                Click(Named(Of Button)(book, "btnNewReservation"))
+                Dim entry = FindAll(Of ReservationFull)(POSForms.m_GlobalMDIParent).Single(Function(r) r.Visible)
+                Dim host = entry.FindForm()
+
+                ' A reservation without a name is refused and stays open.
+                Type(Named(Of LabelTextBox)(entry, "TextBox1"), "")
+                Press(host, "Save And Close")
+                Assert.Equal({"Name field must be filled"}, Messages)
+                Assert.True(entry.Visible)
+                Type(Named(Of LabelTextBox)(entry, "TextBox1"), "Bob Ray")
+                Press(host, "Save And Close")
+
+                Dim listed As ReservatinoTip = Nothing
+                For i As Integer = 1 To 100
+                    Application.DoEvents()
+                    listed = FindAll(Of ReservatinoTip)(book).FirstOrDefault(Function(t) t.Entry.Phone = phone)
+                    If listed IsNot Nothing Then Exit For
+                    Threading.Thread.Sleep(50)
+                Next
+                Assert.NotNull(listed)
+                Assert.Equal("Bob Ray", listed.Entry.ContactInfo.FullName.Trim())
+                Assert.Equal(Today, listed.Entry.ReservationTime.Date)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoGuestsOrNoPhoneNumberOpensNoCheck()
+        Run(Sub()
+                Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, 4)
+                WhenOpen(Of frmNumEntry)(Sub(ne)
+                                             KeyOf(Of gKeyboardButton)(ne.KeyPad1, "0").PerformClick()
+                                             Raise(KeyOf(Of gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                                         End Sub)
+                Click(ButtonOf(tbl))
+                Assert.Empty(Table.GetCurrentJobs(tbl.TableID))
+
+                Dim delivery = NewTable(Dramelio.TableType.Delivery, 5)
+                WhenOpen(Of frmDelveryBase)(Sub(f)
+                                                Dim kp = Named(Of gKeyPad)(f, "KPPhone")
+                                                Raise(KeyOf(Of gKeyboardButton)(kp, "enter"), "OnClick", EventArgs.Empty)
+                                                Assert.True(f.Visible)
+                                                Raise(KeyOf(Of gKeyboardButton)(kp, "cancel"), "OnClick", EventArgs.Empty)
+                                            End Sub)
+                Click(ButtonOf(delivery))
+                Assert.Empty(Table.GetCurrentJobs(delivery.TableID))
+                Assert.Equal({"Invalid Guest Count, please try again", "You must enter a phone number"}, Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SetupWizardShowsWhatIsMissingAndTheSafeItSetsUpIsFound()
+        Run(Sub()
+                ' A till without its safe box: the wizard then offers the machine page.
+                Dramelio.Common.thisMachineSettings.SafeAccountID = 0
+                Dim missing = New Dramelio.POS.SetupChecker()
+                Dim safeName = Unique("safe")
+                WhenOpen(Of frmSetupWizard)(
+                    Sub(w)
+                        Dim tabs = Named(Of TabControl)(w, "tbWz")
+                        Assert.Equal(Not missing.DrawersInstalled, tabs.TabPages.ContainsKey("tbDrawers"))
+                        Assert.Equal(Not missing.VendorsInstalled, tabs.TabPages.ContainsKey("tbVendors"))
+                        Do Until tabs.SelectedTab.Name = "tbMachine"
+                            Press(w, "Next")
+                        Loop
+                        Dim settings = Named(Of GASettings)(w, "GaSettings1")
+                        Dim row = settings.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject).theName = "Safe Box:")
+                        ' The safe is picked from the list, where a new one is added first.
+                        WhenOpen(Of frmSelect)(
+                            Sub(s)
+                                WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(
+                                    Sub(k)
+                                        Type(Named(Of LabelTextBox)(k, "txtAccountName"), safeName)
+                                        Press(k, "Save And Close")
+                                    End Sub)
+                                Click(FindAll(Of Button)(s).Single(Function(b) b.Text.StartsWith("Add New")))
+                                Click(FindAll(Of Button)(s).Single(Function(b) b.Text = safeName))
+                            End Sub)
+                        Raise(settings, "OnCellClick", New DataGridViewCellEventArgs(2, row.Index))
+                        Do Until Named(Of Button)(w, "btnNext").Text = "Finish"
+                            Press(w, "Next")
+                        Loop
+                        Press(w, "Finish")
+                    End Sub)
+                Assert.Equal(MsgBoxResult.Ok, New frmSetupWizard().ShowDialog())
+
+                Dim found = New Dramelio.POS.SetupChecker()
+                Assert.True(found.SafeBoxesInstalled)
+                Assert.Equal(safeName, New Dramelio.Financial.Accounts.Account(Dramelio.Common.thisMachineSettings.SafeAccountID).Name)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+End Class

@@ -1,0 +1,139 @@
+Imports Dramelio.Catalog
+Imports Dramelio.Controls
+Imports Dramelio.POS.Controls
+Imports Dramelio.POS.Tables
+Imports Dramelio.POS.UI.Forms
+Imports Xunit
+
+''' <summary>
+''' Checks taken at a table through the order screen (issue 10): open, add from the menu, split,
+''' merge and settle, as the home screen's table layout reaches them.
+''' </summary>
+<Collection("pos")>
+Public Class PosOrderTests
+
+    ''' <summary>
+    ''' A free table is clicked: the guest count is keyed, and the order screen opens on the new check.
+    ''' </summary>
+    Private Shared Function OpenTable(ByVal tbl As Table, ByVal guests As String) As TableHolder4
+        WhenOpen(Of frmNumEntry)(Sub(ne)
+                                     KeyOf(Of gKeyboardButton)(ne.KeyPad1, guests).PerformClick()
+                                     Raise(KeyOf(Of gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                                 End Sub)
+        Click(ButtonOf(tbl))
+        Return Holder()
+    End Function
+
+    Private Shared Function Send(ByVal th As TableHolder4) As POSOrder
+        Click(Named(Of Button)(th, "btnSend"))
+        Return POSOrderDataSource.Load(th.CurrentJob.ID)
+    End Function
+
+    ''' <summary>
+    ''' A table whose check got the menu items and was sent to the kitchen; the table is opened on it
+    ''' again (sending goes back to the tables).
+    ''' </summary>
+    Private Shared Function Order(ByVal column As Integer, ByVal ParamArray items As LineItem()) As TableHolder4
+        Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, column)
+        Dim th = OpenTable(tbl, "1")
+        Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryID = MenuItem.CategoryID))
+        For Each item In items
+            Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemID = item.ID))
+        Next
+        Send(th)
+        Click(ButtonOf(tbl))
+        Return th
+    End Function
+
+    Private Shared Sub Press(ByVal parent As Control, ByVal caption As String)
+        Click(FindAll(Of Button)(parent).First(Function(b) b.Visible AndAlso b.Text = caption))
+    End Sub
+
+    <Fact>
+    Public Sub TableOpensOnTheGuestCountAndTakesAnItemWithAModifierFromTheMenu()
+        Run(Sub()
+                Dim item = MenuItem, modifier = MenuModifier
+                Dim th = OpenTable(NewTable(Dramelio.TableType.DinnerInHouse, 0), "2")
+                Assert.Equal(2, th.CurrentJob.GuestCount)
+
+                Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryID = item.CategoryID))
+                Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemID = item.ID))
+                ' The description cell of the new line opens its modifiers.
+                Raise(Named(Of DataGridView)(th, "gvItems"), "OnCellClick", New DataGridViewCellEventArgs(2, 0))
+                Click(FindAll(Of Dramelio.POS.UI.SubItemButton)(th.ParentForm).Single(Function(b) b.ItemID = modifier.ID))
+                Named(Of Button)(th.ParentForm, "btnOK").PerformClick()
+                Dim saved = Send(th)
+
+                Dim line = saved.Items.Single()
+                Assert.Equal(item.ID, line.LineItemID)
+                Assert.Equal(modifier.ID, line.Children.Single().LineItemID)
+                Assert.Equal(10D, saved.NetTotal)
+                Assert.Contains(saved.NetTotal.ToString("C"), Named(Of Label)(th, "lblTotal").Text)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SplitMovesALineToASecondCheckAndMergeTakesInAnotherTablesCheck()
+        Run(Sub()
+                Dim item = MenuItem
+                Dim th = Order(1, item, MenuSide)
+                Dim tableID = th.CurrentJob.TableID
+                Press(DirectCast(th.NavigatorBar, Control), "Split")
+                Dim split = FindAll(Of JobsHandler)(POSForms.m_GlobalMDIParent).Single(Function(j) j.Visible)
+                FindAll(Of ListBox)(split)(0).SelectedIndex = 1
+                Press(split, ">>")
+                Press(split, "Save")
+                Dim checks = Table.GetCurrentJobs(tableID)
+                Assert.Equal(2, checks.Count)
+                Assert.Equal({4D, 10D}, checks.Cast(Of POSOrder).Select(Function(c) POSOrderDataSource.Load(c.ID).NetTotal).OrderBy(Function(v) v))
+
+                ' Another table's check takes in one of the two, picked on the table layout and then in the check list.
+                th = Order(2, item)
+                Dim into = th.CurrentJob.ID
+                WhenOpen(Of frmSelectCase)(Sub(f)
+                                               Dim gv = Named(Of DataGridView)(f, "gvCases")
+                                               Dim row = gv.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, POSOrder).NetTotal = 4D)
+                                               Raise(gv, "OnCellClick", New DataGridViewCellEventArgs(0, row.Index))
+                                           End Sub)
+                Press(DirectCast(th.NavigatorBar, Control), "Merge")
+                Dim picker = POSForms.m_GlobalMDIParent.MdiChildren.OfType(Of frmControlChild)().Single(Function(f) f.Visible)
+                Click(FindAll(Of TableButton)(picker).Single(Function(b) b.TableID = tableID))
+                Assert.Equal(14D, POSOrderDataSource.Load(into).NetTotal)
+                Assert.Equal(10D, POSOrderDataSource.Load(Table.GetCurrentJobs(tableID).Cast(Of POSOrder).Single().ID).NetTotal)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIsSettledWithCashAndThenACardSwipedOnThePaymentScreen()
+        Run(Sub()
+                Dim th = Order(3, MenuItem)
+                Press(DirectCast(th.NavigatorBar, Control), "Settle")
+                Dim pay = th.MultiPMTControl
+                Dim kp = Named(Of Dramelio.Controls.gKeyPad)(pay, "kp")
+                ' The keypad opens on the balance: it is cleared before the amount is typed.
+                Dim amount = Sub(value As String)
+                                 For Each c In Enumerable.Repeat("BK", kp.Text.Length).Concat(value.Select(Function(ch) ch.ToString()))
+                                     KeyOf(Of gKeyboardButton)(kp, c).PerformClick()
+                                 Next
+                             End Sub
+                Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.Cash).Name)
+                amount("4")
+                Raise(KeyOf(Of gKeyboardButton)(kp, "enter"), "OnClick", EventArgs.Empty)
+                Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.CreditCard).Name)
+                amount("6")
+                ' A keyboard-wedge reader types the swipe into the main window; the amount is confirmed (Yes).
+                For Each ch As Char In "%B4012888888881881^DOE/JOHN^4912101000?;4012888888881881=4912101000?" & ChrW(13)
+                    Raise(POSForms.m_GlobalMDIParent, "OnKeyPress", New KeyPressEventArgs(ch))
+                Next
+                Application.DoEvents()
+
+                Dim paid = POSOrderDataSource.Load(th.CurrentJob.ID)
+                Assert.True(Messages.Count = 1, String.Join(" | ", Messages))
+                Assert.NotEqual(Dramelio.Order.CaseStatus.Opened, paid.Status)
+                Assert.Equal(4D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.Cash))
+                Assert.Equal(6D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.CreditCard))
+            End Sub)
+    End Sub
+End Class

@@ -10,7 +10,7 @@ Public Class BaseFadeLabel
     Implements IFadeControl
 
     Private m_FadeApperance As FadedApperance
-    Private m_MStatus As MouseStatusType = MouseStatusType.Up
+    Private ReadOnly m_MStatus As New FadeMouseStatus(Me)
     Private m_Focusable As Boolean
 
     Public Event ColorsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Implements IFadeControl.ColorsChanged
@@ -74,32 +74,7 @@ Public Class BaseFadeLabel
 #Region " Painting "
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-        FadeApperance.Paint(FadeApperance.GetPaintEventArg(e, m_MStatus), m_MStatus)
-    End Sub
-
-    Private Sub SetStatus(ByVal value As MouseStatusType)
-        m_MStatus = value
-        Invalidate()
-    End Sub
-
-    Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
-        MyBase.OnMouseEnter(e)
-        SetStatus(MouseStatusType.Hover)
-    End Sub
-
-    Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
-        MyBase.OnMouseLeave(e)
-        SetStatus(MouseStatusType.Up)
-    End Sub
-
-    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        MyBase.OnMouseDown(e)
-        SetStatus(MouseStatusType.Down)
-    End Sub
-
-    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
-        MyBase.OnMouseUp(e)
-        SetStatus(MouseStatusType.Hover)
+        FadeApperance.Paint(FadeApperance.GetPaintEventArg(e, m_MStatus.Status), m_MStatus.Status)
     End Sub
 
 #End Region
@@ -222,4 +197,24 @@ End Class
 ''' </summary>
 Public Class GAButton
     Inherits BaseFadeLabel
+End Class
+
+''' <summary>
+''' The mouse state of a faded control (over it, pressed or away), kept from its mouse events;
+''' each change repaints the control.
+''' </summary>
+Friend Class FadeMouseStatus
+    Friend Status As MouseStatusType = MouseStatusType.Up
+
+    Friend Sub New(ByVal c As Control)
+        AddHandler c.MouseEnter, Sub() SetStatus(c, MouseStatusType.Hover)
+        AddHandler c.MouseLeave, Sub() SetStatus(c, MouseStatusType.Up)
+        AddHandler c.MouseDown, Sub() SetStatus(c, MouseStatusType.Down)
+        AddHandler c.MouseUp, Sub() SetStatus(c, MouseStatusType.Hover)
+    End Sub
+
+    Private Sub SetStatus(ByVal c As Control, ByVal value As MouseStatusType)
+        Status = value
+        c.Invalidate()
+    End Sub
 End Class

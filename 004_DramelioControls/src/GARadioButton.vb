@@ -9,7 +9,7 @@ Public Class GARadioButton
     Implements IFadeSelectorControl
 
     Private m_FadeApperance As SelectionFlatApperance
-    Private m_MStatus As MouseStatusType = MouseStatusType.Up
+    Private ReadOnly m_MStatus As New FadeMouseStatus(Me)
 
     Public Event ColorsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Implements IFadeControl.ColorsChanged
 
@@ -59,37 +59,12 @@ Public Class GARadioButton
 #Region " Painting "
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-        FadeApperance.Paint(FadeApperance.GetPaintEventArg(e, m_MStatus), m_MStatus)
+        FadeApperance.Paint(FadeApperance.GetPaintEventArg(e, m_MStatus.Status), m_MStatus.Status)
     End Sub
 
     Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
         MyBase.OnCheckedChanged(e)
         Invalidate()
-    End Sub
-
-    Private Sub SetStatus(ByVal value As MouseStatusType)
-        m_MStatus = value
-        Invalidate()
-    End Sub
-
-    Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
-        MyBase.OnMouseEnter(e)
-        SetStatus(MouseStatusType.Hover)
-    End Sub
-
-    Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
-        MyBase.OnMouseLeave(e)
-        SetStatus(MouseStatusType.Up)
-    End Sub
-
-    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        MyBase.OnMouseDown(e)
-        SetStatus(MouseStatusType.Down)
-    End Sub
-
-    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
-        MyBase.OnMouseUp(e)
-        SetStatus(MouseStatusType.Hover)
     End Sub
 
 #End Region

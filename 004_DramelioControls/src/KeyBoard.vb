@@ -169,25 +169,28 @@ Partial Public Class KeyBoard
 
     Public Sub New()
         InitializeComponent()
-        Dim keys As New List(Of Control)
-        CollectKeys(Me, keys)
-        m_BtnCtls = keys.ToArray()
+        m_BtnCtls = CollectKeys(Of KeyBoatdButton)(Me)
         For Each k As KeyBoatdButton In m_BtnCtls
             AddHandler k.MouseUp, AddressOf Key_MouseUp
             AddHandler k.ActiveControlChanged, AddressOf Key_ActiveControlChanged
         Next
         m_ShowToggle = True : m_ShowShift = True : m_ShowCaps = True : m_ShowEnter = True : m_ShowEscape = True
         pcMin.Visible = False
-        SetLetterCase()
+        SetLetterCase(m_BtnCtls, m_Caps Xor m_Shift)
     End Sub
 
-    Private Shared Sub CollectKeys(ByVal parent As Control, ByVal keys As List(Of Control))
+    ''' <summary>
+    ''' The keys of type T in parent and the containers within it (KeyBoard, gKeyBoard).
+    ''' </summary>
+    Friend Shared Function CollectKeys(Of T As Control)(ByVal parent As Control) As Control()
+        Dim keys As New List(Of Control)
         For Each c As Control In parent.Controls
-            If TypeOf c Is KeyBoatdButton Then keys.Add(c) Else CollectKeys(c, keys)
+            If TypeOf c Is T Then keys.Add(c) Else keys.AddRange(CollectKeys(Of T)(c))
         Next
-    End Sub
+        Return keys.ToArray()
+    End Function
 
-    Private Shared Function KeyName(ByVal k As KeyBoatdButton) As String
+    Private Shared Function KeyName(ByVal k As Control) As String
         If k.Tag IsNot Nothing AndAlso k.Tag.ToString <> "" Then Return k.Tag.ToString.Trim.ToLower
         Return k.Text.Trim.ToLower
     End Function
@@ -199,36 +202,42 @@ Partial Public Class KeyBoard
     ''' <summary>
     ''' Letters show (and so type) in upper case while exactly one of Caps and Shift is on.
     ''' </summary>
-    Private Sub SetLetterCase()
-        Dim upper As Boolean = m_Caps Xor m_Shift
-        For Each k As Control In m_BtnCtls
+    Friend Shared Sub SetLetterCase(ByVal keys As Control(), ByVal upper As Boolean)
+        For Each k As Control In keys
             If IsLetterKey(k) Then k.Text = If(upper, k.Text.ToUpper, k.Text.ToLower)
         Next
     End Sub
 
     ''' <summary>
-    ''' After the key has done its work (KeyBoatdButton.OnMouseUp): Caps and Shift change the
-    ''' letters, a toggle key folds or unfolds the keyboard, a letter ends a Shift. Then the click
-    ''' is reported.
+    ''' After the key has done its work (the key's OnMouseUp): Caps and Shift turn over and change
+    ''' the letters, a letter ends a Shift. True for a toggle key, which folds or unfolds the
+    ''' keyboard (KeyBoard, gKeyBoard).
+    ''' </summary>
+    Friend Shared Function PressKey(ByVal k As Control, ByVal keys As Control(), ByRef caps As Boolean, ByRef shift As Boolean) As Boolean
+        Select Case KeyName(k)
+            Case "caps"
+                caps = Not caps
+            Case "shift"
+                shift = Not shift
+            Case "toggler"
+                Return True
+            Case Else
+                If Not (shift AndAlso IsLetterKey(k)) Then Return False
+                shift = False
+        End Select
+        SetLetterCase(keys, caps Xor shift)
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' A key's mouse-up: PressKey, the keys' colours, then the click is reported.
     ''' </summary>
     Private Sub Key_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim k As KeyBoatdButton = DirectCast(sender, KeyBoatdButton)
-        Select Case KeyName(k)
-            Case "caps"
-                m_Caps = Not m_Caps
-                SetLetterCase()
-            Case "shift"
-                m_Shift = Not m_Shift
-                SetLetterCase()
-            Case "toggler"
-                Toggled = Not Toggled
-                RaiseEvent ToggleClicked(Me, EventArgs.Empty)
-            Case Else
-                If m_Shift AndAlso IsLetterKey(k) Then
-                    m_Shift = False
-                    SetLetterCase()
-                End If
-        End Select
+        If PressKey(k, m_BtnCtls, m_Caps, m_Shift) Then
+            Toggled = Not Toggled
+            RaiseEvent ToggleClicked(Me, EventArgs.Empty)
+        End If
         ApplyKeyColors()
         Dim args As New KeyBoardButtonClickedEventArgs(k)
         If k.IsNumricKey Then
@@ -244,27 +253,37 @@ Partial Public Class KeyBoard
     End Sub
 
     ''' <summary>
-    ''' Gives the keys the keyboard's colours: function keys the function colours, the others the
-    ''' key colours with KeysTransparentPercentage taken off their opacity, Caps and Shift the
-    ''' checked or unchecked colour. Colours left empty keep the key's own.
+    ''' The two colours of a key, Color.Empty where the key keeps its own: function keys (and the
+    ''' toggle key) the function colours, the others the key colours with percent taken off their
+    ''' opacity, Caps and Shift the checked or unchecked colour (KeyBoard, gKeyBoard).
+    ''' </summary>
+    Friend Shared Function KeyColors(ByVal k As Control, ByVal isFunctionKey As Boolean, ByVal caps As Boolean, ByVal shift As Boolean, ByVal percent As Integer, _
+                                     ByVal back1 As Color, ByVal back2 As Color, ByVal fn1 As Color, ByVal fn2 As Color, ByVal checked As Color, ByVal unchecked As Color) As Color()
+        Dim alpha As Integer = Math.Max(0, Math.Min(255, CInt(255 * (100 - percent) / 100)))
+        Dim fn As Boolean = isFunctionKey OrElse KeyName(k) = "toggler"
+        Dim c1 As Color = If(fn, fn1, back1)
+        Dim c2 As Color = If(fn, fn2, back2)
+        If Not fn AndAlso percent > 0 Then
+            If Not c1.IsEmpty Then c1 = Color.FromArgb(Math.Min(alpha, CInt(c1.A)), c1)
+            If Not c2.IsEmpty Then c2 = Color.FromArgb(Math.Min(alpha, CInt(c2.A)), c2)
+        End If
+        If KeyName(k) = "caps" OrElse KeyName(k) = "shift" Then
+            Dim cc As Color = If(If(KeyName(k) = "caps", caps, shift), checked, unchecked)
+            If Not cc.IsEmpty Then c1 = cc
+        End If
+        Return New Color() {c1, c2}
+    End Function
+
+    ''' <summary>
+    ''' Gives the keys the keyboard's colours (KeyColors), fore colour and font.
     ''' </summary>
     Private Sub ApplyKeyColors()
         If m_BtnCtls Is Nothing Then Return
-        Dim alpha As Integer = Math.Max(0, Math.Min(255, CInt(255 * (100 - m_KeysTransparentPercentage) / 100)))
         For Each k As KeyBoatdButton In m_BtnCtls
-            Dim fn As Boolean = k.IsFunctionKey OrElse KeyName(k) = "toggler"
-            Dim c1 As Color = If(fn, m_KeysFunctionColor1, m_KeysBackColor)
-            Dim c2 As Color = If(fn, m_KeysFunctionColor2, m_KeysBackColor2)
-            If Not fn AndAlso m_KeysTransparentPercentage > 0 Then
-                If Not c1.IsEmpty Then c1 = Color.FromArgb(Math.Min(alpha, CInt(c1.A)), c1)
-                If Not c2.IsEmpty Then c2 = Color.FromArgb(Math.Min(alpha, CInt(c2.A)), c2)
-            End If
-            If KeyName(k) = "caps" OrElse KeyName(k) = "shift" Then
-                Dim cc As Color = If(If(KeyName(k) = "caps", m_Caps, m_Shift), m_KeysCheckedColor, m_KeysUnCheckedColor)
-                If Not cc.IsEmpty Then c1 = cc
-            End If
-            If Not c1.IsEmpty Then k.FadeApperance.BackColor = c1
-            If Not c2.IsEmpty Then k.FadeApperance.BackColorDark = c2
+            Dim c As Color() = KeyColors(k, k.IsFunctionKey, m_Caps, m_Shift, m_KeysTransparentPercentage, m_KeysBackColor, m_KeysBackColor2, _
+                                         m_KeysFunctionColor1, m_KeysFunctionColor2, m_KeysCheckedColor, m_KeysUnCheckedColor)
+            If Not c(0).IsEmpty Then k.FadeApperance.BackColor = c(0)
+            If Not c(1).IsEmpty Then k.FadeApperance.BackColorDark = c(1)
             If Not m_KeysForeColor.IsEmpty Then k.ForeColor = m_KeysForeColor
             If m_KeysFont IsNot Nothing Then k.Font = m_KeysFont
             k.SendMainFunctionKeys = m_SendMainFunctionKeys

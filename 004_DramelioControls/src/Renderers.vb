@@ -153,27 +153,10 @@ Namespace SelectorRenders
     End Class
 
     ''' <summary>
-    ''' The renderer of SelectionBoxRenderType None: it draws nothing, so the control keeps its
-    ''' own painting.
+    ''' The renderer of SelectionBoxRenderType None: like NullRenderer it draws nothing, so the
+    ''' control keeps its own painting.
     ''' </summary>
     Public Class selDefaultRenderer
-        Inherits selBaseRender
-        Public Overrides Function ToString() As String
-            Return "None"
-        End Function
-        Public Overrides Sub DrawBackground(sender As Control, e As PaintEventArgs)
-        End Sub
-        Public Overrides Sub DrawBorder(sender As Control, e As PaintEventArgs)
-        End Sub
-        Public Overrides Sub DrawImage(sender As Control, e As PaintEventArgs)
-        End Sub
-        Public Overrides Sub DrawText(sender As Control, e As PaintEventArgs)
-        End Sub
-        Public Overrides Sub DrawWaterMark(sender As Control, e As PaintEventArgs)
-        End Sub
-        Public Overrides Sub OnPaint(sender As Control, e As PaintEventArgs)
-        End Sub
-        Public Overrides Sub OnPaintBackground(sender As Control, e As PaintEventArgs)
-        End Sub
+        Inherits NullRenderer
     End Class
 End Namespace

@@ -10,7 +10,7 @@ Public Class gButton
     Implements IGControl
 
     Private m_Parameters As DefaultRenderParameters
-    Private m_Render As IPaintRender
+    Private ReadOnly m_Link As New RenderLink(Me)
     Private m_RenderType As ButtonRenderType
     Private m_Focusable As Boolean
     Private m_WaterMarkText As String = ""
@@ -36,7 +36,7 @@ Public Class gButton
         End Get
         Set(ByVal value As ButtonRenderType)
             m_RenderType = value
-            m_Render = RenderCollection.PareseRenderType(value)
+            m_Link.Render = RenderCollection.PareseRenderType(value)
             Invalidate()
         End Set
     End Property
@@ -128,53 +128,40 @@ Public Class gButton
         InvokePaintBackground(c, e)
     End Sub
 
-    Private ReadOnly Property Render() As IPaintRender
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        If m_Link.Render Is Nothing Then MyBase.OnPaint(e) Else m_Link.Render.OnPaint(Me, e)
+    End Sub
+
+    Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+        If m_Link.Render Is Nothing Then MyBase.OnPaintBackground(e) Else m_Link.Render.OnPaintBackground(Me, e)
+    End Sub
+End Class
+
+''' <summary>
+''' Joins a control of the "g" family to the renderer its RenderType picks: the control's mouse,
+''' text, size and visibility changes go on to it. A NullRenderer (or selDefaultRenderer) counts
+''' as none, so the control keeps the painting of its Windows Forms base.
+''' </summary>
+Friend Class RenderLink
+    Private m_Render As IPaintRender
+
+    Friend Sub New(ByVal c As Control)
+        AddHandler c.MouseUp, Sub(s, e) If Render IsNot Nothing Then Render.OnMouseUp(c, e)
+        AddHandler c.MouseDown, Sub(s, e) If Render IsNot Nothing Then Render.OnMouseDown(c, e)
+        AddHandler c.MouseEnter, Sub(s, e) If Render IsNot Nothing Then Render.OnMouseEnter(c, e)
+        AddHandler c.MouseLeave, Sub(s, e) If Render IsNot Nothing Then Render.OnMouseLeave(c, e)
+        AddHandler c.TextChanged, Sub(s, e) If Render IsNot Nothing Then Render.OnTextChanged(c, e)
+        AddHandler c.SizeChanged, Sub(s, e) If Render IsNot Nothing Then Render.OnSizeChanged(c, e)
+        AddHandler c.VisibleChanged, Sub(s, e) If Render IsNot Nothing Then Render.OnVisibleChanged(c, e)
+    End Sub
+
+    Friend Property Render() As IPaintRender
         Get
             If TypeOf m_Render Is NullRenderer Then Return Nothing
             Return m_Render
         End Get
+        Set(ByVal value As IPaintRender)
+            m_Render = value
+        End Set
     End Property
-
-    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-        If Render Is Nothing Then MyBase.OnPaint(e) Else Render.OnPaint(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
-        If Render Is Nothing Then MyBase.OnPaintBackground(e) Else Render.OnPaintBackground(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
-        MyBase.OnMouseUp(e)
-        If Render IsNot Nothing Then Render.OnMouseUp(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        MyBase.OnMouseDown(e)
-        If Render IsNot Nothing Then Render.OnMouseDown(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
-        MyBase.OnMouseEnter(e)
-        If Render IsNot Nothing Then Render.OnMouseEnter(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
-        MyBase.OnMouseLeave(e)
-        If Render IsNot Nothing Then Render.OnMouseLeave(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
-        MyBase.OnTextChanged(e)
-        If Render IsNot Nothing Then Render.OnTextChanged(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
-        MyBase.OnSizeChanged(e)
-        If Render IsNot Nothing Then Render.OnSizeChanged(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
-        MyBase.OnVisibleChanged(e)
-        If Render IsNot Nothing Then Render.OnVisibleChanged(Me, e)
-    End Sub
 End Class

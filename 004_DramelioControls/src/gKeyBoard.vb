@@ -190,69 +190,28 @@ Partial Public Class gKeyBoard
         ResumeLayout(False)
     End Sub
 
-
     Public Sub New()
         InitializeComponent()
-        Dim keys As New List(Of Control)
-        CollectKeys(Me, keys)
-        m_BtnCtls = keys.ToArray()
+        m_BtnCtls = KeyBoard.CollectKeys(Of gKeyboardButton)(Me)
         For Each k As gKeyboardButton In m_BtnCtls
             AddHandler k.MouseUp, AddressOf Key_MouseUp
             AddHandler k.ActiveControlChanged, AddressOf Key_ActiveControlChanged
         Next
         m_ShowToggle = True : m_ShowEnter = True
         pcMin.Visible = False
-        SetLetterCase()
-    End Sub
-
-    Private Shared Sub CollectKeys(ByVal parent As Control, ByVal keys As List(Of Control))
-        For Each c As Control In parent.Controls
-            If TypeOf c Is gKeyboardButton Then keys.Add(c) Else CollectKeys(c, keys)
-        Next
-    End Sub
-
-    Private Shared Function KeyName(ByVal k As gKeyboardButton) As String
-        If k.Tag IsNot Nothing AndAlso k.Tag.ToString <> "" Then Return k.Tag.ToString.Trim.ToLower
-        Return k.Text.Trim.ToLower
-    End Function
-
-    Private Shared Function IsLetterKey(ByVal k As Control) As Boolean
-        Return k.Text.Length = 1 AndAlso Char.IsLetter(k.Text(0))
-    End Function
-
-    ''' <summary>
-    ''' Letters show (and so type) in upper case while exactly one of Caps and Shift is on.
-    ''' </summary>
-    Private Sub SetLetterCase()
-        Dim upper As Boolean = m_Caps Xor m_Shift
-        For Each k As Control In m_BtnCtls
-            If IsLetterKey(k) Then k.Text = If(upper, k.Text.ToUpper, k.Text.ToLower)
-        Next
+        KeyBoard.SetLetterCase(m_BtnCtls, m_Caps Xor m_Shift)
     End Sub
 
     ''' <summary>
-    ''' After the key has done its work (gKeyboardButton.OnMouseUp): Caps and Shift change the
-    ''' letters, a toggle key folds or unfolds the keyboard, a letter ends a Shift. Then the click
-    ''' is reported.
+    ''' A key's mouse-up (after gKeyboardButton.OnMouseUp): KeyBoard.PressKey, the keys' colours,
+    ''' then the click is reported.
     ''' </summary>
     Private Sub Key_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim k As gKeyboardButton = DirectCast(sender, gKeyboardButton)
-        Select Case KeyName(k)
-            Case "caps"
-                m_Caps = Not m_Caps
-                SetLetterCase()
-            Case "shift"
-                m_Shift = Not m_Shift
-                SetLetterCase()
-            Case "toggler"
-                Toggled = Not Toggled
-                RaiseEvent ToggleClicked(Me, EventArgs.Empty)
-            Case Else
-                If m_Shift AndAlso IsLetterKey(k) Then
-                    m_Shift = False
-                    SetLetterCase()
-                End If
-        End Select
+        If KeyBoard.PressKey(k, m_BtnCtls, m_Caps, m_Shift) Then
+            Toggled = Not Toggled
+            RaiseEvent ToggleClicked(Me, EventArgs.Empty)
+        End If
         ApplyKeyColors()
         Dim args As New KeyBoardButtonClickedEventArgs(k)
         If k.IsNumricKey Then
@@ -268,26 +227,14 @@ Partial Public Class gKeyBoard
     End Sub
 
     ''' <summary>
-    ''' Gives the keys the keyboard's colours: function keys the function colours, the others the
-    ''' key colours with KeysTransparentPercentage taken off their opacity, Caps and Shift the
-    ''' checked or unchecked colour. Colours left empty keep the key's own.
+    ''' Gives the keys the keyboard's colours (KeyBoard.KeyColors), fore colour and font.
     ''' </summary>
     Private Sub ApplyKeyColors()
         If m_BtnCtls Is Nothing Then Return
-        Dim alpha As Integer = Math.Max(0, Math.Min(255, CInt(255 * (100 - m_KeysTransparentPercentage) / 100)))
         For Each k As gKeyboardButton In m_BtnCtls
-            Dim fn As Boolean = k.IsFunctionKey OrElse KeyName(k) = "toggler"
-            Dim c1 As Color = If(fn, m_KeysFunctionColor1, m_KeysBackColor)
-            Dim c2 As Color = If(fn, m_KeysFunctionColor2, m_KeysBackColor2)
-            If Not fn AndAlso m_KeysTransparentPercentage > 0 Then
-                If Not c1.IsEmpty Then c1 = Color.FromArgb(Math.Min(alpha, CInt(c1.A)), c1)
-                If Not c2.IsEmpty Then c2 = Color.FromArgb(Math.Min(alpha, CInt(c2.A)), c2)
-            End If
-            If KeyName(k) = "caps" OrElse KeyName(k) = "shift" Then
-                Dim cc As Color = If(If(KeyName(k) = "caps", m_Caps, m_Shift), m_KeysCheckedColor, m_KeysUnCheckedColor)
-                If Not cc.IsEmpty Then c1 = cc
-            End If
-            If Not c1.IsEmpty Then k.Parameters.Colors.BackColors = If(c2.IsEmpty, {c1}, {c1, c2})
+            Dim c As Color() = KeyBoard.KeyColors(k, k.IsFunctionKey, m_Caps, m_Shift, m_KeysTransparentPercentage, m_KeysBackColor, m_KeysBackColor2, _
+                                                  m_KeysFunctionColor1, m_KeysFunctionColor2, m_KeysCheckedColor, m_KeysUnCheckedColor)
+            If Not c(0).IsEmpty Then k.Parameters.Colors.BackColors = If(c(1).IsEmpty, {c(0)}, {c(0), c(1)})
             If Not m_KeysForeColor.IsEmpty Then k.ForeColor = m_KeysForeColor
             If m_KeysFont IsNot Nothing Then k.Font = m_KeysFont
             k.SendMainFunctionKeys = m_SendMainFunctionKeys

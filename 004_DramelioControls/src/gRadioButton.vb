@@ -10,7 +10,7 @@ Public Class gRadioButton
 
     Private m_Parameters As CheckedRenderParameters
     Private m_BaseParameters As DefaultRenderParameters
-    Private m_Render As IPaintRender
+    Private ReadOnly m_Link As New RenderLink(Me)
     Private m_RenderType As SelectionBoxRenderType
     Private m_Focusable As Boolean = True
     Private m_WaterMarkText As String = ""
@@ -40,7 +40,7 @@ Public Class gRadioButton
         End Get
         Set(ByVal value As SelectionBoxRenderType)
             m_RenderType = value
-            m_Render = RenderCollection.PareseRenderType(value)
+            m_Link.Render = RenderCollection.PareseRenderType(value)
             Invalidate()
         End Set
     End Property
@@ -129,13 +129,6 @@ Public Class gRadioButton
         InvokePaintBackground(c, e)
     End Sub
 
-    Private ReadOnly Property Render() As IPaintRender
-        Get
-            If TypeOf m_Render Is SelectorRenders.selDefaultRenderer Then Return Nothing
-            Return m_Render
-        End Get
-    End Property
-
     ''' <summary>
     ''' The cached theme holds the checked state it was built for, so it is cleared on a change.
     ''' </summary>
@@ -145,45 +138,10 @@ Public Class gRadioButton
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-        If Render Is Nothing Then MyBase.OnPaint(e) Else Render.OnPaint(Me, e)
+        If m_Link.Render Is Nothing Then MyBase.OnPaint(e) Else m_Link.Render.OnPaint(Me, e)
     End Sub
 
     Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
-        If Render Is Nothing Then MyBase.OnPaintBackground(e) Else Render.OnPaintBackground(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
-        MyBase.OnMouseUp(e)
-        If Render IsNot Nothing Then Render.OnMouseUp(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        MyBase.OnMouseDown(e)
-        If Render IsNot Nothing Then Render.OnMouseDown(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
-        MyBase.OnMouseEnter(e)
-        If Render IsNot Nothing Then Render.OnMouseEnter(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
-        MyBase.OnMouseLeave(e)
-        If Render IsNot Nothing Then Render.OnMouseLeave(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
-        MyBase.OnTextChanged(e)
-        If Render IsNot Nothing Then Render.OnTextChanged(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
-        MyBase.OnSizeChanged(e)
-        If Render IsNot Nothing Then Render.OnSizeChanged(Me, e)
-    End Sub
-
-    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
-        MyBase.OnVisibleChanged(e)
-        If Render IsNot Nothing Then Render.OnVisibleChanged(Me, e)
+        If m_Link.Render Is Nothing Then MyBase.OnPaintBackground(e) Else m_Link.Render.OnPaintBackground(Me, e)
     End Sub
 End Class

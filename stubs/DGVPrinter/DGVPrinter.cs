@@ -21,6 +21,8 @@ namespace Dramelio.Controls
         private float headerHeight;
         private List<int> pageStarts;
         private int page;
+        /// <summary>Points in a hundredth of an inch.</summary>
+        private const float Points = 0.72f;
 
         public DGVPrinter()
         {
@@ -81,9 +83,9 @@ namespace Dramelio.Controls
                 printDocument.DefaultPageSettings.Margins = PrintMargins;
         }
 
-        private void Layout(Graphics g, Rectangle bounds)
+        private void Layout(Graphics g, RectangleF bounds)
         {
-            widths = columns.Select(c => ColumnWidths.ContainsKey(c.Name) ? ColumnWidths[c.Name] : c.Width).ToArray();
+            widths = columns.Select(c => (ColumnWidths.ContainsKey(c.Name) ? ColumnWidths[c.Name] : c.Width) * Points).ToArray();
             if (PorportionalColumns)
             {
                 float fixedWidth = 0, freeWidth = 0;
@@ -99,7 +101,7 @@ namespace Dramelio.Controls
             headerHeight = columns.Count == 0 ? 0 : columns.Select((c, i) => Measure(g, c.HeaderText, HeaderStyle(c).Font, widths[i])).Max();
             heights = rows.Select(r => AutoSizeRowsHeight
                 ? columns.Select((c, i) => Measure(g, Text(r, c), CellStyle(r, c).Font, widths[i])).DefaultIfEmpty(0).Max()
-                : r.Height).ToArray();
+                : r.Height * Points).ToArray();
             // Rows go onto pages until the space between the titles and the footer is used up;
             // each page holds at least one row.
             float room = bounds.Height - TitlesHeight(g, bounds) - headerHeight - FooterHeight(g, bounds);
@@ -118,8 +120,12 @@ namespace Dramelio.Controls
 
         private void PrintPage(object sender, PrintPageEventArgs e)
         {
+            // The page is drawn in points (Mono's printing places text in points whatever the page
+            // unit); sizes given in hundredths of an inch are converted.
             Graphics g = e.Graphics;
-            Rectangle bounds = e.MarginBounds;
+            g.PageUnit = GraphicsUnit.Point;
+            Rectangle m = e.MarginBounds;
+            RectangleF bounds = new RectangleF(m.X * Points, m.Y * Points, m.Width * Points, m.Height * Points);
             if (pageStarts == null)
                 Layout(g, bounds);
             float y = bounds.Top;
@@ -151,7 +157,11 @@ namespace Dramelio.Controls
                     for (int i = 0; i < columns.Count; i++)
                     {
                         RectangleF cell = new RectangleF(x, y, widths[i], heights[r]);
-                        DrawCell(g, Text(rows[r], columns[i]), CellStyle(rows[r], columns[i]), cell);
+                        DataGridViewCellStyle style = CellStyle(rows[r], columns[i]);
+                        if (!style.BackColor.IsEmpty)
+                            using (Brush b = new SolidBrush(style.BackColor))
+                                g.FillRectangle(b, cell);
+                        DrawCell(g, Text(rows[r], columns[i]), style, cell);
                         if (grid.CellBorderStyle != DataGridViewCellBorderStyle.None)
                             g.DrawRectangle(gridPen, cell.X, cell.Y, cell.Width, cell.Height);
                         x += widths[i];
@@ -170,12 +180,12 @@ namespace Dramelio.Controls
             e.HasMorePages = page < pageStarts.Count;
         }
 
-        private float TitlesHeight(Graphics g, Rectangle bounds)
+        private float TitlesHeight(Graphics g, RectangleF bounds)
         {
             return Measure(g, Title, TitleFont, bounds.Width) + Measure(g, SubTitle, SubTitleFont, bounds.Width);
         }
 
-        private float FooterHeight(Graphics g, Rectangle bounds)
+        private float FooterHeight(Graphics g, RectangleF bounds)
         {
             float footer = Measure(g, Footer, FooterFont, bounds.Width);
             float number = Measure(g, PageText + "0", FooterFont, bounds.Width);
@@ -189,7 +199,7 @@ namespace Dramelio.Controls
             return g.MeasureString(text, font, new SizeF(Math.Max(1, width), 10000)).Height + 2;
         }
 
-        private static float DrawText(Graphics g, string text, Font font, StringAlignment alignment, Rectangle bounds, float y)
+        private static float DrawText(Graphics g, string text, Font font, StringAlignment alignment, RectangleF bounds, float y)
         {
             float height = Measure(g, text, font, bounds.Width);
             if (height > 0)

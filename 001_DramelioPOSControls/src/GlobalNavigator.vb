@@ -613,6 +613,8 @@ Partial Public Class GlobalNavigator
 
 
                 lb.ImageAlign = System.Drawing.ContentAlignment.BottomCenter
+                ' Mono paints a radio button's list image by index only (a key alone fails to paint).
+                If lb.ImageKey <> "" AndAlso lb.ImageList IsNot Nothing Then lb.ImageIndex = lb.ImageList.Images.IndexOfKey(lb.ImageKey)
                 lb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
                 lb.Width = 40
                 lb.Height = 85

@@ -27,6 +27,11 @@ Public Class MDISwitcher
         Me.btnExit.Image = My.Resources.Close_32
         Me.btnExitAll.Image = My.Resources.CloseAll_32
         menuMore.Renderer = New Dramelio.Controls.TSPProffessionalRender()
+        ' The two report screens the header handlers open (sales with its chart, stored reports).
+        menuMore.Items.Insert(1, New POSStripMenuItem With {.Text = "Sales Report", .Tag = CommonHeaderButtonType.chbtSALESREPORT})
+        menuMore.Items.Insert(2, New POSStripMenuItem With {.Text = "Review Reports", .Tag = CommonHeaderButtonType.chbtRevivewReports})
+        AddHandler menuMore.Items(1).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
+        AddHandler menuMore.Items(2).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
         SetProperites(menuMore)
         ' Every login runs ReBuildInterface on this instance. That rebuild also closes the open
         ' forms.

@@ -63,7 +63,7 @@ Public Class SalesReportChart
             While iRe.Read
                 ' Columns are read by position: the summed value, then the date key, then the key
                 ' cast to DateTime. The inner select must keep that order.
-                oRec = New ItemObject("", iRe.GetValue(0), iRe.GetValue(1), iRe.GetValue(2))
+                oRec = New ItemObject("", iRe.GetValue(0), iRe.GetValue(1), iRe.GetValue(2), 0)
                 SalesList.Add(oRec)
             End While
         Finally
@@ -101,7 +101,7 @@ Public Class SalesReportChart
         iRe = DbTools.ExecuteReader(Sql, prms1, Services.GetConnectionString)
         Try
             While iRe.Read
-                oRec = New ItemObject("", iRe.GetValue(0), iRe.GetValue(1), iRe.GetValue(2))
+                oRec = New ItemObject("", iRe.GetValue(0), iRe.GetValue(1), iRe.GetValue(2), 0)
                 ExpenseList.Add(oRec)
             End While
         Finally

@@ -61,6 +61,9 @@ Public Class frmAdminHolder3
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         Me.BackColor = UI.basePOSPreferences.DefaultBackColor
+        ' The header: its window buttons are this holder's MDI children, and it hides the holder
+        ' once the last one closes.
+        Me.Controls.Add(New MDISwitcher With {.Dock = DockStyle.Top})
 
         BasePOSTools.CheckResolution(Me)
         frmMaster.AfterInit(Me)

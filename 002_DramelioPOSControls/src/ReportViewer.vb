@@ -31,7 +31,8 @@ Public Class ReportViewer
 
     Private Sub rptOptions_ParametersChanged(ByVal sender As Object, ByVal e As ReportParameters) Handles rptOptions.ParametersChanged
         Try
-            SetDataSource(gvReport, rpt.Search(e.StartDate, e.EndDate, Nothing), Nothing)
+            ' The grid needs the stored report of this type; the chart runs its own queries.
+            If rpt IsNot Nothing Then SetDataSource(gvReport, rpt.Search(e.StartDate, e.EndDate, Nothing), Nothing)
             SalesChart.FromDate = e.StartDate
             SalesChart.ToDate = e.EndDate
             SalesChart.GenerateReport()

@@ -121,6 +121,24 @@ Public Class PosFrontDeskTests
     End Sub
 
     <Fact>
+    Public Sub AdminHeaderOpensTheSalesReportWithItsChart()
+        Run(Sub()
+                ' The program's start makes the handlers of the header's commands.
+                Dim tools As New Dramelio.POS.Controls.Admin.UI.POSAdminTools
+                Dim header = New frmAdminHolder3().Controls.OfType(Of MDISwitcher)().Single()
+                Dim chart As ZedGraph.ZedGraphControl = Nothing
+                WhenOpen(Of frmMaster)(Sub(f)
+                                           chart = FindAll(Of ZedGraph.ZedGraphControl)(FindAll(Of ReportViewer)(f).Single()).Single()
+                                           f.DialogResult = DialogResult.Cancel
+                                       End Sub)
+                header.menuMore.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Sales Report").PerformClick()
+                Assert.NotNull(chart)
+                Assert.NotEmpty(chart.GraphPane.CurveList)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SetupWizardShowsWhatIsMissingAndTheSafeItSetsUpIsFound()
         Run(Sub()
                 ' A till without its safe box: the wizard then offers the machine page.

@@ -106,7 +106,7 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
-    Public Sub CheckIsSettledWithCashAndThenACardSwipedOnThePaymentScreen()
+    Public Sub CheckIsSettledWithCashAndThenACardSwipedOnThePaymentScreenAfterADeclinedCard()
         Run(Sub()
                 Dim th = Order(3, MenuItem)
                 Press(DirectCast(th.NavigatorBar, Control), "Settle")
@@ -121,16 +121,24 @@ Public Class PosOrderTests
                 Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.Cash).Name)
                 amount("4")
                 Raise(KeyOf(Of gKeyboardButton)(kp, "enter"), "OnClick", EventArgs.Empty)
-                Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.CreditCard).Name)
-                amount("6")
                 ' A keyboard-wedge reader types the swipe into the main window; the amount is confirmed (Yes).
-                For Each ch As Char In "%B4012888888881881^DOE/JOHN^4912101000?;4012888888881881=4912101000?" & ChrW(13)
-                    Raise(POSForms.m_GlobalMDIParent, "OnKeyPress", New KeyPressEventArgs(ch))
-                Next
-                Application.DoEvents()
+                Dim swipe = Sub(track As String)
+                                Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.CreditCard).Name)
+                                amount("6")
+                                For Each ch As Char In track & ChrW(13)
+                                    Raise(POSForms.m_GlobalMDIParent, "OnKeyPress", New KeyPressEventArgs(ch))
+                                Next
+                                Application.DoEvents()
+                            End Sub
+                ' An expired card is declined by the gateway: the check stays open with the cash alone.
+                swipe("%B4111111111111111^DOE/ANN^1201101000?;4111111111111111=1201101000?")
+                Assert.Equal("The credit card has expired.", Messages.Last())
+                Assert.Equal(Dramelio.Order.CaseStatus.Opened, POSOrderDataSource.Load(th.CurrentJob.ID).Status)
+                Assert.Equal(0D, POSOrderDataSource.Load(th.CurrentJob.ID).AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.CreditCard))
+                swipe("%B4012888888881881^DOE/JOHN^4912101000?;4012888888881881=4912101000?")
 
                 Dim paid = POSOrderDataSource.Load(th.CurrentJob.ID)
-                Assert.True(Messages.Count = 1, String.Join(" | ", Messages))
+                Assert.True(Messages.Count = 3, String.Join(" | ", Messages))
                 Assert.NotEqual(Dramelio.Order.CaseStatus.Opened, paid.Status)
                 Assert.Equal(4D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.Cash))
                 Assert.Equal(6D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.CreditCard))

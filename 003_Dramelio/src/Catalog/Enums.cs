@@ -21,13 +21,16 @@ namespace Dramelio.Catalog
         StatusReceived = 31, CourtFiling = 32, Faxation = 33, HourlyLabor = 34, MailPostage = 35, CopyFax = 36
     }
 
+    /// <summary>
+    /// Symbol is the order screen's name (TableHolder4) for the MenuItems categories that the menu editor makes.
+    /// </summary>
     public enum CategoryType
     {
         SalesItems = 0,
         BuyingItems = 1,
         Both = 2,
         Drilldown = 3, Gift = 4, ITEM = 5, Inventory = 6, InventoryItems = 7, ItemInventoryAssemblyCategory = 8,
-        MenuItems = 9, Modifiers = 10, Order = 11, POS = 12, Package = 13, Product = 14, Symbol = 15, Unknown = 16,
+        MenuItems = 9, Modifiers = 10, Order = 11, POS = 12, Package = 13, Product = 14, Symbol = MenuItems, Unknown = 16,
         Warehouse = 17
     }
 

@@ -273,7 +273,7 @@ Public Class SelectorGrid
                         Caption = "Please Select Payroll Agency " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
                         dg.DataSource = Dramelio.Financial.Agencies.GetAgency(Dramelio.Financial.AgencyType.Payroll)
-                    Case SelectionListType.ExpenseType
+                    Case SelectionListType.ExpenseType, SelectionListType.Expenses
                         Caption = "Please Select Expense Type " & IIf(AdminMode, " Or Add New ", "")
                         SetColumns()
                         dg.DataSource = Dramelio.Financial.Accounts.Accountant.GetSysAccounts(Dramelio.Financial.Accounts.DefaultAccountType.ExpensesType)
@@ -467,7 +467,7 @@ Public Class SelectorGrid
             Case SelectionListType.CashDrawer, SelectionListType.CreditCardMachine
                 FilledColumnIndex = 1
                 Return New String() {"AccountID", "Name", "Balance"}
-            Case SelectionListType.SafeBox, SelectionListType.BankAccount, SelectionListType.ExpenseType, SelectionListType.DepostiAccount
+            Case SelectionListType.SafeBox, SelectionListType.BankAccount, SelectionListType.ExpenseType, SelectionListType.Expenses, SelectionListType.DepostiAccount
                 FilledColumnIndex = 1
                 Return New String() {"AccountID", "Name", "Balance"}
 

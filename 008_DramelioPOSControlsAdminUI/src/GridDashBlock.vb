@@ -178,6 +178,8 @@ Public Class GridDashBlock
         Dim rowStaye As New DataGridViewCellStyle
 
         rowStaye.BackColor = Color.AliceBlue
+        ' The grid's font, which .NET takes for a style without one and Mono does not.
+        rowStaye.Font = myGrid.Font
         rowStaye.ForeColor = Color.Black
         rowStaye.SelectionBackColor = Color.AliceBlue
         rowStaye.SelectionForeColor = Color.Black
@@ -245,7 +247,9 @@ Public Class GridDashBlock
                 If Not col Is Nothing Then
                     If col.Visible Then
                         col.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-                        If col.ValueType.Equals(GetType(Int32)) Or col.ValueType.Equals(GetType(Decimal)) Then
+                        ' Compared this way round: a column no data binds (Mono raises this event for
+                        ' columns added by code too) has no ValueType.
+                        If GetType(Int32).Equals(col.ValueType) Or GetType(Decimal).Equals(col.ValueType) Then
                             col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                         End If
                     End If

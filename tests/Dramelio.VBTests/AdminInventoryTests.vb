@@ -1,6 +1,5 @@
 Imports Dramelio.Catalog
 Imports Dramelio.Inventory
-Imports Dramelio.Reports
 Imports Xunit
 
 ''' <summary>
@@ -44,11 +43,6 @@ Public Class AdminInventoryTests
     <Fact>
     Public Sub AStockCountNeedsAReasonAndBecomesTheItemsBalance()
         AdminAccountingTests.UseDatabase()
-        ' The standard report the adjustment panel looks for, as the database ships it.
-        If ReportCollection.GetReport(CustomReportType.InventoryAdjustment, CustomReportGroupType.StandardReports) Is Nothing Then
-            Dramelio.Data.Tools.DbTools.ExecuteNonQuery("Insert Into Reports (ReportTitle, Type, Status, GroupType) Values (@T, @Type, 0, @G)", Dramelio.Data.DataCon.ConnectionString,
-                New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("T", "Inventory adjustment"), New System.Data.SqlClient.SqlParameter("Type", CInt(CustomReportType.InventoryAdjustment)), New System.Data.SqlClient.SqlParameter("G", CInt(CustomReportGroupType.StandardReports))})
-        End If
         Dim wh As New Warehouse With {.Name = "wh" & Guid.NewGuid.ToString("N").Substring(0, 6), .Code = Guid.NewGuid.ToString("N").Substring(0, 6)}
         wh.Save()
         Dim item As New LineItem With {.Name = "sugar" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.InventoryItem}
@@ -70,6 +64,19 @@ Public Class AdminInventoryTests
                 End Sub)
             Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(grid.Columns.Count - 1, row().Index))
             Assert.Equal(12D, CDec(DirectCast(row().DataBoundItem, DataRowView)("Onhand")))
+        End Using
+
+        ' The item status report of the warehouse shows the count.
+        Dim status As New Dramelio.POS.Controls.Admin.UI.invItemsStatus
+        Using f As Form = ShowOnForm(status)
+            Dim grid = AdminAccountingTests.Part(Of DataGridView)(status, "gvItemsBalance")
+            AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(status, "SelectorBLK1").butn_clicked(New Button With {.Tag = wh.WareHouseID}, EventArgs.Empty)
+            Dim until As Date = Now.AddSeconds(10)
+            While grid.Rows.Count = 0 AndAlso Now < until
+                Application.DoEvents()
+            End While
+            Dim line = DirectCast(Assert.Single(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("Name")) = item.Name).DataBoundItem, DataRowView)
+            Assert.Equal(12D, CDec(line("Onhand")))
         End Using
     End Sub
 End Class

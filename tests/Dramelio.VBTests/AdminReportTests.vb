@@ -48,4 +48,48 @@ Public Class AdminReportTests
             Assert.Single(AdminAccountingTests.Part(Of DataGridView)(list, "PosDataGrid1").Rows.Cast(Of DataGridViewRow).Where(Function(r) DirectCast(r.DataBoundItem, Dramelio.Reports.Report).ReportTitle = title))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The daily summary's closed tickets: Tickets then Sales, each all and of the first table type.
+    ''' </summary>
+    Private Shared Function ClosedToday(ByVal grid As DataGridView) As Decimal()
+        Dim rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject))
+        Return rows.SelectMany(Function(o) {CDec(Val(o.theValue)), CDec(Val(o.theValue2))}).ToArray
+    End Function
+
+    <Fact>
+    Public Sub TheDailySummaryCountsATicketClosedTodayWithItsSales()
+        AdminAccountingTests.UseDatabase()
+        Dim item As New LineItem With {.Name = "ds" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 7, .Type = LineItemType.NonInventoryItem}
+        item.Save()
+        Dim home As New Dramelio.POS.Controls.Admin.UI.AdminHomeBLK
+        Using f As Form = ShowOnForm(home)
+            Dim grid = AdminAccountingTests.Part(Of DataGridView)(home, "gvClosedTables")
+            home.RefreshReports()
+            WaitFor(Function() grid.Rows.Count = 2)
+            Dim before = ClosedToday(grid)
+
+            Dim tbl As New Dramelio.POS.Tables.Table With {.Name = item.Name, .TableType = Dramelio.POS.Reporting.POSReporter.GetReportTableTypes().First}
+            tbl.Save()
+            Dim ticket As New Dramelio.Order.JobCase With {.TableID = tbl.TableID}
+            ticket.Items.Add(item.ID, 0, 2, 14D, False, 0)
+            ticket.Save()
+            ticket.SetStatus(Dramelio.Order.CaseStatus.Closed)
+
+            home.RefreshReports()
+            WaitFor(Function() ClosedToday(grid)(0) <> before(0))
+            Assert.Equal({before(0) + 1, before(1) + 1, before(2) + 14, before(3) + 14}, ClosedToday(grid))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheDashboardsSalesSummaryTileShowsItsReport()
+        AdminAccountingTests.UseDatabase()
+        Dim dash As New Dramelio.POS.Controls.Admin.UI.DashBoardBlock
+        Using f As Form = ShowOnForm(dash)
+            Dim grid = AdminAccountingTests.Part(Of Dramelio.POS.Controls.Admin.UI.GridDashBlock)(dash, "GridDashBlock11").Grid
+            Assert.Equal({"Tickets", "Guests", "Sales"}, grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName))
+            Assert.Single(grid.Rows.Cast(Of DataGridViewRow))
+        End Using
+    End Sub
 End Class

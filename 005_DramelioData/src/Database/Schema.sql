@@ -1635,3 +1635,28 @@ INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (2, 'ToGo')
 INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (3, 'DinnerOutHouse')
 INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (5, 'Delivery')
 GO
+
+-- The stored reports the admin screens ask for by GroupType (CustomReportGroupType) and Type: the
+-- daily summary's tickets and sales of the open business day by status (admn 100) and by table type
+-- (admn 101), item status (Balance 9; CustomField1/2 filter it), the stock count list
+-- (StandardReports 5), the dashboard's sales summary and sales by business day (DateTotals 1, 2),
+-- customer balances (General 6), the register of journal entries (Transactions 126) and the
+-- commissions of the open business day that the day's close shows (Reports 123).
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Tickets', 100, 0, 10,
+    'Select ''Tickets'', Count(C.ID) From CurrentCases C Where C.Status=@CsStatus Union All Select ''Sales'', Sum(CI.Price) From CurrentCaseItems CI Inner Join CurrentCases C On C.ID=CI.CaseID Where C.Status=@CsStatus')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Tickets by table type', 101, 0, 10,
+    'Select ''Tickets'', Count(C.ID) From CurrentCases C Inner Join Tables T On T.TableID=C.TableID Where C.Status=@CsStatus And T.TableType=@TbType Union All Select ''Sales'', Sum(CI.Price) From CurrentCaseItems CI Inner Join CurrentCases C On C.ID=CI.CaseID Inner Join Tables T On T.TableID=C.TableID Where C.Status=@CsStatus And T.TableType=@TbType')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, CustomField1, CustomField2, SQL) VALUES ('', 'Items status', 9, 0, 12, 'LI.CategoryID', 'W.WareHouseID',
+    'Select LI.Name, W.Name Warehouse, dbo.GetItemInventoryCount(LI.ID, W.WareHouseID) Onhand From LineItems LI Cross Join Warehouses W Where LI.Type = 2')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType) VALUES ('', 'Inventory adjustment', 5, 0, 16)
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Sales summary', 1, 0, 13,
+    'Select Count(C.ID) Tickets, Sum(C.GuestCount) Guests, (Select Sum(CI.Price) From CaseItems CI Inner Join CurrentCases X On X.ID=CI.CaseID) Sales From CurrentCases C')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Sales by day', 2, 0, 13,
+    'Select Count(Distinct C.ID) Tickets, Sum(CI.Price) Sales, A.BusinessDate From Archives A Inner Join Cases C On C.ArchiveID=A.ArchiveID Inner Join CaseItems CI On CI.CaseID=C.ID Group By A.BusinessDate')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Customers balance', 6, 0, 14,
+    'Select CL.Name Customer, dbo.fnGetAccountActualBalance(CL.ID) Balance From Clients CL')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, DateField, SQL) VALUES ('', 'Register', 126, 0, 7, 'T.TxnDate',
+    'Select T.EntryID [#], T.TxnDate, A.AccountName, T.Debit, T.Credit From Txns T Inner Join Accounts A On A.AccountID=T.AccountID')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Commissions', 123, 0, 15,
+    'Select E.Name Employee, Sum(CC.Value) Commission From CaseCommissions CC Inner Join Employees E On E.ID=CC.EmployeeID Inner Join CurrentCases C On C.ID=CC.CaseID Group By E.Name')
+GO

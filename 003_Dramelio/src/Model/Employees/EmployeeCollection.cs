@@ -11,8 +11,11 @@ using Dramelio.Model.Employees.Commissions;
 namespace Dramelio.Model.Employees
 {
     [System.Serializable]
-    public class EmployeeCollection : System.Collections.IEnumerable
+    public class EmployeeCollection : System.Collections.IEnumerable, System.ComponentModel.IListSource
     {
+        // Grids bind to the list itself.
+        bool System.ComponentModel.IListSource.ContainsListCollection { get { return false; } }
+        System.Collections.IList System.ComponentModel.IListSource.GetList() { return _internalCollection; }
         /// <summary>
         /// Static, so shared by every instance in the process.
         /// </summary>

@@ -31,7 +31,8 @@ Public Class MDISwitcherPanel
   <Browsable(False)> _
   Friend ReadOnly Property Forms() As Form()
     Get
-      ' This is valid only after SetParentForm has set myform.
+      ' Asked for before the panel has loaded (a login rebuilds the menu), it finds its form first.
+      SetParentForm()
       Return Me.myform.MdiChildren
     End Get
   End Property

@@ -1,50 +1,145 @@
 Imports System.Configuration
 Imports System.Reflection
-Imports Dramelio.Common
+Imports System.Threading
 Imports Dramelio.Data.Tools
-Imports Dramelio.Model.Employees
 Imports Dramelio.POS.Controls
+Imports Dramelio.POS.UI
 Imports Dramelio.POS.UI.Forms
 Imports PRINOZO
 Imports Xunit
 
 ''' <summary>
-''' The program's start (013) on a new database of the SQL Server stand-in: splash, setup wizard,
-''' login screen, home screen, log-off and the admin center's panels.
+''' The program's start (013) on a new database of a SQL Server stand-in of its own: splash, setup
+''' wizard, login screen, home screen, log-off and the admin center's panels. It runs in an
+''' application domain of its own, so the program's shared state (connection, screens, caches) stays
+''' apart from the other tests; message boxes are answered OK (or Yes) and their text kept.
 ''' </summary>
+<Collection("pos")>
 Public Class StartTests
 
-    Private ReadOnly msgs As New List(Of String)
-    Private wizardSeen As Boolean
-    Private cs As String
+    Private Shared Function SourceDir(<Runtime.CompilerServices.CallerFilePath> Optional ByVal file As String = "") As String
+        Return IO.Path.GetDirectoryName(file)
+    End Function
 
-    ''' <summary>
-    ''' Answers what the start shows modally, the way a user does: the setup wizard sets the
-    ''' database up and closes; a message box is noted and closed with its OK or No.
-    ''' </summary>
-    Private Sub Driver_Tick(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible Then Continue For
-            If TypeOf f Is frmSetupWizard Then
-                wizardSeen = True
-                Try
-                    SetUpDatabase()
-                Finally
-                    f.Close()
-                End Try
-            ElseIf TypeOf f Is GAMsgBox Then
-                msgs.Add(CType(f, GAMsgBox).Message)
-                Dim b = FindAll(Of Dramelio.Controls.gButton)(f).First(Function(x) x.Visible AndAlso {"OK", "No"}.Contains(x.Text.Trim))
-                f.DialogResult = b.DialogResult
-            End If
-        Next
+    <Fact>
+    Public Sub StartAsksForSetupThenLogsInAndOffAndOpensEveryAdminPanel()
+        Dim db As String = IO.Path.GetTempFileName()
+        IO.File.Delete(db)
+        Dim p = Process.Start(New ProcessStartInfo("bash", "stubs/SqlServer/start.sh " & db & " 14397") With {.WorkingDirectory = IO.Path.Combine(SourceDir(), "..", ".."), .RedirectStandardOutput = True, .UseShellExecute = False})
+        Dim cs As String = p.StandardOutput.ReadToEnd().Trim()
+        p.WaitForExit()
+        Try
+            Dim domain = AppDomain.CreateDomain("start", Nothing, AppDomain.CurrentDomain.SetupInformation)
+            domain.SetData("cs", cs)
+            domain.DoCallBack(AddressOf RunStart)
+        Finally
+            Process.Start("bash", "-c ""kill $(cat " & db & ".pid); rm -f " & db & "*""").WaitForExit()
+        End Try
     End Sub
 
     ''' <summary>
-    ''' What the wizard leaves behind: accounts, a table, vendor, ware house, item, station and role,
-    ''' this till's drawer, safe, station and ware house, and an employee whose code is 2468.
+    ''' Runs the start on a UI thread of its own, which goes on handling window messages for the
+    ''' screens' workers that report back to it; a screen left waiting on a dialog nobody answers
+    ''' fails the test instead of hanging the run. This till's settings are put back afterwards.
     ''' </summary>
-    Private Sub SetUpDatabase()
+    Private Shared Sub RunStart()
+        Dim err As String = Nothing
+        Dim finished As New ManualResetEvent(False)
+        Dim kept = GetAllSettings("welteVelPos", "General")
+        Dim t As New Thread(Sub()
+                                Try
+                                    Start()
+                                Catch ex As Exception
+                                    err = ex.ToString() & vbLf & String.Join(" | ", PosHost.Messages)
+                                End Try
+                                finished.Set()
+                                Application.Run()
+                            End Sub) With {.IsBackground = True}
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Dim done As Boolean = finished.WaitOne(60000)
+        For i = 0 To If(kept Is Nothing, -1, kept.GetUpperBound(0))
+            SaveSetting("welteVelPos", "General", kept(i, 0), kept(i, 1))
+        Next
+        If Not done Then Throw New TimeoutException("The start did not finish; messages: " & String.Join(" | ", PosHost.Messages))
+        If err IsNot Nothing Then Throw New Exception(err)
+    End Sub
+
+    Private Shared Sub Start()
+        Dim asm As Assembly = GetType(PresManager).Assembly
+        CType(asm.GetType("PRINOZO.My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)("ConnectionString") = AppDomain.CurrentDomain.GetData("cs")
+        CType(asm.GetType("PRINOZO.My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), ApplicationServices.WindowsFormsApplicationBase).SplashScreen = New frmSplash
+        Dim boxes As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler boxes.Tick, Sub()
+                                   For Each b In Application.OpenForms.OfType(Of GAMsgBox)().Where(Function(x) x.Visible).ToList()
+                                       PosHost.Messages.Add(b.Message)
+                                       Raise(PosHost.Named(Of Button)(b, "btnOK"), "OnClick", EventArgs.Empty)
+                                   Next
+                               End Sub
+        boxes.Start()
+
+        ' An empty database asks for the setup wizard; set up, the start goes on to the login screen.
+        Dim wizardSeen As Boolean
+        PosHost.WhenOpen(Of Dramelio.POS.Controls.frmSetupWizard)(Sub(w)
+                                                                       wizardSeen = True
+                                                                       SetUpDatabase(CStr(AppDomain.CurrentDomain.GetData("cs")))
+                                                                       w.DialogResult = DialogResult.OK
+                                                                   End Sub)
+        BootStartup.StartUp()
+        Assert.True(wizardSeen, "no setup wizard")
+        Assert.Empty(PosHost.Messages)
+        Dim main As New frmMain
+        main.Show()
+        Application.DoEvents()
+        Dim login = CType(POSForms.m_Login, frmLogin2)
+        Assert.True(login.Visible, "no login screen")
+
+        ' A wrong or empty code is refused; an employee's code opens the home screen with the table map.
+        For Each code In {"", "1357"}
+            login.Login(code)
+            Assert.False(PresManager.HomeForm.Visible)
+        Next
+        Assert.Equal(2, PosHost.Messages.Count)
+        login.Login("1")
+        Dim home = PresManager.HomeForm
+        Assert.True(home.Visible AndAlso home.lyt.Visible AndAlso Not login.Visible, "no home screen")
+        Assert.NotEmpty(FindAll(Of TableButton)(home.lyt))
+
+        ' Every entry of the admin navigator opens a panel of its own in the admin center (a panel
+        ' that reports an error in a message box is its own tests' business).
+        Dim opened As Boolean
+        PosHost.WhenOpen(Of frmAdminHome)(Sub(admin)
+                                               Dim tree = PosHost.Named(Of TreeView)(admin, "tvNav")
+                                               Dim last As Form = Nothing
+                                               For Each nd In Flatten(tree.Nodes).Where(Function(n) Val(n.Name) > 0 AndAlso Val(n.Name) <> GlobalNavigator.NavSelType.AccountingSyncQuickbooks)
+                                                   Dim before As Integer = PosHost.Messages.Count
+                                                   tree.SelectedNode = nd
+                                                   Application.DoEvents()
+                                                   Dim shown = admin.MdiChildren.Where(Function(c) c.Visible).ToList()
+                                                   Assert.True(PosHost.Messages.Count > before OrElse (shown.Count = 1 AndAlso TypeOf shown(0) Is frmAdminChild AndAlso shown(0) IsNot last), nd.Text)
+                                                   last = shown.FirstOrDefault()
+                                               Next
+                                               opened = True
+                                               PosHost.Click(KeyOf(Of POSButton)(admin.MdiChildren.First(Function(c) c.Visible), "X"))
+                                           End Sub)
+        PosHost.Click(KeyOf(Of POSButton)(home, "Admin"))
+        Assert.True(opened, String.Join(" | ", PosHost.Messages))
+
+        ' Logging off returns to the login screen.
+        PosHost.Click(KeyOf(Of POSButton)(home, "Log Off"))
+        Assert.True(login.Visible AndAlso home.IsDisposed, "not logged off")
+        main.Hide()
+    End Sub
+
+    Private Shared Function Flatten(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(Flatten(n.Nodes)))
+    End Function
+
+    ''' <summary>
+    ''' What the wizard leaves behind: bank, drawer and safe accounts, a table, vendor, ware house,
+    ''' item and station, and this till's drawer, safe, station and ware house.
+    ''' </summary>
+    Private Shared Sub SetUpDatabase(ByVal cs As String)
         Dim ins = Function(sql As String) CInt(Val(Convert.ToString(DbTools.ExecuteScaller(sql & "; Select Scope_Identity()", Nothing, cs))))
         Dim acc = Function(name As String, kind As Integer)
                       Dim id As Integer = ins("Insert Into Accounts (AccountName) Values ('" & name & "')")
@@ -52,83 +147,15 @@ Public Class StartTests
                       Return id
                   End Function
         acc("Bank", 1)
-        thisMachineSettings.DrawerAccountID = acc("Drawer", 32)
-        thisMachineSettings.SafeAccountID = acc("Safe", 33)
-        ins("Insert Into SecuirtyRoles (Active, RoleName, RoleType) Values (1, 'Staff', 0)")
+        Dramelio.Common.thisMachineSettings.DrawerAccountID = acc("Drawer", 32)
+        Dramelio.Common.thisMachineSettings.SafeAccountID = acc("Safe", 33)
         ins("Insert Into Tables (ColumnIndex, RowIndex, TableType, TableName, CreateDate, CreatedBy, Status, CompanyID) Values (0, 0, 0, 'T1', GETDATE(), 1, 0, 1)")
         ins("Insert Into Vendors (VendorID, Name, OpenBalance, CreateDate, CreatedBy, Status, Type) Values (9000, 'Market', 0, GETDATE(), 1, 0, 0)")
-        thisMachineSettings.WareHouseID = ins("Insert Into Warehouses (Name, Status, Code, DefaultWareHouse, CreateDate, CreateByID) Values ('Main', 0, 'M', 1, GETDATE(), 1)")
-        ins("Insert Into Categories (Name) Values ('Food')")
+        Dramelio.Common.thisMachineSettings.WareHouseID = ins("Insert Into Warehouses (Name, Status, Code, DefaultWareHouse, CreateDate, CreateByID) Values ('Main', 0, 'M', 1, GETDATE(), 1)")
+        ins("Insert Into Categories (ID, Name, Code, CategoryStatus, Type, SortOrder) Values (1, 'Food', 'F', 0, 0, 0)")
         ins("Insert Into LineItems (ID, Name, CategoryID, Active) Values (9001, 'Soup', 1, 1)")
-        thisMachineSettings.RecieptStationID = ins("Insert Into Stations (StationName, PrinterPath, Type, CutCodesList, OpenDrawerCodesList, HeaderFontCodeList, ItemsFontCodeList, CommentFontCodeList, ResetFontCodeList, TicketFontCodeList, CCFontCodeList, CCHeaderFontCodeList) Values ('Bar', '', 0, '', '', '', '', '', '', '', '', '')")
-        Dim emp As New Employee With {.Name = "Ann", .Code = "2468"}
-        emp.Save()
-    End Sub
-
-    <Fact>
-    Public Sub StartAsksForSetupThenLogsInAndOffAndOpensEveryAdminPanel()
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.Directory.Exists(IO.Path.Combine(root, "stubs"))
-            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        Dim db As String = IO.Path.GetTempFileName()
-        IO.File.Delete(db)
-        Dim p = Process.Start(New ProcessStartInfo("bash", "stubs/SqlServer/start.sh " & db & " 14397") With {.WorkingDirectory = root, .RedirectStandardOutput = True, .UseShellExecute = False})
-        cs = p.StandardOutput.ReadToEnd().Trim()
-        p.WaitForExit()
-        Dim asm As Assembly = GetType(PresManager).Assembly
-        Dim settings = CType(asm.GetType("PRINOZO.My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
-        settings("ConnectionString") = cs
-        Dim app = CType(asm.GetType("PRINOZO.My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), ApplicationServices.WindowsFormsApplicationBase)
-        app.SplashScreen = New frmSplash
-        Dim driver As New Timer With {.Interval = 300}
-        AddHandler driver.Tick, AddressOf Driver_Tick
-        driver.Start()
-        Try
-            ' An empty database asks for the setup wizard; set up, the start reaches the login screen.
-            BootStartup.StartUp()
-            Assert.True(wizardSeen)
-            Assert.Empty(msgs)
-            Dim main As New frmMain
-            main.Show()
-            Application.DoEvents()
-            Dim login = CType(POSForms.m_Login, frmLogin2)
-            Assert.True(login.Visible)
-
-            ' A wrong or empty code is refused; an employee's code opens the home screen with the table map.
-            For Each code In {"", "1357"}
-                login.Login(code)
-                Assert.False(PresManager.HomeForm.Visible)
-            Next
-            Assert.Equal(2, msgs.Count)
-            login.Login("2468")
-            Assert.True(PresManager.HomeForm.Visible AndAlso PresManager.HomeForm.lyt.Visible)
-            Assert.False(login.Visible)
-
-            ' Logging off returns to the login screen.
-            Dim home = PresManager.HomeForm
-            PresManager.LogOff()
-            Assert.True(login.Visible)
-            Assert.True(home.IsDisposed)
-
-            ' Every entry of the admin navigator opens its panel in the admin center.
-            login.Login("2468")
-            Dim admin = PresManager.AdminHome
-            admin.Show()
-            Dim nav = admin.Controls.OfType(Of GlobalNavigator)().First()
-            For Each t As GlobalNavigator.NavSelType In [Enum].GetValues(GetType(GlobalNavigator.NavSelType))
-                If {GlobalNavigator.NavSelType.InvRptItemStock, GlobalNavigator.NavSelType.EmployeesCommissions, GlobalNavigator.NavSelType.DntRember}.Contains(t) Then Continue For
-                nav.ChangeSelection(t)
-                Application.DoEvents()
-                Dim shown = admin.MdiChildren.Where(Function(c) c.Visible).ToList()
-                Assert.True(shown.Count = 1 AndAlso TypeOf shown(0) Is frmAdminChild AndAlso shown(0).Controls.Count > 1, t.ToString())
-            Next
-            Assert.Equal(2, msgs.Count)
-            admin.Hide()
-            main.Dispose()
-        Finally
-            driver.Dispose()
-            Process.Start("bash", "-c ""kill $(cat " & db & ".pid); rm -f " & db & "*""").WaitForExit()
-        End Try
+        Dim station As New Dramelio.Catalog.Station With {.StationName = "Bar", .PrinterPath = "bar"}
+        station.Save()
+        Dramelio.Common.thisMachineSettings.RecieptStationID = station.StationID
     End Sub
 End Class

@@ -298,6 +298,7 @@ namespace Dramelio.Model.Employees
                 new IDataParameter[] { new SqlParameter("Now", emp.LastLogin), new SqlParameter("ID", found) }, null);
             emp.MarkClean();
             Services._currentUser = emp;
+            Services.RaiseUserLogInEvent(found);
             return emp;
         }
 

@@ -1,4 +1,5 @@
 using System;
+using System.Data;
 using Dramelio.Data;
 using Dramelio.Data.Tools;
 using System.ComponentModel;
@@ -83,6 +84,45 @@ namespace Dramelio
         public virtual new void UpdateField(string fldname, object value, DataCon dcn)
         {
             base.UpdateField(fldname, value, dcn);
+        }
+
+        /// <summary>
+        /// Fills the object through fill from the first row the query returns (on dcon when
+        /// given); false when there is none.
+        /// </summary>
+        protected bool LoadRow(Action<IDataReader> fill, DataCon dcon, string sql, params IDataParameter[] parms)
+        {
+            using (IDataReader reader = DbTools.ExecuteReader(sql, parms, DataCon.ConnectionString, dcon))
+            {
+                if (!reader.Read()) return false;
+                fill(reader);
+                return true;
+            }
+        }
+
+        /// <summary>
+        /// Runs work on dcon; with none, on a connection of its own, committed when work ends
+        /// without an error and closed (which rolls back what was not committed).
+        /// </summary>
+        protected T OnConnection<T>(DataCon dcon, Func<DataCon, T> work)
+        {
+            if (dcon != null) return work(dcon);
+            dcon = new DataCon(DataCon.ConnectionString);
+            try
+            {
+                T ret = work(dcon);
+                dcon.Commit();
+                return ret;
+            }
+            finally
+            {
+                dcon.Close();
+            }
+        }
+
+        protected void OnConnection(DataCon dcon, Action<DataCon> work)
+        {
+            OnConnection(dcon, c => { work(c); return 0; });
         }
 
         private void CheckNullablity(RoleAttribute att, PropertyDescriptor prop)

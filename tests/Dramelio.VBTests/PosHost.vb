@@ -90,9 +90,6 @@ Friend Module PosHost
         Dim receipts As New Station With {.StationName = Unique("r"), .PrinterPath = Unique("receipts"), .LineWidth = 40}
         receipts.Save()
         Dramelio.Common.thisMachineSettings.RecieptStationID = receipts.StationID
-        For Each type In {Dramelio.Payments.PaymentOptionType.Cash, Dramelio.Payments.PaymentOptionType.CreditCard}
-            If Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(type) Is Nothing Then Call New Dramelio.Payments.PaymentOption With {.Name = type.ToString(), .PaymentType = type}.Save()
-        Next
         Dim cat As New Category With {.Name = Unique("c"), .Code = Unique("k"), .Type = CategoryType.Symbol}
         cat.Save()
         MenuModifier = New LineItem With {.Name = Unique("m"), .BasePrice = 1.5D, .Type = LineItemType.NonInventoryItem}

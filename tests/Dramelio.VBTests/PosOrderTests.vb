@@ -131,7 +131,7 @@ Public Class PosOrderTests
                                 Application.DoEvents()
                             End Sub
                 ' An expired card is declined by the gateway: the check stays open with the cash alone.
-                swipe("%B4111111111111111^DOE/ANN^1201101000?;4111111111111111=1201101000?")
+                swipe("%B5555555555554444^DOE/ANN^1201101000?;5555555555554444=1201101000?")
                 Assert.Equal("The credit card has expired.", Messages.Last())
                 Assert.Equal(Dramelio.Order.CaseStatus.Opened, POSOrderDataSource.Load(th.CurrentJob.ID).Status)
                 Assert.Equal(0D, POSOrderDataSource.Load(th.CurrentJob.ID).AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.CreditCard))

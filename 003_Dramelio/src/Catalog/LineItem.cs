@@ -321,14 +321,7 @@ namespace Dramelio.Catalog
         #region Data access
         public virtual bool Load(int ItemID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from LineItems where ID=@ID",
-                new IDataParameter[] { new SqlParameter("ID", ItemID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
+            bool found = LoadRow(Fill, null, "Select * from LineItems where ID=@ID", new SqlParameter("ID", ItemID));
             _SItems = null;
             _Children = null;
             _Reciepts = null;

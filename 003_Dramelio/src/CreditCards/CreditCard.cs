@@ -7,7 +7,6 @@ using Dramelio.Common;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
 using Dramelio.Data.encryption;
-using Dramelio.Data.Tools;
 
 namespace Dramelio.CreditCards
 {
@@ -39,9 +38,7 @@ namespace Dramelio.CreditCards
         /// </summary>
         public CreditCard(string CardNo) : this()
         {
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from CC where CCno=@CCno",
-                new IDataParameter[] { new SqlParameter("CCno", EncProvider.ECPTString(CardNo, CreditCardCollection.PKey)) }, DataCon.ConnectionString))
-                while (reader.Read()) Fill(reader);
+            LoadRow(Fill, null, "Select * from CC where CCno=@CCno", new SqlParameter("CCno", EncProvider.ECPTString(CardNo, CreditCardCollection.PKey)));
         }
 
         #region Fields
@@ -110,15 +107,7 @@ namespace Dramelio.CreditCards
         #region Methods
         public virtual bool Load(int CardID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from CC where ID=@ID",
-                new IDataParameter[] { new SqlParameter("ID", CardID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, "Select * from CC where ID=@ID", new SqlParameter("ID", CardID));
         }
 
         /// <summary>
@@ -143,25 +132,11 @@ namespace Dramelio.CreditCards
         /// </summary>
         public override int Save(DataCon dcon)
         {
-            bool owned = dcon == null;
-            if (owned) dcon = new DataCon(DataCon.ConnectionString);
-            try
-            {
-                if (!string.IsNullOrEmpty(CCno) && Type == CreditCardType.Visa) Type = Validator.GetCardType(CCno);
-                LastModified = DateTime.Now;
-                base.Save(dcon);
-                if (_CardBillingInfo != null) _CardBillingInfo.Save(ID, ContactInfoType.CreditCard, AddressType.Billing, dcon);
-                if (owned) dcon.Commit();
-            }
-            catch (Exception)
-            {
-                if (owned) dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (owned) dcon.Close();
-            }
+            if (dcon == null) return OnConnection(null, Save);
+            if (!string.IsNullOrEmpty(CCno) && Type == CreditCardType.Visa) Type = Validator.GetCardType(CCno);
+            LastModified = DateTime.Now;
+            base.Save(dcon);
+            if (_CardBillingInfo != null) _CardBillingInfo.Save(ID, ContactInfoType.CreditCard, AddressType.Billing, dcon);
             return 1;
         }
         #endregion

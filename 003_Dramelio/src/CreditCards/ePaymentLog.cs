@@ -274,14 +274,7 @@ namespace Dramelio.CreditCards
 
         public virtual bool Load(int LogID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader(BaseSqL + " where ID=@ID", new IDataParameter[] { new SqlParameter("ID", LogID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, BaseSqL + " where ID=@ID", new SqlParameter("ID", LogID));
         }
 
         public virtual void Fill(IDataReader reader)

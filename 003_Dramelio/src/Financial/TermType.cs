@@ -38,8 +38,7 @@ namespace Dramelio.Financial
 
         public Term(int TermID) : this()
         {
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from Terms where TermID=@ID", new IDataParameter[] { new SqlParameter("ID", TermID) }, DataCon.ConnectionString))
-                if (reader.Read()) Fill(reader);
+            LoadRow(Fill, null, "Select * from Terms where TermID=@ID", new SqlParameter("ID", TermID));
         }
 
         [DBField("TermID", SqlDbType.Int, false)]

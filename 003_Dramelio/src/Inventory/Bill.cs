@@ -127,14 +127,7 @@ namespace Dramelio.Inventory
 
         public virtual bool Load(int BillID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader(BaseSelSql + " Where BillID=@BillID", new IDataParameter[] { new SqlParameter("BillID", BillID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, BaseSelSql + " Where BillID=@BillID", new SqlParameter("BillID", BillID));
         }
 
         public virtual new void Fill(IDataReader reader)
@@ -157,8 +150,12 @@ namespace Dramelio.Inventory
         /// </summary>
         public override int Save(DataCon dcon)
         {
-            bool own = dcon == null;
-            if (own) dcon = new DataCon(DataCon.ConnectionString);
+            if (dcon == null)
+            {
+                int saved = OnConnection(null, Save);
+                _unPaidAmount = -1;
+                return saved;
+            }
             try
             {
                 DBContext = dcon;
@@ -172,21 +169,10 @@ namespace Dramelio.Inventory
                 Expenses.Save(dcon);
                 Payments.Save(BillID, dcon);
                 Post(dcon, inventoryAccountID);
-                if (own)
-                {
-                    dcon.Commit();
-                    _unPaidAmount = -1;
-                }
                 return ret;
-            }
-            catch (Exception)
-            {
-                if (own) dcon.RollBack();
-                throw;
             }
             finally
             {
-                if (own) dcon.Close();
                 DBContext = null;
             }
         }

@@ -78,14 +78,7 @@ namespace Dramelio.Inventory
 
         public virtual bool Load(int MeasureID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from UnitsMeasure Where MeasureID=@MeasureID", new IDataParameter[] { new SqlParameter("MeasureID", MeasureID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, "Select * from UnitsMeasure Where MeasureID=@MeasureID", new SqlParameter("MeasureID", MeasureID));
         }
 
         public virtual new void Fill(IDataReader reader)

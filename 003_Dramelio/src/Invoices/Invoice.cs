@@ -51,8 +51,7 @@ namespace Dramelio.Invoices
         /// </summary>
         public Invoice(string code) : this()
         {
-            using (var reader = DbTools.ExecuteReader(BaseSelSql + " where Code=@Code", new IDataParameter[] { new SqlParameter("Code", code) }, DataCon.ConnectionString))
-                if (reader.Read()) Fill(reader);
+            LoadRow(Fill, null, BaseSelSql + " where Code=@Code", new SqlParameter("Code", code));
         }
 
         #region Fields
@@ -244,24 +243,12 @@ namespace Dramelio.Invoices
         /// </summary>
         public virtual void Delete(string Reason, bool LogIt, DataCon dcon)
         {
-            bool owned = dcon == null;
-            if (owned) dcon = new DataCon(DataCon.ConnectionString);
-            try
+            OnConnection(dcon, con =>
             {
                 IDataParameter[] parms = new IDataParameter[] { new SqlParameter("Code", Code ?? "") };
-                DbTools.ExecuteNonQuery("Update CurrentCaseItems Set BillCode = null , Billed = 0 where BillCode=@Code", DataCon.ConnectionString, parms, dcon);
-                Delete(dcon, "");
-                if (owned) dcon.Commit();
-            }
-            catch (Exception)
-            {
-                if (owned) dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (owned) dcon.Close();
-            }
+                DbTools.ExecuteNonQuery("Update CurrentCaseItems Set BillCode = null , Billed = 0 where BillCode=@Code", DataCon.ConnectionString, parms, con);
+                Delete(con, "");
+            });
             if (LogIt)
             {
                 CanceledObject.CancelObject(CancelObjectType.InvoiceCode, ID, CaseID, 0, Reason);

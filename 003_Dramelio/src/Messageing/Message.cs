@@ -4,7 +4,6 @@ using System.Data.SqlClient;
 using System.Xml.Serialization;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
-using Dramelio.Data.Tools;
 using Dramelio.Model.Employees;
 
 namespace Dramelio.Messageing
@@ -61,14 +60,7 @@ namespace Dramelio.Messageing
 
         public virtual bool Load(int MessageID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from Messages Where MessageID=@MessageID", new IDataParameter[] { new SqlParameter("MessageID", MessageID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, "Select * from Messages Where MessageID=@MessageID", new SqlParameter("MessageID", MessageID));
         }
 
         public virtual new void Fill(IDataReader reader)
@@ -87,25 +79,11 @@ namespace Dramelio.Messageing
         /// </summary>
         public override int Save(DataCon dcon)
         {
-            bool own = dcon == null;
-            if (own) dcon = new DataCon(DataCon.ConnectionString);
-            try
-            {
-                if (MessageDate == DateTime.MinValue) MessageDate = DateTime.Now;
-                int ret = base.Save(dcon);
-                if (_reciepents != null) _reciepents.Save(dcon);
-                if (own) dcon.Commit();
-                return ret;
-            }
-            catch (Exception)
-            {
-                if (own) dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (own) dcon.Close();
-            }
+            if (dcon == null) return OnConnection(null, Save);
+            if (MessageDate == DateTime.MinValue) MessageDate = DateTime.Now;
+            int ret = base.Save(dcon);
+            if (_reciepents != null) _reciepents.Save(dcon);
+            return ret;
         }
 
         public virtual void Delete()

@@ -413,14 +413,7 @@ namespace Dramelio.Order
         #region Data access
         public virtual bool Load(int JobID, DataCon dcn = null)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from " + CaseTable + " where ID=@ID",
-                new IDataParameter[] { new SqlParameter("ID", JobID) }, DataCon.ConnectionString, dcn))
-                while (reader.Read())
-                {
-                    this.FillFields(reader);
-                    found = true;
-                }
+            bool found = LoadRow(r => this.FillFields(r), dcn, "Select * from " + CaseTable + " where ID=@ID", new SqlParameter("ID", JobID));
             NewCase = false;
             ResetParts();
             MarkClean();
@@ -486,8 +479,7 @@ namespace Dramelio.Order
         /// </summary>
         public override int Save(DataCon dcn)
         {
-            bool owned = dcn == null;
-            if (owned) dcn = new DataCon(DataCon.ConnectionString);
+            if (dcn == null) return OnConnection(null, Save);
             try
             {
                 if (ID > 0 && !NewCase) IsSaveable(ID, dcn);
@@ -518,17 +510,11 @@ namespace Dramelio.Order
                     _Attributes.Save(dcn);
                 }
                 if (_Commissions != null) _Commissions.Save(dcn);
-                if (owned) dcn.Commit();
             }
             catch (Exception ex)
             {
                 LastError = ex.Message;
-                if (owned) dcn.RollBack();
                 throw;
-            }
-            finally
-            {
-                if (owned) dcn.Close();
             }
             return 1;
         }
@@ -647,33 +633,22 @@ namespace Dramelio.Order
             if (unbilled.Count == 0)
                 return Invoices.Count > 0 ? Invoices[Invoices.Count - 1] : null;
             AuthorizationCheck(ActionType.Bill, GetType(), ID);
-            bool owned = DbHandler == null;
-            if (owned) DbHandler = new DataCon(DataCon.ConnectionString);
-            try
+            Invoice inv = OnConnection(DbHandler, dcn =>
             {
-                if (ID == 0 || NewCase || dirty) Save(DbHandler);
-                Invoice inv = Invoices.Add(DateTime.Today, ID);
-                if (inv == null) throw new Exception("Could not add an invoice to " + GAApplicationSettings.PrintCaseTitle + " #" + ID);
-                inv.Save(DbHandler);
+                if (ID == 0 || NewCase || dirty) Save(dcn);
+                Invoice added = Invoices.Add(DateTime.Today, ID);
+                if (added == null) throw new Exception("Could not add an invoice to " + GAApplicationSettings.PrintCaseTitle + " #" + ID);
+                added.Save(dcn);
                 foreach (CaseItem it in unbilled)
                 {
-                    it.BillCode = inv.Code;
+                    it.BillCode = added.Code;
                     it.Billed = true;
                 }
-                Items.Save(ID, DbHandler, false);
-                if (owned) DbHandler.Commit();
-                LogItems.Add("Billing " + GAApplicationSettings.PrintCaseTitle + " #" + ID + " invoice " + inv.Code, ActionType.Bill, ID);
-                return inv;
-            }
-            catch (Exception)
-            {
-                if (owned) DbHandler.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (owned) DbHandler.Close();
-            }
+                Items.Save(ID, dcn, false);
+                return added;
+            });
+            LogItems.Add("Billing " + GAApplicationSettings.PrintCaseTitle + " #" + ID + " invoice " + inv.Code, ActionType.Bill, ID);
+            return inv;
         }
 
         /// <summary>

@@ -91,22 +91,11 @@ namespace Dramelio.Order
             if (CompanyID == 0) CompanyID = Services.CurrentCompanyID;
             if (string.IsNullOrEmpty(Name) && _ContactInfo != null) Name = (_ContactInfo.FullName ?? "").Trim();
             if (string.IsNullOrEmpty(Phone) && _ContactInfo != null) Phone = _ContactInfo.Phone;
-            DataCon dcon = new DataCon(DataCon.ConnectionString);
-            try
+            OnConnection(null, dcon =>
             {
                 base.Save(dcon);
                 if (_ContactInfo != null) _ContactInfo.Save(ReservationID, ContactInfoType.ReservationClient, AddressType.General, dcon);
-                dcon.Commit();
-            }
-            catch (Exception)
-            {
-                dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                dcon.Close();
-            }
+            });
             return 1;
         }
 

@@ -9,7 +9,6 @@ using Dramelio.Common.Caching;
 using Dramelio.CreditCards;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
-using Dramelio.Data.Tools;
 using Dramelio.Order;
 
 namespace Dramelio.Payments
@@ -260,15 +259,7 @@ namespace Dramelio.Payments
 
         public virtual bool Load(int CasePaymentID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from CasePayments where CasePaymentID=@ID",
-                new IDataParameter[] { new SqlParameter("ID", CasePaymentID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, "Select * from CasePayments where CasePaymentID=@ID", new SqlParameter("ID", CasePaymentID));
         }
 
         public virtual void Fill(IDataReader reader)

@@ -82,16 +82,7 @@ namespace Dramelio.Payments
         #region Methods
         private bool Load(string column, object value)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from GiftCards where " + column + "=@Value",
-                new IDataParameter[] { new SqlParameter("Value", value) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    this.FillFields(reader);
-                    MarkClean();
-                    found = true;
-                }
-            return found;
+            return LoadRow(r => { this.FillFields(r); MarkClean(); }, null, "Select * from GiftCards where " + column + "=@Value", new SqlParameter("Value", value));
         }
 
         /// <summary>
@@ -147,39 +138,25 @@ namespace Dramelio.Payments
         /// </summary>
         public override int Save(DataCon dcon)
         {
-            bool owned = dcon == null;
-            if (owned) dcon = new DataCon(DataCon.ConnectionString);
-            try
+            if (dcon == null) return OnConnection(null, Save);
+            if (GiftCardID == 0)
             {
-                if (GiftCardID == 0)
-                {
-                    if (string.IsNullOrEmpty(Code)) throw new TORVARAExecption("The gift card has no code");
-                    if (AConv.ToInt(DbTools.ExecuteScaller("Select Count(*) from GiftCards where Code=@Code",
-                        new IDataParameter[] { new SqlParameter("Code", Code) }, DataCon.ConnectionString, dcon)) > 0)
-                        throw new TORVARAExecption("There is already a gift card with the code " + Code);
-                    GiftCardID = AccountCollection.CreateObjectAccount(0, AccountSuffix, Code, Code, DocumentType.Financial, ChartAccountType.Payable,
-                        OpenBalance, Accountant.GetDefaultSysAccount(DefaultAccountType.GiftCards).AccountID, dcon).AccountID;
-                    DBContext = dcon;
-                    DbTools.AssignParameters(this, DataCon.ExceCom.Insert);
-                    dcon.Open(IsolationLevel.ReadCommitted);
-                    dcon.CommandText = InsertStatment;
-                    dcon.CommandType = CommandType.Text;
-                    dcon.ExecuteNonQuery();
-                    MarkClean();
-                }
-                else
-                    base.Save(dcon);
-                if (owned) dcon.Commit();
+                if (string.IsNullOrEmpty(Code)) throw new TORVARAExecption("The gift card has no code");
+                if (AConv.ToInt(DbTools.ExecuteScaller("Select Count(*) from GiftCards where Code=@Code",
+                    new IDataParameter[] { new SqlParameter("Code", Code) }, DataCon.ConnectionString, dcon)) > 0)
+                    throw new TORVARAExecption("There is already a gift card with the code " + Code);
+                GiftCardID = AccountCollection.CreateObjectAccount(0, AccountSuffix, Code, Code, DocumentType.Financial, ChartAccountType.Payable,
+                    OpenBalance, Accountant.GetDefaultSysAccount(DefaultAccountType.GiftCards).AccountID, dcon).AccountID;
+                DBContext = dcon;
+                DbTools.AssignParameters(this, DataCon.ExceCom.Insert);
+                dcon.Open(IsolationLevel.ReadCommitted);
+                dcon.CommandText = InsertStatment;
+                dcon.CommandType = CommandType.Text;
+                dcon.ExecuteNonQuery();
+                MarkClean();
             }
-            catch (Exception)
-            {
-                if (owned) dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (owned) dcon.Close();
-            }
+            else
+                base.Save(dcon);
             return 1;
         }
 

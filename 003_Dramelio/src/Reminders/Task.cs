@@ -72,14 +72,7 @@ namespace Dramelio.Reminders
 
         public virtual bool Load(int TaskID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from Tasks Where TaskID=@TaskID", new IDataParameter[] { new SqlParameter("TaskID", TaskID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, "Select * from Tasks Where TaskID=@TaskID", new SqlParameter("TaskID", TaskID));
         }
 
         public virtual new void Fill(IDataReader reader)
@@ -116,9 +109,7 @@ namespace Dramelio.Reminders
 
         public TaskGroup(int GroupID) : this()
         {
-            if (GroupID > 0)
-                using (IDataReader reader = DbTools.ExecuteReader("Select * from TaskGroups Where GroupID=" + GroupID, null, DataCon.ConnectionString))
-                    if (reader.Read()) Fill(reader);
+            if (GroupID > 0) LoadRow(Fill, null, "Select * from TaskGroups Where GroupID=" + GroupID);
         }
 
         [DBField("GroupID", SqlDbType.Int, false, false)]

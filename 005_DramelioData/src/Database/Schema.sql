@@ -1586,6 +1586,33 @@ INSERT INTO SecuirtyRoleAttributes (RoleID, Action, ObjectCode, Valid, CheckType
     (@RoleID, 17, 'Table', 1, 3), (@RoleID, 17, 'POSPreferences', 1, 3), (@RoleID, 42, 'Archives', 1, 3)
 GO
 
+-- The payment options a check is settled with, Cash (PaymentType 1) and CreditCard (14), written as
+-- PaymentOption.Save writes them: a chart account "<ID>-PayOpt" under the system account its type
+-- takes (PettyCash, EnumValue 11; Undeposited Funds, 0), linked to the company.
+DECLARE @ParentID int
+DECLARE @OptionID int
+INSERT INTO Accounts (AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES ('PettyCash', '', 0, 0, 0, 0, 1, GETDATE())
+SET @ParentID = SCOPE_IDENTITY()
+INSERT INTO DefaultAccounts (AccountID, EnumValue, AccountName, ExpensePayType, ShowSum) VALUES (@ParentID, 11, 'PettyCash', 0, 0)
+INSERT INTO Accounts (ParentID, AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES (@ParentID, 'Cash', '', 2, 41, 0, 0, 1, GETDATE())
+SET @OptionID = SCOPE_IDENTITY()
+UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
+INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
+INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'Cash', '', 0, 0, 1)
+INSERT INTO Accounts (AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES ('Undeposited Funds', '', 0, 0, 0, 0, 1, GETDATE())
+SET @ParentID = SCOPE_IDENTITY()
+INSERT INTO DefaultAccounts (AccountID, EnumValue, AccountName, ExpensePayType, ShowSum) VALUES (@ParentID, 0, 'Undeposited Funds', 0, 0)
+INSERT INTO Accounts (ParentID, AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES (@ParentID, 'CreditCard', '', 2, 41, 0, 0, 1, GETDATE())
+SET @OptionID = SCOPE_IDENTITY()
+UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
+INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
+INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'CreditCard', '', 0, 0, 14)
+GO
+
 -- Names of the ActionType and TableType values (the user log and the table-type report join them).
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (0, 'Unspesified')
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (1, 'Assign')

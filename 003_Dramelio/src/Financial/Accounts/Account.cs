@@ -114,16 +114,7 @@ namespace Dramelio.Financial.Accounts
 
         public virtual bool Load(int AccountID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from Accounts Where AccountID=@AccountID", new IDataParameter[] { new SqlParameter("AccountID", AccountID) }, DataCon.ConnectionString))
-            {
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            }
-            return found;
+            return LoadRow(Fill, null, "Select * from Accounts Where AccountID=@AccountID", new SqlParameter("AccountID", AccountID));
         }
 
         public virtual new void Fill(IDataReader reader)

@@ -143,16 +143,7 @@ namespace Dramelio.Financial.Checks
 
         public virtual bool Load(int CheckID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader(baseSelSQL + " Where CheckID=@CheckID", new IDataParameter[] { new SqlParameter("CheckID", CheckID) }, DataCon.ConnectionString))
-            {
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            }
-            return found;
+            return LoadRow(Fill, null, baseSelSQL + " Where CheckID=@CheckID", new SqlParameter("CheckID", CheckID));
         }
 
         public virtual new void Fill(IDataReader reader)
@@ -172,33 +163,19 @@ namespace Dramelio.Financial.Checks
         /// </summary>
         public override int Save(DataCon dcon)
         {
-            bool own = dcon == null;
-            if (own) dcon = new DataCon(DataCon.ConnectionString);
-            try
-            {
-                if (CreateDate == DateTime.MinValue) CreateDate = DateTime.Now;
-                if (PrintDate == DateTime.MinValue) PrintDate = DateTime.Now;
-                int ret = base.Save(dcon);
-                if (_expenses != null)
-                    foreach (CheckExpense item in _expenses)
-                    {
-                        item.CheckID = CheckID;
-                        item.Save(dcon);
-                    }
-                if (_info != null) _info.Save(CheckID, ContactInfoType.Check, AddressType.General, dcon);
-                PostEntry(dcon);
-                if (own) dcon.Commit();
-                return ret;
-            }
-            catch (Exception)
-            {
-                if (own) dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (own) dcon.Close();
-            }
+            if (dcon == null) return OnConnection(null, Save);
+            if (CreateDate == DateTime.MinValue) CreateDate = DateTime.Now;
+            if (PrintDate == DateTime.MinValue) PrintDate = DateTime.Now;
+            int ret = base.Save(dcon);
+            if (_expenses != null)
+                foreach (CheckExpense item in _expenses)
+                {
+                    item.CheckID = CheckID;
+                    item.Save(dcon);
+                }
+            if (_info != null) _info.Save(CheckID, ContactInfoType.Check, AddressType.General, dcon);
+            PostEntry(dcon);
+            return ret;
         }
 
         /// <summary>
@@ -243,8 +220,7 @@ namespace Dramelio.Financial.Checks
         public virtual void Delete()
         {
             if (CheckID == 0) return;
-            DataCon dcon = new DataCon(DataCon.ConnectionString);
-            try
+            OnConnection(null, dcon =>
             {
                 dcon.Open(IsolationLevel.ReadCommitted);
                 foreach (string sql in new string[] {
@@ -260,18 +236,8 @@ namespace Dramelio.Financial.Checks
                     dcon.CommandText = sql;
                     dcon.ExecuteNonQuery();
                 }
-                dcon.Commit();
-                CheckID = 0;
-            }
-            catch (Exception)
-            {
-                dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                dcon.Close();
-            }
+            });
+            CheckID = 0;
         }
     }
 

@@ -6,7 +6,6 @@ using System.Xml.Serialization;
 using Dramelio.Common;
 using Dramelio.Data;
 using Dramelio.Data.Attributes;
-using Dramelio.Data.Tools;
 
 namespace Dramelio.Financial.Txns
 {
@@ -180,18 +179,7 @@ namespace Dramelio.Financial.Txns
 
         bool LoadEntry(string where, params SqlParameter[] parms)
         {
-            string sql = "Select * from TxnEntries Where " + where;
-            IDataReader reader = DBContext == null ? DbTools.ExecuteReader(sql, parms, DataCon.ConnectionString)
-                                                   : DbTools.ExecuteReader(sql, parms, DataCon.ConnectionString, DBContext);
-            bool found = false;
-            using (reader)
-            {
-                if (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            }
+            bool found = LoadRow(Fill, DBContext, "Select * from TxnEntries Where " + where, parms);
             _txns = null;
             return found;
         }
@@ -213,32 +201,18 @@ namespace Dramelio.Financial.Txns
         /// </summary>
         public override int Save(DataCon dcon)
         {
-            bool own = dcon == null;
-            if (own) dcon = new DataCon(DataCon.ConnectionString);
-            try
+            if (dcon == null) return OnConnection(null, Save);
+            if (EntryDate == DateTime.MinValue) EntryDate = DateTime.Now;
+            if (CreateDate == DateTime.MinValue) CreateDate = DateTime.Now;
+            if (CreateBy == 0 && Services.IsEmployeeLoggedIn()) CreateBy = Services.CurrentUser.ID;
+            int ret = base.Save(dcon);
+            foreach (Txn t in TxnList)
             {
-                if (EntryDate == DateTime.MinValue) EntryDate = DateTime.Now;
-                if (CreateDate == DateTime.MinValue) CreateDate = DateTime.Now;
-                if (CreateBy == 0 && Services.IsEmployeeLoggedIn()) CreateBy = Services.CurrentUser.ID;
-                int ret = base.Save(dcon);
-                foreach (Txn t in TxnList)
-                {
-                    t.EntryID = EntryID;
-                    if (t.CaseID == 0) t.CaseID = CaseID;
-                    t.Save(dcon);
-                }
-                if (own) dcon.Commit();
-                return ret;
+                t.EntryID = EntryID;
+                if (t.CaseID == 0) t.CaseID = CaseID;
+                t.Save(dcon);
             }
-            catch (Exception)
-            {
-                if (own) dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (own) dcon.Close();
-            }
+            return ret;
         }
     }
 }

@@ -153,18 +153,14 @@ namespace Dramelio.Financial.Txns
                 MarkAsDeleted();
                 return;
             }
-            bool own = dcon == null;
-            if (own) dcon = new DataCon(DataCon.ConnectionString);
-            dcon.Parameters.Clear();
-            dcon.CommandText = "Delete from Txns Where ParentID=" + TxnID;
-            dcon.Open(IsolationLevel.ReadCommitted);
-            dcon.ExecuteNonQuery();
-            base.Delete(dcon, "");
-            if (own)
+            OnConnection(dcon, con =>
             {
-                dcon.Commit();
-                dcon.Close();
-            }
+                con.Parameters.Clear();
+                con.CommandText = "Delete from Txns Where ParentID=" + TxnID;
+                con.Open(IsolationLevel.ReadCommitted);
+                con.ExecuteNonQuery();
+                base.Delete(con, "");
+            });
         }
     }
 }

@@ -173,14 +173,7 @@ namespace Dramelio.Model.Employees
 
         public virtual bool Load(int EmployeeID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from Employees Where ID=@ID", new IDataParameter[] { new SqlParameter("ID", EmployeeID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
-            return found;
+            return LoadRow(Fill, null, "Select * from Employees Where ID=@ID", new SqlParameter("ID", EmployeeID));
         }
 
         /// <summary>
@@ -209,8 +202,7 @@ namespace Dramelio.Model.Employees
         /// </summary>
         public override int Save(DataCon dcon)
         {
-            bool own = dcon == null;
-            if (own) dcon = new DataCon(DataCon.ConnectionString);
+            if (dcon == null) return OnConnection(null, Save);
             try
             {
                 DBContext = dcon;
@@ -221,17 +213,10 @@ namespace Dramelio.Model.Employees
                 int ret = base.Save(dcon);
                 if (_credentialChanged) SaveCredential(dcon);
                 if (_info != null) _info.Save(ID, ContactInfoType.Employee, AddressType.General, dcon);
-                if (own) dcon.Commit();
                 return ret;
-            }
-            catch (Exception)
-            {
-                if (own) dcon.RollBack();
-                throw;
             }
             finally
             {
-                if (own) dcon.Close();
                 DBContext = null;
             }
         }
@@ -321,12 +306,6 @@ namespace Dramelio.Model.Employees
 
         #region Time sheet and pay
 
-        DataCon TimeCon(out bool own)
-        {
-            own = DBContext == null;
-            return DBContext ?? new DataCon(DataCon.ConnectionString);
-        }
-
         public virtual bool IsClockedIn
         {
             get
@@ -338,11 +317,8 @@ namespace Dramelio.Model.Employees
         public virtual void ClockIn()
         {
             if (IsClockedIn) return;
-            bool own;
-            DataCon dcon = TimeCon(out own);
-            DbTools.ExecuteNonQuery("Insert Into EmployeesTimeSheet (EmployeeID, ClockIn, TotalHours) Values (@ID, @Now, 0)", DataCon.ConnectionString,
-                new IDataParameter[] { new SqlParameter("ID", ID), new SqlParameter("Now", DateTime.Now) }, dcon);
-            if (own) { dcon.Commit(); dcon.Close(); }
+            OnConnection(DBContext, dcon => DbTools.ExecuteNonQuery("Insert Into EmployeesTimeSheet (EmployeeID, ClockIn, TotalHours) Values (@ID, @Now, 0)", DataCon.ConnectionString,
+                new IDataParameter[] { new SqlParameter("ID", ID), new SqlParameter("Now", DateTime.Now) }, dcon));
         }
 
         /// <summary>
@@ -350,9 +326,7 @@ namespace Dramelio.Model.Employees
         /// </summary>
         public virtual void ClockOut()
         {
-            bool own;
-            DataCon dcon = TimeCon(out own);
-            try
+            OnConnection(DBContext, dcon =>
             {
                 DateTime now = DateTime.Now;
                 List<KeyValuePair<int, DateTime>> open = new List<KeyValuePair<int, DateTime>>();
@@ -362,12 +336,7 @@ namespace Dramelio.Model.Employees
                 foreach (KeyValuePair<int, DateTime> entry in open)
                     DbTools.ExecuteNonQuery("Update EmployeesTimeSheet Set ClockOut=@Now, TotalHours=@Hours Where EmployeeTimeSheetID=@EntryID", DataCon.ConnectionString,
                         new IDataParameter[] { new SqlParameter("Now", now), new SqlParameter("Hours", Math.Round((decimal)(now - entry.Value).TotalHours, 2)), new SqlParameter("EntryID", entry.Key) }, dcon);
-                if (own) dcon.Commit();
-            }
-            finally
-            {
-                if (own) dcon.Close();
-            }
+            });
         }
 
         /// <summary>
@@ -376,18 +345,8 @@ namespace Dramelio.Model.Employees
         /// </summary>
         public virtual void CalculateCurrentSalary(DataCon dcon, int ArchiveID)
         {
-            bool own = dcon == null;
-            if (own) dcon = new DataCon(DataCon.ConnectionString);
-            try
-            {
-                DbTools.ExecuteNonQuery("Update EmployeesTimeSheet Set SalaryValue = TotalHours * @Rate Where EmployeeID=@ID and PayrollPaymentID Is Null and (ArchiveID Is Null or ArchiveID=@ArchiveID)",
-                    DataCon.ConnectionString, new IDataParameter[] { new SqlParameter("Rate", HourlyRate), new SqlParameter("ID", ID), new SqlParameter("ArchiveID", ArchiveID) }, dcon);
-                if (own) dcon.Commit();
-            }
-            finally
-            {
-                if (own) dcon.Close();
-            }
+            OnConnection(dcon, con => DbTools.ExecuteNonQuery("Update EmployeesTimeSheet Set SalaryValue = TotalHours * @Rate Where EmployeeID=@ID and PayrollPaymentID Is Null and (ArchiveID Is Null or ArchiveID=@ArchiveID)",
+                DataCon.ConnectionString, new IDataParameter[] { new SqlParameter("Rate", HourlyRate), new SqlParameter("ID", ID), new SqlParameter("ArchiveID", ArchiveID) }, con));
         }
 
         /// <summary>

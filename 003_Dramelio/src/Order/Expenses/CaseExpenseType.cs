@@ -95,14 +95,7 @@ namespace Dramelio.Order.Expenses
 
         public virtual bool Load(int CaseExpenseTypeID)
         {
-            bool found = false;
-            using (IDataReader reader = DbTools.ExecuteReader("Select * from CasesExpenseTypes where CaseExpenseTypeID=@ID",
-                new IDataParameter[] { new SqlParameter("ID", CaseExpenseTypeID) }, DataCon.ConnectionString))
-                while (reader.Read())
-                {
-                    Fill(reader);
-                    found = true;
-                }
+            bool found = LoadRow(Fill, null, "Select * from CasesExpenseTypes where CaseExpenseTypeID=@ID", new SqlParameter("ID", CaseExpenseTypeID));
             _Tables = null;
             return found;
         }
@@ -180,24 +173,10 @@ namespace Dramelio.Order.Expenses
 
         public override int Save(DataCon dcon)
         {
-            bool owned = dcon == null;
-            if (owned) dcon = new DataCon(DataCon.ConnectionString);
-            try
-            {
-                SaveMe(dcon);
-                base.Save(dcon);
-                if (_Tables != null) _Tables.Save(CaseExpenseTypeID, dcon);
-                if (owned) dcon.Commit();
-            }
-            catch (Exception)
-            {
-                if (owned) dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                if (owned) dcon.Close();
-            }
+            if (dcon == null) return OnConnection(null, Save);
+            SaveMe(dcon);
+            base.Save(dcon);
+            if (_Tables != null) _Tables.Save(CaseExpenseTypeID, dcon);
             CacheStorage.ResetItem(CacheItemStatusType.CaseExpenses);
             CacheStorage.ResetItem(CacheItemStatusType.TablesCaseExpenses);
             return 1;
@@ -208,23 +187,12 @@ namespace Dramelio.Order.Expenses
         /// </summary>
         public virtual void Delete()
         {
-            DataCon dcon = new DataCon(DataCon.ConnectionString);
-            try
+            OnConnection(null, dcon =>
             {
                 DbTools.ExecuteNonQuery("Delete from TableCaseExpenseTypes where CaseExpenseTypeID=@ID", DataCon.ConnectionString,
                     new IDataParameter[] { new SqlParameter("ID", CaseExpenseTypeID) }, dcon);
                 Delete(dcon, "");
-                dcon.Commit();
-            }
-            catch (Exception)
-            {
-                dcon.RollBack();
-                throw;
-            }
-            finally
-            {
-                dcon.Close();
-            }
+            });
             CacheStorage.ResetItem(CacheItemStatusType.CaseExpenses);
             CacheStorage.ResetItem(CacheItemStatusType.TablesCaseExpenses);
         }

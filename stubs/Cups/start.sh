@@ -12,6 +12,5 @@ if ! lpstat -r 2>/dev/null | grep -qx "scheduler is running"; then
   cupsd
   for _ in $(seq 50); do lpstat -r 2>/dev/null | grep -qx "scheduler is running" && break; sleep 0.1; done
 fi
-lpstat -v PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
-lpadmin -d PDF
-echo "CUPS printer PDF (default) writes to ~/PDF"
+lpstat -v PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null || true
+if lpadmin -d PDF; then echo "CUPS printer PDF (default) writes to ~/PDF"; else echo "CUPS refused to set up the printer PDF" >&2; fi

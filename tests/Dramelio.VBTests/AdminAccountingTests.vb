@@ -84,21 +84,23 @@ Public Class AdminAccountingTests
 
     <Fact>
     Public Sub TransferFundsMovesTheAmountFromOneAccountToTheOtherAndNeedsBothAccounts()
-        UseDatabase()
-        Dim accFrom As Integer = NewAccount(), accTo As Integer = NewAccount()
-        Dim blk As New AccDepositBlk
-        Using f As Form = ShowOnForm(blk)
-            ' Only the target picked: the deposit is refused with a message.
-            Pick(blk, "selTo", accTo)
-            AnswerNextMessage("OK")
-            Raise(Part(Of Control)(blk, "btnDone"), "OnClick", EventArgs.Empty)
-            Assert.Equal(0D, Accountant.GetAccountBalance(accTo))
+        OnUiThread(Sub()
+                UseDatabase()
+                Dim accFrom As Integer = NewAccount(), accTo As Integer = NewAccount()
+                Dim blk As New AccDepositBlk
+                Using f As Form = ShowOnForm(blk)
+                    ' Only the target picked: the deposit is refused with a message.
+                    Pick(blk, "selTo", accTo)
+                    AnswerNextMessage("OK")
+                    Raise(Part(Of Control)(blk, "btnDone"), "OnClick", EventArgs.Empty)
+                    Assert.Equal(0D, Accountant.GetAccountBalance(accTo))
 
-            Pick(blk, "selFrom", accFrom)
-            Part(Of Dramelio.Controls.gKeyPad)(blk, "kpValue").Value = 25D
-            Raise(Part(Of Control)(blk, "btnDone"), "OnClick", EventArgs.Empty)
-            Assert.Equal(25D, Math.Abs(Accountant.GetAccountBalance(accTo)))
-            Assert.Equal(-Accountant.GetAccountBalance(accFrom), Accountant.GetAccountBalance(accTo))
-        End Using
+                    Pick(blk, "selFrom", accFrom)
+                    Part(Of Dramelio.Controls.gKeyPad)(blk, "kpValue").Value = 25D
+                    Raise(Part(Of Control)(blk, "btnDone"), "OnClick", EventArgs.Empty)
+                    Assert.Equal(25D, Math.Abs(Accountant.GetAccountBalance(accTo)))
+                    Assert.Equal(-Accountant.GetAccountBalance(accFrom), Accountant.GetAccountBalance(accTo))
+                End Using
+            End Sub)
     End Sub
 End Class

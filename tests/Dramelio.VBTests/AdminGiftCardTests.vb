@@ -22,16 +22,18 @@ Public Class AdminGiftCardTests
 
     <Fact>
     Public Sub GeneratedCardsCarryTheAmountAndABackwardRangeIsRefused()
-        AdminAccountingTests.UseDatabase()
-        Dim first As Long = 700000000L + New Random().Next(1, 90000000)
-        Using f As Form = Generate(first, first + 2, 40D)
-        End Using
-        For n As Long = first To first + 2
-            Assert.Equal(40D, New GiftCard(CStr(n)).OpenBalance)
-        Next
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim first As Long = 700000000L + New Random().Next(1, 90000000)
+                Using f As Form = Generate(first, first + 2, 40D)
+                End Using
+                For n As Long = first To first + 2
+                    Assert.Equal(40D, New GiftCard(CStr(n)).OpenBalance)
+                Next
 
-        Using f As Form = Generate(first + 20, first + 10, 15D)
-            Assert.Equal(0, New GiftCard(CStr(first + 10)).GiftCardID)
-        End Using
+                Using f As Form = Generate(first + 20, first + 10, 15D)
+                    Assert.Equal(0, New GiftCard(CStr(first + 10)).GiftCardID)
+                End Using
+            End Sub)
     End Sub
 End Class

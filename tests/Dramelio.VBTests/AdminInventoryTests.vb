@@ -11,72 +11,76 @@ Public Class AdminInventoryTests
 
     <Fact>
     Public Sub AReceivedBillKeepsItsItemsPayingItNowSettlesItAndAnEmptyOneIsRefused()
-        AdminAccountingTests.UseDatabase()
-        Dim vendor As New Vendor With {.Name = "v" & Guid.NewGuid.ToString("N").Substring(0, 6)}
-        vendor.Save()
-        Dim item As New LineItem With {.Name = "flour" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.NonInventoryItem}
-        item.Save()
-        Dim bank = Dramelio.Financial.Accounts.Accountant.CreateNewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
-        bank.Name = "bank" & vendor.Name
-        Dramelio.Financial.Accounts.Accountant.SaveAccount(bank)
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim vendor As New Vendor With {.Name = "v" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                vendor.Save()
+                Dim item As New LineItem With {.Name = "flour" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.NonInventoryItem}
+                item.Save()
+                Dim bank = Dramelio.Financial.Accounts.Accountant.CreateNewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
+                bank.Name = "bank" & vendor.Name
+                Dramelio.Financial.Accounts.Accountant.SaveAccount(bank)
 
-        Dim blk As New Dramelio.POS.Controls.ReceivedBillBlock(vendor.VendorID, Today)
-        Using f As Form = ShowOnForm(blk)
-            ' An empty bill is refused with a message.
-            AdminAccountingTests.AnswerNextMessage("OK")
-            Raise(AdminAccountingTests.Part(Of Control)(blk, "btnSettleCustom"), "OnClick", EventArgs.Empty)
-            Assert.Empty(Bills.GetBills(Today, Today).Cast(Of Bill).Where(Function(b) b.VendorID = vendor.VendorID))
-            ' Three at 4.00 each on the line's number pad.
-            AdminAccountingTests.EnterNextNumber(3D, 4D)
-            AdminAccountingTests.Part(Of Dramelio.POS.Controls.POSTabSelectorScroller)(blk, "ItemsMenuBlock1").LineItem_Hit(Nothing, item.ID)
-            ' Pay it now, from the first paying account offered.
-            AdminAccountingTests.AnswerNextMessage("Yes")
-            AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.SpecialEntryBlock)(Sub(pay) Raise(AdminAccountingTests.Part(Of Control)(pay, "btnSave"), "OnClick", EventArgs.Empty))
-            Raise(AdminAccountingTests.Part(Of Control)(blk, "btnSettleCustom"), "OnClick", EventArgs.Empty)
-        End Using
+                Dim blk As New Dramelio.POS.Controls.ReceivedBillBlock(vendor.VendorID, Today)
+                Using f As Form = ShowOnForm(blk)
+                    ' An empty bill is refused with a message.
+                    AdminAccountingTests.AnswerNextMessage("OK")
+                    Raise(AdminAccountingTests.Part(Of Control)(blk, "btnSettleCustom"), "OnClick", EventArgs.Empty)
+                    Assert.Empty(Bills.GetBills(Today, Today).Cast(Of Bill).Where(Function(b) b.VendorID = vendor.VendorID))
+                    ' Three at 4.00 each on the line's number pad.
+                    AdminAccountingTests.EnterNextNumber(3D, 4D)
+                    AdminAccountingTests.Part(Of Dramelio.POS.Controls.POSTabSelectorScroller)(blk, "ItemsMenuBlock1").LineItem_Hit(Nothing, item.ID)
+                    ' Pay it now, from the first paying account offered.
+                    AdminAccountingTests.AnswerNextMessage("Yes")
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.SpecialEntryBlock)(Sub(pay) Raise(AdminAccountingTests.Part(Of Control)(pay, "btnSave"), "OnClick", EventArgs.Empty))
+                    Raise(AdminAccountingTests.Part(Of Control)(blk, "btnSettleCustom"), "OnClick", EventArgs.Empty)
+                End Using
 
-        Dim bill As Bill = Bills.GetBills(Today, Today).Cast(Of Bill).Single(Function(b) b.VendorID = vendor.VendorID)
-        Assert.Equal(3D, bill.BillItems.Cast(Of BillItem).Single.Qty)
-        Assert.True(bill.NetTotal >= 12D)
-        Assert.Equal(0D, bill.UnPaidAmount)
+                Dim bill As Bill = Bills.GetBills(Today, Today).Cast(Of Bill).Single(Function(b) b.VendorID = vendor.VendorID)
+                Assert.Equal(3D, bill.BillItems.Cast(Of BillItem).Single.Qty)
+                Assert.True(bill.NetTotal >= 12D)
+                Assert.Equal(0D, bill.UnPaidAmount)
+            End Sub)
     End Sub
     <Fact>
     Public Sub AStockCountNeedsAReasonAndBecomesTheItemsBalance()
-        AdminAccountingTests.UseDatabase()
-        Dim wh As New Warehouse With {.Name = "wh" & Guid.NewGuid.ToString("N").Substring(0, 6), .Code = Guid.NewGuid.ToString("N").Substring(0, 6)}
-        wh.Save()
-        Dim item As New LineItem With {.Name = "sugar" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.InventoryItem}
-        item.Save()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim wh As New Warehouse With {.Name = "wh" & Guid.NewGuid.ToString("N").Substring(0, 6), .Code = Guid.NewGuid.ToString("N").Substring(0, 6)}
+                wh.Save()
+                Dim item As New LineItem With {.Name = "sugar" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.InventoryItem}
+                item.Save()
 
-        Dim blk As New Dramelio.POS.Controls.Admin.UI.invAdjustmentBlock
-        Using f As Form = ShowOnForm(blk)
-            blk.CurrentWarehouseID = wh.WareHouseID
-            Dim grid = AdminAccountingTests.Part(Of DataGridView)(blk, "gvAdj")
-            Dim row = Function() grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(DirectCast(r.DataBoundItem, DataRowView)("ID")) = item.ID)
-            AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.Admin.InventoryAdjItem)(
-                Sub(adj)
-                    AdminAccountingTests.Part(Of NumericUpDown)(adj, "NumericUpDown1").Value = 12
-                    ' No reason given: refused with a message, the count stays open.
-                    AdminAccountingTests.AnswerNextMessage("OK")
-                    Raise(AdminAccountingTests.Part(Of Control)(adj.FindForm, "btnOk"), "OnClick", EventArgs.Empty)
-                    AdminAccountingTests.Part(Of Control)(adj, "txtAdjreson").Text = "counted"
-                    Raise(AdminAccountingTests.Part(Of Control)(adj.FindForm, "btnOk"), "OnClick", EventArgs.Empty)
-                End Sub)
-            Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(grid.Columns.Count - 1, row().Index))
-            Assert.Equal(12D, CDec(DirectCast(row().DataBoundItem, DataRowView)("Onhand")))
-        End Using
+                Dim blk As New Dramelio.POS.Controls.Admin.UI.invAdjustmentBlock
+                Using f As Form = ShowOnForm(blk)
+                    blk.CurrentWarehouseID = wh.WareHouseID
+                    Dim grid = AdminAccountingTests.Part(Of DataGridView)(blk, "gvAdj")
+                    Dim row = Function() grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(DirectCast(r.DataBoundItem, DataRowView)("ID")) = item.ID)
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.Admin.InventoryAdjItem)(
+                        Sub(adj)
+                            AdminAccountingTests.Part(Of NumericUpDown)(adj, "NumericUpDown1").Value = 12
+                            ' No reason given: refused with a message, the count stays open.
+                            AdminAccountingTests.AnswerNextMessage("OK")
+                            Raise(AdminAccountingTests.Part(Of Control)(adj.FindForm, "btnOk"), "OnClick", EventArgs.Empty)
+                            AdminAccountingTests.Part(Of Control)(adj, "txtAdjreson").Text = "counted"
+                            Raise(AdminAccountingTests.Part(Of Control)(adj.FindForm, "btnOk"), "OnClick", EventArgs.Empty)
+                        End Sub)
+                    Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(grid.Columns.Count - 1, row().Index))
+                    Assert.Equal(12D, CDec(DirectCast(row().DataBoundItem, DataRowView)("Onhand")))
+                End Using
 
-        ' The item status report of the warehouse shows the count.
-        Dim status As New Dramelio.POS.Controls.Admin.UI.invItemsStatus
-        Using f As Form = ShowOnForm(status)
-            Dim grid = AdminAccountingTests.Part(Of DataGridView)(status, "gvItemsBalance")
-            AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(status, "SelectorBLK1").butn_clicked(New Button With {.Tag = wh.WareHouseID}, EventArgs.Empty)
-            Dim until As Date = Now.AddSeconds(10)
-            While grid.Rows.Count = 0 AndAlso Now < until
-                Application.DoEvents()
-            End While
-            Dim line = DirectCast(Assert.Single(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("Name")) = item.Name).DataBoundItem, DataRowView)
-            Assert.Equal(12D, CDec(line("Onhand")))
-        End Using
+                ' The item status report of the warehouse shows the count.
+                Dim status As New Dramelio.POS.Controls.Admin.UI.invItemsStatus
+                Using f As Form = ShowOnForm(status)
+                    Dim grid = AdminAccountingTests.Part(Of DataGridView)(status, "gvItemsBalance")
+                    AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(status, "SelectorBLK1").butn_clicked(New Button With {.Tag = wh.WareHouseID}, EventArgs.Empty)
+                    Dim until As Date = Now.AddSeconds(10)
+                    While grid.Rows.Count = 0 AndAlso Now < until
+                        Application.DoEvents()
+                    End While
+                    Dim line = DirectCast(Assert.Single(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("Name")) = item.Name).DataBoundItem, DataRowView)
+                    Assert.Equal(12D, CDec(line("Onhand")))
+                End Using
+            End Sub)
     End Sub
 End Class

@@ -11,22 +11,24 @@ Public Class AdminPriceTests
 
     <Fact>
     Public Sub APriceEnteredForAnItemOfAPriceListIsSaved()
-        AdminAccountingTests.UseDatabase()
-        Dim item As New LineItem With {.Name = "pm" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 10, .Type = LineItemType.NonInventoryItem}
-        item.Save()
-        Dim pl As New PriceList With {.Name = "happy hour", .AssignedTo = PriceListAssignType.Everyone}
-        pl.Items.Add(New PriceListItem With {.ItemID = item.ID, .PriceFactor = 10})
-        pl.Save()
-        ' The default list is loaded too and may not change: saving leaves it alone.
-        Call New PriceList With {.Name = "regular", .AssignedTo = PriceListAssignType.DefaultPriceList}.Save()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim item As New LineItem With {.Name = "pm" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 10, .Type = LineItemType.NonInventoryItem}
+                item.Save()
+                Dim pl As New PriceList With {.Name = "happy hour", .AssignedTo = PriceListAssignType.Everyone}
+                pl.Items.Add(New PriceListItem With {.ItemID = item.ID, .PriceFactor = 10})
+                pl.Save()
+                ' The default list is loaded too and may not change: saving leaves it alone.
+                Call New PriceList With {.Name = "regular", .AssignedTo = PriceListAssignType.DefaultPriceList}.Save()
 
-        Dim pm As New PriceManager
-        Using f As Form = ShowOnForm(pm)
-            AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(pm, "SelectorBLK1").butn_clicked(New Button With {.Tag = pl.PriceListID}, EventArgs.Empty)
-            AdminAccountingTests.EnterNextNumber(8.5D)
-            Raise(AdminAccountingTests.Part(Of DataGridView)(pm, "PosDataGrid1"), "OnCellClick", New DataGridViewCellEventArgs(3, 0))
-            Raise(AdminAccountingTests.Part(Of Control)(pm, "btnSaveClose"), "OnClick", EventArgs.Empty)
-        End Using
-        Assert.Equal(8.5D, New PriceList(pl.PriceListID, True).Items.Single.PriceFactor)
+                Dim pm As New PriceManager
+                Using f As Form = ShowOnForm(pm)
+                    AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(pm, "SelectorBLK1").butn_clicked(New Button With {.Tag = pl.PriceListID}, EventArgs.Empty)
+                    AdminAccountingTests.EnterNextNumber(8.5D)
+                    Raise(AdminAccountingTests.Part(Of DataGridView)(pm, "PosDataGrid1"), "OnCellClick", New DataGridViewCellEventArgs(3, 0))
+                    Raise(AdminAccountingTests.Part(Of Control)(pm, "btnSaveClose"), "OnClick", EventArgs.Empty)
+                End Using
+                Assert.Equal(8.5D, New PriceList(pl.PriceListID, True).Items.Single.PriceFactor)
+            End Sub)
     End Sub
 End Class

@@ -22,31 +22,33 @@ Public Class AdminReportTests
 
     <Fact>
     Public Sub ADefinedReportIsListedAndRunsWithItsParameter()
-        AdminAccountingTests.UseDatabase()
-        Dim item As New LineItem With {.Name = "rp" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 7, .Type = LineItemType.NonInventoryItem}
-        item.Save()
-        Dim title As String = "Price of " & item.Name
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim item As New LineItem With {.Name = "rp" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 7, .Type = LineItemType.NonInventoryItem}
+                item.Save()
+                Dim title As String = "Price of " & item.Name
 
-        Dim ed As New ReportEditor(0)
-        Using f As Form = ShowOnForm(ed)
-            Type(AdminAccountingTests.Part(Of TextBox)(ed, "PosTextBox1"), title)
-            Type(AdminAccountingTests.Part(Of TextBox)(ed, "PosTextBox2"), "Select Name, BasePrice From LineItems Where Name = @ItemName")
-            ed.PreformSaveClose(False)
+                Dim ed As New ReportEditor(0)
+                Using f As Form = ShowOnForm(ed)
+                    Type(AdminAccountingTests.Part(Of TextBox)(ed, "PosTextBox1"), title)
+                    Type(AdminAccountingTests.Part(Of TextBox)(ed, "PosTextBox2"), "Select Name, BasePrice From LineItems Where Name = @ItemName")
+                    ed.PreformSaveClose(False)
 
-            ' The first run finds the report's parameters; the second runs it with the value given.
-            Dim dg = AdminAccountingTests.Part(Of DataGridView)(ed, "dg")
-            Raise(AdminAccountingTests.Part(Of Control)(ed, "btnPreview"), "OnClick", EventArgs.Empty)
-            WaitFor(Function() dg.DataSource IsNot Nothing)
-            DirectCast(AdminAccountingTests.Part(Of DataGridView)(ed, "dgParms").DataSource, DataTable).Rows(0)(1) = item.Name
-            Raise(AdminAccountingTests.Part(Of Control)(ed, "btnPreview"), "OnClick", EventArgs.Empty)
-            WaitFor(Function() dg.Rows.Count > 0)
-            Assert.Equal(7D, CDec(Assert.Single(dg.Rows.Cast(Of DataGridViewRow)).Cells(1).Value))
-        End Using
+                    ' The first run finds the report's parameters; the second runs it with the value given.
+                    Dim dg = AdminAccountingTests.Part(Of DataGridView)(ed, "dg")
+                    Raise(AdminAccountingTests.Part(Of Control)(ed, "btnPreview"), "OnClick", EventArgs.Empty)
+                    WaitFor(Function() dg.DataSource IsNot Nothing)
+                    DirectCast(AdminAccountingTests.Part(Of DataGridView)(ed, "dgParms").DataSource, DataTable).Rows(0)(1) = item.Name
+                    Raise(AdminAccountingTests.Part(Of Control)(ed, "btnPreview"), "OnClick", EventArgs.Empty)
+                    WaitFor(Function() dg.Rows.Count > 0)
+                    Assert.Equal(7D, CDec(Assert.Single(dg.Rows.Cast(Of DataGridViewRow)).Cells(1).Value))
+                End Using
 
-        Dim list As New ReportsList
-        Using f As Form = ShowOnForm(list)
-            Assert.Single(AdminAccountingTests.Part(Of DataGridView)(list, "PosDataGrid1").Rows.Cast(Of DataGridViewRow).Where(Function(r) DirectCast(r.DataBoundItem, Dramelio.Reports.Report).ReportTitle = title))
-        End Using
+                Dim list As New ReportsList
+                Using f As Form = ShowOnForm(list)
+                    Assert.Single(AdminAccountingTests.Part(Of DataGridView)(list, "PosDataGrid1").Rows.Cast(Of DataGridViewRow).Where(Function(r) DirectCast(r.DataBoundItem, Dramelio.Reports.Report).ReportTitle = title))
+                End Using
+            End Sub)
     End Sub
 
     ''' <summary>
@@ -59,37 +61,41 @@ Public Class AdminReportTests
 
     <Fact>
     Public Sub TheDailySummaryCountsATicketClosedTodayWithItsSales()
-        AdminAccountingTests.UseDatabase()
-        Dim item As New LineItem With {.Name = "ds" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 7, .Type = LineItemType.NonInventoryItem}
-        item.Save()
-        Dim home As New Dramelio.POS.Controls.Admin.UI.AdminHomeBLK
-        Using f As Form = ShowOnForm(home)
-            Dim grid = AdminAccountingTests.Part(Of DataGridView)(home, "gvClosedTables")
-            home.RefreshReports()
-            WaitFor(Function() grid.Rows.Count = 2)
-            Dim before = ClosedToday(grid)
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim item As New LineItem With {.Name = "ds" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 7, .Type = LineItemType.NonInventoryItem}
+                item.Save()
+                Dim home As New Dramelio.POS.Controls.Admin.UI.AdminHomeBLK
+                Using f As Form = ShowOnForm(home)
+                    Dim grid = AdminAccountingTests.Part(Of DataGridView)(home, "gvClosedTables")
+                    home.RefreshReports()
+                    WaitFor(Function() grid.Rows.Count = 2)
+                    Dim before = ClosedToday(grid)
 
-            Dim tbl As New Dramelio.POS.Tables.Table With {.Name = item.Name, .TableType = Dramelio.POS.Reporting.POSReporter.GetReportTableTypes().First}
-            tbl.Save()
-            Dim ticket As New Dramelio.Order.JobCase With {.TableID = tbl.TableID}
-            ticket.Items.Add(item.ID, 0, 2, 14D, False, 0)
-            ticket.Save()
-            ticket.SetStatus(Dramelio.Order.CaseStatus.Closed)
+                    Dim tbl As New Dramelio.POS.Tables.Table With {.Name = item.Name, .TableType = Dramelio.POS.Reporting.POSReporter.GetReportTableTypes().First}
+                    tbl.Save()
+                    Dim ticket As New Dramelio.Order.JobCase With {.TableID = tbl.TableID}
+                    ticket.Items.Add(item.ID, 0, 2, 14D, False, 0)
+                    ticket.Save()
+                    ticket.SetStatus(Dramelio.Order.CaseStatus.Closed)
 
-            home.RefreshReports()
-            WaitFor(Function() ClosedToday(grid)(0) <> before(0))
-            Assert.Equal({before(0) + 1, before(1) + 1, before(2) + 14, before(3) + 14}, ClosedToday(grid))
-        End Using
+                    home.RefreshReports()
+                    WaitFor(Function() ClosedToday(grid)(0) <> before(0))
+                    Assert.Equal({before(0) + 1, before(1) + 1, before(2) + 14, before(3) + 14}, ClosedToday(grid))
+                End Using
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub TheDashboardsSalesSummaryTileShowsItsReport()
-        AdminAccountingTests.UseDatabase()
-        Dim dash As New Dramelio.POS.Controls.Admin.UI.DashBoardBlock
-        Using f As Form = ShowOnForm(dash)
-            Dim grid = AdminAccountingTests.Part(Of Dramelio.POS.Controls.Admin.UI.GridDashBlock)(dash, "GridDashBlock11").Grid
-            Assert.Equal({"Tickets", "Guests", "Sales"}, grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName))
-            Assert.Single(grid.Rows.Cast(Of DataGridViewRow))
-        End Using
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim dash As New Dramelio.POS.Controls.Admin.UI.DashBoardBlock
+                Using f As Form = ShowOnForm(dash)
+                    Dim grid = AdminAccountingTests.Part(Of Dramelio.POS.Controls.Admin.UI.GridDashBlock)(dash, "GridDashBlock11").Grid
+                    Assert.Equal({"Tickets", "Guests", "Sales"}, grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName))
+                    Assert.Single(grid.Rows.Cast(Of DataGridViewRow))
+                End Using
+            End Sub)
     End Sub
 End Class

@@ -14,22 +14,24 @@ Public Class ControlsCardReaderTests
 
     <Fact>
     Public Sub TypedSwipeGivesCardDataAndABadTrackIsRefused()
-        Dim cr As New CardReader
-        Dim swiped As New List(Of CardReaderEventArgs), errors As New List(Of String)
-        AddHandler cr.CardSwiped, Sub(raw, e) swiped.Add(e)
-        AddHandler cr.CardError, Sub(msg) errors.Add(msg)
-        Using f As Form = ShowOnForm(cr)
-            cr.Invalidate()
-            Application.DoEvents()
-            Swipe(f, "%B4111111111111111^DOE/JOHN^4912101000?;4111111111111111=4912101000?")
-            Swipe(f, "%B^DOE/JOHN^4912?;=4912?")
+        OnUiThread(Sub()
+                Dim cr As New CardReader
+                Dim swiped As New List(Of CardReaderEventArgs), errors As New List(Of String)
+                AddHandler cr.CardSwiped, Sub(raw, e) swiped.Add(e)
+                AddHandler cr.CardError, Sub(msg) errors.Add(msg)
+                Using f As Form = ShowOnForm(cr)
+                    cr.Invalidate()
+                    Application.DoEvents()
+                    Swipe(f, "%B4111111111111111^DOE/JOHN^4912101000?;4111111111111111=4912101000?")
+                    Swipe(f, "%B^DOE/JOHN^4912?;=4912?")
 
-            Dim e As CardReaderEventArgs = Assert.Single(swiped)
-            Assert.Equal("4111111111111111", e.CreditCardNumber)
-            Assert.Equal("DOE", e.LastName)
-            Assert.Equal("JOHN", e.FirstName)
-            Assert.Equal(New Date(2049, 12, 31), e.ExpirationDate)
-            Assert.Single(errors)
-        End Using
+                    Dim e As CardReaderEventArgs = Assert.Single(swiped)
+                    Assert.Equal("4111111111111111", e.CreditCardNumber)
+                    Assert.Equal("DOE", e.LastName)
+                    Assert.Equal("JOHN", e.FirstName)
+                    Assert.Equal(New Date(2049, 12, 31), e.ExpirationDate)
+                    Assert.Single(errors)
+                End Using
+            End Sub)
     End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports Dramelio.Catalog
 Imports Dramelio.POS.Controls
@@ -20,52 +19,42 @@ Friend Module PosHost
     ''' </summary>
     Friend MenuItem, MenuModifier, MenuSide As LineItem
     Private ui As Control
-    Private ReadOnly work As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private posThread As UiThread
 
     ''' <summary>
     ''' Runs the test body on the POS thread. That thread handles window messages only while a body
     ''' runs (its dialogs, DoEvents), so it draws nothing while other tests use Windows Forms.
     ''' </summary>
     Friend Sub Run(ByVal body As Action)
-        If ui Is Nothing Then
-            Dim t As New Thread(Sub()
-                                    ui = New Control
-                                    ui.CreateControl()
-                                    WindowsFormsSynchronizationContext.AutoInstall = False
-                                    SynchronizationContext.SetSynchronizationContext(New UiContext)
-                                    AddHandler Application.ThreadException, Sub(s, e) Messages.Add(e.Exception.ToString())
-                                    For Each job In work.GetConsumingEnumerable()
-                                        job()
-                                    Next
-                                End Sub) With {.IsBackground = True}
-            t.SetApartmentState(ApartmentState.STA)
-            t.Start()
+        If posThread Is Nothing Then
+            OnUiThread(Sub() Return)
+            posThread = New UiThread(AddressOf SetUpThread)
         End If
-        Dim err As Exception = Nothing
-        Dim done As New ManualResetEvent(False)
-        work.Add(Sub()
-                     Try
-                         Messages.Clear()
-                         If Layout Is Nothing Then Start()
-                         ' The shared message box is made on this thread while a test runs here, and left to
-                         ' be made again by whoever comes next.
-                         GAMsgBox.this.Dispose()
-                         body()
-                     Catch ex As Exception
-                         err = ex
-                     Finally
-                         GAMsgBox.this.Dispose()
-                         done.Set()
-                     End Try
-                 End Sub)
-        ' A screen left waiting on a dialog nobody answers fails the test instead of hanging the run.
-        If Not done.WaitOne(60000) Then Throw New TimeoutException("The screens did not finish; messages: " & String.Join(" | ", Messages))
-        If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
+        posThread.Run(Sub()
+                          Try
+                              Messages.Clear()
+                              If Layout Is Nothing Then Start()
+                              ' The shared message box is made on this thread while a test runs here, and left to
+                              ' be made again by whoever comes next.
+                              GAMsgBox.this.Dispose()
+                              body()
+                          Finally
+                              GAMsgBox.this.Dispose()
+                          End Try
+                      End Sub, Function() String.Join(" | ", Messages))
+    End Sub
+
+    Private Sub SetUpThread()
+        ui = New Control
+        ui.CreateControl()
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        SynchronizationContext.SetSynchronizationContext(New UiContext)
+        AddHandler Application.ThreadException, Sub(s, e) Messages.Add(e.Exception.ToString())
     End Sub
 
     ''' <summary>
     ''' Work finished off the UI thread (the screens' background workers) comes back on this thread;
-    ''' Mono's own context sends it to the first thread that used Windows Forms in the test run.
+    ''' Mono's own context sends it to the controls' thread (ControlsTestHost.OnUiThread).
     ''' </summary>
     Private Class UiContext
         Inherits SynchronizationContext

@@ -29,15 +29,17 @@ Public Class PosUiDatabaseTests
 
     <Fact>
     Public Sub SelectorListsThePriceListsAndReportsThePickedOne()
-        Dim pl As New Dramelio.Pricing.PriceList With {.Name = "PL" & company}
-        pl.Save()
-        Dim sel As New SelectorV3 With {.Type = SelectionListType.PriceList, .SelType = SelectionType.One, .Size = New Size(400, 300)}
-        Dim picked As Integer = -2
-        AddHandler sel.ItemClick, Sub(s, id) picked = id
-        Using f As Form = ShowOnForm(sel)
-            Raise(FindAll(Of gRadioButton)(sel).First(Function(b) b.Text = pl.Name), "OnClick", EventArgs.Empty)
-            Assert.Equal(pl.PriceListID, picked)
-            Assert.Equal(pl.PriceListID, sel.ItemID)
-        End Using
+        OnUiThread(Sub()
+                Dim pl As New Dramelio.Pricing.PriceList With {.Name = "PL" & company}
+                pl.Save()
+                Dim sel As New SelectorV3 With {.Type = SelectionListType.PriceList, .SelType = SelectionType.One, .Size = New Size(400, 300)}
+                Dim picked As Integer = -2
+                AddHandler sel.ItemClick, Sub(s, id) picked = id
+                Using f As Form = ShowOnForm(sel)
+                    Raise(FindAll(Of gRadioButton)(sel).First(Function(b) b.Text = pl.Name), "OnClick", EventArgs.Empty)
+                    Assert.Equal(pl.PriceListID, picked)
+                    Assert.Equal(pl.PriceListID, sel.ItemID)
+                End Using
+            End Sub)
     End Sub
 End Class

@@ -25,51 +25,57 @@ Public Class PosUiDialogTests
 
     <Fact>
     Public Sub MessageBoxAnswersWithTheButtonPressed()
-        OnceShown(Sub() Press(GAMsgBox.this, "No"))
-        Assert.Equal(MsgBoxResult.No, GAMsgBox.ShowMsgbox("Save the check?", MsgBoxStyle.YesNo))
-        OnceShown(Sub() Press(GAMsgBox.this, "Retry"))
-        Assert.Equal(MsgBoxResult.Retry, GAMsgBox.ShowMsgbox("No connection", MsgBoxStyle.RetryCancel))
+        OnUiThread(Sub()
+                OnceShown(Sub() Press(GAMsgBox.this, "No"))
+                Assert.Equal(MsgBoxResult.No, GAMsgBox.ShowMsgbox("Save the check?", MsgBoxStyle.YesNo))
+                OnceShown(Sub() Press(GAMsgBox.this, "Retry"))
+                Assert.Equal(MsgBoxResult.Retry, GAMsgBox.ShowMsgbox("No connection", MsgBoxStyle.RetryCancel))
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub NumberEntryReturnsTheTypedValueAndNothingOnCancel()
-        Dim f As New frmNumEntry
-        OnceShown(Sub()
-                      For Each c In {"1", "2", ".", "5"}
-                          KeyOf(Of gKeyboardButton)(f.KeyPad1, c).PerformClick()
-                      Next
-                      Raise(KeyOf(Of gKeyboardButton)(f.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
-                  End Sub)
-        Assert.Equal(MsgBoxResult.Ok, f.ShowDialog())
-        Assert.Equal(12.5D, f.ResultValue)
+        OnUiThread(Sub()
+                Dim f As New frmNumEntry
+                OnceShown(Sub()
+                              For Each c In {"1", "2", ".", "5"}
+                                  KeyOf(Of gKeyboardButton)(f.KeyPad1, c).PerformClick()
+                              Next
+                              Raise(KeyOf(Of gKeyboardButton)(f.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                          End Sub)
+                Assert.Equal(MsgBoxResult.Ok, f.ShowDialog())
+                Assert.Equal(12.5D, f.ResultValue)
 
-        Dim f2 As New frmNumEntry
-        OnceShown(Sub()
-                      KeyOf(Of gKeyboardButton)(f2.KeyPad1, "3").PerformClick()
-                      Raise(KeyOf(Of gKeyboardButton)(f2.KeyPad1, "cancel"), "OnClick", EventArgs.Empty)
-                  End Sub)
-        Assert.Equal(MsgBoxResult.Cancel, f2.ShowDialog())
-        Assert.Equal(0D, f2.ResultValue)
+                Dim f2 As New frmNumEntry
+                OnceShown(Sub()
+                              KeyOf(Of gKeyboardButton)(f2.KeyPad1, "3").PerformClick()
+                              Raise(KeyOf(Of gKeyboardButton)(f2.KeyPad1, "cancel"), "OnClick", EventArgs.Empty)
+                          End Sub)
+                Assert.Equal(MsgBoxResult.Cancel, f2.ShowDialog())
+                Assert.Equal(0D, f2.ResultValue)
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub TextEntryReturnsTheTypedTextAndNothingOnCancel()
-        Dim te As New TextKeyboardEntry
-        Dim got As TextKeyboardEntry.TextKeyboardEntryEventARgs = Nothing
-        AddHandler te.Action, Sub(s, e) got = e
-        Using f As Form = ShowOnForm(te)
-            For Each k In FindAll(Of KeyBoatdButton)(te.KP)
-                k.Style = gKeyPad.ControlAttachType.Attached   ' keys write into the box, as in ControlsKeyBoardTests
-            Next
-            For Each c In {"Shift", "h", "i"}
-                Release(KeyOf(Of KeyBoatdButton)(te.KP, c))
-            Next
-            Press(te, "Continue")
-            Assert.False(got.Cancel)
-            Assert.Equal("Hi", got.Value)
-            Press(te, "Cancel")
-            Assert.True(got.Cancel)
-            Assert.Null(got.Value)
-        End Using
+        OnUiThread(Sub()
+                Dim te As New TextKeyboardEntry
+                Dim got As TextKeyboardEntry.TextKeyboardEntryEventARgs = Nothing
+                AddHandler te.Action, Sub(s, e) got = e
+                Using f As Form = ShowOnForm(te)
+                    For Each k In FindAll(Of KeyBoatdButton)(te.KP)
+                        k.Style = gKeyPad.ControlAttachType.Attached   ' keys write into the box, as in ControlsKeyBoardTests
+                    Next
+                    For Each c In {"Shift", "h", "i"}
+                        Release(KeyOf(Of KeyBoatdButton)(te.KP, c))
+                    Next
+                    Press(te, "Continue")
+                    Assert.False(got.Cancel)
+                    Assert.Equal("Hi", got.Value)
+                    Press(te, "Cancel")
+                    Assert.True(got.Cancel)
+                    Assert.Null(got.Value)
+                End Using
+            End Sub)
     End Sub
 End Class

@@ -8,26 +8,28 @@ Public Class PosUiNavigationTests
 
     <Fact>
     Public Sub OneScreenShowsAndHidingOneReturnsToThePreviousOrHome()
-        Dim main As New frmBaseMDI With {.IsMdiContainer = True}
-        Dim home As New frmBase, orders As New frmBase, pay As New frmBase
-        POSForms.m_GlobalMDIParent = main
-        POSForms.m_HomeForm = home
-        main.Show()
-        Dim showing = Function() main.MdiChildren.Where(Function(c) c.Visible).ToArray()
-        Try
-            POSForms.GoBackToHome()
-            Assert.Equal({home}, showing())
-            POSForms.ShowForm(orders)
-            POSForms.ShowForm(pay)
-            Assert.Equal({pay}, showing())
-            POSForms.HideForm(pay)
-            Assert.Equal({orders}, showing())
-            POSForms.ShowForm(pay)
-            POSForms.HideForm(orders)
-            Assert.Equal({home}, showing())
-        Finally
-            main.Dispose()
-            POSForms.m_GlobalMDIParent = Nothing
-        End Try
+        OnUiThread(Sub()
+                Dim main As New frmBaseMDI With {.IsMdiContainer = True}
+                Dim home As New frmBase, orders As New frmBase, pay As New frmBase
+                POSForms.m_GlobalMDIParent = main
+                POSForms.m_HomeForm = home
+                main.Show()
+                Dim showing = Function() main.MdiChildren.Where(Function(c) c.Visible).ToArray()
+                Try
+                    POSForms.GoBackToHome()
+                    Assert.Equal({home}, showing())
+                    POSForms.ShowForm(orders)
+                    POSForms.ShowForm(pay)
+                    Assert.Equal({pay}, showing())
+                    POSForms.HideForm(pay)
+                    Assert.Equal({orders}, showing())
+                    POSForms.ShowForm(pay)
+                    POSForms.HideForm(orders)
+                    Assert.Equal({home}, showing())
+                Finally
+                    main.Dispose()
+                    POSForms.m_GlobalMDIParent = Nothing
+                End Try
+            End Sub)
     End Sub
 End Class

@@ -29,7 +29,9 @@ Public Class StartTests
         Dim cs As String = p.StandardOutput.ReadToEnd().Trim()
         p.WaitForExit()
         Try
-            Dim domain = AppDomain.CreateDomain("start", Nothing, AppDomain.CurrentDomain.SetupInformation)
+            ' The test run's own domain may be the runner's, so the new one is set up at this assembly.
+            Dim here As String = GetType(StartTests).Assembly.Location
+            Dim domain = AppDomain.CreateDomain("start", Nothing, New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(here), .ConfigurationFile = here & ".config"})
             domain.SetData("cs", cs)
             domain.DoCallBack(AddressOf RunStart)
         Finally
@@ -58,6 +60,8 @@ Public Class StartTests
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         Dim done As Boolean = finished.WaitOne(60000)
+        ' As the program does when it closes (MyApplication's Shutdown).
+        Dramelio.Common.Services.CloseThreads()
         For i = 0 To If(kept Is Nothing, -1, kept.GetUpperBound(0))
             SaveSetting("welteVelPos", "General", kept(i, 0), kept(i, 1))
         Next

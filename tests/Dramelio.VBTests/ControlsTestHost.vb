@@ -12,15 +12,11 @@ Friend Module ControlsTestHost
     ''' <summary>
     ''' Runs the test body on the one thread where every test that shows controls runs its own. Mono's
     ''' own synchronization context sends the background workers' results to the first thread that
-    ''' used Windows Forms, so this thread makes a control before any other thread does. The shared
-    ''' message box answers only on the thread that made it, so it is made again here for each test.
+    ''' used Windows Forms, so this thread makes a control before any other thread does.
     ''' </summary>
     Friend Sub OnUiThread(ByVal body As Action)
         If controlsThread Is Nothing Then controlsThread = New UiThread(Sub() Call New Control().Dispose())
-        controlsThread.Run(Sub()
-                               Dramelio.POS.UI.Forms.GAMsgBox.this.Dispose()
-                               body()
-                           End Sub, Function() "")
+        controlsThread.Run(body, Function() "")
     End Sub
 
     Friend Function ShowOnForm(ParamArray ctls As Control()) As Form
@@ -62,8 +58,9 @@ End Module
 ''' <summary>
 ''' An STA thread on which test bodies run one after another. Windows Forms keeps windows, timers,
 ''' modal loops and the shared message box to the thread that made them, while xunit may run each
-''' test on another pool thread. A body still running after a minute (a dialog nobody answers) fails
-''' its test instead of hanging the run.
+''' test on another pool thread. The shared message box answers only on the thread that made it, so
+''' it is made again on this thread for each body. A body still running after a minute (a dialog
+''' nobody answers) fails its test instead of hanging the run.
 ''' </summary>
 Friend Class UiThread
     Private ReadOnly work As New BlockingCollection(Of Action)
@@ -87,6 +84,7 @@ Friend Class UiThread
         Dim done As New ManualResetEvent(False)
         work.Add(Sub()
                      Try
+                         Dramelio.POS.UI.Forms.GAMsgBox.this.Dispose()
                          body()
                      Catch ex As Exception
                          err = ex

@@ -27,6 +27,7 @@ Friend Module PosHost
     ''' </summary>
     Friend Sub Run(ByVal body As Action)
         If posThread Is Nothing Then
+            ' The controls' thread uses Windows Forms first (see OnUiThread).
             OnUiThread(Sub() Return)
             posThread = New UiThread(AddressOf SetUpThread)
         End If
@@ -34,11 +35,9 @@ Friend Module PosHost
                           Try
                               Messages.Clear()
                               If Layout Is Nothing Then Start()
-                              ' The shared message box is made on this thread while a test runs here, and left to
-                              ' be made again by whoever comes next.
-                              GAMsgBox.this.Dispose()
                               body()
                           Finally
+                              ' The shared message box made here is left to be made again by whoever comes next.
                               GAMsgBox.this.Dispose()
                           End Try
                       End Sub, Function() String.Join(" | ", Messages))

@@ -17,7 +17,8 @@ Public Class AHDetailReprtBLK
             BaseControl.SetDataSource(gvClosedTables, pr.GetDetailReport(Order.CaseStatus.Closed), ClosedTbBS)
             BuildExpenseReport()
         Catch ex As Exception
-            GAMsgBox.ShowMsgbox(ex)
+            ' A panel closed while the pool thread built its reports has no grid left to fill.
+            If Not Me.IsDisposed Then GAMsgBox.ShowMsgbox(ex)
         End Try
 
     End Sub
@@ -102,7 +103,7 @@ Public Class AHDetailReprtBLK
             Dim dt = rep.Search()
             BaseControl.SetDataSource(gvExpenses, dt, ExpenseBS)
         Catch ex As Exception
-            GAMsgBox.ShowMsgbox(ex)
+            If Not Me.IsDisposed Then GAMsgBox.ShowMsgbox(ex)
         End Try
     End Sub
 

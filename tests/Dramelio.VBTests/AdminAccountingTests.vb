@@ -21,7 +21,7 @@ Public Class AdminAccountingTests
     ''' Closes the message box the next action shows, answering with the given button.
     ''' </summary>
     Friend Shared Sub AnswerNextMessage(ByVal caption As String)
-        Dim t As New Timer With {.Interval = 300}
+        Dim t As Timer = UiThread.Later(300)
         AddHandler t.Tick, Sub()
                                t.Stop()
                                Dim b As Dramelio.Controls.gButton = FindAll(Of Dramelio.Controls.gButton)(Dramelio.POS.UI.Forms.GAMsgBox.this).First(Function(x) x.Visible AndAlso x.Text.Trim.Equals(caption, StringComparison.OrdinalIgnoreCase))
@@ -34,7 +34,7 @@ Public Class AdminAccountingTests
     ''' Runs the action on the control or form of the type once a visible form shows it, newest form first.
     ''' </summary>
     Friend Shared Sub WhenShown(Of T As Control)(ByVal act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 300}
+        Dim tm As Timer = UiThread.Later(300)
         AddHandler tm.Tick, Sub()
                                 Dim found = Application.OpenForms.Cast(Of Form).Reverse.Where(Function(f) f.Visible).SelectMany(Function(f) If(TypeOf f Is T, {DirectCast(CObj(f), T)}.ToList, FindAll(Of T)(f))).FirstOrDefault
                                 If found Is Nothing Then Exit Sub

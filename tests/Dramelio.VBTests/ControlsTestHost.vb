@@ -15,7 +15,7 @@ Friend Module ControlsTestHost
     ''' used Windows Forms, so this thread makes a control before any other thread does.
     ''' </summary>
     Friend Sub OnUiThread(ByVal body As Action)
-        If controlsThread Is Nothing Then controlsThread = New UiThread(Sub() Call New Control().Dispose())
+        If controlsThread Is Nothing OrElse controlsThread.Stuck Then controlsThread = New UiThread(Sub() Call New Control().Dispose())
         controlsThread.Run(body, Function() "")
     End Sub
 
@@ -58,17 +58,25 @@ End Module
 ''' <summary>
 ''' An STA thread on which test bodies run one after another. Windows Forms keeps windows, timers,
 ''' modal loops and the shared message box to the thread that made them, while xunit may run each
-''' test on another pool thread. The shared message box answers only on the thread that made it, so
-''' it is made again on this thread for each body. A body still running after a minute (a dialog
-''' nobody answers) fails its test instead of hanging the run.
+''' test on another pool thread. The shared message box answers only on the thread whose window it
+''' has, so before each body it is made again here, window and all (a box made by a background
+''' worker's pool thread would answer nobody). Each body leaves no timer of the tests' own (Later)
+''' and no form it opened behind, but those Keep names. A body still running after a minute (a
+''' dialog nobody answers) fails its test: its dialogs are closed on this thread, and a body that
+''' still does not finish leaves the thread Stuck, to be replaced for the tests after it.
 ''' </summary>
 Friend Class UiThread
     Private ReadOnly work As New BlockingCollection(Of Action)
+    Private ReadOnly pump As New Control
+    <ThreadStatic> Private Shared timers As List(Of System.Windows.Forms.Timer)
+    Public Keep As Func(Of Form, Boolean) = Function(f) False
+    Public Stuck As Boolean
 
     Public Sub New(ByVal setUp As Action)
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 setUp()
+                                pump.CreateControl()
                                 ready.Set()
                                 For Each job In work.GetConsumingEnumerable()
                                     job()
@@ -79,20 +87,52 @@ Friend Class UiThread
         If Not ready.WaitOne(60000) Then Throw New TimeoutException("The test thread's first control was not made")
     End Sub
 
+    ''' <summary>
+    ''' A timer for an action a test has pending; it is stopped when the test ends.
+    ''' </summary>
+    Public Shared Function Later(ByVal interval As Integer) As System.Windows.Forms.Timer
+        Dim t As New System.Windows.Forms.Timer With {.Interval = interval}
+        If timers Is Nothing Then timers = New List(Of System.Windows.Forms.Timer)
+        timers.Add(t)
+        Return t
+    End Function
+
     Public Sub Run(ByVal body As Action, ByVal messages As Func(Of String))
         Dim err As Exception = Nothing
         Dim done As New ManualResetEvent(False)
         work.Add(Sub()
+                     Dramelio.POS.UI.Forms.GAMsgBox.this.Dispose()
+                     Dim box As Form = Dramelio.POS.UI.Forms.GAMsgBox.this
+                     Call box.Handle.ToInt64()
+                     Dim before = Application.OpenForms.Cast(Of Form)().Concat({box}).ToList()
                      Try
-                         Dramelio.POS.UI.Forms.GAMsgBox.this.Dispose()
                          body()
                      Catch ex As Exception
                          err = ex
                      Finally
+                         If timers IsNot Nothing Then timers.ForEach(Sub(t) t.Dispose())
+                         timers = Nothing
+                         For Each f In Application.OpenForms.Cast(Of Form)().Except(before).Where(Function(x) Not x.InvokeRequired AndAlso Not Keep(x)).ToList()
+                             f.Dispose()
+                         Next
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.WaitOne(60000) Then Throw New TimeoutException("The screens did not finish; messages: " & messages())
-        If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
+        If done.WaitOne(60000) Then
+            If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
+            Return
+        End If
+        Dim dialogs As String = ""
+        For i = 1 To 15
+            pump.BeginInvoke(New Action(Sub()
+                                            For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not x.InvokeRequired AndAlso x.Modal).ToList()
+                                                dialogs &= f.GetType().Name & " "
+                                                f.DialogResult = DialogResult.Cancel
+                                            Next
+                                        End Sub))
+            If done.WaitOne(1000) Then Exit For
+        Next
+        Stuck = Not done.WaitOne(0)
+        Throw New TimeoutException("The screens did not finish; dialogs closed: " & dialogs & "; messages: " & messages())
     End Sub
 End Class

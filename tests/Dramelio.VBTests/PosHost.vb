@@ -26,20 +26,16 @@ Friend Module PosHost
     ''' runs (its dialogs, DoEvents), so it draws nothing while other tests use Windows Forms.
     ''' </summary>
     Friend Sub Run(ByVal body As Action)
-        If posThread Is Nothing Then
+        If posThread Is Nothing OrElse posThread.Stuck Then
             ' The controls' thread uses Windows Forms first (see OnUiThread).
             OnUiThread(Sub() Return)
-            posThread = New UiThread(AddressOf SetUpThread)
+            posThread = New UiThread(AddressOf SetUpThread) With {.Keep = Function(f) f Is POSForms.m_GlobalMDIParent OrElse f.IsMdiChild}
+            Layout = Nothing
         End If
         posThread.Run(Sub()
-                          Try
-                              Messages.Clear()
-                              If Layout Is Nothing Then Start()
-                              body()
-                          Finally
-                              ' The shared message box made here is left to be made again by whoever comes next.
-                              GAMsgBox.this.Dispose()
-                          End Try
+                          Messages.Clear()
+                          If Layout Is Nothing Then Start()
+                          body()
                       End Sub, Function() String.Join(" | ", Messages))
     End Sub
 
@@ -110,7 +106,7 @@ Friend Module PosHost
     ''' Runs act once a visible form of type T is up (the screens open their dialogs modally).
     ''' </summary>
     Friend Sub WhenOpen(Of T As Form)(ByVal act As Action(Of T))
-        Dim tm As New System.Windows.Forms.Timer With {.Interval = 150}
+        Dim tm As System.Windows.Forms.Timer = UiThread.Later(150)
         AddHandler tm.Tick, Sub()
                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
                                 If f Is Nothing Then Return

@@ -11,7 +11,7 @@ Public Class PosUiDialogTests
     ''' Runs act once the modal dialog about to be shown is up.
     ''' </summary>
     Private Shared Sub OnceShown(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 300}
+        Dim t As Timer = UiThread.Later(300)
         AddHandler t.Tick, Sub()
                                t.Stop()
                                act()

@@ -35,12 +35,17 @@ Public Class AdminReportTests
                     ed.PreformSaveClose(False)
 
                     ' The first run finds the report's parameters; the second runs it with the value given.
+                    ' Each run has a thread of its own, done once it has shown the totals.
                     Dim dg = AdminAccountingTests.Part(Of DataGridView)(ed, "dg")
-                    Raise(AdminAccountingTests.Part(Of Control)(ed, "btnPreview"), "OnClick", EventArgs.Empty)
-                    WaitFor(Function() dg.DataSource IsNot Nothing)
+                    Dim totals = AdminAccountingTests.Part(Of DataGridView)(ed, "gvTotals")
+                    Dim preview = Sub()
+                                      Dim shown = totals.DataSource
+                                      Raise(AdminAccountingTests.Part(Of Control)(ed, "btnPreview"), "OnClick", EventArgs.Empty)
+                                      WaitFor(Function() totals.DataSource IsNot shown)
+                                  End Sub
+                    preview()
                     DirectCast(AdminAccountingTests.Part(Of DataGridView)(ed, "dgParms").DataSource, DataTable).Rows(0)(1) = item.Name
-                    Raise(AdminAccountingTests.Part(Of Control)(ed, "btnPreview"), "OnClick", EventArgs.Empty)
-                    WaitFor(Function() dg.Rows.Count > 0)
+                    preview()
                     Assert.Equal(7D, CDec(Assert.Single(dg.Rows.Cast(Of DataGridViewRow)).Cells(1).Value))
                 End Using
 

@@ -25,7 +25,12 @@ Public Class StartTests
     Public Sub StartAsksForSetupThenLogsInAndOffAndOpensEveryAdminPanel()
         Dim db As String = IO.Path.GetTempFileName()
         IO.File.Delete(db)
-        Dim p = Process.Start(New ProcessStartInfo("bash", "stubs/SqlServer/start.sh " & db & " 14397") With {.WorkingDirectory = IO.Path.Combine(SourceDir(), "..", ".."), .RedirectStandardOutput = True, .UseShellExecute = False})
+        ' A port no other run on this machine holds.
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        Dim port As Integer = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
+        Dim p = Process.Start(New ProcessStartInfo("bash", "stubs/SqlServer/start.sh " & db & " " & port) With {.WorkingDirectory = IO.Path.Combine(SourceDir(), "..", ".."), .RedirectStandardOutput = True, .UseShellExecute = False})
         Dim cs As String = p.StandardOutput.ReadToEnd().Trim()
         p.WaitForExit()
         Try

@@ -5,6 +5,7 @@ Partial Class frmBase
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso DeferDispose() Then Return
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()

@@ -132,6 +132,38 @@ Public Class frmBase
         End Get
     End Property
 
+    ''' <summary>
+    ''' A form shown by ShowDialog that is hidden or disposed ends its dialog through DialogResult
+    ''' instead, so that ShowDialog gives its owner back (Mono leaves the owner disabled when a dialog is
+    ''' hidden or disposed inside ShowDialog). A dispose then follows once ShowDialog has returned.
+    ''' </summary>
+    Friend Shared Function EndDialog(ByVal f As Form) As Boolean
+        If Not f.Modal Then Return False
+        If f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.Cancel
+        Return True
+    End Function
+
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        If Not value AndAlso Me.DialogResult = DialogResult.None AndAlso EndDialog(Me) Then Return
+        MyBase.SetVisibleCore(value)
+    End Sub
+
+    Private WithEvents DisposeTimer As System.Windows.Forms.Timer
+    Private Function DeferDispose() As Boolean
+        If Not EndDialog(Me) Then Return False
+        If DisposeTimer Is Nothing Then
+            DisposeTimer = New System.Windows.Forms.Timer With {.Interval = 1}
+            DisposeTimer.Start()
+        End If
+        Return True
+    End Function
+
+    Private Sub DisposeTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisposeTimer.Tick
+        If Me.Modal Then Return
+        DisposeTimer.Dispose()
+        Me.Dispose()
+    End Sub
+
     Public Sub New()
 
         ' This call is required by the designer.

@@ -33,6 +33,14 @@ Public Class frmBaseMDI
 
 
     ''' <summary>
+    ''' Hidden under ShowDialog, the window ends its dialog instead (see frmBase.EndDialog).
+    ''' </summary>
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        If Not value AndAlso Me.DialogResult = DialogResult.None AndAlso frmBase.EndDialog(Me) Then Return
+        MyBase.SetVisibleCore(value)
+    End Sub
+
+    ''' <summary>
     ''' Definovanie Rozmery podla nadstavenia
     ''' </summary>
     Private Sub POSInit()

@@ -6,7 +6,7 @@ Imports Dramelio.POS.UI.Forms
 ''' above the panel, whose Close button leaves the admin center for the home screen.
 ''' </summary>
 Public Class frmAdminChild
-    Inherits frmMasterChild
+    Inherits frmMaster
 
     Public ReadOnly lblTitle As New Label With {.Dock = DockStyle.Top, .Height = 40, .TextAlign = ContentAlignment.MiddleLeft, _
         .Font = New Font("Verdana", 14.25!, FontStyle.Bold), .ForeColor = Color.White, .BackColor = Color.SlateGray}

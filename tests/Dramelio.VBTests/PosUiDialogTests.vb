@@ -34,6 +34,22 @@ Public Class PosUiDialogTests
     End Sub
 
     <Fact>
+    Public Sub EditorClosedByCancelOrSaveGivesItsOwnerBack()
+        OnUiThread(Sub()
+                Using owner As New Form
+                    owner.Show()
+                    For Each caption In {"Cancel", "Save And Close", "Save And New"}
+                        Dim editor As New frmControlKeyBoard
+                        OnceShown(Sub() Press(editor, caption))
+                        CType(editor, Form).ShowDialog(owner)
+                        Application.DoEvents()
+                        Assert.True(owner.Enabled, caption)
+                    Next
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NumberEntryReturnsTheTypedValueAndNothingOnCancel()
         OnUiThread(Sub()
                 Dim f As New frmNumEntry

@@ -129,9 +129,12 @@ Public Class StartTests
         PosHost.Click(KeyOf(Of POSButton)(home, "Admin"))
         Assert.True(opened, String.Join(" | ", PosHost.Messages))
 
-        ' Logging off returns to the login screen.
+        ' Logging off returns to the login screen, where another employee logs in.
         PosHost.Click(KeyOf(Of POSButton)(home, "Log Off"))
         Assert.True(login.Visible AndAlso home.IsDisposed, "not logged off")
+        Call New Dramelio.Model.Employees.Employee With {.Name = "Maria", .Code = "2468"}.Save()
+        login.Login("2468")
+        Assert.True(PresManager.HomeForm.Visible AndAlso Not login.Visible, String.Join(" | ", PosHost.Messages))
         main.Hide()
     End Sub
 

@@ -633,6 +633,9 @@ Partial Public Class GlobalNavigator
         pnlMIn.Margin = New Padding(1)
 
         chkToggle.Left = 1
+        ' Shown, the navigator opens expanded, its entries' names readable; "<<" collapses it.
+        chkToggle.Checked = False
+        ChangeToggle()
     End Sub
 
     Private Sub GlobalNavigator_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged

@@ -10,7 +10,7 @@ Imports Dramelio.POS.UI.Forms
 Public Class RightNavigator
     Inherits UserControl
 
-    Private ReadOnly pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .AutoScroll = True}
+    Private WithEvents pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .AutoScroll = True}
     Private WithEvents btnClock, btnExpense, btnVendorPay, btnEmpPay, btnAdmin, btnLogOff As POSButton
 
     Public Sub New()
@@ -33,8 +33,20 @@ Public Class RightNavigator
     Private Function AddButton(ByVal caption As String) As POSButton
         Dim b As New POSButton With {.Text = caption, .Size = New Size(100, 50), .Margin = New Padding(2)}
         pnlButtons.Controls.Add(b)
+        FitButtons()
         Return b
     End Function
+
+    ''' <summary>
+    ''' The buttons take the bar's width, so their captions show whole, whatever width the home
+    ''' screen gives the bar.
+    ''' </summary>
+    Private Sub FitButtons() Handles pnlButtons.ClientSizeChanged
+        If pnlButtons.ClientSize.Width < 20 Then Return
+        For Each b As Control In pnlButtons.Controls
+            b.Width = pnlButtons.ClientSize.Width - b.Margin.Horizontal
+        Next
+    End Sub
 
     ''' <summary>
     ''' The clock button offers what the employee logged in can do next: clock in, or clock out.

@@ -818,5 +818,10 @@ Public Class frmAdminHome
 
     End Sub
 
+    Private Sub frmAdminHome_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The form's font scaling widens the navigator's host; the host keeps the navigator's width.
+        SplitContainer1.Width = SplitContainer1.SplitterDistance + SplitContainer1.SplitterWidth
+    End Sub
+
 #End Region
 End Class

@@ -15,6 +15,29 @@ Public Class BaseNavigatorCenter
   End Sub
 
   ''' <summary>
+  ''' The fixed rows and columns of its tables grow with the buttons they hold when the font scales
+  ''' the panel, as on Windows; Mono scales only the buttons, which then fall outside their table.
+  ''' </summary>
+  Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+    MyBase.ScaleControl(factor, specified)
+    ScaleTables(Me, factor)
+  End Sub
+
+  Private Shared Sub ScaleTables(ByVal parent As Control, ByVal factor As SizeF)
+    For Each c As Control In parent.Controls
+      If TypeOf c Is TableLayoutPanel Then
+        For Each cs As ColumnStyle In CType(c, TableLayoutPanel).ColumnStyles
+          If cs.SizeType = SizeType.Absolute Then cs.Width *= factor.Width
+        Next
+        For Each rs As RowStyle In CType(c, TableLayoutPanel).RowStyles
+          If rs.SizeType = SizeType.Absolute Then rs.Height *= factor.Height
+        Next
+      End If
+      ScaleTables(c, factor)
+    Next
+  End Sub
+
+  ''' <summary>
   ''' The Tag is read late-bound and must convert to an integer NavSelType value. A missing or
   ''' non-numeric Tag is swallowed silently, and the selection does not change.
   ''' </summary>

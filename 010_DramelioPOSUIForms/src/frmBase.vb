@@ -164,6 +164,18 @@ Public Class frmBase
         Me.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' A window of its own that is larger than the screen it opens on (the font's scaling can make it
+    ''' so) fills that screen instead, so all its buttons can be reached.
+    ''' </summary>
+    Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
+        MyBase.OnShown(e)
+        If Me.IsMdiChild OrElse Not Me.TopLevel OrElse Me.WindowState <> FormWindowState.Normal Then Return
+        Dim area As Rectangle = Screen.FromControl(Me).WorkingArea
+        If Me.Width <= area.Width AndAlso Me.Height <= area.Height Then Return
+        Me.Bounds = New Rectangle(area.Location, New Size(Math.Min(Me.Width, area.Width), Math.Min(Me.Height, area.Height)))
+    End Sub
+
     Public Sub New()
 
         ' This call is required by the designer.

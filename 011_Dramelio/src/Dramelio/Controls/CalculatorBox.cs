@@ -284,6 +284,8 @@ namespace Dramelio.Controls
 				p.X = 0;
 			}
 			calculatorForm.Location = p;
+			// The pop-up belongs to the window this box is on, so it shows above that window.
+			calculatorForm.Owner = this.TopLevelControl as Form;
 		}
 
 		private void txtCalculator_KeyPress(object sender, KeyPressEventArgs e)

@@ -106,7 +106,8 @@ Public Class POSProgressBar
                 End If
             End Using
         End If
-        ControlPaint.DrawBorder3D(g, rc, BorderStyle, BorderSides)
+        ' Only the edges: Border3DSide.All also holds Middle, which would paint over the bar.
+        ControlPaint.DrawBorder3D(g, rc, BorderStyle, BorderSides And Not Border3DSide.Middle)
 
         Dim txt As String = Nothing
         Select Case OverlayStyle

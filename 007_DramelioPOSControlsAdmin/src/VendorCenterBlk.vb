@@ -76,7 +76,11 @@ Public Class VendorCenterBlk
     End Sub
 
     Private Sub btnMakePayment_Click(sender As System.Object, e As System.EventArgs) Handles btnMakePayment.Click
-        BasePOSTools.AddVendorPayment()
+        ' The admin center is modal, so the vendor is picked and the payment written in dialogs
+        ' over it, not in the main window behind it.
+        Dim sel As New Dramelio.POS.UI.Forms.SelectorV3 With {.SelType = SelectionType.Selector, .Type = SelectionListType.Vendors}
+        sel.LoadControls()
+        If sel.ShowInform() = DialogResult.OK Then BasePOSTools.AddVendorPayment(sel.ItemID, "", 0)
         ' The list reloads whether or not a payment was written.
         PreLoad()
     End Sub

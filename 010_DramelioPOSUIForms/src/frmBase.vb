@@ -164,13 +164,22 @@ Public Class frmBase
         Me.Dispose()
     End Sub
 
+    Private LoadedClientSize As Size
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        LoadedClientSize = Me.ClientSize
+        MyBase.OnLoad(e)
+    End Sub
+
     ''' <summary>
-    ''' A window of its own that is larger than the screen it opens on (the font's scaling can make it
-    ''' so) fills that screen instead, so all its buttons can be reached.
+    ''' A window of its own keeps the client area it was laid out for once a window manager has put its
+    ''' frame around it (Mono takes the frame out of the client area), and when it is then larger than
+    ''' the screen it opens on (the font's scaling can make it so), it fills that screen instead, so all
+    ''' its buttons can be reached.
     ''' </summary>
     Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
         MyBase.OnShown(e)
         If Me.IsMdiChild OrElse Not Me.TopLevel OrElse Me.WindowState <> FormWindowState.Normal Then Return
+        If Me.ClientSize <> LoadedClientSize Then Me.ClientSize = LoadedClientSize
         Dim area As Rectangle = Screen.FromControl(Me).WorkingArea
         If Me.Width <= area.Width AndAlso Me.Height <= area.Height Then Return
         Me.Bounds = New Rectangle(area.Location, New Size(Math.Min(Me.Width, area.Width), Math.Min(Me.Height, area.Height)))

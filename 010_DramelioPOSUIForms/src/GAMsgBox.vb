@@ -270,9 +270,12 @@ Public  Class GAMsgBox
         txtMsg.InvokeEx(Sub(t) t.Invalidate())
         Dim sz As SizeF = txtMsg.GetActualSize
         sz.Height += 1
-        msgWds = CInt(sz.Width)
+        msgWds = Math.Max(CInt(sz.Width), TextRenderer.MeasureText(txtMsg.Text, txtMsg.Font).Width)
         msgHt = CInt(sz.Height)
-        Dim minwds As Integer = (msgWds + 52)
+        ' The label takes the measured width (Mono's own label sizing is narrower than the text it
+        ' draws, and the text can draw wider than MeasureString), and its margins are part of the width.
+        txtMsg.MinimumSize = New Size(Math.Min(msgWds, txtMsg.MaximumSize.Width), 0)
+        Dim minwds As Integer = (msgWds + 52 + txtMsg.Margin.Horizontal)
         Dim minht As Integer = (msgHt + btnOK.Height * 2)
         Me.Size = New Size(minwds, minht)
         Invalidate()

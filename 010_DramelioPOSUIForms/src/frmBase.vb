@@ -164,8 +164,9 @@ Public Class frmBase
         Me.Dispose()
     End Sub
 
-    Private LoadedClientSize As Size
+    Private LoadedSize, LoadedClientSize As Size
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        LoadedSize = Me.Size
         LoadedClientSize = Me.ClientSize
         MyBase.OnLoad(e)
     End Sub
@@ -179,7 +180,7 @@ Public Class frmBase
     Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
         MyBase.OnShown(e)
         If Me.IsMdiChild OrElse Not Me.TopLevel OrElse Me.WindowState <> FormWindowState.Normal Then Return
-        If Me.ClientSize <> LoadedClientSize Then Me.ClientSize = LoadedClientSize
+        If Me.Size = LoadedSize AndAlso Me.ClientSize <> LoadedClientSize Then Me.ClientSize = LoadedClientSize
         Dim area As Rectangle = Screen.FromControl(Me).WorkingArea
         If Me.Width <= area.Width AndAlso Me.Height <= area.Height Then Return
         Me.Bounds = New Rectangle(area.Location, New Size(Math.Min(Me.Width, area.Width), Math.Min(Me.Height, area.Height)))

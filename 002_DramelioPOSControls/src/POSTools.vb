@@ -181,9 +181,23 @@ Public Class POSTools
                 result = AccEdit.ShowKeyBoardForm
                 newitemid = CType(AccEdit.AccountBindingSource.DataSource, Interfaces.ISystemAccount).Account.AccountID
 
+            Case SelectionListType.SafeBoxes
+                Dim AccEdit As New AccountEditBlk(DefaultAccountType.SafeBox)
+                AccEdit.IsModal = True
+                result = AccEdit.ShowKeyBoardForm
+                newitemid = CType(AccEdit.AccountBindingSource.DataSource, Interfaces.ISystemAccount).Account.AccountID
+
+            Case SelectionListType.BankAccount
+                Dim AccEdit As New AccountEditBlk(DefaultAccountType.BankAccount)
+                AccEdit.IsModal = True
+                result = AccEdit.ShowKeyBoardForm
+                newitemid = CType(AccEdit.AccountBindingSource.DataSource, Interfaces.ISystemAccount).Account.AccountID
+
             Case SelectionListType.Stations
-            ' VB Select Case does not fall through, so Stations matches the empty case above
-            ' and leaves result and newitemid as the caller passed them.
+                Dim stn As New StationEditBlock
+                result = stn.ShowControlInForm("", True)
+                newitemid = stn.CurrentStation.StationID
+
             Case SelectionListType.DebitAccounts
                 Dim AccEdit As New AccountEditBlk(DefaultAccountType.daDebitAccount)
                 AccEdit.IsModal = True

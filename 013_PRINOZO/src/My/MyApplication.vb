@@ -72,6 +72,9 @@ Partial Friend Class MyApplication
 
             ShowProg("Checking Version...")
             If SetupChecker.IsAllGood = False Then
+                ' POSTools' shared constructor attaches the pickers' Add New handler, which the
+                ' wizard's pages use; POSTools.Init runs only after the wizard.
+                Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(POSTools).TypeHandle)
                 ' The wizard runs at least once when setup is incomplete. It runs again only while
                 ' the check still fails and the user answers Yes. Answering No continues startup
                 ' with setup incomplete.

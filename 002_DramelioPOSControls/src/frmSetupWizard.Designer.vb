@@ -657,7 +657,7 @@ Partial Class frmSetupWizard
         Me.TableLayout1.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TableLayout1.Location = New System.Drawing.Point(170, 53)
         Me.TableLayout1.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.TableLayout1.Mode = LayoutMode.Save
+        Me.TableLayout1.Mode = LayoutMode.Admin
         Me.TableLayout1.Name = "TableLayout1"
         Me.TableLayout1.SelectedTableID = -1
         Me.TableLayout1.ShowDelete = False

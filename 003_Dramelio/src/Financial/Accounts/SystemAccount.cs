@@ -171,6 +171,10 @@ namespace Dramelio.Financial.Accounts
 
                     _account.AccountName = Name;
                     _account.Save( dcon );
+                    // A new account is linked to its company, as CreateObjectAccount does.
+                    if ( inserting )
+                        DbTools.ExecuteNonQuery( "INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (@CompanyID, @AccountID)", DataCon.ConnectionString,
+                            new IDataParameter[] { new SqlParameter( "CompanyID", Common.Services.CurrentCompanyID ), new SqlParameter( "AccountID", _account.AccountID ) }, dcon );
                 }
 
                 // This must run after the ledger save so the row gets the new account's ID.

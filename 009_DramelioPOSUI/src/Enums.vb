@@ -91,7 +91,6 @@ CategoriesInventoryOnly
     Multiple
     PriceManager
     PriceModifier
-    PrinterLayout
     SecurityLevel
     StoneType
     StoneClarity
@@ -120,6 +119,7 @@ CategoriesInventoryOnly
     Station = Stations
     StationsOnly = Stations
     StationsPrinters = Stations
+    PrinterLayout = Stations
     CCMachine = CCMachines
     CreditCardMachine = CCMachines
     BankAccounts = BankAccount

@@ -1158,7 +1158,11 @@ namespace Dramelio.Catalog
             this.OpenDrawerCodesStr = dr.GetString(0x10);
             this.CCHeaderCodesStr = dr.GetString(0x11);
             this._CutCodeList = null;
-            this.LineWidth = dr.GetInt32(0x12);
+            // A NULL line width (the editor saves an unset 0 as NULL) leaves LineWidth unchanged.
+            if (!dr.IsDBNull(0x12))
+            {
+                this.LineWidth = dr.GetInt32(0x12);
+            }
             // A NULL font size falls back to 8 and a NULL font name falls back to "Arial".
             if (!dr.IsDBNull(0x13))
             {

@@ -526,6 +526,8 @@ Partial Public Class ItemsMenuBlock
                     End If
                 End Try
             End If
+            ' The catalog shows a clicked category's items in this block's items area.
+            Me.Catalog.ItemsPanel = tblItems.ControlsTable
             ' The old buttons are cleared first, so repeated calls do not add duplicate quantity
             ' buttons.
             spNumsContainer.Panel2.Controls.Clear()

@@ -69,7 +69,7 @@ Public Class frmSetupWizard
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-
+        AddHandler ItemsMenuBlock1.Catalog.CategoryClicked, AddressOf ItemsCategory_Clicked
 
         PreLoad()
 
@@ -133,6 +133,18 @@ Public Class frmSetupWizard
         If Common.thisMachineSettings.DrawerAccountID = 0 Or Common.thisMachineSettings.DrawerAccountID = -1 Then
             Common.thisMachineSettings.DrawerAccountID = ItemID
         End If
+    End Sub
+
+    Private Sub ItemsMenuBlock1_AddSpecialItem_Clicked(ByVal sender As Object) Handles ItemsMenuBlock1.AddSpecialItem_Clicked
+        ' The Items page's special-item button is its Add Category.
+        ItemsMenuBlock1.RaiseAddnewCategory()
+    End Sub
+
+    Private Sub ItemsCategory_Clicked(ByVal sender As Control, ByVal CategoryID As Integer)
+        ' A category picked on the Items page takes a new item, as the menu editor's Add Item does.
+        Dim frmLi As New ItemEditBlock
+        frmLi.SetCategory(CategoryID)
+        frmLi.ShowKeyBoardForm()
     End Sub
 
     Private Sub selSafeBoxes_ItemAdded(ByVal sender As Object, ByVal ItemID As Integer) Handles selSafeBoxes.ItemAdded

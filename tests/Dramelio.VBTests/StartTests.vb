@@ -1,7 +1,6 @@
 Imports System.Configuration
 Imports System.Reflection
 Imports System.Threading
-Imports Dramelio.Data.Tools
 Imports Dramelio.POS.Controls
 Imports Dramelio.POS.UI
 Imports Dramelio.POS.UI.Forms
@@ -10,9 +9,10 @@ Imports Xunit
 
 ''' <summary>
 ''' The program's start (013) on a new database of a SQL Server stand-in of its own: splash, setup
-''' wizard, login screen, home screen, log-off and the admin center's panels. It runs in an
-''' application domain of its own, so the program's shared state (connection, screens, caches) stays
-''' apart from the other tests; message boxes are answered OK (or Yes) and their text kept.
+''' wizard, login screen; started again on that database: login screen, home screen, log-off and the
+''' admin center's panels. Each start runs in an application domain of its own, so the program's
+''' shared state (connection, screens, caches) stays apart from the other tests; message boxes are
+''' answered OK (or Yes) and their text kept.
 ''' </summary>
 <Collection("pos")>
 Public Class StartTests
@@ -28,13 +28,22 @@ Public Class StartTests
         Dim p = Process.Start(New ProcessStartInfo("bash", "stubs/SqlServer/start.sh " & db & " 14397") With {.WorkingDirectory = IO.Path.Combine(SourceDir(), "..", ".."), .RedirectStandardOutput = True, .UseShellExecute = False})
         Dim cs As String = p.StandardOutput.ReadToEnd().Trim()
         p.WaitForExit()
+        ' This till's settings, which the starts change, are put back afterwards.
+        Dim kept = GetAllSettings("welteVelPos", "General")
         Try
-            ' The test run's own domain may be the runner's, so the new one is set up at this assembly.
+            ' The test run's own domain may be the runner's, so each start's domain is set up at this
+            ' assembly. The first start sets the new database up, the second one finds it set up.
             Dim here As String = GetType(StartTests).Assembly.Location
-            Dim domain = AppDomain.CreateDomain("start", Nothing, New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(here), .ConfigurationFile = here & ".config"})
-            domain.SetData("cs", cs)
-            domain.DoCallBack(AddressOf RunStart)
+            For Each again In {False, True}
+                Dim domain = AppDomain.CreateDomain("start", Nothing, New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(here), .ConfigurationFile = here & ".config"})
+                domain.SetData("cs", cs)
+                domain.SetData("again", again)
+                domain.DoCallBack(AddressOf RunStart)
+            Next
         Finally
+            For i = 0 To If(kept Is Nothing, -1, kept.GetUpperBound(0))
+                SaveSetting("welteVelPos", "General", kept(i, 0), kept(i, 1))
+            Next
             Process.Start("bash", "-c ""kill $(cat " & db & ".pid); rm -f " & db & "*""").WaitForExit()
         End Try
     End Sub
@@ -42,12 +51,11 @@ Public Class StartTests
     ''' <summary>
     ''' Runs the start on a UI thread of its own, which goes on handling window messages for the
     ''' screens' workers that report back to it; a screen left waiting on a dialog nobody answers
-    ''' fails the test instead of hanging the run. This till's settings are put back afterwards.
+    ''' fails the test instead of hanging the run.
     ''' </summary>
     Private Shared Sub RunStart()
         Dim err As String = Nothing
         Dim finished As New ManualResetEvent(False)
-        Dim kept = GetAllSettings("welteVelPos", "General")
         Dim t As New Thread(Sub()
                                 Try
                                     Start()
@@ -62,9 +70,6 @@ Public Class StartTests
         Dim done As Boolean = finished.WaitOne(60000)
         ' As the program does when it closes (MyApplication's Shutdown).
         Dramelio.Common.Services.CloseThreads()
-        For i = 0 To If(kept Is Nothing, -1, kept.GetUpperBound(0))
-            SaveSetting("welteVelPos", "General", kept(i, 0), kept(i, 1))
-        Next
         If Not done Then Throw New TimeoutException("The start did not finish; messages: " & String.Join(" | ", PosHost.Messages))
         If err IsNot Nothing Then Throw New Exception(err)
     End Sub
@@ -82,21 +87,27 @@ Public Class StartTests
                                End Sub
         boxes.Start()
 
-        ' An empty database asks for the setup wizard; set up, the start goes on to the login screen.
+        ' An empty database asks for the setup wizard, which takes an entry on each page through its
+        ' own Add New; set up, this start and the next go on to the login screen.
+        Dim again = CBool(AppDomain.CurrentDomain.GetData("again"))
         Dim wizardSeen As Boolean
         PosHost.WhenOpen(Of Dramelio.POS.Controls.frmSetupWizard)(Sub(w)
                                                                        wizardSeen = True
-                                                                       SetUpDatabase(CStr(AppDomain.CurrentDomain.GetData("cs")))
-                                                                       w.DialogResult = DialogResult.OK
+                                                                       SetUpThroughWizard(w)
                                                                    End Sub)
         BootStartup.StartUp()
-        Assert.True(wizardSeen, "no setup wizard")
+        Assert.True(wizardSeen <> again, "setup wizard shown: " & wizardSeen)
+        Assert.True(Dramelio.POS.SetupChecker.IsAllGood)
         Assert.Empty(PosHost.Messages)
         Dim main As New frmMain
         main.Show()
         Application.DoEvents()
         Dim login = CType(POSForms.m_Login, frmLogin2)
         Assert.True(login.Visible, "no login screen")
+        If Not again Then
+            main.Hide()
+            Return
+        End If
 
         ' A wrong or empty code is refused; an employee's code opens the home screen with the table map.
         For Each code In {"", "1357"}
@@ -140,26 +151,57 @@ Public Class StartTests
     End Function
 
     ''' <summary>
-    ''' What the wizard leaves behind: bank, drawer and safe accounts, a table, vendor, ware house,
-    ''' item and station, and this till's drawer, safe, station and ware house.
+    ''' On each page of the wizard, the entry its Add New (or the table map's [New] slot, the Items
+    ''' page's Add Category and a click on the new category) opens; the machine page's receipt
+    ''' printer picked from the stations; then Finish.
     ''' </summary>
-    Private Shared Sub SetUpDatabase(ByVal cs As String)
-        Dim ins = Function(sql As String) CInt(Val(Convert.ToString(DbTools.ExecuteScaller(sql & "; Select Scope_Identity()", Nothing, cs))))
-        Dim acc = Function(name As String, kind As Integer)
-                      Dim id As Integer = ins("Insert Into Accounts (AccountName) Values ('" & name & "')")
-                      DbTools.ExecuteNonQuery("Insert Into DefaultAccounts (AccountID, EnumValue) Values (" & id & "," & kind & ")", cs)
-                      Return id
-                  End Function
-        acc("Bank", 1)
-        Dramelio.Common.thisMachineSettings.DrawerAccountID = acc("Drawer", 32)
-        Dramelio.Common.thisMachineSettings.SafeAccountID = acc("Safe", 33)
-        ins("Insert Into Tables (ColumnIndex, RowIndex, TableType, TableName, CreateDate, CreatedBy, Status, CompanyID) Values (0, 0, 0, 'T1', GETDATE(), 1, 0, 1)")
-        ins("Insert Into Vendors (VendorID, Name, OpenBalance, CreateDate, CreatedBy, Status, Type) Values (9000, 'Market', 0, GETDATE(), 1, 0, 0)")
-        Dramelio.Common.thisMachineSettings.WareHouseID = ins("Insert Into Warehouses (Name, Status, Code, DefaultWareHouse, CreateDate, CreateByID) Values ('Main', 0, 'M', 1, GETDATE(), 1)")
-        ins("Insert Into Categories (ID, Name, Code, CategoryStatus, Type, SortOrder) Values (1, 'Food', 'F', 0, 0, 0)")
-        ins("Insert Into LineItems (ID, Name, CategoryID, Active) Values (9001, 'Soup', 1, 1)")
-        Dim station As New Dramelio.Catalog.Station With {.StationName = "Bar", .PrinterPath = "bar"}
-        station.Save()
-        Dramelio.Common.thisMachineSettings.RecieptStationID = station.StationID
+    Private Shared Sub SetUpThroughWizard(ByVal w As Form)
+        Dim addNew = Sub(page As String) PosHost.Click(FindAll(Of Control)(PosHost.Named(Of Control)(w, page)).First(Function(c) c.Text.StartsWith("Add New")))
+        Dim nextPage = Sub() PosHost.Click(PosHost.Named(Of Button)(w, "btnNext"))
+        NextEditor(Nothing, "txtAccountName", "Safe")
+        addNew("selSafeBoxes") : nextPage()
+        ' A drawer names the safe its cash goes to at the day's end.
+        NextEditor(Sub(k)
+                       PosHost.WhenOpen(Of frmControl)(Sub(s) PosHost.Click(FindAll(Of Control)(s).First(Function(c) c.Text = "Safe")))
+                       PosHost.Click(PosHost.Named(Of Control)(k, "btnDrawerSafe"))
+                   End Sub, "txtAccountName", "Drawer")
+        addNew("selDrawers") : nextPage()
+        NextEditor(Nothing, "txtAccountName", "Bank")
+        addNew("selBankAccs") : nextPage()
+        NextEditor(Nothing, "txtTableName", "T1")
+        PosHost.Click(FindAll(Of TableButton)(w).First(Function(b) b.TableName = "[New]")) : nextPage()
+        NextEditor(Nothing, "txtname", "Market")
+        addNew("selVendors") : nextPage()
+        NextEditor(Nothing, "TextBox1", "Main", "TextBox2", "M")
+        addNew("selWarehouses") : nextPage()
+        NextEditor(Nothing, "txtCategoryName", "Food")
+        PosHost.Click(PosHost.Named(Of Control)(w, "btnAddSpItem"))
+        NextEditor(Nothing, "txtName", "Soup")
+        PosHost.Click(FindAll(Of CategoryButton)(w).Single()) : nextPage()
+        NextEditor(Nothing, "txtName", "Bar", "cboPrinters", "bar")
+        addNew("SelectorBLK2") : nextPage()
+        Dim settings = PosHost.Named(Of DataGridView)(w, "GaSettings1")
+        Dim row = settings.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject).theName = "Reciept Printer:")
+        PosHost.WhenOpen(Of frmSelect)(Sub(s) PosHost.Click(FindAll(Of Button)(s).Single(Function(b) b.Text = "Bar")))
+        Raise(settings, "OnCellClick", New DataGridViewCellEventArgs(2, row.Index))
+        nextPage()
+    End Sub
+
+    ''' <summary>
+    ''' The editor that opens next gets each named field's text (fields and texts in turn), then
+    ''' whatever before does, and is saved and closed.
+    ''' </summary>
+    Private Shared Sub NextEditor(ByVal before As Action(Of Form), ByVal ParamArray fields() As String)
+        PosHost.WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(Sub(k)
+                                                    For i = 0 To fields.Length - 1 Step 2
+                                                        Dim box = PosHost.Named(Of Control)(k, fields(i))
+                                                        box.Text = fields(i + 1)
+                                                        For Each b As Binding In box.DataBindings
+                                                            b.WriteValue()
+                                                        Next
+                                                    Next
+                                                    If before IsNot Nothing Then before(k)
+                                                    PosHost.Click(FindAll(Of Button)(k).First(Function(b) b.Visible AndAlso b.Text.Trim = "Save And Close"))
+                                                End Sub)
     End Sub
 End Class

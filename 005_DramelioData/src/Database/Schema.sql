@@ -1613,6 +1613,10 @@ INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID
 INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'CreditCard', '', 0, 0, 14)
 GO
 
+-- The menu item field that the item editor saves with each item (ItemEditBlock: Print On Check).
+INSERT INTO UDF (ObjectCode, AttributeType, Title, SortOrder) VALUES ('LineItem', 1, 'CheckPrint', 0)
+GO
+
 -- Names of the ActionType and TableType values (the user log and the table-type report join them).
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (0, 'Unspesified')
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (1, 'Assign')

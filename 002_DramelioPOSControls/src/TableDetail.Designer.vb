@@ -250,7 +250,7 @@ Partial Class TableDetail
         '
         'txtTableName
         '
-        Me.txtTableName.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.TableBindingSource, "Name", True))
+        Me.txtTableName.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.TableBindingSource, "TableName", True))
         Me.txtTableName.Dock = System.Windows.Forms.DockStyle.Top
         Me.txtTableName.Location = New System.Drawing.Point(85, 28)
         Me.txtTableName.Name = "txtTableName"

@@ -611,9 +611,9 @@ Public Class POSTabSelectorScroller
     End Sub
     Protected Friend Sub RaiseAddnewCategory()
         RaiseEvent AddNewCategory(Me)
-        ' AddNewCategory is raised in every mode, but only Admin mode opens the modal category
-        ' form.
-        If Mode = LayoutMode.Admin Then
+        ' AddNewCategory is raised in every mode, but only the Admin and Items (menu editor) modes
+        ' open the modal category form.
+        If Mode = LayoutMode.Admin OrElse Mode = LayoutMode.Items Then
             Dim frm As New CategoryBlock
             ' When the panel is showing packages, the new category is preselected as a Package.
             If CategoryType = Global.Dramelio.Catalog.CategoryType.Package Then

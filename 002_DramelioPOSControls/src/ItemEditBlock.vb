@@ -196,6 +196,9 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
     End Sub
 
     Public Sub loadCategories()
+        ' The bound combos fill only once this editor has its binding context, which under Mono it
+        ' makes when first asked; the editors are built before they are put on a form.
+        cboCategory.BindingContext = Me.BindingContext
         CommonPOSTools.GetEnumValues(GetType(ObjectStatus), Me.cboCatStatus)
         Dim tmp As New CategoriesCollection
         tmp.LoadLight("", "Name")

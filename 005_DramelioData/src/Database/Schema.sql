@@ -1663,6 +1663,10 @@ INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (3, 'DinnerOutHouse')
 INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (5, 'Delivery')
 GO
 
+-- The menu item field that the item editor saves with each item (ItemEditBlock: Force Modifiers).
+INSERT INTO UDF (ObjectCode, AttributeType, Title, SortOrder) VALUES ('LineItem', 1, 'ForceModifiers', 0)
+GO
+
 -- The stored reports the admin screens ask for by GroupType (CustomReportGroupType) and Type: the
 -- daily summary's tickets and sales of the open business day by status (admn 100) and by table type
 -- (admn 101), item status (Balance 9; CustomField1/2 filter it), the stock count list

@@ -195,6 +195,9 @@ Public Class POSTools
                 ' Only result is set for payroll entries; newitemid is left as the caller
                 ' passed it.
                 result = Payrolleditor.ShowControlInForm("", True)
+            Case SelectionListType.PriceLists
+                ' The price manager makes the new list itself when ItemAdded comes back.
+                result = DialogResult.OK
             Case SelectionListType.AgenciesVendors
                 Dim Agencyeditor As New AgencyBLK(AgencyType.atVendor)
                 result = Agencyeditor.ShowControlInForm("", True)

@@ -124,6 +124,8 @@ Public Class BaseGridEditor
         btnOk.Visible = False
         btnDelete.Visible = False
         btnSaveNew.Visible = False
+        ' New shows at once, so an empty list can get its first row.
+        btnNew.Visible = ctl.ShowSaveNew
         ' The editor stays disabled and the Save and Delete buttons stay hidden until a grid item
         ' is picked or added.
         ctl.Enabled = False

@@ -27,6 +27,7 @@ Public Class AccountEditBlk
         ' Add any initialization after the InitializeComponent() call.
         postLoad()
         m_AccountType = accTYpe
+        PreLoad()
         Account = Accountant.CreateNewSysAccount(accTYpe)
     End Sub
     Public Sub New(ByVal accID As Integer, ByVal accTYpe As DefaultAccountType)
@@ -36,6 +37,7 @@ Public Class AccountEditBlk
         ' Add any initialization after the InitializeComponent() call.
         postLoad()
         m_AccountType = accTYpe
+        PreLoad()
         ' The type comes from the caller, not from the loaded account.
         Account = Accountant.GetSysAccount(accID)
     End Sub
@@ -84,15 +86,16 @@ Public Property Account() As IBaseAccount
 
 
     Private Sub AccountEditBlk_ObjectItemIDChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ObjectItemIDChanged
-        ' An ID of -1 starts a new account instead of loading one.
-        If Me.ObjectItemID = -1 Then
-            Account = New Account
+        ' An ID of -1 or 0 (the list's New) starts a new account of this editor's type instead of
+        ' loading one.
+        If Me.ObjectItemID <= 0 Then
+            Account = Accountant.CreateNewSysAccount(m_AccountType)
         Else
             Account = Accountant.GetSysAccount(Me.ObjectItemID)
         End If
     End Sub
 
-    Private Sub AccountEditBlk_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
+    Private Sub AccountEditBlk_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose, Me.SaveNew
         Try
             ' Values are written to the object bound to AccountBindingSource, not to m_account.
             Dim mAcc As ISystemAccount = AccountBindingSource.DataSource

@@ -5,7 +5,7 @@ namespace Dramelio.Security
     /// <summary>
     /// Values are explicit from 0, so GAObjects is also the default.
     /// </summary>
-    public enum RoleType { GAObjects = 0, Employees = 1, Clients = 2, Custom = 3 }
+    public enum RoleType { GAObjects = 0, Employees = 1, Clients = 2, Custom = 3, User = Custom }
     /// <summary>
     /// the role check type
     /// </summary>

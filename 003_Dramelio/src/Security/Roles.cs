@@ -435,10 +435,10 @@ namespace Dramelio.Security
                 query = Sqls.GetIt(SQPE.SecuirtyRoleBase);
                 if (query.ToLower().IndexOf("where") == -1)
                 {
-                    query += "  where RoleType=" + (int)RoleType.Employees;
+                    query += "  where RoleType=" + (int)RoleType.User;
                 }
                 else {
-                    query += "  and RoleType=" + (int)RoleType.Employees;
+                    query += "  and RoleType=" + (int)RoleType.User;
                 }
             }
             else {

@@ -62,7 +62,7 @@ Public Class UnitMeasureBLK
         Unit = New UnitMeasure(Me.ObjectItemID)
     End Sub
 
-    Private Sub UnitMeasureBLK_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
+    Private Sub UnitMeasureBLK_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose, Me.SaveNew
         Try
             Unit.Save()
         Catch ex As Exception

@@ -76,7 +76,7 @@ Public Class TableDetail
         InitializeComponent()
         loadCBOs()
         ' Add any initialization after the InitializeComponent() call.
-        m_table = New Table
+        Me.Table = New Table
       
     End Sub
     Public Sub New(ByVal columnIndex As Integer, ByVal RowIndex As Integer)
@@ -113,7 +113,7 @@ Public Class TableDetail
     Private Sub CancelChanges(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ParentForm.Dispose()
     End Sub
-    Private Sub TableDetail_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
+    Private Sub TableDetail_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose, Me.SaveNew
         Try
             ' Any non-positive selection, such as the initial -1, is stored as 0.
             If Me.selPriceList.ItemID > 0 Then

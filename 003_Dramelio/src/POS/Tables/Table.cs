@@ -184,6 +184,9 @@ namespace Dramelio.POS.Tables
             set { _TableName = value; }
         }
 
+        // The name the table editor (TableDetail) binds the table's name by.
+        public virtual string TableName { get { return Name; } set { Name = value; } }
+
 
         private  TableType _TableType;
 

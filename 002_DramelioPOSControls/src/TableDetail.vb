@@ -56,9 +56,9 @@ Public Class TableDetail
     Private Sub loadCBOs()
         Dim i As Integer
         ' Starts at 1, so the first value in the enum's order is never offered. SalesOutlet is
-        ' also left out.
+        ' also left out, and a type named twice in the enum is offered once.
         For i = 1 To [Enum].GetValues(GetType(TableType)).Length - 1
-            If [Enum].GetValues(GetType(TableType))(i) <> TableType.SalesOutlet Then
+            If [Enum].GetValues(GetType(TableType))(i) <> TableType.SalesOutlet AndAlso Not Me.cboType.Items.Contains([Enum].GetValues(GetType(TableType))(i)) Then
                 Me.cboType.Items.Add([Enum].GetValues(GetType(TableType))(i))
 
             End If

@@ -55,9 +55,10 @@ namespace Dramelio
         Custom1 = 6,
         Custom2 = 7,
         Custom3 = 8,
-        BarTable = 9, DineInTable = 10, DineOutTable = 11, ToGoTable = 12, DeliveryTable = 13, Custom1Table = 14,
-        Custom2Table = 15, DriveThru = 16, AllTableTypes = 17, Carry = 18, Dine_In = 19, WholeSale = 20,
-        TakeOut = 21, DeliveryCase = 22, InDoor = 23, Outdoor = 24, Quick = 25, IncomingCall = 26, Retail = 27,
+        // Other names the code uses for the types above, which are the ones the schema stores.
+        BarTable = Bar, DineInTable = DinnerInHouse, DineOutTable = DinnerOutHouse, ToGoTable = ToGo, DeliveryTable = Delivery, Custom1Table = Custom1,
+        Custom2Table = Custom2, DriveThru = 16, AllTableTypes = 17, Carry = ToGo, Dine_In = DinnerInHouse, WholeSale = 20,
+        TakeOut = ToGo, DeliveryCase = Delivery, InDoor = DinnerInHouse, Outdoor = DinnerOutHouse, Quick = 25, IncomingCall = 26, Retail = 27,
         None = 28, Cash = 29, EndOfDay = 30, Void = 31, SalesOutlet = 32
     }
 

@@ -239,9 +239,10 @@ Imports Dramelio.POS.UI.Forms
             BtnNew.Parent = Me.tblTables
             BtnNew.TableName = "[New]"
             tblTables.Controls.Add(BtnNew, Cln, row)
-            ' The button records the cell it actually landed in.
-            BtnNew.ColumnIndex = tblTables.GetPositionFromControl(BtnNew).Column
-            BtnNew.RowIndex = tblTables.GetPositionFromControl(BtnNew).Row
+            ' The button records the cell it was added to (the layout is suspended here, so the
+            ' laid-out position is not known yet under Mono).
+            BtnNew.ColumnIndex = tblTables.GetCellPosition(BtnNew).Column
+            BtnNew.RowIndex = tblTables.GetCellPosition(BtnNew).Row
           End If
         Next
       Next

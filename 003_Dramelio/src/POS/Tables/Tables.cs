@@ -83,13 +83,13 @@ namespace Dramelio.POS.Tables
         }
 
         /// <summary>
-        /// The table at a place of the plan (an empty table when there is none).
+        /// The table at a place of the plan (null when there is none).
         /// </summary>
         public static Table GetTable(int ColumnIndex, int RowIndex, int CompanyID)
         {
             Table table = new Table();
             table.Load(ColumnIndex, RowIndex, CompanyID);
-            return table;
+            return table.TableID > 0 ? table : null;
         }
 
         /// <summary>

@@ -416,6 +416,7 @@ namespace Dramelio.Catalog
             {
                 SaveIt = true;
             }
+            bool isNew = CategoryID == 0;
             try
             {
 
@@ -478,8 +479,9 @@ namespace Dramelio.Catalog
             catch (Exception)
             {
                 // The rollback runs for owned and borrowed connections alike, and the exception is
-                // rethrown.
+                // rethrown. A new category gives back the ID of its rolled-back account.
                 dcn.RollBack(); 
+                if (isNew) CategoryID = 0;
                 throw;
             }
             finally

@@ -1,0 +1,200 @@
+Imports Dramelio.Catalog
+Imports Dramelio.Financial.Accounts
+Imports Dramelio.POS.Controls
+Imports Dramelio.POS.Controls.Admin.UI
+Imports Dramelio.POS.UI
+Imports Xunit
+
+''' <summary>
+''' The admin editors create what they edit (issue 21): menu categories and items, price lists,
+''' a grid editor's first row, accounts and roles, against the SQL Server stand-in.
+''' </summary>
+<Collection("db")>
+Public Class AdminEditorTests
+
+    Private Shared Function Scalar(ByVal sql As String, ByVal value As Object) As Object
+        Return Dramelio.Data.Tools.DbTools.ExecuteScaller(sql, New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("p0", value)}, Dramelio.Data.DataCon.ConnectionString)
+    End Function
+
+    <Fact>
+    Public Sub CategoriesSavedAfterAFailedOneAreKeptApartAndANewItemIsSavedInOne()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                ' The line-item field the item's save writes besides ForceModifiers (seeded with the schema).
+                If CInt(Scalar("Select Count(*) from UDF Where Title=@p0 and ObjectCode='LineItem'", "CheckPrint")) = 0 Then Call New Dramelio.UserDefinedFields.UDF("CheckPrint", "LineItem").Save(Nothing)
+                Dim names = {"c" & Guid.NewGuid.ToString("N").Substring(0, 6), "c" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                Dim cb As New CategoryBlock
+                Using f As Form = ShowOnForm(cb)
+                    ' Save And New with nothing typed fails; the names typed next are saved in turn.
+                    Assert.ThrowsAny(Of Exception)(Sub() cb.PreformSaveNew(False))
+                    For Each n In names
+                        For Each box In {"txtCategoryName", "txtCategoryCode"}
+                            AdminAccountingTests.Part(Of Control)(cb, box).Text = n
+                            AdminAccountingTests.Part(Of Control)(cb, box).DataBindings("Text").WriteValue()
+                        Next
+                        cb.PreformSaveNew(False)
+                    Next
+                End Using
+                Dim ids = names.Select(Function(n) CInt(Scalar("Select ID from Categories Where Name=@p0", n))).ToArray()
+                Assert.True(ids(0) > 0 AndAlso ids(1) > 0 AndAlso ids(0) <> ids(1))
+
+                ' The item editor is made before it is on a form, as the editor pool makes it.
+                Dim ie As New ItemEditBlock
+                Dim item = "i" & names(0)
+                Using f As Form = ShowOnForm(ie)
+                    Named(Of Control)(ie, "txtName").Text = item
+                    Dim cbo = Named(Of ComboBox)(ie, "cboCategory")
+                    cbo.SelectedIndex = cbo.Items.Cast(Of Category).ToList.FindIndex(Function(c) c.CategoryID = ids(1))
+                    ie.PreformSaveClose(False)
+                End Using
+                Assert.Equal(ids(1), CInt(Scalar("Select CategoryID from LineItems Where Name=@p0", item)))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddNewInThePriceManagerMakesAPriceList()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                ' The program's start makes the handlers of the pickers' add requests.
+                Dim tools As New POSAdminTools
+                Dim count = Function() CInt(Scalar("Select Count(*) from PriceLists Where Name=@p0", "New Price list"))
+                Dim before As Integer = count()
+                Dim pm As New PriceManager
+                Using f As Form = ShowOnForm(pm)
+                    Dim sel = AdminAccountingTests.Part(Of SelectorBLK)(pm, "SelectorBLK1")
+                    Raise(FindAll(Of Control)(sel).First(Function(b) b.Text.StartsWith("Add New")), "OnClick", EventArgs.Empty)
+                End Using
+                Assert.Equal(before + 1, count())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyGridEditorOffersNewAndSavesItsFirstRowADrawer()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBox)
+                safe.Name = "safe" & Guid.NewGuid.ToString("N").Substring(0, 6)
+                Accountant.SaveAccount(safe)
+                Dim ed As New BaseGridEditor With {.Type = SelectionListType.CashDrawer}
+                Using f As New Form With {.Size = New Size(900, 600), .ShowInTaskbar = False}
+                    f.Controls.Add(ed)
+                    f.Show()
+                    ' Before the list has loaded or a row is picked.
+                    Dim btnNew = AdminAccountingTests.Part(Of Control)(ed, "btnNew")
+                    Assert.True(btnNew.Visible)
+                    Raise(btnNew, "OnClick", EventArgs.Empty)
+                    Dim acc = ed.EditControl
+                    AdminAccountingTests.Part(Of Control)(acc, "txtAccountName").Text = "dr" & safe.Name
+                    AdminAccountingTests.Part(Of Control)(acc, "btnDrawerSafe").Tag = safe.Account.AccountID
+                    Raise(AdminAccountingTests.Part(Of Control)(ed, "btnOk"), "OnClick", EventArgs.Empty)
+                End Using
+                Dim drawer = Accountant.GetSysAccounts(DefaultAccountType.Drawer).Cast(Of Dramelio.Interfaces.ISystemAccount).Single(Function(a) a.Name = "dr" & safe.Name)
+                Assert.Equal(safe.Account.AccountID, drawer.OtherAccountID)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheAccountEditorMakesExpenseAccountsAfterTheListsNewAndSaveAndNew()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim shown = Accountant.CreateNewSysAccount(DefaultAccountType.Expense)
+                shown.Name = "ex" & Guid.NewGuid.ToString("N").Substring(0, 6)
+                Accountant.SaveAccount(shown)
+                Dim blk As New AccountEditBlk(DefaultAccountType.Expense)
+                Using f As Form = ShowOnForm(blk)
+                    Dim name = AdminAccountingTests.Part(Of Control)(blk, "txtAccountName")
+                    ' A row of the list is shown, then the list's New (0): Save And New.
+                    blk.ObjectItemID = shown.Account.AccountID
+                    blk.ObjectItemID = 0
+                    name.Text = shown.Name & "a"
+                    blk.PreformSaveNew(False)
+                    ' What Save And New leaves (-1): Save.
+                    blk.ObjectItemID = -1
+                    name.Text = shown.Name & "b"
+                    blk.PreformSaveClose(False)
+                End Using
+                Dim names = Accountant.GetSysAccounts(DefaultAccountType.Expense).Cast(Of Dramelio.Interfaces.ISystemAccount).Select(Function(a) a.Name).ToList()
+                Assert.Contains(shown.Name & "a", names)
+                Assert.Contains(shown.Name & "b", names)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheRoleListShowsARoleTheRoleEditorSaved()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim role = "r" & Guid.NewGuid.ToString("N").Substring(0, 6)
+                Dim ed As New BaseGridEditor With {.Type = SelectionListType.UserRoles}
+                Using f As Form = ShowOnForm(ed)
+                    Raise(AdminAccountingTests.Part(Of Control)(ed, "btnNew"), "OnClick", EventArgs.Empty)
+                    AdminAccountingTests.Part(Of Control)(ed.EditControl, "LabelTextBox1").Text = role
+                    Raise(AdminAccountingTests.Part(Of Control)(ed, "btnOk"), "OnClick", EventArgs.Empty)
+                    Dim grid = FindAll(Of DataGridView)(ed.Selector).Single()
+                    Dim listed = Function() grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) DirectCast(r.DataBoundItem, Dramelio.Security.Role).RoleName = role)
+                    Dim until As Date = Now.AddSeconds(10)
+                    While Not listed() AndAlso Now < until
+                        Application.DoEvents()
+                    End While
+                    Assert.True(listed())
+                End Using
+            End Sub)
+    End Sub
+End Class
+
+''' <summary>
+''' The table map in Admin mode, opened from the header's menu (issue 21).
+''' </summary>
+<Collection("pos")>
+Public Class AdminTableMapTests
+
+    <Fact>
+    Public Sub ATakeOutTableIsAddedOnAnEmptyCellAndRenamed()
+        Run(Sub()
+                Dim tools As New POSAdminTools
+                Dim header = New frmAdminHolder3().Controls.OfType(Of MDISwitcher)().Single()
+                Dim name = Unique("to")
+                Dim col, row As Integer
+                Dim saved As Dramelio.POS.Tables.Table = Nothing
+                ' Types the table's name (and type) in the cell's editor and saves it.
+                Dim edit = Sub(text As String, type As Object)
+                               AdminAccountingTests.WhenShown(Of TableDetail)(
+                                   Sub(td)
+                                       Dim box = AdminAccountingTests.Part(Of Control)(td, "txtTableName")
+                                       box.Text = text
+                                       box.DataBindings("Text").WriteValue()
+                                       If type IsNot Nothing Then
+                                           AdminAccountingTests.Part(Of ComboBox)(td, "cboType").SelectedItem = type
+                                           AdminAccountingTests.Part(Of Control)(td, "cboType").DataBindings("Text").WriteValue()
+                                       End If
+                                       td.PreformSaveClose(False)
+                                   End Sub)
+                           End Sub
+                ' Once the map (the layout in Admin mode) is up: a new table on an empty cell, then renamed.
+                Dim tm As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler tm.Tick, Sub()
+                                        Dim lyt = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).SelectMany(Function(f) FindAll(Of TableLayout)(f)).FirstOrDefault(Function(l) l.Mode = LayoutMode.Admin)
+                                        If lyt Is Nothing Then Return
+                                        tm.Stop()
+                                        Try
+                                            Dim cell = FindAll(Of TableButton)(lyt).First(Function(b) b.TableID = 0)
+                                            col = cell.ColumnIndex
+                                            row = cell.RowIndex
+                                            edit(name, Dramelio.TableType.TakeOut)
+                                            Click(cell)
+                                            saved = Dramelio.POS.Tables.Tables.GetTable(col, row, 1)
+                                            edit(name & "b", Nothing)
+                                            Click(cell)
+                                        Finally
+                                            lyt.FindForm().DialogResult = DialogResult.Cancel
+                                        End Try
+                                    End Sub
+                tm.Start()
+                header.ContextMenuStrip.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Table Layout").PerformClick()
+                Assert.True(col >= 0 AndAlso row >= 0)
+                Assert.Equal(name, saved.Name)
+                Dim renamed As New Dramelio.POS.Tables.Table(saved.TableID)
+                Assert.Equal(name & "b", renamed.Name)
+                Assert.Equal(Dramelio.TableType.ToGo, renamed.TableType)
+            End Sub)
+    End Sub
+End Class

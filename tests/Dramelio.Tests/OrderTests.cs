@@ -85,7 +85,7 @@ namespace Dramelio.Tests
 
             POSOrder read = POSOrderDataSource.Load(order.ID);
             Assert.Equal(CaseStatus.Opened, new Table(read.TableID).GetTableStatus());
-            Assert.Equal("DefaultClient DinnerInHouse", read.ClientName);
+            Assert.Equal("DefaultClient " + TableType.DinnerInHouse, read.ClientName);
             CaseItem readLine = read.Items.Single();
             Assert.Equal(8m, readLine.ExtendedPrice);
             Assert.Equal(modifier.ID, readLine.Children.Single().LineItemID);

@@ -56,9 +56,9 @@ Public Class TableDetail
     Private Sub loadCBOs()
         Dim i As Integer
         ' Starts at 1, so the first value in the enum's order is never offered. SalesOutlet is
-        ' also left out.
+        ' also left out, and a type named twice in the enum is offered once.
         For i = 1 To [Enum].GetValues(GetType(TableType)).Length - 1
-            If [Enum].GetValues(GetType(TableType))(i) <> TableType.SalesOutlet Then
+            If [Enum].GetValues(GetType(TableType))(i) <> TableType.SalesOutlet AndAlso Not Me.cboType.Items.Contains([Enum].GetValues(GetType(TableType))(i)) Then
                 Me.cboType.Items.Add([Enum].GetValues(GetType(TableType))(i))
 
             End If
@@ -76,7 +76,7 @@ Public Class TableDetail
         InitializeComponent()
         loadCBOs()
         ' Add any initialization after the InitializeComponent() call.
-        m_table = New Table
+        Me.Table = New Table
       
     End Sub
     Public Sub New(ByVal columnIndex As Integer, ByVal RowIndex As Integer)
@@ -113,7 +113,7 @@ Public Class TableDetail
     Private Sub CancelChanges(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ParentForm.Dispose()
     End Sub
-    Private Sub TableDetail_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
+    Private Sub TableDetail_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose, Me.SaveNew
         Try
             ' Any non-positive selection, such as the initial -1, is stored as 0.
             If Me.selPriceList.ItemID > 0 Then

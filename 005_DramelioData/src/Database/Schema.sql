@@ -1584,6 +1584,21 @@ INSERT INTO SecuirtyRoleAttributes (RoleID, Action, ObjectCode, Valid, CheckType
     (@RoleID, 11, 'EmployeeComissionReport', 1, 3), (@RoleID, 11, 'InventoryTransfer', 1, 3),
     (@RoleID, 4, 'InventoryTransfer', 1, 3), (@RoleID, 3, 'Bill', 1, 3), (@RoleID, 11, 'Vendor', 1, 3),
     (@RoleID, 17, 'Table', 1, 3), (@RoleID, 17, 'POSPreferences', 1, 3), (@RoleID, 42, 'Archives', 1, 3)
+-- and the rights the order screens and the printers check: lines (add, void), checks (view, open,
+-- save, print and hold, settle cash and card, split and merge, discount, comp), charges, reopen,
+-- drawer and printer commands, the check's employees, expenses, roles and card transactions.
+INSERT INTO SecuirtyRoleAttributes (RoleID, Action, ObjectCode, Valid, CheckType) VALUES
+    (@RoleID, 3, 'CaseItem', 1, 3), (@RoleID, 2, 'CaseItem', 1, 3), (@RoleID, 11, 'POSOrder', 1, 3),
+    (@RoleID, 3, 'POSOrder', 1, 3), (@RoleID, 17, 'POSOrder', 1, 3), (@RoleID, 12, 'POSOrder', 1, 3),
+    (@RoleID, 35, 'POSOrder', 1, 3), (@RoleID, 36, 'POSOrder', 1, 3), (@RoleID, 30, 'POSOrder', 1, 3),
+    (@RoleID, 27, 'POSOrder', 1, 3), (@RoleID, 48, 'POSOrder', 1, 3), (@RoleID, 36, 'JobCase', 1, 3),
+    (@RoleID, 27, 'CaseExpense', 1, 3), (@RoleID, 28, 'CaseExpense', 1, 3), (@RoleID, 29, 'CaseExpense', 1, 3),
+    (@RoleID, 47, 'CaseExpense', 1, 3), (@RoleID, 2, 'Invoice', 1, 3), (@RoleID, 5, 'PrinterFunctions', 1, 3),
+    (@RoleID, 4, 'CaseEmployee', 1, 3), (@RoleID, 37, 'CaseEmployee', 1, 3), (@RoleID, 38, 'CaseEmployee', 1, 3),
+    (@RoleID, 11, 'Admin', 1, 3), (@RoleID, 42, 'Admin', 1, 3), (@RoleID, 3, 'Expenses', 1, 3),
+    (@RoleID, 4, 'Expenses', 1, 3), (@RoleID, 2, 'Expenses', 1, 3), (@RoleID, 17, 'Role', 1, 3),
+    (@RoleID, 4, 'EmployeeCollection', 1, 3), (@RoleID, 4, 'InventoryTransfer', 1, 3), (@RoleID, 17, 'Vendor', 1, 3),
+    (@RoleID, 2, 'ePaymentLog', 1, 3), (@RoleID, 49, 'ePaymentLog', 1, 3)
 GO
 
 -- The payment options a check is settled with, Cash (PaymentType 1) and CreditCard (14), written as
@@ -1611,6 +1626,31 @@ SET @OptionID = SCOPE_IDENTITY()
 UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
 INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
 INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'CreditCard', '', 0, 0, 14)
+-- GiftCard (2) under Undeposited Funds too, and TipCard (6), the tip line of a card payment, under
+-- the CreditCardTipsIncome system account (EnumValue 4), HiddenToUser (4): no button of its own.
+INSERT INTO Accounts (ParentID, AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES (@ParentID, 'GiftCard', '', 2, 41, 0, 0, 1, GETDATE())
+SET @OptionID = SCOPE_IDENTITY()
+UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
+INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
+INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'GiftCard', '', 0, 0, 2)
+INSERT INTO Accounts (AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES ('CreditCardTipsIncome', '', 0, 0, 0, 0, 1, GETDATE())
+SET @ParentID = SCOPE_IDENTITY()
+INSERT INTO DefaultAccounts (AccountID, EnumValue, AccountName, ExpensePayType, ShowSum) VALUES (@ParentID, 4, 'CreditCardTipsIncome', 0, 0)
+INSERT INTO Accounts (ParentID, AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES (@ParentID, 'TipCard', '', 2, 41, 0, 0, 1, GETDATE())
+SET @OptionID = SCOPE_IDENTITY()
+UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
+INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
+INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'TipCard', '', 0, 4, 6)
+GO
+
+-- The field that marks a menu item's lines for the printed check (Station.GetDefaultItem gives it to
+-- the station's default item), and the reasons a void offers.
+INSERT INTO UDF (ObjectCode, AttributeType, Title, SortOrder) VALUES ('LineItem', 1, 'CheckPrint', 0)
+INSERT INTO CancelationReasons (ReasonName, Description) VALUES ('Wrong item', '')
+INSERT INTO CancelationReasons (ReasonName, Description) VALUES ('Guest changed mind', '')
 GO
 
 -- Names of the ActionType and TableType values (the user log and the table-type report join them).

@@ -82,6 +82,8 @@ Public Class CancelObjectBlk
 
     End Sub
     Public Function ShowInForm() As DialogResult
+        ' The reasons are read again each time, since the block is kept between voids.
+        SetInterface()
         Dim frm As New frmControl
         frm.Caption = "Please select the voiding reason"
         frm.Text = "Cancel Item "

@@ -211,6 +211,15 @@ Public Class gKeyPad
     ''' <summary>
     ''' 1 while the second field is the one typed into, else 0.
     ''' </summary>
+    ''' <summary>
+    ''' Entered again after another control of the form had the focus, the keypad types into its
+    ''' first field.
+    ''' </summary>
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        MyBase.OnEnter(e)
+        If ActiveControl Is Nothing Then ActiveControl = txtValue1
+    End Sub
+
     Private ReadOnly Property ActiveIndex() As Integer
         Get
             If m_Show2TextBoxes AndAlso ActiveControl Is txtValue2 Then Return 1

@@ -22,6 +22,8 @@ Public Class frmNumEntry
         Me.ClientSize = New Size(420, 560)
         Me.BackColor = basePOSPreferences.DefaultBackColor
         KeyPad1.UseLabels = GlobalUseLabels
+        ' The keypad's own size is the room above the price lists, for a caller that docks it Top.
+        KeyPad1.Size = New Size(420, 460)
         KeyPad1.Dock = DockStyle.Fill
         tblPriceLists.Dock = DockStyle.Bottom
         tblPriceLists.Height = 60
@@ -51,7 +53,11 @@ Public Class frmNumEntry
         sel.SelType = SelectionType.One
         sel.Dock = DockStyle.Fill
         SelectedPriceListID = Dramelio.Common.thisMachineSettings.DefaultPriceListID
-        AddHandler sel.ItemClick, Sub(s As Object, id As Integer) SelectedPriceListID = id
+        ' The keys go on to the keypad, not to the list just touched.
+        AddHandler sel.ItemClick, Sub(s As Object, id As Integer)
+                                      SelectedPriceListID = id
+                                      Me.ActiveControl = KeyPad1
+                                  End Sub
         tblPriceLists.Height = 100
         tblPriceLists.Controls.Add(sel)
         sel.SelectItem(SelectedPriceListID)

@@ -67,7 +67,7 @@ Public Class PosOrderTests
                 Dim line = saved.Items.Single()
                 Assert.Equal(item.ID, line.LineItemID)
                 Assert.Equal(modifier.ID, line.Children.Single().LineItemID)
-                Assert.Equal(10D, saved.NetTotal)
+                Assert.Equal(11.5D, saved.NetTotal)
                 Assert.Contains(saved.NetTotal.ToString("C"), Named(Of Label)(th, "lblTotal").Text)
                 Assert.Empty(Messages)
             End Sub)

@@ -7,7 +7,7 @@ using Dramelio.Interfaces;
 namespace Dramelio.Common
 {
     [Serializable]
-    public class GBindingList<T> : GBindingDataList<T>
+    public class GBindingList<T> : GBindingSortedList<T>
     {
         private LogItems _LogList = null;
         protected internal LogItems LogList

@@ -88,6 +88,10 @@ namespace Dramelio.Order.OrderItems
 						retVal -= Item.ExtendedPrice * Item.Qty;
 					}
 					else retVal += (Item.ExtendedPrice * Item.Qty);
+					// A modifier's price counts with its line, as the check prints it.
+					if (Item._Children != null)
+						foreach (var Child in Item._Children)
+							if (Child.Status != ObjectStatus.Voided && Child.Status != ObjectStatus.InActive) retVal += Child.Amount;
 
 				}
 
@@ -471,8 +475,10 @@ namespace Dramelio.Order.OrderItems
 				else
 				{
 					// Without NoDuplication the ID is reset to 0, so an item copied from another
-					// case is saved as a new row.
+					// case is saved as a new row, and so are its modifiers, under it.
 					addCaseItem.ID = 0;
+					if (addCaseItem._Children != null)
+						foreach (CaseItem child in addCaseItem._Children) child.ID = 0;
 				}
 			}
 			// The item is flagged dirty so that Save writes it even if nothing changed after it
@@ -951,15 +957,12 @@ namespace Dramelio.Order.OrderItems
 
 		public CaseItemCollection Clone(IJobCase NewCase)
 		{
-			// MemberwiseClone shares org, RemovedCaseItems and the event handlers with the source
-			// collection. Only the items themselves are replaced with clones bound to the new
-			// case.
-			CaseItemCollection retVal = (CaseItemCollection)this.MemberwiseClone();
-			for (int i = 0; i <= retVal.Items.Count - 1; i++)
-			{
-				CaseItem ct = this[i];
-				retVal[i] = ct.Clone(NewCase);
-			}
+			// A list of its own (a MemberwiseClone would share the item list with the source, so
+			// that saving the source line wrote its old ID back into the moved modifiers), holding
+			// clones bound to the new case.
+			CaseItemCollection retVal = new CaseItemCollection(NewCase as JobCase);
+			foreach (CaseItem ct in this)
+				retVal.BaseAdd(ct.Clone(NewCase));
 			return retVal;
 		}
 

@@ -43,9 +43,9 @@ Public Class DefaultRenderParameters
     ''' </summary>
     Public Sub New(Parent As Control)
         MyBase.New(Parent)
-        ' This theme is created without a ResetCache handler. The Colors getter only attaches one
-        ' when it has to create the theme itself, for example after ApplyStyle cleared it.
+        ' As the Colors getter does, a change of these colours clears the cached theme.
         m_BackColors = New ColorTheme() With {.BackColors = {Parent.BackColor}, .ForeColor = Parent.ForeColor}
+        AddHandler m_BackColors.ResetCache, AddressOf RaiseResetEvent
     End Sub
 
 #End Region

@@ -58,7 +58,7 @@ Public Class RenderCollection
             Case ButtonRenderType.NormalY
                 Dim rtr As New DefRenderer
                 Return rtr
-            Case ButtonRenderType.Fade
+            Case ButtonRenderType.Fade, ButtonRenderType.OldStyle
                 Return New FaderRenderer
             Case ButtonRenderType.Rounded
 

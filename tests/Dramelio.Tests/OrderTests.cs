@@ -90,7 +90,7 @@ namespace Dramelio.Tests
             Assert.Equal(8m, readLine.ExtendedPrice);
             Assert.Equal(modifier.ID, readLine.Children.Single().LineItemID);
             Assert.Equal(1.5m, readLine.Children.Single().ExtendedPrice);
-            Assert.Equal(16m, read.SubTotal);
+            Assert.Equal(17.5m, read.SubTotal);
         }
 
         [Fact]

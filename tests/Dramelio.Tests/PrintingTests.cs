@@ -5,7 +5,6 @@ using Dramelio.Catalog;
 using Dramelio.Data;
 using Dramelio.Order.OrderItems;
 using Dramelio.POS.Tables;
-using Dramelio.UserDefinedFields;
 using Xunit;
 
 namespace Dramelio.Tests
@@ -17,14 +16,6 @@ namespace Dramelio.Tests
     [Collection("db")]
     public class PrintingTests : DbTest
     {
-        public PrintingTests()
-        {
-            // The item field that a station's default item carries (Station.GetDefaultItem), as a
-            // database holds it; nothing in the program creates it.
-            if (AConv.ToInt(Scalar("Select Count(*) from UDF Where Title=@p0 and ObjectCode=@p1", "CheckPrint", typeof(LineItem).Name)) == 0)
-                new UDF("CheckPrint", typeof(LineItem).Name).Save();
-        }
-
         static LineItem NewItem()
         {
             var item = new LineItem { Name = Unique("i"), BasePrice = 5, Type = LineItemType.NonInventoryItem };

@@ -53,6 +53,9 @@ Public Class PosOrderTests
     Public Sub TableOpensOnTheGuestCountAndTakesAnItemWithAModifierFromTheMenu()
         Run(Sub()
                 Dim item = MenuItem, modifier = MenuModifier
+                Dim kitchen As New Station With {.StationName = Unique("k"), .PrinterPath = Unique("kitchen"), .LineWidth = 40}
+                kitchen.Save()
+                item.Save(kitchen.StationID.ToString())
                 Dim th = OpenTable(NewTable(Dramelio.TableType.DinnerInHouse, 0), "2")
                 Assert.Equal(2, th.CurrentJob.GuestCount)
 
@@ -67,8 +70,12 @@ Public Class PosOrderTests
                 Dim line = saved.Items.Single()
                 Assert.Equal(item.ID, line.LineItemID)
                 Assert.Equal(modifier.ID, line.Children.Single().LineItemID)
+                ' The modifier's price is in the total, and the kitchen ticket lists both.
                 Assert.Equal(11.5D, saved.NetTotal)
                 Assert.Contains(saved.NetTotal.ToString("C"), Named(Of Label)(th, "lblTotal").Text)
+                Dim ticket = IO.File.ReadAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("POS_PRINTER_DIR"), kitchen.PrinterPath))
+                Assert.Contains(item.Name, ticket)
+                Assert.Contains(modifier.Name, ticket)
                 Assert.Empty(Messages)
             End Sub)
     End Sub
@@ -101,6 +108,23 @@ Public Class PosOrderTests
                 Click(FindAll(Of TableButton)(picker).Single(Function(b) b.TableID = tableID))
                 Assert.Equal(14D, POSOrderDataSource.Load(into).NetTotal)
                 Assert.Equal(10D, POSOrderDataSource.Load(Table.GetCurrentJobs(tableID).Cast(Of POSOrder).Single().ID).NetTotal)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VoidWithASeededReasonTakesTheLineOffTheCheckAndItsTotal()
+        Run(Sub()
+                Dim th = Order(4, MenuItem, MenuSide)
+                Dim gv = Named(Of DataGridView)(th, "gvItems")
+                gv.ClearSelection()
+                gv.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, Dramelio.Order.OrderItems.CaseItem).LineItemID = MenuSide.ID).Selected = True
+                Press(DirectCast(th.NavigatorBar, Control), "Void")
+                Press(POSForms.m_GlobalMDIParent.MdiChildren.OfType(Of frmControl)().Single(Function(f) f.Visible), "Wrong item")
+
+                Dim saved = POSOrderDataSource.Load(th.CurrentJob.ID)
+                Assert.Equal(10D, saved.NetTotal)
+                Assert.Equal({MenuItem.ID}, saved.Items.Cast(Of Dramelio.Order.OrderItems.CaseItem).Select(Function(i) i.LineItemID))
                 Assert.Empty(Messages)
             End Sub)
     End Sub

@@ -116,6 +116,12 @@ Public Class PosOrderTests
     Public Sub VoidWithASeededReasonTakesTheLineOffTheCheckAndItsTotal()
         Run(Sub()
                 Dim th = Order(4, MenuItem, MenuSide)
+                ' The first line goes to the second guest, so the screen lists the side first.
+                Dim job = POSOrderDataSource.Load(th.CurrentJob.ID)
+                job.Items.Cast(Of Dramelio.Order.OrderItems.CaseItem).Single(Function(i) i.LineItemID = MenuItem.ID).GuestNumber = 2
+                job.Save()
+                Click(ButtonOf(New Table With {.TableID = job.TableID}))
+                th = Holder()
                 Dim gv = Named(Of DataGridView)(th, "gvItems")
                 gv.ClearSelection()
                 gv.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, Dramelio.Order.OrderItems.CaseItem).LineItemID = MenuSide.ID).Selected = True

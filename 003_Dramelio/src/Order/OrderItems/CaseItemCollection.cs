@@ -949,6 +949,20 @@ namespace Dramelio.Order.OrderItems
 			return null;
 		}
 
+		/// <summary>
+		/// Sorts the lines (the order screen sorts them by guest); org, which mirrors the list by
+		/// position, is put in the same order.
+		/// </summary>
+		protected override void ApplySortCore(PropertyDescriptor prop, ListSortDirection direction)
+		{
+			var before = new List<CaseItem>(this);
+			base.ApplySortCore(prop, direction);
+			if (org.Count != before.Count) return;
+			var twins = new List<CaseItem>(org);
+			for (int i = 0; i < Count; i++)
+				org[i] = twins[before.FindIndex(b => ReferenceEquals(b, this[i]))];
+		}
+
 		public object MyClone()
 		{
 			var retVal = this.MemberwiseClone();

@@ -209,9 +209,6 @@ Public Class gKeyPad
     End Function
 
     ''' <summary>
-    ''' 1 while the second field is the one typed into, else 0.
-    ''' </summary>
-    ''' <summary>
     ''' Entered again after another control of the form had the focus, the keypad types into its
     ''' first field.
     ''' </summary>
@@ -220,6 +217,9 @@ Public Class gKeyPad
         If ActiveControl Is Nothing Then ActiveControl = txtValue1
     End Sub
 
+    ''' <summary>
+    ''' 1 while the second field is the one typed into, else 0.
+    ''' </summary>
     Private ReadOnly Property ActiveIndex() As Integer
         Get
             If m_Show2TextBoxes AndAlso ActiveControl Is txtValue2 Then Return 1

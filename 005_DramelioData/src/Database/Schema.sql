@@ -1594,7 +1594,7 @@ INSERT INTO SecuirtyRoleAttributes (RoleID, Action, ObjectCode, Valid, CheckType
     (@RoleID, 27, 'POSOrder', 1, 3), (@RoleID, 48, 'POSOrder', 1, 3), (@RoleID, 36, 'JobCase', 1, 3),
     (@RoleID, 27, 'CaseExpense', 1, 3), (@RoleID, 28, 'CaseExpense', 1, 3), (@RoleID, 29, 'CaseExpense', 1, 3),
     (@RoleID, 47, 'CaseExpense', 1, 3), (@RoleID, 2, 'Invoice', 1, 3), (@RoleID, 5, 'PrinterFunctions', 1, 3),
-    (@RoleID, 4, 'CaseEmployee', 1, 3), (@RoleID, 37, 'CaseEmployee', 1, 3), (@RoleID, 38, 'CaseEmployee', 1, 3),
+    (@RoleID, 4, 'CaseEmployee', 1, 3), (@RoleID, 4, 'Case Employee', 1, 3), (@RoleID, 37, 'CaseEmployee', 1, 3), (@RoleID, 38, 'CaseEmployee', 1, 3),
     (@RoleID, 11, 'Admin', 1, 3), (@RoleID, 42, 'Admin', 1, 3), (@RoleID, 3, 'Expenses', 1, 3),
     (@RoleID, 4, 'Expenses', 1, 3), (@RoleID, 2, 'Expenses', 1, 3), (@RoleID, 17, 'Role', 1, 3),
     (@RoleID, 4, 'EmployeeCollection', 1, 3), (@RoleID, 4, 'InventoryTransfer', 1, 3), (@RoleID, 17, 'Vendor', 1, 3),

@@ -209,6 +209,15 @@ Public Class gKeyPad
     End Function
 
     ''' <summary>
+    ''' Entered again after another control of the form had the focus, the keypad types into its
+    ''' first field.
+    ''' </summary>
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        MyBase.OnEnter(e)
+        If ActiveControl Is Nothing Then ActiveControl = txtValue1
+    End Sub
+
+    ''' <summary>
     ''' 1 while the second field is the one typed into, else 0.
     ''' </summary>
     Private ReadOnly Property ActiveIndex() As Integer

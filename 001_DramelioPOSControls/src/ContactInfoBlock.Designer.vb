@@ -121,7 +121,7 @@ Partial Class ContactInfoBlock
         '
         'txtAddress
         '
-        Me.txtAddress.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.ContactInfoItemBindingSource1, "FullAddress", True))
+        Me.txtAddress.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.ContactInfoItemBindingSource1, "Addr1", True))
         Me.txtAddress.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtAddress.Location = New System.Drawing.Point(1, 101)
         Me.txtAddress.Margin = New System.Windows.Forms.Padding(1)

@@ -29,7 +29,7 @@ Public Class ReservatinoTip
     Public Function Reload()
         RefreshInfo()
         If ParentBook IsNot Nothing Then
-            ParentBook.LoadReservations()
+            ParentBook.Reload()
         End If
     End Function
 

@@ -130,7 +130,7 @@ Public Class ReservationBook : Inherits POSBaseControl
     End Sub
 
 #Region " Refresh"
-    Private Function Reload()
+    Friend Function Reload()
         LastDate = DateTime.MinValue
         LoadReservations()
     End Function

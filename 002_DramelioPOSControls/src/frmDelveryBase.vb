@@ -44,7 +44,7 @@ Public Class frmDelveryBase
             If Value <= 0 Then
                 Throw New Dramelio.Exceptions.TORVARAExecption("You must enter a phone number")
             End If
-            ClientID = SearchClients(Value)
+            ClientID = SearchClients(PhoneNumber)
             ' orders is set only by SearchLoader_DoWork, so this branch depends on the background
             ' search having finished.
             If orders.Count = 0 AndAlso ClientID = 0 Then

@@ -39,15 +39,17 @@ Public Class PosFrontDeskTests
     End Sub
 
     <Fact>
-    Public Sub DeliveryTableTakesANewClientAndOpensTheirCheck()
+    Public Sub DeliveryTableTakesANewClientAndFindsThemByPhoneOnTheNextOrder()
         Run(Sub()
                 Dim tbl = NewTable(Dramelio.TableType.Delivery, 3)
-                Dim phone = CStr(New Random().Next(2000000, 9999999))
+                ' Typed after the keypad's 0, as on a fresh keypad.
+                Dim phone = "0" & CStr(New Random().Next(2000000, 9999999))
                 WhenOpen(Of frmDelveryBase)(Sub(f)
                                                 ' An unknown number asks for the new client's details.
                                                 WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(Sub(k)
                                                                                     Dim info = FindAll(Of ContactInfoBlock)(k).Single()
                                                                                     Type(Named(Of LabelTextBox)(info, "txtName"), "Ann Lee")
+                                                                                    Type(Named(Of LabelTextBox)(info, "txtAddress"), "12 Oak Street")
                                                                                     Type(Named(Of LabelTextBox)(info, "txtCity"), "Springfield")
                                                                                     Press(k, "Save And Close")
                                                                                 End Sub)
@@ -59,7 +61,19 @@ Public Class PosFrontDeskTests
                 Assert.Equal(tbl.TableID, job.TableID)
                 Dim client = Function(field As String) Dramelio.Data.Tools.DbTools.ExecuteScaller("Select " & field & " from AddressBook where ItemID=@p0", {New System.Data.SqlClient.SqlParameter("p0", job.ClientID)}, Dramelio.Data.DataCon.ConnectionString)
                 Assert.Equal(phone, client("Phone"))
+                Assert.Equal("12 Oak Street", client("Addr1"))
                 Assert.Equal("Springfield", client("City"))
+
+                ' The next order for the same number finds the client and their earlier order.
+                Dim history As String = Nothing
+                WhenOpen(Of frmDelveryBase)(Sub(f)
+                                                Dim button = Named(Of Control)(f, "gaHistory")
+                                                Dial(f, phone)
+                                                history = button.Text
+                                            End Sub)
+                Click(ButtonOf(NewTable(Dramelio.TableType.Delivery, 6)))
+                Assert.Equal(job.ClientID, POSOrderDataSource.Load(Holder().CurrentJob.ID).ClientID)
+                Assert.Equal("History (1 Order(s))", history)
                 Assert.Empty(Messages)
             End Sub)
     End Sub
@@ -93,6 +107,16 @@ Public Class PosFrontDeskTests
                 Assert.NotNull(listed)
                 Assert.Equal("Bob Ray", listed.Entry.ContactInfo.FullName.Trim())
                 Assert.Equal(Today, listed.Entry.ReservationTime.Date)
+
+                ' Deleted from its card (the question is answered Yes), it leaves the book.
+                Click(Named(Of Control)(listed, "lblName"))
+                Press(FindAll(Of ReservationFull)(POSForms.m_GlobalMDIParent).Single(Function(r) r.Visible).FindForm(), "Delete")
+                For i As Integer = 1 To 100
+                    Application.DoEvents()
+                    If Not FindAll(Of ReservatinoTip)(book).Any(Function(t) t.Entry.Phone = phone) Then Exit For
+                    Threading.Thread.Sleep(50)
+                Next
+                Assert.DoesNotContain(FindAll(Of ReservatinoTip)(book), Function(t) t.Entry.Phone = phone)
             End Sub)
     End Sub
 

@@ -877,7 +877,7 @@ namespace Dramelio.Common
             }
 
             // Always added, so even empty criteria give a complete condition ("where  type=...").
-            AppendCondition(" type=" + ContactType, ref sql);
+            AppendCondition(" type=" + (int)ContactType, ref sql);
             ConditionSQL = sql;
             baseSQL = baseSQL + sql;
             return baseSQL;

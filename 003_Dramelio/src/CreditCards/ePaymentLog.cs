@@ -169,7 +169,9 @@ namespace Dramelio.CreditCards
             request.Add("x_delim_data", "TRUE");
             request.Add("x_delim_char", delim);
             request.Add("x_relay_response", "FALSE");
-            request.Add("x_type", Type == ePTransactionType.Sale ? "AUTH_CAPTURE" : Type.ToString());
+            // A sale is authorized and kept as such; the settle captures it later (PRIOR_AUTH_CAPTURE).
+            if (Type == ePTransactionType.Sale) Type = ePTransactionType.AUTH_ONLY;
+            request.Add("x_type", Type.ToString());
             request.Add("x_amount", Math.Round(Amount, 2).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture));
             request.Add("x_description", ServiceDesc ?? "");
             request.Add("x_invoice_num", CaseID.ToString());

@@ -1494,6 +1494,7 @@ CREATE PROCEDURE dbo.CreateNewClient
     @City nvarchar(100),
     @State nvarchar(50),
     @Zip nvarchar(20),
+    @Addr1 nvarchar(200),
     @CreateByID int,
     @ClientID int OUTPUT
 AS
@@ -1509,8 +1510,8 @@ BEGIN
     UPDATE Accounts SET AccountNumber = CAST(@ClientID AS nvarchar(20)) + '--CL' WHERE AccountID = @ClientID
     INSERT INTO Clients (ID, Name, QBName, Active, OfficialName, Type)
         VALUES (@ClientID, @Name, @Name, 1, @Name, 0)
-    INSERT INTO addressBook (ItemID, ItemType, type, FirstName, MiddleName, LastName, Phone, city, State, ZipCode)
-        VALUES (@ClientID, 0, 0, @FirstName, @MiddleName, @LastName, @Phone, @City, @State, @Zip)
+    INSERT INTO addressBook (ItemID, ItemType, type, FirstName, MiddleName, LastName, Phone, Addr1, city, State, ZipCode)
+        VALUES (@ClientID, 0, 0, @FirstName, @MiddleName, @LastName, @Phone, @Addr1, @City, @State, @Zip)
     SELECT TOP 1 @CompanyID = CompanyID FROM CompaniesAccounts WHERE CompanyAccountID = @CreateByID
     IF @CompanyID IS NOT NULL
         INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (@CompanyID, @ClientID)

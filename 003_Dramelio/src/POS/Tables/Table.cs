@@ -376,6 +376,7 @@ namespace Dramelio.POS.Tables
                 dcon.Parameters.AddWithValue("City",NewClientInfo.City==null?System.Data.SqlTypes.SqlString.Null:NewClientInfo.City);
                 dcon.Parameters.AddWithValue("State",NewClientInfo.State==null?System.Data.SqlTypes.SqlString.Null:NewClientInfo.State);
                 dcon.Parameters.AddWithValue("Zip",NewClientInfo.ZipCode==null?System.Data.SqlTypes.SqlString.Null:NewClientInfo.ZipCode);
+                dcon.Parameters.AddWithValue("Addr1",NewClientInfo.Addr1==null?System.Data.SqlTypes.SqlString.Null:NewClientInfo.Addr1);
                 dcon.Parameters.AddWithValue("CreateByID",Common.Services.CurrentUser.ID);
                 // ClientID must stay the last parameter added, because the next line marks
                 // Parameters[Count - 1] as the output that returns the new client's ID.

@@ -106,8 +106,12 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
-    Public Sub CheckIsSettledWithCashAndThenACardSwipedOnThePaymentScreenAfterADeclinedCard()
+    Public Sub CheckIsSettledWithCashAndThenACardWithATipSwipedAfterADeclinedCardAndTheCardIsSettled()
         Run(Sub()
+                Dim tipCard = Dramelio.Payments.PaymentOptionType.TipCard
+                If Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(tipCard) Is Nothing Then
+                    Call New Dramelio.Payments.PaymentOption With {.Name = "TipCard", .PaymentType = tipCard}.Save()
+                End If
                 Dim th = Order(3, MenuItem)
                 Press(DirectCast(th.NavigatorBar, Control), "Settle")
                 Dim pay = th.MultiPMTControl
@@ -125,6 +129,7 @@ Public Class PosOrderTests
                 Dim swipe = Sub(track As String)
                                 Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.CreditCard).Name)
                                 amount("6")
+                                CallByName(Named(Of Control)(pay, "txtTipValue"), "Value", CallType.Let, 2D)
                                 For Each ch As Char In track & ChrW(13)
                                     Raise(POSForms.m_GlobalMDIParent, "OnKeyPress", New KeyPressEventArgs(ch))
                                 Next
@@ -141,7 +146,17 @@ Public Class PosOrderTests
                 Assert.True(Messages.Count = 3, String.Join(" | ", Messages))
                 Assert.NotEqual(Dramelio.Order.CaseStatus.Opened, paid.Status)
                 Assert.Equal(4D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.Cash))
-                Assert.Equal(6D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.CreditCard))
+                Dim card = paid.AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Single(Function(p) p.CCardID > 0)
+                Assert.Equal(6D, card.Amount)
+                Assert.Equal(2D, card.Children.Cast(Of Dramelio.Payments.CasePayment).Single(Function(t) t.PaymentOptionID = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(tipCard).PaymentOptionID).Amount)
+
+                ' The approved sale is an authorization, which the settle captures at the gateway.
+                Dim sale = Dramelio.CreditCards.ePaymentLog.GetTxnItem(card.CasePaymentID, Dramelio.CreditCards.ePTransactionType.AUTH_ONLY)
+                Dramelio.CreditCards.ePaymentFunctions.Settle(sale)
+                Dim capture = Dramelio.CreditCards.ePaymentLog.GetTxnItem(card.CasePaymentID, Dramelio.CreditCards.ePTransactionType.PRIOR_AUTH_CAPTURE)
+                Assert.Equal(Dramelio.CreditCards.ResponseType.Approved, capture.ResponseCode)
+                Assert.Equal(6D, capture.Amount)
+                Assert.Equal(Dramelio.ePaymentStatus.Adjusted, New Dramelio.CreditCards.ePaymentLog(sale.ID).Status)
             End Sub)
     End Sub
 End Class

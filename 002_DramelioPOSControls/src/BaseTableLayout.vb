@@ -892,10 +892,9 @@ Partial Public Class BaseTableLayout
         If CurrentJob.NetTotal > 0 AndAlso ([this].MultiPMTControl.PayType = Dramelio.Payments.PaymentOptionType.Cash Or [this].MultiPMTControl.PayType = Dramelio.Payments.PaymentOptionType.Check) Then
             Dramelio.Common.thisMachineSettings.RecieptStation.OpenDrawer()
             If Dramelio.Common.Services.CurrentUser.EmployeeSettings.GetValue("UseChangeWindow", "1") = "1" Then
-                ArrangePaymentComplete()
-                ' Shows the cash payments total even when the type is Check.
-                PaymentComplete.Total = CurrentJob.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.Cash)
-                PaymentComplete.BringToFront()
+                ' Shows the cash payments total even when the type is Check; the screen goes home
+                ' once the cashier closes it.
+                Call New PaymentCompleteBlk(CurrentJob.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.Cash)).ShowInform()
 
             End If
         End If

@@ -464,6 +464,14 @@ Public Class BaseCompanyInfo
             GAApplicationSettings.GatewayTxnKey = value
         End Set
     End Property
+    <Category("Credit Card Settings"), DisplayName("Gateway Address")> Public Property GatewayAddress() As String
+        Get
+            Return GAApplicationSettings.GatewayURL
+        End Get
+        Set(ByVal value As String)
+            GAApplicationSettings.GatewayURL = value
+        End Set
+    End Property
     <Category("Credit Card Settings"), DisplayName("Delim Charachter")> Public Property Delimate() As String
         Get
             Return GAApplicationSettings.GatewayDelimChar

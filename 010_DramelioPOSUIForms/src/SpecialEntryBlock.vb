@@ -235,11 +235,11 @@ Public Class SpecialEntryBlock
                     editCheck.Value = Me.Amount
 
                     editCheck.Save()
-                Case SpecialEntryMode.EmployeeExpense
+                Case SpecialEntryMode.EmployeeExpense, SpecialEntryMode.AddEmployeePayment
                     ' Convert.ToDecimal throws on empty or non-numeric text, and the Catch below
                     ' reports it. empAddPmt must hold an Employee here.
                     CType(empAddPmt, DrameLio.Model.Employees.Employee).MakePayment(PayFromAccountId, Convert.ToDecimal(txtPrice.Text), itemDesc, Me.CheckNum)
-                Case SpecialEntryMode.GeneralExpense
+                Case SpecialEntryMode.GeneralExpense, SpecialEntryMode.Expense
                     ' Edit rewrites only the first credit line and the first debit line. It
                     ' expects at least one of each.
                     If Me.EditTxnID > 0 Then
@@ -261,7 +261,7 @@ Public Class SpecialEntryBlock
                         je.Save()
                     End If
 
-                Case SpecialEntryMode.VendorExpense
+                Case SpecialEntryMode.VendorExpense, SpecialEntryMode.AddVendorPayment
                     ' empAddPmt must hold a Vendor for this conversion to succeed.
                     Dim v As DrameLio.Inventory.Vendor = empAddPmt
                     v.MakePayment(PayFromAccountId, 0, Amount, txtComment.Text, txtCheckNum.Text)

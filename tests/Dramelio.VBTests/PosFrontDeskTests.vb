@@ -121,6 +121,45 @@ Public Class PosFrontDeskTests
     End Sub
 
     <Fact>
+    Public Sub ExpenseFromTheHomeNavigatorIsPaidFromADrawer()
+        Run(Sub()
+                Dim account = Function(type As Dramelio.Financial.Accounts.DefaultAccountType)
+                                  Dim a = Dramelio.Financial.Accounts.Accountant.CreateNewSysAccount(type)
+                                  a.Name = Unique(type.ToString())
+                                  Dramelio.Financial.Accounts.Accountant.SaveAccount(a)
+                                  Return a.AccountID
+                              End Function
+                Dim drawer = account(Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount)
+                If Dramelio.Financial.Accounts.Accountant.accGeneralExpense Is Nothing Then account(Dramelio.Financial.Accounts.DefaultAccountType.GeneralExpense)
+                Dim paid = Function(acc As Integer) Dramelio.Data.AConv.ToDecimal(Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Sum(Credit) from Txns where AccountID=@p0", {New System.Data.SqlClient.SqlParameter("p0", acc)}, Dramelio.Data.DataCon.ConnectionString))
+                Dim navigator As New PRINOZO.RightNavigator
+                navigator.BuildInterface()
+                Click(FindAll(Of Button)(navigator).Single(Function(b) b.Text = "Expense"))
+                Dim pay = Sub(amount As String)
+                              Dim entry = FindAll(Of SpecialEntryBlock)(POSForms.m_GlobalMDIParent).Single(Function(b) b.Visible)
+                              Dim from = Named(Of ComboBox)(entry, "cboayType")
+                              from.SelectedIndex = from.Items.Cast(Of Dramelio.Financial.Accounts.Account).ToList().FindIndex(Function(a) a.AccountID = drawer)
+                              Named(Of Control)(entry, "txtPrice").Text = amount
+                              Click(Named(Of Button)(entry, "btnSave"))
+                          End Sub
+                pay("12.5")
+                Assert.Equal(12.5D, paid(drawer))
+
+                ' Pay-outs to a vendor and to an employee, each picked from its list.
+                Dim vendor As New Dramelio.Inventory.Vendor With {.Name = Unique("v")}
+                vendor.Save()
+                For Each payee In {New With {.Button = "Pay Vendor", .ID = vendor.VendorID, .Amount = "3"}, New With {.Button = "Pay Employee", .ID = CInt(Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Min(ID) from Employees where Active=1", Nothing, Dramelio.Data.DataCon.ConnectionString)), .Amount = "4"}}
+                    Click(FindAll(Of Button)(navigator).Single(Function(b) b.Text = payee.Button))
+                    Dim list = Application.OpenForms.Cast(Of Form).SelectMany(Function(f) FindAll(Of SelectorV3)(f)).Distinct().Single(Function(l) l.Visible)
+                    Click(FindAll(Of Button)(list).First(Function(b) Val(b.Tag) = payee.ID))
+                    pay(payee.Amount)
+                Next
+                Assert.Equal(19.5D, paid(drawer))
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NoGuestsOrNoPhoneNumberOpensNoCheck()
         Run(Sub()
                 Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, 4)

@@ -200,6 +200,15 @@ namespace Dramelio.Common
             }
         }
 
+        /// <summary>
+        /// The card gateway's address (preference x_url), where card requests are posted.
+        /// </summary>
+        public static string GatewayURL
+        {
+            get { return Convert.ToString(PrefItem.getValue("x_url", GADataType.String, Services.CurrentCompanyID, "").Value); }
+            set { PrefItem.saveValue("x_url", value, Services.CurrentCompanyID); }
+        }
+
         public static string GatewayVersion
         {
             get

@@ -155,7 +155,7 @@ namespace Dramelio.CreditCards
         /// </summary>
         public virtual void Requesting()
         {
-            string url = Convert.ToString(PrefItem.getValue("x_url", GADataType.String, Services.CurrentCompanyID, "").Value);
+            string url = GAApplicationSettings.GatewayURL;
             if (string.IsNullOrEmpty(url))
                 throw new Exception("The card gateway address (x_url) is not set");
             string delim = GAApplicationSettings.GatewayDelimChar;

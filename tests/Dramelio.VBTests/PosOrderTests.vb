@@ -159,4 +159,36 @@ Public Class PosOrderTests
                 Assert.Equal(Dramelio.ePaymentStatus.Adjusted, New Dramelio.CreditCards.ePaymentLog(sale.ID).Status)
             End Sub)
     End Sub
+    <Fact>
+    Public Sub GiftCardPaysPartOfACheck()
+        Run(Sub()
+                Dim giftType = Dramelio.Payments.PaymentOptionType.GiftCard
+                If Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(giftType) Is Nothing Then
+                    Call New Dramelio.Payments.PaymentOption With {.Name = "GiftCard", .PaymentType = giftType}.Save()
+                End If
+                Dim card As New Dramelio.Payments.GiftCard With {.Code = CStr(New Random().Next(100000000, 999999999)), .OpenBalance = 50, .ExpireDate = Today.AddYears(1)}
+                card.Save()
+                Dim th = Order(4, MenuItem)
+                Press(DirectCast(th.NavigatorBar, Control), "Settle")
+                Dim pay = th.MultiPMTControl
+                Dim kp = Named(Of Dramelio.Controls.gKeyPad)(pay, "kp")
+                Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(giftType).Name)
+                ' The card number and then the amount are typed on the keypad, each field touched first.
+                Dim type = Sub(field As Control, value As String)
+                               Click(field)
+                               For Each c In Enumerable.Repeat("BK", field.Text.Length).Concat(value.Select(Function(ch) ch.ToString()))
+                                   KeyOf(Of gKeyboardButton)(kp, c).PerformClick()
+                               Next
+                           End Sub
+                type(Named(Of Control)(pay, "txtCardNo"), card.Code)
+                type(FindAll(Of gLabel)(kp).First(Function(l) l.Visible AndAlso l.Text = kp.Text), "6")
+                Raise(KeyOf(Of gKeyboardButton)(kp, "enter"), "OnClick", EventArgs.Empty)
+
+                Dim paid = th.CurrentJob.AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Single()
+                Assert.Equal(card.GiftCardID, paid.PaymentAccountID)
+                Assert.Equal(6D, paid.Amount)
+                Assert.Equal(4D, th.CurrentJob.NetTotal - th.CurrentJob.AppliedPayments.NetTotalPayment)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
 End Class

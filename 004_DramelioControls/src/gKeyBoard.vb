@@ -204,7 +204,7 @@ Partial Public Class gKeyBoard
 
     ''' <summary>
     ''' A key's mouse-up (after gKeyboardButton.OnMouseUp): KeyBoard.PressKey, the keys' colours,
-    ''' then the click is reported.
+    ''' then the click is reported; KeyClicked comes from the key itself, whose KeyCode its handlers read.
     ''' </summary>
     Private Sub Key_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim k As gKeyboardButton = DirectCast(sender, gKeyboardButton)
@@ -219,7 +219,7 @@ Partial Public Class gKeyBoard
         ElseIf k.IsFunctionKey Then
             RaiseEvent KeyFunctionClicked(Me, args)
         End If
-        RaiseEvent KeyClicked(Me, args)
+        RaiseEvent KeyClicked(k, args)
     End Sub
 
     Private Sub Key_ActiveControlChanged(ByVal sender As Object, ByVal e As KeyBoardButtonClickedEventArgs)

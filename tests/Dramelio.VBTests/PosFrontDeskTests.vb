@@ -140,7 +140,8 @@ Public Class PosFrontDeskTests
                               Dim from = Named(Of ComboBox)(entry, "cboayType")
                               from.SelectedIndex = from.Items.Cast(Of Dramelio.Financial.Accounts.Account).ToList().FindIndex(Function(a) a.AccountID = drawer)
                               Named(Of Control)(entry, "txtPrice").Text = amount
-                              Click(Named(Of Button)(entry, "btnSave"))
+                              ' Enter on the form's keyboard saves.
+                              Release(KeyOf(Of gKeyboardButton)(Named(Of Control)(entry, "KB"), "Enter"))
                           End Sub
                 pay("12.5")
                 Assert.Equal(12.5D, paid(drawer))

@@ -42,6 +42,8 @@ Public Class PaymentCompleteBlk
         If Me.ParentForm.Controls.Count > 3 Then
             Return
         End If
+        ' The result ends the modal loop of ShowInform, so the screen under it takes input again.
+        Me.ParentForm.DialogResult = DialogResult.OK
         Me.ParentForm.Dispose()
     End Sub
     Private Sub kp_TextChanged(Sender As Object, e As EventArgs) Handles kp.TextChanged

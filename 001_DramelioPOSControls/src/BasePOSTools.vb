@@ -269,6 +269,8 @@ Public Class BasePOSTools
 
         ' The vendor's account is passed as both the account and the pay-to account.
         With DirectCast(GetSpecialEntryForm(SpecialEntryBlock.SpecialEntryMode.AddVendorPayment, "", v.AccountID, v.AccountID), SpecialEntryBlock)
+            ' The form posts the payment itself (VendorExpense); nothing here posts it afterwards.
+            .Mode = SpecialEntryBlock.SpecialEntryMode.VendorExpense
             .SuspendLoggOff = True
             .ShowInMDIMaster(False)
 
@@ -319,6 +321,8 @@ Public Class BasePOSTools
             Dim epMent As SpecialEntryBlock
 
             epMent = DirectCast(GetSpecialEntryForm(SpecialEntryBlock.SpecialEntryMode.AddEmployeePayment, "", EmployeeID, EmployeeID), SpecialEntryBlock)
+            ' The form posts the payment itself (EmployeeExpense).
+            epMent.Mode = SpecialEntryBlock.SpecialEntryMode.EmployeeExpense
             epMent.SuspendLoggOff = True
 
             epMent.ShowInMDIMaster(False)

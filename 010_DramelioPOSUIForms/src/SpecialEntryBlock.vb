@@ -235,7 +235,7 @@ Public Class SpecialEntryBlock
                     editCheck.Value = Me.Amount
 
                     editCheck.Save()
-                Case SpecialEntryMode.EmployeeExpense, SpecialEntryMode.AddEmployeePayment
+                Case SpecialEntryMode.EmployeeExpense
                     ' Convert.ToDecimal throws on empty or non-numeric text, and the Catch below
                     ' reports it. empAddPmt must hold an Employee here.
                     CType(empAddPmt, DrameLio.Model.Employees.Employee).MakePayment(PayFromAccountId, Convert.ToDecimal(txtPrice.Text), itemDesc, Me.CheckNum)
@@ -261,7 +261,7 @@ Public Class SpecialEntryBlock
                         je.Save()
                     End If
 
-                Case SpecialEntryMode.VendorExpense, SpecialEntryMode.AddVendorPayment
+                Case SpecialEntryMode.VendorExpense
                     ' empAddPmt must hold a Vendor for this conversion to succeed.
                     Dim v As DrameLio.Inventory.Vendor = empAddPmt
                     v.MakePayment(PayFromAccountId, 0, Amount, txtComment.Text, txtCheckNum.Text)

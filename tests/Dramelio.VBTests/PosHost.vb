@@ -72,6 +72,11 @@ Friend Module PosHost
         Dramelio.Common.Services.CurrentCompanyID = 1
         Assert.NotNull(Dramelio.Model.Employees.Employee.AuthnicateUser("1"))
         Call New Dramelio.POS.SetupChecker().Install()
+        ' The tip-card and gift-card payment methods, added when the database lacks them, before
+        ' the payment screen lists the methods.
+        For Each type In {Dramelio.Payments.PaymentOptionType.TipCard, Dramelio.Payments.PaymentOptionType.GiftCard}
+            If Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(type) Is Nothing Then Call New Dramelio.Payments.PaymentOption With {.Name = type.ToString(), .PaymentType = type}.Save()
+        Next
         Dramelio.Data.Common.PrefItem.saveValue("x_url", If(Environment.GetEnvironmentVariable("CARD_GATEWAY_URL"), "http://127.0.0.1:8765/"), 1)
         ' This till's receipt printer; the printer stand-in (stubs/WinSpool) files what it prints.
         Environment.SetEnvironmentVariable("POS_PRINTER_DIR", IO.Path.Combine(IO.Path.GetTempPath(), Unique("printers")))

@@ -109,9 +109,6 @@ Public Class PosOrderTests
     Public Sub CheckIsSettledWithCashAndThenACardWithATipSwipedAfterADeclinedCardAndTheCardIsSettled()
         Run(Sub()
                 Dim tipCard = Dramelio.Payments.PaymentOptionType.TipCard
-                If Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(tipCard) Is Nothing Then
-                    Call New Dramelio.Payments.PaymentOption With {.Name = "TipCard", .PaymentType = tipCard}.Save()
-                End If
                 Dim th = Order(3, MenuItem)
                 Press(DirectCast(th.NavigatorBar, Control), "Settle")
                 Dim pay = th.MultiPMTControl
@@ -163,9 +160,6 @@ Public Class PosOrderTests
     Public Sub GiftCardPaysPartOfACheck()
         Run(Sub()
                 Dim giftType = Dramelio.Payments.PaymentOptionType.GiftCard
-                If Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(giftType) Is Nothing Then
-                    Call New Dramelio.Payments.PaymentOption With {.Name = "GiftCard", .PaymentType = giftType}.Save()
-                End If
                 Dim card As New Dramelio.Payments.GiftCard With {.Code = CStr(New Random().Next(100000000, 999999999)), .OpenBalance = 50, .ExpireDate = Today.AddYears(1)}
                 card.Save()
                 Dim th = Order(4, MenuItem)

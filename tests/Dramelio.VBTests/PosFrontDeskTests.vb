@@ -157,6 +157,8 @@ Public Class PosFrontDeskTests
                 Next
                 Assert.Equal(19.5D, paid(drawer))
                 Assert.Empty(Messages)
+                ' The shared entry form is closed, so later tests' screens don't find it in the main window.
+                BasePOSTools.m_SpecialEntry.FindForm().Dispose()
             End Sub)
     End Sub
 

@@ -239,7 +239,7 @@ Public Class SpecialEntryBlock
                     ' Convert.ToDecimal throws on empty or non-numeric text, and the Catch below
                     ' reports it. empAddPmt must hold an Employee here.
                     CType(empAddPmt, DrameLio.Model.Employees.Employee).MakePayment(PayFromAccountId, Convert.ToDecimal(txtPrice.Text), itemDesc, Me.CheckNum)
-                Case SpecialEntryMode.GeneralExpense
+                Case SpecialEntryMode.GeneralExpense, SpecialEntryMode.Expense
                     ' Edit rewrites only the first credit line and the first debit line. It
                     ' expects at least one of each.
                     If Me.EditTxnID > 0 Then

@@ -39,15 +39,17 @@ Public Class PosFrontDeskTests
     End Sub
 
     <Fact>
-    Public Sub DeliveryTableTakesANewClientAndOpensTheirCheck()
+    Public Sub DeliveryTableTakesANewClientAndFindsThemByPhoneOnTheNextOrder()
         Run(Sub()
                 Dim tbl = NewTable(Dramelio.TableType.Delivery, 3)
-                Dim phone = CStr(New Random().Next(2000000, 9999999))
+                ' Typed after the keypad's 0, as on a fresh keypad.
+                Dim phone = "0" & CStr(New Random().Next(2000000, 9999999))
                 WhenOpen(Of frmDelveryBase)(Sub(f)
                                                 ' An unknown number asks for the new client's details.
                                                 WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(Sub(k)
                                                                                     Dim info = FindAll(Of ContactInfoBlock)(k).Single()
                                                                                     Type(Named(Of LabelTextBox)(info, "txtName"), "Ann Lee")
+                                                                                    Type(Named(Of LabelTextBox)(info, "txtAddress"), "12 Oak Street")
                                                                                     Type(Named(Of LabelTextBox)(info, "txtCity"), "Springfield")
                                                                                     Press(k, "Save And Close")
                                                                                 End Sub)
@@ -59,7 +61,19 @@ Public Class PosFrontDeskTests
                 Assert.Equal(tbl.TableID, job.TableID)
                 Dim client = Function(field As String) Dramelio.Data.Tools.DbTools.ExecuteScaller("Select " & field & " from AddressBook where ItemID=@p0", {New System.Data.SqlClient.SqlParameter("p0", job.ClientID)}, Dramelio.Data.DataCon.ConnectionString)
                 Assert.Equal(phone, client("Phone"))
+                Assert.Equal("12 Oak Street", client("Addr1"))
                 Assert.Equal("Springfield", client("City"))
+
+                ' The next order for the same number finds the client and their earlier order.
+                Dim history As String = Nothing
+                WhenOpen(Of frmDelveryBase)(Sub(f)
+                                                Dim button = Named(Of Control)(f, "gaHistory")
+                                                Dial(f, phone)
+                                                history = button.Text
+                                            End Sub)
+                Click(ButtonOf(NewTable(Dramelio.TableType.Delivery, 6)))
+                Assert.Equal(job.ClientID, POSOrderDataSource.Load(Holder().CurrentJob.ID).ClientID)
+                Assert.Equal("History (1 Order(s))", history)
                 Assert.Empty(Messages)
             End Sub)
     End Sub
@@ -93,6 +107,58 @@ Public Class PosFrontDeskTests
                 Assert.NotNull(listed)
                 Assert.Equal("Bob Ray", listed.Entry.ContactInfo.FullName.Trim())
                 Assert.Equal(Today, listed.Entry.ReservationTime.Date)
+
+                ' Deleted from its card (the question is answered Yes), it leaves the book.
+                Click(Named(Of Control)(listed, "lblName"))
+                Press(FindAll(Of ReservationFull)(POSForms.m_GlobalMDIParent).Single(Function(r) r.Visible).FindForm(), "Delete")
+                For i As Integer = 1 To 100
+                    Application.DoEvents()
+                    If Not FindAll(Of ReservatinoTip)(book).Any(Function(t) t.Entry.Phone = phone) Then Exit For
+                    Threading.Thread.Sleep(50)
+                Next
+                Assert.DoesNotContain(FindAll(Of ReservatinoTip)(book), Function(t) t.Entry.Phone = phone)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseFromTheHomeNavigatorIsPaidFromADrawer()
+        Run(Sub()
+                Dim account = Function(type As Dramelio.Financial.Accounts.DefaultAccountType)
+                                  Dim a = Dramelio.Financial.Accounts.Accountant.CreateNewSysAccount(type)
+                                  a.Name = Unique(type.ToString())
+                                  Dramelio.Financial.Accounts.Accountant.SaveAccount(a)
+                                  Return a.AccountID
+                              End Function
+                Dim drawer = account(Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount)
+                If Dramelio.Financial.Accounts.Accountant.accGeneralExpense Is Nothing Then account(Dramelio.Financial.Accounts.DefaultAccountType.GeneralExpense)
+                Dim paid = Function(acc As Integer) Dramelio.Data.AConv.ToDecimal(Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Sum(Credit) from Txns where AccountID=@p0", {New System.Data.SqlClient.SqlParameter("p0", acc)}, Dramelio.Data.DataCon.ConnectionString))
+                Dim navigator As New PRINOZO.RightNavigator
+                navigator.BuildInterface()
+                Click(FindAll(Of Button)(navigator).Single(Function(b) b.Text = "Expense"))
+                Dim pay = Sub(amount As String)
+                              Dim entry = FindAll(Of SpecialEntryBlock)(POSForms.m_GlobalMDIParent).Single(Function(b) b.Visible)
+                              Dim from = Named(Of ComboBox)(entry, "cboayType")
+                              from.SelectedIndex = from.Items.Cast(Of Dramelio.Financial.Accounts.Account).ToList().FindIndex(Function(a) a.AccountID = drawer)
+                              Named(Of Control)(entry, "txtPrice").Text = amount
+                              ' Enter on the form's keyboard saves.
+                              Release(KeyOf(Of gKeyboardButton)(Named(Of Control)(entry, "KB"), "Enter"))
+                          End Sub
+                pay("12.5")
+                Assert.Equal(12.5D, paid(drawer))
+
+                ' Pay-outs to a vendor and to an employee, each picked from its list.
+                Dim vendor As New Dramelio.Inventory.Vendor With {.Name = Unique("v")}
+                vendor.Save()
+                For Each payee In {New With {.Button = "Pay Vendor", .ID = vendor.VendorID, .Amount = "3"}, New With {.Button = "Pay Employee", .ID = CInt(Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Min(ID) from Employees where Active=1", Nothing, Dramelio.Data.DataCon.ConnectionString)), .Amount = "4"}}
+                    Click(FindAll(Of Button)(navigator).Single(Function(b) b.Text = payee.Button))
+                    Dim list = Application.OpenForms.Cast(Of Form).SelectMany(Function(f) FindAll(Of SelectorV3)(f)).Distinct().Single(Function(l) l.Visible)
+                    Click(FindAll(Of Button)(list).First(Function(b) Val(b.Tag) = payee.ID))
+                    pay(payee.Amount)
+                Next
+                Assert.Equal(19.5D, paid(drawer))
+                Assert.Empty(Messages)
+                ' The shared entry form is closed, so later tests' screens don't find it in the main window.
+                BasePOSTools.m_SpecialEntry.FindForm().Dispose()
             End Sub)
     End Sub
 

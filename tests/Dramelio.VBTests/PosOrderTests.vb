@@ -136,8 +136,9 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
-    Public Sub CheckIsSettledWithCashAndThenACardSwipedOnThePaymentScreenAfterADeclinedCard()
+    Public Sub CheckIsSettledWithCashAndThenACardWithATipSwipedAfterADeclinedCardAndTheCardIsSettled()
         Run(Sub()
+                Dim tipCard = Dramelio.Payments.PaymentOptionType.TipCard
                 Dim th = Order(3, MenuItem)
                 Press(DirectCast(th.NavigatorBar, Control), "Settle")
                 Dim pay = th.MultiPMTControl
@@ -155,6 +156,7 @@ Public Class PosOrderTests
                 Dim swipe = Sub(track As String)
                                 Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.CreditCard).Name)
                                 amount("6")
+                                CallByName(Named(Of Control)(pay, "txtTipValue"), "Value", CallType.Let, 2D)
                                 For Each ch As Char In track & ChrW(13)
                                     Raise(POSForms.m_GlobalMDIParent, "OnKeyPress", New KeyPressEventArgs(ch))
                                 Next
@@ -171,7 +173,46 @@ Public Class PosOrderTests
                 Assert.True(Messages.Count = 3, String.Join(" | ", Messages))
                 Assert.NotEqual(Dramelio.Order.CaseStatus.Opened, paid.Status)
                 Assert.Equal(4D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.Cash))
-                Assert.Equal(6D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.CreditCard))
+                Dim card = paid.AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Single(Function(p) p.CCardID > 0)
+                Assert.Equal(6D, card.Amount)
+                Assert.Equal(2D, card.Children.Cast(Of Dramelio.Payments.CasePayment).Single(Function(t) t.PaymentOptionID = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(tipCard).PaymentOptionID).Amount)
+
+                ' The approved sale is an authorization, which the settle captures at the gateway.
+                Dim sale = Dramelio.CreditCards.ePaymentLog.GetTxnItem(card.CasePaymentID, Dramelio.CreditCards.ePTransactionType.AUTH_ONLY)
+                Dramelio.CreditCards.ePaymentFunctions.Settle(sale)
+                Dim capture = Dramelio.CreditCards.ePaymentLog.GetTxnItem(card.CasePaymentID, Dramelio.CreditCards.ePTransactionType.PRIOR_AUTH_CAPTURE)
+                Assert.Equal(Dramelio.CreditCards.ResponseType.Approved, capture.ResponseCode)
+                Assert.Equal(6D, capture.Amount)
+                Assert.Equal(Dramelio.ePaymentStatus.Adjusted, New Dramelio.CreditCards.ePaymentLog(sale.ID).Status)
+            End Sub)
+    End Sub
+    <Fact>
+    Public Sub GiftCardPaysPartOfACheck()
+        Run(Sub()
+                Dim giftType = Dramelio.Payments.PaymentOptionType.GiftCard
+                Dim card As New Dramelio.Payments.GiftCard With {.Code = CStr(New Random().Next(100000000, 999999999)), .OpenBalance = 50, .ExpireDate = Today.AddYears(1)}
+                card.Save()
+                Dim th = Order(4, MenuItem)
+                Press(DirectCast(th.NavigatorBar, Control), "Settle")
+                Dim pay = th.MultiPMTControl
+                Dim kp = Named(Of Dramelio.Controls.gKeyPad)(pay, "kp")
+                Press(pay, Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(giftType).Name)
+                ' The card number and then the amount are typed on the keypad, each field touched first.
+                Dim type = Sub(field As Control, value As String)
+                               Click(field)
+                               For Each c In Enumerable.Repeat("BK", field.Text.Length).Concat(value.Select(Function(ch) ch.ToString()))
+                                   KeyOf(Of gKeyboardButton)(kp, c).PerformClick()
+                               Next
+                           End Sub
+                type(Named(Of Control)(pay, "txtCardNo"), card.Code)
+                type(FindAll(Of gLabel)(kp).First(Function(l) l.Visible AndAlso l.Text = kp.Text), "6")
+                Raise(KeyOf(Of gKeyboardButton)(kp, "enter"), "OnClick", EventArgs.Empty)
+
+                Dim paid = th.CurrentJob.AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Single()
+                Assert.Equal(card.GiftCardID, paid.PaymentAccountID)
+                Assert.Equal(6D, paid.Amount)
+                Assert.Equal(4D, th.CurrentJob.NetTotal - th.CurrentJob.AppliedPayments.NetTotalPayment)
+                Assert.Empty(Messages)
             End Sub)
     End Sub
 End Class

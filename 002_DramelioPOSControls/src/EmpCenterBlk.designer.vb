@@ -252,6 +252,7 @@ Partial Class EmpCenterBlk
         'gvclockedin
         '
         Me.gvclockedin.AllowUserToAddRows = False
+        Me.gvclockedin.ContextMenuStrip = Me.mnuTools
         Me.gvclockedin.AllowUserToDeleteRows = False
         Me.gvclockedin.AllowUserToResizeColumns = False
         Me.gvclockedin.AllowUserToResizeRows = False
@@ -298,6 +299,7 @@ Partial Class EmpCenterBlk
         'gvBalances
         '
         Me.gvBalances.AllowUserToAddRows = False
+        Me.gvBalances.ContextMenuStrip = Me.mnuTools
         Me.gvBalances.AllowUserToDeleteRows = False
         Me.gvBalances.AllowUserToResizeColumns = False
         Me.gvBalances.AllowUserToResizeRows = False

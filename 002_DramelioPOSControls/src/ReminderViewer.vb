@@ -21,7 +21,7 @@ Public Class ReminderViewer
         gvItems.ReadOnly = True
         gvItems.AutoGenerateColumns = False
         gvItems.Columns.Add(NewColumn("DueDate", "Due"))
-        gvItems.Columns.Add(NewColumn("Description", "Reminder"))
+        gvItems.Columns.Add(NewColumn("Reminder", "Reminder"))
         btnNew.Text = "New"
         btnNew.Dock = DockStyle.Bottom
         btnNew.Height = 40

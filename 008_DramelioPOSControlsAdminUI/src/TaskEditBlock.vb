@@ -115,7 +115,7 @@ Public Class TaskEditBlock
             If .Count > 0 Then Me.cboGroup.Combo.SelectedIndex = 0
         End With
         Dim emp As New Model.Employees.EmployeeCollection
-        emp.Load("Active=" & 0)
+        emp.Load("Active=" & 1)
         Me.cboAssignedTo.Combo.DataSource = emp
         Me.cboAssignedTo.Combo.DisplayMember = "Name"
         Me.cboAssignedTo.Combo.ValueMember = "ID"

@@ -74,7 +74,6 @@ CategoriesInventoryOnly
     ExpenseAccount
     ARAccount
     InventoryAccount
-    Account_Income
     Credit_Cards
     Liability_Accounts
     Other_Current_Asset_Accounts
@@ -84,7 +83,6 @@ CategoriesInventoryOnly
     PayrollAccounts
     ExpenseCategory
     GiftCategory
-    EmployeeState
     ItemDynamic
     GenericItems
     Locations
@@ -98,6 +96,7 @@ CategoriesInventoryOnly
     vInventoryItemPackage
     ' Other names the screens use for the members above.
     Employee = Employees
+    EmployeeState = Employees
     EmployeeList = Employees
     EmployeesList = Employees
     EmpEditor = Employees
@@ -138,6 +137,7 @@ CategoriesInventoryOnly
     Exptype = ExpenseTypes
     DepositAccount = DepositAccountts
     Deposit_Account = DepositAccountts
+    Account_Income = DepositAccountts
     DepostiAccount = DepositAccountts
     DesposieAccount = DepositAccountts
     Reminder = ReminderDate

@@ -146,6 +146,7 @@ namespace Dramelio.Reminders
             }
         }
         #endregion ReminderName
+        public override string ToString() { return ReminderName; }
         
         #region Frequently
         /// <summary>

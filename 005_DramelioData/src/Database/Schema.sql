@@ -1584,6 +1584,7 @@ INSERT INTO SecuirtyRoleAttributes (RoleID, Action, ObjectCode, Valid, CheckType
     (@RoleID, 11, 'EmployeeComissionReport', 1, 3), (@RoleID, 11, 'InventoryTransfer', 1, 3),
     (@RoleID, 4, 'InventoryTransfer', 1, 3), (@RoleID, 3, 'Bill', 1, 3), (@RoleID, 11, 'Vendor', 1, 3),
     (@RoleID, 17, 'Table', 1, 3), (@RoleID, 17, 'POSPreferences', 1, 3), (@RoleID, 42, 'Archives', 1, 3)
+INSERT INTO SecuirtyRoleAttributes (RoleID, Action, ObjectCode, Valid, CheckType) VALUES (@RoleID, 11, 'Admin', 1, 3)
 GO
 
 -- The payment options a check is settled with, Cash (PaymentType 1) and CreditCard (14), written as
@@ -1656,6 +1657,16 @@ INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (38, 'ViewOtherObjects')
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (39, 'Merge')
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (40, 'SwipingCC')
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (41, 'ChargeCCManualy')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (50, 'ChargeUsingGiftCard')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (51, 'Export')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (52, 'Action')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (53, 'Error')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (54, 'Eror')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (55, 'Exception')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (56, 'FormError')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (57, 'Interface')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (58, 'SystemError')
+INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (59, 'UIError')
 INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (0, 'DinnerInHouse')
 INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (1, 'Bar')
 INSERT INTO TableTypes (EnumValue, DisplayName) VALUES (2, 'ToGo')

@@ -210,6 +210,7 @@ namespace Dramelio.Model.Employees
                 {
                     ID = AccountCollection.CreateObjectAccount(0, Suffix, Name, "0-" + Suffix, DocumentType.Employee, ChartAccountType.PayrollLiability, 0, 0, dcon).AccountID;
                 }
+                else DbTools.ExecuteNonQuery("Update Accounts Set AccountName=@Name Where AccountID=@ID", DataCon.ConnectionString, new IDataParameter[] { new SqlParameter("Name", Name), new SqlParameter("ID", ID) }, dcon);
                 int ret = base.Save(dcon);
                 if (_credentialChanged) SaveCredential(dcon);
                 if (_info != null) _info.Save(ID, ContactInfoType.Employee, AddressType.General, dcon);
@@ -283,6 +284,7 @@ namespace Dramelio.Model.Employees
                 new IDataParameter[] { new SqlParameter("Now", emp.LastLogin), new SqlParameter("ID", found) }, null);
             emp.MarkClean();
             Services._currentUser = emp;
+            Dramelio.Logging.LogItems.Add(emp.Name + " logged in", ActionType.LogIn, found, GADocumentType.Employee);
             Services.RaiseUserLogInEvent(found);
             return emp;
         }

@@ -125,6 +125,7 @@ Partial Class EmpCenterBlk
         '
         'Panel3
         '
+        Me.Panel3.ContextMenuStrip = Me.mnuEditList
         Me.Panel3.Controls.Add(Me.btnEditEmployee)
         Me.Panel3.Controls.Add(Me.btnAdjust)
         Me.Panel3.Controls.Add(Me.btnWriteCheck)

@@ -274,8 +274,8 @@ Public Class EmpCenterBlk
         PreLoad()
 
     End Sub
-    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditEmployee.Click
-        mnuEditList.Show(btnEditEmployee, 0, btnEditEmployee.Height)
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
     End Sub
 
     ''' <summary>

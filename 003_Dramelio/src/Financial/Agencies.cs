@@ -12,19 +12,19 @@ namespace Dramelio.Financial
     public class Agencies : List<Agency>
     {
          /// <summary>
-         /// Condition may carry its own "where" or be a bare predicate, in which case " where " is
-         /// prepended; a blank condition loads without extra filtering. Condition must not be null,
+         /// Condition may carry its own "where" or be a bare predicate, which is joined with " and " to
+         /// the company filter; a blank condition loads with no other filter. Condition must not be null,
          /// since it is trimmed first.
          /// </summary>
          public  void Load( string  Condition)
         {
-            string Query =  "Select * from Agencies and " + Sqls.CompanyConstraint;
+            string Query =  "Select * from Agencies where " + Sqls.CompanyConstraint;
 
 
             if (!string.IsNullOrEmpty(Condition.Trim()))
             {
                 if (Condition.ToLower().IndexOf("where ") == -1)
-                    Query = Query + " where " + Condition;
+                    Query = Query + " and " + Condition;
                 else
                     Query = Query + Condition;
 
@@ -48,8 +48,7 @@ namespace Dramelio.Financial
          public static  Agencies GetAgency(AgencyType Type)
          {
              Agencies AgenciesResult = new Agencies();
-             // The enum is appended by name through its ToString form, not its numeric value.
-             AgenciesResult.Load(" Type=" + Type); 
+             AgenciesResult.Load(" Type=" + (int)Type); 
 
              return AgenciesResult;
 

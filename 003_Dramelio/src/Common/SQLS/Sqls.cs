@@ -204,7 +204,7 @@ namespace Dramelio.Common.SQLS
 
         public static string CompanyConstraint
         {
-            get { return OnlyCompanyConstraint; }
+            get { return " AgencyID In (Select CompanyAccountID From CompaniesAccounts Where" + OnlyCompanyConstraint + ") "; }
         }
     }
 }

@@ -196,7 +196,7 @@ Public Class POSTools
                 ' passed it.
                 result = Payrolleditor.ShowControlInForm("", True)
             Case SelectionListType.AgenciesVendors
-                Dim Agencyeditor As New AgencyBLK(AgencyType.atVendor)
+                Dim Agencyeditor As New AgencyBLK(AgencyType.Payroll)
                 result = Agencyeditor.ShowControlInForm("", True)
                 newitemid = Agencyeditor.Agency.AgencyID
 

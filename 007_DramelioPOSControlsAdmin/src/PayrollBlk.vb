@@ -21,6 +21,8 @@ Public Class PayrollBlk
         ' Rebinding here refreshes the name, frequency and status fields and the item grid through
         ' the Items binding chain. Nothing clears the previous binding when the value is Nothing.
         PayrollBindingSource.DataSource = value
+        ' The designer's member is dropped under Mono while the source above holds only a type.
+        ItemsBindingSource.DataMember = "Items"
       End If
     End Set
   End Property

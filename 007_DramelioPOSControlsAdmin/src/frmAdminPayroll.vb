@@ -54,6 +54,8 @@ Public Class frmAdminPayroll
             m_CrPayroll = value
             If value Is Nothing Then Exit Property
             PayRollsBindingSource.DataSource = value
+            ' The designer's member is dropped under Mono while the list above holds only a type.
+            EmployeesBindingSource.DataMember = "Employees"
 
             ' This re-runs the page setup for the current tab so the buttons and hint match the
             ' new payroll.

@@ -76,17 +76,26 @@ Public Class AdminAccountingTests
     End Function
 
     ''' <summary>
-    ''' A tap on the picker's button of the item.
+    ''' A tap on the button the picker lists for the item.
     ''' </summary>
     Private Shared Sub Pick(ByVal panel As Control, ByVal selector As String, ByVal id As Integer)
-        Part(Of Dramelio.POS.Controls.SelectorBLK)(panel, selector).butn_clicked(New Button With {.Tag = id}, EventArgs.Empty)
+        Raise(Part(Of Dramelio.POS.Controls.SelectorBLK)(panel, selector).Controls.Cast(Of Control).Single(Function(c) Equals(c.Tag, id)), "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>
+    ''' A new cash account of the given kind (drawer, safe box, bank).
+    ''' </summary>
+    Private Shared Function NewSystemAccount(ByVal kind As DefaultAccountType) As Integer
+        Dim acc As New SystemAccount With {.Name = "sys" & Guid.NewGuid.ToString("N").Substring(0, 6), .SysAccountType = kind}
+        acc.Save()
+        Return acc.AccountID
+    End Function
+
     <Fact>
-    Public Sub TransferFundsMovesTheAmountFromOneAccountToTheOtherAndNeedsBothAccounts()
+    Public Sub TransferFundsMovesTheAmountBetweenTwoListedAccountsAndNeedsBothAccounts()
         OnUiThread(Sub()
                 UseDatabase()
-                Dim accFrom As Integer = NewAccount(), accTo As Integer = NewAccount()
+                Dim accFrom As Integer = NewSystemAccount(DefaultAccountType.Safebox), accTo As Integer = NewSystemAccount(DefaultAccountType.BankAccount)
                 Dim blk As New AccDepositBlk
                 Using f As Form = ShowOnForm(blk)
                     ' Only the target picked: the deposit is refused with a message.

@@ -77,4 +77,103 @@ Public Class AdminEmployeeTests
                 Assert.False(saved.IsAuthorized(ActionType.delete, "CaseItem"))
             End Sub)
     End Sub
+    ''' <summary>
+    ''' The item IDs a picker lists, once loaded.
+    ''' </summary>
+    Friend Shared Function Listed(ByVal sel As Dramelio.POS.Controls.SelectorBLK) As List(Of Object)
+        sel.LoadControls()
+        Return sel.Controls.Cast(Of Control).Select(Function(c) c.Tag).ToList
+    End Function
+
+    <Fact>
+    Public Sub EmployeePickersAndTaskAssigneesListTheActiveEmployees()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim active As New Employee With {.Name = "pa" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                active.Save()
+                Dim gone As New Employee With {.Name = "pg" & Guid.NewGuid.ToString("N").Substring(0, 6), .Active = False}
+                gone.Save()
+                Dim sel As New Dramelio.POS.Controls.SelectorBLK With {.Type = Dramelio.POS.UI.SelectionListType.Employee}
+                Dim task As New Dramelio.POS.Controls.Admin.UI.TaskEditBlock
+                Using f As Form = ShowOnForm(sel, task)
+                    Dim ids = Listed(sel)
+                    Assert.Contains(CObj(active.ID), ids)
+                    Assert.DoesNotContain(CObj(gone.ID), ids)
+                    Dim assignees = DirectCast(AdminAccountingTests.Part(Of Dramelio.POS.Controls.LabelComboBox)(task, "cboAssignedTo").Combo.DataSource, EmployeeCollection).Cast(Of Employee).Select(Function(x) x.ID).ToList
+                    Assert.Contains(active.ID, assignees)
+                    Assert.DoesNotContain(gone.ID, assignees)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeWhoseRoleLacksTheAdminRightIsRefusedTheAdminCenter()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim code As String = CStr(New Random().Next(10000, 99999))
+                Dim emp As New Employee With {.Name = "na" & code, .Code = code}
+                emp.Save()
+                Employee.AuthnicateUser(code)
+                Dim nav As New PRINOZO.RightNavigator
+                nav.BuildInterface()
+                Dim shown As String = Nothing
+                Dim t As New Timer With {.Interval = 300}
+                AddHandler t.Tick, Sub()
+                                       t.Stop()
+                                       shown = Dramelio.POS.UI.Forms.GAMsgBox.this.Message
+                                   End Sub
+                t.Start()
+                AdminAccountingTests.AnswerNextMessage("OK")
+                Raise(nav.Controls(0).Controls.Cast(Of Control).Single(Function(b) b.Text = "Admin"), "OnClick", EventArgs.Empty)
+                Assert.Contains("not authorized", shown)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AMessageSentToAnEmployeeIsInThatEmployeesInbox()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim emp As New Employee With {.Name = "mr" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                emp.Save()
+                Dim compose As New Dramelio.POS.Controls.MessageControl
+                Using f As Form = ShowOnForm(compose)
+                    Dim sel = AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(compose, "RecieptSelector")
+                    Listed(sel)
+                    Raise(sel.Controls.Cast(Of Control).Single(Function(c) Equals(c.Tag, emp.ID)), "OnClick", EventArgs.Empty)
+                    AdminAccountingTests.Part(Of TextBox)(compose, "txtSubject").Text = "Shift change"
+                    compose.PreformSaveClose(False)
+                End Using
+                Dim inbox = Dramelio.Messageing.MessageCollection.GetNewMessages(emp.ID)
+                Assert.Contains("Shift change", inbox.Cast(Of Dramelio.Messageing.Message).Select(Function(m) m.Subject))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ALoginIsInTheActivityLog()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim code As String = CStr(New Random().Next(10000, 99999))
+                Dim emp As New Employee With {.Name = "lg" & code, .Code = code}
+                emp.Save()
+                Employee.AuthnicateUser(code)
+                ' The log is written in the background, some ten seconds after the action.
+                Dim logged = Function() CInt(Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Count(*) From LogActions Where UserID=@ID",
+                    New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("ID", emp.ID)}, Dramelio.Data.DataCon.ConnectionString))
+                Dim until As Date = Now.AddSeconds(15)
+                While logged() = 0 AndAlso Now < until
+                    Threading.Thread.Sleep(500)
+                End While
+                Dim viewer As New UserLogViewer
+                Using f As Form = ShowOnForm(viewer)
+                    Dim opt = AdminAccountingTests.Part(Of Dramelio.POS.UI.ReporterOptions)(viewer, "ReporterOptions1")
+                    opt.Type = Dramelio.POS.UI.ReporterOptions.OptionType.Interval
+                    opt.StartDate = Today.AddDays(-1)
+                    opt.EndDate = Today.AddDays(1)
+                    AdminAccountingTests.Part(Of ComboBox)(viewer, "cboActionType").SelectedItem = ActionType.LogIn.ToString
+                    Application.DoEvents()
+                    Dim rows = AdminAccountingTests.Part(Of DataGridView)(viewer, "gvLog").Rows.Cast(Of DataGridViewRow)
+                    Assert.Contains(rows, Function(r) CStr(r.Cells(1).Value) = emp.Name AndAlso CStr(r.Cells(2).Value) = "LogIn")
+                End Using
+            End Sub)
+    End Sub
 End Class

@@ -3,44 +3,62 @@ Imports Dramelio.POS.Controls.Admin
 Imports Xunit
 
 ''' <summary>
-''' A payroll defined (PayrollBlk) and run (frmAdminPayroll) against the SQL Server stand-in.
+''' A payroll defined (PayrollBlk) and run (frmAdminPayroll, from the employee center's payroll menu)
+''' against the SQL Server stand-in.
 ''' </summary>
 <Collection("db")>
 Public Class AdminPayrollTests
 
     <Fact>
-    Public Sub TheChosenPayrollPaysTheHoursWorkedOnceAnAccountIsPicked()
+    Public Sub APayRunFromTheEmployeeCenterPaysTheHoursWorkedByCheckOnceAnAccountIsPicked()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
                 Dim emp = AdminEmployeeTests.EmployeeWhoWorked()
                 Dim def As New PayrollBlk
+                Dim name As String = "weekly" & Guid.NewGuid.ToString("N").Substring(0, 6)
                 Using f As Form = ShowOnForm(def)
                     Dim txt = AdminAccountingTests.Part(Of TextBox)(def, "txtName")
-                    txt.Text = "weekly"
+                    txt.Text = name
                     txt.DataBindings("Text").WriteValue()
                     def.PreformSaveClose(False)
                 End Using
                 PayRollCollection.SetEmployee(emp.ID, def.CrPayroll.PayrollID)
 
-                Dim cash As Integer = AdminAccountingTests.NewAccount()
-                Dim run As New frmAdminPayroll With {.CrPayroll = New Payroll(def.CrPayroll.PayrollID)}
-                run.Show()
-                Dim btnNext = AdminAccountingTests.Part(Of Control)(run, "btnNext")
-                Raise(btnNext, "OnClick", EventArgs.Empty)
-                ' No payment account picked yet: refused with a message, back on the payment page.
-                AdminAccountingTests.AnswerNextMessage("OK")
-                Raise(btnNext, "OnClick", EventArgs.Empty)
-                Assert.Equal(1, AdminAccountingTests.Part(Of TabControl)(run, "tbWizard").SelectedIndex)
+                Dim bank As Integer = AdminAccountingTests.NewAccount()
+                Dim ran As Boolean
+                AdminAccountingTests.WhenShown(Of frmAdminPayroll)(
+                    Sub(run)
+                        Dim btnNext = AdminAccountingTests.Part(Of Control)(run, "btnNext")
+                        Raise(btnNext, "OnClick", EventArgs.Empty)
+                        ' No payment account picked yet: refused with a message, back on the payment page.
+                        AdminAccountingTests.AnswerNextMessage("OK")
+                        Raise(btnNext, "OnClick", EventArgs.Empty)
+                        Assert.Equal(1, AdminAccountingTests.Part(Of TabControl)(run, "tbWizard").SelectedIndex)
 
-                AdminAccountingTests.PickInNextSelector(cash)
-                Raise(AdminAccountingTests.Part(Of Control)(run, "btnSelCash"), "OnClick", EventArgs.Empty)
-                AdminAccountingTests.AnswerNextMessage("OK")
-                Raise(btnNext, "OnClick", EventArgs.Empty)
-                Assert.True(run.IsDisposed)
+                        ' The employee's row of the payment page: paid by check from the bank account.
+                        Dim pmt = AdminAccountingTests.Part(Of DataGridView)(run, "gvPMT")
+                        Dim row = pmt.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, PayRollEmployee).EmployeeID = emp.ID)
+                        Raise(pmt, "OnCellClick", New DataGridViewCellEventArgs(4, row.Index))
+                        AdminAccountingTests.PickInNextSelector(bank)
+                        Raise(AdminAccountingTests.Part(Of Control)(run, "btnSelBank"), "OnClick", EventArgs.Empty)
+                        AdminAccountingTests.AnswerNextMessage("OK")
+                        Raise(btnNext, "OnClick", EventArgs.Empty)
+                        ran = run.IsDisposed
+                    End Sub)
+                Dim center As New Dramelio.POS.Controls.EmpCenterBlk
+                Using f As Form = ShowOnForm(center)
+                    Dim menu = DirectCast(center.Controls.Find("Panel3", True).Single.ContextMenuStrip, ContextMenuStrip)
+                    Dim payrollMenu = menu.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Payroll")
+                    Dim proceed = payrollMenu.DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Proceed Payroll")
+                    proceed.DropDownItems.OfType(Of ToolStripItem).Single(Function(i) i.Text = name).PerformClick()
+                End Using
+                Assert.True(ran)
 
-                Dim paid = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Value From PayrollPayments Where EmployeeID=@ID And PaymentAccount=@Acc",
-                    New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("ID", emp.ID), New System.Data.SqlClient.SqlParameter("Acc", cash)}, Dramelio.Data.DataCon.ConnectionString)
+                Dim args = Function() New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("ID", emp.ID), New System.Data.SqlClient.SqlParameter("Acc", bank)}
+                Dim paid = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Value From PayrollPayments Where EmployeeID=@ID And PaymentAccount=@Acc And CheckID > 0", args(), Dramelio.Data.DataCon.ConnectionString)
                 Assert.Equal(30D, CDec(paid))
+                Dim check = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Value From Checks Where ToAccount=@ID And FromAccount=@Acc", args(), Dramelio.Data.DataCon.ConnectionString)
+                Assert.Equal(30D, CDec(check))
             End Sub)
     End Sub
 End Class

@@ -14,6 +14,8 @@ Public Class ReminderEditBlk
             m_reminder = value
             If Not value Is Nothing Then
                 ReminderBindingSource.DataSource = value
+                ' The designer's member is dropped under Mono while the source above holds only a type.
+                EmployeesBindingSource.DataMember = "Employees"
                 ' FindString matches the enum name as text against the items PreLoad added. With
                 ' no match the index is -1 and nothing is selected.
                 cboFreq.SelectedIndex = cboFreq.FindString(value.Frequently.ToString)

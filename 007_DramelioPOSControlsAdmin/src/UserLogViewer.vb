@@ -183,7 +183,7 @@ Public Class UserLogViewer
     End Sub
 
     Private Sub ReporterOptions1_ParametersChanged(ByVal sender As System.Object, ByVal e As ReportParameters) Handles ReporterOptions1.ParametersChanged
-        If ParentForm Is Nothing OrElse ParentForm.IsDisposed OrElse ParentForm.Visible Then Exit Sub
+        If ParentForm Is Nothing OrElse ParentForm.IsDisposed OrElse Not ParentForm.Visible Then Exit Sub
         LoadReport()
 
     End Sub

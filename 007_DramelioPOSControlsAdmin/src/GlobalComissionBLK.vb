@@ -15,6 +15,8 @@ Public Class GlobalComissionBLK
         ' EmployeesBindingSource is chained to this source through its "Employees" member, so the
         ' employee grid follows the selected plan.
         EmployeeComissionBindingSource.DataSource = gcc
+        ' The designer's member is dropped under Mono while the source above holds only a type.
+        EmployeesBindingSource.DataMember = "Employees"
         EmployeeComissionBindingSource.ResetBindings(False)
 
         'Despliega los empleados

@@ -67,7 +67,7 @@ Public Class RightNavigator
     End Sub
 
     Private Sub btnAdmin_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdmin.Click
-        If Not Services.CurrentUser.IsAuthorized(Dramelio.ActionType.View, "Admin") Then GAMsgBox.ShowMsgbox("You are not authorized to open the Admin center", MsgBoxStyle.Critical) : Return
+        If Not Services.CurrentUser.IsAuthorized(Dramelio.ActionType.View, "Admin") Then GAMsgBox.ShowMsgbox("You are not authorized to open Admin", MsgBoxStyle.Critical) : Return
         PresManager.AdminHome.ShowDialog()
         basePOSPreferences.ResetTimer()
     End Sub

@@ -125,6 +125,7 @@ Partial Class EmpCenterBlk
         '
         'Panel3
         '
+        Me.Panel3.ContextMenuStrip = Me.mnuEditList
         Me.Panel3.Controls.Add(Me.btnEditEmployee)
         Me.Panel3.Controls.Add(Me.btnAdjust)
         Me.Panel3.Controls.Add(Me.btnWriteCheck)
@@ -252,6 +253,7 @@ Partial Class EmpCenterBlk
         'gvclockedin
         '
         Me.gvclockedin.AllowUserToAddRows = False
+        Me.gvclockedin.ContextMenuStrip = Me.mnuTools
         Me.gvclockedin.AllowUserToDeleteRows = False
         Me.gvclockedin.AllowUserToResizeColumns = False
         Me.gvclockedin.AllowUserToResizeRows = False
@@ -298,6 +300,7 @@ Partial Class EmpCenterBlk
         'gvBalances
         '
         Me.gvBalances.AllowUserToAddRows = False
+        Me.gvBalances.ContextMenuStrip = Me.mnuTools
         Me.gvBalances.AllowUserToDeleteRows = False
         Me.gvBalances.AllowUserToResizeColumns = False
         Me.gvBalances.AllowUserToResizeRows = False

@@ -213,7 +213,7 @@ Public Class POSTools
                 ' The price manager makes the new list itself when ItemAdded comes back.
                 result = DialogResult.OK
             Case SelectionListType.AgenciesVendors
-                Dim Agencyeditor As New AgencyBLK(AgencyType.atVendor)
+                Dim Agencyeditor As New AgencyBLK(AgencyType.Payroll)
                 result = Agencyeditor.ShowControlInForm("", True)
                 newitemid = Agencyeditor.Agency.AgencyID
 

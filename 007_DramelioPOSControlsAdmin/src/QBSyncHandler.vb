@@ -26,6 +26,8 @@ Public Class QbSyncHandler
             Return
         End If
         Try
+            ' The last run's progress window goes before the next run starts.
+            Aborting()
             SyncThread = Services.GetNewThread(AddressOf SyncingItems)
             ' Busy is set before Start so the worker's Finally reset cannot run first and leave
             ' the flag stuck at True.
@@ -33,9 +35,8 @@ Public Class QbSyncHandler
             SyncThread.Start()
 
         Catch ex As Exception
-            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
-        Finally
             Aborting()
+            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -62,6 +63,8 @@ Public Class QbSyncHandler
         End If
 
         Try
+            ' The last run's progress window goes before the next run starts.
+            Aborting()
             SyncThread = Services.GetNewThread(AddressOf SyncingClients)
             Busy = True
             SyncThread.Start()
@@ -69,8 +72,6 @@ Public Class QbSyncHandler
         Catch ex As Exception
             Aborting()
             GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
-        Finally
-            Aborting()
         End Try
     End Sub
 
@@ -81,14 +82,15 @@ Public Class QbSyncHandler
         End If
 
         Try
+            ' The last run's progress window goes before the next run starts.
+            Aborting()
             SyncThread = Services.GetNewThread(AddressOf SyncingQBs)
             Busy = True
             SyncThread.Start()
 
         Catch ex As Exception
-            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
-        Finally
             Aborting()
+            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 

@@ -106,8 +106,14 @@ RemoveColumns:
         For x As Integer = 0 To Me.CurrentTableTypes.Length - 1
             icolIndex = x + 2
             ' New columns clone column 1, so they take its style and its "theValue" binding until
-            ' these are reset below.
-            If GV.Columns.Count <= icolIndex Then GV.Columns.Add(GV.Columns(1).Clone)
+            ' these are reset below; a clone can share column 1's header cell and cell style, so
+            ' each gets copies of its own.
+            If GV.Columns.Count <= icolIndex Then
+                Dim col As DataGridViewColumn = GV.Columns(1).Clone
+                col.HeaderCell = New DataGridViewColumnHeaderCell With {.Style = GV.Columns(1).HeaderCell.Style.Clone}
+                col.DefaultCellStyle = GV.Columns(1).DefaultCellStyle.Clone
+                GV.Columns.Add(col)
+            End If
             GV.Columns(icolIndex).HeaderText = GetTableDisplayName(Me.CurrentTableTypes(x))
             GV.Columns(icolIndex).DefaultCellStyle.Font = New Font("Tahoma", 9, FontStyle.Regular)
             GV.Columns(icolIndex).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter

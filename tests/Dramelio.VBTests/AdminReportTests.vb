@@ -59,10 +59,17 @@ Public Class AdminReportTests
         Return rows.SelectMany(Function(o) {CDec(Val(o.theValue)), CDec(Val(o.theValue2))}).ToArray
     End Function
 
+    ''' <summary>The daily summary's employee tab: the logged-in employee's guests and net total.</summary>
+    Private Shared Function EmployeeToday(ByVal home As Control) As Decimal()
+        Dim grid = AdminAccountingTests.Part(Of DataGridView)(home, "gvEmp")
+        Dim o = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject)).SingleOrDefault(Function(x) CInt(x.theType) = Dramelio.Common.Services.CurrentUser.ID)
+        Return If(o Is Nothing, {0D, 0D}, {CDec(Val(o.theValue)), CDec(Val(o.theValue5))})
+    End Function
+
     <Fact>
-    Public Sub TheDailySummaryCountsATicketClosedTodayWithItsSales()
+    Public Sub TheDailySummaryAndItsEmployeeTabCountTicketsClosedTodayWithTheirSales()
         OnUiThread(Sub()
-                AdminAccountingTests.UseDatabase()
+                QuickBooksSyncTests.UseDatabaseWithCharges()
                 Dim item As New LineItem With {.Name = "ds" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 7, .Type = LineItemType.NonInventoryItem}
                 item.Save()
                 Dim home As New Dramelio.POS.Controls.Admin.UI.AdminHomeBLK
@@ -71,17 +78,26 @@ Public Class AdminReportTests
                     home.RefreshReports()
                     WaitFor(Function() grid.Rows.Count = 2)
                     Dim before = ClosedToday(grid)
+                    Dim tabs = AdminAccountingTests.Part(Of TabControl)(home, "FlatTabControl1")
+                    tabs.SelectedIndex = 1
+                    Dim empBefore = EmployeeToday(home)
 
                     Dim tbl As New Dramelio.POS.Tables.Table With {.Name = item.Name, .TableType = Dramelio.POS.Reporting.POSReporter.GetReportTableTypes().First}
                     tbl.Save()
-                    Dim ticket As New Dramelio.Order.JobCase With {.TableID = tbl.TableID}
-                    ticket.Items.Add(item.ID, 0, 2, 14D, False, 0)
-                    ticket.Save()
-                    ticket.SetStatus(Dramelio.Order.CaseStatus.Closed)
+                    For Each qty As Integer In {2, 3}
+                        Dim ticket = Dramelio.POS.Tables.Table.GetNewJob(qty, tbl.TableID, 0, tbl.TableType, Nothing)
+                        ticket.Items.Add(item.ID, 0, qty, 14D, False, 0)
+                        ticket.CheckCharges()
+                        ticket.Save()
+                        ticket.SetStatus(Dramelio.Order.CaseStatus.Closed)
+                    Next
 
+                    tabs.SelectedIndex = 0
                     home.RefreshReports()
                     WaitFor(Function() ClosedToday(grid)(0) <> before(0))
-                    Assert.Equal({before(0) + 1, before(1) + 1, before(2) + 14, before(3) + 14}, ClosedToday(grid))
+                    Assert.Equal({before(0) + 2, before(1) + 2, before(2) + 70, before(3) + 70}, ClosedToday(grid))
+                    tabs.SelectedIndex = 1
+                    Assert.Equal({empBefore(0) + 5, empBefore(1) + 70}, EmployeeToday(home))
                 End Using
             End Sub)
     End Sub

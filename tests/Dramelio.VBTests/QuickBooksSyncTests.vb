@@ -20,6 +20,10 @@ Imports Xunit
 Public Class QuickBooksSyncTests
 
     Public Sub New()
+        UseDatabaseWithCharges()
+    End Sub
+
+    Friend Shared Sub UseDatabaseWithCharges()
         DataCon.ConnectionString = Environment.GetEnvironmentVariable("POS_CONNECTION_STRING")
         Assert.False(String.IsNullOrEmpty(DataCon.ConnectionString), "POS_CONNECTION_STRING is not set")
         Services.ConnectionString = DataCon.ConnectionString
@@ -36,11 +40,6 @@ Public Class QuickBooksSyncTests
             Dim discount As New CaseExpenseType With {.Title = "Discount", .ExpenseCalcFrom = CalculationFromType.NetTotal, .TableTypes = ApplyTableType.All,
                 .Factor = 100, .ExpenseCalcType = CalculationType.Precentage, .ItemType = CaseExpenseItemType.Discount, .SortOrder = 999}
             discount.Save()
-        End If
-        ' ItemSync files items without a category under "Others", which a shop's catalog holds.
-        If DbTools.ExecuteScaller("Select Count(*) from Categories where Name = 'Others'") = 0 Then
-            Dim others As New Category With {.Name = "Others", .Code = "OTH"}
-            others.Save()
         End If
     End Sub
 

@@ -328,7 +328,7 @@ GO
 CREATE TABLE categories (
     ID int NOT NULL PRIMARY KEY,
     Name nvarchar(100) NOT NULL,
-    Code nvarchar(50) NOT NULL,
+    Code nvarchar(50) NULL,
     CategoryStatus int NOT NULL,
     Type int NOT NULL,
     SortOrder int NOT NULL
@@ -1670,20 +1670,25 @@ GO
 -- customer balances (General 6), the register of journal entries (Transactions 126) and the
 -- commissions of the open business day that the day's close shows (Reports 123).
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Tickets', 100, 0, 10,
-    'Select ''Tickets'', Count(C.ID) From CurrentCases C Where C.Status=@CsStatus Union All Select ''Sales'', Sum(CI.Price) From CurrentCaseItems CI Inner Join CurrentCases C On C.ID=CI.CaseID Where C.Status=@CsStatus')
+    'Select ''Tickets'', Count(C.ID) From CurrentCases C Where C.Status=@CsStatus Union All Select ''Sales'', Sum(CI.Price*CI.Qty) From CurrentCaseItems CI Inner Join CurrentCases C On C.ID=CI.CaseID Where C.Status=@CsStatus')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Tickets by table type', 101, 0, 10,
-    'Select ''Tickets'', Count(C.ID) From CurrentCases C Inner Join Tables T On T.TableID=C.TableID Where C.Status=@CsStatus And T.TableType=@TbType Union All Select ''Sales'', Sum(CI.Price) From CurrentCaseItems CI Inner Join CurrentCases C On C.ID=CI.CaseID Inner Join Tables T On T.TableID=C.TableID Where C.Status=@CsStatus And T.TableType=@TbType')
+    'Select ''Tickets'', Count(C.ID) From CurrentCases C Inner Join Tables T On T.TableID=C.TableID Where C.Status=@CsStatus And T.TableType=@TbType Union All Select ''Sales'', Sum(CI.Price*CI.Qty) From CurrentCaseItems CI Inner Join CurrentCases C On C.ID=CI.CaseID Inner Join Tables T On T.TableID=C.TableID Where C.Status=@CsStatus And T.TableType=@TbType')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, CustomField1, CustomField2, SQL) VALUES ('', 'Items status', 9, 0, 12, 'LI.CategoryID', 'W.WareHouseID',
     'Select LI.Name, W.Name Warehouse, dbo.GetItemInventoryCount(LI.ID, W.WareHouseID) Onhand From LineItems LI Cross Join Warehouses W Where LI.Type = 2')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType) VALUES ('', 'Inventory adjustment', 5, 0, 16)
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Sales summary', 1, 0, 13,
-    'Select Count(C.ID) Tickets, Sum(C.GuestCount) Guests, (Select Sum(CI.Price) From CaseItems CI Inner Join CurrentCases X On X.ID=CI.CaseID) Sales From CurrentCases C')
+    'Select Count(C.ID) Tickets, Sum(C.GuestCount) Guests, (Select Sum(CI.Price*CI.Qty) From CaseItems CI Inner Join CurrentCases X On X.ID=CI.CaseID) Sales From CurrentCases C')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Sales by day', 2, 0, 13,
-    'Select Count(Distinct C.ID) Tickets, Sum(CI.Price) Sales, A.BusinessDate From Archives A Inner Join Cases C On C.ArchiveID=A.ArchiveID Inner Join CaseItems CI On CI.CaseID=C.ID Group By A.BusinessDate')
+    'Select Count(Distinct C.ID) Tickets, Sum(CI.Price*CI.Qty) Sales, A.BusinessDate From Archives A Inner Join Cases C On C.ArchiveID=A.ArchiveID Inner Join CaseItems CI On CI.CaseID=C.ID Group By A.BusinessDate')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Customers balance', 6, 0, 14,
     'Select CL.Name Customer, dbo.fnGetAccountActualBalance(CL.ID) Balance From Clients CL')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, DateField, SQL) VALUES ('', 'Register', 126, 0, 7, 'T.TxnDate',
     'Select T.EntryID [#], T.TxnDate, A.AccountName, T.Debit, T.Credit From Txns T Inner Join Accounts A On A.AccountID=T.AccountID')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Commissions', 123, 0, 15,
     'Select E.Name Employee, Sum(CC.Value) Commission From CaseCommissions CC Inner Join Employees E On E.ID=CC.EmployeeID Inner Join CurrentCases C On C.ID=CC.CaseID Group By E.Name')
+GO
+-- The report center offers a report with SQL to its grids, as the report editor marks each report it saves,
+-- and the sales by day also to its charts.
+UPDATE Reports SET IsGridAvaliable = 1 WHERE SQL IS NOT NULL
+UPDATE Reports SET IsChartAvaliable = 1 WHERE Type = 2 AND GroupType = 13
 GO

@@ -586,14 +586,15 @@ Namespace Reporting
                     ReportList(i).theValue3 = GetExpenseValue(LineItemType.SalesTaxItem, ReportList(i).theType, Parms)
                     ReportList(i).theValue4 = GetExpenseValue(LineItemType.ServiceChargeItem, ReportList(i).theType, Parms)
                     ReportList(i).theValue5 = GetExpenseValue(LineItemType.NetTotalItem, ReportList(i).theType, Parms)
+                    ' A payment option the company does not offer counts no payments.
                     Dim PMTID As Integer
-                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.Cash).PaymentOptionID
+                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.Cash), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue6 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.OtherCreditCard).PaymentOptionID
+                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.OtherCreditCard), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue7 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCash).PaymentOptionID
+                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCash), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue8 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard).PaymentOptionID
+                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue9 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
                 Next
             Catch ex As Exception
@@ -1081,7 +1082,7 @@ Namespace Reporting
                     GetCasesReoprt(GetReportTableTypes())
                 Case ReportType.Expenses
                     GetExpensesReport()
-                Case ReportType.Employees
+                Case ReportType.Employees, ReportType.StaffReport
                     GetEmployeesReport()
             End Select
             Return ReportList

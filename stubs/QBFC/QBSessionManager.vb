@@ -98,6 +98,14 @@ Namespace QBFC7Lib
             Next
         End Sub
 
+        ''' <summary>How many list elements and transactions the open company holds.</summary>
+        Public Shared Function HeldRecords() As Integer
+            Dim company = Open("")
+            SyncLock company
+                Return company.Records.Count
+            End SyncLock
+        End Function
+
         ''' <summary>"" opens the company QuickBooks has open (the last one named, at first an empty one).</summary>
         Friend Shared Function Open(qbFile As String) As QBCompany
             SyncLock Companies
@@ -209,7 +217,9 @@ Namespace QBFC7Lib
             rs.Kid("StatusMessage").Value = message
             Dim t As ENResponseType
             rs.Kid("Type").Value = If([Enum].TryParse("rt" & rq.Name.Substring(0, rq.Name.Length - 2) & "Rs", t), CInt(t), -1)
-            If detail IsNot Nothing Then rs.Kids.Add(detail.Renamed("Detail"))
+            ' A late-bound caller sees the detail as the QBFC7Lib interface of its kind (IItemServiceRet, ...), as QuickBooks' own objects show it.
+            Dim kind = AppDomain.CurrentDomain.GetAssemblies().Select(Function(a) a.GetType("QBFC7Lib.I" & If(detail?.Name, ""))).FirstOrDefault(Function(x) x IsNot Nothing)
+            If detail IsNot Nothing Then rs.Kids.Add(detail.Renamed("Detail", kind))
         End Sub
 
         Private Shared Function IsTxn(kind As String) As Boolean
@@ -246,6 +256,9 @@ Namespace QBFC7Lib
                             Case ENMatchCriterion.mcStartsWith : If Not n.StartsWith(v) Then Return False
                             Case Else : If Not n.Contains(v) Then Return False
                         End Select
+                    Case "RefNumberFilter"
+                        Dim n = CStr(r.ValueOf("RefNumber")), v = CStr(f.ValueOf("RefNumber"))
+                        If Not If(CInt(f.ValueOf("MatchCriterion")) = ENMatchCriterion.mcStartsWith, n.StartsWith(v), n.Contains(v)) Then Return False
                 End Select
             Next
             Return True
@@ -320,8 +333,8 @@ Namespace QBFC7Lib
             Return c
         End Function
 
-        Public Function Renamed(newName As String) As QBElement
-            Return New QBElement(newName, True) With {.Value = Value, .Kids = Kids}
+        Public Function Renamed(newName As String, Optional type As Type = Nothing) As QBElement
+            Return New QBElement(newName, True, type) With {.Value = Value, .Kids = Kids}
         End Function
 
         Public Property TypeName As String Implements IRemotingTypeInfo.TypeName
@@ -367,8 +380,9 @@ Namespace QBFC7Lib
             Throw New NotSupportedException(name)
         End Function
 
+        ''' <summary>A response part is shown as the interface asked for, which late-bound callers then see too.</summary>
         Private Shared Function Out(k As QBElement, t As Type) As Object
-            Return If(t.IsInterface, k.Proxy, Convert(k.Value, t))
+            Return If(t.IsInterface, If(k.Response AndAlso t IsNot GetType(IQBBase), k.Renamed(k.Name, t), k).Proxy, Convert(k.Value, t))
         End Function
 
         Private Shared Function Convert(v As Object, t As Type) As Object

@@ -116,6 +116,45 @@ Public Class QuickBooksSyncTests
         Assert.NotEmpty(CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID)))
     End Sub
 
+    ''' <summary>Runs the admin center's "Sync. QuickBooks" to its end.</summary>
+    Private Shared Sub SyncAll()
+        Dramelio.POS.Controls.Admin.QbSyncHandler.StartSyncItems()
+        Assert.True(Dramelio.POS.Controls.Admin.QbSyncHandler.SyncThread.Join(TimeSpan.FromMinutes(2)))
+    End Sub
+
+    <Fact>
+    Public Sub AFullSyncSendsTheShopAndASecondSendsOnlyWhatIsNew()
+        Dim client = NewClient(ClientType.WalkIn)
+        Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 10, .Type = LineItemType.Service}
+        item.Save()
+        Dim table As New Table With {.Name = Unique("t"), .TableType = TableType.DinnerInHouse}
+        table.Save()
+        Dim NewOrder = Function()
+                           Dim o = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, client.ID, Nothing, Nothing)
+                           o.Items.Add(item.ID, 0, 2, False, 0)
+                           o.Save()
+                           Return o
+                       End Function
+        Dim order = NewOrder()
+        Dim bill = order.BillCase()
+        order.AppliedPayments.Add(New Dramelio.Payments.CasePayment(order) With {.CaseID = order.ID, .InvoiceID = bill.ID, .Amount = 20,
+            .PaymentOptionID = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.Cash).PaymentOptionID})
+        order.Save()
+
+        SyncAll()
+        Assert.True(Exported(bill))
+        Assert.Equal("Others", CStr(DbTools.ExecuteScaller("Select C.Name from LineItems I Inner Join Categories C On C.ID=I.CategoryID where I.ID=" & item.ID)))
+        Assert.Matches("^\d+-\d+$", CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)))
+        Assert.Equal(1, CInt(DbTools.ExecuteScaller("Select SyncStatus from Accounts where AccountID=" & client.ID)))
+
+        ' The second run in the same session sends the new invoice alone.
+        Dim held = QBFC7Lib.QBCompany.HeldRecords()
+        Dim bill2 = NewOrder().BillCase()
+        SyncAll()
+        Assert.True(Exported(bill2))
+        Assert.Equal(held + 1, QBFC7Lib.QBCompany.HeldRecords())
+    End Sub
+
     <Fact>
     Public Sub InvoiceRefusedByQuickBooksIsLoggedAndStaysUnexported()
         ' A client of the default type is never sent, so QuickBooks refuses its invoice.

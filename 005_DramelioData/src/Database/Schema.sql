@@ -328,7 +328,7 @@ GO
 CREATE TABLE categories (
     ID int NOT NULL PRIMARY KEY,
     Name nvarchar(100) NOT NULL,
-    Code nvarchar(50) NULL,
+    Code nvarchar(50) NOT NULL,
     CategoryStatus int NOT NULL,
     Type int NOT NULL,
     SortOrder int NOT NULL

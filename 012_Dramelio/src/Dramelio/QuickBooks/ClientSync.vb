@@ -491,7 +491,10 @@ Finished2:
                 If responseMsgSet.ResponseList.GetAt(0).StatusCode <> 0 Then
                     Throw New Exception(responseMsgSet.ResponseList.GetAt(0).StatusMessage)
                 Else
-
+                    ' The client's account is marked synced: the next sync's unsynced clients
+                    ' (ClientCollection.LoadUnSynced) leave it out.
+                    Cl.Account.SyncStatus = Dramelio.Data.Tools.SyncStatus.Synced
+                    Cl.Account.Save()
                     Me.SyncLog &= responseMsgSet.ResponseList.GetAt(0).StatusMessage
                 End If
             End If

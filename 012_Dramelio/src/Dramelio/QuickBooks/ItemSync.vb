@@ -328,11 +328,13 @@ Public Class ItemSync
             Dim DS As DataSet
             RequestSet.ClearRequests()
             ' OtherCat is Shared, so the "Others" category is resolved once per process. It is
-            ' created when the Categories table has no row with that name.
+            ' created when the Categories table has no row with that name, with a code, which a
+            ' category needs.
             If OtherCat.CategoryID = 0 Then
                 DS = Common.Services.FillDataSet("Select ID from Categories where Name = 'Others'", False)
                 If DS.Tables(0).Rows.Count = 0 Then
                     OtherCat.Name = "Others"
+                    OtherCat.Code = "Others"
                     OtherCat.Save()
                 Else
                     OtherCat.Load(DS.Tables(0).Rows(0)("ID"))
@@ -839,6 +841,8 @@ Public Class ItemSync
                 ' SyncLog keeps growing across calls on the same instance.
                 Me.SyncLog = Me.SyncLog & responseMsgSet.ResponseList.GetAt(0).StatusMessage
             ElseIf Not responseMsgSet.ResponseList Is Nothing Then
+                ' The added item's ListID is kept (Save follows), by which the next sync finds it.
+                Me.ListID = CObj(responseMsgSet.ResponseList.GetAt(0).Detail).ListID.GetValue
             End If
 
         Catch ex As System.Exception

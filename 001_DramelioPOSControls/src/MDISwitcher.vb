@@ -32,6 +32,15 @@ Public Class MDISwitcher
         menuMore.Items.Insert(2, New POSStripMenuItem With {.Text = "Review Reports", .Tag = CommonHeaderButtonType.chbtRevivewReports})
         AddHandler menuMore.Items(1).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
         AddHandler menuMore.Items(2).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
+        ' The sales reports by item, category, employee and hour (ItemsReportBlk).
+        For Each rpt In {Tuple.Create("Items Report", CommonHeaderButtonType.ItemsReport), Tuple.Create("Categories Report", CommonHeaderButtonType.CategoryReport),
+                         Tuple.Create("Employees Report", CommonHeaderButtonType.EmployeesReport), Tuple.Create("Hourly Report", CommonHeaderButtonType.HourlyReport)}
+            Dim mi As New POSStripMenuItem With {.Text = rpt.Item1, .Tag = rpt.Item2}
+            AddHandler mi.Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
+            menuMore.Items.Insert(3, mi)
+        Next
+        ' The header's arrow button opens the menu.
+        AddHandler btnDownArrow.Click, Sub(s, e) menuMore.Show(btnDownArrow, New Point(0, btnDownArrow.Height))
         SetProperites(menuMore)
         ' Every login runs ReBuildInterface on this instance. That rebuild also closes the open
         ' forms.

@@ -53,10 +53,14 @@ Public Class MainReportBLK
         ' One column per table type, bound to theValue2 .. theValue9 as in the other totals grids.
         For x As Integer = 0 To Math.Min(types.Length, 8) - 1
             Dim cln As DataGridViewColumn = DirectCast(GV.Columns(1).Clone, DataGridViewColumn)
+            ' A clone can share column 1's header cell and cell style and keep its display place.
+            cln.HeaderCell = New DataGridViewColumnHeaderCell With {.Style = GV.Columns(1).HeaderCell.Style.Clone}
+            cln.DefaultCellStyle = GV.Columns(1).DefaultCellStyle.Clone
             cln.HeaderText = Dramelio.POS.Tables.Tables.GetTableDisplayName(types(x))
             cln.DefaultCellStyle.Font = New Font("Tahoma", 9, FontStyle.Regular)
             cln.DataPropertyName = "theValue" & (x + 2)
             GV.Columns.Add(cln)
+            cln.DisplayIndex = cln.Index
         Next
     End Sub
 End Class

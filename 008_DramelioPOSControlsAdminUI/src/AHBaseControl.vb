@@ -106,13 +106,14 @@ RemoveColumns:
         For x As Integer = 0 To Me.CurrentTableTypes.Length - 1
             icolIndex = x + 2
             ' New columns clone column 1, so they take its style and its "theValue" binding until
-            ' these are reset below; a clone can share column 1's header cell and cell style, so
-            ' each gets copies of its own.
+            ' these are reset below; a clone can share column 1's header cell and cell style and
+            ' keep its display place, so each gets copies of its own and the place after the last.
             If GV.Columns.Count <= icolIndex Then
                 Dim col As DataGridViewColumn = GV.Columns(1).Clone
                 col.HeaderCell = New DataGridViewColumnHeaderCell With {.Style = GV.Columns(1).HeaderCell.Style.Clone}
                 col.DefaultCellStyle = GV.Columns(1).DefaultCellStyle.Clone
                 GV.Columns.Add(col)
+                col.DisplayIndex = icolIndex
             End If
             GV.Columns(icolIndex).HeaderText = GetTableDisplayName(Me.CurrentTableTypes(x))
             GV.Columns(icolIndex).DefaultCellStyle.Font = New Font("Tahoma", 9, FontStyle.Regular)
@@ -144,6 +145,10 @@ RemoveColumns:
         GV.Columns(GV.Columns.Count - 1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         GV.Columns(GV.Columns.Count - 1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         GV.Columns(GV.Columns.Count - 1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        ' The grid is bound again, so its columns read the fields they were given here.
+        Dim src As Object = GV.DataSource
+        GV.DataSource = Nothing
+        GV.DataSource = src
 
     End Sub
 

@@ -815,8 +815,29 @@ Public Class frmAdminHome
         ' Publishes this window as the global admin MDI parent. Each new instance replaces the
         ' previous one in that field.
         POSForms.m_GlobalAdminMDIParent = Me
+        AddHandler MDISwitcher.CommonButtonClicked, AddressOf PrintShownReport
 
     End Sub
+
+    ''' <summary>
+    ''' The navigator's print request opens the report printer on the grids of the panel shown,
+    ''' under the panel's title.
+    ''' </summary>
+    Private Sub PrintShownReport(ByVal sender As Object, ByVal type As CommonHeaderButtonType)
+        If type <> CommonHeaderButtonType.GPrintPreview Then Return
+        Dim shown = Me.MdiChildren.OfType(Of frmAdminChild).FirstOrDefault(Function(c) c.Visible)
+        If shown Is Nothing Then Return
+        Dim prt As New ReportPrinter With {.Grid = Grids(shown).Where(Function(g) g.Visible AndAlso g.Rows.Count > 0).ToArray,
+                                           .Report = New Dramelio.Reports.Report With {.ReportTitle = shown.lblTitle.Text.Trim}}
+        prt.ShowDialog()
+    End Sub
+
+    Private Shared Iterator Function Grids(ByVal ctl As Control) As IEnumerable(Of POSDataGrid)
+        For Each c As Control In ctl.Controls
+            If TypeOf c Is POSDataGrid Then Yield DirectCast(c, POSDataGrid)
+            For Each g In Grids(c) : Yield g : Next
+        Next
+    End Function
 
 #End Region
 End Class

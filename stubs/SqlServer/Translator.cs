@@ -239,7 +239,14 @@ namespace SqlServerStandIn
             switch (q)
             {
                 case QueryParenthesisExpression p: return InferCols(p.QueryExpression);
-                case BinaryQueryExpression b: return InferCols(b.FirstQueryExpression);
+                case BinaryQueryExpression b:
+                    {
+                        // A column whose branches differ in type takes its type from the values (SQL Server takes the higher one).
+                        var ti = InferCols(b.FirstQueryExpression); var other = InferCols(b.SecondQueryExpression);
+                        if (ti != null && other != null && other.Types.Count == ti.Types.Count)
+                            for (int i = 0; i < ti.Types.Count; i++) if (ti.Types[i] != other.Types[i]) ti.Types[i] = null;
+                        return ti;
+                    }
                 case QuerySpecification qs:
                     var list = BuildFrom(qs.FromClause?.TableReferences);
                     from.Add(list);

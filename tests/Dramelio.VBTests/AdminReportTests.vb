@@ -52,11 +52,11 @@ Public Class AdminReportTests
     End Sub
 
     ''' <summary>
-    ''' The daily summary's closed tickets: Tickets then Sales, each all and of the first table type.
+    ''' The daily summary's closed tickets as shown: Tickets then Sales, each in the Total column and
+    ''' in the column of the first table type.
     ''' </summary>
     Private Shared Function ClosedToday(ByVal grid As DataGridView) As Decimal()
-        Dim rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject))
-        Return rows.SelectMany(Function(o) {CDec(Val(o.theValue)), CDec(Val(o.theValue2))}).ToArray
+        Return grid.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) {CDec(Val(r.Cells(1).Value)), CDec(Val(r.Cells(2).Value))}).ToArray
     End Function
 
     ''' <summary>The daily summary's employee tab: the logged-in employee's guests and net total.</summary>
@@ -96,6 +96,7 @@ Public Class AdminReportTests
                     home.RefreshReports()
                     WaitFor(Function() ClosedToday(grid)(0) <> before(0))
                     Assert.Equal({before(0) + 2, before(1) + 2, before(2) + 70, before(3) + 70}, ClosedToday(grid))
+                    Assert.Equal("Total", grid.Columns(1).HeaderText)
                     tabs.SelectedIndex = 1
                     Assert.Equal({empBefore(0) + 5, empBefore(1) + 70}, EmployeeToday(home))
                 End Using

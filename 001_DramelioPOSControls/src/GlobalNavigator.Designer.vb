@@ -304,6 +304,7 @@ Partial Class GlobalNavigator
         Me.GRadioButton5.TabIndex = 4
         Me.GRadioButton5.Text = "  Report Center"
         Me.GRadioButton5.UseVisualStyleBackColor = False
+        Me.GRadioButton5.Visible = False
         '
         'CalculatorBox1
         '

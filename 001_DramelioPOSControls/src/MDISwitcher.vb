@@ -39,8 +39,6 @@ Public Class MDISwitcher
             AddHandler mi.Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
             menuMore.Items.Insert(3, mi)
         Next
-        ' The header's arrow button opens the menu.
-        AddHandler btnDownArrow.Click, Sub(s, e) menuMore.Show(btnDownArrow, New Point(0, btnDownArrow.Height))
         SetProperites(menuMore)
         ' Every login runs ReBuildInterface on this instance. That rebuild also closes the open
         ' forms.
@@ -50,6 +48,12 @@ Public Class MDISwitcher
         tbAllControls.ColumnCount = 5
         tbAllControls.ColumnStyles(4).Width = 70
         tbAllControls.Controls.Add(New InboxButton With {.Dock = DockStyle.Fill}, 4, 0)
+        ' The menu button takes the column after it and opens the header's menu.
+        Dim btnMenu As New POSButton With {.Text = "Menu", .Dock = DockStyle.Fill}
+        AddHandler btnMenu.Click, Sub(s, e) menuMore.Show(btnMenu, New Point(0, btnMenu.Height))
+        tbAllControls.ColumnCount = 6
+        tbAllControls.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 70))
+        tbAllControls.Controls.Add(btnMenu, 5, 0)
         Me.MdiSwitcherPanel1.IsVertical = False
         Dim col1 As Color = Color.FromArgb(178, 211, 255)
         Dim col2 As Color = Color.FromArgb(221, 236, 255)

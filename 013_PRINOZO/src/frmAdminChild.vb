@@ -3,7 +3,8 @@ Imports Dramelio.POS.UI.Forms
 
 ''' <summary>
 ''' The window each panel of the admin center opens in (frmAdminHome.ActivateTabByCtl): a title bar
-''' above the panel, whose Close button leaves the admin center for the home screen.
+''' above the panel, whose Close button leaves the admin center for the home screen and whose Print
+''' button prints the panel's report.
 ''' </summary>
 Public Class frmAdminChild
     Inherits frmMasterChild
@@ -11,10 +12,12 @@ Public Class frmAdminChild
     Public ReadOnly lblTitle As New Label With {.Dock = DockStyle.Top, .Height = 40, .TextAlign = ContentAlignment.MiddleLeft, _
         .Font = New Font("Verdana", 14.25!, FontStyle.Bold), .ForeColor = Color.White, .BackColor = Color.SlateGray}
     Private WithEvents btnClose As New POSButton With {.Dock = DockStyle.Right, .Width = 50, .Text = "X"}
+    Private WithEvents btnPrint As New POSButton With {.Dock = DockStyle.Right, .Width = 80, .Text = "Print"}
 
     Public Sub New()
         MyBase.New()
         lblTitle.Controls.Add(btnClose)
+        lblTitle.Controls.Add(btnPrint)
         Me.Controls.Add(lblTitle)
         Me.FormBorderStyle = FormBorderStyle.None
     End Sub
@@ -26,6 +29,26 @@ Public Class frmAdminChild
         ctl.Dock = DockStyle.Fill
         Me.Controls.Add(ctl)
         ctl.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' The report printer (001) on the panel's grid with the most rows, under the panel's title.
+    ''' </summary>
+    Public Sub PrintReport()
+        Dim prt As New Dramelio.POS.Controls.ReportPrinter With {.Grid = Grids(Me).Where(Function(g) g.Visible AndAlso g.Rows.Count > 0).OrderByDescending(Function(g) g.Rows.Count).Take(1).ToArray,
+                                                               .Report = New Dramelio.Reports.Report With {.ReportTitle = lblTitle.Text.Trim}}
+        prt.ShowDialog()
+    End Sub
+
+    Private Shared Iterator Function Grids(ByVal ctl As Control) As IEnumerable(Of POSDataGrid)
+        For Each c As Control In ctl.Controls
+            If TypeOf c Is POSDataGrid Then Yield DirectCast(c, POSDataGrid)
+            For Each g In Grids(c) : Yield g : Next
+        Next
+    End Function
+
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
+        PrintReport()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click

@@ -820,24 +820,13 @@ Public Class frmAdminHome
     End Sub
 
     ''' <summary>
-    ''' The navigator's print request opens the report printer on the grids of the panel shown,
-    ''' under the panel's title.
+    ''' The navigator's print request prints the report of the panel shown.
     ''' </summary>
     Private Sub PrintShownReport(ByVal sender As Object, ByVal type As CommonHeaderButtonType)
         If type <> CommonHeaderButtonType.GPrintPreview Then Return
         Dim shown = Me.MdiChildren.OfType(Of frmAdminChild).FirstOrDefault(Function(c) c.Visible)
-        If shown Is Nothing Then Return
-        Dim prt As New ReportPrinter With {.Grid = Grids(shown).Where(Function(g) g.Visible AndAlso g.Rows.Count > 0).ToArray,
-                                           .Report = New Dramelio.Reports.Report With {.ReportTitle = shown.lblTitle.Text.Trim}}
-        prt.ShowDialog()
+        If shown IsNot Nothing Then shown.PrintReport()
     End Sub
-
-    Private Shared Iterator Function Grids(ByVal ctl As Control) As IEnumerable(Of POSDataGrid)
-        For Each c As Control In ctl.Controls
-            If TypeOf c Is POSDataGrid Then Yield DirectCast(c, POSDataGrid)
-            For Each g In Grids(c) : Yield g : Next
-        Next
-    End Function
 
 #End Region
 End Class

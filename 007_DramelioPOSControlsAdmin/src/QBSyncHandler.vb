@@ -129,6 +129,8 @@ Public Class QbSyncHandler
             AddHandler QBs.SyncingItem, AddressOf Qb_ItemSync
             BaseString = "Syncing Invoices "
             QBs.SyncQB("1/1/1000", "1/1/1000")
+            ' Invoices QuickBooks refused are mailed to the administrators.
+            If QBs.CasesFailCount > 0 Then QBs.SendAdminMail()
             Return
 
         Catch ex As Exception
@@ -173,6 +175,7 @@ Public Class QbSyncHandler
             prog.lblMainEmployee.Text = "Syncing Invoices  1/" & Qbs.Count
             prog.Show()
             Qbs.SyncQB("1/1/1000", "1/1/1000")
+            If Qbs.CasesFailCount > 0 Then Qbs.SendAdminMail()
             Return
 
         Catch ex As Exception

@@ -115,4 +115,27 @@ Public Class AdminReportTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AReportRowOpenedInTheReportPrinterPrintsAPdfPage()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                ' The company's name heads the page, as after the program's start.
+                Dramelio.POS.UI.basePOSPreferences.Init()
+                ' The CUPS stand-in (stubs/Cups) writes each job as a PDF into ~/PDF.
+                Dim pdfs As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+                Dim Count = Function() If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs, "*.pdf").Length, 0)
+                Dim before As Integer = Count()
+                Dim rows As New DataTable
+                rows.Columns.Add("Name") : rows.Columns.Add("Total", GetType(Decimal))
+                rows.Rows.Add("Sales", 35.25D)
+                Dim grid As New Dramelio.POS.UI.POSDataGrid With {.AutoGenerateColumns = True, .DataSource = rows}
+                Using f As Form = ShowOnForm(grid)
+                    Dim prt As New Dramelio.POS.Controls.ReportPrinter With {.Grid = {grid}, .Report = New Dramelio.Reports.Report With {.ReportTitle = "Daily Summary"}}
+                    Raise(AdminAccountingTests.Part(Of Control)(prt, "btnA4Printer"), "OnClick", EventArgs.Empty)
+                    WaitFor(Function() Count() > before)
+                    Assert.Equal(before + 1, Count())
+                End Using
+            End Sub)
+    End Sub
 End Class

@@ -1687,8 +1687,8 @@ INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, D
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Commissions', 123, 0, 15,
     'Select E.Name Employee, Sum(CC.Value) Commission From CaseCommissions CC Inner Join Employees E On E.ID=CC.EmployeeID Inner Join CurrentCases C On C.ID=CC.CaseID Group By E.Name')
 GO
--- The report center offers a report with SQL to its grids, as the report editor marks each report it saves,
--- and the sales by day also to its charts.
-UPDATE Reports SET IsGridAvaliable = 1 WHERE SQL IS NOT NULL
+-- The report center offers a report with SQL and no parameter to its grids, as the report editor marks each
+-- report it saves, and the sales by day also to its charts.
+UPDATE Reports SET IsGridAvaliable = 1 WHERE SQL IS NOT NULL AND SQL NOT LIKE '%@%'
 UPDATE Reports SET IsChartAvaliable = 1 WHERE Type = 2 AND GroupType = 13
 GO

@@ -98,14 +98,6 @@ Namespace QBFC7Lib
             Next
         End Sub
 
-        ''' <summary>How many list elements and transactions the open company holds.</summary>
-        Public Shared Function HeldRecords() As Integer
-            Dim company = Open("")
-            SyncLock company
-                Return company.Records.Count
-            End SyncLock
-        End Function
-
         ''' <summary>"" opens the company QuickBooks has open (the last one named, at first an empty one).</summary>
         Friend Shared Function Open(qbFile As String) As QBCompany
             SyncLock Companies

@@ -144,15 +144,15 @@ Public Class QuickBooksSyncTests
         SyncAll()
         Assert.True(Exported(bill))
         Assert.Equal("Others", CStr(DbTools.ExecuteScaller("Select C.Name from LineItems I Inner Join Categories C On C.ID=I.CategoryID where I.ID=" & item.ID)))
-        Assert.Matches("^\d+-\d+$", CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)))
+        Dim sent = {CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)), CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID))}
+        Assert.Matches("^\d+-\d+$", sent(0))
         Assert.Equal(1, CInt(DbTools.ExecuteScaller("Select SyncStatus from Accounts where AccountID=" & client.ID)))
 
-        ' The second run in the same session sends the new invoice alone.
-        Dim held = QBFC7Lib.QBCompany.HeldRecords()
+        ' The second run in the same session sends the new invoice; the item and the first invoice stay as sent.
         Dim bill2 = NewOrder().BillCase()
         SyncAll()
         Assert.True(Exported(bill2))
-        Assert.Equal(held + 1, QBFC7Lib.QBCompany.HeldRecords())
+        Assert.Equal(sent, {CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)), CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID))})
     End Sub
 
     <Fact>

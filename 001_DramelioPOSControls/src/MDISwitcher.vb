@@ -32,6 +32,13 @@ Public Class MDISwitcher
         menuMore.Items.Insert(2, New POSStripMenuItem With {.Text = "Review Reports", .Tag = CommonHeaderButtonType.chbtRevivewReports})
         AddHandler menuMore.Items(1).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
         AddHandler menuMore.Items(2).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
+        ' The sales reports by item, category, employee and hour (ItemsReportBlk).
+        For Each rpt In {Tuple.Create("Items Report", CommonHeaderButtonType.ItemsReport), Tuple.Create("Categories Report", CommonHeaderButtonType.CategoryReport),
+                         Tuple.Create("Employees Report", CommonHeaderButtonType.EmployeesReport), Tuple.Create("Hourly Report", CommonHeaderButtonType.HourlyReport)}
+            Dim mi As New POSStripMenuItem With {.Text = rpt.Item1, .Tag = rpt.Item2}
+            AddHandler mi.Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
+            menuMore.Items.Insert(3, mi)
+        Next
         SetProperites(menuMore)
         ' Every login runs ReBuildInterface on this instance. That rebuild also closes the open
         ' forms.
@@ -43,6 +50,12 @@ Public Class MDISwitcher
         tbAllControls.ColumnCount = 5
         tbAllControls.ColumnStyles(4).Width = 70
         tbAllControls.Controls.Add(New InboxButton With {.Dock = DockStyle.Fill}, 4, 0)
+        ' The menu button takes the column after it and opens the header's menu.
+        Dim btnMenu As New POSButton With {.Text = "Menu", .Dock = DockStyle.Fill}
+        AddHandler btnMenu.Click, Sub(s, e) menuMore.Show(btnMenu, New Point(0, btnMenu.Height))
+        tbAllControls.ColumnCount = 6
+        tbAllControls.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 70))
+        tbAllControls.Controls.Add(btnMenu, 5, 0)
         Me.MdiSwitcherPanel1.IsVertical = False
         Dim col1 As Color = Color.FromArgb(178, 211, 255)
         Dim col2 As Color = Color.FromArgb(221, 236, 255)

@@ -26,6 +26,8 @@ Public Class QbSyncHandler
             Return
         End If
         Try
+            ' The last run's progress window goes before the next run starts.
+            Aborting()
             SyncThread = Services.GetNewThread(AddressOf SyncingItems)
             ' Busy is set before Start so the worker's Finally reset cannot run first and leave
             ' the flag stuck at True.
@@ -33,9 +35,8 @@ Public Class QbSyncHandler
             SyncThread.Start()
 
         Catch ex As Exception
-            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
-        Finally
             Aborting()
+            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -62,6 +63,8 @@ Public Class QbSyncHandler
         End If
 
         Try
+            ' The last run's progress window goes before the next run starts.
+            Aborting()
             SyncThread = Services.GetNewThread(AddressOf SyncingClients)
             Busy = True
             SyncThread.Start()
@@ -69,8 +72,6 @@ Public Class QbSyncHandler
         Catch ex As Exception
             Aborting()
             GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
-        Finally
-            Aborting()
         End Try
     End Sub
 
@@ -81,14 +82,15 @@ Public Class QbSyncHandler
         End If
 
         Try
+            ' The last run's progress window goes before the next run starts.
+            Aborting()
             SyncThread = Services.GetNewThread(AddressOf SyncingQBs)
             Busy = True
             SyncThread.Start()
 
         Catch ex As Exception
-            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
-        Finally
             Aborting()
+            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -127,6 +129,8 @@ Public Class QbSyncHandler
             AddHandler QBs.SyncingItem, AddressOf Qb_ItemSync
             BaseString = "Syncing Invoices "
             QBs.SyncQB("1/1/1000", "1/1/1000")
+            ' Invoices QuickBooks refused are mailed to the administrators.
+            If QBs.CasesFailCount > 0 Then QBs.SendAdminMail()
             Return
 
         Catch ex As Exception
@@ -171,6 +175,7 @@ Public Class QbSyncHandler
             prog.lblMainEmployee.Text = "Syncing Invoices  1/" & Qbs.Count
             prog.Show()
             Qbs.SyncQB("1/1/1000", "1/1/1000")
+            If Qbs.CasesFailCount > 0 Then Qbs.SendAdminMail()
             Return
 
         Catch ex As Exception

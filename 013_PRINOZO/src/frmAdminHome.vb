@@ -815,12 +815,22 @@ Public Class frmAdminHome
         ' Publishes this window as the global admin MDI parent. Each new instance replaces the
         ' previous one in that field.
         POSForms.m_GlobalAdminMDIParent = Me
+        AddHandler MDISwitcher.CommonButtonClicked, AddressOf PrintShownReport
 
     End Sub
 
     Private Sub frmAdminHome_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The form's font scaling widens the navigator's host; the host keeps the navigator's width.
         SplitContainer1.Width = SplitContainer1.SplitterDistance + SplitContainer1.SplitterWidth
+    End Sub
+
+    ''' <summary>
+    ''' The navigator's print request prints the report of the panel shown.
+    ''' </summary>
+    Private Sub PrintShownReport(ByVal sender As Object, ByVal type As CommonHeaderButtonType)
+        If type <> CommonHeaderButtonType.GPrintPreview Then Return
+        Dim shown = Me.MdiChildren.OfType(Of frmAdminChild).FirstOrDefault(Function(c) c.Visible)
+        If shown IsNot Nothing Then shown.PrintReport()
     End Sub
 
 #End Region

@@ -20,6 +20,10 @@ Imports Xunit
 Public Class QuickBooksSyncTests
 
     Public Sub New()
+        UseDatabaseWithCharges()
+    End Sub
+
+    Friend Shared Sub UseDatabaseWithCharges()
         DataCon.ConnectionString = Environment.GetEnvironmentVariable("POS_CONNECTION_STRING")
         Assert.False(String.IsNullOrEmpty(DataCon.ConnectionString), "POS_CONNECTION_STRING is not set")
         Services.ConnectionString = DataCon.ConnectionString
@@ -36,11 +40,6 @@ Public Class QuickBooksSyncTests
             Dim discount As New CaseExpenseType With {.Title = "Discount", .ExpenseCalcFrom = CalculationFromType.NetTotal, .TableTypes = ApplyTableType.All,
                 .Factor = 100, .ExpenseCalcType = CalculationType.Precentage, .ItemType = CaseExpenseItemType.Discount, .SortOrder = 999}
             discount.Save()
-        End If
-        ' ItemSync files items without a category under "Others", which a shop's catalog holds.
-        If DbTools.ExecuteScaller("Select Count(*) from Categories where Name = 'Others'") = 0 Then
-            Dim others As New Category With {.Name = "Others", .Code = "OTH"}
-            others.Save()
         End If
     End Sub
 
@@ -115,6 +114,45 @@ Public Class QuickBooksSyncTests
         ' QuickBooks takes an invoice only for a customer it holds.
         Assert.True(Exported(bill), SManager.SyncLog)
         Assert.NotEmpty(CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID)))
+    End Sub
+
+    ''' <summary>Runs the admin center's "Sync. QuickBooks" to its end.</summary>
+    Private Shared Sub SyncAll()
+        Dramelio.POS.Controls.Admin.QbSyncHandler.StartSyncItems()
+        Assert.True(Dramelio.POS.Controls.Admin.QbSyncHandler.SyncThread.Join(TimeSpan.FromMinutes(2)))
+    End Sub
+
+    <Fact>
+    Public Sub AFullSyncSendsTheShopAndASecondSendsOnlyWhatIsNew()
+        Dim client = NewClient(ClientType.WalkIn)
+        Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 10, .Type = LineItemType.Service}
+        item.Save()
+        Dim table As New Table With {.Name = Unique("t"), .TableType = TableType.DinnerInHouse}
+        table.Save()
+        Dim NewOrder = Function()
+                           Dim o = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, client.ID, Nothing, Nothing)
+                           o.Items.Add(item.ID, 0, 2, False, 0)
+                           o.Save()
+                           Return o
+                       End Function
+        Dim order = NewOrder()
+        Dim bill = order.BillCase()
+        order.AppliedPayments.Add(New Dramelio.Payments.CasePayment(order) With {.CaseID = order.ID, .InvoiceID = bill.ID, .Amount = 20,
+            .PaymentOptionID = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.Cash).PaymentOptionID})
+        order.Save()
+
+        SyncAll()
+        Assert.True(Exported(bill))
+        Assert.Equal("Others", CStr(DbTools.ExecuteScaller("Select C.Name from LineItems I Inner Join Categories C On C.ID=I.CategoryID where I.ID=" & item.ID)))
+        Dim sent = {CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)), CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID))}
+        Assert.Matches("^\d+-\d+$", sent(0))
+        Assert.Equal(1, CInt(DbTools.ExecuteScaller("Select SyncStatus from Accounts where AccountID=" & client.ID)))
+
+        ' The second run in the same session sends the new invoice; the item and the first invoice stay as sent.
+        Dim bill2 = NewOrder().BillCase()
+        SyncAll()
+        Assert.True(Exported(bill2))
+        Assert.Equal(sent, {CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)), CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID))})
     End Sub
 
     <Fact>

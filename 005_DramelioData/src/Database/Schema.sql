@@ -1654,10 +1654,6 @@ INSERT INTO CancelationReasons (ReasonName, Description) VALUES ('Wrong item', '
 INSERT INTO CancelationReasons (ReasonName, Description) VALUES ('Guest changed mind', '')
 GO
 
--- The menu item field that the item editor saves with each item (ItemEditBlock: Print On Check).
-INSERT INTO UDF (ObjectCode, AttributeType, Title, SortOrder) VALUES ('LineItem', 1, 'CheckPrint', 0)
-GO
-
 -- Names of the ActionType and TableType values (the user log and the table-type report join them).
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (0, 'Unspesified')
 INSERT INTO ActionTypes (EnumValue, DisplayName) VALUES (1, 'Assign')

@@ -12,13 +12,13 @@ Public Class SpecialEntryBlock
         EmployeeExpense
         VendorExpense
         EditCheck
+        AddEmployeePayment
         AddVendorPayment
         EditEntry
         AddingStop
         EditExpense
         Expense
         NewJob
-        AddEmployeePayment = EmployeeExpense
     End Enum
     Private m_Mode As SpecialEntryMode
 

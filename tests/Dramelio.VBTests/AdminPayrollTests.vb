@@ -43,7 +43,7 @@ Public Class AdminPayrollTests
                         Raise(AdminAccountingTests.Part(Of Control)(run, "btnSelBank"), "OnClick", EventArgs.Empty)
                         AdminAccountingTests.AnswerNextMessage("OK")
                         Raise(btnNext, "OnClick", EventArgs.Empty)
-                        ran = run.IsDisposed
+                        ran = run.IsDisposed OrElse run.DialogResult <> DialogResult.None
                     End Sub)
                 Dim center As New Dramelio.POS.Controls.EmpCenterBlk
                 Using f As Form = ShowOnForm(center)

@@ -44,8 +44,6 @@ Public Class MDISwitcher
         ' forms.
         AddHandler Services.UserLoggedIn, AddressOf EmployeeChanged
         Me.PricelistManagerTSMITEM.Image = My.Resources.PriceManager_48
-        ' The header's menu opens on a right click anywhere on the header.
-        Me.ContextMenuStrip = menuMore
         ' The unread-message button takes the header's last column.
         tbAllControls.ColumnCount = 5
         tbAllControls.ColumnStyles(4).Width = 70

@@ -189,7 +189,7 @@ Public Class AdminTableMapTests
                                         End Try
                                     End Sub
                 tm.Start()
-                header.ContextMenuStrip.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Table Layout").PerformClick()
+                header.menuMore.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Table Layout").PerformClick()
                 Assert.True(col >= 0 AndAlso row >= 0)
                 Assert.Equal(name, saved.Name)
                 Dim renamed As New Dramelio.POS.Tables.Table(saved.TableID)

@@ -33,11 +33,12 @@ Public Class MDISwitcher
         AddHandler menuMore.Items(1).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
         AddHandler menuMore.Items(2).Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
         ' The sales reports by item, category, employee and hour (ItemsReportBlk).
+        Dim at As Integer = 3
         For Each rpt In {Tuple.Create("Items Report", CommonHeaderButtonType.ItemsReport), Tuple.Create("Categories Report", CommonHeaderButtonType.CategoryReport),
                          Tuple.Create("Employees Report", CommonHeaderButtonType.EmployeesReport), Tuple.Create("Hourly Report", CommonHeaderButtonType.HourlyReport)}
             Dim mi As New POSStripMenuItem With {.Text = rpt.Item1, .Tag = rpt.Item2}
             AddHandler mi.Click, Sub(s, e) RaiseButtonClicked(s, CType(s, ToolStripItem).Tag)
-            menuMore.Items.Insert(3, mi)
+            menuMore.Items.Insert(at, mi) : at += 1
         Next
         SetProperites(menuMore)
         ' Every login runs ReBuildInterface on this instance. That rebuild also closes the open

@@ -283,7 +283,8 @@ Public Class CompanyInfoBLK
             End If
 
             If e.NewSelection.GridItemType = GridItemType.Property Then
-
+                ' Values go to e.NewSelection, the row tapped: under Mono the dialog reloads the
+                ' grid (disabling this form refreshes it), which then selects another row.
                 If pgrid.SelectedGridItem.PropertyDescriptor.PropertyType Is GetType(String) Then
                     ' Only plain string properties open the keyboard; a string with its own
                     ' converter, such as a drop-down list, keeps the grid's built-in editor.
@@ -296,7 +297,7 @@ Public Class CompanyInfoBLK
                     End If
 
                     If aFrm.ShowDialog = MsgBoxResult.Ok Then
-                        pgrid.SelectedGridItem.PropertyDescriptor.SetValue(baseInfo, aFrm.Value)
+                        e.NewSelection.PropertyDescriptor.SetValue(baseInfo, aFrm.Value)
                     End If
                 ElseIf pgrid.SelectedGridItem.PropertyDescriptor.PropertyType Is GetType(Integer) Then
                     Dim aFrm As New frmNumEntry()
@@ -314,7 +315,7 @@ Public Class CompanyInfoBLK
                         ' and are reported by the Catch below.
                         aValueStr = Val(aValueStr)
 
-                        pgrid.SelectedGridItem.PropertyDescriptor.SetValue(baseInfo, CInt(aValueStr))
+                        e.NewSelection.PropertyDescriptor.SetValue(baseInfo, CInt(aValueStr))
                     End If
                 ElseIf pgrid.SelectedGridItem.PropertyDescriptor.PropertyType Is GetType(Decimal) Then
                     Dim aFrm As New frmNumEntry()
@@ -330,7 +331,7 @@ Public Class CompanyInfoBLK
                         ' first, so only about 15 significant digits reach the Decimal.
                         aValueStr = Val(aValueStr)
 
-                        pgrid.SelectedGridItem.PropertyDescriptor.SetValue(baseInfo, CDec(aValueStr))
+                        e.NewSelection.PropertyDescriptor.SetValue(baseInfo, CDec(aValueStr))
                     End If
                 End If
                 pgrid.Refresh()

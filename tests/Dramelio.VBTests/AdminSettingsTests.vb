@@ -21,11 +21,19 @@ Public Class AdminSettingsTests
                 thisMachineSettings.RecieptStationID = receipts.StationID
                 Dim blk As New CompanyInfoBLK
                 Using f As Form = ShowOnForm(blk)
-                    ' What a grid edit does: the property's descriptor sets the value.
-                    Dim info As Object = AdminAccountingTests.Part(Of PropertyGrid)(blk, "pgrid").SelectedObject
+                    ' The phone is typed on the keyboard that a tap on its row opens (the dialog's
+                    ' modal loop reloads the grid under Mono); the rest as a grid edit does it.
+                    Dim grid = AdminAccountingTests.Part(Of PropertyGrid)(blk, "pgrid")
+                    Dim info As Object = grid.SelectedObject
                     Dim props = TypeDescriptor.GetProperties(info)
                     Dim showBar As Boolean = Not CBool(props("ShowBarTables").GetValue(info))
-                    props("Phone").SetValue(info, phone)
+                    Dim root As GridItem = grid.SelectedGridItem
+                    While root.Parent IsNot Nothing : root = root.Parent : End While
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.frmKeyboardEntry)(Sub(k)
+                                                                                                 k.Value = phone
+                                                                                                 k.DialogResult = DialogResult.OK
+                                                                                             End Sub)
+                    grid.SelectedGridItem = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).Single(Function(r) r.Label = "Phone")
                     props("ShowBarTables").SetValue(info, showBar)
                     blk.PreformSaveClose(False)
 

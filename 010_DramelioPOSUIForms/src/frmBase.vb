@@ -62,6 +62,9 @@ Public Class frmBase
             End If
 
             MyBase.Show()
+            ' Under Mono a child shown again keeps its old place among the other windows, so bringing it to
+            ' the front alone can leave it behind the current screen; sending it back first makes it move.
+            Me.SendToBack()
             Me.BringToFront()
 
             ' CurrentForm must be read before it is reassigned. PreviousForm changes even for

@@ -181,14 +181,8 @@ Public Class POSTools
                 result = AccEdit.ShowKeyBoardForm
                 newitemid = CType(AccEdit.AccountBindingSource.DataSource, Interfaces.ISystemAccount).Account.AccountID
 
-            Case SelectionListType.SafeBoxes
-                Dim AccEdit As New AccountEditBlk(DefaultAccountType.SafeBox)
-                AccEdit.IsModal = True
-                result = AccEdit.ShowKeyBoardForm
-                newitemid = CType(AccEdit.AccountBindingSource.DataSource, Interfaces.ISystemAccount).Account.AccountID
-
-            Case SelectionListType.BankAccount
-                Dim AccEdit As New AccountEditBlk(DefaultAccountType.BankAccount)
+            Case SelectionListType.SafeBoxes, SelectionListType.BankAccount
+                Dim AccEdit As New AccountEditBlk(If(type = SelectionListType.SafeBoxes, DefaultAccountType.SafeBox, DefaultAccountType.BankAccount))
                 AccEdit.IsModal = True
                 result = AccEdit.ShowKeyBoardForm
                 newitemid = CType(AccEdit.AccountBindingSource.DataSource, Interfaces.ISystemAccount).Account.AccountID

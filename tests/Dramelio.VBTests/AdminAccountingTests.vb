@@ -76,6 +76,16 @@ Public Class AdminAccountingTests
     End Function
 
     ''' <summary>
+    ''' A system account of the type (safe, drawer, bank, expense, ...) under a new name, saved.
+    ''' </summary>
+    Friend Shared Function NewSysAccount(ByVal type As DefaultAccountType) As Dramelio.Interfaces.ISystemAccount
+        Dim acc = Accountant.CreateNewSysAccount(type)
+        acc.Name = type.ToString() & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Accountant.SaveAccount(acc)
+        Return acc
+    End Function
+
+    ''' <summary>
     ''' A tap on the button the picker lists for the item.
     ''' </summary>
     Private Shared Sub Pick(ByVal panel As Control, ByVal selector As String, ByVal id As Integer)

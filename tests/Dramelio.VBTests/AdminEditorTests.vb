@@ -72,9 +72,7 @@ Public Class AdminEditorTests
     Public Sub AnEmptyGridEditorOffersNewAndSavesItsFirstRowADrawer()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
-                Dim safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBox)
-                safe.Name = "safe" & Guid.NewGuid.ToString("N").Substring(0, 6)
-                Accountant.SaveAccount(safe)
+                Dim safe = AdminAccountingTests.NewSysAccount(DefaultAccountType.SafeBox)
                 Dim ed As New BaseGridEditor With {.Type = SelectionListType.CashDrawer}
                 Using f As New Form With {.Size = New Size(900, 600), .ShowInTaskbar = False}
                     f.Controls.Add(ed)
@@ -97,9 +95,7 @@ Public Class AdminEditorTests
     Public Sub TheAccountEditorMakesExpenseAccountsAfterTheListsNewAndSaveAndNew()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
-                Dim shown = Accountant.CreateNewSysAccount(DefaultAccountType.Expense)
-                shown.Name = "ex" & Guid.NewGuid.ToString("N").Substring(0, 6)
-                Accountant.SaveAccount(shown)
+                Dim shown = AdminAccountingTests.NewSysAccount(DefaultAccountType.Expense)
                 Dim blk As New AccountEditBlk(DefaultAccountType.Expense)
                 Using f As Form = ShowOnForm(blk)
                     Dim name = AdminAccountingTests.Part(Of Control)(blk, "txtAccountName")

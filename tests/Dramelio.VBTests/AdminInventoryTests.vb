@@ -17,9 +17,7 @@ Public Class AdminInventoryTests
                 vendor.Save()
                 Dim item As New LineItem With {.Name = "flour" & Guid.NewGuid.ToString("N").Substring(0, 4), .BasePrice = 1, .Type = LineItemType.NonInventoryItem}
                 item.Save()
-                Dim bank = Dramelio.Financial.Accounts.Accountant.CreateNewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
-                bank.Name = "bank" & vendor.Name
-                Dramelio.Financial.Accounts.Accountant.SaveAccount(bank)
+                AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
 
                 Dim blk As New Dramelio.POS.Controls.ReceivedBillBlock(vendor.VendorID, Today)
                 Using f As Form = ShowOnForm(blk)

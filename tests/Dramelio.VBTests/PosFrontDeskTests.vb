@@ -123,14 +123,8 @@ Public Class PosFrontDeskTests
     <Fact>
     Public Sub ExpenseFromTheHomeNavigatorIsPaidFromADrawer()
         Run(Sub()
-                Dim account = Function(type As Dramelio.Financial.Accounts.DefaultAccountType)
-                                  Dim a = Dramelio.Financial.Accounts.Accountant.CreateNewSysAccount(type)
-                                  a.Name = Unique(type.ToString())
-                                  Dramelio.Financial.Accounts.Accountant.SaveAccount(a)
-                                  Return a.AccountID
-                              End Function
-                Dim drawer = account(Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount)
-                If Dramelio.Financial.Accounts.Accountant.accGeneralExpense Is Nothing Then account(Dramelio.Financial.Accounts.DefaultAccountType.GeneralExpense)
+                Dim drawer = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount).AccountID
+                If Dramelio.Financial.Accounts.Accountant.accGeneralExpense Is Nothing Then AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.GeneralExpense)
                 Dim paid = Function(acc As Integer) Dramelio.Data.AConv.ToDecimal(Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Sum(Credit) from Txns where AccountID=@p0", {New System.Data.SqlClient.SqlParameter("p0", acc)}, Dramelio.Data.DataCon.ConnectionString))
                 Dim navigator As New PRINOZO.RightNavigator
                 navigator.BuildInterface()

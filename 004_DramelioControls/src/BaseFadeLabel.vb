@@ -48,6 +48,14 @@ Public Class BaseFadeLabel
     End Property
 
     ''' <summary>
+    ''' Clicks the button from code whether or not it takes the focus (Button.PerformClick clicks
+    ''' only a button that can be selected).
+    ''' </summary>
+    Public Shadows Sub PerformClick()
+        If Me.Enabled AndAlso Me.Visible Then OnClick(EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
     ''' Takes the look of another faded button: its fader settings, colours, font, alignment,
     ''' image and Tag. The text stays.
     ''' </summary>

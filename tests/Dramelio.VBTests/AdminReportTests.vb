@@ -143,4 +143,33 @@ Public Class AdminReportTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnAdminPanelsPreviewShowsItsRowsAndPrintsThemOnTheReceiptPrinter()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Environment.SetEnvironmentVariable("POS_PRINTER_DIR", IO.Path.Combine(IO.Path.GetTempPath(), "rp" & Guid.NewGuid.ToString("N")))
+                Dim receipts As New Station With {.StationName = "rp" & Guid.NewGuid.ToString("N").Substring(0, 6), .PrinterPath = "receipts", .LineWidth = 40}
+                receipts.Save()
+                Dramelio.Common.thisMachineSettings.RecieptStationID = receipts.StationID
+                Dim rows As New DataTable
+                rows.Columns.Add("Name") : rows.Columns.Add("Total", GetType(Decimal))
+                rows.Rows.Add("Sales", 35.25D)
+                Using child As New PRINOZO.frmAdminChild
+                    child.lblTitle.Text = "Daily Summary"
+                    child.SetMaintControl(New Dramelio.POS.UI.POSDataGrid With {.AutoGenerateColumns = True, .DataSource = rows})
+                    child.Show()
+                    Dim shown As String = Nothing
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.ReportPrinterPreview)(
+                        Sub(p)
+                            shown = AdminAccountingTests.Part(Of TextBox)(p, "txtPrint").Text
+                            Raise(AdminAccountingTests.Part(Of Control)(p, "btnA4Printer"), "OnClick", EventArgs.Empty)
+                        End Sub)
+                    ' Returns once the preview's Print has ended it.
+                    child.PreviewReport()
+                    Assert.Contains("35.25", shown)
+                    Assert.Contains("35.25", IO.File.ReadAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("POS_PRINTER_DIR"), "receipts")))
+                End Using
+            End Sub)
+    End Sub
 End Class

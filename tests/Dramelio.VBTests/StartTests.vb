@@ -44,6 +44,9 @@ Public Class StartTests
                 domain.SetData("cs", cs)
                 domain.SetData("again", again)
                 domain.DoCallBack(AddressOf RunStart)
+                ' Mono writes a changed registry key (this till's settings) to disk 3 s after the
+                ' change; the next start's domain reads it from there.
+                Thread.Sleep(3500)
             Next
         Finally
             For i = 0 To If(kept Is Nothing, -1, kept.GetUpperBound(0))

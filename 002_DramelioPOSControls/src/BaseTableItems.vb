@@ -185,6 +185,9 @@ Public Class BaseTableItems
             Oi.Qty = CDec(OI2.Quantity)
             Oi.DisplayName = OI2.itemDesc
             Oi.ExtendedPrice = OI2.Price
+            ' The current guest, as for items from the menu; the kitchen ticket ends a line after
+            ' its guest number.
+            Oi.GuestNumber = ParentHolder.Header.CurrentGuestNumber
             ' Temp items are kept per order: a collection left over from another job, or none at
             ' all, is replaced so open items never mix across orders.
             If ParentHolder.TempCS Is Nothing OrElse ParentHolder.TempCS.CaseID <> Job.ID Then ParentHolder.TempCS = New OrderItems.CaseItemCollection(Job)
@@ -213,6 +216,9 @@ Public Class BaseTableItems
             If SpecialEntryForm Is Nothing OrElse SpecialEntryForm.IsDisposed Then
                 SpecialEntryForm = New Forms.SpecialEntryBlock(Forms.SpecialEntryBlock.SpecialEntryMode.NewJob)
             End If
+            ' The form kept from the last open item was left in AddingStop; each open item starts
+            ' again with the quantity and the stations.
+            SpecialEntryForm.Mode = Forms.SpecialEntryBlock.SpecialEntryMode.NewJob
             SpecialEntryForm.ShowInMDIMaster(False)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)

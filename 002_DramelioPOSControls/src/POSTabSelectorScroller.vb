@@ -270,10 +270,11 @@ Public Class POSTabSelectorScroller
 
     End Sub
     Private Sub EmployeeChanged(ByVal EmpID As Integer)
-
-
-
-
+        ' On the order screen the Open Item button is shown to an employee whose role has the
+        ' Order Items right (Add on CaseItem); the other modes keep their own use of the button.
+        If Mode <> LayoutMode.Normal AndAlso Mode <> LayoutMode.View Then Return
+        If Not Services.IsEmployeeLoggedIn(False) Then Return
+        btnAddSpItem.Visible = Services.CurrentUser.IsAuthorized(ActionType.Add, GetType(CaseItem).Name)
     End Sub
     Public Sub NumButton_Clicked(ByVal sender As Object, ByVal e As System.EventArgs)
         ' A button's text is its quantity, from 1 to 10. Val turns text that is not a number into

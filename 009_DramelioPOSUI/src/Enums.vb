@@ -22,7 +22,7 @@ Public Enum ControlMode
     Normal
     Adding
     Editing
-    Split
+    Split = Editing
     Browse = Normal
     View = Normal
     Regular = Normal

@@ -18,7 +18,7 @@ Public Class SpecialEntryBlock
         AddingStop
         EditExpense
         Expense
-        NewJob
+        NewJob = SpecialItem
     End Enum
     Private m_Mode As SpecialEntryMode
 
@@ -74,6 +74,9 @@ Public Class SpecialEntryBlock
                     lblPayFrom.Visible = False
                     txtCheckNum.Visible = False
                     txtQty.Text = 1
+                    ' Shown again on a form that another mode left with them hidden.
+                    txtQty.Visible = True
+                    lblQty.Visible = True
                     KB.ShowEnter = False
                     FlowStations.Visible = True
                     FlowStations.SelType = SelectionType.Single

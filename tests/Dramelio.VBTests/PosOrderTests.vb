@@ -81,6 +81,52 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
+    Public Sub OpenItemsJoinTheMenuItemsAndGoToTheirStationsTicketAndTheReceipt()
+        Run(Sub()
+                Dim kitchen As New Station With {.StationName = Unique("k"), .PrinterPath = Unique("kitchen"), .LineWidth = 40}
+                kitchen.Save()
+                ' A drawer, as the setup wizard leaves one (the entry form lists the accounts that pay).
+                AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount)
+                Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, 7)
+                Dim th = OpenTable(tbl, "1")
+                ' The program makes the order screen before the login, which shows Open Item to a role
+                ' with the Order Items right (the seeded Administrator's).
+                Assert.NotNull(Dramelio.Model.Employees.Employee.AuthnicateUser("1"))
+                Dim openItem = Named(Of Control)(th, "btnAddSpItem")
+                Assert.True(openItem.Visible)
+                For Each line In {({"2", "Birthday cake", "12.50"}), ({"3", "Candles", "1.50"})}
+                    Click(openItem)
+                    ' Each open item asks for its quantity, text and price, and is added by a tap on its station.
+                    Dim entry = FindAll(Of SpecialEntryBlock)(POSForms.m_GlobalMDIParent).Single(Function(b) b.Visible)
+                    Dim shown = Function(name As String) FindAll(Of Control)(entry).Single(Function(c) c.Visible AndAlso c.Name = name)
+                    shown("txtQty").Text = line(0)
+                    shown("txtComment").Text = line(1)
+                    shown("txtPrice").Text = line(2)
+                    Click(FindAll(Of gRadioButton)(shown("FlowStations")).Single(Function(r) CInt(r.Tag) = kitchen.StationID))
+                Next
+                ' A menu item picked next joins the open items.
+                Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryID = MenuSide.CategoryID))
+                Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemID = MenuSide.ID))
+                Dim saved = Send(th)
+
+                Dim special = Station.GetDefaultItem(kitchen.StationID).ID
+                Assert.Equal({"Birthday cake", "Candles"}, saved.Items.Cast(Of Dramelio.Order.OrderItems.CaseItem).Where(Function(i) i.LineItemID = special).Select(Function(i) i.DisplayName))
+                Assert.Equal(2 * 12.5D + 3 * 1.5D + 4D, saved.NetTotal)
+                ' The kitchen ticket lists each open item once, on its own line with its guest.
+                Dim ticket = IO.File.ReadAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("POS_PRINTER_DIR"), kitchen.PrinterPath))
+                For Each name In {"Birthday cake", "Candles"}
+                    Assert.Equal(ticket.IndexOf(name & " -G#1"), ticket.LastIndexOf(name))
+                Next
+                Click(ButtonOf(tbl))
+                Press(DirectCast(th.NavigatorBar, Control), "Print")
+                Dim receipt = IO.File.ReadAllText(IO.Directory.GetFiles(Environment.GetEnvironmentVariable("POS_PRINTER_DIR"), "receipts*").Single())
+                Assert.Contains("Birthday cake", receipt)
+                Assert.Contains("Candles", receipt)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SplitMovesALineToASecondCheckAndMergeTakesInAnotherTablesCheck()
         Run(Sub()
                 Dim item = MenuItem

@@ -59,7 +59,7 @@ namespace Dramelio.Catalog
 			unCategoriezedItems = null;
 
 			// Builds one category per distinct non-zero CategoryID, in first-seen order of the
-			// case items.
+			// case items, and one Untitled category for all the items without one.
 			for (int i = 0; i <= _CaseItems.Count - 1; i++)
 			{
 				CaseItem item = _CaseItems[i];
@@ -67,7 +67,7 @@ namespace Dramelio.Catalog
 				{
 					this.Add(item.CategoryID);
 				}
-				else
+				else if (unCategoriezedItems == null)
 				{
 					unCategoriezedItems = new CaseCategory(this);
 					unCategoriezedItems.Name = "Untitled";

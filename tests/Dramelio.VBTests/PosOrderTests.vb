@@ -94,10 +94,11 @@ Public Class PosOrderTests
                 Assert.NotNull(Dramelio.Model.Employees.Employee.AuthnicateUser("1"))
                 Dim openItem = Named(Of Control)(th, "btnAddSpItem")
                 Assert.True(openItem.Visible)
+                Dim entry As SpecialEntryBlock = Nothing
                 For Each line In {({"2", "Birthday cake", "12.50"}), ({"3", "Candles", "1.50"})}
                     Click(openItem)
                     ' Each open item asks for its quantity, text and price, and is added by a tap on its station.
-                    Dim entry = FindAll(Of SpecialEntryBlock)(POSForms.m_GlobalMDIParent).Single(Function(b) b.Visible)
+                    entry = FindAll(Of SpecialEntryBlock)(POSForms.m_GlobalMDIParent).Single(Function(b) b.Visible)
                     Dim shown = Function(name As String) FindAll(Of Control)(entry).Single(Function(c) c.Visible AndAlso c.Name = name)
                     shown("txtQty").Text = line(0)
                     shown("txtComment").Text = line(1)
@@ -123,6 +124,8 @@ Public Class PosOrderTests
                 Assert.Contains("Birthday cake", receipt)
                 Assert.Contains("Candles", receipt)
                 Assert.Empty(Messages)
+                ' Its window is closed: other tests look for their own entry form in the main window.
+                entry.ParentForm.Dispose()
             End Sub)
     End Sub
 

@@ -89,9 +89,10 @@ Public Class PosOrderTests
                 AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount)
                 Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, 7)
                 Dim th = OpenTable(tbl, "1")
-                ' The program makes the order screen before the login, which shows Open Item to a role
-                ' with the Order Items right (the seeded Administrator's).
-                Assert.NotNull(Dramelio.Model.Employees.Employee.AuthnicateUser("1"))
+                ' The program makes the order screen before the login, whose UserLoggedIn shows Open Item
+                ' to a role with the Order Items right (the seeded Administrator's). Only this screen's
+                ' catalog is told here: the other tests' screens belong to other threads.
+                GetType(POSTabSelectorScroller).GetMethod("EmployeeChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(th.MenusSelector, {1})
                 Dim openItem = Named(Of Control)(th, "btnAddSpItem")
                 Assert.True(openItem.Visible)
                 Dim entry As SpecialEntryBlock = Nothing

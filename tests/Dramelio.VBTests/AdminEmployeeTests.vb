@@ -117,7 +117,8 @@ Public Class AdminEmployeeTests
                 Dim nav As New PRINOZO.RightNavigator
                 nav.BuildInterface()
                 Dim shown As String = Nothing
-                Dim t As New Timer With {.Interval = 300}
+                ' Read before the box is answered (both wait for the box's modal loop).
+                Dim t As New Timer With {.Interval = 100}
                 AddHandler t.Tick, Sub()
                                        t.Stop()
                                        shown = Dramelio.POS.UI.Forms.GAMsgBox.this.Message

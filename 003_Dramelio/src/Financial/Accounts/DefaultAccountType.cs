@@ -59,7 +59,7 @@ namespace Dramelio.Financial.Accounts
         CreditcardsMachine = CCMachineAccount, MerchantService = CCMachineAccount, COGS = CostOfGoods,
         COSTOFGOODSSOLD = CostOfGoods, Cost_of_Sales = CostOfGoods, INVENTORY_ASSETS = InventoryAssets,
         SALES_TAX = SalesTaxPayable, Accounts_Receivable = Receivable, CashAccount = Cash, Bank = BankAccount,
-        BankAccounts = BankAccount, CreditCard = ComapnyCreditCardAccount, Credit_Card = ComapnyCreditCardAccount,
+        BankAccounts = BankAccount, CreditCard = CCMachineAccount, Credit_Card = CCMachineAccount,
         daCreditcardAccount = ComapnyCreditCardAccount, Expense = GeneralExpense, Expences = GeneralExpense,
         ExpensAccount = GeneralExpense, ExpensesAccount = GeneralExpense, ExpensesAccounts = GeneralExpense,
         ExpensesType = GeneralExpense, daExpenses = GeneralExpense, Asset = 55, daAssetsAccounts = Asset,

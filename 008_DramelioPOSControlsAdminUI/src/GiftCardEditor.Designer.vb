@@ -394,7 +394,7 @@ Partial Class GiftCardEditor
         'txtAmount
         '
         Me.txtAmount.BackColor = System.Drawing.Color.Maroon
-        Me.txtAmount.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.GiftCardBindingSource, "OpenBalance", True))
+        Me.txtAmount.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.GiftCardBindingSource, "Balance", True))
         Me.txtAmount.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtAmount.FocussedColor = System.Drawing.Color.Wheat
         Me.txtAmount.FocussedForeColor = System.Drawing.Color.Navy

@@ -111,7 +111,7 @@ Public Class GiftCardEditor
                 .Code = txtCardCode.Value
             End If
 
-            .OpenBalance = txtAmount.Value
+            .Balance = txtAmount.Value
             .MaxUsageDaily = txtLimitDaily.Value
             .MaxUsageWeekly = txtLimitWeekly.Value
             .MaxUsageMonthly = txtLimitMonthly.Value

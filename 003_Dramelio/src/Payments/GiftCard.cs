@@ -79,6 +79,25 @@ namespace Dramelio.Payments
         public virtual DateTime ExpireDate { get; set; }
         #endregion
 
+        /// <summary>
+        /// What is left on the card: the open balance less what has been paid with it. Setting it
+        /// sets the open balance that leaves this much.
+        /// </summary>
+        [XmlIgnore]
+        public virtual decimal Balance
+        {
+            get { return OpenBalance - Used; }
+            set { OpenBalance = value + Used; }
+        }
+
+        /// <summary>
+        /// What has been paid with the card, nothing for a card not saved yet.
+        /// </summary>
+        private decimal Used
+        {
+            get { return GiftCardID == 0 ? 0 : UsedSince(DateTime.MinValue, null); }
+        }
+
         #region Methods
         private bool Load(string column, object value)
         {

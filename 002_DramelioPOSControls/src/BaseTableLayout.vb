@@ -327,7 +327,7 @@ Partial Public Class BaseTableLayout
 
 
             If [this].MultiPMTControl.CreateNew Then
-                NavigatorBar.NewTable(Me, New EventArgs)
+                [this].NavigatorBar.NewTable(Me, New EventArgs)
             End If
         Catch ex As Exception
             UI.Forms.GAMsgBox.ShowMsgbox(ex)
@@ -337,6 +337,8 @@ Partial Public Class BaseTableLayout
         [this].MultiPMTControl.Dock = DockStyle.Fill
 
         [this].MultiPMTControl.CreateNew = CreateNew
+        ' Removing before adding keeps a single handler, however often settlement is opened.
+        RemoveHandler [this].MultiPMTControl.SaveClose, AddressOf MultiPMT_SaveClose
         AddHandler [this].MultiPMTControl.SaveClose, AddressOf MultiPMT_SaveClose
         ' The block is added to Controls only once, however often settlement is opened.
         If Not Me.Controls.Contains([this].MultiPMTControl) Then

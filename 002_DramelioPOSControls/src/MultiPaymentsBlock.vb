@@ -559,13 +559,15 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
     End Sub
 
     ''' <summary>
-    ''' Embedded mode hands off to the parent. Otherwise the hosting form is hidden with OK before
-    ''' any drawer or change window appears.
+    ''' Embedded mode hides the block (its card reader then leaves swipes to the order screen's) and
+    ''' hands off to the parent, whose SaveClose handler goes back and prints the check. Otherwise
+    ''' the hosting form is hidden with OK before any drawer or change window appears.
     ''' </summary>
     Private Sub GoBack()
         If ParentController.UseMultiPMTControl Then
             ParentController.ShowPaymentComplete()
-            ParentController.GoBack()
+            Me.Hide()
+            RaiseSaveClose(Me, False)
 
 
         Else
@@ -711,8 +713,8 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
     End Sub
 
     ''' <summary>
-    ''' The case is updated first. Finish closes only when the balance is exactly 0, otherwise it
-    ''' cancels; RaiseSaveClose runs either way.
+    ''' The case is updated first. Finish closes only when the balance is exactly 0 (GoBack raises
+    ''' SaveClose), otherwise it cancels and raises SaveClose.
     ''' </summary>
     Private Sub btnFinish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinish.Click
         ParentController.UpdateCase(False)
@@ -722,9 +724,8 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
         Else
             CancelChanges()
 
-
+            RaiseSaveClose(Me, False)
         End If
-        RaiseSaveClose(Me, False)
 
     End Sub
 

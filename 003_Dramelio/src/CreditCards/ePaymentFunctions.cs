@@ -149,13 +149,13 @@ namespace Dramelio.CreditCards
         }
 
         /// <summary>
-        /// Voids the card transaction for ActualAmount, then marks the case payment voided and
-        /// reopens the case if it is not already open.
+        /// Voids the card transaction for ActualAmount, then marks the case payment and its tips
+        /// voided and reopens the case if it is not already open.
         /// </summary>
         public static ePaymentLog Void(CasePayment CPMT)
         {
-            // Runs first because it may save a new case payment and attach a stub parent case
-            // before the checks below read them.
+            // Runs first because it may save a new case payment and load its parent case before
+            // the checks below read them.
             CheckPMTValidity(CPMT, CPMT.InvoiceID);
             IJobCase parentCase = CPMT.ParentCase;
             if (parentCase == null)
@@ -196,6 +196,7 @@ namespace Dramelio.CreditCards
             // even if reopening the case fails.
             CPMT.Status = ObjectStatus.Voided;
             CPMT.UpdateField("Status", AConv.ToInt(ObjectStatus.Voided));
+            foreach (CasePayment tip in CPMT.Children) tip.UpdateField("Status", AConv.ToInt(ObjectStatus.Voided));
             if (CPMT.ParentCase.Status != CaseStatus.Opened)
             {
                 // Changing the log status and reopening the case share one transaction; a failure
@@ -441,7 +442,7 @@ namespace Dramelio.CreditCards
         }
 
         /// <summary>
-        /// Rejects zero amounts. Attaches a stub parent case when none is loaded, and saves a case
+        /// Rejects zero amounts. Loads the parent case when none is attached, and saves a case
         /// payment that has no ID yet so later steps can use its ID.
         /// </summary>
         private static void CheckPMTValidity(CasePayment CPMT, int InvID)
@@ -453,7 +454,7 @@ namespace Dramelio.CreditCards
             IJobCase parentCase = CPMT.ParentCase;
             if (parentCase == null)
             {
-                CPMT._ParentCase = new JobCase { ID = CPMT.CaseID };
+                CPMT._ParentCase = JobCaseDataSource.Load(CPMT.CaseID);
             }
             if (CPMT.CasePaymentID == 0)
             {

@@ -123,6 +123,12 @@ Public Class JobPMTAppliedList
                 pmttype = PaymentOptionType.CashTips
             End If
             tip.PaymentOptionID = PaymentOptionCollection.GetPaymentOption(pmttype).PaymentOptionID
+            ' A card tip is charged with its payment: the card is authorized again for both, and the
+            ' tip kept as the payment's child (AdjustCCTips). Other tips take no charge.
+            If args.CCard IsNot Nothing Then
+                pmt.AdjustCCTips(tip.Amount)
+                Return
+            End If
             Call CheckCharge(tip, Nothing, Nothing)
             If args.GFCard IsNot Nothing Then tip.PaymentAccountID = args.GFCard.GiftCardID
             pmt.Children.Add(tip)

@@ -346,9 +346,9 @@ namespace Dramelio.CreditCards
         }
 
         /// <summary>
-        /// Captures ActualAmount, without the tip allowance, for settlement. If the capture is
-        /// declined, the user is asked whether to continue; Yes still marks the log adjusted, any
-        /// other answer throws.
+        /// Captures ActualAmount and the card tips of its payment (TipsAmount), without the tip
+        /// allowance, for settlement. If the capture is declined, the user is asked whether to
+        /// continue; Yes still marks the log adjusted, any other answer throws.
         /// </summary>
         public static void Settle(ePaymentLog p)
         {
@@ -356,7 +356,7 @@ namespace Dramelio.CreditCards
             {
                 ePaymentLog adjustmentItem = p.GetAdjustmentItem(p.ActualAmount);
                 adjustmentItem.Type = ePTransactionType.PRIOR_AUTH_CAPTURE;
-                adjustmentItem.Amount = p.ActualAmount;
+                adjustmentItem.Amount = p.ActualAmount + p.TipsAmount;
                 adjustmentItem.CasePaymentID = p.CasePaymentID;
                 adjustmentItem.Requesting();
                 if (adjustmentItem.ResponseCode != ResponseType.Approved)

@@ -3,6 +3,7 @@ using System.Collections.Specialized;
 using System.ComponentModel;
 using System.Data;
 using System.Data.SqlClient;
+using System.Linq;
 using System.Net;
 using System.Text;
 using System.Xml.Serialization;
@@ -12,6 +13,7 @@ using Dramelio.Data.Attributes;
 using Dramelio.Data.Common;
 using Dramelio.Data.Tools;
 using Dramelio.Interfaces;
+using Dramelio.Payments;
 
 namespace Dramelio.CreditCards
 {
@@ -145,6 +147,16 @@ namespace Dramelio.CreditCards
         public virtual CreditCard CreditCard
         {
             get { return _CreditCard ?? (_CreditCard = new CreditCard(CreditCardID)); }
+        }
+
+        /// <summary>
+        /// The card tips put on the payment this log charges (its active card tip children), which
+        /// are captured with it.
+        /// </summary>
+        [Browsable(false), XmlIgnore]
+        public virtual decimal TipsAmount
+        {
+            get { return CasePaymentID == 0 ? 0 : new CasePayment(CasePaymentID).Children.Cast<CasePayment>().Where(t => t.Status == ObjectStatus.Active && t.PaymentType == PaymentOptionType.TipCard).Sum(t => t.Amount); }
         }
         #endregion
 

@@ -228,8 +228,9 @@ namespace Dramelio.Payments
         }
 
         /// <summary>
-        /// Puts a tip on this card payment: the tip is charged on the same card and kept as a
-        /// card tip child payment, whose amount is replaced by a later adjustment.
+        /// Puts a tip on this card payment: the card is authorized again for the payment and the
+        /// tip, which the settle captures, and the tip is kept as a card tip child payment, whose
+        /// amount is replaced by a later adjustment.
         /// </summary>
         public virtual void AdjustCCTips(decimal TipAmount)
         {
@@ -239,7 +240,7 @@ namespace Dramelio.Payments
             PaymentOption tipOption = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard);
             if (tipOption == null)
                 throw new Exception("The Credit Card Tips option is not avaliable , inform the adminstrator if you want to you use that feature ");
-            ePaymentFunctions.Recharge(this, TipAmount);
+            ePaymentFunctions.RechargeWzAdjusting(this, Amount + TipAmount);
             CasePayment tip = Children.Cast<CasePayment>().FirstOrDefault(p => p.PaymentOptionID == tipOption.PaymentOptionID);
             if (tip == null)
             {

@@ -33,7 +33,7 @@ Public Class PaymentCalculator
                 CC.ClientID = Job.ClientID
                 CC.Save()
             End If
-            Dim pmt As CasePayment = AddPayment(CaseID, InvoiceID, Job, NetCCPayment, PaymentOptionType.OtherCreditCard)
+            Dim pmt As CasePayment = AddPayment(CaseID, InvoiceID, Job, NetCCPayment, PaymentOptionType.CreditCard)
             Dim rs As ePaymentLog = pmt.ChargeCard(CC, InvoiceID, TxnType)
             If rs.ResponseCode <> ResponseType.Approved Then
                 Job.AppliedPayments.Remove(pmt)

@@ -96,6 +96,9 @@ Public Class TableHolder4
 
         Me.WaitSignBlock.Visible = False
         Me.TextKeyEntry.Invalidate()
+        ' The order screen's card reader, behind its panels, takes the swipes typed into the window.
+        CardReader1.Visible = True
+        CardReader1.SendToBack()
     End Sub
 
     Public Sub New(ByVal nJob As POSOrder)
@@ -128,6 +131,10 @@ Public Class TableHolder4
 
     End Sub
     Private Sub TableHolder4_Invalidated(ByVal sender As Object, ByVal e As System.Windows.Forms.InvalidateEventArgs) Handles MyBase.Invalidated
+    End Sub
+    Private Sub TableHolder4_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        ' Shown in its window, the card reader takes the window's keys (it hooks them when invalidated).
+        If Visible Then CardReader1.Invalidate()
     End Sub
     Private Sub TableHolder4_RefrehTableName(ByVal sender As Object, ByVal eJob As Dramelio.POS.Tables.POSOrder) Handles Me.RefrehTableName
         JHeader1.RefreshInfo()
@@ -394,6 +401,8 @@ Public Class TableHolder4
     ''' there too, so card data is not held past this handler.
     ''' </summary>
     Private Sub CardReader1_CardSwiped(ByVal source As String, ByVal e As Dramelio.Controls.CardReaderEventArgs) Handles CardReader1.CardSwiped
+        ' A swipe on the payment screen is its own reader's, which may have closed the check already.
+        If MultiPMTControl.Visible OrElse CurrentJob.Status <> CaseStatus.Opened Then Return
         Try
             Enabled = False
             lblError.Text = "Processing Please Wait "
@@ -479,9 +488,10 @@ Public Class TableHolder4
             Else
                 CurrentJob.SetStatus(CaseStatus.Closed, "", Nothing)
             End If
-            ' The form closes with OK before the drawer opens and the change screen appears.
+            ' The screen goes back to the tables with OK before the drawer opens and the change
+            ' screen appears.
             Me.ParentForm.DialogResult = DialogResult.OK
-            Me.ParentForm.Hide()
+            GoBack()
 
 
             If payItem.CashPayment > 0 Or payItem.CreditPayment > 0 Then
@@ -565,6 +575,7 @@ Public Class TableHolder4
     ''' Cancelling leaves e.ExpirationDate unchanged.
     ''' </summary>
     Private Sub CardReader1_NeedData(ByVal sender As Object, ByVal e As Dramelio.Controls.CardReaderDataNeededEventArgs) Handles CardReader1.NeedData
+        If MultiPMTControl.Visible Then Return
         Dim dblk As New CreditCardDataEntry
         If dblk.ShowControlInForm() = DialogResult.OK Then
             Dim currentYr = CInt(dblk.cboYear.SelectedText)

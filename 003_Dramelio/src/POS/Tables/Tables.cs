@@ -58,14 +58,15 @@ namespace Dramelio.POS.Tables
         }
 
         /// <summary>
-        /// One entry per table with cases open (or waiting for approval) on it, holding only the
-        /// table's ID and those cases.
+        /// One entry per table with cases open (or waiting for approval, or for a card's signed
+        /// slip) on it, holding only the table's ID and those cases.
         /// </summary>
         public static Tables GetOpenTables()
         {
             Tables tables = new Tables();
-            using (IDataReader reader = DbTools.ExecuteReader("Select TableID , ID , Status from CurrentCases where Status In (@Opened , @Waiting) Order By TableID , ID",
-                new IDataParameter[] { new SqlParameter("Opened", (object)(int)CaseStatus.Opened), new SqlParameter("Waiting", (int)CaseStatus.WaitingForApproval) },
+            using (IDataReader reader = DbTools.ExecuteReader("Select TableID , ID , Status from CurrentCases where Status In (@Opened , @Waiting , @CardWait) Order By TableID , ID",
+                new IDataParameter[] { new SqlParameter("Opened", (object)(int)CaseStatus.Opened), new SqlParameter("Waiting", (int)CaseStatus.WaitingForApproval),
+                    new SqlParameter("CardWait", (int)CaseStatus.CreditCardWait) },
                 DataCon.ConnectionString))
                 while (reader.Read())
                 {

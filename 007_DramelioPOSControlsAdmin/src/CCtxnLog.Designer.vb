@@ -21,6 +21,7 @@ Partial Class CCtxnLog
         Me.rptOptions = New ReporterOptionsV2
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
         Me.Panel1 = New System.Windows.Forms.Panel
+        Me.btnSettleBatch = New Dramelio.POS.UI.POSButton
         Me.btnSettle = New Dramelio.POS.UI.POSButton
         Me.btnVoid = New Dramelio.POS.UI.POSButton
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
@@ -138,7 +139,7 @@ Partial Class CCtxnLog
         Me.rptOptions.ShowInterval = True
         Me.rptOptions.ShowPrint = False
         Me.rptOptions.ShowTodayOption = True
-        Me.rptOptions.Size = New System.Drawing.Size(614, 49)
+        Me.rptOptions.Size = New System.Drawing.Size(554, 49)
         Me.rptOptions.StartDate = New Date(2009, 5, 7, 0, 0, 0, 0)
         Me.rptOptions.TabIndex = 3
         Me.rptOptions.TableBaackColor = System.Drawing.Color.Linen
@@ -149,7 +150,7 @@ Partial Class CCtxnLog
         '
         Me.TableLayoutPanel1.ColumnCount = 2
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 118.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 178.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.rptOptions, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.gvTxns, 0, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 0)
@@ -166,14 +167,45 @@ Partial Class CCtxnLog
         '
         'Panel1
         '
+        Me.Panel1.Controls.Add(Me.btnSettleBatch)
         Me.Panel1.Controls.Add(Me.btnSettle)
         Me.Panel1.Controls.Add(Me.btnVoid)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Panel1.Location = New System.Drawing.Point(620, 0)
+        Me.Panel1.Location = New System.Drawing.Point(560, 0)
         Me.Panel1.Margin = New System.Windows.Forms.Padding(0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(118, 55)
+        Me.Panel1.Size = New System.Drawing.Size(178, 55)
         Me.Panel1.TabIndex = 7
+        '
+        'btnSettleBatch
+        '
+        Me.btnSettleBatch.BackColor = System.Drawing.Color.FromArgb(CType(CType(53, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.btnSettleBatch.Dock = System.Windows.Forms.DockStyle.Right
+        Me.btnSettleBatch.FadeApperance.BackColor = System.Drawing.Color.FromArgb(CType(CType(53, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.BackColorDark = System.Drawing.Color.FromArgb(CType(CType(170, Byte), Integer), CType(CType(201, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.BackColorMedium = System.Drawing.Color.FromArgb(CType(CType(41, Byte), Integer), CType(CType(56, Byte), Integer), CType(CType(109, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(53, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.BorderMouseOverColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.ForeColor = System.Drawing.Color.White
+        Me.btnSettleBatch.FadeApperance.IsFaded = True
+        Me.btnSettleBatch.FadeApperance.MouseDownColors.BackColor = System.Drawing.Color.FromArgb(CType(CType(170, Byte), Integer), CType(CType(201, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.MouseDownColors.BackColorDark = System.Drawing.Color.FromArgb(CType(CType(53, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.MouseDownColors.BackColorMedium = System.Drawing.Color.FromArgb(CType(CType(41, Byte), Integer), CType(CType(56, Byte), Integer), CType(CType(109, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.MouseDownColors.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnSettleBatch.FadeApperance.MouseDownColors.GradientCenterAlignment = System.Drawing.ContentAlignment.TopLeft
+        Me.btnSettleBatch.FadeApperance.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnSettleBatch.FadeApperance.TextStyle.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSettleBatch.FadeApperance.TextStyle.ForeColor = System.Drawing.Color.White
+        Me.btnSettleBatch.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnSettleBatch.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSettleBatch.ForeColor = System.Drawing.Color.White
+        Me.btnSettleBatch.Location = New System.Drawing.Point(-62, 0)
+        Me.btnSettleBatch.MinimumSize = New System.Drawing.Size(0, 0)
+        Me.btnSettleBatch.Name = "btnSettleBatch"
+        Me.btnSettleBatch.Padding = New System.Windows.Forms.Padding(0)
+        Me.btnSettleBatch.Size = New System.Drawing.Size(60, 55)
+        Me.btnSettleBatch.TabIndex = 7
+        Me.btnSettleBatch.Text = "Settle Batch"
         '
         'btnSettle
         '
@@ -255,6 +287,7 @@ Partial Class CCtxnLog
     Friend WithEvents IPAddressDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents btnVoid As Dramelio.POS.UI.POSButton
     Friend WithEvents btnSettle As Dramelio.POS.UI.POSButton
+    Friend WithEvents btnSettleBatch As Dramelio.POS.UI.POSButton
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents TransactionDateDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents CaseID As System.Windows.Forms.DataGridViewTextBoxColumn

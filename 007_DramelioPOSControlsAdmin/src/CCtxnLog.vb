@@ -39,6 +39,7 @@ Public Class CCtxnLog
         btnVoid.Enabled = Common.Services.CurrentUser.IsAuthorized(Dramelio.ActionType.Change, GetType(CreditCards.ePaymentLog).Name)
         ' Settle needs the same Change right on ePaymentLog as Void.
         btnSettle.Enabled = btnVoid.Enabled()
+        btnSettleBatch.Enabled = btnVoid.Enabled
     End Sub
 
     Private Sub btnVoid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVoid.Click
@@ -74,6 +75,19 @@ Public Class CCtxnLog
                 rptOptions.PreformSearch()
                 Exit For
             Next
+        Catch ex As Exception
+            POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Settles the batch: every card authorization not yet captured on the checks not yet archived.
+    ''' </summary>
+    Private Sub btnSettleBatch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettleBatch.Click
+        Try
+            CreditCards.CreditCardCollection.SettleOpenedCases()
+            POS.UI.Forms.GAMsgBox.ShowMsgbox("Batch Settled", MsgBoxStyle.Information)
+            rptOptions.PreformSearch()
         Catch ex As Exception
             POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -339,13 +339,13 @@ namespace Dramelio.CreditCards
             byte[] retVal = System.Text.Encoding.ASCII.GetBytes(source);
             return retVal;
         }
+        /// <summary>
+        /// Settles the authorizations not yet captured of the cases not yet archived, as one batch.
+        /// </summary>
         public static void SettleOpenedCases()
         {
             ePaymentLogCollection txns = ePaymentFunctions.GetUnsettledTxns(new DataCon(Common.Services.ConnectionString));
-            foreach (ePaymentLog log in txns)
-            {
-                ePaymentFunctions.Settle(log);
-            };
+            txns.SettleTxns();
         }
     }
 

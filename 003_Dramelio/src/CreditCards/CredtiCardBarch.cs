@@ -74,7 +74,7 @@ namespace Dramelio.CreditCards
 		/// <summary>
 		/// 支付金额
 		/// </summary>
-		[DBField("Amount", SqlDbType.Int, false, false)]								
+		[DBField("Amount", SqlDbType.Decimal, false, false)]								
 		public virtual decimal Amount
 		{
 			get { return _Amount; }
@@ -88,7 +88,7 @@ namespace Dramelio.CreditCards
 		/// <summary>
 		/// 小费金额
 		/// </summary>
-		[DBField("TipsAmount", SqlDbType.Int, false, false)]								
+		[DBField("TipsAmount", SqlDbType.Decimal, false, false)]								
 		public virtual decimal TipsAmount
 		{
 			get { return _TipsAmount; }

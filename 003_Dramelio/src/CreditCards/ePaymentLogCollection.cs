@@ -132,10 +132,11 @@ namespace Dramelio.CreditCards
 
         /// <summary>
         /// Each distinct transaction without a prior-auth capture is settled using its AUTH_ONLY
-        /// entry.
+        /// entry, and the batch is recorded with what it captured (CreditCardBatchs).
         /// </summary>
         public void SettleTxns()
         {
+            CredtiCardBarch batch = new CredtiCardBarch { SettlementTime = DateTime.Now, StartDate = Count == 0 ? DateTime.Now : this.Min(l => l.TransactionDate) };
             for (int i = 0; i <= TxnsList.Count - 1; i++)
             {
                 if (!IsAdjusted(TxnsList[i].ToString()))
@@ -144,8 +145,11 @@ namespace Dramelio.CreditCards
                     // Settle unchanged.
                     ePaymentLog Log = GetTxn(TxnsList[i].ToString(), ePTransactionType.AUTH_ONLY);
                     ePaymentFunctions.Settle(Log); 
+                    batch.Amount += Log.ActualAmount;
+                    batch.TipsAmount += Log.TipsAmount;
                 }
             }
+            batch.Save();
         }
 		#endregion
 

@@ -49,6 +49,19 @@ Public Class PosOrderTests
         Click(FindAll(Of Button)(parent).First(Function(b) b.Visible AndAlso b.Text = caption))
     End Sub
 
+    ''' <summary>
+    ''' The card transaction log (Admin, Transactions), listing the day's gateway requests.
+    ''' </summary>
+    Private Shared Function CardLog() As Dramelio.POS.Controls.Admin.CCtxnLog
+        Dim log As New Dramelio.POS.Controls.Admin.CCtxnLog With {.Dock = DockStyle.Fill}
+        ShowOnForm(log)
+        Dim period = Named(Of Dramelio.POS.UI.ReporterOptionsV2)(log, "rptOptions")
+        period.StartDate = Today
+        period.EndDate = Today.AddDays(1)
+        period.PreformSearch()
+        Return log
+    End Function
+
     <Fact>
     Public Sub TableOpensOnTheGuestCountAndTakesAnItemWithAModifierFromTheMenu()
         Run(Sub()
@@ -223,17 +236,70 @@ Public Class PosOrderTests
                 Assert.True(Messages.Count = 3, String.Join(" | ", Messages))
                 Assert.NotEqual(Dramelio.Order.CaseStatus.Opened, paid.Status)
                 Assert.Equal(4D, paid.AppliedPayments.GetPMTTotal(Dramelio.Payments.PaymentOptionType.Cash))
-                Dim card = paid.AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Single(Function(p) p.CCardID > 0)
+                Dim card = paid.AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Single(Function(p) p.CCardID > 0 AndAlso p.ParentID = 0)
                 Assert.Equal(6D, card.Amount)
                 Assert.Equal(2D, card.Children.Cast(Of Dramelio.Payments.CasePayment).Single(Function(t) t.PaymentOptionID = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(tipCard).PaymentOptionID).Amount)
 
-                ' The approved sale is an authorization, which the settle captures at the gateway.
+                ' The approved sale is an authorization, which the settle captures at the gateway with the tip.
                 Dim sale = Dramelio.CreditCards.ePaymentLog.GetTxnItem(card.CasePaymentID, Dramelio.CreditCards.ePTransactionType.AUTH_ONLY)
                 Dramelio.CreditCards.ePaymentFunctions.Settle(sale)
                 Dim capture = Dramelio.CreditCards.ePaymentLog.GetTxnItem(card.CasePaymentID, Dramelio.CreditCards.ePTransactionType.PRIOR_AUTH_CAPTURE)
                 Assert.Equal(Dramelio.CreditCards.ResponseType.Approved, capture.ResponseCode)
-                Assert.Equal(6D, capture.Amount)
+                Assert.Equal(8D, capture.Amount)
                 Assert.Equal(Dramelio.ePaymentStatus.Adjusted, New Dramelio.CreditCards.ePaymentLog(sale.ID).Status)
+
+                ' Voided in the card log, the card payment and its tip are taken off the check, which
+                ' is open again with the card's share due.
+                Dim log = CardLog()
+                Dim gv = Named(Of DataGridView)(log, "gvTxns")
+                gv.ClearSelection()
+                gv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(DirectCast(r.DataBoundItem, DataRowView)("eid")) = sale.ID).Selected = True
+                Click(Named(Of Control)(log, "btnVoid"))
+                log.ParentForm.Dispose()
+                Assert.Equal("Transaction Voided", Messages.Last())
+                Dim reopened = POSOrderDataSource.Load(th.CurrentJob.ID)
+                Assert.Equal(Dramelio.Order.CaseStatus.Opened, reopened.Status)
+                Assert.Equal(6D, reopened.NetTotal - reopened.AppliedPayments.NetTotalPayment)
+                Assert.Empty(reopened.AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Where(Function(p) p.CCardID > 0))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A card swiped on the order screen pays the check, which then waits for the card's signed slip;
+    ''' the tip written on it goes on the card, and the card log's Settle Batch captures both.
+    ''' </summary>
+    <Fact>
+    Public Sub ACardSwipedOnTheOrderScreenTakesTheSlipsTipAndTheBatchSettleCapturesBoth()
+        Run(Sub()
+                Dim th = Order(5, MenuItem)
+                For Each ch As Char In "%B4012888888881881^DOE/JOHN^4912101000?;4012888888881881=4912101000?" & ChrW(13)
+                    Raise(POSForms.m_GlobalMDIParent, "OnKeyPress", New KeyPressEventArgs(ch))
+                Next
+                Application.DoEvents()
+                Dim job = POSOrderDataSource.Load(th.CurrentJob.ID)
+                Assert.Equal(Dramelio.Order.CaseStatus.CreditCardWait, job.Status)
+
+                ' The table opens on the slip, where the tip is keyed and adjusted.
+                Click(ButtonOf(New Table With {.TableID = job.TableID}))
+                Dim slip = Holder().WaitSignBlock
+                Assert.True(slip.Visible)
+                Dim pad = Named(Of Dramelio.Controls.gKeyPad)(slip, "KPSign")
+                Click(FindAll(Of gLabel)(pad).First(Function(l) l.Visible))
+                KeyOf(Of gKeyboardButton)(pad, "3").PerformClick()
+                Raise(KeyOf(Of gKeyboardButton)(pad, "enter"), "OnClick", EventArgs.Empty)
+                Dim card = POSOrderDataSource.Load(job.ID).AppliedPayments.Cast(Of Dramelio.Payments.CasePayment).Single(Function(p) p.CCardID > 0 AndAlso p.ParentID = 0)
+                Assert.Equal(3D, card.Children.Cast(Of Dramelio.Payments.CasePayment).Single().Amount)
+
+                Dim batches = Function() Dramelio.Data.AConv.ToInt(Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Count(*) from CreditCardBatchs", Nothing, Dramelio.Data.DataCon.ConnectionString))
+                Dim before = batches()
+                Dim log = CardLog()
+                Click(Named(Of Control)(log, "btnSettleBatch"))
+                log.ParentForm.Dispose()
+                Assert.Equal("Batch Settled", Messages.Last())
+                Dim capture = Dramelio.CreditCards.ePaymentLog.GetTxnItem(card.CasePaymentID, Dramelio.CreditCards.ePTransactionType.PRIOR_AUTH_CAPTURE)
+                Assert.Equal(Dramelio.CreditCards.ResponseType.Approved, capture.ResponseCode)
+                Assert.Equal(13D, capture.Amount)
+                Assert.Equal(before + 1, batches())
             End Sub)
     End Sub
     <Fact>

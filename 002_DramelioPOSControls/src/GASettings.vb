@@ -265,6 +265,8 @@ Public Class GASettings
     Private Sub LoadQBSettings()
         its.Add(New Templates.ItemObject("Quick Books File Path :", common.QbServices.GetCompanyFilePath(), _
                                          0))
+        ' The host the sync's error mail is sent through; -2 makes CellClick ask for it.
+        its.Add(New Templates.ItemObject("Mail Host :", common.Services.GetMailHost(), "Click Here To Change ", -2))
     End Sub
 
     ''' <summary>
@@ -453,6 +455,14 @@ Public Class GASettings
                             If op.ShowDialog() = Windows.Forms.DialogResult.OK Then
                                 Data.Common.PrefItem.saveValue(dramelio.Data.Common.PrefItem.PrefItemType.QuickBooksFileName, op.FileName, Common.Services.CurrentCompanyID)
                                 Me.LoadQBSettings()
+                            End If
+                        ElseIf type = -2 Then
+                            Dim f As New UI.Forms.frmKeyboardEntry
+                            f.PosLabel1.Text = its.theName
+                            f.PosTextBox1.Text = its.theValue
+                            If f.ShowDialog() = DialogResult.OK Then
+                                Data.Tools.DbTools.ExecuteNonQuery("Update Pref Set MailHost=@MailHost", Common.Services.GetConnectionString, {New SqlClient.SqlParameter("MailHost", f.PosTextBox1.Text)})
+                                Me.ReLoad()
                             End If
                         End If
                     End If

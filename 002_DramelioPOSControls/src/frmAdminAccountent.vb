@@ -1,12 +1,13 @@
 ''' <summary>
 ''' The accounting window (header Tasks): the accounts summary and the accounting settings list
-''' (drawers, safes, receipt printer, charges, taxes and payment methods) on two pages.
+''' (drawers, safes, receipt printer, charges, taxes, payment methods and the QuickBooks settings) on two
+''' pages.
 ''' </summary>
 Public Class frmAdminAccountent
     Inherits Dramelio.POS.UI.Forms.frmMaster
 
     Friend AccountingCenter As New Admin.AdminAccountingCenter
-    Friend Settings As New GASettings
+    Friend Settings As New GASettings With {.loadMachineSettings = True, .loadCharges = True, .loadPayment = True, .LoadQB = True}
 
     Public Sub New()
         Dim tabs As New TabControl

@@ -110,7 +110,12 @@ Public Class QbSyncHandler
             prog.Show()
             ' Items sync in both directions; the client-only sync below only imports.
             Clients.SyncType = SyncType.Bidirectional
-            Clients.SyncQB()
+            ' A step that fails is logged, and the later steps are still sent.
+            Try
+                Clients.SyncQB()
+            Catch ex As Exception
+                LogItems.Add(ex.Message & " " & ex.StackTrace, ActionType.Eror)
+            End Try
 
             Dim SManager As New SyncManager
             SManager.SyncType = SyncType.Bidirectional
@@ -122,7 +127,11 @@ Public Class QbSyncHandler
             SManager.Add(New VendorBillsSync())
             SManager.Add(New CheckSync())
             AddHandler SManager.SyncingItem, AddressOf Qb_ItemSync
-            SManager.StartSync()
+            Try
+                SManager.StartSync()
+            Catch ex As Exception
+                LogItems.Add(ex.Message & " " & ex.StackTrace, ActionType.Eror)
+            End Try
 
             QBs = New InvoicesQB(Nothing)
             QBs.LoadUneSyncedInvoices()

@@ -67,6 +67,11 @@ Public Class RptCenterTotalsPage
         End Get
         Set(ByVal value As Dramelio.Financial.Archive)
             m_archive = value
+            ' The business day's closed checks and its expenses are shown.
+            Dim rep As New Dramelio.POS.Reporting.POSReporter With {.Type = Dramelio.Reports.ReportType.ArchivedCases}
+            gvClosedTables.DataSource = rep.Search(New IDataParameter() {New SqlClient.SqlParameter("ArchiveID", value.ArchiveID)})
+            value.ReloadExpenseList()
+            gvExpenses.DataSource = value.ExpensesList
         End Set
     End Property
 

@@ -214,7 +214,13 @@ Public Class ArcEmpCommission
         For i = 0 To CurrentTableTypes.Length - 1
             Dim ind As Integer = i + 2
             If GV.Columns.Count <= ind Then
-                GV.Columns.Add(DirectCast(GV.Columns(1).Clone, DataGridViewColumn))
+                ' A clone can share column 1's header cell and cell style and keep its display
+                ' place, so each gets copies of its own and its place.
+                Dim cln As DataGridViewColumn = DirectCast(GV.Columns(1).Clone, DataGridViewColumn)
+                cln.HeaderCell = New DataGridViewColumnHeaderCell With {.Style = GV.Columns(1).HeaderCell.Style.Clone}
+                cln.DefaultCellStyle = GV.Columns(1).DefaultCellStyle.Clone
+                GV.Columns.Add(cln)
+                cln.DisplayIndex = ind
             End If
             GV.Columns(ind).HeaderText = GetTableDisplayName(CurrentTableTypes(i))
 

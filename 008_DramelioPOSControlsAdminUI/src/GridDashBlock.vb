@@ -113,6 +113,10 @@ Public Class GridDashBlock
                 Case DashBordTemplate.GoodsReceivableAccore
                     report = ReportCollection.GetReport(1, CustomReportGroupType.Accounts)
                     SetDataSource(Grid, report.Search(), Nothing)
+                Case Else
+                    ' A template with no report here (None: its owner binds the grid) loads
+                    ' nothing, so the loading cover goes.
+                    Grid.IsLoadingMode = False
             End Select
 
             ' The report variable is set only by the branches that fetch from ReportCollection.

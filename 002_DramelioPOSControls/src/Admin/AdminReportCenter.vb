@@ -53,6 +53,9 @@ Namespace Admin
 
         Private Sub rptOptions_ParametersChanged(ByVal sender As Object, ByVal e As ReportParameters) Handles rptOptions.ParametersChanged
             params = New IDataParameter() {New System.Data.SqlClient.SqlParameter("StartDate", e.StartDate), New System.Data.SqlClient.SqlParameter("EndDate", e.EndDate), New System.Data.SqlClient.SqlParameter("ArchiveID", e.ArchiveID)}
+            ' Today is the open business day, which the reporter reports when given no period
+            ' (a period is one of closed business days).
+            If e.Type = ReporterOptionsV2.OptionType.Today Then params = Nothing
             ShowReport()
         End Sub
     End Class

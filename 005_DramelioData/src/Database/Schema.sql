@@ -1314,15 +1314,17 @@ GO
 
 -- ===================================================================== report views
 
+-- The lines sold (held ones too; not inactive, voided or a check's total lines, ItemStatus 1, 3, 5), dated by
+-- their day close's business date, or by their check's open date while the day is open.
 CREATE VIEW SalesItems AS
 SELECT CI.LineItemID AS ID, CI.CreatorID AS EmployeeID, LI.CategoryID,
        CAST(CI.Qty AS int) AS QTY, CAST(CI.Qty * CI.Price AS decimal(18,2)) AS Amount,
-       DATEPART(hour, CI.AddDate) AS OrderHour, C.ArchiveID, A.BusinessDate AS ArchiveDate, C.CompanyID
+       DATEPART(hour, CI.AddDate) AS OrderHour, C.ArchiveID, ISNULL(A.BusinessDate, C.OpenDate) AS ArchiveDate, C.CompanyID
 FROM CaseItems CI
 INNER JOIN Cases C ON C.ID = CI.CaseID
 INNER JOIN LineItems LI ON LI.ID = CI.LineItemID
 LEFT OUTER JOIN Archives A ON A.ArchiveID = C.ArchiveID
-WHERE CI.ItemStatus = 0
+WHERE CI.ItemStatus NOT IN (1, 3, 5)
 GO
 
 -- Column order is read by position: Name, SalesQty, ImportedQty, OnHandQty, ReorderQty, Description, ID.
@@ -1564,6 +1566,8 @@ GO
 
 -- The first company, and an administrator who logs in with code 1.
 INSERT INTO Companies (CompanyID, CompanyName) VALUES (1, 'Main')
+-- The one row of settings whose mail host (for the sync's error mail) the accounting settings set.
+INSERT INTO Pref (MailHost, CompanyFilePath) VALUES ('', '')
 GO
 
 DECLARE @AdminID int
@@ -1645,6 +1649,28 @@ SET @OptionID = SCOPE_IDENTITY()
 UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
 INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
 INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'TipCard', '', 0, 4, 6)
+-- The card share of a split payment (OtherCreditCard, 0) under CreditCardIncome (3), and a cash tip (TipCash, 5)
+-- under CashTips (6), both HiddenToUser too; the report center's totals read them.
+INSERT INTO Accounts (AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES ('CreditCardIncome', '', 0, 0, 0, 0, 1, GETDATE())
+SET @ParentID = SCOPE_IDENTITY()
+INSERT INTO DefaultAccounts (AccountID, EnumValue, AccountName, ExpensePayType, ShowSum) VALUES (@ParentID, 3, 'CreditCardIncome', 0, 0)
+INSERT INTO Accounts (ParentID, AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES (@ParentID, 'OtherCreditCard', '', 2, 41, 0, 0, 1, GETDATE())
+SET @OptionID = SCOPE_IDENTITY()
+UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
+INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
+INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'OtherCreditCard', '', 0, 4, 0)
+INSERT INTO Accounts (AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES ('CashTips', '', 0, 0, 0, 0, 1, GETDATE())
+SET @ParentID = SCOPE_IDENTITY()
+INSERT INTO DefaultAccounts (AccountID, EnumValue, AccountName, ExpensePayType, ShowSum) VALUES (@ParentID, 6, 'CashTips', 0, 0)
+INSERT INTO Accounts (ParentID, AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)
+    VALUES (@ParentID, 'TipCash', '', 2, 41, 0, 0, 1, GETDATE())
+SET @OptionID = SCOPE_IDENTITY()
+UPDATE Accounts SET AccountNumber = CAST(@OptionID AS nvarchar(20)) + '-PayOpt' WHERE AccountID = @OptionID
+INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (1, @OptionID)
+INSERT INTO PaymentOptions (PaymentOptionID, Name, Code, UseGateway, Status, PaymentType) VALUES (@OptionID, 'TipCash', '', 0, 4, 5)
 GO
 
 -- The field that marks a menu item's lines for the printed check (Station.GetDefaultItem gives it to
@@ -1723,7 +1749,8 @@ GO
 -- (admn 101), item status (Balance 9; CustomField1/2 filter it), the stock count list
 -- (StandardReports 5), the dashboard's sales summary and sales by business day (DateTotals 1, 2),
 -- customer balances (General 6), the register of journal entries (Transactions 126) and the
--- commissions of the open business day that the day's close shows (Reports 123).
+-- commissions of the open business day that the day's close shows (Reports 123) and the header's Sales Report,
+-- the payments of the period or day by method (TransTypes 23; an open check is dated by its opening).
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Tickets', 100, 0, 10,
     'Select ''Tickets'', Count(C.ID) From CurrentCases C Where C.Status=@CsStatus Union All Select ''Sales'', Sum(CI.Price*CI.Qty) From CurrentCaseItems CI Inner Join CurrentCases C On C.ID=CI.CaseID Where C.Status=@CsStatus')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Tickets by table type', 101, 0, 10,
@@ -1741,6 +1768,8 @@ INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, D
     'Select T.EntryID [#], T.TxnDate, A.AccountName, T.Debit, T.Credit From Txns T Inner Join Accounts A On A.AccountID=T.AccountID')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Commissions', 123, 0, 15,
     'Select E.Name Employee, Sum(CC.Value) Commission From CaseCommissions CC Inner Join Employees E On E.ID=CC.EmployeeID Inner Join CurrentCases C On C.ID=CC.CaseID Group By E.Name')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, DateField, GroupByClause, SQL) VALUES ('', 'Sales Report', 23, 0, 17, 'ISNULL(C.ArchiveDate, C.OpenDate)', 'Group By PO.Name',
+    'Select PO.Name Payment, Count(Distinct CP.CaseID) Tickets, Sum(CP.Amount) Sales From CasePayments CP Inner Join PaymentOptions PO On PO.PaymentOptionID=CP.PaymentOptionID Inner Join Cases C On C.ID=CP.CaseID')
 GO
 -- The report center offers a report with SQL and no parameter to its grids, as the report editor marks each
 -- report it saves, and the sales by day also to its charts.

@@ -141,7 +141,7 @@ Namespace Dramelio.LineItemsModal
                         It.PricePercent = QBItem.ItemServiceRet.ORSalesPurchase.SalesOrPurchase.ORPrice.PricePercent.GetValue
                     End If
                     If Not QBItem.ItemServiceRet.IsActive Is Nothing Then
-                        It.Active = IIf(QBItem.ItemServiceRet.IsActive.GetValue, True, False)
+                        It.Active = IIf(QBItem.ItemServiceRet.IsActive.GetValue, Common.ObjectStatus.Active, Common.ObjectStatus.InActive)
                     End If
                     If Not QBItem.ItemServiceRet.FullName Is Nothing Then
                         It.Code = QBItem.ItemServiceRet.FullName.GetValue
@@ -174,7 +174,7 @@ Namespace Dramelio.LineItemsModal
                         It.PricePercent = QBItem.ItemOtherChargeRet.ORSalesPurchase.SalesOrPurchase.ORPrice.PricePercent.GetValue
                     End If
                     If Not QBItem.ItemOtherChargeRet.IsActive Is Nothing Then
-                        It.Active = IIf(QBItem.ItemOtherChargeRet.IsActive.GetValue, "1", "0")
+                        It.Active = IIf(QBItem.ItemOtherChargeRet.IsActive.GetValue, Common.ObjectStatus.Active, Common.ObjectStatus.InActive)
                     End If
                     If Not QBItem.ItemOtherChargeRet.FullName Is Nothing Then
                         It.Code = QBItem.ItemOtherChargeRet.FullName.GetValue
@@ -202,7 +202,7 @@ Namespace Dramelio.LineItemsModal
                         It.BasePrice = QBItem.ItemSalesTaxRet.TaxRate.GetValue
                     End If
                     If Not QBItem.ItemSalesTaxRet.IsActive Is Nothing Then
-                        It.Active = IIf(QBItem.ItemSalesTaxRet.IsActive.GetValue, "1", "0")
+                        It.Active = IIf(QBItem.ItemSalesTaxRet.IsActive.GetValue, Common.ObjectStatus.Active, Common.ObjectStatus.InActive)
                     End If
                     If Not QBItem.ItemSalesTaxRet.Name Is Nothing Then
                         It.Code = QBItem.ItemSalesTaxRet.Name.GetValue
@@ -224,7 +224,7 @@ Namespace Dramelio.LineItemsModal
                     End If
                     It.Name = QBItem.ItemDiscountRet.Name.GetValue
                     If Not QBItem.ItemDiscountRet.IsActive Is Nothing Then
-                        It.Active = IIf(QBItem.ItemDiscountRet.IsActive.GetValue, "1", "0")
+                        It.Active = IIf(QBItem.ItemDiscountRet.IsActive.GetValue, Common.ObjectStatus.Active, Common.ObjectStatus.InActive)
                     End If
                     If Not QBItem.ItemDiscountRet.Name Is Nothing Then
                         It.Code = QBItem.ItemDiscountRet.Name.GetValue
@@ -532,8 +532,8 @@ er:         If Not Silent Then
             ListID = ""
             found = False
 
-            ' Only these three types set the parameters. Any other type queries with both left as
-            ' empty strings.
+            ' These three types read their own fields; any other kind (the discount items the
+            ' non-inventory items are added as) its short name and ListID.
             Select Case It.ortype
                 Case QBFC7Lib.ENORItemRet.orirItemServiceRet
                     ' The short Name is used here, not FullName.
@@ -545,6 +545,9 @@ er:         If Not Silent Then
                 Case QBFC7Lib.ENORItemRet.orirItemSalesTaxRet
                     Name = It.ItemSalesTaxRet.Name.GetValue
                     ListID = It.ItemSalesTaxRet.ListID.GetValue
+                Case Else
+                    Name = GetQbItemName(It)
+                    ListID = ItemSync.GetItemListID(It)
             End Select
             Dim sql As String = Sqls.GetIt(SQPE.BaseItemsSQL) & "  where Name =@name or ListID=@ListID"
             Dim PrmName As New SqlParameter("Name", Name)

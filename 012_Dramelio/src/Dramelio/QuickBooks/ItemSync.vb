@@ -167,7 +167,7 @@ Public Class ItemSync
     ''' Returns the ListID of whichever item kind the response holds. It returns "" for an unlisted
     ''' kind or when the ListID is Nothing.
     ''' </summary>
-    Private Function GetItemListID(ByVal QbItem As QBFC7Lib.IORItemRet) As String
+    Friend Shared Function GetItemListID(ByVal QbItem As QBFC7Lib.IORItemRet) As String
         Select Case QbItem.ortype
             Case QBFC7Lib.ENORItemRet.orirItemDiscountRet
                 If Not QbItem.ItemDiscountRet.ListID Is Nothing Then Return QbItem.ItemDiscountRet.ListID.GetValue
@@ -299,10 +299,11 @@ Public Class ItemSync
     Public Sub SyncQB(ByVal SM As QBFC7Lib.QBSessionManager) Implements IQBSync.SyncQB
         Try
             ClearErrorRecovery(SM)
-            ' Bundle, Tax, SetItem, InventoryGroup and FeeItem items are never pushed from here.
+            ' Bundle, Tax, SetItem, InventoryGroup and FeeItem items are never pushed from here,
+            ' nor the sub total item of a check's total lines, which an invoice does not carry.
             If Me.Type = Catalog.LineItemType.Bundle Or Me.Type = Catalog.LineItemType.Tax _
              Or Me.Type = Catalog.LineItemType.SetItem Or Type = Catalog.LineItemType.InventoryGroup _
-             Or Type = Catalog.LineItemType.FeeItem Then Exit Sub
+             Or Type = Catalog.LineItemType.FeeItem Or Type = Catalog.LineItemType.SubTotalItem Then Exit Sub
             ' Items are not pushed when QuickBooks alone is master.
             If Me.SyncType = QuickBooks.SyncType.QBMaster Then
                 Exit Sub

@@ -263,7 +263,9 @@ Public Class PaymentSync
                     Throw New Exception(Response.ResponseList.GetAt(0).StatusMessage)
 
                 ElseIf (Response.ResponseList.GetAt(0).StatusCode = 0) Then
-
+                    ' The payment keeps the TxnID it was received under and is marked synced.
+                    DbTools.ExecuteNonQuery("Update CasePayments Set TxnID=@TxnID, SyncStatus=@SyncStatus, SyncDate=@SyncDate Where CasePaymentID=@ID", Dramelio.Common.Services.GetConnectionString,
+                        {New SqlClient.SqlParameter("TxnID", CObj(Response.ResponseList.GetAt(0).Detail).TxnID.GetValue), New SqlClient.SqlParameter("SyncStatus", CInt(Dramelio.Data.Tools.SyncStatus.Synced)), New SqlClient.SqlParameter("SyncDate", Now), New SqlClient.SqlParameter("ID", CasePaymentID)})
                 Else
 
                     ' Any other failure is logged and returns early, so no adjustment entry is

@@ -254,11 +254,12 @@ Public Class InvoiceQB
             If (Not retExist Is Nothing) Then
 
                 sInv.Log = " -------- > Existed Updating.. "
-                If Not sQBUpdateInv(sInv, latestreq, SM, retExist) Then Return False
+                ' An invoice QuickBooks refuses is logged and mailed below as a failed one.
+                If Not sQBUpdateInv(sInv, latestreq, SM, retExist) Then Throw New Exception(sInv.LastError)
             Else
                 sInv.Log = " -------- > New Invoice Updating.. "
                 If Not sQBCreateNewInvoice(latestreq, SM, sInv) Then
-                    Return False
+                    Throw New Exception(sInv.LastError)
                 End If
             End If
             ' Payments are synced only after the invoice add or update succeeds. If this throws,

@@ -109,6 +109,29 @@ Public Class AdminReportTests
     End Sub
 
     <Fact>
+    Public Sub TheItemsReportOfTodayCountsTheItemsSentOnTheOpenDay()
+        OnUiThread(Sub()
+                QuickBooksSyncTests.UseDatabaseWithCharges()
+                Dim item As New LineItem With {.Name = "ir" & Guid.NewGuid.ToString("N").Substring(0, 6), .BasePrice = 7, .Type = LineItemType.NonInventoryItem}
+                item.Save()
+                Dim tbl As New Dramelio.POS.Tables.Table With {.Name = item.Name, .TableType = Dramelio.POS.Reporting.POSReporter.GetReportTableTypes().First}
+                tbl.Save()
+                Dim ticket = Dramelio.POS.Tables.Table.GetNewJob(2, tbl.TableID, 0, tbl.TableType, Nothing)
+                ' A line tapped on the order screen before it is sent is kept held (ItemStatus 2).
+                ticket.Items.Add(item.ID, 0, 2, 7D, False, 0).Status = Dramelio.Common.ObjectStatus.Hold
+                ticket.Save()
+
+                Dim rep As New ItemsReportBlk With {.ItemsReportType = Dramelio.Reports.ReportType.SalesbyItems}
+                Using f As Form = ShowOnForm(rep)
+                    rep.Options.PreformSearch()
+                    Dim grid = AdminAccountingTests.Part(Of DataGridView)(rep, "GaDataGrid1")
+                    Dim line = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Reports.ItemAnalysisItem)).Single(Function(i) i.ItemID = item.ID)
+                    Assert.Equal({2D, 14D}, {line.SalesQty, line.Value})
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheDashboardsSalesSummaryTileShowsItsReport()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

@@ -122,37 +122,94 @@ Public Class QuickBooksSyncTests
         Assert.True(Dramelio.POS.Controls.Admin.QbSyncHandler.SyncThread.Join(TimeSpan.FromMinutes(2)))
     End Sub
 
+    ''' <summary>The number of items QuickBooks holds (its list is read late-bound, as the sync reads it).</summary>
+    Private Shared Function QbItemCount() As Integer
+        Dim items As Object = GetType(QbServices).GetMethod("getQBItems").Invoke(Nothing, Nothing)
+        Return items.Count
+    End Function
+
+    ''' <summary>The database's items of the name and their status (0: active, on the menu).</summary>
+    Private Shared Function ItemsNamed(name As String) As Integer()
+        Dim t As New DataTable
+        DbTools.Fill(t, "Select Active from LineItems where Name=@Name", DataCon.ConnectionString, {New SqlClient.SqlParameter("Name", name)})
+        Return t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray
+    End Function
+
     <Fact>
     Public Sub AFullSyncSendsTheShopAndASecondSendsOnlyWhatIsNew()
         Dim client = NewClient(ClientType.WalkIn)
         Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 10, .Type = LineItemType.Service}
         item.Save()
+        ' A menu item, which goes to QuickBooks as a discount item under its category, and the sub total
+        ' item of the checks' total lines, as a day's summary leaves it.
+        Dim menu As New Category With {.Name = Unique("m"), .Code = Unique("m"), .Type = CategoryType.Symbol}
+        menu.Save()
+        Dim burger As New LineItem With {.Name = Unique("b"), .BasePrice = 8.5D, .Type = LineItemType.NonInventoryItem, .CategoryID = menu.CategoryID}
+        burger.Save()
+        ItemsCollection.GetDefaultItem(LineItemType.SubTotalItem)
         Dim table As New Table With {.Name = Unique("t"), .TableType = TableType.DinnerInHouse}
         table.Save()
         Dim NewOrder = Function()
                            Dim o = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, client.ID, Nothing, Nothing)
                            o.Items.Add(item.ID, 0, 2, False, 0)
+                           o.Items.Add(burger.ID, 0, 1, False, 0)
                            o.Save()
                            Return o
                        End Function
         Dim order = NewOrder()
         Dim bill = order.BillCase()
-        order.AppliedPayments.Add(New Dramelio.Payments.CasePayment(order) With {.CaseID = order.ID, .InvoiceID = bill.ID, .Amount = 20,
+        order.AppliedPayments.Add(New Dramelio.Payments.CasePayment(order) With {.CaseID = order.ID, .InvoiceID = bill.ID, .Amount = 28.5D,
             .PaymentOptionID = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.Cash).PaymentOptionID})
         order.Save()
 
         SyncAll()
         Assert.True(Exported(bill))
+        ' The payment sent keeps the TxnID QuickBooks gave it and is marked synced.
+        Dim pmt As New DataTable
+        DbTools.Fill(pmt, "Select TxnID, SyncStatus from CasePayments where CaseID=" & order.ID, DataCon.ConnectionString, Nothing)
+        Assert.Matches("^\d+-\d+$", CStr(Assert.Single(pmt.Rows.Cast(Of DataRow))(0)))
+        Assert.Equal(1, CInt(pmt.Rows(0)(1)))
         Assert.Equal("Others", CStr(DbTools.ExecuteScaller("Select C.Name from LineItems I Inner Join Categories C On C.ID=I.CategoryID where I.ID=" & item.ID)))
         Dim sent = {CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)), CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID))}
         Assert.Matches("^\d+-\d+$", sent(0))
         Assert.Equal(1, CInt(DbTools.ExecuteScaller("Select SyncStatus from Accounts where AccountID=" & client.ID)))
 
-        ' The second run in the same session sends the new invoice; the item and the first invoice stay as sent.
+        ' The second run in the same session sends the new invoice; the item and the first invoice stay as sent,
+        ' QuickBooks gets no item and the database none back, and the items stay once each on the menu.
         Dim bill2 = NewOrder().BillCase()
+        Dim counts = {QbItemCount(), CInt(DbTools.ExecuteScaller("Select Count(*) from LineItems"))}
         SyncAll()
         Assert.True(Exported(bill2))
         Assert.Equal(sent, {CStr(DbTools.ExecuteScaller("Select ListID from LineItems where ID=" & item.ID)), CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID))})
+        Assert.Equal(counts, {QbItemCount(), CInt(DbTools.ExecuteScaller("Select Count(*) from LineItems"))})
+        Assert.Equal({0}, ItemsNamed(item.Name))
+        Assert.Equal({0}, ItemsNamed(burger.Name))
+    End Sub
+
+    Private Shared Function SourceDir(<Runtime.CompilerServices.CallerFilePath> Optional ByVal file As String = "") As String
+        Return IO.Path.GetDirectoryName(file)
+    End Function
+
+    ''' <summary>Types the mail host into its row of the accounting window's settings.</summary>
+    Private Shared Sub SetMailHost(host As String)
+        OnUiThread(Sub()
+                       Dim settings As New Dramelio.POS.Controls.GASettings With {.LoadQB = True}
+                       Using f As Form = ShowOnForm(settings)
+                           AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.frmKeyboardEntry)(
+                               Sub(k)
+                                   k.PosTextBox1.Text = host
+                                   Raise(AdminAccountingTests.Part(Of Control)(k, "btnContinue"), "OnClick", EventArgs.Empty)
+                               End Sub)
+                           Dim row = settings.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject).theName = "Mail Host :")
+                           Raise(settings, "OnCellClick", New DataGridViewCellEventArgs(2, row.Index))
+                       End Using
+                   End Sub)
+    End Sub
+
+    ''' <summary>The admin center's sync, in a domain whose mail settings name the mail stand-in's port.</summary>
+    Private Shared Sub SyncAllAndMail()
+        UseDatabaseWithCharges()
+        SyncAll()
     End Sub
 
     <Fact>
@@ -162,6 +219,29 @@ Public Class QuickBooksSyncTests
         Dim QBs = SyncInvoices()
         Assert.False(Exported(bill))
         Assert.True(QBs.AdminMail.Contains("invalid reference to quickbooks customer"), QBs.AdminMail)
+
+        ' The mail stand-in (stubs/Smtp) on a port no other run holds, named by the program's mail settings.
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        Dim port As Integer = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
+        Dim mail As String = IO.Path.Combine(IO.Path.GetTempPath(), Unique("mail"))
+        Dim smtp = Process.Start(New ProcessStartInfo("python3", "stubs/Smtp/smtp.py " & port & " " & mail) With {.WorkingDirectory = IO.Path.Combine(SourceDir(), "..", ".."), .UseShellExecute = False})
+        Try
+            SetMailHost("127.0.0.1")
+            Dim here As String = GetType(QuickBooksSyncTests).Assembly.Location
+            Dim config = XDocument.Load(here & ".config")
+            config.Root.Add(XElement.Parse("<system.net><mailSettings><smtp><network host=""127.0.0.1"" port=""" & port & """/></smtp></mailSettings></system.net>"))
+            config.Save(mail & ".config")
+            Dim domain = AppDomain.CreateDomain("mail", Nothing, New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(here), .ConfigurationFile = mail & ".config"})
+            domain.DoCallBack(AddressOf SyncAllAndMail)
+            AppDomain.Unload(domain)
+            Assert.False(Exported(bill))
+            Assert.Contains("Invoice Sync Error Notification", IO.File.ReadAllText(Assert.Single(IO.Directory.GetFiles(mail))))
+        Finally
+            smtp.Kill()
+            SetMailHost("")
+        End Try
     End Sub
 
     <Fact>

@@ -832,6 +832,10 @@ Namespace QBFC7Lib
         ReadOnly Property CreditCardTxnInfo As ICreditCardTxnInfo
         ReadOnly Property ORApplyPayment As IORApplyPayment
     End Interface
+    Public Interface IReceivePaymentRet
+        Inherits IQBBase
+        ReadOnly Property TxnID As IQBIDType
+    End Interface
     Public Interface IRefNumberFilter
         Inherits IQBBase
         ReadOnly Property MatchCriterion As IQBENMatchCriterionType

@@ -265,7 +265,7 @@ Public Class PaymentSync
                 ElseIf (Response.ResponseList.GetAt(0).StatusCode = 0) Then
                     ' The payment keeps the TxnID it was received under and is marked synced.
                     DbTools.ExecuteNonQuery("Update CasePayments Set TxnID=@TxnID, SyncStatus=@SyncStatus, SyncDate=@SyncDate Where CasePaymentID=@ID", Dramelio.Common.Services.GetConnectionString,
-                        {New SqlClient.SqlParameter("TxnID", CObj(Response.ResponseList.GetAt(0).Detail).TxnID.GetValue), New SqlClient.SqlParameter("SyncStatus", CInt(Dramelio.Data.Tools.SyncStatus.Synced)), New SqlClient.SqlParameter("SyncDate", Now), New SqlClient.SqlParameter("ID", CasePaymentID)})
+                        {New SqlClient.SqlParameter("TxnID", CType(Response.ResponseList.GetAt(0).Detail, QBFC7Lib.IReceivePaymentRet).TxnID.GetValue), New SqlClient.SqlParameter("SyncStatus", CInt(Dramelio.Data.Tools.SyncStatus.Synced)), New SqlClient.SqlParameter("SyncDate", Now), New SqlClient.SqlParameter("ID", CasePaymentID)})
                 Else
 
                     ' Any other failure is logged and returns early, so no adjustment entry is

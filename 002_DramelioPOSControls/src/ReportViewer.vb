@@ -26,7 +26,7 @@ Public Class ReportViewer
         Controls.Add(zgcSales)
         Controls.Add(rptOptions)
         Size = New Size(800, 560)
-        If rpt IsNot Nothing Then TitleText = rpt.ToString
+        If rpt IsNot Nothing Then TitleText = rpt.ReportTitle
     End Sub
 
     Private Sub rptOptions_ParametersChanged(ByVal sender As Object, ByVal e As ReportParameters) Handles rptOptions.ParametersChanged

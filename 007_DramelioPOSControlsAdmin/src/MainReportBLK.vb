@@ -50,7 +50,9 @@ Public Class MainReportBLK
         GV.Columns(1).DataPropertyName = "theValue"
         GV.CellBorderStyle = DataGridViewCellBorderStyle.None
         If types Is Nothing Then Return
-        ' One column per table type, bound to theValue2 .. theValue9 as in the other totals grids.
+        ' One column per table type, bound as the cases report fills a row: the types' values in
+        ' theValue, theValue2 .. and the total in the field after them.
+        GV.Columns(1).DataPropertyName = "theValue" & (types.Length + 1)
         For x As Integer = 0 To Math.Min(types.Length, 8) - 1
             Dim cln As DataGridViewColumn = DirectCast(GV.Columns(1).Clone, DataGridViewColumn)
             ' A clone can share column 1's header cell and cell style and keep its display place.
@@ -58,7 +60,7 @@ Public Class MainReportBLK
             cln.DefaultCellStyle = GV.Columns(1).DefaultCellStyle.Clone
             cln.HeaderText = Dramelio.POS.Tables.Tables.GetTableDisplayName(types(x))
             cln.DefaultCellStyle.Font = New Font("Tahoma", 9, FontStyle.Regular)
-            cln.DataPropertyName = "theValue" & (x + 2)
+            cln.DataPropertyName = "theValue" & If(x = 0, "", CStr(x + 1))
             GV.Columns.Add(cln)
             cln.DisplayIndex = cln.Index
         Next

@@ -70,6 +70,8 @@ Public Class RptCenterTotalsPage
             ' The business day's closed checks and its expenses are shown.
             Dim rep As New Dramelio.POS.Reporting.POSReporter With {.Type = Dramelio.Reports.ReportType.ArchivedCases}
             gvClosedTables.DataSource = rep.Search(New IDataParameter() {New SqlClient.SqlParameter("ArchiveID", value.ArchiveID)})
+            ' Mono sizes the value columns by their headers alone until told to size them again.
+            gvClosedTables.AutoResizeColumns()
             value.ReloadExpenseList()
             gvExpenses.DataSource = value.ExpensesList
         End Set

@@ -61,6 +61,9 @@ Public Class ArchiveScroller
         ' Set only after the data source swap, so the change caused by the swap raises no
         ' ArchiveChanged.
         Init = True
+        ' Binding goes on again, so each archive picked next is reported, and so is the one shown.
+        ArchiveBindingSource.ResumeBinding()
+        If Current IsNot Nothing Then RaiseEvent ArchiveChanged(Current)
     End Sub
 
     Public Event ArchiveChanged(ByVal arc As Archive)

@@ -40,6 +40,8 @@ Namespace Admin
 
         Private Sub ShowReport()
             Try
+                ' Each report gets a list of its own (the checks reports add to the last one).
+                rep.Clear()
                 SetDataSource(gvReport, rep.Search(params), Nothing)
             Catch ex As Exception
                 GAMsgBox.ShowMsgbox(ex)

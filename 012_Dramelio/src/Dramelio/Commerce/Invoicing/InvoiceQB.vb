@@ -254,12 +254,13 @@ Public Class InvoiceQB
             If (Not retExist Is Nothing) Then
 
                 sInv.Log = " -------- > Existed Updating.. "
-                ' An invoice QuickBooks refuses is logged and mailed below as a failed one.
-                If Not sQBUpdateInv(sInv, latestreq, SM, retExist) Then Throw New Exception(sInv.LastError)
+                ' An invoice QuickBooks refuses is logged as a failed one.
+                If Not sQBUpdateInv(sInv, latestreq, SM, retExist) Then Dramelio.Common.Services.WrLogAction("Invoice " & sInv.Code & "  Failed To Sync at " & Now(), sInv.ParentCase.CreatorID, ActionType.Export, sInv.ID, GADocumentType.Invoice, sInv.CaseID, Nothing) : Return False
             Else
                 sInv.Log = " -------- > New Invoice Updating.. "
                 If Not sQBCreateNewInvoice(latestreq, SM, sInv) Then
-                    Throw New Exception(sInv.LastError)
+                    Dramelio.Common.Services.WrLogAction("Invoice " & sInv.Code & "  Failed To Sync at " & Now(), sInv.ParentCase.CreatorID, ActionType.Export, sInv.ID, GADocumentType.Invoice, sInv.CaseID, Nothing)
+                    Return False
                 End If
             End If
             ' Payments are synced only after the invoice add or update succeeds. If this throws,

@@ -254,10 +254,12 @@ Public Class InvoiceQB
             If (Not retExist Is Nothing) Then
 
                 sInv.Log = " -------- > Existed Updating.. "
-                If Not sQBUpdateInv(sInv, latestreq, SM, retExist) Then Return False
+                ' An invoice QuickBooks refuses is logged as a failed one.
+                If Not sQBUpdateInv(sInv, latestreq, SM, retExist) Then Dramelio.Common.Services.WrLogAction("Invoice " & sInv.Code & "  Failed To Sync at " & Now(), sInv.ParentCase.CreatorID, ActionType.Export, sInv.ID, GADocumentType.Invoice, sInv.CaseID, Nothing) : Return False
             Else
                 sInv.Log = " -------- > New Invoice Updating.. "
                 If Not sQBCreateNewInvoice(latestreq, SM, sInv) Then
+                    Dramelio.Common.Services.WrLogAction("Invoice " & sInv.Code & "  Failed To Sync at " & Now(), sInv.ParentCase.CreatorID, ActionType.Export, sInv.ID, GADocumentType.Invoice, sInv.CaseID, Nothing)
                     Return False
                 End If
             End If

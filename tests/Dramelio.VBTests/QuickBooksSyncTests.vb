@@ -234,8 +234,9 @@ Public Class QuickBooksSyncTests
             config.Root.Add(XElement.Parse("<system.net><mailSettings><smtp><network host=""127.0.0.1"" port=""" & port & """/></smtp></mailSettings></system.net>"))
             config.Save(mail & ".config")
             Dim domain = AppDomain.CreateDomain("mail", Nothing, New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(here), .ConfigurationFile = mail & ".config"})
+            ' The domain is left as StartTests leaves its own: Mono's unload of a domain whose threads
+            ' the sync started crashed the test run later.
             domain.DoCallBack(AddressOf SyncAllAndMail)
-            AppDomain.Unload(domain)
             Assert.False(Exported(bill))
             Assert.Contains("Invoice Sync Error Notification", IO.File.ReadAllText(Assert.Single(IO.Directory.GetFiles(mail))))
         Finally

@@ -41,10 +41,10 @@ Partial Public Class BaseAdminControl
     End Get
   End Property
 
-  Private m_ShowCloseButton As Boolean
+  Private m_ShowCloseButton As Boolean = True
 
   <ComponentModel.DefaultValue(True)> _
-  Public Property ShowCloseButton() As Boolean
+  Public Overrides Property ShowCloseButton() As Boolean
     Get
       Return m_ShowCloseButton
     End Get

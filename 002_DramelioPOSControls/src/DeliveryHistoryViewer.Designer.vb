@@ -304,6 +304,7 @@ Partial Class DeliveryHistoryViewer
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
         Me.Name = "DeliveryHistoryViewer"
+        Me.ShowCloseButton = True
         Me.Size = New System.Drawing.Size(897, 476)
         Me.TableLayoutPanel1.ResumeLayout(False)
         CType(Me.GaDataGrid2, System.ComponentModel.ISupportInitialize).EndInit()

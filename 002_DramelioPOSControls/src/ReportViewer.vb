@@ -26,6 +26,7 @@ Public Class ReportViewer
         Controls.Add(zgcSales)
         Controls.Add(rptOptions)
         Size = New Size(800, 560)
+        ShowCloseButton = True
         If rpt IsNot Nothing Then TitleText = rpt.ToString
     End Sub
 

@@ -15,6 +15,7 @@ Public Class MainReportBLK
     Public Sub New(ByVal Modal As Boolean)
         Me.IsModal = Modal
         Me.Size = New Size(800, 560)
+        Me.ShowCloseButton = True
         rptOptions.Type = ReporterOptionsV2.OptionType.Archive
         rptOptions.Dock = DockStyle.Top
         TotalsPage.Dock = DockStyle.Fill

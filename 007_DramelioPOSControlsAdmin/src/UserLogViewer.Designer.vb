@@ -235,6 +235,7 @@ Partial Class UserLogViewer
         Me.Font = New System.Drawing.Font("Verdana", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "UserLogViewer"
+        Me.ShowCloseButton = True
         Me.Size = New System.Drawing.Size(798, 332)
         Me.TableLayoutPanel1.ResumeLayout(False)
         CType(Me.gvLog, System.ComponentModel.ISupportInitialize).EndInit()

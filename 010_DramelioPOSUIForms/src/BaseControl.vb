@@ -130,6 +130,11 @@ Partial Public Class BaseControl
             End If
         End Set
     End Property
+    ''' <summary>
+    ''' Whether the window ShowDialog opens has a close button of its own; controls that carry
+    ''' their own Cancel or Close turn it off.
+    ''' </summary>
+    Public Overridable Property ShowCloseButton As Boolean
     Private m_ShowSaveNew As Boolean = True
     Public Property ShowSaveNew As Boolean
         Get
@@ -347,6 +352,11 @@ Partial Public Class BaseControl
                 AddHandler m_MyMasterForm.CacnelChanges, AddressOf RaiseCancelChanges
                 AddHandler m_MyMasterForm.Activated, AddressOf RaiseFormActivate
                 m_MyMasterForm.Controls.Add(Me)
+                ' The window's own close (ShowCloseButton): a standalone window refuses the title-bar
+                ' close, and a Cancel answer ends ShowDialog with the window behind in use again.
+                Dim pnlClose As New Panel With {.Dock = DockStyle.Top, .Height = 43, .Visible = ShowCloseButton}
+                pnlClose.Controls.Add(New POSButton With {.Text = "X", .Dock = DockStyle.Right, .Width = 50, .DialogResult = DialogResult.Cancel})
+                m_MyMasterForm.Controls.Add(pnlClose)
             End If
             m_MyMasterForm.ExcludeFromList = ExcludeFromList
             m_MyMasterForm.SuspendLoggOff = SuspendLoggOff

@@ -34,6 +34,7 @@ Namespace Admin
             Controls.Add(pnlReports)
             Controls.Add(rptOptions)
             Size = New Size(800, 560)
+            ShowCloseButton = True
             TitleText = "Reports Center"
             rep.Type = ReportType.ClosedCases
         End Sub

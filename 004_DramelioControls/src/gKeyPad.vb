@@ -227,6 +227,15 @@ Public Class gKeyPad
         End Get
     End Property
 
+    ''' <summary>
+    ''' The field the pad's keys type into.
+    ''' </summary>
+    Friend ReadOnly Property KeyField() As Control
+        Get
+            Return If(ActiveIndex = 1, txtValue2, txtValue1)
+        End Get
+    End Property
+
 #End Region
 
 #Region " Enter / Cancel "

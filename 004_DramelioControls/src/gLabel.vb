@@ -1,12 +1,15 @@
 Imports System.ComponentModel
 
 ''' <summary>
-''' Where the keys of the on-screen keyboards and keypads land: the focused control of the
-''' key's form (followed down through containers), and the text a key adds to it.
+''' Where the keys of the on-screen keyboards and keypads land: the field of the key's keypad,
+''' else the focused control of the key's form (followed down through containers), and the text
+''' a key adds to it.
 ''' </summary>
 Friend Module KeyTarget
 
     Friend Function FocusedControl(ByVal btn As Control) As Control
+        ' A keypad's own keys type into the keypad's field, wherever the form's focus is.
+        If btn.Parent IsNot Nothing AndAlso TypeOf btn.Parent.Parent Is gKeyPad Then Return DirectCast(btn.Parent.Parent, gKeyPad).KeyField
         Dim c As Control = btn.FindForm()
         If c Is Nothing Then
             c = btn

@@ -36,5 +36,13 @@ Public Class frmKeyboardEntry
         Me.KeyBoard1.ShowToggle = False
     End Sub
 
+    ''' <summary>
+    ''' The keys type into the focused control, so the text box takes the focus each time the
+    ''' (shared) form is shown.
+    ''' </summary>
+    Private Sub frmKeyboardEntry_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Visible Then ActiveControl = PosTextBox1
+    End Sub
+
 
 End Class

@@ -166,7 +166,7 @@ Public Class BaseCompanyInfo
     End Property
     <Category("Company Info."), DisplayName("Address"), Localizable(True), Editor(GetType(System.ComponentModel.Design.MultilineStringEditor), GetType(System.Drawing.Design.UITypeEditor))> Public Property Address() As String
         Get
-            Return CompanyInfo.FullAddress
+            Return CompanyInfo.FullAddressOnly
         End Get
         Set(ByVal value As String)
             CompanyInfo.FullAddressOnly = value

@@ -262,6 +262,9 @@ Public Class CompanyInfoBLK
                         ' Writes straight to baseInfo, the object shown in the grid and saved by
                         ' SaveME.
                         pgrid.SelectedGridItem.PropertyDescriptor.SetValue(baseInfo, aFrm.Value)
+                        ' Stored at once, as the grid's other rows are: the admin center's page
+                        ' has no Save.
+                        SaveME()
                     End If
 
                 End If
@@ -298,6 +301,7 @@ Public Class CompanyInfoBLK
 
                     If aFrm.ShowDialog = MsgBoxResult.Ok Then
                         e.NewSelection.PropertyDescriptor.SetValue(baseInfo, aFrm.Value)
+                        SaveME()
                     End If
                 ElseIf pgrid.SelectedGridItem.PropertyDescriptor.PropertyType Is GetType(Integer) Then
                     Dim aFrm As New frmNumEntry()

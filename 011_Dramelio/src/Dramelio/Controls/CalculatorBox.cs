@@ -131,6 +131,8 @@ namespace Dramelio.Controls
 			// The button is a third of the width, capped at 62 px: a width of 240 gives 80, cut to
 			// 62. A height of 0 puts no limit on height.
 			btnDownArrow.MaximumSize = new Size(62, 0);
+			// The arrow sits at the right, so the box beside it shows the value.
+			btnDownArrow.Dock = DockStyle.Right;
 			btnDownArrow.Width = this.Width / 3;
 		}
 
@@ -226,7 +228,6 @@ namespace Dramelio.Controls
 
 		private void SetAutoLocation()
 		{
-			txtCalculator.Visible = false;
 			calculatorForm.myWidth = PreferedWidth;
 			calculatorForm.myHeight = PreferedHeight;
 			calculatorForm.Height = PreferedHeight ;

@@ -102,6 +102,8 @@ Public Class POSForms
     Private Shared prevActiveForm As frmBase
 
     Public Shared Sub GoBackToLogin()
+        ' The admin center is a window of its own over the main one: the login would show under it.
+        If m_GlobalAdminMDIParent IsNot Nothing Then m_GlobalAdminMDIParent.Hide()
         POSForms.ShowForm(CType(m_Login, frmBase), True)
     End Sub
 

@@ -139,6 +139,8 @@ Public Class QbSyncHandler
         Finally
             ' Cleared in Finally so a failed sync does not block later starts.
             Busy = False
+            ' The progress window belongs to this thread and goes when the sync ends.
+            If prog IsNot Nothing Then prog.Dispose()
            
         End Try
     End Sub
@@ -160,6 +162,7 @@ Public Class QbSyncHandler
             GAMsgBox.ShowMsgbox(ex)
         Finally
             Busy = False
+            If prog IsNot Nothing Then prog.Dispose()
         End Try
     End Sub
 
@@ -182,6 +185,7 @@ Public Class QbSyncHandler
             GAMsgBox.ShowMsgbox(ex)
         Finally
             Busy = False
+            If prog IsNot Nothing Then prog.Dispose()
         End Try
     End Sub
    

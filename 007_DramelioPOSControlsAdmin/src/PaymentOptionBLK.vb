@@ -77,7 +77,7 @@ Public Class PaymentOptionBLK
             PMTOption.Save()
             Me.ParentForm.Dispose()
             Dim PMTOPts As New PaymentOptionBLK
-            PMTOPts.ShowControlInForm("New PMT Option", False)
+            PMTOPts.ShowControlInForm("New PMT Option", True)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -263,15 +263,17 @@ Public  Class GAMsgBox
 
     ''' <summary>
     ''' The form is sized to the measured text. For text measuring 300 x 21 with the 41-high OK
-    ''' button, the height becomes 22 and the form becomes 352 x 104 (22 + 2 * 41). MaximumSize from
-    ''' the constructor caps the result.
+    ''' button, the height becomes 22 and the form becomes 352 x 104 (22 + 2 * 41). The label's
+    ''' MaximumSize from the constructor caps the result.
     ''' </summary>
     Private Sub txtMsg_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtMsg.TextChanged
         txtMsg.InvokeEx(Sub(t) t.Invalidate())
         Dim sz As SizeF = txtMsg.GetActualSize
         sz.Height += 1
-        msgWds = Math.Max(CInt(sz.Width), TextRenderer.MeasureText(txtMsg.Text, txtMsg.Font).Width)
-        msgHt = CInt(sz.Height)
+        ' Capped at the label's MaximumSize: Mono does not hold a form to its MaximumSize, and a
+        ' stack trace measures wider than the screen.
+        msgWds = Math.Min(Math.Max(CInt(sz.Width), TextRenderer.MeasureText(txtMsg.Text, txtMsg.Font).Width), txtMsg.MaximumSize.Width)
+        msgHt = Math.Min(CInt(sz.Height), txtMsg.MaximumSize.Height)
         ' The label takes the measured width (Mono's own label sizing is narrower than the text it
         ' draws, and the text can draw wider than MeasureString), and its margins are part of the width.
         txtMsg.MinimumSize = New Size(Math.Min(msgWds, txtMsg.MaximumSize.Width), 0)

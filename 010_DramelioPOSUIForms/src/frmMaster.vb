@@ -393,8 +393,12 @@ Public Class frmMaster
 
     End Sub
 
+    ''' <summary>
+    ''' Centred on a parent smaller than itself, a window would start above the screen: Windows
+    ''' keeps it on the screen, Mono does not.
+    ''' </summary>
     Private Sub frmMaster_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LocationChanged
-
+        If TopLevel AndAlso Top < Screen.FromControl(Me).WorkingArea.Top Then Top = Screen.FromControl(Me).WorkingArea.Top
     End Sub
 
     Private Sub frmMaster_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged

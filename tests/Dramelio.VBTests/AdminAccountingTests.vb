@@ -102,7 +102,7 @@ Public Class AdminAccountingTests
     End Function
 
     <Fact>
-    Public Sub TransferFundsMovesTheAmountBetweenTwoListedAccountsAndNeedsBothAccounts()
+    Public Sub TransferFundsMovesTheAmountTypedOnItsPadBetweenTwoListedAccountsAndNeedsBothAccounts()
         OnUiThread(Sub()
                 UseDatabase()
                 Dim accFrom As Integer = NewSystemAccount(DefaultAccountType.Safebox), accTo As Integer = NewSystemAccount(DefaultAccountType.BankAccount)
@@ -115,7 +115,12 @@ Public Class AdminAccountingTests
                     Assert.Equal(0D, Accountant.GetAccountBalance(accTo))
 
                     Pick(blk, "selFrom", accFrom)
-                    Part(Of Dramelio.Controls.gKeyPad)(blk, "kpValue").Value = 25D
+                    ' The amount is typed on the pad's keys while the account just picked has the
+                    ' form's focus, as after a tap on it.
+                    Part(Of Dramelio.POS.Controls.SelectorBLK)(blk, "selFrom").Controls.Cast(Of Control).Single(Function(c) Equals(c.Tag, accFrom)).Focus()
+                    For Each k In {"2", "5"}
+                        Release(KeyOf(Of Dramelio.Controls.gKeyboardButton)(Part(Of Dramelio.Controls.gKeyPad)(blk, "kpValue"), k))
+                    Next
                     Raise(Part(Of Control)(blk, "btnDone"), "OnClick", EventArgs.Empty)
                     Assert.Equal(25D, Math.Abs(Accountant.GetAccountBalance(accTo)))
                     Assert.Equal(-Accountant.GetAccountBalance(accFrom), Accountant.GetAccountBalance(accTo))

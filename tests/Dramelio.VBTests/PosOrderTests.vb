@@ -186,6 +186,29 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
+    Public Sub TheChecksLogClosesFromItsOwnScreenAndTheBillWindowGoesOn()
+        Run(Sub()
+                Dim th = Order(5, MenuItem)
+                ' The log opens in a window of its own, whose title-bar close is refused: its X closes it.
+                Dim log As Dramelio.POS.Controls.Admin.UserLogViewer = Nothing
+                AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.Admin.UserLogViewer)(Sub(l)
+                                                                                                 log = l
+                                                                                                 Press(l.ParentForm, "X")
+                                                                                             End Sub)
+                Press(DirectCast(th.NavigatorBar, Control), "Log")
+                Assert.NotNull(log)
+                Assert.False(log.ParentForm.Visible)
+                ' The bill window behind takes the next button: its check is printed.
+                Dim dir = Environment.GetEnvironmentVariable("POS_PRINTER_DIR")
+                Dim receipts = Function() If(IO.Directory.Exists(dir), String.Concat(IO.Directory.GetFiles(dir, "receipts*").Select(AddressOf IO.File.ReadAllText)), "")
+                Dim before = receipts().Length
+                Press(DirectCast(th.NavigatorBar, Control), "Print")
+                Assert.Contains("Check #:" & th.CurrentJob.ID & vbNewLine, receipts().Substring(before))
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CheckIsSettledWithCashAndThenACardWithATipSwipedAfterADeclinedCardAndTheCardIsSettled()
         Run(Sub()
                 Dim tipCard = Dramelio.Payments.PaymentOptionType.TipCard

@@ -228,7 +228,7 @@ Public Class gKeyPad
     End Property
 
     ''' <summary>
-    ''' The field the pad's keys type into.
+    ''' The pad's own field its keys type into (the second while it is the one in use).
     ''' </summary>
     Friend ReadOnly Property KeyField() As Control
         Get

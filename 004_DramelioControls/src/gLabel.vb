@@ -1,15 +1,12 @@
 Imports System.ComponentModel
 
 ''' <summary>
-''' Where the keys of the on-screen keyboards and keypads land: the field of the key's keypad,
-''' else the focused control of the key's form (followed down through containers), and the text
-''' a key adds to it.
+''' Where the keys of the on-screen keyboards and keypads land: the focused control of the
+''' key's form (followed down through containers), and the text a key adds to it.
 ''' </summary>
 Friend Module KeyTarget
 
     Friend Function FocusedControl(ByVal btn As Control) As Control
-        ' A keypad's own keys type into the keypad's field, wherever the form's focus is.
-        If btn.Parent IsNot Nothing AndAlso TypeOf btn.Parent.Parent Is gKeyPad Then Return DirectCast(btn.Parent.Parent, gKeyPad).KeyField
         Dim c As Control = btn.FindForm()
         If c Is Nothing Then
             c = btn
@@ -70,12 +67,15 @@ Public Class gLabel
     End Sub
 
     ''' <summary>
-    ''' Types one on-screen key into the focused gLabel of the key's form: Back removes the
-    ''' character before SelectionStart, other keys insert their text there. A numeric label takes
-    ''' digits, the point and the minus sign only.
+    ''' Types one on-screen key into the focused gLabel of the key's form (else, for a keypad's key,
+    ''' into the keypad's field): Back removes the character before SelectionStart, other keys
+    ''' insert their text there. A numeric label takes digits, the point and the minus sign only.
     ''' </summary>
     Public Shared Sub SendToLabel(ByVal btn As Control, ByVal key As Keys)
         Dim lbl As gLabel = TryCast(KeyTarget.FocusedControl(btn), gLabel)
+        ' With the form's focus on no such field (on a list just tapped, say), a keypad's own keys
+        ' type into the keypad's field.
+        If lbl Is Nothing AndAlso btn.Parent IsNot Nothing AndAlso TypeOf btn.Parent.Parent Is gKeyPad Then lbl = TryCast(DirectCast(btn.Parent.Parent, gKeyPad).KeyField, gLabel)
         If lbl Is Nothing Then Return
         Dim txt As String = lbl.Text
         Dim pos As Integer = lbl.SelectionStart

@@ -148,6 +148,8 @@ Public Class QbSyncHandler
         Finally
             ' Cleared in Finally so a failed sync does not block later starts.
             Busy = False
+            ' The progress window belongs to this thread and goes when the sync ends.
+            If prog IsNot Nothing Then prog.Dispose()
            
         End Try
     End Sub
@@ -169,6 +171,7 @@ Public Class QbSyncHandler
             GAMsgBox.ShowMsgbox(ex)
         Finally
             Busy = False
+            If prog IsNot Nothing Then prog.Dispose()
         End Try
     End Sub
 
@@ -191,6 +194,7 @@ Public Class QbSyncHandler
             GAMsgBox.ShowMsgbox(ex)
         Finally
             Busy = False
+            If prog IsNot Nothing Then prog.Dispose()
         End Try
     End Sub
    

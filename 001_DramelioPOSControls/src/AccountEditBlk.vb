@@ -79,8 +79,13 @@ Public Property Account() As IBaseAccount
         End Get
         Set(ByVal value As IBaseAccount)
             m_account = value
-            ' The fields and SaveClose work on the account through the binding source.
+            ' The fields and SaveClose work on the account through the binding source; the boxes
+            ' and the safe button show the account's own values.
             AccountBindingSource.DataSource = value
+            txtAccountName.Text = CType(value, ISystemAccount).Name
+            txtOpenBalance.Value = CType(value, ISystemAccount).Account.OpenBalance
+            btnDrawerSafe.Tag = CType(value, ISystemAccount).OtherAccountID
+            btnDrawerSafe.Text = CType(value, ISystemAccount).OtherAccountName
         End Set
     End Property
 
@@ -95,7 +100,12 @@ Public Property Account() As IBaseAccount
         End If
     End Sub
 
-    Private Sub AccountEditBlk_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose, Me.SaveNew
+    Private Sub AccountEditBlk_SaveNew(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveNew
+        AccountEditBlk_SaveClose(sender, Cancel)
+        If Not Cancel Then Account = Accountant.CreateNewSysAccount(m_AccountType)
+    End Sub
+
+    Private Sub AccountEditBlk_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
         Try
             ' Values are written to the object bound to AccountBindingSource, not to m_account.
             Dim mAcc As ISystemAccount = AccountBindingSource.DataSource

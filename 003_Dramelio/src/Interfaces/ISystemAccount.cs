@@ -12,5 +12,6 @@ namespace Dramelio.Interfaces
         string OtherAccountName { get; }
         string Name { get; set; }
         int AccountID { get; }
+        decimal Balance { get; }
     }
 }

@@ -123,6 +123,7 @@ namespace Dramelio.Financial.Accounts
         public virtual int ParentID { get { return Account.ParentID; } set { Account.ParentID = value; } }
         public virtual bool Active { get { return Account.Active; } set { Account.Active = value; } }
         public virtual string DisplayName { get { return Account.DisplayName; } }
+        public virtual decimal Balance { get { return Account.Balance; } }
         int IBaseAccount.Save(DataCon dcon) { Save(dcon); return 1; }
 
 
@@ -145,11 +146,11 @@ namespace Dramelio.Financial.Accounts
             bool inserting = false;
             try
             {
-                // An ID of 0 means a new ledger account is inserted. Otherwise _account is set
-                // only if Account was read or assigned earlier; if it was not, only the defaults
-                // row is written.
+                // An ID of 0 means a new ledger account is inserted, the one the editor filled in
+                // (its opening balance). Otherwise _account is set only if Account was read or
+                // assigned earlier; if it was not, only the defaults row is written.
                 if ( ( inserting = ( AccountID == 0 ) ) )
-                    _account = new Account();
+                    _account = Account;
 
                 if ( _account != null )
                 {
@@ -249,8 +250,8 @@ namespace Dramelio.Financial.Accounts
                 new SqlParameter("EnumValue",(int)SysAccountType)
             };
 
-            // A match updates only the name and enum value, so ExpensePayType, ShowSum and
-            // OtherAccountID are set only when the row is inserted.
+            // A match updates only the name and enum value, so ExpensePayType and ShowSum are
+            // set only when the row is inserted; the linked account is updated after it.
             object retobj = DbTools.ExecuteScaller( @" MERGE dbo.DefaultAccounts AS targ
   USING 
     (      SELECT  @Name , @AccountID ,@EnumValue , @ExpensePayType ,  @ShowSum ,    @OtherAccountID    ) AS src ( AccountName, AccountID, EnumValue, ExpensePayType, ShowSum, OtherAccountID )
@@ -265,6 +266,8 @@ namespace Dramelio.Financial.Accounts
             // An existing ID is never replaced. A new object takes the returned identity only if
             // it is positive, for example 14.
             SystemAccountID = SystemAccountID == 0 && retobj.ToInt() > 0 ? retobj.ToInt() : SystemAccountID;
+            DbTools.ExecuteNonQuery( "UPDATE DefaultAccounts SET OtherAccountID = @OtherAccountID WHERE AccountID = @AccountID AND EnumValue = @EnumValue", DataCon.ConnectionString,
+                new IDataParameter[] { new SqlParameter( "OtherAccountID", OtherAccountID != 0 ? new SqlInt32( OtherAccountID ) : SqlInt32.Null ), new SqlParameter( "AccountID", AccountID ), new SqlParameter( "EnumValue", (int)SysAccountType ) }, dcon );
 
         }
 

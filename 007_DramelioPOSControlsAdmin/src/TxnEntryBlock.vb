@@ -24,6 +24,8 @@ Public Class TxnEntryBlock
 
         Dim Row As DataGridViewRow = dgTxns.Rows(e.RowIndex)
         Dim Txn As Txn = CType(Row.DataBoundItem, Txn)
+        ' The grid's new row has no transaction behind it.
+        If Txn Is Nothing Then Exit Sub
 
         If e.ColumnIndex = dgTxns.Columns("clnCredit").Index Then
             e.Value = Txn.Credit

@@ -79,6 +79,7 @@ Partial Class EmployeeRole
         Me.EmployeeNameDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.RoleObjectBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.LabelTextBox1 = New Dramelio.POS.Controls.LabelTextBox()
+        Me.btnAssignEmployee = New Dramelio.POS.UI.POSButton()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
@@ -844,6 +845,7 @@ Partial Class EmployeeRole
         Me.TableLayoutPanel4.Controls.Add(Me.TabControl1, 0, 1)
         Me.TableLayoutPanel4.Controls.Add(Me.gvEmps, 1, 1)
         Me.TableLayoutPanel4.Controls.Add(Me.LabelTextBox1, 0, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.btnAssignEmployee, 1, 0)
         Me.TableLayoutPanel4.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel4.Location = New System.Drawing.Point(0, 0)
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
@@ -914,6 +916,13 @@ Partial Class EmployeeRole
         Me.LabelTextBox1.TabIndex = 3
         Me.LabelTextBox1.Title = "Role Name:"
         Me.LabelTextBox1.Value = New Decimal(New Integer() {0, 0, 0, 0})
+        '
+        'btnAssignEmployee
+        '
+        Me.btnAssignEmployee.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnAssignEmployee.Margin = New System.Windows.Forms.Padding(1)
+        Me.btnAssignEmployee.Name = "btnAssignEmployee"
+        Me.btnAssignEmployee.Text = "Assign Employee"
         '
         'EmployeeRole
         '
@@ -994,6 +1003,7 @@ Partial Class EmployeeRole
     Friend WithEvents EmployeeNameDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents RoleObjectBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents LabelTextBox1 As Dramelio.POS.Controls.LabelTextBox
+    Friend WithEvents btnAssignEmployee As Dramelio.POS.UI.POSButton
     Friend WithEvents chkCCChargeManualy As System.Windows.Forms.CheckBox
     Friend WithEvents chkCCVoidTxn As System.Windows.Forms.CheckBox
 

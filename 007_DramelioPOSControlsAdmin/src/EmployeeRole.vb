@@ -252,6 +252,17 @@ Public Class EmployeeRole
         Role = New Role(Me.ObjectItemID)
     End Sub
 
+    ''' <summary>
+    ''' Gives the role to an employee picked from the list (Assigned Employees); Save stores it.
+    ''' </summary>
+    Private Sub btnAssignEmployee_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAssignEmployee.Click
+        Dim sel As New SelectorBLK With {.AdminMode = True, .Type = UI.SelectionListType.EmployeeList}
+        If sel.ShowInform(True) = Windows.Forms.DialogResult.OK Then
+            Role.RoleEmployees.Add(Role.NewRoleObject(sel.ItemID, 0))
+            RoleObjectBindingSource.ResetBindings(False)
+        End If
+    End Sub
+
     Private Sub EmployeeRole_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
         ' Cancel is left unchanged, so closing goes ahead even if saving failed.
         Save()

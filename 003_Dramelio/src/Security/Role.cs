@@ -46,7 +46,7 @@ namespace Dramelio.Security
         public virtual RoleObjectCollection RoleClients { get {if(_RoleClients==null){ _RoleClients = new RoleObjectCollection(null) ; _RoleClients.LoadClients(this.RoleID); } return _RoleClients; } protected set { _RoleClients = value; } }
 
         //! member RoleEmployees
-        public virtual RoleObjectCollection RoleEmployees { get {if(_RoleEmployees==null){ _RoleEmployees = new RoleObjectCollection(null); _RoleEmployees.LoadEmployees(this.RoleID);} return _RoleEmployees; } protected set { _RoleEmployees = value; } }
+        public virtual RoleObjectCollection RoleEmployees { get {if(_RoleEmployees==null){ _RoleEmployees = new RoleObjectCollection(this); _RoleEmployees.LoadEmployees(this.RoleID);} return _RoleEmployees; } protected set { _RoleEmployees = value; } }
 
         //! member Attributes
         public virtual RollAttributeCollection Attributes { get { if(_attruibutes==null){ _attruibutes=new RollAttributeCollection(this); _attruibutes.Load(this.RoleID); } return _attruibutes; } protected set { _attruibutes = value; } }
@@ -79,6 +79,9 @@ namespace Dramelio.Security
         {
             this.MyType = CompanyObjectType.SecuirtyRoles;
             this.RoleName = "";
+            // A new role is active (rights are read from active roles only); a loaded one keeps
+            // its own state.
+            this.Active = true;
             this.Load(RoleID);
         }
 

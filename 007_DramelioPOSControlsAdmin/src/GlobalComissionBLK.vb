@@ -13,9 +13,10 @@ Public Class GlobalComissionBLK
         Dim gcc As Model.Employees.Commissions.GlobalComissionCollection
         gcc = Dramelio.Model.Employees.Commissions.GlobalComissionCollection.GetComissions(False)
         ' EmployeesBindingSource is chained to this source through its "Employees" member, so the
-        ' employee grid follows the selected plan.
+        ' employee grid follows the selected plan. The member is set again once the plans are in:
+        ' under Mono it would read the current plan while the plan list is replaced.
+        EmployeesBindingSource.DataMember = ""
         EmployeeComissionBindingSource.DataSource = gcc
-        ' The designer's member is dropped under Mono while the source above holds only a type.
         EmployeesBindingSource.DataMember = "Employees"
         EmployeeComissionBindingSource.ResetBindings(False)
 

@@ -39,10 +39,11 @@ Public Class EmployeeTimeSheetViewer
 
 
             Dim emptes As Model.Employees.EmployeeTimeEntrieCollection
-            ' Regular mode filters by the selected business day (archive); other modes filter by
-            ' the date range, passing the inverse of the Current Business Day box.
+            ' Regular mode filters by the selected business day (archive), the open day (0) while
+            ' none is picked; other modes filter by the date range, passing the inverse of the
+            ' Current Business Day box.
             If rptOption.Type = UI.ReporterOptionsV2.OptionType.Regular Then
-                emptes = Model.Employees.EmployeeTimeEntrieCollection.Search(empid, rptOption.ArchiveID, "EmployeeID")
+                emptes = Model.Employees.EmployeeTimeEntrieCollection.Search(empid, Math.Max(rptOption.ArchiveID, 0), "EmployeeID")
 
 
             Else
@@ -73,9 +74,12 @@ Public Class EmployeeTimeSheetViewer
         ' The "[All]" placeholder goes in at index 0 so it is the first and default choice in the
         ' list.
         emps.Insert(0, emp)
-        Me.EmployeeBindingSource.DataSource = emps
-        ' The default range starts seven days before today.
+        ' Bound to the list itself: under Mono the combo bound through EmployeeBindingSource
+        ' stayed empty once shown in the admin center.
+        Me.cboEmps.DataSource = emps
+        ' The default range is the seven days up to today.
         Me.rptOption.StartDate = Microsoft.VisualBasic.Today.AddDays(-7)
+        Me.rptOption.EndDate = Microsoft.VisualBasic.Today
     End Sub
 
     Private Sub cboEmps_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboEmps.SelectedIndexChanged

@@ -150,9 +150,8 @@ namespace Dramelio.Model.Employees
                 sqlWhere = sqlWhere + " and ";
             }
 
-            // This is an equality test, so ArchiveID 0 matches only rows stored with 0. It never
-            // matches NULL archive ids.
-            sqlWhere = sqlWhere + " archiveid   =" + ArchiveID;
+            // ArchiveID 0 is the open business day, whose rows have no archive id yet.
+            sqlWhere = sqlWhere + (ArchiveID == 0 ? " archiveid is null " : " archiveid   =" + ArchiveID);
 
             sql = sql + sqlWhere;
             if (orderBy != null && !String.IsNullOrEmpty(orderBy))

@@ -62,12 +62,18 @@ Public Class UnitMeasureBLK
         Unit = New UnitMeasure(Me.ObjectItemID)
     End Sub
 
-    Private Sub UnitMeasureBLK_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose, Me.SaveNew
+    Private Sub UnitMeasureBLK_SaveNew(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveNew
+        UnitMeasureBLK_SaveClose(sender, Cancel)
+        If Not Cancel Then Unit = New UnitMeasure()
+    End Sub
+
+    Private Sub UnitMeasureBLK_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
         Try
             Unit.Save()
         Catch ex As Exception
             'handle open exception
             GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+            Cancel = True
         End Try
     End Sub
 End Class

@@ -86,16 +86,14 @@ Public Class WareHouseEditBlk
             End If
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+            ' A failed save keeps the editor open with its input.
+            Cancel = True
         End Try
 
     End Sub
 
     Private Sub SaveMe()
-        Try
-            Warehouse.Save()
-        Catch ex As Exception
-            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
-        End Try
+        Warehouse.Save()
     End Sub
 
     Private Sub WareHouseEditBlk_SaveNew(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveNew
@@ -107,12 +105,12 @@ Public Class WareHouseEditBlk
                 Me.ParentForm.Dispose()
                 WareHouseEditBlk_Control.ShowDialog(True)
             Else
-                ' In list mode the panel is reused; the ObjectItemIDChanged handler loads
-                ' Warehouse(0) here.
-                Me.ObjectItemID = 0
+                ' In list mode the panel is reused with a blank warehouse.
+                Me.Warehouse = New Inventory.Warehouse
             End If
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+            Cancel = True
         End Try
     End Sub
 End Class

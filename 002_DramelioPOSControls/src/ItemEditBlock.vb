@@ -264,6 +264,8 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         Try
             m_IsBusy = True
             SaveMe(Cancel)
+            ' A blank item in the same category follows the saved one.
+            If Not Cancel Then CurrentLineLineItem = New LineItem With {.CategoryID = CurrentLineLineItem.CategoryID}
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         Finally

@@ -117,16 +117,16 @@ Public Class VendorEditBlk
         CurrentVendor.Save()
     End Sub
     ''' <summary>
-    ''' The saved vendor's form is not disposed here.
+    ''' The saved vendor's form stays open with a blank vendor.
     ''' </summary>
     Private Sub me_SaveNew(ByVal sender As Object, ByRef c As Boolean) Handles MyBase.SaveNew
         Try
             Saving()
 
-            Dim ctl As New VendorEditBlk(0)
-            ctl.ShowControlInForm()
+            CurrentVendor = New Vendor
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
+            c = True
         End Try
     End Sub
 

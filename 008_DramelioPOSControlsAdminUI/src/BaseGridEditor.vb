@@ -62,14 +62,16 @@ Public Class BaseGridEditor
 
 #Region "Control Events"
     ''' <summary>
-    ''' Reloads the grid so it shows the record that was saved or deleted.
+    ''' Reloads the grid so it shows the record that was saved or deleted. A cancelled save keeps
+    ''' the editor and its input as they are.
     ''' </summary>
     Private Sub EditControl_SaveClose(ByVal sender As Object, ByRef cancel As Boolean)
-        SelectorV31.LoadItems()
+        If Not cancel Then SelectorV31.LoadItems()
     End Sub
 
     Private Sub EditControl_SaveNew(ByVal sender As Object, ByRef cancel As Boolean)
-        SelectorV31.LoadItems()
+        ' The reload's row selection must not load that row over the blank editor.
+        If Not cancel Then m_SavedNew = True : SelectorV31.LoadItems()
     End Sub
 
     Private Sub EditControl_DeleteItem(ByVal sender As Object, ByRef cancel As Boolean)
@@ -105,6 +107,7 @@ Public Class BaseGridEditor
         m_EditControl = ctl
     End Sub
     Private m_EditControl As BaseAdminEditControl
+    Private m_SavedNew As Boolean
 #End Region
 
 #Region "Add Item Events"
@@ -228,8 +231,13 @@ Public Class BaseGridEditor
     End Sub
 
     Private Sub SelectorV31_ItemClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectorV31.SelectedItemChanged
+        If m_SavedNew Then Exit Sub
         EditControl.ObjectItemID = SelectorV31.SelectedObjectID
         AfterItemClicked()
+    End Sub
+
+    Private Sub SelectorV31_ItemsLoaded(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectorV31.ItemsLoaded
+        m_SavedNew = False
     End Sub
 
     Private Sub cbotest_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbotest.SelectedIndexChanged
@@ -247,8 +255,10 @@ Public Class BaseGridEditor
     End Sub
 
     Private Sub btnSaveNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveNew.Click
-        EditControl.PreformSaveNew(False)
-        EditControl.ObjectItemID = -1
+        Dim cancel As Boolean
+        EditControl.PreformSaveNew(cancel)
+        ' A blank record follows a save, also when the editor already stood at -1 (0 then).
+        If Not cancel Then EditControl.ObjectItemID = If(EditControl.ObjectItemID = -1, 0, -1)
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click

@@ -127,7 +127,7 @@ Public Class frmControlKeyBoard
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' For a modal dialog, setting DialogResult already ends ShowDialog; CloseNow then disposes
         ' or hides the form.
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.DialogResult = If(m_SavedNew, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
         CloseNow()
     End Sub
     Private Sub CloseNow()
@@ -249,20 +249,25 @@ Public Class frmControlKeyBoard
         btnDelete.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' The form stays open: the control has saved its record and starts a blank one (or a form of
+    ''' its own). A failed or cancelled save keeps the input; a later Cancel answers OK once a
+    ''' record was saved, so the caller reloads its list.
+    ''' </summary>
     Private Sub btnSaveNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveNew.Click
         Me.btnOk.Focus()
         CancelClosing = False
         Try
             Call DisableControls()
             RaiseEvent SaveNew(sender, CancelClosing)
+            If Not CancelClosing Then m_SavedNew = True
         Catch ex As Exception
-
+            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
         Finally
             Call EnableControls()
-
-            CloseNow()
         End Try
     End Sub
+    Private m_SavedNew As Boolean
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         ' DeleteItem is raised only after the user answers Yes; No leaves the form and its data

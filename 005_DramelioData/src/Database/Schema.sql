@@ -1652,6 +1652,8 @@ GO
 INSERT INTO UDF (ObjectCode, AttributeType, Title, SortOrder) VALUES ('LineItem', 1, 'CheckPrint', 0)
 INSERT INTO CancelationReasons (ReasonName, Description) VALUES ('Wrong item', '')
 INSERT INTO CancelationReasons (ReasonName, Description) VALUES ('Guest changed mind', '')
+-- The kinds of unit that the unit measure editor's From list offers.
+INSERT INTO UnitMeasureType (Name) VALUES ('Count'), ('Weight'), ('Volume')
 GO
 
 -- Names of the ActionType and TableType values (the user log and the table-type report join them).

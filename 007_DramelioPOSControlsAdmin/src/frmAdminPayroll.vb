@@ -198,7 +198,7 @@ Public Class frmAdminPayroll
         Dim item As New SelectorBLK
 
         item.AdminMode = True
-        item.Type = SelectionListType.Accounts
+        item.Type = SelectionListType.SafeBox
 
         If item.ShowDialog() = Windows.Forms.DialogResult.OK Then
 

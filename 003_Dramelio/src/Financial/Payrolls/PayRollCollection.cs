@@ -73,28 +73,34 @@ namespace Dramelio.Financial.Payrolls
             }
 
             // The default payroll is only created on an unfiltered load that returns nothing, so a
-            // filter that matches no rows never creates one. The new payroll is not added to this
-            // collection, so it stays empty after this call.
+            // filter that matches no rows never creates one. The new payroll is listed at once.
             if (String.IsNullOrEmpty(Condition) && this.Count == 0)
             {
-                CreateDefaults();
+                this.Add(CreateDefaults());
             }
         }
 
-        private static void CreateDefaults()
+        private static Payroll CreateDefaults()
         {
             Payroll payroll = new Payroll();
             payroll.Name = "Default Payroll";
             payroll.Frequently = PayRollFrequencyType.Weekly;
             payroll.Status = ObjectStatus.Active;
+            // Saving a new payroll gives it the employees (SetEmployees).
             payroll.Save();
+            return payroll;
+        }
 
+        /// <summary>
+        /// Puts every employee who is in no payroll yet into this one (a new payroll).
+        /// </summary>
+        public static void SetEmployees(Int32 PayrollID)
+        {
             EmployeeCollection col = new EmployeeCollection();
             col.Load("");
             foreach (Employee e in col)
             {
-                // PayrollID is read after Save, on the assumption that Save has filled it in.
-                SetEmployee(e.ID, payroll.PayrollID);
+                SetEmployee(e.ID, PayrollID);
             }
         }
     }

@@ -248,7 +248,8 @@ namespace Dramelio.Financial.Payrolls
             // 20 of paid expenses reads back as 30, so reading then writing this property
             // subtracts the expenses twice.
             get { return _Adjustment - ExpenseTotal; }
-            set { _Adjustment = value; }
+            // The payment follows the new total until it is set.
+            set { _Adjustment = value; _PaymentAmount = -1; }
         }
 
         public virtual decimal HourTotal
@@ -354,9 +355,10 @@ namespace Dramelio.Financial.Payrolls
         {
             get
             {
-                 // Net of payroll items. For example, 700 − 50 deductions + 20 additions = 670.
-                 // ExpenseTotal is not subtracted here; it affects Adjustment only.
-                 decimal value = AConv.ToDecimal(Amount - Deductions + Additions, 0, 2);
+                 // Net of payroll items and the adjustment. For example, 700 − 50 deductions + 20
+                 // additions + 10 adjustment = 680. ExpenseTotal is not subtracted here; it affects
+                 // Adjustment only.
+                 decimal value = AConv.ToDecimal(Amount - Deductions + Additions + Adjustment, 0, 2);
                 return value;
             }
         }

@@ -234,6 +234,7 @@ namespace Dramelio.Financial.Payrolls
             // With a null dcon the save opens, commits and closes its own connection; otherwise
             // the caller commits and closes.
             bool external = true;
+            bool inserting = PayrollID == 0;
             if (dcon == null)
             {
                 dcon = new DataCon(DataCon.ConnectionString);
@@ -268,6 +269,9 @@ namespace Dramelio.Financial.Payrolls
                 if (!external)
                     dcon.Close();
             }
+            // A new payroll takes the employees who are in no payroll yet, once it is stored.
+            if (inserting && !external)
+                PayRollCollection.SetEmployees(PayrollID);
 
             return true;
         }

@@ -22,6 +22,8 @@ Public Class InboxButton
         Text = "Inbox"
         AddHandler ResetRequested, AddressOf RefreshCount
         AddHandler Services.UserLoggedIn, AddressOf EmployeeChanged
+        ' A button made after the login counts at once.
+        RefreshCount()
     End Sub
 
     Private Sub EmployeeChanged(ByVal EmpID As Integer)

@@ -28,15 +28,15 @@ Public Class MessageControl
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the box from the list as "&lt;id&gt;; " per entry, so the list is the only source
+    ''' Rebuilds the box from the list as "&lt;name&gt;; " per entry, so the list is the only source
     ''' of truth and typed text is discarded. The caret is put back, clamped to the new length.
-    ''' Example: {5, 12} gives "&lt;5&gt;; &lt;12&gt;; ", 11 characters.
+    ''' Example: {5, 12} gives "&lt;Maria&gt;; &lt;Tom&gt;; ".
     ''' </summary>
     Private Sub ShowList(ByVal List As ArrayList, ByVal txt As TextBox)
         Dim pos As Integer = txt.SelectionStart
         txt.Text = ""
         For i As Integer = 0 To List.Count - 1
-            txt.Text &= "<" & List(i) & ">; "
+            txt.Text &= "<" & Model.Employees.EmployeeCollection.GetUserName(List(i)) & ">; "
         Next
         If pos <= txt.Text.Length Then txt.SelectionStart = pos Else txt.SelectionStart = txt.Text.Length
     End Sub
@@ -63,6 +63,11 @@ Public Class MessageControl
             m.ShowList(m.CCList, m.txtCC)
             m.ShowList(m.BCC, m.txtBCC)
             m.ShowList(m.SendTo, m.txtTo)
+            ' Opened by its reader, the message is read.
+            For Each r As MessageReciepent In msg.Reciepents
+                If r.EmployeeID = Common.Services.CurrentUser.ID Then r.IsRead = True
+            Next
+            msg.Save()
             m.txtSubject.Text = msg.Subject
             ' Hides the selector column in the read-only view. orgID is kept so Reply, Forward and
             ' Delete act on this message.
@@ -123,6 +128,8 @@ Public Class MessageControl
     Private Sub MessageControl_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
         Try
             Dim m As New Message
+            ' Names typed in the boxes are recipients as the picked ones are.
+            AddTyped(SendTo, txtTo) : AddTyped(CCList, txtCC) : AddTyped(BCC, txtBCC)
             ' Reply takes priority if both flags are set.
             If IsReply Then
                 MessageCollection.Reply(orgID, Common.Services.CurrentUser.ID, SendTo, CCList, BCC, txtSubject.Text, txtMessage.Text)
@@ -178,6 +185,15 @@ Public Class MessageControl
     End Property
     Private Sub txtTo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTo.TextChanged
 
+    End Sub
+    ''' <summary>
+    ''' Adds the employees whose names are typed between the "&lt;name&gt;;" entries, e.g. "Tom Baker;".
+    ''' </summary>
+    Private Sub AddTyped(ByVal List As ArrayList, ByVal txt As TextBox)
+        For Each part As String In txt.Text.Split(";"c)
+            Dim id As Integer = Model.Employees.EmployeeCollection.GetUserID(part.Trim)
+            If Not part.Trim.StartsWith("<") AndAlso id > 0 AndAlso Not List.Contains(id) Then List.Add(id)
+        Next
     End Sub
     Private Sub DeleteFrom()
         Dim list As ArrayList = CrList

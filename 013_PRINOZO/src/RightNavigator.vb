@@ -5,7 +5,7 @@ Imports Dramelio.POS.UI.Forms
 
 ''' <summary>
 ''' The home screen's command bar beside the table map: clock in or out, expenses and payments,
-''' the admin center and log off, for the employee logged in.
+''' the admin center, the inbox and log off, for the employee logged in.
 ''' </summary>
 Public Class RightNavigator
     Inherits UserControl
@@ -27,6 +27,8 @@ Public Class RightNavigator
         btnVendorPay = AddButton("Pay Vendor")
         btnEmpPay = AddButton("Pay Employee")
         btnAdmin = AddButton("Admin")
+        ' Every employee reads the messages sent to him here, as in the admin header.
+        pnlButtons.Controls.Add(New InboxButton With {.Size = New Size(100, 50), .Margin = New Padding(2)})
         btnLogOff = AddButton("Log Off")
     End Sub
 

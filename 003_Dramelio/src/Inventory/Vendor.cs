@@ -366,10 +366,10 @@ namespace Dramelio.Inventory
                    this.VendorID = acc.AccountID;
                 }
                 base.Save(dcon);
-                // Contact details are saved under the VendorID set above, and only if Info was
-                // read or assigned.
-                if (_Info != null)
-                { _Info.Save(this.VendorID, ContactInfoType.Vendor, AddressType.General, null); }
+                // Contact details are saved under the VendorID set above, on this connection; the
+                // address book lists the vendor by its name.
+                Info.FullName = this.Name;
+                Info.Save(this.VendorID, ContactInfoType.Vendor, AddressType.General, dcon);
 
             
 

@@ -40,6 +40,10 @@ Public Class VendorCenterBlk
         End Try
     End Sub
 
+    Private Sub VendorDetailSummary1_VendorSaved() Handles VendorDetailSummary1.VendorSaved
+        PreLoad()
+    End Sub
+
     Private Sub gvVendors_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvVendors.CellClick
         Try
             Dim vendor As dramelio.Inventory.Vendor = gvVendors.Rows(e.RowIndex).DataBoundItem

@@ -113,11 +113,15 @@ Public Class VendorDetailSummary
         End Try
 
     End Sub
+    ''' <summary>
+    ''' Raised when the shown vendor was edited and saved, so the vendor list shows the change.
+    ''' </summary>
+    Public Event VendorSaved()
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditVendor.Click
         Dim blk As New VendorEditBlk(Vendor.VendorID)
         Try
 
-            blk.ShowControlInForm()
+            If blk.ShowControlInForm() = DialogResult.OK Then RaiseEvent VendorSaved()
 
         Catch ex As Exception
             Forms.GAMsgBox.ShowMsgbox(ex)

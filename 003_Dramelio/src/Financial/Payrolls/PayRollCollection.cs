@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
+using System.Data.SqlClient;
 
 using Dramelio.Common;
 using Dramelio.Data;
@@ -92,7 +93,8 @@ namespace Dramelio.Financial.Payrolls
         }
 
         /// <summary>
-        /// Puts every employee who is in no payroll yet into this one (a new payroll).
+        /// Puts every employee into a new payroll, also those another payroll holds; its pay run
+        /// can leave an employee out.
         /// </summary>
         public static void SetEmployees(Int32 PayrollID)
         {
@@ -100,7 +102,8 @@ namespace Dramelio.Financial.Payrolls
             col.Load("");
             foreach (Employee e in col)
             {
-                SetEmployee(e.ID, PayrollID);
+                DbTools.ExecuteNonQuery("Insert Into PayRollEmployees (EmployeeID, PayRollID) Values (@EmployeeID, @PayrollID)", DataCon.ConnectionString,
+                    new IDataParameter[] { new SqlParameter("EmployeeID", e.ID), new SqlParameter("PayrollID", PayrollID) });
             }
         }
     }

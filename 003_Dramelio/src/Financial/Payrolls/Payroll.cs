@@ -269,7 +269,7 @@ namespace Dramelio.Financial.Payrolls
                 if (!external)
                     dcon.Close();
             }
-            // A new payroll takes the employees who are in no payroll yet, once it is stored.
+            // A new payroll takes the employees, once it is stored.
             if (inserting && !external)
                 PayRollCollection.SetEmployees(PayrollID);
 

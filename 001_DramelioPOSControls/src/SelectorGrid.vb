@@ -474,7 +474,7 @@ Public Class SelectorGrid
             Case SelectionListType.Warehouse
                 Return New String() {"Name", "Code", "Status", "Location", "Notes", "IsDefault"}
             Case SelectionListType.UnitMeasure
-                Return New String() {"Name", "BaseUnit", "Unit", "UnitMeaserTypeName", "Status"}
+                Return New String() {"Name", "BaseUnitCount", "Unit", "UnitMeaserTypeName", "Status"}
             Case SelectionListType.GuestComment
                 Return New String() {"Title", "Type", "Status", "Options"}
             Case SelectionListType.Station

@@ -27,9 +27,9 @@ Public Class TxnEntryBlock
         ' The grid's new row has no transaction behind it.
         If Txn Is Nothing Then Exit Sub
 
-        If e.ColumnIndex = dgTxns.Columns("clnCredit").Index Then
+        If e.ColumnIndex = CreditDataGridViewTextBoxColumn.Index Then
             e.Value = Txn.Credit
-        ElseIf e.ColumnIndex = dgTxns.Columns("clnDebit").Index Then
+        ElseIf e.ColumnIndex = DebitDataGridViewTextBoxColumn.Index Then
             e.Value = Txn.Debit
         End If
 

@@ -122,4 +122,37 @@ Public Class AdminAccountingTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ANewSafeKeepsItsOpeningBalanceAndADrawerTakesTheSafeItIsLinkedTo()
+        OnUiThread(Sub()
+                UseDatabase()
+                ' Safes and drawers as the wizard and the admin center's grids edit them.
+                Dim NewInEditor = Function(kind As DefaultAccountType, balance As Decimal) As Dramelio.POS.Controls.AccountEditBlk
+                                      Dim blk As New Dramelio.POS.Controls.AccountEditBlk(kind)
+                                      Part(Of Dramelio.POS.Controls.LabelTextBox)(blk, "txtAccountName").Text = kind.ToString() & Guid.NewGuid.ToString("N").Substring(0, 6)
+                                      Part(Of Dramelio.POS.Controls.LabelTextBox)(blk, "txtOpenBalance").Value = balance
+                                      Return blk
+                                  End Function
+                Dim safe1 = NewInEditor(DefaultAccountType.SafeBoxAccount, 500D), safe2 = NewInEditor(DefaultAccountType.SafeBoxAccount, 0D)
+                Dim drawer = NewInEditor(DefaultAccountType.DrawerAccount, 150D)
+                Using f As Form = ShowOnForm(safe1, safe2, drawer)
+                    safe1.PreformSaveClose(False)
+                    safe2.PreformSaveClose(False)
+                    PickInNextSelector(CType(safe1.Account, Dramelio.Interfaces.ISystemAccount).AccountID)
+                    Raise(Part(Of Control)(drawer, "btnDrawerSafe"), "OnClick", EventArgs.Empty)
+                    drawer.PreformSaveClose(False)
+                    Dim drawerID As Integer = CType(drawer.Account, Dramelio.Interfaces.ISystemAccount).AccountID
+                    ' The drawer opened again and linked to the other safe.
+                    drawer.ObjectItemID = drawerID
+                    PickInNextSelector(CType(safe2.Account, Dramelio.Interfaces.ISystemAccount).AccountID)
+                    Raise(Part(Of Control)(drawer, "btnDrawerSafe"), "OnClick", EventArgs.Empty)
+                    drawer.PreformSaveClose(False)
+
+                    Assert.Equal(500D, CType(Accountant.GetSysAccount(CType(safe1.Account, Dramelio.Interfaces.ISystemAccount).AccountID), Dramelio.Interfaces.ISystemAccount).Balance)
+                    Assert.Equal(150D, CType(Accountant.GetSysAccount(drawerID), Dramelio.Interfaces.ISystemAccount).Balance)
+                    Assert.Equal(CType(safe2.Account, Dramelio.Interfaces.ISystemAccount).AccountID, CType(Accountant.GetSysAccount(drawerID), Dramelio.Interfaces.ISystemAccount).OtherAccountID)
+                End Using
+            End Sub)
+    End Sub
 End Class

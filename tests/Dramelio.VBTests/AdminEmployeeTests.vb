@@ -61,14 +61,14 @@ Public Class AdminEmployeeTests
                 End Using
                 Dim emp As Employee = eb.Employee
                 Assert.True(emp.ID > 0)
-                Dim role As New Role With {.RoleName = "cashiers", .Active = True}
-                role.Save()
-                role.RoleEmployees.Add(role.NewRoleObject(emp.ID, 0))
-                role.Save()
 
+                ' A new role in the role editor, given to the employee with its Assign Employee.
                 Dim blk As New EmployeeRole
                 Using f As Form = ShowOnForm(blk)
-                    blk.Role = New Role(role.RoleID)
+                    blk.Role = New Role()
+                    blk.Title = "cashiers"
+                    AdminAccountingTests.PickInNextSelector(emp.ID)
+                    Raise(AdminAccountingTests.Part(Of Control)(blk, "btnAssignEmployee"), "OnClick", EventArgs.Empty)
                     AdminAccountingTests.Part(Of CheckBox)(blk, "chkAddItems").Checked = True
                     blk.PreformSaveClose(False)
                 End Using
@@ -131,21 +131,38 @@ Public Class AdminEmployeeTests
     End Sub
 
     <Fact>
-    Public Sub AMessageSentToAnEmployeeIsInThatEmployeesInbox()
+    Public Sub AMessageTypedToAnEmployeeByNameIsReadFromHisHomeInbox()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
-                Dim emp As New Employee With {.Name = "mr" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                Dim code As String = CStr(New Random().Next(10000, 99999))
+                Dim emp As New Employee With {.Name = "mr" & code, .Code = code}
                 emp.Save()
                 Dim compose As New Dramelio.POS.Controls.MessageControl
                 Using f As Form = ShowOnForm(compose)
-                    Dim sel = AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(compose, "RecieptSelector")
-                    Listed(sel)
-                    Raise(sel.Controls.Cast(Of Control).Single(Function(c) Equals(c.Tag, emp.ID)), "OnClick", EventArgs.Empty)
+                    AdminAccountingTests.Part(Of TextBox)(compose, "txtTo").Text = emp.Name
                     AdminAccountingTests.Part(Of TextBox)(compose, "txtSubject").Text = "Shift change"
                     compose.PreformSaveClose(False)
                 End Using
                 Dim inbox = Dramelio.Messageing.MessageCollection.GetNewMessages(emp.ID)
                 Assert.Contains("Shift change", inbox.Cast(Of Dramelio.Messageing.Message).Select(Function(m) m.Subject))
+
+                ' The employee, who has no admin right, opens it from the home screen's inbox.
+                Employee.AuthnicateUser(code)
+                Dim nav As New PRINOZO.RightNavigator
+                Using f As Form = ShowOnForm(nav)
+                    nav.BuildInterface()
+                    Dim btn = FindAll(Of Dramelio.POS.Controls.InboxButton)(nav).Single
+                    Assert.Equal("Inbox (1)", btn.Text)
+                    Dim shown As String = Nothing
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.MessageControl)(Sub(m)
+                                                                                                shown = AdminAccountingTests.Part(Of TextBox)(m, "txtSubject").Text
+                                                                                                m.ParentForm.Dispose()
+                                                                                            End Sub)
+                    Raise(btn, "OnClick", EventArgs.Empty)
+                    Assert.Equal("Shift change", shown)
+                    Assert.Equal("Inbox", btn.Text)
+                End Using
+                Assert.Equal(0, Dramelio.Messageing.MessageCollection.GetNewMessagesCount(emp.ID))
             End Sub)
     End Sub
 

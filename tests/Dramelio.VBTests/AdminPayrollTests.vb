@@ -10,7 +10,7 @@ Imports Xunit
 Public Class AdminPayrollTests
 
     <Fact>
-    Public Sub APayRunFromTheEmployeeCenterPaysTheHoursWorkedByCheckOnceAnAccountIsPicked()
+    Public Sub ANewPayrollPaysItsEmployeeTheHoursWorkedAndHisAdjustmentByCheckOnceTheAccountsArePicked()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
                 Dim emp = AdminEmployeeTests.EmployeeWhoWorked()
@@ -22,12 +22,20 @@ Public Class AdminPayrollTests
                     txt.DataBindings("Text").WriteValue()
                     def.PreformSaveClose(False)
                 End Using
-                PayRollCollection.SetEmployee(emp.ID, def.CrPayroll.PayrollID)
 
                 Dim bank As Integer = AdminAccountingTests.NewAccount()
+                Dim safe As Integer = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.SafeBoxAccount).AccountID
                 Dim ran As Boolean
                 AdminAccountingTests.WhenShown(Of frmAdminPayroll)(
                     Sub(run)
+                        ' An adjustment of 20 in the employee's Adj. cell of the preview.
+                        Dim preview = AdminAccountingTests.Part(Of DataGridView)(run, "gvPayrollPreview")
+                        Dim mine = preview.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, PayRollEmployee).EmployeeID = emp.ID)
+                        AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.frmNumEntry)(Sub(n)
+                                                                                                 n.KeyPad1.Value = 20D
+                                                                                                 Raise(FindAll(Of Control)(n).First(Function(c) c.Text = "Plus (+)"), "OnClick", EventArgs.Empty)
+                                                                                             End Sub)
+                        Raise(preview, "OnCellClick", New DataGridViewCellEventArgs(8, mine.Index))
                         Dim btnNext = AdminAccountingTests.Part(Of Control)(run, "btnNext")
                         Raise(btnNext, "OnClick", EventArgs.Empty)
                         ' No payment account picked yet: refused with a message, back on the payment page.
@@ -41,6 +49,9 @@ Public Class AdminPayrollTests
                         Raise(pmt, "OnCellClick", New DataGridViewCellEventArgs(4, row.Index))
                         AdminAccountingTests.PickInNextSelector(bank)
                         Raise(AdminAccountingTests.Part(Of Control)(run, "btnSelBank"), "OnClick", EventArgs.Empty)
+                        ' The other employees of the payroll are paid in cash from a safe.
+                        AdminAccountingTests.PickInNextSelector(safe)
+                        Raise(AdminAccountingTests.Part(Of Control)(run, "btnSelCash"), "OnClick", EventArgs.Empty)
                         AdminAccountingTests.AnswerNextMessage("OK")
                         Raise(btnNext, "OnClick", EventArgs.Empty)
                         ran = run.IsDisposed OrElse run.DialogResult <> DialogResult.None
@@ -56,9 +67,9 @@ Public Class AdminPayrollTests
 
                 Dim args = Function() New System.Data.IDataParameter() {New System.Data.SqlClient.SqlParameter("ID", emp.ID), New System.Data.SqlClient.SqlParameter("Acc", bank)}
                 Dim paid = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Value From PayrollPayments Where EmployeeID=@ID And PaymentAccount=@Acc And CheckID > 0", args(), Dramelio.Data.DataCon.ConnectionString)
-                Assert.Equal(30D, CDec(paid))
+                Assert.Equal(50D, CDec(paid))
                 Dim check = Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Value From Checks Where ToAccount=@ID And FromAccount=@Acc", args(), Dramelio.Data.DataCon.ConnectionString)
-                Assert.Equal(30D, CDec(check))
+                Assert.Equal(50D, CDec(check))
             End Sub)
     End Sub
 End Class

@@ -38,9 +38,14 @@ Public Class PosUiDialogTests
         OnUiThread(Sub()
                 Using owner As New Form
                     owner.Show()
-                    For Each caption In {"Cancel", "Save And Close", "Save And New"}
+                    ' Save And New keeps the editor open for the next record; its Cancel closes it.
+                    For Each caption In {"Cancel", "Save And Close", "Save And New|Cancel"}
                         Dim editor As New frmControlKeyBoard
-                        OnceShown(Sub() Press(editor, caption))
+                        OnceShown(Sub()
+                                      For Each c In caption.Split("|"c)
+                                          Press(editor, c)
+                                      Next
+                                  End Sub)
                         CType(editor, Form).ShowDialog(owner)
                         Application.DoEvents()
                         Assert.True(owner.Enabled, caption)

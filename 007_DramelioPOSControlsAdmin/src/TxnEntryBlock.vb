@@ -24,10 +24,12 @@ Public Class TxnEntryBlock
 
         Dim Row As DataGridViewRow = dgTxns.Rows(e.RowIndex)
         Dim Txn As Txn = CType(Row.DataBoundItem, Txn)
+        ' The grid's new row has no transaction behind it.
+        If Txn Is Nothing Then Exit Sub
 
-        If e.ColumnIndex = dgTxns.Columns("clnCredit").Index Then
+        If e.ColumnIndex = CreditDataGridViewTextBoxColumn.Index Then
             e.Value = Txn.Credit
-        ElseIf e.ColumnIndex = dgTxns.Columns("clnDebit").Index Then
+        ElseIf e.ColumnIndex = DebitDataGridViewTextBoxColumn.Index Then
             e.Value = Txn.Debit
         End If
 

@@ -81,7 +81,8 @@ Public Class CategoryBlock
         Dim citems As New Catalog.ItemsCollection
         citems.Load()
 
-        CommonPOSTools.GetEnumValues(GetType(Catalog.CategoryType), cboType)
+        ' A kind named several times (the menu, the bought items) is offered once.
+        cboType.Items.AddRange(CommonPOSTools.GetEnumValues(GetType(Catalog.CategoryType)).Distinct().ToArray())
 
         ' Items are the enum values themselves, so the Text read back by Enum.Parse is the member
         ' name.

@@ -110,6 +110,8 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         ' Appended after the designer columns, so the delete column is always last.
         gvChildrens.Columns.Add(Me.gvChildrens.DeleteItemColumn)
         gvPriceList.ParentBK = Me
+        ' The item was set before its price boxes had this editor to read it from.
+        gvPriceList.ItemID = CurrentLineLineItem.ID
     End Sub
     Public Sub New(ByVal CategoryName As String)
         ' This call is required by the Windows Form Designer.
@@ -213,6 +215,8 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
     Private Sub Me_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles MyBase.SaveClose
         Try
             SaveMe(Cancel)
+            ' The cached categories hold their items: the menus that list them are built again.
+            If Not Cancel Then CacheStorage.ResetItem(CacheItemStatusType.Categories, True)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try
@@ -264,6 +268,7 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         Try
             m_IsBusy = True
             SaveMe(Cancel)
+            If Not Cancel Then CacheStorage.ResetItem(CacheItemStatusType.Categories, True)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         Finally

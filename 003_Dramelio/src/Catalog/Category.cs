@@ -492,7 +492,7 @@ namespace Dramelio.Catalog
                     dcn.Dispose();   
                 }
             }
-            Dramelio.Common.Caching.CacheStorage.ResetItem(Dramelio.Common.Caching.CacheItemStatusType.Categories);
+            Dramelio.Common.Caching.CacheStorage.ResetItem(Dramelio.Common.Caching.CacheItemStatusType.Categories, true);
             return true;
         }
         public static Category GetCategory(int CategoryID)

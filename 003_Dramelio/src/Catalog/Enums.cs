@@ -22,16 +22,17 @@ namespace Dramelio.Catalog
     }
 
     /// <summary>
-    /// Symbol is the order screen's name (TableHolder4) for the MenuItems categories that the menu editor makes.
+    /// The screens' other names for the menu that is sold (the order screen's Symbol, the menu editor's MenuItems)
+    /// and for the items that are bought (the received bill's ITEM, the inventory lists) are the same categories.
     /// </summary>
     public enum CategoryType
     {
         SalesItems = 0,
         BuyingItems = 1,
         Both = 2,
-        Drilldown = 3, Gift = 4, ITEM = 5, Inventory = 6, InventoryItems = 7, ItemInventoryAssemblyCategory = 8,
-        MenuItems = 9, Modifiers = 10, Order = 11, POS = 12, Package = 13, Product = 14, Symbol = MenuItems, Unknown = 16,
-        Warehouse = 17
+        Drilldown = 3, Gift = 4, ITEM = BuyingItems, Inventory = BuyingItems, InventoryItems = BuyingItems, ItemInventoryAssemblyCategory = 8,
+        MenuItems = SalesItems, Modifiers = 10, Order = BuyingItems, POS = SalesItems, Package = 13, Product = SalesItems, Symbol = SalesItems,
+        Unknown = 16, Warehouse = BuyingItems
     }
 
     public enum PrinterCodeType

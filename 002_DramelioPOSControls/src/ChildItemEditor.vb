@@ -69,6 +69,8 @@ Public Class ChildItemEditor
     Private Sub PreInit()
         ClnRemoveItem = Me.gvModiferOptions.DeleteItemColumn
         gvPList.ParentChlsBK = Me
+        ' The item was set before its price boxes had this editor to read it from.
+        gvPList.ItemID = CurrentLineLineItem.ID
         Me.DisposeForm = False
         Me.ShowDelete = True
         Me.IsModal = True
@@ -133,11 +135,8 @@ Public Class ChildItemEditor
             Throw New Dramelio.Exceptions.TORVARAExecption("Special Item is a reserved word you cannot assign an item with it")
         End If
         Dim StationsToBeAdded As New ArrayList
-        ' Every control in flowstations must be a CheckBox, or the loop throws. A tag that Val
-        ' cannot read counts as station 0.
-        For Each myCHK As CheckBox In flowstations.Controls
-            If myCHK.Checked Then StationsToBeAdded.Add(CInt(Val(myCHK.Tag)))
-        Next
+        ' The station list is single-select (radio buttons); its checked entry is the station.
+        StationsToBeAdded.AddRange(flowstations.GetSelected())
         Dim modifier_ As Dramelio.UserDefinedFields.UDFItem = CurrentLineLineItem.Attributes("ForceModifiers")
         Dim UDFCheck As Dramelio.UserDefinedFields.UDFItem = CurrentLineLineItem.Attributes("CheckPrint")
 

@@ -232,7 +232,7 @@ Public Class GaComboBox
         MyBase.OnEnter(e)
         If UseFocusColors Then
             If Painter.IsClrExist(FocussedColor) Then BackColor = FocussedColor
-            If Not FocussedForeColor.IsEmpty Then ForeColor = FocussedForeColor
+            If Painter.IsClrExist(FocussedForeColor) Then ForeColor = FocussedForeColor
         End If
     End Sub
 
@@ -240,7 +240,7 @@ Public Class GaComboBox
         MyBase.OnLeave(e)
         If UseFocusColors Then
             If Painter.IsClrExist(NotFocussedColor) Then BackColor = NotFocussedColor
-            If Not NotFocussedForeColor.IsEmpty Then ForeColor = NotFocussedForeColor
+            If Painter.IsClrExist(NotFocussedForeColor) Then ForeColor = NotFocussedForeColor
         End If
     End Sub
 End Class

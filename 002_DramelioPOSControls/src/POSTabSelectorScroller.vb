@@ -356,9 +356,9 @@ Public Class POSTabSelectorScroller
 
                 End If
             End If
-        ElseIf Mode = LayoutMode.Admin Then
-            ' In Admin mode the sender must be an ItemButton, because its CategoryID selects the
-            ' category for the editor.
+        ElseIf Mode = LayoutMode.Admin OrElse Mode = LayoutMode.Items Then
+            ' In Admin and Items (menu editor) modes the sender must be an ItemButton, because its
+            ' CategoryID selects the category for the editor.
             Dim itemBtn As ItemButton = sender
             Edit(itemBtn, -1, itemBtn.CategoryID)
         Else

@@ -68,8 +68,9 @@ Public Class StationEditBlock
 
     Public Sub Save()
         ' cboPrinters is not data-bound, so its text, including a typed path, is copied to the
-        ' station only here.
+        ' station only here; so is the name box's text, which an admin list's editor does not push.
         CurrentStation.PrinterPath = cboPrinters.Text
+        CurrentStation.StationName = txtName.Text
         CurrentStation.Save()
     End Sub
 
@@ -82,7 +83,8 @@ Public Class StationEditBlock
 
     Private Sub SaveClose_Click(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
         Save()
-        ParentForm.Dispose()
+        ' A keyboard form closes itself after the save; an admin list's window stays open.
+        If Not IsListEditControl Then ParentForm.Dispose()
     End Sub
 
     Private Sub SaveNew_Click(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveNew
@@ -179,6 +181,11 @@ Public Class StationEditBlock
         If ConnectionString = "" Then
             Exit Sub
         End If
+        ' The bound boxes follow the station once they have this editor's binding context, which
+        ' under Mono the editor makes when first asked (it is built before it is on a form).
+        For Each bound As Control In {txtName, txtLineWidth, txtFeedNo, cboType}
+            bound.BindingContext = Me.BindingContext
+        Next
         Dim d As New ItemsCollection
         d.Load(0)
         ItemsBs.DataSource = d

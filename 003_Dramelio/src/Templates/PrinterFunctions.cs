@@ -286,7 +286,9 @@ namespace Dramelio.Templates
                 while (widthOfInitString >= maxWidth)
                 {
                     lastIndex = initial.LastIndexOf(" ");
-                    if (lastIndex > -1)
+                    // A space at the start splits off nothing: the word stays, or the same text
+                    // would be split again without end (as on a line width of 0).
+                    if (lastIndex > 0)
                     {
                         remaining = initial.Substring(lastIndex) + remaining;
                         initial = initial.Substring(0, lastIndex);

@@ -19,13 +19,15 @@ Public Class ItemPriceEditBlock
         ' With no connection string no lists are read, so only the fixed fields show.
         If Services.ConnectionString = "" Then Exit Sub
         Dim pls As PriceListCollection
-        Dim pltp(5) As PriceListAssignType
+        Dim pltp(6) As PriceListAssignType
         pltp(0) = Pricing.PriceListAssignType.Vendor
         pltp(1) = Pricing.PriceListAssignType.TypeC
         pltp(2) = Pricing.PriceListAssignType.TypeB
         pltp(3) = Pricing.PriceListAssignType.TypeD
         pltp(4) = Pricing.PriceListAssignType.TypeE
         pltp(5) = Pricing.PriceListAssignType.TypeA
+        ' The kind of list the price manager's Add New makes.
+        pltp(6) = Pricing.PriceListAssignType.Everyone
         pls = PriceListCollection.GetPriceListByType(pltp)
         Dim I As Integer
         For Each pl As PriceList In pls

@@ -75,6 +75,9 @@ Public Class PriceManager
 
     Private Sub btnSaveClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveClose.Click
         Try
+            ' The name typed is written to its list here: the button takes no focus, so the name box
+            ' is not left (validated) before the save.
+            PosTextBox1.DataBindings("Text").WriteValue()
             ' If any save throws, the setting is not written and the form stays open with the
             ' error shown.
             SaveME()
@@ -142,6 +145,9 @@ Public Class PriceManager
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        ' The name box's binding takes effect once the box has this panel's binding context, which
+        ' under Mono the panel makes when first asked (the panel is built before it is on a form).
+        PosTextBox1.BindingContext = Me.BindingContext
         CommonPOSTools.GetEnumValues(GetType(MinumemChargeCalcType), cboCalcType)
         CommonPOSTools.GetEnumValues(GetType(TableType), cboTblType)
         CommonPOSTools.GetEnumValues(GetType(ObjectStatus), cboStatus)
@@ -173,8 +179,14 @@ Public Class PriceManager
     Private Sub SelectorBLK1_ItemAdded(ByVal sender As Object, ByVal ItemID As Integer) Handles SelectorBLK1.ItemAdded
         Dim pl As Dramelio.Pricing.PriceList = New PriceList()
         pl.Name = "New Price list"
-        ' A new list is saved at once so the selector can load it.
+        ' For everyone: a default list can't be changed once saved (PriceList.Save), not even renamed.
+        pl.AssignedTo = PriceListAssignType.Everyone
+        ' A new list is saved at once so the selector can load it. It joins the lists edited here
+        ' as they were loaded, so that its save knows it is not a default list.
         pl.Save()
+        Dim loaded As New PriceListCollection
+        loaded.Load()
+        pLists.Add(loaded.GetPriceListByID(pl.PriceListID))
         SelectorBLK1.LoadControls()
 
     End Sub

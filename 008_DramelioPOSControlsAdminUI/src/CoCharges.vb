@@ -35,9 +35,9 @@ Public Class CoCharges
         Dim casex As New CaseExpenseType
         Dim strText As String = Nothing
         Dim strID As Integer = 0
-        ' The Service Charge row is read from the Tax expense type. The Sales Tax row below is
-        ' read from TaxGroup.
-        casex = CaseExpenseTypeCollection.GetExpense(CaseExpenseItemType.Tax)
+        ' The Service Charge row is read from the ServiceCharge expense type. The Sales Tax row
+        ' below is read from TaxGroup.
+        casex = CaseExpenseTypeCollection.GetExpense(CaseExpenseItemType.ServiceCharge)
         If Not casex Is Nothing Then
             ' "##.00" drops a leading zero, so 8.5 shows as "8.50" and 0.5 as ".50". A percentage
             ' adds " %  From " and the calculation base, for example "8.50 %  From Subtotal". Any
@@ -97,7 +97,7 @@ Public Class CoCharges
                     ' A row with no value text had no expense record, so the dialog opens a new
                     ' one of this item type. Otherwise it opens the record from theValue3.
                     If oData.theValue Is Nothing Then
-                        vCtl = New CaseExpenseTypeBLK(CaseExpenseItemType.Tax)
+                        vCtl = New CaseExpenseTypeBLK(CaseExpenseItemType.ServiceCharge)
                     Else
                         vCtl = New CaseExpenseTypeBLK(CInt(oData.theValue3))
                     End If

@@ -656,12 +656,14 @@ namespace Dramelio.Order.Expenses
         internal void LoadFromCache(int TableID)
         {
             CaseExpense CaseExpense;
+            // ApplyTableType numbers the table types as TableType does.
+            int tableType = TableID > 0 ? (int)new Dramelio.POS.Tables.Table(TableID).TableType : (int)ApplyTableType.All;
             foreach (var cachedExpense in CacheStorage.GetItem<CaseExpenseCollection>(CacheItemStatusType.CaseExpenses))
             {
                 CaseExpense = (CaseExpense)cachedExpense;
-                // An expense marked for all tables is always added. Any other expense is added
-                // only when its table list contains the given table.
-                if (CaseExpense.BaseTableType == ApplyTableType.All)
+                // An expense marked for all tables, or for the given table's type, is always added.
+                // Any other expense is added only when its table list contains the given table.
+                if (CaseExpense.BaseTableType == ApplyTableType.All || (int)CaseExpense.BaseTableType == tableType)
                 {
                     this.Add(CaseExpense.Clone(this.ParentCase));
                     // The case ID is set on the cached template, not on the clone that was added.

@@ -485,10 +485,9 @@ Multi_Case:
                     SetInterface()
                     If Not (mnf Is Nothing OrElse Not mnf.IsDisposed = False) Then mnf.Dispose()
                 Case LayoutMode.ManageTables
-                    ' The ID is captured before the dialog. The table is then reloaded with that
-                    ' ID and fully reapplied, so edits to its name, type or active state show at
-                    ' once.
-                    Dim tmpid As Integer = Me.TableID
+                    ' The table is reloaded with the ID the editor saved it under (a new table has
+                    ' one only after its save) and fully reapplied, so edits to its name, type or
+                    ' active state show at once.
                     Dim ms As TableDetail
                     If Me.TableID > 0 Then
                         ms = New TableDetail(Me.TableID)
@@ -496,7 +495,7 @@ Multi_Case:
                         ms = New TableDetail(Me.ColumnIndex, Me.RowIndex)
                     End If
                     ms.ShowControlInForm("", True)
-                    Dim tt As New Table(tmpid)
+                    Dim tt As New Table(ms.Table.TableID)
                     SetTableInfo(ParentLYT, tt, False)
                     ms.Dispose()
                 Case LayoutMode.SelectTables
@@ -553,7 +552,6 @@ Multi_Case:
 
                     End If
                 Case LayoutMode.ManageTables
-                    Dim tmpid As Integer = Me.TableID
                     Dim ms As TableDetail
                     If Me.TableID > 0 Then
                         ms = New TableDetail(Me.TableID)
@@ -561,7 +559,7 @@ Multi_Case:
                         ms = New TableDetail(Me.ColumnIndex, Me.RowIndex)
                     End If
                     ms.ShowControlInForm("", True)
-                    Dim tt As New Table(tmpid)
+                    Dim tt As New Table(ms.Table.TableID)
                     SetTableInfo(ParentLYT, tt, False)
                     ms.Dispose()
                 Case LayoutMode.SelectTables

@@ -25,6 +25,8 @@ Public Class TableDetail
             ' selected.
             Me.selPriceList.ClearSelection()
             Me.selPriceList.SelectItem(value.PreferedPriceListID)
+            ' Save reads the list from ItemID, which SelectItem leaves as it was.
+            Me.selPriceList.ItemID = value.PreferedPriceListID
         End Set
     End Property
     Public Property TableID() As Integer

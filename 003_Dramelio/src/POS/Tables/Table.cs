@@ -253,8 +253,9 @@ namespace Dramelio.POS.Tables
 
 
         // Columns are read by position, so the query must return them in this order: TableID,
-        // ColumnIndex, RowIndex, TableType, TableName, CreateDate, CreatedBy, Status. Load uses
-        // "Select *", so this is the column order the Tables table must have.
+        // ColumnIndex, RowIndex, TableType, TableName, CreateDate, CreatedBy, Status,
+        // PreferedPriceListID. Load uses "Select *", so this is the column order the Tables table
+        // must have.
         public virtual void Fill(IDataReader reader)
         {
             this.TableID = reader.GetInt32(0);
@@ -265,6 +266,7 @@ namespace Dramelio.POS.Tables
             this.CreateDate = reader.GetDateTime(5);
             this.CreatedBy = reader.GetInt32(6);
             this.Status = (Dramelio.Common.ObjectStatus)reader.GetValue(7).ToInt();
+            this.PreferedPriceListID = reader.GetValue(8).ToInt();
             // Marks the loaded values as unchanged, so Save(dcon) skips a table that was only
             // loaded.
             this.MarkClean();

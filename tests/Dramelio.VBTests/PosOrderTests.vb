@@ -49,6 +49,111 @@ Public Class PosOrderTests
         Click(FindAll(Of Button)(parent).First(Function(b) b.Visible AndAlso b.Text = caption))
     End Sub
 
+    Private Shared Sub Pick(ByVal th As TableHolder4, ByVal item As LineItem)
+        Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryID = item.CategoryID))
+        Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemID = item.ID))
+    End Sub
+
+    <Fact>
+    Public Sub AddKeepsTheItemsNotYetSentAndSendThenSendsThemWithTheNextOnes()
+        Run(Sub()
+                Dim th = OpenTable(NewTable(Dramelio.TableType.DinnerInHouse, 5), "1")
+                Pick(th, MenuItem)
+                ' The order panel's Add stores the pending item on the check without sending it.
+                Click(Named(Of Control)(FindAll(Of TableItemsButtons)(th).Single(), "btnAdd"))
+                Assert.Equal({MenuItem.ID}, POSOrderDataSource.Load(th.CurrentJob.ID).Items.Cast(Of Dramelio.Order.OrderItems.CaseItem).Select(Function(i) i.LineItemID))
+                Pick(th, MenuSide)
+                Dim saved = Send(th)
+                Assert.Equal({MenuItem.ID, MenuSide.ID}.OrderBy(Function(i) i), saved.Items.Cast(Of Dramelio.Order.OrderItems.CaseItem).Select(Function(i) i.LineItemID).OrderBy(Function(i) i))
+                Assert.Equal(14D, saved.NetTotal)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APriceListAddedInThePriceManagerAndPricedInTheItemEditorPricesACheckOpenedOnIt()
+        Run(Sub()
+                Dim tools As New Dramelio.POS.Controls.Admin.UI.POSAdminTools
+                Dim name = Unique("list")
+                ' Add New in the price manager, then the new list's name typed in its details.
+                Dim pm As New Dramelio.POS.Controls.Admin.UI.PriceManager
+                Using f As Form = ShowOnForm(pm)
+                    Dim sel = AdminAccountingTests.Part(Of SelectorBLK)(pm, "SelectorBLK1")
+                    Click(FindAll(Of Control)(sel).First(Function(b) b.Text.StartsWith("Add New")))
+                    Dim added = FindAll(Of Control)(sel).Where(Function(b) b.Text = "New Price list").OrderBy(Function(b) CInt(b.Tag)).Last()
+                    sel.butn_clicked(added, EventArgs.Empty)
+                    AdminAccountingTests.Part(Of TabControl)(pm, "TabControl1").SelectedIndex = 1
+                    Application.DoEvents()
+                    AdminAccountingTests.Part(Of Control)(pm, "PosTextBox1").Text = name
+                    Click(AdminAccountingTests.Part(Of Control)(pm, "btnSaveClose"))
+                End Using
+                Dim list = Dramelio.Pricing.PriceListCollection.GetPriceListByType({Dramelio.Pricing.PriceListAssignType.Everyone}).Single(Function(l) l.Name = name)
+                ' The item editor offers the list's price box.
+                Dim ed As New ItemEditBlock(MenuSide.ID)
+                Using f As Form = ShowOnForm(ed)
+                    FindAll(Of LabelTextBox)(ed).Single(Function(b) b.Tag IsNot Nothing AndAlso DirectCast(b.Tag, Dramelio.Pricing.PriceList).PriceListID = list.PriceListID).Text = "2.5"
+                    ed.PreformSaveClose(False)
+                End Using
+                ' The list is picked on the guest keypad when the table is opened.
+                Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, 6)
+                WhenOpen(Of frmNumEntry)(Sub(ne)
+                                             Click(FindAll(Of Control)(FindAll(Of SelectorV3)(ne).Single()).Single(Function(b) b.Tag IsNot Nothing AndAlso CInt(b.Tag) = list.PriceListID))
+                                             KeyOf(Of gKeyboardButton)(ne.KeyPad1, "1").PerformClick()
+                                             Raise(KeyOf(Of gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                                         End Sub)
+                Click(ButtonOf(tbl))
+                Dim th = Holder()
+                Assert.Equal(list.PriceListID, th.CurrentJob.PriceListID)
+                Pick(th, MenuSide)
+                Assert.Equal(2.5D, Send(th).NetTotal)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ATaxAndAServiceChargeSetInTheChargesPanelAreOnADineInCheck()
+        Run(Sub()
+                ' Each is given a name, a factor and a percentage in its editor; Apply To stays at
+                ' its default, the dine-in tables.
+                Dim charges As New Dramelio.POS.Controls.Admin.UI.CoCharges
+                Dim grid = AdminAccountingTests.Part(Of DataGridView)(charges, "gvCharges")
+                Dim ids As New List(Of Integer)
+                Try
+                    Using f As Form = ShowOnForm(charges)
+                        For Each c In {({"Service Charge:", "Service", "10"}), ({"Sales Tax:", "State Tax", "8"})}
+                            WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(Sub(k)
+                                                                 Dim blk = FindAll(Of CaseExpenseTypeBLK)(k).Single()
+                                                                 Named(Of Control)(blk, "txtName").Text = c(1)
+                                                                 Named(Of Control)(blk, "NumericTextBoxWeltevel1").Text = c(2)
+                                                                 Dim calc = Named(Of ComboBox)(blk, "cboCalcType")
+                                                                 calc.SelectedItem = Dramelio.Inventory.CalculationType.Precentage.ToString()
+                                                                 For Each box In {"txtName", "NumericTextBoxWeltevel1", "cboCalcType"}
+                                                                     Named(Of Control)(blk, box).DataBindings("Text").WriteValue()
+                                                                 Next
+                                                                 Click(FindAll(Of Button)(k).First(Function(b) b.Visible AndAlso b.Text.Trim = "Save And Close"))
+                                                                 ids.Add(blk.ExpType.CaseExpenseTypeID)
+                                                             End Sub)
+                            Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject).theName = c(0))
+                            Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(2, row.Index))
+                        Next
+                    End Using
+                    Assert.Equal(Dramelio.Catalog.CaseExpenseItemType.ServiceCharge, New Dramelio.Order.Expenses.CaseExpenseType(ids(0)).ItemType)
+                    Dim th = OpenTable(NewTable(Dramelio.TableType.DinnerInHouse, 8), "1")
+                    Pick(th, MenuItem)
+                    Dim saved = Send(th)
+                    Assert.Equal(1D, saved.Expenses.ChargesTotal)
+                    Assert.Equal(0.8D, saved.Expenses.TaxesTotal)
+                    Assert.Equal(11.8D, saved.NetTotal)
+                    Assert.Empty(Messages)
+                Finally
+                    ' The other tests' dine-in checks are taken without them.
+                    For Each id In ids.Where(Function(i) i > 0)
+                        Call New Dramelio.Order.Expenses.CaseExpenseType(id).Delete()
+                    Next
+                End Try
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub TableOpensOnTheGuestCountAndTakesAnItemWithAModifierFromTheMenu()
         Run(Sub()

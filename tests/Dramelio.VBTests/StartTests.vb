@@ -128,6 +128,19 @@ Public Class StartTests
         Assert.True(home.Visible AndAlso home.lyt.Visible AndAlso Not login.Visible, "no home screen")
         Assert.NotEmpty(FindAll(Of TableButton)(home.lyt))
 
+        ' The wizard's category lists its item on the order screen, and the item is on a check at its price.
+        PosHost.WhenOpen(Of frmNumEntry)(Sub(ne)
+                                             KeyOf(Of Dramelio.Controls.gKeyboardButton)(ne.KeyPad1, "2").PerformClick()
+                                             Raise(KeyOf(Of Dramelio.Controls.gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                                         End Sub)
+        PosHost.Click(FindAll(Of TableButton)(home.lyt).First(Function(b) b.TableName = "T1"))
+        Dim th = PosHost.Holder()
+        PosHost.Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryName = "Food"))
+        PosHost.Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemName = "Soup"))
+        PosHost.Click(PosHost.Named(Of Button)(th, "btnSend"))
+        Assert.Equal(4.5D, Dramelio.POS.Tables.POSOrderDataSource.Load(th.CurrentJob.ID).NetTotal)
+        Assert.Equal(2, PosHost.Messages.Count)
+
         ' Every entry of the admin navigator opens a panel of its own in the admin center (a panel
         ' that reports an error in a message box is its own tests' business).
         Dim opened As Boolean
@@ -187,7 +200,7 @@ Public Class StartTests
         addNew("selWarehouses") : nextPage()
         NextEditor(Nothing, "txtCategoryName", "Food")
         PosHost.Click(PosHost.Named(Of Control)(w, "btnAddSpItem"))
-        NextEditor(Nothing, "txtName", "Soup")
+        NextEditor(Nothing, "txtName", "Soup", "txtBasePrice", "4.5")
         PosHost.Click(FindAll(Of CategoryButton)(w).Single()) : nextPage()
         NextEditor(Nothing, "txtName", "Bar", "cboPrinters", "bar")
         addNew("SelectorBLK2") : nextPage()

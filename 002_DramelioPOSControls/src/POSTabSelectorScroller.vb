@@ -616,10 +616,9 @@ Public Class POSTabSelectorScroller
         ' open the modal category form.
         If Mode = LayoutMode.Admin OrElse Mode = LayoutMode.Items Then
             Dim frm As New CategoryBlock
-            ' When the panel is showing packages, the new category is preselected as a Package.
-            If CategoryType = Global.Dramelio.Catalog.CategoryType.Package Then
-                frm.cboType.SelectedIndex = frm.cboType.FindString(CategoryType.Package.ToString)
-            End If
+            ' The new category is preselected as the kind the panel shows (the menu, the bought
+            ' items, packages).
+            frm.cboType.SelectedIndex = frm.cboType.FindString(CategoryType.ToString)
             frm.IsModal = True
 
             If frm.ShowKeyBoardForm() = DialogResult.OK Then

@@ -46,6 +46,8 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
             cboUM.SelectedValue = value.UnitMeasureID
             Dim stationid As Integer = value.GetStationID
             Dim Stations() As Integer = value.GetStationsID
+            ' The stations are listed anew (the editors are reused), so a station added since is offered.
+            Me.flowstations.LoadControls()
             Me.flowstations.ClearSelection()
             Dim x As Integer
             For x = 0 To Stations.Length - 1

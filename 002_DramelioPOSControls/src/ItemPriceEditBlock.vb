@@ -18,6 +18,10 @@ Public Class ItemPriceEditBlock
     Private Sub LoadPriceLists()
         ' With no connection string no lists are read, so only the fixed fields show.
         If Services.ConnectionString = "" Then Exit Sub
+        ' Made anew for each item (the editors are reused), so a list added since is offered too.
+        For Each old In tblPriceBLock.Controls.OfType(Of LabelTextBox)().Where(Function(b) b.Tag IsNot Nothing).ToList()
+            tblPriceBLock.Controls.Remove(old)
+        Next
         Dim pls As PriceListCollection
         Dim pltp(6) As PriceListAssignType
         pltp(0) = Pricing.PriceListAssignType.Vendor
@@ -149,6 +153,7 @@ Public Class ItemPriceEditBlock
     Private Sub LoadItemPrices()
         If Services.ConnectionString = "" Then Exit Sub
         If ParentBK Is Nothing AndAlso ParentChlsBK Is Nothing Then Exit Sub
+        LoadPriceLists()
         CrItemBS.DataSource = CrLineLineItem
         For Each c As Control In tblPriceBLock.Controls
             If Not c.Tag Is Nothing Then

@@ -19,10 +19,14 @@ Public Class AddressBook
             ' below does not run a filter against a half-loaded table.
             suspendseach = True
             Dim str As String = BaseSQl
-            ' Every type, suppliers too (a vendor is an account, linked to its company when its
-            ' account is made), is linked to the company through CompaniesAccounts. The join keeps
-            ' only rows of the current company and the chosen type.
-            str &= "   INNER JOIN CompaniesAccounts CA  ON  AB.Itemid = ca.CompanyAccountID And CompanyID =" & Services.CurrentCompanyID & " And ab.itemTYPE=" & CType(type, Integer)
+            ' Suppliers are linked through CompaniesObjects and all other types through
+            ' CompaniesAccounts. Both joins keep only rows of the current company and the chosen
+            ' type.
+            If type <> ContactInfoType.Supplier Then
+                str &= "   INNER JOIN CompaniesAccounts CA  ON  AB.Itemid = ca.CompanyAccountID And CompanyID =" & Services.CurrentCompanyID & " And ab.itemTYPE=" & CType(type, Integer)
+            Else
+                str &= "   INNER JOIN CompaniesObjects CA  ON  ab.itemid = ca.CompanyObjectID  AND ab.itemTYPE =" & CType(type, Integer) & " And CompanyID =" & Services.CurrentCompanyID
+            End If
             dt = New DataTable
             DbTools.Fill(dt, str, Services.ConnectionString)
             gvBook.DataSource = dt

@@ -1367,7 +1367,8 @@ GO
 
 -- ===================================================================== procedures
 
--- Ties an object to a company: accounts (type 0) in CompaniesAccounts, the rest in CompaniesObjects.
+-- Ties an object to a company in CompaniesObjects, and an account (type 0) in CompaniesAccounts too: the
+-- address book finds the suppliers (vendors, which are accounts) through the first, other contacts through the second.
 CREATE PROCEDURE dbo.CreateCompanyLink
     @ObjectID int,
     @CompanyID int,
@@ -1379,11 +1380,8 @@ BEGIN
         IF NOT EXISTS (SELECT 1 FROM CompaniesAccounts WHERE CompanyID = @CompanyID AND CompanyAccountID = @ObjectID)
             INSERT INTO CompaniesAccounts (CompanyID, CompanyAccountID) VALUES (@CompanyID, @ObjectID)
     END
-    ELSE
-    BEGIN
-        IF NOT EXISTS (SELECT 1 FROM CompaniesObjects WHERE CompanyID = @CompanyID AND CompanyObjectID = @ObjectID AND CompanyObjectType = @ObjectType)
-            INSERT INTO CompaniesObjects (CompanyID, CompanyObjectID, CompanyObjectType) VALUES (@CompanyID, @ObjectID, @ObjectType)
-    END
+    IF NOT EXISTS (SELECT 1 FROM CompaniesObjects WHERE CompanyID = @CompanyID AND CompanyObjectID = @ObjectID AND CompanyObjectType = @ObjectType)
+        INSERT INTO CompaniesObjects (CompanyID, CompanyObjectID, CompanyObjectType) VALUES (@CompanyID, @ObjectID, @ObjectType)
 END
 GO
 

@@ -34,7 +34,8 @@ Public Class EmpCenterBlk
             Forms.BaseControl.SetDataSource(gvclockedin, ClockedInEmpsList, Nothing)
 
         Catch ex As Exception
-            Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
+            ' A center closed while the pool thread loaded its list has no grid left to fill.
+            If Not Me.IsDisposed Then Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
         Finally
 
         End Try
@@ -53,7 +54,7 @@ Public Class EmpCenterBlk
             Next
             Forms.BaseControl.SetDataSource(gvBalances, EmpsList, EmployeeBindingSource)
         Catch ex As Exception
-            Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
+            If Not Me.IsDisposed Then Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
         Finally
 
         End Try
@@ -114,7 +115,7 @@ Public Class EmpCenterBlk
             Next
             Forms.BaseControl.SetDataSource(gvEmps, EmpsList, BsAllEmps)
         Catch ex As Exception
-            Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
+            If Not Me.IsDisposed Then Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
         Finally
 
         End Try

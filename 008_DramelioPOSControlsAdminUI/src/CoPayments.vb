@@ -74,9 +74,10 @@ Public Class CoPayments
                     ' The editor takes its payment option ID from theValue3, so the item built in
                     ' LoadPMTSets must keep the ID in that slot.
                     Dim form As New PaymentOptionBLK(CInt(it.theValue3))
-                    ' The list is rebuilt only when the editor returns OK, so edits appear in the
-                    ' grid at once and a cancel leaves it as it was.
-                    If (form.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK) Then LoadPMTSets()
+                    ' The list is rebuilt once the editor closes, so edits appear in the grid at
+                    ' once, and so does an option added through its Save And New.
+                    form.ShowControlInForm("", True)
+                    LoadPMTSets()
             End Select
 
         End If

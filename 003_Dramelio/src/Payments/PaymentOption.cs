@@ -187,6 +187,7 @@ namespace Dramelio.Payments
 
                 // reset cache
                 CacheStorage.ResetItem(CacheItemStatusType.PaymentOptions);
+                PaymentOptionCollection.resetCache();
             }
             catch (Exception ex)
             {

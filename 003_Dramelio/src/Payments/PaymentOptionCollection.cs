@@ -113,7 +113,9 @@ namespace Dramelio.Payments
                 collx = Dramelio.Common.Caching.CacheStorage.GetItem<PaymentOptionCollection>(Dramelio.Common.Caching.CacheItemStatusType.PaymentOptions);
                 foreach (PaymentOption optPay in collx)
                 {
-                    if (optPay.PaymentType == PaymentType)
+                    // A hidden option (the seeded OtherCreditCard, the tips) gives way to one the owner
+                    // added of its type; alone, it is still found below.
+                    if (optPay.PaymentType == PaymentType && optPay.Status != Dramelio.Common.ObjectStatus.HiddenToUser)
                     {
                         return optPay;
                     }
@@ -151,9 +153,9 @@ namespace Dramelio.Payments
 
         #region Utilities
 
-        private static void resetCache()
+        internal static void resetCache()
         {
-            types = new PaymentOptionType[1];
+            types = null;
         }
         /// <summary>
         /// The list of types is built once and kept in the static field until it is reset; with no
@@ -161,8 +163,6 @@ namespace Dramelio.Payments
         /// </summary>
         public static PaymentOptionType[] GetAvaPaymentOptions()
         {
-            // After resetCache the array has one default element, so Length is 1 and that array is
-            // returned without a reload.
             if (types != null && (types.Length > 0))
                 return types;
             types = null;

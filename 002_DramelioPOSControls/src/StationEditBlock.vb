@@ -88,11 +88,9 @@ Public Class StationEditBlock
     End Sub
 
     Private Sub SaveNew_Click(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveNew
-        ' This saves and disposes the current form first, then opens an empty block for a new
-        ' station with ID 0.
-        SaveClose_Click(sender, Cancel)
-        Dim item As New StationEditBlock(0)
-        item.ShowControlInForm()
+        ' This saves the station; the editor's window stays open with a new station (ID 0).
+        Save()
+        CurrentStation = New Station(0)
     End Sub
 
     Private Sub Me_CancelChanges(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.CacnelChanges

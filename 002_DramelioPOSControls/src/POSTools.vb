@@ -249,10 +249,12 @@ Public Class POSTools
                     Dim CcLog As New Dramelio.POS.Controls.Admin.CCtxnLog
                     CcLog.ShowDialog()
                 Case CommonHeaderButtonType.chbtEmpManagement
-                    ' Reports are refreshed before the cached employees form is shown, so it
-                    ' reflects changes made since its last use.
+                    ' Reports are loaded before the employees form is shown.
                     EmployeesHome.RefreshReports()
                     EmployeesHome.ShowDialog()
+                    ' Mono destroys the windows of a closed dialog, which the lists' loaders would
+                    ' invoke on: the next opening builds the form anew.
+                    EmployeesHome.Dispose()
                 Case CommonHeaderButtonType.chbtItemEditViewer
                     Dim itemsEditor As New ItemsMenuBlockEditor
                     itemsEditor.ShowDialog()

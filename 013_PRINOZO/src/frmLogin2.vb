@@ -60,6 +60,14 @@ Public Class frmLogin2
         kpLogin.Focus()
     End Sub
 
+    ''' <summary>
+    ''' The calculator takes its keys in its pop-up, so the focus goes back to the login pad (whose
+    ''' keys type into the focused box) once the tap has given it to the calculator's box.
+    ''' </summary>
+    Private Sub CalculatorBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalculatorBox1.Enter
+        BeginInvoke(New MethodInvoker(Sub() kpLogin.Focus()))
+    End Sub
+
     Private Sub kpLogin_CreditCardRaise(ByVal source As String)
         GAMsgBox.ShowMsgbox("Credit Card Source:" & source, MsgBoxStyle.Information)
     End Sub

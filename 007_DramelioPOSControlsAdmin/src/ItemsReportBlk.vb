@@ -89,13 +89,13 @@ Public Class ItemsReportBlk
     End Property
     Private Sub ReporterOptions1_ParametersChanged(ByVal sender As Object, ByVal e As ReportParameters) Handles ReporterOptions1.ParametersChanged
         Dim rpt As New ItemsReport(m_ItemsReprotType, e.MaxReturn)
-        ' Any other option type keeps the report's own start and end dates.
+        ' A period or an archived day reports the dates chosen.
         If e.Type = OptionType.Active Then
             ' For today's activity the window runs from noon of the previous day (Today minus 12
             ' hours) to 23:00 today (Today plus one day, minus one hour).
             rpt.StartDate = Today.AddHours(-12)
             rpt.EndDate = Today.AddDays(1).AddHours(-1)
-        ElseIf e.Type = OptionType.Archive Then
+        ElseIf e.Type = OptionType.Archive OrElse e.Type = OptionType.Period Then
             rpt.StartDate = e.StartDate
             rpt.EndDate = e.EndDate
 

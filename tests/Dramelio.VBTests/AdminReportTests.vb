@@ -123,10 +123,20 @@ Public Class AdminReportTests
 
                 Dim rep As New ItemsReportBlk With {.ItemsReportType = Dramelio.Reports.ReportType.SalesbyItems}
                 Using f As Form = ShowOnForm(rep)
-                    rep.Options.PreformSearch()
                     Dim grid = AdminAccountingTests.Part(Of DataGridView)(rep, "GaDataGrid1")
-                    Dim line = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Reports.ItemAnalysisItem)).Single(Function(i) i.ItemID = item.ID)
-                    Assert.Equal({2D, 14D}, {line.SalesQty, line.Value})
+                    Dim Line = Function()
+                                   rep.Options.PreformSearch()
+                                   Dim l = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Reports.ItemAnalysisItem)).SingleOrDefault(Function(i) i.ItemID = item.ID)
+                                   Return If(l Is Nothing, {0D, 0D}, {l.SalesQty, l.Value})
+                               End Function
+                    Assert.Equal({2D, 14D}, Line())
+                    ' A period reports the dates picked: one that ended yesterday has none of today's sales.
+                    rep.Options.Type = Dramelio.POS.UI.ReporterOptions.OptionType.Period
+                    rep.Options.StartDate = Today.AddDays(-3)
+                    rep.Options.EndDate = Today.AddDays(-1)
+                    Assert.Equal({0D, 0D}, Line())
+                    rep.Options.EndDate = Today
+                    Assert.Equal({2D, 14D}, Line())
                 End Using
             End Sub)
     End Sub

@@ -767,7 +767,7 @@ Namespace Reporting
                 WHere = WHere & " And  Archives.ArchiveID = " & ArchiveID
             ElseIf StartDate > Date.MinValue AndAlso EndDate > Date.MinValue Then
                 sSQL = sSQL & " Inner Join Archives On Archives.ArchiveID = Cas.archiveID "
-                WHere = WHere & " And  Archives.BusinessDate Between@StartDate and @EndDate  "
+                WHere = WHere & " And  Archives.BusinessDate Between @StartDate and @EndDate  "
             End If
             Dim val As Object = DbTools.ExecuteScaller(sSQL & WHere & GrpBy, parms.ToArray(GetType(SqlClient.SqlParameter)), GetConnectionString())
             If val Is Nothing OrElse IsDBNull(val) Then
@@ -804,7 +804,7 @@ Namespace Reporting
                 Whe = Whe & " And  Archives.ArchiveID = " & ArchiveID
             ElseIf StartDate > Date.MinValue AndAlso EndDate > Date.MinValue Then
                 sSQl = sSQl & " Inner Join Archives On Archives.ArchiveID = Cas.archiveID "
-                Whe = Whe & " And  Archives.BusinessDate Between@StartDate and @EndDate  "
+                Whe = Whe & " And  Archives.BusinessDate Between @StartDate and @EndDate  "
             End If
 
             If UserID > 0 Then
@@ -882,7 +882,7 @@ Namespace Reporting
                 WHere = WHere & " And  Archives.ArchiveID = " & ArchiveID
             ElseIf StartDate > Date.MinValue AndAlso EndDate > Date.MinValue Then
                 sSQL = sSQL & " Inner Join Archives On Archives.ArchiveID = Cas.archiveID "
-                WHere = WHere & " And  Archives.BusinessDate Between@StartDate and @EndDate  "
+                WHere = WHere & " And  Archives.BusinessDate Between @StartDate and @EndDate  "
             End If
 
             Dim val As Object = DbTools.ExecuteScaller(sSQL & WHere, parms.ToArray(GetType(SqlClient.SqlParameter)), GetConnectionString())

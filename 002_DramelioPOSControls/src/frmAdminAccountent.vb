@@ -19,6 +19,10 @@ Public Class frmAdminAccountent
         tabs.TabPages(0).Controls.Add(AccountingCenter)
         tabs.TabPages(1).Controls.Add(Settings)
         Controls.Add(tabs)
+        ' Its own close, as the admin center's windows have: the title-bar close is refused.
+        Dim pnlClose As New Panel With {.Dock = DockStyle.Top, .Height = 43}
+        pnlClose.Controls.Add(New POSButton With {.Text = "X", .Dock = DockStyle.Right, .Width = 50, .DialogResult = DialogResult.Cancel})
+        Controls.Add(pnlClose)
         Text = "Accounting"
         DisposeForm = False
     End Sub

@@ -124,6 +124,8 @@ Public Class AdminReportTests
                 Dim rep As New ItemsReportBlk With {.ItemsReportType = Dramelio.Reports.ReportType.SalesbyItems}
                 Using f As Form = ShowOnForm(rep)
                     Dim grid = AdminAccountingTests.Part(Of DataGridView)(rep, "GaDataGrid1")
+                    ' All rows: the other tests' sales of the days asked are reported too.
+                    rep.Options.MaxReturn = 100000
                     Dim Line = Function()
                                    rep.Options.PreformSearch()
                                    Dim l = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Reports.ItemAnalysisItem)).SingleOrDefault(Function(i) i.ItemID = item.ID)

@@ -20,9 +20,7 @@ Public Class frmAdminAccountent
         tabs.TabPages(1).Controls.Add(Settings)
         Controls.Add(tabs)
         ' The window's own close: a standalone window refuses the title-bar close.
-        Dim pnlClose As New Panel With {.Dock = DockStyle.Top, .Height = 43}
-        pnlClose.Controls.Add(New Dramelio.POS.UI.POSButton With {.Text = "X", .Dock = DockStyle.Right, .Width = 50, .DialogResult = DialogResult.Cancel})
-        Controls.Add(pnlClose)
+        Controls.Add(Dramelio.POS.UI.Forms.BaseControl.CloseStrip())
         Text = "Accounting"
         DisposeForm = False
     End Sub

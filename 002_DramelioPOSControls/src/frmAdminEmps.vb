@@ -7,9 +7,7 @@ Public Class frmAdminEmps
         InitializeComponent()
         DisposeForm = False
         ' The window's own close: a standalone window refuses the title-bar close.
-        Dim pnlClose As New Panel With {.Dock = DockStyle.Top, .Height = 43}
-        pnlClose.Controls.Add(New Dramelio.POS.UI.POSButton With {.Text = "X", .Dock = DockStyle.Right, .Width = 50, .DialogResult = DialogResult.Cancel})
-        Controls.Add(pnlClose)
+        Controls.Add(Dramelio.POS.UI.Forms.BaseControl.CloseStrip())
     End Sub
 
     Public Sub RefreshReports()

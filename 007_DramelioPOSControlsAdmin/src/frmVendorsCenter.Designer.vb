@@ -30,9 +30,7 @@ Partial Class frmVendorsCenter
         vCenter.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Controls.Add(vCenter)
         ' The window's own close: a standalone window refuses the title-bar close.
-        Dim pnlClose As New Panel With {.Dock = DockStyle.Top, .Height = 43}
-        pnlClose.Controls.Add(New Dramelio.POS.UI.POSButton With {.Text = "X", .Dock = DockStyle.Right, .Width = 50, .DialogResult = DialogResult.Cancel})
-        Me.Controls.Add(pnlClose)
+        Me.Controls.Add(Dramelio.POS.UI.Forms.BaseControl.CloseStrip())
         '
         'frmVendorsCenter
         '

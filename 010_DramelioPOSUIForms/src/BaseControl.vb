@@ -354,8 +354,8 @@ Partial Public Class BaseControl
                 m_MyMasterForm.Controls.Add(Me)
                 ' The window's own close (ShowCloseButton): a standalone window refuses the title-bar
                 ' close, and a Cancel answer ends ShowDialog with the window behind in use again.
-                Dim pnlClose As New Panel With {.Dock = DockStyle.Top, .Height = 43, .Visible = ShowCloseButton}
-                pnlClose.Controls.Add(New POSButton With {.Text = "X", .Dock = DockStyle.Right, .Width = 50, .DialogResult = DialogResult.Cancel})
+                Dim pnlClose = CloseStrip()
+                pnlClose.Visible = ShowCloseButton
                 m_MyMasterForm.Controls.Add(pnlClose)
             End If
             m_MyMasterForm.ExcludeFromList = ExcludeFromList
@@ -363,6 +363,15 @@ Partial Public Class BaseControl
             Return m_MyMasterForm
         End Get
     End Property
+
+    ''' <summary>
+    ''' A strip at the top of a window holding its X, which answers Cancel and so closes the window.
+    ''' </summary>
+    Public Shared Function CloseStrip() As Panel
+        Dim pnlClose As New Panel With {.Dock = DockStyle.Top, .Height = 43}
+        pnlClose.Controls.Add(New POSButton With {.Text = "X", .Dock = DockStyle.Right, .Width = 50, .DialogResult = DialogResult.Cancel})
+        Return pnlClose
+    End Function
     Private m_MyMasterForm As frmMaster
     Private m_MyMasterChildForm As frmMasterChild
     Private ReadOnly Property MyKeyBoardForm As frmShow

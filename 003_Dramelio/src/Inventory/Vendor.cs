@@ -364,6 +364,8 @@ namespace Dramelio.Inventory
                    Account acc= AccountCollection.CreateObjectAccount(this.VendorID, Suffix, this.Name,
                         this.VendorID+"-VND", DocumentType.Vendor, ChartAccountType.Recievable, 0,0, dcon);
                    this.VendorID = acc.AccountID;
+                   // Linked in CompaniesObjects too, where the address book looks for suppliers.
+                   Dramelio.Companies.CompanyLink.CreateLink(Dramelio.Companies.CompanyObjectType.Account, acc.AccountID, dcon);
                 }
                 base.Save(dcon);
                 // Contact details are saved under the VendorID set above, on this connection; the

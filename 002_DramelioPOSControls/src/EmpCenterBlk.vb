@@ -222,9 +222,10 @@ Public Class EmpCenterBlk
             If sbLK.ShowInform(True) = DialogResult.OK Then
                 Dim PayroolBlk As New Admin.PayrollBlk(sbLK.ItemID)
                 PayroolBlk.ShowControlInForm(True)
-                ' Rebuilds the Proceed Payroll list so added or renamed payrolls appear.
-                CreatePayrollMenu()
             End If
+            ' Rebuilds the Proceed Payroll list so added or renamed payrolls appear, also those
+            ' added with the picker's Add New before it was closed.
+            CreatePayrollMenu()
         Catch ex As Exception
         End Try
     End Sub

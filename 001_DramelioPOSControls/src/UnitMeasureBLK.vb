@@ -49,6 +49,9 @@ Public Class UnitMeasureBLK
         IsModal = True
         ' The measure type drop-down is filled from the shared cache, not from a fresh read.
         Me.UnitMeaserTypeBindingSource.DataSource = Common.Caching.CacheStorage.GetItem(Of UnitMeaserTypeCollection)(Common.Caching.CacheItemStatusType.MeasureUnitType)
+        ' A From left empty is no type (0): Mono writes the box back on leaving it even when
+        ' nothing was picked, and an empty value refused there kept every Save from running.
+        Me.GaComboBox1.DataBindings("SelectedValue").DataSourceNullValue = 0
     End Sub
     Public Sub New()
         InitializeComponent()

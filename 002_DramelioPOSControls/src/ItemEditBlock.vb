@@ -217,8 +217,6 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
     Private Sub Me_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles MyBase.SaveClose
         Try
             SaveMe(Cancel)
-            ' The cached categories hold their items: the menus that list them are built again.
-            If Not Cancel Then CacheStorage.ResetItem(CacheItemStatusType.Categories, True)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try
@@ -257,6 +255,8 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
             ' Prices are saved after the item so they receive the item's ID as it stands after
             ' Save.
             gvPriceList.save(CurrentLineLineItem.ID)
+            ' The cached categories hold their items: the menus that list them are built again.
+            CacheStorage.ResetItem(CacheItemStatusType.Categories, True)
         Catch ex As Exception
             ' Tells the base control to abort the close or the new-item step.
             cancel = True
@@ -270,7 +270,6 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         Try
             m_IsBusy = True
             SaveMe(Cancel)
-            If Not Cancel Then CacheStorage.ResetItem(CacheItemStatusType.Categories, True)
             ' A blank item in the same category follows the saved one.
             If Not Cancel Then CurrentLineLineItem = New LineItem With {.CategoryID = CurrentLineLineItem.CategoryID}
         Catch ex As Exception

@@ -251,17 +251,19 @@ Public Class InvoiceQB
             ' 15.
             retExist = sQBInvExist(sInv, latestreq, SM, sInv.Code, FromDate.AddDays(-2), ToDate.AddDays(2), True)
 
+            Dim sent As Boolean
             If (Not retExist Is Nothing) Then
 
                 sInv.Log = " -------- > Existed Updating.. "
-                ' An invoice QuickBooks refuses is logged as a failed one.
-                If Not sQBUpdateInv(sInv, latestreq, SM, retExist) Then Dramelio.Common.Services.WrLogAction("Invoice " & sInv.Code & "  Failed To Sync at " & Now(), sInv.ParentCase.CreatorID, ActionType.Export, sInv.ID, GADocumentType.Invoice, sInv.CaseID, Nothing) : Return False
+                sent = sQBUpdateInv(sInv, latestreq, SM, retExist)
             Else
                 sInv.Log = " -------- > New Invoice Updating.. "
-                If Not sQBCreateNewInvoice(latestreq, SM, sInv) Then
-                    Dramelio.Common.Services.WrLogAction("Invoice " & sInv.Code & "  Failed To Sync at " & Now(), sInv.ParentCase.CreatorID, ActionType.Export, sInv.ID, GADocumentType.Invoice, sInv.CaseID, Nothing)
-                    Return False
-                End If
+                sent = sQBCreateNewInvoice(latestreq, SM, sInv)
+            End If
+            ' An invoice QuickBooks refuses is logged as a failed one.
+            If Not sent Then
+                Dramelio.Common.Services.WrLogAction("Invoice " & sInv.Code & "  Failed To Sync at " & Now(), sInv.ParentCase.CreatorID, ActionType.Export, sInv.ID, GADocumentType.Invoice, sInv.CaseID, Nothing)
+                Return False
             End If
             ' Payments are synced only after the invoice add or update succeeds. If this throws,
             ' Exported stays False, so the next run finds the invoice by Code and updates it

@@ -114,6 +114,35 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void PayrollRunTakesCashFromTheSafeAndTheCheckFromTheBankAndOwesTheAgencyBothDeductions()
+        {
+            var safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBoxAccount);
+            safe.Name = Unique("s");
+            safe.Account.OpenBalance = 500;
+            Accountant.SaveAccount(safe);
+            var bank = Accountant.CreateNewSysAccount(DefaultAccountType.BankAccount);
+            bank.Name = Unique("b");
+            bank.Account.OpenBalance = 2000;
+            Accountant.SaveAccount(bank);
+            var agency = new Agency { AgencyName = Unique("a"), Type = AgencyType.Payroll };
+            agency.Save(null);
+            Employee byCash = NewEmployee(), byCheck = NewEmployee();
+
+            var payroll = new Payroll { Name = Unique("p") };
+            payroll.Items.Add(new PayrollItem { ItemType = PayrollItemType.Deduction, FactorType = CalculationType.Fixed, Factor = 7.5m, AgencyID = agency.AgencyID });
+            payroll.Employees.Add(new PayRollEmployee(payroll) { EmployeeID = byCash.ID, Adjustment = 20, PaymentAccountID = safe.AccountID });
+            payroll.Employees.Add(new PayRollEmployee(payroll) { EmployeeID = byCheck.ID, Adjustment = 30, PayByCheck = true, PaymentAccountID = bank.AccountID });
+            payroll.ProceedPayroll(null);
+
+            // No hours worked: each is paid the adjustment less the 7.50 deduction.
+            Assert.Equal(487.5m, Accountant.GetAccountBalance(safe.AccountID));
+            Assert.Equal(1977.5m, Accountant.GetAccountBalance(bank.AccountID));
+            Assert.Equal(15m, Accountant.GetAccountBalance(agency.AgencyID));
+            Assert.Equal(0m, Accountant.GetAccountBalance(byCash.ID));
+            Assert.Equal(0m, Accountant.GetAccountBalance(byCheck.ID));
+        }
+
+        [Fact]
         public void TaskAndMessageAreSavedAndFoundAgain()
         {
             Employee emp = NewEmployee();

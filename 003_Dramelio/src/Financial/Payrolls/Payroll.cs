@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
+using System.Linq;
 using System.Xml.Serialization;
  
 
@@ -418,39 +419,51 @@ namespace Dramelio.Financial.Payrolls
                     // example, a payment of -50 with an adjustment of 20 gives an adjustment of
                     // 70.
                     if (emp.PaymentAmount < 0)
-                        emp.Adjustment = emp.Adjustment + (emp.PaymentAmount * -1);
+                    {
+                        empAdj = emp.PaymentAmount * -1;
+                        emp.Adjustment = emp.Adjustment + empAdj;
+                    }
                   
                     // Variant IDs are built by appending a digit to the ID as text: employee 42
-                    // gets 421 to 424, and agency 7 gets 75 to 78. A rerun therefore finds and
+                    // gets 421 to 426, and agency 7 gets 75 to 78. A rerun therefore finds and
                     // updates the same journal lines instead of adding new ones.
                     UpdateTxn(emp.EmployeeID, emp.PaymentAmount, 0, AConv.ToInt(emp.EmployeeID + "1"), GADocumentType.PayrollPayCheck);
                     UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, 0, emp.PaymentAmount, AConv.ToInt(emp.EmployeeID + "2"), GADocumentType.PayrollPayCheck);
-
-                    // A positive adjustment debits the employee and credits payroll liabilities.
-                    // Otherwise the sides swap and the negated amount is used, so a zero
-                    // adjustment yields zero-amount lines.
-                    if (emp.Adjustment > 0)
+                    // Pay in cash leaves the cash account picked for it (a check posts its own
+                    // entry when it is made).
+                    if (!emp.PayByCheck && emp.PaymentAccountID != 0)
                     {
-                        UpdateTxn(emp.EmployeeID, 0,emp.Adjustment, AConv.ToInt(emp.EmployeeID + "3"), GADocumentType.PayrollPayCheck);
-                        UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, emp.Adjustment, 0, AConv.ToInt(emp.EmployeeID + "4"), GADocumentType.PayrollPayCheck);
+                        UpdateTxn(emp.PaymentAccountID, emp.PaymentAmount, 0, AConv.ToInt(emp.EmployeeID + "5"), GADocumentType.PayrollPayCheck);
+                        UpdateTxn(emp.EmployeeID, 0, emp.PaymentAmount, AConv.ToInt(emp.EmployeeID + "6"), GADocumentType.PayrollPayCheck);
+                    }
+
+                    // The pay above already holds the adjustment; only the part of a negative pay
+                    // carried into it is posted here: it debits the employee and credits payroll
+                    // liabilities, and with none the lines are zero.
+                    if (empAdj > 0)
+                    {
+                        UpdateTxn(emp.EmployeeID, 0,empAdj, AConv.ToInt(emp.EmployeeID + "3"), GADocumentType.PayrollPayCheck);
+                        UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, empAdj, 0, AConv.ToInt(emp.EmployeeID + "4"), GADocumentType.PayrollPayCheck);
                     }
                     else
                     {
-                        UpdateTxn(emp.EmployeeID, emp.Adjustment * -1, 0, AConv.ToInt(emp.EmployeeID + "3"), GADocumentType.PayrollPayCheck);
-                        UpdateTxn(Accountant.accPayrollLiablitlites.AccountID,0 ,emp.Adjustment * -1, AConv.ToInt(emp.EmployeeID + "4"), GADocumentType.PayrollPayCheck);
+                        UpdateTxn(emp.EmployeeID, empAdj * -1, 0, AConv.ToInt(emp.EmployeeID + "3"), GADocumentType.PayrollPayCheck);
+                        UpdateTxn(Accountant.accPayrollLiablitlites.AccountID,0 ,empAdj * -1, AConv.ToInt(emp.EmployeeID + "4"), GADocumentType.PayrollPayCheck);
                     }
                        
+                    // An agency's lines are one per payroll, so they hold the items of all the
+                    // employees of the run.
                     foreach (PayrollItem item in Items)
                     {
                         if (item.ItemType == PayrollItemType.Addition)
                         {
-                            UpdateTxn(item.AgencyID, 0, emp.Additions, AConv.ToInt(item.AgencyID + "5"), GADocumentType.PayrollPayCheck);
-                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, 0, emp.Additions, AConv.ToInt(item.AgencyID + "6"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(item.AgencyID, 0, Employees.Sum(e => e.Additions), AConv.ToInt(item.AgencyID + "5"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, 0, Employees.Sum(e => e.Additions), AConv.ToInt(item.AgencyID + "6"), GADocumentType.PayrollPayCheck);
                         }
                         else if (item.ItemType == PayrollItemType.Deduction)
                         {
-                            UpdateTxn(item.AgencyID, 0, emp.Deductions, AConv.ToInt(item.AgencyID + "7"), GADocumentType.PayrollPayCheck);
-                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, emp.Deductions, 0, AConv.ToInt(item.AgencyID + "8"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(item.AgencyID, 0, Employees.Sum(e => e.Deductions), AConv.ToInt(item.AgencyID + "7"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, Employees.Sum(e => e.Deductions), 0, AConv.ToInt(item.AgencyID + "8"), GADocumentType.PayrollPayCheck);
                         }
                     }
                 }

@@ -19,6 +19,10 @@ Public Class frmAdminAccountent
         tabs.TabPages(0).Controls.Add(AccountingCenter)
         tabs.TabPages(1).Controls.Add(Settings)
         Controls.Add(tabs)
+        ' The summary is read again whenever the window or its Accounting page is shown, so the
+        ' postings made since (here or elsewhere) are listed.
+        AddHandler VisibleChanged, Sub() If Visible Then AccountingCenter.Refresh()
+        AddHandler tabs.SelectedIndexChanged, Sub() If tabs.SelectedIndex = 0 Then AccountingCenter.Refresh()
         ' The window's own close: a standalone window refuses the title-bar close.
         Controls.Add(Dramelio.POS.UI.Forms.BaseControl.CloseStrip())
         Text = "Accounting"

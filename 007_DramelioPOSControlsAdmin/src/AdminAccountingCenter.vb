@@ -19,6 +19,10 @@ Public Class AdminAccountingCenter
         gvAccounts.Dock = DockStyle.Fill
         gvAccounts.ReadOnly = True
         gvAccounts.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        ' Each account by its name, with its balance.
+        gvAccounts.AutoGenerateColumns = False
+        gvAccounts.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = "Name", .HeaderText = "Account", .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill})
+        gvAccounts.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = "Balance", .HeaderText = "Balance", .DefaultCellStyle = New DataGridViewCellStyle With {.Format = "N2", .Alignment = DataGridViewContentAlignment.MiddleRight}})
         AccDetail.Dock = DockStyle.Fill
         rptOption.Dock = DockStyle.Top
         ' AccDetailGrid searches through these options, so they are given before any account.
@@ -46,7 +50,7 @@ Public Class AdminAccountingCenter
     Private Sub gvAccounts_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles gvAccounts.CellClick
         If e.RowIndex < 0 Then Exit Sub
         Try
-            Dim acc As Account = TryCast(gvAccounts.Rows(e.RowIndex).DataBoundItem, Account)
+            Dim acc As Dramelio.Interfaces.ISystemAccount = TryCast(gvAccounts.Rows(e.RowIndex).DataBoundItem, Dramelio.Interfaces.ISystemAccount)
             If acc IsNot Nothing Then AccDetail.Account = Accountant.GetSysAccount(acc.AccountID)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)

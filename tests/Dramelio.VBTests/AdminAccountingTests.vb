@@ -102,6 +102,33 @@ Public Class AdminAccountingTests
     End Function
 
     <Fact>
+    Public Sub TheHeaderAccountingWindowListsTheSafesAndBanksWithTheirBalancesEachTimeItIsShown()
+        OnUiThread(Sub()
+                UseDatabase()
+                Dim frm = Dramelio.POS.Controls.POSTools.AccountingHome
+                frm.Show()
+                frm.Hide()
+                ' Made after the window was first shown: listed when it is shown again.
+                Dim safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBoxAccount), bank = Accountant.CreateNewSysAccount(DefaultAccountType.BankAccount)
+                safe.Name = "safe" & Guid.NewGuid.ToString("N").Substring(0, 6)
+                safe.Account.OpenBalance = 500D
+                Accountant.SaveAccount(safe)
+                bank.Name = "bank" & Guid.NewGuid.ToString("N").Substring(0, 6)
+                bank.Account.OpenBalance = 2000D
+                Accountant.SaveAccount(bank)
+                frm.Show()
+                Try
+                    Dim grid = FindAll(Of Dramelio.POS.UI.POSDataGrid)(frm).Single(Function(g) TypeOf g.DataSource Is AccountCollection)
+                    Dim balanceOf = Function(name As String) CDec(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) Equals(r.Cells(0).Value, name)).Cells(1).Value)
+                    Assert.Equal(500D, balanceOf(safe.Name))
+                    Assert.Equal(2000D, balanceOf(bank.Name))
+                Finally
+                    frm.Hide()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TransferFundsMovesTheAmountTypedOnItsPadBetweenTwoListedAccountsAndNeedsBothAccounts()
         OnUiThread(Sub()
                 UseDatabase()

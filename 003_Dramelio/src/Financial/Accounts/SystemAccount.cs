@@ -224,16 +224,19 @@ namespace Dramelio.Financial.Accounts
         void UpdateSysAccount( DataCon dcon )
         {
             // Recomputed on every save. Bank, safe and drawer are expense-payable; card machine,
-            // general expense and the rest are not.
+            // general expense and the rest are not. The accounts that hold money (these and the
+            // card machines) are the ones the accounting summary lists.
             switch ( SysAccountType )
             {
                 case DefaultAccountType.BankAccount:
                 case DefaultAccountType.SafeBoxAccount:
                 case DefaultAccountType.DrawerAccount:
                     ExpenseType = true;
+                    ShowSummery = true;
                     break;
                 default:
                     ExpenseType = false;
+                    ShowSummery = SysAccountType == DefaultAccountType.CCMachineAccount;
                     break;
             }
 

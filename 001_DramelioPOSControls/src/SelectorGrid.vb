@@ -402,7 +402,7 @@ Public Class SelectorGrid
                 Case SelectionListType.Employees
                     Return DirectCast(CurrentObject, Dramelio.Model.Employees.Employee).ID
                 Case SelectionListType.BankAccount, SelectionListType.CashDrawer, SelectionListType.SafeBox, _
-                SelectionListType.CreditCardMachine, SelectionListType.ExpenseType
+                SelectionListType.CreditCardMachine, SelectionListType.ExpenseType, SelectionListType.Expenses
                     ' All of these account types are read through IBaseAccount, so the id comes
                     ' from the underlying account.
                     Return DirectCast(CurrentObject, Dramelio.Interfaces.IBaseAccount).Account.AccountID

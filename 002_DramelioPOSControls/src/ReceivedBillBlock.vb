@@ -243,8 +243,8 @@ Public Class ReceivedBillBlock
         Try
             SaveME()
 
-            ParentForm.Hide()
-            POSTools.ShowRecieveItem(0, Today)
+            ' The window is still in its ShowDialog: it takes the next, empty bill itself.
+            CrBill = New Bill With {.WareHouseID = thisMachineSettings.WareHouseID}
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -16,6 +16,9 @@ Public Sub New()
     InitializeComponent()
 
     ' Add any initialization after the InitializeComponent() call.
+    ' The options show the range the list is loaded for, and report it back when changed.
+    ReporterOptionsV21.StartDate = stDate
+    ReporterOptionsV21.EndDate = EdDate
 End Sub
 
     Public Sub RefreshReports()
@@ -53,6 +56,8 @@ End Sub
         If sl.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Opens receiving for the chosen supplier, dated today.
             POSTools.ShowRecieveItem(sl.ItemID, Today)
+            ' The bills saved in it are listed.
+            RefreshReports()
         End If
     End Sub
 

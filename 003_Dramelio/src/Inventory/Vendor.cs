@@ -361,8 +361,10 @@ namespace Dramelio.Inventory
                 if (this.VendorID == 0 && !string.IsNullOrEmpty(this.Name))
                 {
 
+                   // The open balance is owed to the vendor: its account opens on the credit side
+                   // (Balance shows the account's balance negated).
                    Account acc= AccountCollection.CreateObjectAccount(this.VendorID, Suffix, this.Name,
-                        this.VendorID+"-VND", DocumentType.Vendor, ChartAccountType.Recievable, 0,0, dcon);
+                        this.VendorID+"-VND", DocumentType.Vendor, ChartAccountType.Recievable, -this.OpenBalance,0, dcon);
                    this.VendorID = acc.AccountID;
                    // Linked in CompaniesObjects too, where the address book looks for suppliers.
                    Dramelio.Companies.CompanyLink.CreateLink(Dramelio.Companies.CompanyObjectType.Account, acc.AccountID, dcon);

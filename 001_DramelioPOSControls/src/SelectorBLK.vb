@@ -459,6 +459,15 @@ Partial Public Class SelectorBLK
                     For Each itm_child As LineItem In ItemsCollection.GetItemsHaveSubItems()
                         AddButton(itm_child.ID, itm_child.Name)
                     Next
+                Case SelectionListType.GenericItems
+                    ' The menu items, those that are already another's modifier too (no parent
+                    ' given), one of which an item takes as a modifier.
+                    Me.Caption = "Please Select Item " & CStr(IIf(AdminMode, " Or Add New ", ""))
+                    Dim items As New ItemsCollection
+                    items.Load(0)
+                    For Each itm As LineItem In items
+                        AddButton(itm.ID, itm.Name)
+                    Next
                 Case SelectionListType.Tables
                     Me.Caption = "Please Select Table " & CStr(IIf(AdminMode, " Or Add New ", ""))
                     For Each tbl As Table In Tables.Tables.GetTables(ObjectStatus.Active, False)

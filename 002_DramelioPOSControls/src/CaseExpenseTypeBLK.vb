@@ -72,7 +72,9 @@ Public Class CaseExpenseTypeBLK
         ' This call is required by the designer.
         InitializeComponent()
         PreLoad()
-        Me.ExpType = New Dramelio.Order.Expenses.CaseExpenseType
+        ' A new charge starts as a service charge: the type box takes no type 0, and the binding
+        ' refused the blank charge.
+        Me.ExpType = New Dramelio.Order.Expenses.CaseExpenseType With {.ItemType = CaseExpenseItemType.ServiceCharge}
         ' Add any initialization after the InitializeComponent() call.
     End Sub
     Public Sub New(ByVal Type As Dramelio.Catalog.CaseExpenseItemType)

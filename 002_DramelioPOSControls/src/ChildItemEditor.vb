@@ -21,6 +21,9 @@ Public Class ChildItemEditor
         Set(ByVal value As LineItem)
             _mLineLineItem = value
             CrItemBS.DataSource = _mLineLineItem
+            ' The options are handed to their grid's source, as the designer's "SItems" member is
+            ' dropped under Mono when that source's DataSource is set.
+            SubItemBindingSource.DataSource = _mLineLineItem.SItems
             ' The setter reads value.ID and value.Type, so value must not be Nothing.
             gvPList.ItemID = value.ID
             cboType.SelectedIndex = cboType.FindString(value.Type.ToString)

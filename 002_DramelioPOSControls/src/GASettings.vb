@@ -3,8 +3,9 @@ Imports Dramelio.Inventory
 
 ''' <summary>
 ''' A settings list bound to ItemObject rows. Each row's theType picks the editor that CellClick
-''' opens: -1 is a section header, 0 drawer, 1 safe, 2 receipt printer, 3 service charge, 4 sales
-''' tax, 5 delivery, 6 discount, 7 card machine, and 8 and up payment methods.
+''' opens: -1 is a section header (its Add New opens the editor for a new one), 0 drawer, 1 safe,
+''' 2 receipt printer, 3 service charge, 4 sales tax, 5 delivery, 6 discount, 7 card machine, and
+''' 8 and up payment methods.
 ''' </summary>
 Public Class GASettings
     Inherits UI.POSDataGrid
@@ -203,6 +204,16 @@ Public Class GASettings
         End If
         its.Add(New Templates.ItemObject("Calc. Discount From:", sTax, "Click Here To Toggle ", expenseID, 6))
 
+        ' The other charges (a tax of type Tax, one added through Add New Charge) follow, each
+        ' opened by its id; the check's Sub Total and Net Total lines are no charges.
+        Dim charges As New Order.Expenses.CaseExpenseTypeCollection
+        charges.Load()
+        For Each other As Order.Expenses.CaseExpenseType In charges
+            If other.ItemType = Catalog.CaseExpenseItemType.SubTotal OrElse other.ItemType = Catalog.CaseExpenseItemType.NetTotal OrElse its.Exists(Function(i) Equals(i.theValue3, other.CaseExpenseTypeID)) Then Continue For
+            sTax = other.Factor.ToString("##.00") & IIf(other.ExpenseCalcType = Inventory.CalculationType.Factor, " %  From " & other.ExpenseCalcFrom.ToString, " ").ToString
+            its.Add(New Templates.ItemObject(other.Title & ":", sTax, "Click Here To Change ", other.CaseExpenseTypeID, 3))
+        Next
+
     End Sub
 
     Private Sub LoadPaymentsList()
@@ -380,9 +391,9 @@ Public Class GASettings
 
             ElseIf c = 3 Then
                 Dim ctrl As CaseExpenseTypeBLK
-                ' A row with no value opens the editor for a new expense of this kind. Otherwise
-                ' the stored id in theValue3 is edited.
-                If its.theValue Is Nothing Then
+                ' A row with no expense (its value reads "Not Set", its id 0) opens the editor for a
+                ' new expense of this kind. Otherwise the stored id in theValue3 is edited.
+                If CInt(its.theValue3) = 0 Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.ServiceChanrge)
                 Else
                     ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
@@ -394,7 +405,7 @@ Public Class GASettings
 
             ElseIf c = 4 Then
                 Dim ctrl As CaseExpenseTypeBLK
-                If its.theValue Is Nothing Then
+                If CInt(its.theValue3) = 0 Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.SalesTax)
                 Else
                     ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
@@ -405,7 +416,7 @@ Public Class GASettings
                 End If
             ElseIf c = 5 Then
                 Dim ctrl As CaseExpenseTypeBLK
-                If its.theValue Is Nothing Then
+                If CInt(its.theValue3) = 0 Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.Delivery)
                 Else
                     ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
@@ -435,6 +446,16 @@ Public Class GASettings
                     ' base becomes Manually.
                     cc.ExpenseCalcFrom = IIf(cc.ExpenseCalcFrom = dramelio.Inventory.CalculationFromType.Manually, Inventory.CalculationFromType.SpecificamountAxis, Inventory.CalculationFromType.Manually)
                     cc.Save()
+                    Me.ReLoad()
+                End If
+            ElseIf c = -1 AndAlso CStr(its.theValue2) = "Add New Charge" Then
+                Dim ctrl As New CaseExpenseTypeBLK
+                If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
+                    Me.ReLoad()
+                End If
+            ElseIf c = -1 AndAlso CStr(its.theValue2) = "Add New Method" Then
+                Dim sp As New POS.Controls.Admin.PaymentOptionBLK
+                If sp.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If
             ElseIf c > 7 Then

@@ -21,6 +21,9 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
     Private Sub ReloadCategories(ByVal itemtype As Common.Caching.CacheItemStatusType)
         If itemtype = Common.Caching.CacheItemStatusType.CategoriesCollection Then
             loadCategories()
+            ' The lists are new: the item's category and type are picked in them again.
+            SetCategory(CurrentLineLineItem.CategoryID)
+            cboType.SelectedIndex = cboType.FindString(If(m_isInventoryItem, LineItemType.Inventory, CurrentLineLineItem.Type).ToString)
         End If
     End Sub
     Public Property CurrentLineLineItem() As LineItem
@@ -29,9 +32,10 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         End Get
         Set(ByVal value As LineItem)
             _mLineLineItem = value
-            ' The item must be bound before CrChildrenBs is reset, because CrChildrenBs reads
-            ' "Children" from CrItemBS.
+            ' The modifiers are handed to CrChildrenBs: a BindingSource under Mono drops the
+            ' designer's "Children" member when its DataSource is set, and listed the item itself.
             CrItemBS.DataSource = _mLineLineItem
+            CrChildrenBs.DataSource = _mLineLineItem.Children
             CrChildrenBs.ResetBindings(False)
             ' value must not be Nothing; its category is looked up in the already loaded category
             ' list.

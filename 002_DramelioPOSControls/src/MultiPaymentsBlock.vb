@@ -488,6 +488,7 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
         lblError.Padding = New Padding(15, 0, 3, 4)
         MyForm.DialogResult = DialogResult.None
         txtTipValue.Value = 0.0
+        PaymentListPanel1.ReLoad()
         RefreshValues()
         ' DialogResult values map onto MsgBoxResult by number, for example OK = 1 and Cancel = 2.
         Return MyForm.ShowDialog
@@ -508,6 +509,7 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
         lblError.Padding = New Padding(15, 0, 3, 4)
         MyForm.DialogResult = DialogResult.None
         txtTipValue.Value = 0.0
+        PaymentListPanel1.ReLoad()
         RefreshValues()
     End Sub
     Private Delegate Sub del()

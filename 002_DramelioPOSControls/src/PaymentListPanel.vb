@@ -64,6 +64,17 @@ Public Class PaymentListPanel
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Lists the payment options anew, so that one added while the program runs is offered.
+    ''' </summary>
+    Friend Sub ReLoad()
+        For Each c As Control In Me.Controls.Cast(Of Control).ToArray()
+            If c IsNot btnCashCredit Then c.Dispose()
+        Next
+        btnCashCredit.Visible = True
+        PreInit()
+    End Sub
+
     Private Sub PreInit()
         ' An empty connection string exits before both the button build and the hide check below,
         ' so only the visible btnCashCredit remains.

@@ -72,6 +72,16 @@ Public Class CoCharges
             strText = casex.ExpenseCalcFrom.ToString
         End If
         lstCharges.Add(New ItemObject("Calc. Discount From:", strText, "Click Here To Toggle ", strID, SettingType.Discount))
+        ' The other charges (a tax of type Tax, one added as a new charge) follow, each opened by
+        ' its id as the Service Charge row opens its own; the check's Sub Total and Net Total
+        ' lines are no charges.
+        Dim charges As New CaseExpenseTypeCollection
+        charges.Load()
+        For Each other As CaseExpenseType In charges
+            If other.ItemType = CaseExpenseItemType.SubTotal OrElse other.ItemType = CaseExpenseItemType.NetTotal OrElse lstCharges.Exists(Function(i) Equals(i.theValue3, other.CaseExpenseTypeID)) Then Continue For
+            strText = other.Factor.ToString("##.00") & IIf(other.ExpenseCalcType = CalculationType.percentage, " %  From " & other.ExpenseCalcFrom.ToString, " ")
+            lstCharges.Add(New ItemObject(other.Title & ":", strText, "Click Here To Change ", other.CaseExpenseTypeID, SettingType.ServiceCharge))
+        Next
         ' Assigning a new list rebinds the grid, so each PreLoad call replaces all rows.
         Me.ChargesBs.DataSource = lstCharges
     End Sub

@@ -40,7 +40,8 @@ Public Class SettingsNavigatorCenter
 
     Private Sub PosButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PosButton2.Click
         Try
-
+            Dim dlg As New Dramelio.POS.Controls.CaseExpenseTypeBLK
+            dlg.ShowControlInForm()
         Catch ex As Exception
             Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
         End Try
@@ -48,7 +49,8 @@ Public Class SettingsNavigatorCenter
 
     Private Sub PosButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PosButton4.Click
         Try
-
+            Dim dlg As New Dramelio.POS.Controls.Admin.PaymentOptionBLK
+            dlg.ShowControlInForm()
         Catch ex As Exception
             Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
         End Try

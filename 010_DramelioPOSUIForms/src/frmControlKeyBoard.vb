@@ -126,7 +126,9 @@ Public Class frmControlKeyBoard
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' For a modal dialog, setting DialogResult already ends ShowDialog; CloseNow then disposes
-        ' or hides the form.
+        ' or hides the form. A save that failed before kept the form open (CancelClosing), which
+        ' would veto this close too.
+        CancelClosing = False
         Me.DialogResult = If(m_SavedNew, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
         CloseNow()
     End Sub

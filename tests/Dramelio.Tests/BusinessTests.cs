@@ -86,6 +86,16 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ItemKeepsAnOptionGivenOnlyItsNameAndPrice()
+        {
+            // As the modifier editor's Add New Option makes it (issue 37).
+            var item = new LineItem { Name = Unique("m"), Type = LineItemType.NonInventoryItem };
+            item.SItems.Add(new SubItem(item.SItems) { Name = "oat", Price = 1.5m });
+            item.Save();
+            Assert.Equal(1.5m, new LineItem(item.ID, true).SItems.Cast<SubItem>().Single().Price);
+        }
+
+        [Fact]
         public void SearchEngineJoinsAndFiltersWithParameters()
         {
             var emp = new Employee { Name = Unique("s") };

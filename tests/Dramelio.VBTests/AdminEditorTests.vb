@@ -17,24 +17,29 @@ Public Class AdminEditorTests
     End Function
 
     <Fact>
-    Public Sub CategoriesSavedAfterAFailedOneAreKeptApartAndANewItemIsSavedInOne()
+    Public Sub CategoriesSavedWithNothingOrNoCodeTypedAreStoredApartAndANewItemIsSavedInOne()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
                 ' The line-item field the item's save writes besides ForceModifiers (seeded with the schema).
                 If CInt(Scalar("Select Count(*) from UDF Where Title=@p0 and ObjectCode='LineItem'", "CheckPrint")) = 0 Then Call New Dramelio.UserDefinedFields.UDF("CheckPrint", "LineItem").Save(Nothing)
                 Dim names = {"c" & Guid.NewGuid.ToString("N").Substring(0, 6), "c" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                Dim blanks = Function() CInt(Scalar("Select Count(*) from Categories Where Name=@p0", ""))
+                Dim before As Integer = blanks()
                 Dim cb As New CategoryBlock
                 Using f As Form = ShowOnForm(cb)
-                    ' Save And New with nothing typed fails; the names typed next are saved in turn.
-                    Assert.ThrowsAny(Of Exception)(Sub() cb.PreformSaveNew(False))
+                    ' Save And New with nothing typed stores a category with no name (issue 37); the
+                    ' names typed next, the first with no code (as the setup wizard's), are saved in turn.
+                    cb.PreformSaveNew(False)
                     For Each n In names
-                        For Each box In {"txtCategoryName", "txtCategoryCode"}
+                        For Each box In If(n Is names(0), {"txtCategoryName"}, {"txtCategoryName", "txtCategoryCode"})
                             AdminAccountingTests.Part(Of Control)(cb, box).Text = n
                             AdminAccountingTests.Part(Of Control)(cb, box).DataBindings("Text").WriteValue()
                         Next
                         cb.PreformSaveNew(False)
                     Next
                 End Using
+                Assert.Equal(before + 1, blanks())
+                Assert.Equal("", CStr(Scalar("Select Code from Categories Where Name=@p0", names(0))))
                 Dim ids = names.Select(Function(n) CInt(Scalar("Select ID from Categories Where Name=@p0", n))).ToArray()
                 Assert.True(ids(0) > 0 AndAlso ids(1) > 0 AndAlso ids(0) <> ids(1))
 
@@ -191,6 +196,59 @@ Public Class AdminTableMapTests
                 Dim renamed As New Dramelio.POS.Tables.Table(saved.TableID)
                 Assert.Equal(name & "b", renamed.Name)
                 Assert.Equal(Dramelio.TableType.ToGo, renamed.TableType)
+            End Sub)
+    End Sub
+End Class
+
+''' <summary>
+''' A modifier made in Menu Catalog's item editor (issue 37), ordered with its item.
+''' </summary>
+<Collection("pos")>
+Public Class AdminItemModifierTests
+
+    <Fact>
+    Public Sub AModifierAddedInTheItemEditorIsAttachedAndPricedOnAnOrder()
+        Run(Sub()
+                Dim kitchen As New Station With {.StationName = Unique("k"), .PrinterPath = Unique("kitchen"), .LineWidth = 40}
+                kitchen.Save()
+                Dim item As New LineItem With {.Name = Unique("c"), .BasePrice = 3, .CategoryID = MenuItem.CategoryID, .Type = LineItemType.NonInventoryItem}
+                item.Save(kitchen.StationID.ToString())
+                Dim name = Unique("x")
+                ' Add New Modifiers opens the modifier's editor in its own window: name, price, Save And Close.
+                AdminAccountingTests.WhenShown(Of ChildItemEditor)(Sub(ce)
+                                                                       Named(Of Control)(ce, "txtName").Text = name
+                                                                       ce.CurrentLineLineItem.BasePrice = 1.5D
+                                                                       Raise(Named(Of Control)(ce.ParentForm, "btnOk"), "OnClick", EventArgs.Empty)
+                                                                   End Sub)
+                Dim ie = POSTools.ShowItemEditor(item.ID, Nothing, False)
+                Using f As Form = ShowOnForm(ie)
+                    Raise(Named(Of Control)(ie, "btnAddSubItem"), "OnClick", EventArgs.Empty)
+                    ' The editor lists it among the item's modifiers.
+                    Assert.Equal(name, CStr(Named(Of DataGridView)(ie, "gvChildrens").Rows(0).Cells(0).Value))
+                    ie.PreformSaveClose(False)
+                End Using
+                Dim saved = New LineItem(item.ID, True)
+                Assert.Equal(item.CategoryID, saved.CategoryID)
+                Dim modifier = saved.Children.Single()
+                Assert.Equal(name, modifier.Name)
+
+                ' Without a restart, the item's line on a check offers it, and it is priced with the item.
+                WhenOpen(Of Dramelio.POS.UI.Forms.frmNumEntry)(Sub(ne)
+                                                                   KeyOf(Of Dramelio.Controls.gKeyboardButton)(ne.KeyPad1, "1").PerformClick()
+                                                                   Raise(KeyOf(Of Dramelio.Controls.gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                                                               End Sub)
+                Click(ButtonOf(NewTable(Dramelio.TableType.DinnerInHouse, 6)))
+                Dim th = Holder()
+                Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryID = item.CategoryID))
+                Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemID = item.ID))
+                Raise(Named(Of DataGridView)(th, "gvItems"), "OnCellClick", New DataGridViewCellEventArgs(2, 0))
+                Click(FindAll(Of Dramelio.POS.UI.SubItemButton)(th.ParentForm).Single(Function(b) b.ItemID = modifier.ID))
+                Named(Of Button)(th.ParentForm, "btnOK").PerformClick()
+                Click(Named(Of Button)(th, "btnSend"))
+                Dim check = Dramelio.POS.Tables.POSOrderDataSource.Load(th.CurrentJob.ID)
+                Assert.Equal(modifier.ID, check.Items.Single().Children.Single().LineItemID)
+                Assert.Equal(4.5D, check.NetTotal)
+                Assert.Empty(Messages)
             End Sub)
     End Sub
 End Class

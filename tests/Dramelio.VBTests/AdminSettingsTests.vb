@@ -44,3 +44,48 @@ Public Class AdminSettingsTests
             End Sub)
     End Sub
 End Class
+
+''' <summary>
+''' A payment method added in the accounting settings' list while the program runs (issue 37).
+''' </summary>
+<Collection("pos")>
+Public Class AdminPaymentMethodTests
+
+    <Fact>
+    Public Sub AMethodAddedThroughAddNewMethodIsOfferedByAPaymentScreenShownBefore()
+        Run(Sub()
+                Dim name = Unique("pm")
+                Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, 7)
+                WhenOpen(Of Dramelio.POS.UI.Forms.frmNumEntry)(Sub(ne)
+                                                                   KeyOf(Of Dramelio.Controls.gKeyboardButton)(ne.KeyPad1, "1").PerformClick()
+                                                                   Raise(KeyOf(Of Dramelio.Controls.gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                                                               End Sub)
+                Click(ButtonOf(tbl))
+                Dim th = Holder()
+                Click(FindAll(Of Dramelio.POS.Controls.CategoryButton)(th).Single(Function(c) c.CategoryID = MenuItem.CategoryID))
+                Click(FindAll(Of Dramelio.POS.Controls.ItemButton)(th).Single(Function(b) b.ItemID = MenuItem.ID))
+                Click(Named(Of Button)(th, "btnSend"))
+                Click(ButtonOf(tbl))
+                Dim settle = Sub() Click(FindAll(Of Button)(DirectCast(th.NavigatorBar, Control)).First(Function(b) b.Visible AndAlso b.Text = "Settle"))
+                Dim offered = Function() FindAll(Of Button)(th.MultiPMTControl).Any(Function(b) b.Text = name)
+                settle()
+                Assert.False(offered())
+                Click(Named(Of Control)(th.MultiPMTControl, "btnCancel"))
+
+                Dim gs As New Dramelio.POS.Controls.GASettings With {.loadPayment = True}
+                Using f As Form = ShowOnForm(gs)
+                    gs.ReLoad()
+                    Dim row = gs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject).theValue2) = "Add New Method").Index
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.Admin.PaymentOptionBLK)(Sub(p)
+                                                                                                     p.PMTOption.Name = name
+                                                                                                     p.PMTOption.PaymentType = Dramelio.Payments.PaymentOptionType.MoneyOrder
+                                                                                                     p.PreformSaveClose(False)
+                                                                                                 End Sub)
+                    Raise(gs, "OnCellClick", New DataGridViewCellEventArgs(2, row))
+                End Using
+                settle()
+                Assert.True(offered())
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+End Class

@@ -47,13 +47,14 @@ namespace Dramelio.Catalog
             get { return CategoryID; }
             protected set { CategoryID = value; }
         }
+        // A code or name left empty on the editors is stored empty: the columns take no NULL.
         [DBField("Code", SqlDbType.VarChar, false)]
-        public virtual string Code { get;  set; }
+        public virtual string Code { get;  set; } = "";
 
 
 
         [DBField("Name", SqlDbType.VarChar, false)]
-        public virtual string Name { get;  set; }
+        public virtual string Name { get;  set; } = "";
 
 
         [DBField("SortOrder", SqlDbType.Int, false)]

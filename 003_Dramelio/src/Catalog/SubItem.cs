@@ -23,7 +23,9 @@ namespace Dramelio.Catalog
         private SubItemCollection Parent;
         private SubItemReciepts _Reciepts;
 
-        string sName;
+        // The text columns take no NULL: an option saved with only a name and a price stores
+        // the others empty.
+        string sName = "";
         [DBField("name", System.Data.SqlDbType.VarChar, false)]
         public virtual string Name
         {
@@ -62,7 +64,7 @@ namespace Dramelio.Catalog
         }
 
 
-        string sDescription;
+        string sDescription = "";
         [DBField("Description", System.Data.SqlDbType.VarChar, false)]
         public virtual string Description
         {
@@ -79,7 +81,7 @@ namespace Dramelio.Catalog
         }
 
 
-        string sAccountNumber;
+        string sAccountNumber = "";
         [DBField("Account", System.Data.SqlDbType.VarChar, false)]
         public virtual string AccountNumber
         {
@@ -96,7 +98,7 @@ namespace Dramelio.Catalog
             set { this.bIsAvaliableOnline = value; }
         }
 
-        string sMarketingText;
+        string sMarketingText = "";
 
         [DBField("MarketingText", System.Data.SqlDbType.VarChar, false)]
         public virtual string MarketingText
@@ -105,7 +107,7 @@ namespace Dramelio.Catalog
             set { this.sMarketingText = value; }
         }
 
-        string sMarketingNotes;
+        string sMarketingNotes = "";
         [DBField("MarketingNotes", System.Data.SqlDbType.VarChar, false)]
         public virtual string MarketingNotes
         {

@@ -209,10 +209,6 @@ Public Class AdminItemModifierTests
     <Fact>
     Public Sub AModifierAddedInTheItemEditorIsAttachedAndPricedOnAnOrder()
         Run(Sub()
-                Dim kitchen As New Station With {.StationName = Unique("k"), .PrinterPath = Unique("kitchen"), .LineWidth = 40}
-                kitchen.Save()
-                Dim item As New LineItem With {.Name = Unique("c"), .BasePrice = 3, .CategoryID = MenuItem.CategoryID, .Type = LineItemType.NonInventoryItem}
-                item.Save(kitchen.StationID.ToString())
                 Dim name = Unique("x")
                 ' Add New Modifiers opens the modifier's editor in its own window: name, price, Save And Close.
                 AdminAccountingTests.WhenShown(Of ChildItemEditor)(Sub(ce)
@@ -220,16 +216,19 @@ Public Class AdminItemModifierTests
                                                                        ce.CurrentLineLineItem.BasePrice = 1.5D
                                                                        Raise(Named(Of Control)(ce.ParentForm, "btnOk"), "OnClick", EventArgs.Empty)
                                                                    End Sub)
-                Dim ie = POSTools.ShowItemEditor(item.ID, Nothing, False)
+                ' A new item, made in the item editor with its modifier.
+                Dim ie = POSTools.ShowItemEditor(0, MenuItem.CategoryID, 0, Nothing, False)
                 Using f As Form = ShowOnForm(ie)
+                    Named(Of Control)(ie, "txtName").Text = Unique("c")
+                    ie.CurrentLineLineItem.BasePrice = 3
                     Raise(Named(Of Control)(ie, "btnAddSubItem"), "OnClick", EventArgs.Empty)
                     ' The editor lists it among the item's modifiers.
                     Assert.Equal(name, CStr(Named(Of DataGridView)(ie, "gvChildrens").Rows(0).Cells(0).Value))
                     ie.PreformSaveClose(False)
                 End Using
-                Dim saved = New LineItem(item.ID, True)
-                Assert.Equal(item.CategoryID, saved.CategoryID)
-                Dim modifier = saved.Children.Single()
+                Dim item = New LineItem(ie.CurrentLineLineItem.ID, True)
+                Assert.Equal(MenuItem.CategoryID, item.CategoryID)
+                Dim modifier = item.Children.Single()
                 Assert.Equal(name, modifier.Name)
 
                 ' Without a restart, the item's line on a check offers it, and it is priced with the item.

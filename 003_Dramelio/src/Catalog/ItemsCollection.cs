@@ -174,7 +174,9 @@ namespace Dramelio.Catalog
                         IsnewItem = false;
                     }
                     li.Save(DC);
-                    if (_OrgList != null  &&  ParentID>0)
+                    // Also when the list was never loaded: the modifiers of an item that was new
+                    // when they were listed (the link is written once, AddChildItem updates first).
+                    if (ParentID>0)
                     {
                         AddChildItem(ParentID, li.ID , DC);
                     }

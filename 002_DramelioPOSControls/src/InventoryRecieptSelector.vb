@@ -212,7 +212,8 @@ Public Class InventoryRecieptSelector
 
 
     Private Sub Catalog_LineItemSelectionChanged(ByVal sender As Object, ByVal e As Catalog.LineItem) Handles Catalog.LineItemSelectionChanged
-        Me.lblUOM.Text = "Of " & Me.Catalog.SelectedLineLineItem.UOM.UnitMeaserTypeName
+        ' An item with no unit measure (UOM Nothing) shows no unit name.
+        Me.lblUOM.Text = "Of " & Me.Catalog.SelectedLineLineItem.UOM?.UnitMeaserTypeName
 
     End Sub
 

@@ -43,6 +43,9 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
             Else
                 cboType.SelectedIndex = cboType.FindString(LineItemType.Inventory.ToString)
             End If
+            ' The units are listed anew (the editors are reused), so a unit added since is offered.
+            m_Ums = Nothing
+            BsUms.DataSource = Umms
             cboUM.SelectedValue = value.UnitMeasureID
             Dim stationid As Integer = value.GetStationID
             Dim Stations() As Integer = value.GetStationsID
@@ -176,8 +179,6 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
     End Property
     Private Shared ReadOnly Property Umms() As UnitMeasures
         Get
-            ' Loaded once and shared by every editor; a later change to unit measures is not
-            ' picked up until the process restarts.
             If m_Ums Is Nothing Then
                 m_Ums = New UnitMeasures
                 m_Ums.Load("")

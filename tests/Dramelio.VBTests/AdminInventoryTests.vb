@@ -41,6 +41,21 @@ Public Class AdminInventoryTests
             End Sub)
     End Sub
     <Fact>
+    Public Sub AUnitSavedAfterTheItemEditorWasOpenedIsOfferedByIt()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Call New Category With {.Name = Unique("c"), .Code = Unique("k"), .Type = CategoryType.Symbol}.Save()
+                Dramelio.POS.Controls.POSTools.ShowItemEditor(0, Nothing, False)
+                Dim um As New UnitMeasure With {.Name = Unique("g"), .BaseUnitCount = 1, .Unit = 1}
+                um.Save()
+                ' The editors are pooled: the next item is opened in the same editor.
+                Dim ed = Dramelio.POS.Controls.POSTools.ShowItemEditor(0, Nothing, False)
+                Dim units = DirectCast(AdminAccountingTests.Part(Of ComboBox)(ed, "cboUM").DataSource, BindingSource).List
+                Assert.Contains(um.Name, units.Cast(Of UnitMeasure).Select(Function(u) u.Name))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AStockCountNeedsAReasonAndBecomesTheItemsBalance()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

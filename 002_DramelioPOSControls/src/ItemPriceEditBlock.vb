@@ -105,8 +105,9 @@ Public Class ItemPriceEditBlock
         Try
             For Each c As Control In tblPriceBLock.Controls
                 If Not c.Tag Is Nothing Then
-                    ' Boxes with empty text are left alone.
-                    If c.Text <> "" Then c.Text = Price
+                    ' Only empty boxes take the default, as in ItemPriceList: a box holding the item's
+                    ' list price, or 0 for an item not on the list, keeps it.
+                    If c.Text = "" Then c.Text = Price
                 End If
             Next
 

@@ -52,6 +52,24 @@ Public Class AdminEditorTests
     End Sub
 
     <Fact>
+    Public Sub TheBasePriceTypedForAnItemIsNotWrittenIntoItsPriceListBox()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Call New Category With {.Name = Unique("c"), .Code = Unique("k"), .Type = CategoryType.Symbol}.Save()
+                Dim pl As New Dramelio.Pricing.PriceList With {.Name = Unique("to"), .AssignedTo = Dramelio.Pricing.PriceListAssignType.Everyone}
+                pl.Save()
+                Dim ed = POSTools.ShowItemEditor(0, Nothing, False)
+                Using f As Form = ShowOnForm(ed)
+                    Dim box = FindAll(Of LabelTextBox)(ed).Single(Function(b) b.Title = pl.Name & ":")
+                    Dim basePrice = AdminAccountingTests.Part(Of LabelTextBox)(ed, "txtBasePrice")
+                    basePrice.Value = 9D
+                    Raise(basePrice, "OnLeave", EventArgs.Empty)
+                    Assert.Equal(0D, CDec(box.Text))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AddNewInThePriceManagerMakesAPriceList()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

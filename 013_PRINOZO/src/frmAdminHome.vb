@@ -816,7 +816,16 @@ Public Class frmAdminHome
         ' previous one in that field.
         POSForms.m_GlobalAdminMDIParent = Me
         AddHandler MDISwitcher.CommonButtonClicked, AddressOf PrintShownReport
+        AddHandler MDISwitcher.CommonButtonClicked, AddressOf ShowInventoryCenter
 
+    End Sub
+
+    ''' <summary>
+    ''' The header's Inventory entry opens the navigator's Inventory page (the inventory center).
+    ''' </summary>
+    Private Sub ShowInventoryCenter(ByVal sender As Object, ByVal type As CommonHeaderButtonType)
+        If type <> CommonHeaderButtonType.Inventory Then Return
+        GlobalNavigator1.ChangeSelection(GlobalNavigator.NavSelType.InventoryNavCenter)
     End Sub
 
     Private Sub frmAdminHome_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -155,6 +155,9 @@ Public Class StartTests
                                                    Assert.True(PosHost.Messages.Count > before OrElse (shown.Count = 1 AndAlso TypeOf shown(0) Is frmAdminChild AndAlso shown(0) IsNot last), nd.Text)
                                                    last = shown.FirstOrDefault()
                                                Next
+                                               ' The header menu's Inventory opens the navigator's Inventory page.
+                                               admin.Controls.OfType(Of MDISwitcher)().Single().menuMore.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Inventory").PerformClick()
+                                               Assert.True(FindAll(Of Dramelio.POS.Controls.Admin.UI.InventoryNavigatorCenter)(admin.MdiChildren.Single(Function(c) c.Visible)).Count = 1)
                                                opened = True
                                                PosHost.Click(KeyOf(Of POSButton)(admin.MdiChildren.First(Function(c) c.Visible), "X"))
                                            End Sub)

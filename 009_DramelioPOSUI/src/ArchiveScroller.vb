@@ -89,6 +89,7 @@ Public Class ArchiveScroller
     End Sub
 
     Private Sub ArchiveScroller_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
-
+        ' The list is filled once the scroller can show it (a report may open on the archive type).
+        LoadArchives()
     End Sub
 End Class

@@ -913,7 +913,8 @@ Partial Public Class POSDataGrid
                         If SpaceWidth > 0 AndAlso StrWidth > 0 AndAlso printingStation IsNot Nothing Then
                             ColumnLineWidth = Decimal.Ceiling(StrWidth / SpaceWidth)
                             tot = tot + ColumnLineWidth
-                            If tot > Me.printingStation.LineWidth Then
+                            ' A station with no line width (0) has no width to overflow.
+                            If Me.printingStation.LineWidth > 0 AndAlso tot > Me.printingStation.LineWidth Then
                                 StrWidth = Decimal.Multiply(tot - printingStation.LineWidth, SpaceWidth)
 
                             End If

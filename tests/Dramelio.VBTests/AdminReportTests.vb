@@ -180,11 +180,24 @@ Public Class AdminReportTests
     End Sub
 
     <Fact>
+    Public Sub ReviewReportsListsTheClosedDaysWhenItOpens()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Call New Dramelio.Financial.Archive With {.BusinessDate = Today.AddDays(-300)}.Save()
+                Dim review As New MainReportBLK(True)
+                Using f As Form = ShowOnForm(review)
+                    Assert.NotNull(FindAll(Of Dramelio.POS.UI.ReporterOptionsV2)(review).Single().Archive)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnAdminPanelsPreviewShowsItsRowsAndPrintsThemOnTheReceiptPrinter()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
                 Environment.SetEnvironmentVariable("POS_PRINTER_DIR", IO.Path.Combine(IO.Path.GetTempPath(), "rp" & Guid.NewGuid.ToString("N")))
-                Dim receipts As New Station With {.StationName = "rp" & Guid.NewGuid.ToString("N").Substring(0, 6), .PrinterPath = "receipts", .LineWidth = 40}
+                ' Line width 0, as the setup wizard leaves the receipt station.
+                Dim receipts As New Station With {.StationName = "rp" & Guid.NewGuid.ToString("N").Substring(0, 6), .PrinterPath = "receipts", .LineWidth = 0}
                 receipts.Save()
                 Dramelio.Common.thisMachineSettings.RecieptStationID = receipts.StationID
                 Dim rows As New DataTable
@@ -202,7 +215,7 @@ Public Class AdminReportTests
                         End Sub)
                     ' Returns once the preview's Print has ended it.
                     child.PreviewReport()
-                    Assert.Contains("35.25", shown)
+                    Assert.Contains(shown.Split({vbCrLf, vbLf}, StringSplitOptions.None), Function(l) l.Contains("Sales") AndAlso l.Contains("35.25"))
                     Assert.Contains("35.25", IO.File.ReadAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("POS_PRINTER_DIR"), "receipts")))
                 End Using
             End Sub)

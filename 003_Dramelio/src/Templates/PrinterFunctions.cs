@@ -281,7 +281,8 @@ namespace Dramelio.Templates
 
             float widthOfInitString = 0;
             widthOfInitString = GetStringWidth(initial);
-            if (widthOfInitString > maxWidth)
+            // A width of 0 (a station with no line width) breaks nothing, as the printed receipt pads nothing to it.
+            if (maxWidth > 0 && widthOfInitString > maxWidth)
             {
                 while (widthOfInitString >= maxWidth)
                 {

@@ -606,10 +606,9 @@ Namespace Reporting
 
         End Sub
         Private Function GetExpenseAccountsSQL(ByVal Acc As List(Of ISystemAccount), ByRef parms() As SqlClient.SqlParameter) As String
-            Dim strAcc As String = "("
+            ' With no account of the kind the list holds only 0, which no account has.
+            Dim strAcc As String = IIf(Acc.Count = 0, "(0", "(")
             For i = 0 To Acc.Count - 1
-                ' Acc must hold at least one account. An empty list produces "In ()", which SQL
-                ' Server rejects as a syntax error.
                 strAcc = strAcc & CType(Acc(i), IBaseAccount).Account.AccountID & IIf(i = Acc.Count - 1, "", ",")
             Next
             strAcc = strAcc & ")"

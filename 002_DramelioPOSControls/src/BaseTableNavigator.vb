@@ -326,7 +326,7 @@ Partial Public Class BaseTableNavigator
         Dim cFrmNum As New UI.Forms.frmNumEntry
         cFrmNum.KeyPad1.Format = Dramelio.Controls.StringFormatType.None
         cFrmNum.KeyPad1.Text = ""
-        cFrmNum.SetShorPriceList()
+        cFrmNum.SetShorPriceList(CurrentJob.Table.PreferedPriceListID)
         ' A new job is created only when the entry is confirmed with OK and the keyed value is
         ' above zero; cancel or zero changes nothing.
         If cFrmNum.ShowDialog = MsgBoxResult.Ok AndAlso cFrmNum.KeyPad1.Value > 0 Then

@@ -177,6 +177,9 @@ Public Class NewtbItems
 
     Private Sub NewtbItems_TableChanged(ByVal sender As Object, ByVal e As POSOrder) Handles m_parentHolder.TableChanged
         Mode = POS.UI.ControlMode.Normal
+        ' The position goes back to the first line first: Mono moves the grid's current cell to the
+        ' old position on the rebind and throws when it lies past the new check's last line.
+        CaseItemsBindingSource.Position = 0
         CaseItemsBindingSource.DataSource = CType(Job, JobCase).Items
         CaseItemsBindingSource.ResetBindings(False)
         gvTotals.SetExpense(CType(Job, JobCase).Expenses)

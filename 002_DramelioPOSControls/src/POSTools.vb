@@ -451,7 +451,7 @@ Public Class POSTools
             Dim strchoice As New frmNumEntry
             strchoice.KeyPad1.ShowFooter = True
             strchoice.KeyPad1.ShowCancel = True
-            strchoice.SetShorPriceList()
+            strchoice.SetShorPriceList(New Table(tblBtn.TableID).PreferedPriceListID)
             strchoice.KeyPad1.Text = ""
             strchoice.KeyPad1.Format = StringFormatType.NumberFormat
             strchoice.KeyPad1.Focus()

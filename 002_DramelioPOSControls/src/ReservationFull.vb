@@ -9,7 +9,6 @@ Public Class ReservationFull
 
     Private Sub DelieryBlk_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
        
-        Me.ShowSaveNew = False
     End Sub
 
     Private Sub ReservationItemBLK_DeleteItem(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.DeleteItem
@@ -46,7 +45,9 @@ Public Class ReservationFull
             Dim ind As Integer = cntTime.Value.IndexOf(":")
             min = Val(cntTime.Value.Substring(ind + 1))
 
-            ' PM adds 12, so "07:30" with PM is stored as "19:30".
+            ' 12 counts as 0, then PM adds 12, so "07:30" with PM is stored as "19:30" and "12:15"
+            ' with PM as "12:15".
+            hrs = hrs Mod 12
             If rdPM.Checked Then
                 hrs += 12
             End If
@@ -84,6 +85,8 @@ Public Class ReservationFull
         ContactInfoItemBindingSource.DataSource = New Dramelio.Common.AddressBook
         Entry = New Dramelio.Order.ReservationEntry
         Me.ShowDelete = True
+        ' Set before the host window copies the buttons' visibility (it is shown before Load).
+        Me.ShowSaveNew = False
         ExcludeFromList = True
 
 
@@ -107,9 +110,9 @@ Public Class ReservationFull
                 Dim hour As Integer = d.Hour
                 Dim min As Integer = d.Minute
 
-                ' Hours 13 to 23 select PM and show minus 12, so 19:30 appears as "07:30" PM;
-                ' hours 0 to 12 stay as they are under AM.
-                If hour > 12 Then
+                ' Hours 12 to 23 select PM and 13 to 23 show minus 12, so 19:30 appears as "07:30"
+                ' PM and 12:15 as "12:15" PM; hours 0 to 11 stay as they are under AM.
+                If hour >= 12 Then
                     rdPM.Checked = True
                 Else
                     rdAM.Checked = True

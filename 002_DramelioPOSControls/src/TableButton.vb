@@ -446,7 +446,7 @@ Public Class TableButton
                             Dim ic As New POS.UI.Forms.frmNumEntry
                             ic.KeyPad1.ShowFooter = True
                             ic.KeyPad1.ShowCancel = True
-                            ic.SetShorPriceList()
+                            ic.SetShorPriceList(New Table(Me.TableID).PreferedPriceListID)
                             ic.KeyPad1.Text = ""
                             ic.KeyPad1.Format = StringFormatType.Number
                             ic.KeyPad1.Focus()

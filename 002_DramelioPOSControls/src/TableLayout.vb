@@ -903,6 +903,8 @@ Imports Dramelio.POS.UI.Forms
   Private Sub CacheReset(ByVal type As CacheItemStatusType)
     If type = CacheItemStatusType.Table Then
       tblTables.Controls.Clear()
+      ' The refresh's own table list is read again too, so new and moved tables show their checks.
+      Me.tablesList = Nothing
       Me.loadedMaxCount = -1
       ActualMaxCln = -1
       ActualMaxRow = -1

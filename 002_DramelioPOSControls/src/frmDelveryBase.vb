@@ -53,6 +53,7 @@ Public Class frmDelveryBase
 
                 Else
                     Dim Newform As New DelieryBlk
+                    Newform.ContactInfo.Item.Phone = PhoneNumber
                     If Newform.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
                         DialogResult = Windows.Forms.DialogResult.OK
                         CandInfo = Newform.ContactInfoItemBindingSource.DataSource

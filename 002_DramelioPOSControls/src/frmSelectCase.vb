@@ -51,7 +51,7 @@ Public Class frmSelectCase
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         Dim frm As New frmNumEntry
         frm.KeyPad1.Value = 1
-        frm.SetShorPriceList()
+        frm.SetShorPriceList(Me.Tables(0).Table.PreferedPriceListID)
         ' Keypad starts at 1; a zero guest count creates no order.
         If frm.ShowDialog = MsgBoxResult.Ok AndAlso frm.KeyPad1.Value > 0 Then
             ' Table ID, type and name come from the first order, so Tables must hold at least one

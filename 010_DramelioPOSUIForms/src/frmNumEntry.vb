@@ -44,15 +44,15 @@ Public Class frmNumEntry
     End Sub
 
     ''' <summary>
-    ''' Lists the price lists to choose from; the till's default price list is chosen until
-    ''' another is clicked.
+    ''' Lists the price lists to choose from; the table's price list (PriceListID), or else the
+    ''' till's default one, is chosen until another is clicked.
     ''' </summary>
-    Public Sub SetShorPriceList()
+    Public Sub SetShorPriceList(Optional ByVal PriceListID As Integer = 0)
         Dim sel As New SelectorV3
         sel.Type = SelectionListType.PriceList
         sel.SelType = SelectionType.One
         sel.Dock = DockStyle.Fill
-        SelectedPriceListID = Dramelio.Common.thisMachineSettings.DefaultPriceListID
+        SelectedPriceListID = If(PriceListID > 0, PriceListID, Dramelio.Common.thisMachineSettings.DefaultPriceListID)
         ' The keys go on to the keypad, not to the list just touched.
         AddHandler sel.ItemClick, Sub(s As Object, id As Integer)
                                       SelectedPriceListID = id

@@ -179,7 +179,8 @@ Public Class AdminTableMapTests
                                             Click(cell)
                                             saved = Dramelio.POS.Tables.Tables.GetTable(col, row, 1)
                                             edit(name & "b", Nothing)
-                                            Click(cell)
+                                            ' A save rebuilds the map: the cell now holds a new button.
+                                            Click(FindAll(Of TableButton)(lyt).First(Function(b) b.TableID = saved.TableID))
                                         Finally
                                             lyt.FindForm().DialogResult = DialogResult.Cancel
                                         End Try

@@ -13,9 +13,9 @@ Public Class PosFrontDeskTests
 
     ''' <summary>
     ''' A phone number typed on the cleared phone keypad of the delivery/reservation dialog, each
-    ''' key once the client search it starts has finished; then Enter.
+    ''' key once the client search it starts has finished; then (after beforeEnter) Enter.
     ''' </summary>
-    Private Shared Sub Dial(ByVal f As frmDelveryBase, ByVal phone As String)
+    Private Shared Sub Dial(ByVal f As frmDelveryBase, ByVal phone As String, Optional ByVal beforeEnter As Action = Nothing)
         Dim search = CType(GetType(frmDelveryBase).GetProperty("SearchLoader", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), System.ComponentModel.BackgroundWorker)
         Dim kp = Named(Of gKeyPad)(f, "KPPhone")
         For Each c In Enumerable.Repeat("BK", kp.Text.Length).Concat(phone.Select(Function(ch) ch.ToString()))
@@ -24,6 +24,7 @@ Public Class PosFrontDeskTests
                 Application.DoEvents()
             Loop
         Next
+        If beforeEnter IsNot Nothing Then beforeEnter()
         Raise(KeyOf(Of gKeyboardButton)(Named(Of gKeyPad)(f, "KPPhone"), "enter"), "OnClick", EventArgs.Empty)
     End Sub
 
@@ -44,10 +45,12 @@ Public Class PosFrontDeskTests
                 Dim tbl = NewTable(Dramelio.TableType.Delivery, 3)
                 ' Typed after the keypad's 0, as on a fresh keypad.
                 Dim phone = "0" & CStr(New Random().Next(2000000, 9999999))
+                Dim formPhone As String = Nothing
                 WhenOpen(Of frmDelveryBase)(Sub(f)
-                                                ' An unknown number asks for the new client's details.
+                                                ' An unknown number asks for the new client's details, the phone filled in.
                                                 WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(Sub(k)
                                                                                     Dim info = FindAll(Of ContactInfoBlock)(k).Single()
+                                                                                    formPhone = Named(Of LabelTextBox)(info, "txtPhone").Text
                                                                                     Type(Named(Of LabelTextBox)(info, "txtName"), "Ann Lee")
                                                                                     Type(Named(Of LabelTextBox)(info, "txtAddress"), "12 Oak Street")
                                                                                     Type(Named(Of LabelTextBox)(info, "txtCity"), "Springfield")
@@ -57,23 +60,38 @@ Public Class PosFrontDeskTests
                                             End Sub)
                 Click(ButtonOf(tbl))
 
-                Dim job = POSOrderDataSource.Load(Holder().CurrentJob.ID)
+                Assert.Equal(phone, formPhone)
+                Dim th = Holder()
+                Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryID = MenuItem.CategoryID))
+                Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemID = MenuItem.ID))
+                Click(Named(Of Button)(th, "btnSend"))
+                Dim job = POSOrderDataSource.Load(th.CurrentJob.ID)
                 Assert.Equal(tbl.TableID, job.TableID)
                 Dim client = Function(field As String) Dramelio.Data.Tools.DbTools.ExecuteScaller("Select " & field & " from AddressBook where ItemID=@p0", {New System.Data.SqlClient.SqlParameter("p0", job.ClientID)}, Dramelio.Data.DataCon.ConnectionString)
                 Assert.Equal(phone, client("Phone"))
                 Assert.Equal("12 Oak Street", client("Addr1"))
                 Assert.Equal("Springfield", client("City"))
+                Assert.Equal("Ann Lee", Dramelio.Data.Tools.DbTools.ExecuteScaller("Select Name from Clients where ID=@p0", {New System.Data.SqlClient.SqlParameter("p0", job.ClientID)}, Dramelio.Data.DataCon.ConnectionString))
 
-                ' The next order for the same number finds the client and their earlier order.
+                ' The next order for the same number finds the client and their earlier order, whose
+                ' items History lists.
                 Dim history As String = Nothing
+                Dim items As String() = Nothing
                 WhenOpen(Of frmDelveryBase)(Sub(f)
                                                 Dim button = Named(Of Control)(f, "gaHistory")
-                                                Dial(f, phone)
-                                                history = button.Text
+                                                WhenOpen(Of frmMaster)(Sub(h)
+                                                                           items = Named(Of DataGridView)(h, "GaDataGrid1").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("DisplayNameDataGridViewTextBoxColumn").Value)).ToArray()
+                                                                           h.DialogResult = DialogResult.Cancel
+                                                                       End Sub)
+                                                Dial(f, phone, Sub()
+                                                                   history = button.Text
+                                                                   Click(button)
+                                                               End Sub)
                                             End Sub)
                 Click(ButtonOf(NewTable(Dramelio.TableType.Delivery, 6)))
                 Assert.Equal(job.ClientID, POSOrderDataSource.Load(Holder().CurrentJob.ID).ClientID)
                 Assert.Equal("History (1 Order(s))", history)
+                Assert.Equal({MenuItem.Name}, items)
                 Assert.Empty(Messages)
             End Sub)
     End Sub
@@ -95,6 +113,10 @@ Public Class PosFrontDeskTests
                 Assert.Equal({"Name field must be filled"}, Messages)
                 Assert.True(entry.Visible)
                 Type(Named(Of LabelTextBox)(entry, "TextBox1"), "Bob Ray")
+                ' Booked for 12:15 PM; the form offers no Save And New.
+                Named(Of Dramelio.Controls.Counter)(entry, "cntTime").Value = "12:15"
+                Named(Of RadioButton)(entry, "rdPM").Checked = True
+                Assert.DoesNotContain(FindAll(Of Button)(host), Function(b) b.Visible AndAlso b.Text.Trim = "Save And New")
                 Press(host, "Save And Close")
 
                 Dim listed As ReservatinoTip = Nothing
@@ -106,7 +128,8 @@ Public Class PosFrontDeskTests
                 Next
                 Assert.NotNull(listed)
                 Assert.Equal("Bob Ray", listed.Entry.ContactInfo.FullName.Trim())
-                Assert.Equal(Today, listed.Entry.ReservationTime.Date)
+                Assert.Equal(Today.AddHours(12).AddMinutes(15), listed.Entry.ReservationTime)
+                Assert.Equal("12:15 P", Named(Of Control)(listed, "lblTime").Text)
 
                 ' Deleted from its card (the question is answered Yes), it leaves the book.
                 Click(Named(Of Control)(listed, "lblName"))

@@ -119,6 +119,12 @@ Public Class PosOrderTests
                 Assert.Equal(list.PriceListID, th.CurrentJob.PriceListID)
                 Pick(th, MenuSide)
                 Assert.Equal(2.5D, Send(th).NetTotal)
+                ' A table given the list (Table Layout) opens its check on it with no list picked on the pad.
+                Dim own As New Table With {.Name = Unique("t"), .TableType = Dramelio.TableType.DinnerInHouse, .ColumnIndex = 7, .PreferedPriceListID = list.PriceListID}
+                own.Save()
+                th = OpenTable(own, "1")
+                Pick(th, MenuSide)
+                Assert.Equal(2.5D, Send(th).NetTotal)
                 Assert.Empty(Messages)
             End Sub)
     End Sub
@@ -299,6 +305,19 @@ Public Class PosOrderTests
                 Dim saved = POSOrderDataSource.Load(th.CurrentJob.ID)
                 Assert.Equal(10D, saved.NetTotal)
                 Assert.Equal({MenuItem.ID}, saved.Items.Cast(Of Dramelio.Order.OrderItems.CaseItem).Select(Function(i) i.LineItemID))
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ACheckOpensAfterALongerCheckWithALowerLineSelected()
+        Run(Sub()
+                Dim shorter = Order(3, MenuSide).CurrentJob.TableID
+                Dim th = Order(2, MenuItem, MenuSide)
+                Dim gv = Named(Of DataGridView)(th, "gvItems")
+                gv.CurrentCell = gv.Rows(gv.Rows.Count - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                Click(ButtonOf(New Table With {.TableID = shorter}))
+                Assert.Equal(1, Named(Of DataGridView)(Holder(), "gvItems").Rows.Count)
                 Assert.Empty(Messages)
             End Sub)
     End Sub

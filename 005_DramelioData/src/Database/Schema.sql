@@ -1501,7 +1501,7 @@ AS
 BEGIN
     DECLARE @Name nvarchar(100)
     DECLARE @CompanyID int
-    SET @Name = LTRIM(RTRIM(ISNULL(@FirstName, '') + ' ' + ISNULL(@LastName, '')))
+    SET @Name = LTRIM(RTRIM(REPLACE(ISNULL(@FirstName, '') + ' ' + ISNULL(@MiddleName, '') + ' ' + ISNULL(@LastName, ''), '  ', ' ')))
     IF @Name = ''
         SET @Name = ISNULL(@Phone, '')
     INSERT INTO Accounts (AccountName, AccountNumber, DocumentType, ChartAccountType, OpenBalance, CreditLimit, Active, CreateDate)

@@ -178,15 +178,15 @@ namespace Dramelio.Common.Caching
 
         /// <summary>
         /// Clearing the stored version forces the next GetItem to reload, without discarding the
-        /// old value beforehand. Types that were never loaded are ignored, and in that case no
-        /// event is raised even when raiseTheEvent is true. This method does not take the lock that
-        /// GetItem holds.
+        /// old value beforehand. Types that were never loaded have no version to clear; the event is
+        /// raised for them too when raiseTheEvent is true (the table layouts listen for Table, which
+        /// is never loaded here). This method does not take the lock that GetItem holds.
         /// </summary>
         public static void ResetItem(CacheItemStatusType itemType, bool raiseTheEvent)
         {
             int itemTypeInt = AConv.ToInt(itemType);
-            if (!CurrentValues.ContainsKey(itemTypeInt)) return;
-            CurrentValues[itemTypeInt].Version = null;
+            if (CurrentValues.ContainsKey(itemTypeInt))
+                CurrentValues[itemTypeInt].Version = null;
             if (!raiseTheEvent) return;
             if (CacheItemReset != null)
                 CacheItemReset(itemType);

@@ -533,11 +533,12 @@ namespace Dramelio.POS.Tables
             this.MyType = Dramelio.Companies.CompanyObjectType.Tables;
             base.Save(dcon);
             // Clears the cached "tables" entry and the TablesMaxCount item, so later reads reload
-            // the tables.
+            // the tables, and tells the table layouts (home map, layout editor) to rebuild.
             if (CacheManger.Objs.ContainsKey("tables"))
                 CacheManger.Objs.Remove("tables");
            
                 Common.Caching.CacheStorage.ResetItem(Common.Caching.CacheItemStatusType.TablesMaxCount);
+                Common.Caching.CacheStorage.ResetItem(Common.Caching.CacheItemStatusType.Table, true);
 
 
             return result;

@@ -204,7 +204,8 @@ Public Class MDISwitcherPanel
   End Sub
 
   Private Sub Form_Removed(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs)
-    RemoveBtn(e.Control.Tag)
+    ' A removed control whose Tag is no control (an owned pop-up has none) has no button.
+    RemoveBtn(TryCast(e.Control.Tag, Control))
   End Sub
 
   ''' <summary>

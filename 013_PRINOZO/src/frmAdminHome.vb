@@ -5,6 +5,7 @@ Imports Dramelio.POS.UI.Forms
 Imports Dramelio.POS.Controls
 
 Public Class frmAdminHome
+    Implements IMessageFilter
 
 
 #Region "Control Activator"
@@ -818,6 +819,25 @@ Public Class frmAdminHome
         AddHandler MDISwitcher.CommonButtonClicked, AddressOf PrintShownReport
 
     End Sub
+
+    ''' <summary>
+    ''' While the admin center shows, its touches and keys (its pages and the editors it opens) count
+    ''' as activity for the log-off clock, as the home screen's do; and the item chosen last opens
+    ''' with its page, which a log-off or the page's X hid.
+    ''' </summary>
+    Private Sub frmAdminHome_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        Application.RemoveMessageFilter(Me)
+        If Not Visible Then Return
+        Application.AddMessageFilter(Me)
+        ' Once the window is up, so that the page takes the look of the header's windows.
+        If Not MdiChildren.Any(Function(c) c.Visible) Then BeginInvoke(New MethodInvoker(AddressOf ReloadReport))
+    End Sub
+
+    Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+        ' WM_LBUTTONDOWN, WM_KEYDOWN
+        If m.Msg = &H201 OrElse m.Msg = &H100 Then basePOSPreferences.ResetTimer()
+        Return False
+    End Function
 
     Private Sub frmAdminHome_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The form's font scaling widens the navigator's host; the host keeps the navigator's width.

@@ -75,6 +75,14 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void StreetAddressWithNoKnownZipIsStored()
+        {
+            var w = new Warehouse { Name = Unique("w"), Code = Unique("c"), Location = "12 Main St" };
+            w.Save();
+            Assert.Equal("12 Main St", new Warehouse(w.WareHouseID).Infos.FullAddressOnly.Replace("\n", " "));
+        }
+
+        [Fact]
         public void ClientIsLinkedOnceAndSavedAgainUnderItsOwnName()
         {
             var client = new Dramelio.Clients.Client { Name = Unique("cl") };

@@ -33,3 +33,39 @@ Public Class PosUiNavigationTests
             End Sub)
     End Sub
 End Class
+
+''' <summary>
+''' The admin center (013 frmAdminHome) counts its own taps as activity for the log-off clock.
+''' </summary>
+<Collection("db")>
+Public Class AdminIdleLogOffTests
+
+    <Fact>
+    Public Sub TapsInTheAdminCenterKeepItFromLoggingOff()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim loggedOff As Boolean
+                Dim onLogOff As Dramelio.POS.UI.basePOSPreferences.LogOffTimeOutEventHandler = Sub() loggedOff = True
+                Dim tick = GetType(Dramelio.POS.UI.basePOSPreferences).GetMethod("tmrLog_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+                Dim before = POSForms.m_GlobalAdminMDIParent
+                AddHandler Dramelio.POS.UI.basePOSPreferences.LogOffTimeOut, onLogOff
+                Dim admin As New PRINOZO.frmAdminHome
+                Try
+                    admin.Show()
+                    Dramelio.POS.UI.basePOSPreferences.ResetTimer()
+                    ' A tap on the admin center each minute, for twice the log-off time.
+                    For i = 1 To CInt(Dramelio.POS.UI.basePOSPreferences.CloseTableTimeOut) * 2
+                        Dim tap = Message.Create(admin.Handle, &H201, IntPtr.Zero, IntPtr.Zero)
+                        Application.FilterMessage(tap)
+                        tick.Invoke(Nothing, {Nothing, EventArgs.Empty})
+                    Next
+                    Assert.False(loggedOff)
+                Finally
+                    RemoveHandler Dramelio.POS.UI.basePOSPreferences.LogOffTimeOut, onLogOff
+                    admin.Hide()
+                    admin.Dispose()
+                    POSForms.m_GlobalAdminMDIParent = before
+                End Try
+            End Sub)
+    End Sub
+End Class

@@ -369,9 +369,8 @@ namespace Dramelio.Common
                 return retVal;
             }
             // Every token that parses to a positive number is looked up as a zip code, street
-            // numbers included. Any such token sets refreshed even when the lookup finds nothing,
-            // and in that case no address field is set from this input. A later matching number
-            // rewrites the fields set by an earlier one.
+            // numbers included. Only a number found as a zip sets the fields from it; a later
+            // matching number rewrites the fields set by an earlier one.
             set
             {
                 bool refreshed = false;
@@ -388,9 +387,9 @@ namespace Dramelio.Common
 
                     ZipRecord ret = GetByZip(Dramelio.Data.AConv.ToInt(zips));
                     SetZipInfo(ret, value);
-                    refreshed = true;
+                    refreshed = refreshed || ret.State != null;
                 }
-                // Fallback with no numeric token. Token 0 goes to Addr1 and token 1 to Addr2.
+                // Fallback when no zip is known. Token 0 goes to Addr1 and token 1 to Addr2.
                 // Tokens 3 and 4 both write Addr3, so 4 wins, and token 5 goes to Addr4. Token 2
                 // and tokens 6 onward are appended to Addr5 with no separator.
                 if (!refreshed)

@@ -11,7 +11,7 @@ namespace Dramelio.Controls
 	/// Backspace go back to the box as NumberKeyPressed, and the box then sets Value; the
 	/// operators and "=" work on Value and report each result through ValueChanged.
 	/// </summary>
-	public class frmCalculator : Form
+	public class frmCalculator : Form, IMessageFilter
 	{
 		public delegate void ValueChangedEvent(object sender, double value);
 		public delegate void ErrorEvent(object sender, string Message);
@@ -20,7 +20,7 @@ namespace Dramelio.Controls
 		public event KeyPressEventHandler NumberKeyPressed = null;
 		public event ErrorEvent ErrorOccured = null;
 
-		// In design mode the pop-up stays open when it loses focus.
+		// In design mode the pop-up stays open on a tap outside it.
 		internal bool _isDesignMode;
 		public int myWidth;
 		public int myHeight;
@@ -86,7 +86,7 @@ namespace Dramelio.Controls
 
 		private Button AddKey(string text, int column, int row, bool function)
 		{
-			Button btn = new Button();
+			Button btn = new KeyButton();
 			btn.Text = text;
 			btn.Dock = DockStyle.Fill;
 			btn.Margin = new Padding(1);
@@ -97,6 +97,20 @@ namespace Dramelio.Controls
 			if (function)
 				functionKeys.Add(btn);
 			return btn;
+		}
+
+		/// <summary>
+		/// A tapped key takes no focus, which stays with the box (or pad) the pop-up was opened from.
+		/// </summary>
+		private class KeyButton : Button
+		{
+			protected override void WndProc(ref Message m)
+			{
+				// WM_LBUTTONDOWN
+				SetStyle(ControlStyles.Selectable, m.Msg != 0x201);
+				base.WndProc(ref m);
+				SetStyle(ControlStyles.Selectable, true);
+			}
 		}
 
 		public double Value
@@ -152,6 +166,18 @@ namespace Dramelio.Controls
 			ProcessKey(Operator[0]);
 		}
 
+		protected override CreateParams CreateParams
+		{
+			get
+			{
+				CreateParams cp = base.CreateParams;
+				// WS_POPUP: as a menu does, the pop-up takes no focus from the window below, which
+				// under Mono a modal window (the admin center) takes back and comes up over it.
+				cp.Style |= unchecked((int)0x80000000);
+				return cp;
+			}
+		}
+
 		protected override void OnLoad(EventArgs e)
 		{
 			base.OnLoad(e);
@@ -162,19 +188,26 @@ namespace Dramelio.Controls
 		protected override void OnVisibleChanged(EventArgs e)
 		{
 			base.OnVisibleChanged(e);
+			Application.RemoveMessageFilter(this);
 			// Each opening starts without a pending operator, continuing the number shown.
 			if (Visible)
 			{
 				_operator = "";
 				_newNumber = false;
+				Application.AddMessageFilter(this);
 			}
 		}
 
-		protected override void OnDeactivate(EventArgs e)
+		/// <summary>
+		/// The pop-up closes on a tap outside it: it does not hold the focus, which the window below
+		/// (a log-in pad, a settings grid) takes back while the keys are tapped.
+		/// </summary>
+		public bool PreFilterMessage(ref Message m)
 		{
-			base.OnDeactivate(e);
-			if (!_isDesignMode)
+			// WM_LBUTTONDOWN
+			if (m.Msg == 0x201 && !_isDesignMode && !Bounds.Contains(MousePosition))
 				Hide();
+			return false;
 		}
 
 		protected override bool ProcessCmdKey(ref Message msg, Keys keyData)

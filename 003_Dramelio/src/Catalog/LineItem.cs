@@ -314,7 +314,7 @@ namespace Dramelio.Catalog
         public static UnitMeasure GetPreferedUnitMeasre(int ItemID)
         {
             int id = GetPreferedUnitMeasreID(ItemID);
-            return id > 0 ? new UnitMeasure(id) : null;
+            return new UnitMeasure(id);
         }
         #endregion
 

@@ -81,12 +81,17 @@ Public Class BaseCompanyInfo
     End Property
 
     ''' <summary>
-    ''' Same pattern as Drawer. The getter goes through RecieptStation, so it needs that object
-    ''' to be set.
+    ''' Same pattern as Drawer. The getter goes through RecieptStation, which refuses when none is set.
     ''' </summary>
     <Category("Machine Setting."), TypeConverter(GetType(RecieptMachineConverter)), DisplayName("Reciept Station")> Public Property RecieptStation() As String
         Get
-            Return thisMachineSettings.RecieptStation.StationName
+            Try
+                Return thisMachineSettings.RecieptStation.StationName
+            Catch ex As Exception
+                ' Not set yet: the row shows why, as Windows' property grid does with a getter that
+                ' fails (Mono's refuses the whole page, where this station is chosen).
+                Return ex.Message
+            End Try
         End Get
         Set(ByVal value As String)
             If Val(value) > 0 Then

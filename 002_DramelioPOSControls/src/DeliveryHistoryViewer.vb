@@ -34,7 +34,9 @@ Public Class DeliveryHistoryViewer
         If POSOrderBindingSource.Current IsNot Nothing Then ClientInfo.Item = CType(POSOrderBindingSource.Current, POSOrder).CandiateInfo
         ' The picked order's lines and charges are bound here: the grids' sources name them as
         ' members of the order list ("Items", "Expenses"), which binding does not reach.
-        If POSOrderBindingSource.Current IsNot Nothing Then GaDataGrid1.DataSource = CType(POSOrderBindingSource.Current, POSOrder).Items
-        If POSOrderBindingSource.Current IsNot Nothing Then GaDataGrid3.DataSource = CType(POSOrderBindingSource.Current, POSOrder).Expenses
+        If POSOrderBindingSource.Current IsNot Nothing Then
+            GaDataGrid1.DataSource = CType(POSOrderBindingSource.Current, POSOrder).Items
+            GaDataGrid3.DataSource = CType(POSOrderBindingSource.Current, POSOrder).Expenses
+        End If
     End Sub
 End Class

@@ -394,6 +394,10 @@ namespace Dramelio.Financial.Payrolls
             try
             {
                 Save(dcon);
+                // An agency's lines are one per payroll, so they hold the items of all the
+                // employees of the run.
+                decimal additions = Employees.Sum(e => e.Additions),
+                        deductions = Employees.Sum(e => e.Deductions);
                 foreach (PayRollEmployee emp in Employees)
                 {
                     emp.DBContext = dcon;
@@ -440,30 +444,20 @@ namespace Dramelio.Financial.Payrolls
                     // The pay above already holds the adjustment; only the part of a negative pay
                     // carried into it is posted here: it debits the employee and credits payroll
                     // liabilities, and with none the lines are zero.
-                    if (empAdj > 0)
-                    {
-                        UpdateTxn(emp.EmployeeID, 0,empAdj, AConv.ToInt(emp.EmployeeID + "3"), GADocumentType.PayrollPayCheck);
-                        UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, empAdj, 0, AConv.ToInt(emp.EmployeeID + "4"), GADocumentType.PayrollPayCheck);
-                    }
-                    else
-                    {
-                        UpdateTxn(emp.EmployeeID, empAdj * -1, 0, AConv.ToInt(emp.EmployeeID + "3"), GADocumentType.PayrollPayCheck);
-                        UpdateTxn(Accountant.accPayrollLiablitlites.AccountID,0 ,empAdj * -1, AConv.ToInt(emp.EmployeeID + "4"), GADocumentType.PayrollPayCheck);
-                    }
+                    UpdateTxn(emp.EmployeeID, 0,empAdj, AConv.ToInt(emp.EmployeeID + "3"), GADocumentType.PayrollPayCheck);
+                    UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, empAdj, 0, AConv.ToInt(emp.EmployeeID + "4"), GADocumentType.PayrollPayCheck);
                        
-                    // An agency's lines are one per payroll, so they hold the items of all the
-                    // employees of the run.
                     foreach (PayrollItem item in Items)
                     {
                         if (item.ItemType == PayrollItemType.Addition)
                         {
-                            UpdateTxn(item.AgencyID, 0, Employees.Sum(e => e.Additions), AConv.ToInt(item.AgencyID + "5"), GADocumentType.PayrollPayCheck);
-                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, 0, Employees.Sum(e => e.Additions), AConv.ToInt(item.AgencyID + "6"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(item.AgencyID, 0, additions, AConv.ToInt(item.AgencyID + "5"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, 0, additions, AConv.ToInt(item.AgencyID + "6"), GADocumentType.PayrollPayCheck);
                         }
                         else if (item.ItemType == PayrollItemType.Deduction)
                         {
-                            UpdateTxn(item.AgencyID, 0, Employees.Sum(e => e.Deductions), AConv.ToInt(item.AgencyID + "7"), GADocumentType.PayrollPayCheck);
-                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, Employees.Sum(e => e.Deductions), 0, AConv.ToInt(item.AgencyID + "8"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(item.AgencyID, 0, deductions, AConv.ToInt(item.AgencyID + "7"), GADocumentType.PayrollPayCheck);
+                            UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, deductions, 0, AConv.ToInt(item.AgencyID + "8"), GADocumentType.PayrollPayCheck);
                         }
                     }
                 }

@@ -1748,7 +1748,8 @@ GO
 -- daily summary's tickets and sales of the open business day by status (admn 100) and by table type
 -- (admn 101), item status (Balance 9; CustomField1/2 filter it), the stock count list
 -- (StandardReports 5), the dashboard's sales summary and sales by business day (DateTotals 1, 2),
--- customer balances (General 6), the register of journal entries (Transactions 126) and the
+-- customer balances (General 6), the register of journal entries (Transactions 126), an account's
+-- statement (Transactions 14; the account comes as @AccountID, the running Balance is filled in) and the
 -- commissions of the open business day that the day's close shows (Reports 123) and the header's Sales Report,
 -- the payments of the period or day by method (TransTypes 23; an open check is dated by its opening).
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Tickets', 100, 0, 10,
@@ -1766,6 +1767,8 @@ INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, S
     'Select CL.Name Customer, dbo.fnGetAccountActualBalance(CL.ID) Balance From Clients CL')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, DateField, SQL) VALUES ('', 'Register', 126, 0, 7, 'T.TxnDate',
     'Select T.EntryID [#], T.TxnDate, A.AccountName, T.Debit, T.Credit From Txns T Inner Join Accounts A On A.AccountID=T.AccountID')
+INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, DateField, OrderByClause, SQL) VALUES ('', 'Statement', 14, 0, 7, 'T.TxnDate', 'Order By T.TxnID',
+    'Select T.EntryID [#], T.TxnDate, E.Memo, T.Debit, T.Credit, Cast(0 As decimal(18,2)) Balance From Txns T Inner Join TxnEntries E On E.EntryID=T.EntryID Where T.AccountID=@AccountID')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, SQL) VALUES ('', 'Commissions', 123, 0, 15,
     'Select E.Name Employee, Sum(CC.Value) Commission From CaseCommissions CC Inner Join Employees E On E.ID=CC.EmployeeID Inner Join CurrentCases C On C.ID=CC.CaseID Group By E.Name')
 INSERT INTO Reports (ExtendedProperites, ReportTitle, Type, Status, GroupType, DateField, GroupByClause, SQL) VALUES ('', 'Sales Report', 23, 0, 17, 'ISNULL(C.ArchiveDate, C.OpenDate)', 'Group By PO.Name',

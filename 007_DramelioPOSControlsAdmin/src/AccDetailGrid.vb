@@ -107,7 +107,7 @@ Public Class AccDetailGrid
                         ' With no option chosen, yesterday through today is shown.
                         Tbl = Account.GetTxns(Today.AddDays(-1) _
                                            , Today)
-                    Case ReporterOptionsV2.OptionType.Period
+                    Case ReporterOptionsV2.OptionType.Period, ReporterOptionsV2.OptionType.Today, ReporterOptionsV2.OptionType.Archive
                         Tbl = Account.GetTxns(rptOption.StartDate _
                                              , rptOption.EndDate _
                                              , False, Nothing, Nothing _
@@ -132,7 +132,7 @@ Public Class AccDetailGrid
                     Case ReporterOptionsV2.OptionType.None
                         Tbl = Account.GetSysAccountTxns(Today.AddDays(-1) _
                                            , Today)
-                    Case ReporterOptionsV2.OptionType.Period
+                    Case ReporterOptionsV2.OptionType.Period, ReporterOptionsV2.OptionType.Today, ReporterOptionsV2.OptionType.Archive
                         Tbl = Account.GetSysAccountTxns(rptOption.StartDate _
                                              , rptOption.EndDate _
                                              , False, Nothing, Nothing _

@@ -129,6 +129,38 @@ Public Class AdminAccountingTests
     End Sub
 
     <Fact>
+    Public Sub TouchingAnAccountInTheAccountingWindowListsItsPostingsOfTheDayAndOfThePeriodPicked()
+        OnUiThread(Sub()
+                UseDatabase()
+                Dim safe = NewSysAccount(DefaultAccountType.SafeBoxAccount), bank = NewSysAccount(DefaultAccountType.BankAccount)
+                Dim je As New Dramelio.Financial.Txns.JournalEntry()
+                je.AddCreditTxn(safe.AccountID, 40D, Dramelio.GADocumentType.Deposit)
+                je.AddDebitTxn(bank.AccountID, 40D, Dramelio.GADocumentType.Deposit)
+                je.Save()
+                Dim frm = Dramelio.POS.Controls.POSTools.AccountingHome
+                frm.Show()
+                Try
+                    Dim accounts = FindAll(Of Dramelio.POS.UI.POSDataGrid)(frm).Single(Function(g) TypeOf g.DataSource Is AccountCollection)
+                    Raise(accounts, "OnCellClick", New DataGridViewCellEventArgs(0, accounts.Rows.Cast(Of DataGridViewRow).Single(Function(r) Equals(r.Cells(0).Value, safe.Name)).Index))
+                    Dim detail = FindAll(Of AccDetailGrid)(frm).Single
+                    Dim statement = Function() CType(detail.gvTxns.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Balance"))).ToList
+                    ' The bar opens on today.
+                    Assert.Equal({-40D}, statement())
+                    detail.rptOption.Type = Dramelio.POS.UI.ReporterOptions.OptionType.Period
+                    detail.rptOption.StartDate = Today.AddDays(1)
+                    detail.rptOption.EndDate = Today.AddDays(2)
+                    detail.rptOption.PreformSearch()
+                    Assert.Empty(statement())
+                    detail.rptOption.StartDate = Today.AddDays(-1)
+                    detail.rptOption.PreformSearch()
+                    Assert.Equal({-40D}, statement())
+                Finally
+                    frm.Hide()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TransferFundsMovesTheAmountTypedOnItsPadBetweenTwoListedAccountsAndNeedsBothAccounts()
         OnUiThread(Sub()
                 UseDatabase()

@@ -91,6 +91,25 @@ namespace Dramelio.Tests
             Assert.Equal(48.38m, new Vendor(vendor.VendorID).Balance);
             Assert.Equal(48.38m, new Bill(bill.BillID).UnPaidAmount);
         }
+
+        [Fact]
+        public void StockTransferredInKilogramsLeavesOneWarehouseAndReachesTheOther()
+        {
+            var kg = new UnitMeasure { Name = Unique("kg"), BaseUnitCount = 1000, Unit = 1 };
+            kg.Save();
+            var item = new LineItem { Name = Unique("t"), Type = LineItemType.InventoryItem, UnitMeasureID = kg.MeasureID };
+            item.Save();
+            var from = new Warehouse { Name = Unique("w"), Code = Unique("c") };
+            from.Save();
+            var to = new Warehouse { Name = Unique("w"), Code = Unique("c") };
+            to.Save();
+            var transfer = new InventoryTransfer();
+            transfer.AddItem(from.WareHouseID, to.WareHouseID, 0, item.ID, 10);
+            transfer.Save();
+            string sql = "Select Value from InventorySummary Where ID=@p0 and WareHouseID=@p1";
+            Assert.Equal(-10, AConv.ToInt(Scalar(sql, item.ID, from.WareHouseID)));
+            Assert.Equal(10, AConv.ToInt(Scalar(sql, item.ID, to.WareHouseID)));
+        }
     
         [Fact]
         public void PayrollPaysHoursAndCommissionsAndClaimsThem()

@@ -105,8 +105,8 @@ namespace Dramelio.Inventory
         {
             InventoryTransferItem fromItem = new InventoryTransferItem(this);
             fromItem.WareHouseID = FromWareHouseID;
-            fromItem.LineItemID = ItemID;
             fromItem.UnitMeasureID = UnitMeasureID;
+            fromItem.LineItemID = ItemID;
             // The source line takes the negated quantity, so each pair nets to zero across
             // warehouses. A Qty of 5 gives -5 in the source and +5 in the target.
             fromItem.Qty = Qty * -1;

@@ -90,6 +90,8 @@ namespace Dramelio.Tests
             vendor.MakePayment(Accountant.accUndepositedFundAcc.AccountID, bill.BillID, 60, "first part", "101");
             Assert.Equal(48.38m, new Vendor(vendor.VendorID).Balance);
             Assert.Equal(48.38m, new Bill(bill.BillID).UnPaidAmount);
+            Assert.Equal(60m, new Vendor(vendor.VendorID).LastPaymentAmount);
+            Assert.Equal(DateTime.Today, new Vendor(vendor.VendorID).LastPaymentDate.Date);
         }
 
         [Fact]

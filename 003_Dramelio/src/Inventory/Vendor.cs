@@ -422,9 +422,10 @@ namespace Dramelio.Inventory
                 _LastBillDate=obj.ToDateTime();
             }
             IDataReader reader = null;
+            // A payment (MakePayment's check) is posted as a debit to the vendor's account.
             reader = DbTools.ExecuteReader
-                ("Select Credit ,TxnDate From Txns where credit > 0 and DocumentType=" +
-                GADocumentType.Payment + " and  AccountID="
+                ("Select Debit ,TxnDate From Txns where Debit > 0 and DocumentType=" +
+                (int)GADocumentType.BillPaymentCheck + " and  AccountID="
                  + VendorID + " Order By TxnDate Desc");
             try
             {

@@ -64,11 +64,11 @@ Public Class AdminReportTests
         Return grid.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) {CDec(Val(r.Cells(1).Value)), CDec(Val(r.Cells(2).Value))}).ToArray
     End Function
 
-    ''' <summary>The daily summary's employee tab: the logged-in employee's guests and net total.</summary>
+    ''' <summary>The daily summary's employee tab: the logged-in employee's guests, net total and card payments (C.Card).</summary>
     Private Shared Function EmployeeToday(ByVal home As Control) As Decimal()
         Dim grid = AdminAccountingTests.Part(Of DataGridView)(home, "gvEmp")
         Dim o = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject)).SingleOrDefault(Function(x) CInt(x.theType) = Dramelio.Common.Services.CurrentUser.ID)
-        Return If(o Is Nothing, {0D, 0D}, {CDec(Val(o.theValue)), CDec(Val(o.theValue5))})
+        Return If(o Is Nothing, {0D, 0D, 0D}, {CDec(Val(o.theValue)), CDec(Val(o.theValue5)), CDec(Val(o.theValue7))})
     End Function
 
     <Fact>
@@ -93,6 +93,8 @@ Public Class AdminReportTests
                         Dim ticket = Dramelio.POS.Tables.Table.GetNewJob(qty, tbl.TableID, 0, tbl.TableType, Nothing)
                         ticket.Items.Add(item.ID, 0, qty, 14D, False, 0)
                         ticket.CheckCharges()
+                        ' The first check is paid with the payment screen's Credit Card option.
+                        If qty = 2 Then ticket.AppliedPayments.Add(New Dramelio.Payments.CasePayment(ticket) With {.CaseID = ticket.ID, .Amount = 28D, .PaymentOptionID = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(Dramelio.Payments.PaymentOptionType.CreditCard).PaymentOptionID})
                         ticket.Save()
                         ticket.SetStatus(Dramelio.Order.CaseStatus.Closed)
                     Next
@@ -103,7 +105,7 @@ Public Class AdminReportTests
                     Assert.Equal({before(0) + 2, before(1) + 2, before(2) + 70, before(3) + 70}, ClosedToday(grid))
                     Assert.Equal("Total", grid.Columns(1).HeaderText)
                     tabs.SelectedIndex = 1
-                    Assert.Equal({empBefore(0) + 5, empBefore(1) + 70}, EmployeeToday(home))
+                    Assert.Equal({empBefore(0) + 5, empBefore(1) + 70, empBefore(2) + 28}, EmployeeToday(home))
                 End Using
             End Sub)
     End Sub

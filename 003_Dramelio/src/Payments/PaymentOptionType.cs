@@ -23,7 +23,7 @@ namespace Dramelio.Payments
         AnyCreditDebitPMT =14,
         AnyCashPMT = 15,
         CreditCard = AnyCreditDebitPMT, Credit_Card = AnyCreditDebitPMT, Credit = AnyCreditDebitPMT, CashOut = Cash,
-        BankCheck = Check, CashTips = TipCash, CheckTips = TipCheck, Credit_CardTips = TipCard,
+        BankCheck = Check, CashTips = TipCash, CheckTips = TipCheck, Credit_CardTips = TipCard, CCTips = TipCard,
         Tips_Adjustment = TipCard, CashAndCreditCard = 16, CashAndCredit = CashAndCreditCard, MoneyOrder = 17,
         iTunes = 18, AisleBuyer = 19, Tips = 20, CorPayment = 21, ExpensePayment = 22, POSPayment = 23,
         OrderPayment = 24

@@ -448,7 +448,7 @@ Namespace Reporting
                 SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
                 ReportList.Add(ItGuestCount)
 
-                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.OtherCreditCard)
+                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CreditCard)
                 Dim parmS2() As SqlClient.SqlParameter = Nothing
                 ' Each query gets new SqlParameter objects with the same names and values, because
                 ' a SqlParameter cannot belong to two SqlParameterCollections at once.
@@ -466,7 +466,7 @@ Namespace Reporting
                 ReportList.Add(ItGuestCount)
 
 
-                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCash)
+                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CashTips)
                 If Not parMS Is Nothing Then
                     ReDim parmS2(parMS.Length - 1)
                     For I = 0 To parMS.Length - 1
@@ -480,7 +480,7 @@ Namespace Reporting
                 ItGuestCount = New ItemObject("Cash Tips", Nothing)
                 SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
                 ReportList.Add(ItGuestCount)
-                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard)
+                PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CCTips)
 
                 If Not parMS Is Nothing Then
                     ReDim parmS2(parMS.Length - 1)
@@ -555,7 +555,7 @@ Namespace Reporting
             ReDim ChkPmts(ChkPmts.Length + 2)
 
 
-            ChkPmts = New PaymentOptionType() {PaymentOptionType.TipCash, PaymentOptionType.TipCard, PaymentOptionType.Cash, PaymentOptionType.OtherCreditCard}
+            ChkPmts = New PaymentOptionType() {PaymentOptionType.CashTips, PaymentOptionType.CCTips, PaymentOptionType.Cash, PaymentOptionType.CreditCard}
             taSql = " Select Distinct UserId  ,UserName from CasesUsers CUS " & SQLS.Sqls.GetObjJoin("Cus.UserID", CompanyObjectType.Account) & "  Inner Join " & CaseTableName & "  Cas on Cas.ID = CUs.CaseID  "
             ' In VB a Nothing string compares equal to "", so the open-shift case adds no WHERE
             ' clause.
@@ -590,11 +590,11 @@ Namespace Reporting
                     Dim PMTID As Integer
                     PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.Cash), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue6 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.OtherCreditCard), New PaymentOption).PaymentOptionID
+                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CreditCard), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue7 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCash), New PaymentOption).PaymentOptionID
+                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CashTips), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue8 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
-                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard), New PaymentOption).PaymentOptionID
+                    PMTID = If(PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CCTips), New PaymentOption).PaymentOptionID
                     ReportList(i).theValue9 = GetPaymentValue(PMTID, ReportList(i).theType, Parms)
                 Next
             Catch ex As Exception

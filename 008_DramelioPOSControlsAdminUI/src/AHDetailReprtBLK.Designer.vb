@@ -540,7 +540,7 @@ Partial Class AHDetailReprtBLK
         '
         'DrawerBs
         '
-        Me.DrawerBs.DataSource = GetType(Dramelio.Financial.Accounts.Account)
+        Me.DrawerBs.DataSource = GetType(Dramelio.Financial.Accounts.SystemAccount)
         '
         'PosLabel3
         '

@@ -192,6 +192,9 @@ namespace Dramelio.Controls
 			// Each opening starts without a pending operator, continuing the number shown.
 			if (Visible)
 			{
+				// Under Mono a modal window shown since the last opening (the admin center again)
+				// disabled this hidden pop-up too; Windows disables only visible windows.
+				Enabled = true;
 				_operator = "";
 				_newNumber = false;
 				Application.AddMessageFilter(this);

@@ -407,6 +407,13 @@ Partial Public Class CatalogCategoryViewer
         ' Only a reset of the categories cache reloads; if loading is suspended the buttons stay
         ' cleared.
         If type = CacheItemStatusType.CATEGORIES Then
+            ' A reset raised on another thread (the QuickBooks sync's) is queued to the screen's thread,
+            ' which rebuilds the buttons. Under Mono InvokeRequired stays True once the handle is gone
+            ' (a closed wizard's viewer), where Windows answers False.
+            If scBLK.IsHandleCreated AndAlso scBLK.InvokeRequired = True Then
+                scBLK.BeginInvoke(New Caching.CacheStorage.CacheItemResetEventHandler(AddressOf ResetCache), type)
+                Return
+            End If
             m_Cats = Nothing
             Me.scBLK.Controls.Clear()
             Me.LoadCategories(False)

@@ -84,6 +84,22 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
+    Public Sub ACategorySavedOnAnotherThreadLeavesTheOrderScreensCategoriesBuiltOnItsThread()
+        Run(Sub()
+                Dim th = OpenTable(NewTable(Dramelio.TableType.DinnerInHouse, 1), "1")
+                ' As the QuickBooks sync saves its "Others" category, on a thread of its own.
+                Dim sync As New Threading.Thread(Sub() Call New Category With {.Name = Unique("c"), .Code = Unique("k")}.Save())
+                sync.Start()
+                sync.Join()
+                Application.DoEvents()
+                Dim buttons = FindAll(Of CategoryButton)(th)
+                Assert.Contains(buttons, Function(b) b.CategoryID = MenuItem.CategoryID)
+                Assert.All(buttons, Sub(b) Assert.False(b.InvokeRequired))
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub APriceListAddedInThePriceManagerAndPricedInTheItemEditorPricesACheckOpenedOnIt()
         Run(Sub()
                 Dim tools As New Dramelio.POS.Controls.Admin.UI.POSAdminTools

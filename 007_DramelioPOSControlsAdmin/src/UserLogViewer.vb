@@ -98,9 +98,9 @@ Public Class UserLogViewer
                 If Not cboEmployees.SelectedValue Is Nothing AndAlso cboEmployees.Visible Then
                     ' Only an employee ID above zero adds a filter. Otherwise all employees are
                     ' listed.
-                    If CType(cboEmployees.SelectedValue, Model.Employees.Employee).ID > 0 Then
+                    If CInt(cboEmployees.SelectedValue) > 0 Then
                         If str <> "" Then str += " and "
-                        str += " UserID = " & CType(cboEmployees.SelectedValue, Model.Employees.Employee).ID
+                        str += " UserID = " & CInt(cboEmployees.SelectedValue)
                     End If
                 End If
 

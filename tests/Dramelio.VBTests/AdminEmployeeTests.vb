@@ -167,7 +167,7 @@ Public Class AdminEmployeeTests
     End Sub
 
     <Fact>
-    Public Sub ALoginIsInTheActivityLog()
+    Public Sub ALoginIsInTheActivityLogWhichListsTheEmployeePickedInItsFilterAlone()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()
                 Dim code As String = CStr(New Random().Next(10000, 99999))
@@ -191,6 +191,11 @@ Public Class AdminEmployeeTests
                     Application.DoEvents()
                     Dim rows = AdminAccountingTests.Part(Of DataGridView)(viewer, "gvLog").Rows.Cast(Of DataGridViewRow)
                     Assert.Contains(rows, Function(r) CStr(r.Cells(1).Value) = emp.Name AndAlso CStr(r.Cells(2).Value) = "LogIn")
+                    Assert.Contains(rows, Function(r) CStr(r.Cells(1).Value) <> emp.Name)
+                    AdminAccountingTests.Part(Of ComboBox)(viewer, "cboEmployees").SelectedValue = emp.ID
+                    Application.DoEvents()
+                    Assert.NotEmpty(rows)
+                    Assert.All(rows, Sub(r) Assert.Equal(emp.Name, CStr(r.Cells(1).Value)))
                 End Using
             End Sub)
     End Sub

@@ -141,6 +141,7 @@ Partial Class GlobalComissionBLK
         Me.EditColumn.Name = "EditColumn"
         Me.EditColumn.ReadOnly = True
         Me.EditColumn.Width = 19
+        Me.EditColumn.MinimumWidth = 110
         '
         'EmployeeComissionBindingSource
         '

@@ -13,11 +13,16 @@ Public Class GlobalComissionBLK
         Dim gcc As Model.Employees.Commissions.GlobalComissionCollection
         gcc = Dramelio.Model.Employees.Commissions.GlobalComissionCollection.GetComissions(False)
         ' EmployeesBindingSource is chained to this source through its "Employees" member, so the
-        ' employee grid follows the selected plan. The member is set again once the plans are in:
-        ' under Mono it would read the current plan while the plan list is replaced.
-        EmployeesBindingSource.DataMember = ""
+        ' employee grid follows the selected plan. It is chained again once the plans are in: under
+        ' Mono it would read the current plan while the plan list is replaced. Mono's grid binds
+        ' its Name column to the list it finds when bound, so it is bound again to the plan's
+        ' employees.
+        EmployeesBindingSource.DataSource = Nothing
+        gvEmps.DataSource = Nothing
         EmployeeComissionBindingSource.DataSource = gcc
         EmployeesBindingSource.DataMember = "Employees"
+        EmployeesBindingSource.DataSource = EmployeeComissionBindingSource
+        gvEmps.DataSource = EmployeesBindingSource
         EmployeeComissionBindingSource.ResetBindings(False)
 
         'Despliega los empleados

@@ -252,7 +252,7 @@ Public Class frmAdminPayroll
 
 
             Dim item As PayRollEmployee = EmployeesBindingSource.Current
-            CrPayroll.Employees.RemoveAt(EmployeesBindingSource.IndexOf(item))
+            EmployeesBindingSource.RemoveAt(EmployeesBindingSource.IndexOf(item))
             PayRollsBindingSource.ResetBindings(False)
             EmployeesBindingSource.ResetBindings(False)
 

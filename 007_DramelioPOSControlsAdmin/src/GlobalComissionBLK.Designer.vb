@@ -227,8 +227,7 @@ Partial Class GlobalComissionBLK
         '
         'EmployeesBindingSource
         '
-        Me.EmployeesBindingSource.DataMember = "Employees"
-        Me.EmployeesBindingSource.DataSource = Me.EmployeeComissionBindingSource
+        Me.EmployeesBindingSource.DataSource = GetType(Dramelio.Model.Employees.Employee)
         '
         'btnAddEmp
         '

@@ -12,17 +12,8 @@ Public Class GlobalComissionBLK
         'Carga las comisiones 
         Dim gcc As Model.Employees.Commissions.GlobalComissionCollection
         gcc = Dramelio.Model.Employees.Commissions.GlobalComissionCollection.GetComissions(False)
-        ' EmployeesBindingSource is chained to this source through its "Employees" member, so the
-        ' employee grid follows the selected plan. It is chained again once the plans are in: under
-        ' Mono it would read the current plan while the plan list is replaced. Mono's grid binds
-        ' its Name column to the list it finds when bound, so it is bound again to the plan's
-        ' employees.
-        EmployeesBindingSource.DataSource = Nothing
-        gvEmps.DataSource = Nothing
+        ' The employee grid follows the selected plan (see EmployeeComissionBindingSource_CurrentChanged).
         EmployeeComissionBindingSource.DataSource = gcc
-        EmployeesBindingSource.DataMember = "Employees"
-        EmployeesBindingSource.DataSource = EmployeeComissionBindingSource
-        gvEmps.DataSource = EmployeesBindingSource
         EmployeeComissionBindingSource.ResetBindings(False)
 
         'Despliega los empleados
@@ -42,6 +33,17 @@ Public Class GlobalComissionBLK
 
         ' Add any initialization after the InitializeComponent() call.
         preload()
+    End Sub
+
+    ' The employee list is bound to the selected plan's own Employees, not chained through an
+    ' "Employees" member: Mono copies a member that is not an IList, and keeps the last plan's
+    ' rows for a plan with none. Its designer type is Employee, so Mono's grid binds its Name
+    ' column. It is emptied first: Mono's grid shows a new list at the old position before
+    ' moving it into the list ('out of range').
+    Private Sub EmployeeComissionBindingSource_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmployeeComissionBindingSource.CurrentChanged
+        Dim GlobalC As Model.Employees.Commissions.GlobalComission = EmployeeComissionBindingSource.Current
+        EmployeesBindingSource.DataSource = Nothing
+        If GlobalC IsNot Nothing Then EmployeesBindingSource.DataSource = GlobalC.Employees
     End Sub
 
     Private Sub gvCommissions_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvCommissions.CellClick

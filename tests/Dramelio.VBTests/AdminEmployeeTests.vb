@@ -199,4 +199,33 @@ Public Class AdminEmployeeTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EachCommissionPlanListsItsOwnEmployees()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim type As New Dramelio.Order.Expenses.CaseExpenseType With {.Title = "gc" & Guid.NewGuid.ToString("N").Substring(0, 6), .ExpenseCalcType = Dramelio.Inventory.CalculationType.Precentage, .TableTypes = Dramelio.Order.Expenses.ApplyTableType.All}
+                type.Save()
+                Dim emp As New Employee With {.Name = "gc" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                emp.Save()
+                Dim withEmp As New Dramelio.Model.Employees.Commissions.GlobalComission With {.ExpenseTypeID = type.CaseExpenseTypeID, .Factor = 5}
+                withEmp.Save()
+                withEmp.AddEmployee(emp.ID)
+                withEmp.Save()
+                Dim without As New Dramelio.Model.Employees.Commissions.GlobalComission With {.ExpenseTypeID = type.CaseExpenseTypeID, .Factor = 2}
+                without.Save()
+                Dim panel As New GlobalComissionBLK
+                Using f As Form = ShowOnForm(panel)
+                    Dim plans = AdminAccountingTests.Part(Of DataGridView)(panel, "gvCommissions")
+                    Dim emps = AdminAccountingTests.Part(Of DataGridView)(panel, "gvEmps").Rows.Cast(Of DataGridViewRow)
+                    Dim pick = Sub(plan As Dramelio.Model.Employees.Commissions.GlobalComission) plans.CurrentCell = plans.Rows.Cast(Of DataGridViewRow).First(
+                        Function(r) DirectCast(r.DataBoundItem, Dramelio.Model.Employees.Commissions.GlobalComission).GlobalComissionID = plan.GlobalComissionID).Cells(0)
+                    pick(withEmp)
+                    Assert.Equal(emp.Name, CStr(Assert.Single(emps).Cells(0).Value))
+                    ' Under Mono a plan with no employees kept showing the last plan's.
+                    pick(without)
+                    Assert.Empty(emps)
+                End Using
+            End Sub)
+    End Sub
 End Class

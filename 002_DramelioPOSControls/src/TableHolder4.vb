@@ -143,6 +143,7 @@ Public Class TableHolder4
     Private Sub MenuCatalog_ItemCustomized(ByVal sender As Object, ByVal Comment As String, ByVal ReturnItem As Dramelio.Order.OrderItems.CaseItem) Handles MenuCatalog.ItemCustomized
         ReturnItem.ExtraDesc = Comment
         ItemsList.Mode = UI.ControlMode.Edit
+        ItemsList.CaseItemsBindingSource.DataSource = Nothing
         ItemsList.CaseItemsBindingSource.DataSource = TempCS
         ItemsList.CaseItemsBindingSource.ResetBindings(False)
     End Sub
@@ -186,6 +187,9 @@ Public Class TableHolder4
                 ' afterwards.
                 ItemsList.TbItemsBtns.CanShowBalance = False
                 ItemsList.Mode = UI.ControlMode.Edit
+                ' The list is emptied first: Mono's grid shows a new list at the touched row of the
+                ' old one ('out of range').
+                ItemsList.CaseItemsBindingSource.DataSource = Nothing
                 ItemsList.CaseItemsBindingSource.DataSource = TempCS
                 ItemsList.CaseItemsBindingSource.ResetBindings(False)
                 ItemsList.TbItemsBtns.CanShowBalance = True

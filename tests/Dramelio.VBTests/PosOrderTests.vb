@@ -339,6 +339,18 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
+    Public Sub AMenuItemIsAddedAfterTheBillsSecondLineIsTouched()
+        Run(Sub()
+                Dim th = Order(6, MenuItem, MenuSide)
+                Dim gv = Named(Of DataGridView)(th, "gvItems")
+                gv.CurrentCell = gv.Rows(1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                Pick(th, MenuSide)
+                Assert.Equal(18D, Send(th).NetTotal)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheChecksLogClosesFromItsOwnScreenAndTheBillWindowGoesOn()
         Run(Sub()
                 Dim th = Order(5, MenuItem)

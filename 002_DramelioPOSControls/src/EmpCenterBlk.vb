@@ -205,7 +205,7 @@ Public Class EmpCenterBlk
     Private Sub ProceedPayroll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Payroll As Dramelio.Financial.Payrolls.Payroll = CType(CType(sender, ToolStripItem).Tag, Dramelio.Financial.Payrolls.Payroll)
         Dim pe As New Admin.frmAdminPayroll
-        pe.CrPayroll = Payroll
+        pe.CrPayroll = New Dramelio.Financial.Payrolls.Payroll(Payroll.PayrollID)
         Try
             pe.ShowDialog()
         Catch ex As Exception

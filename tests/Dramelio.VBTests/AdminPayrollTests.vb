@@ -62,6 +62,22 @@ Public Class AdminPayrollTests
                     Dim payrollMenu = menu.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Payroll")
                     Dim proceed = payrollMenu.DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Proceed Payroll")
                     proceed.DropDownItems.OfType(Of ToolStripItem).Single(Function(i) i.Text = name).PerformClick()
+                    ' The same item again, no restart (adj. 5, cash from the safe): its own entry, the first kept.
+                    AdminAccountingTests.WhenShown(Of frmAdminPayroll)(
+                        Sub(run)
+                            Dim mine = AdminAccountingTests.Part(Of DataGridView)(run, "gvPayrollPreview").Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, PayRollEmployee).EmployeeID = emp.ID)
+                            DirectCast(mine.DataBoundItem, PayRollEmployee).Adjustment = 5D
+                            Raise(AdminAccountingTests.Part(Of Control)(run, "btnNext"), "OnClick", EventArgs.Empty)
+                            Raise(AdminAccountingTests.Part(Of DataGridView)(run, "gvPMT"), "OnCellClick", New DataGridViewCellEventArgs(5, mine.Index))
+                            AdminAccountingTests.PickInNextSelector(safe)
+                            Raise(AdminAccountingTests.Part(Of Control)(run, "btnSelCash"), "OnClick", EventArgs.Empty)
+                            AdminAccountingTests.AnswerNextMessage("OK")
+                            Raise(AdminAccountingTests.Part(Of Control)(run, "btnNext"), "OnClick", EventArgs.Empty)
+                        End Sub)
+                    proceed.DropDownItems.OfType(Of ToolStripItem).Single(Function(i) i.Text = name).PerformClick()
+                    Dim pay As New System.Data.DataTable
+                    Dramelio.Data.Tools.DbTools.Fill(pay, "Select Credit From Txns Where AccountID=@ID And VariantID=@V Order By EntryID", Dramelio.Data.DataCon.ConnectionString, {New System.Data.SqlClient.SqlParameter("ID", emp.ID), New System.Data.SqlClient.SqlParameter("V", CInt(emp.ID & "1"))})
+                    Assert.Equal({50D, 5D}, pay.Rows.Cast(Of System.Data.DataRow).Select(Function(r) CDec(r(0))))
                 End Using
                 Assert.True(ran)
 

@@ -429,8 +429,8 @@ namespace Dramelio.Financial.Payrolls
                     }
                   
                     // Variant IDs are built by appending a digit to the ID as text: employee 42
-                    // gets 421 to 426, and agency 7 gets 75 to 78. A rerun therefore finds and
-                    // updates the same journal lines instead of adding new ones.
+                    // gets 421 to 426, and agency 7 gets 75 to 78. A line posted again in the
+                    // same run (an agency's, once per employee) is therefore updated, not added twice.
                     UpdateTxn(emp.EmployeeID, emp.PaymentAmount, 0, AConv.ToInt(emp.EmployeeID + "1"), GADocumentType.PayrollPayCheck);
                     UpdateTxn(Accountant.accPayrollLiablitlites.AccountID, 0, emp.PaymentAmount, AConv.ToInt(emp.EmployeeID + "2"), GADocumentType.PayrollPayCheck);
                     // Pay in cash leaves the cash account picked for it (a check posts its own

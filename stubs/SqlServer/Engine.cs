@@ -47,6 +47,7 @@ namespace SqlServerStandIn
             Conn = new SqliteConnection("Data Source=" + path + ";Pooling=False");
             Conn.Open();
             h = Conn.Handle;
+            raw.sqlite3_db_config(h, 1013 /* SQLITE_DBCONFIG_DQS_DML: a double-quoted name that is no column is an error, as on SQL Server */, 0, out _);
             Exec("PRAGMA journal_mode=WAL"); Exec("PRAGMA synchronous=NORMAL");
             Exec("CREATE TABLE IF NOT EXISTS __tsql_modules (name TEXT PRIMARY KEY COLLATE NOCASE, kind TEXT, sql TEXT, hints TEXT)");
             Register();

@@ -132,6 +132,15 @@ namespace Dramelio.Tests
             Assert.Equal(0, AConv.ToInt(Scalar("Select Count(*) from EmployeesTimeSheet Where EmployeeID=@p0 and PayrollPaymentID Is Null", emp.ID)));
             Assert.Equal(0, AConv.ToInt(Scalar("Select Count(*) from CaseCommissions Where EmployeeID=@p0 and PayrollPaymentID Is Null", emp.ID)));
             Assert.Equal(-25m, Accountant.GetAccountBalance(emp.ID));
+
+            // A pay-out of 60 (an employee check, as Pay Employee makes it) is counted in the next run's expenses and taken off its total.
+            var safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBoxAccount);
+            safe.Name = Unique("s");
+            Accountant.SaveAccount(safe);
+            emp.MakePayment(safe.AccountID, 60, "advance", "");
+            var next = new PayRollEmployee(payroll) { EmployeeID = emp.ID };
+            Assert.Equal(60m, next.ExpenseTotal);
+            Assert.Equal(-60m, next.TotalAmount);
         }
 
         [Fact]

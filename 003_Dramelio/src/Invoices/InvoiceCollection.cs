@@ -372,7 +372,7 @@ namespace Dramelio.Invoices
             // count and the list will disagree.
             string SQLStr = " SELECT Count (Bills.ID) from Bills ";
             SQLStr += " Inner Join Cases On Bills.CaseID = cases.ID ";
-            SQLStr += " where Source <>" + CaseSource.Website + "  ";
+            SQLStr += " where Source <>" + (int)CaseSource.Website + "  ";
             
             SQLStr +=" And status not in ("+ (int)CaseStatus.ReadyToCallPhone +"," + (int)CaseStatus.ReadyToCallCustomer + "," + (int)CaseStatus.Invoiced +","+(int)CaseStatus.WaitingForReview+")";
             var CountRes = DbTools.ExecuteScaller(SQLStr, null, DataCon.ConnectionString);
@@ -394,7 +394,7 @@ namespace Dramelio.Invoices
             Services._StartTime = DateTime.Now;
             string SQLStr = Invoice.BaseSelSql;
             SQLStr += " Inner Join Cases On Bills.CaseID = cases.ID ";
-            SQLStr += " where  Source <>" + CaseSource.Website + "  ";
+            SQLStr += " where  Source <>" + (int)CaseSource.Website + "  ";
             SQLStr += " And status not in (" + (int)CaseStatus.ReadyToCallPhone + "," + (int)CaseStatus.ReadyToCallCustomer + "," + (int)CaseStatus.Invoiced + "," + (int)CaseStatus.WaitingForReview + ")";
             SQLStr += " Order BY Bills.Code";
             using (var Result = DbTools.ExecuteReader(SQLStr, null, DataCon.ConnectionString))

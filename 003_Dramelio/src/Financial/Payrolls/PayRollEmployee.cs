@@ -203,7 +203,7 @@ namespace Dramelio.Financial.Payrolls
                     {
                         // Counts only employee-check debits not yet tied to a payroll payment
                         // (PayrollPaymentID null).
-                        DBContext.CommandText = "Select Sum(debit) from Txns Inner Join TxnEntries TE On Txns.EntryID = Te.EntryID And Te.PayrollPaymentID Is Null ANd Txns.AccountID=" + EmployeeID + " and Txns.DocumentType=" + GADocumentType.EmployeeCheck;
+                        DBContext.CommandText = "Select Sum(debit) from Txns Inner Join TxnEntries TE On Txns.EntryID = Te.EntryID And Te.PayrollPaymentID Is Null ANd Txns.AccountID=" + EmployeeID + " and Txns.DocumentType=" + (int)GADocumentType.EmployeeCheck;
                         object _Sum = DBContext.ExecuteScalar();
                         if (_Sum != null && AConv.IsDBNull(_Sum) != true)
                         {

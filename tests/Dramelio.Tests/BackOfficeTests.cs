@@ -141,6 +141,11 @@ namespace Dramelio.Tests
             var next = new PayRollEmployee(payroll) { EmployeeID = emp.ID };
             Assert.Equal(60m, next.ExpenseTotal);
             Assert.Equal(-60m, next.TotalAmount);
+            // That run claims it, so the run after counts it no more.
+            var again = new Payroll { Name = Unique("p") };
+            again.Employees.Add(new PayRollEmployee(again) { EmployeeID = emp.ID });
+            again.ProceedPayroll(null);
+            Assert.Equal(0m, new PayRollEmployee(again) { EmployeeID = emp.ID }.ExpenseTotal);
         }
 
         [Fact]

@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
+using System.Data.SqlClient;
 using System.Linq;
 using System.Xml.Serialization;
  
@@ -414,6 +415,9 @@ namespace Dramelio.Financial.Payrolls
                     dcon.ExecuteNonQuery(
                         "Update CaseCommissions Set PayrollPaymentID=" + payment.PayrollPaymentID +
                         " where  PayrollPaymentID Is Null and  EmployeeID=" + emp.EmployeeID);
+                    // The employee checks (pay-outs) counted in ExpenseTotal are claimed the same way.
+                    DbTools.ExecuteNonQuery("Update TxnEntries Set PayrollPaymentID=@PaymentID where PayrollPaymentID Is Null and EntryID In (Select EntryID from Txns where AccountID=@ID and DocumentType=@Type)", DataCon.ConnectionString,
+                        new IDataParameter[] { new SqlParameter("PaymentID", payment.PayrollPaymentID), new SqlParameter("ID", emp.EmployeeID), new SqlParameter("Type", (int)GADocumentType.EmployeeCheck) }, dcon);
 
                     decimal empOrg = 0,
                             empAdj = 0;

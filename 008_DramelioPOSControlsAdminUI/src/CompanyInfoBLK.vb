@@ -253,6 +253,9 @@ Public Class CompanyInfoBLK
             If pgrid.SelectedGridItem.GridItemType = GridItemType.Property Then
 
                 If pgrid.SelectedGridItem.PropertyDescriptor.PropertyType Is GetType(String) Then
+                    ' The row tapped is kept: the keyboard's dialog reloads the grid, which then
+                    ' selects its first row (Footer 1).
+                    Dim aItem As GridItem = pgrid.SelectedGridItem
                     Dim aFrm As New frmKeyboardEntry()
                     If pgrid.SelectedGridItem.Value IsNot Nothing Then
                         aFrm.Value = pgrid.SelectedGridItem.Value.ToString
@@ -261,7 +264,7 @@ Public Class CompanyInfoBLK
                     If aFrm.ShowDialog = MsgBoxResult.Ok Then
                         ' Writes straight to baseInfo, the object shown in the grid and saved by
                         ' SaveME.
-                        pgrid.SelectedGridItem.PropertyDescriptor.SetValue(baseInfo, aFrm.Value)
+                        aItem.PropertyDescriptor.SetValue(baseInfo, aFrm.Value)
                         ' Stored at once, as the grid's other rows are: the admin center's page
                         ' has no Save.
                         SaveME()
@@ -339,6 +342,9 @@ Public Class CompanyInfoBLK
                     End If
                 End If
                 pgrid.Refresh()
+                ' The reload selected the first row (Footer 1) without this event, so a tap on it
+                ' would open nothing: its category is selected instead.
+                pgrid.SelectedGridItem = pgrid.SelectedGridItem.Parent
             End If
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)

@@ -334,9 +334,10 @@ Partial Public Class BaseTableNavigator
             ' The new job is marked by appending " New " to its table name.
             CType(newJob, Order.JobCase).PersonName = newJob.TableName & " New "
             ParentHolder.CurrentJob = newJob
-            ' The item block still shows the previous job until totals and items are refreshed.
+            ' The item block and the header still show the previous job until they are refreshed.
             ParentHolder.ItemsBLK.RefreshTotals()
             ParentHolder.ItemsBLK.RefreshItems()
+            ParentHolder.Header.RefreshInfo()
         End If
     End Sub
 

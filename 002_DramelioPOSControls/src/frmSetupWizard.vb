@@ -144,6 +144,7 @@ Public Class frmSetupWizard
         ' A category picked on the Items page takes a new item, as the menu editor's Add Item does.
         Dim frmLi As New ItemEditBlock
         frmLi.SetCategory(CategoryID)
+        frmLi.chkPrintAble.Checked = True
         frmLi.ShowKeyBoardForm()
     End Sub
 

@@ -117,11 +117,12 @@ Public Class EmployeeTimeSheetViewer
             Dim sl As New SelectorBLK
             sl.Type = UI.SelectionListType.Employee
             If sl.ShowInform(True) = Windows.Forms.DialogResult.OK Then
-                If Forms.GAMsgBox.ShowMsgbox("Are you sure you want to add this entry for " + Me.rptOption.StartDate.ToShortDateString + "?" + vbCrLf + "NOTE: The Commission wil be rebuilt for this business day " _
+                ' The day the list shows: the picked archive, or the open business day while none is picked.
+                Dim day As Date = If(rptOption.Archive Is Nothing, Dramelio.Financial.Archive.GetFirstBusinessDate, rptOption.Archive.BusinessDate)
+                If Forms.GAMsgBox.ShowMsgbox("Are you sure you want to add this entry for " + day.ToShortDateString + "?" + vbCrLf + "NOTE: The Commission wil be rebuilt for this business day " _
                 , MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    ' Adds a fixed eight-hour entry for the chosen employee, dated to the selected
-                    ' archive's business date.
-                    Model.Employees.EmployeeTimeEntry.AddEntry(rptOption.ArchiveID, 8D, sl.ItemID, rptOption.Archive.BusinessDate)
+                    ' Adds a fixed eight-hour entry for the chosen employee on that day (archive 0 is the open day).
+                    Model.Employees.EmployeeTimeEntry.AddEntry(Math.Max(rptOption.ArchiveID, 0), 8D, sl.ItemID, day)
                     Loadreport()
                 End If
             End If

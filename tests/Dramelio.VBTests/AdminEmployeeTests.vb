@@ -48,6 +48,31 @@ Public Class AdminEmployeeTests
     End Sub
 
     <Fact>
+    Public Sub AddEntryPutsEightHoursOnTheOpenDayWhichTheListShows()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim emp As New Employee With {.Name = "ae" & Guid.NewGuid.ToString("N").Substring(0, 6), .HourlyRate = 10}
+                emp.Save()
+
+                ' No business day picked: the list is the open day's.
+                Dim viewer As New EmployeeTimeSheetViewer
+                Using f As Form = ShowOnForm(viewer)
+                    AdminAccountingTests.Part(Of ComboBox)(viewer, "cboEmps").SelectedValue = emp.ID
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.Controls.SelectorBLK)(Sub(sel)
+                                                                                             AdminAccountingTests.AnswerNextMessage("Yes")
+                                                                                             sel.butn_clicked(New Button With {.Tag = emp.ID}, EventArgs.Empty)
+                                                                                         End Sub)
+                    Raise(AdminAccountingTests.Part(Of Control)(viewer, "btnAdd"), "OnClick", EventArgs.Empty)
+
+                    Dim grid = AdminAccountingTests.Part(Of DataGridView)(viewer, "gvTimeSheet")
+                    Dim entry As EmployeeTimeEntry = DirectCast(Assert.Single(grid.Rows.Cast(Of DataGridViewRow)).DataBoundItem, EmployeeTimeEntry)
+                    Assert.Equal(8D, entry.TotalHours)
+                    Assert.Equal(0, entry.ArchiveID)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ANewEmployeeGetsThePermissionTickedForHisRole()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

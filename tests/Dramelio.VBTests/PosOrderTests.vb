@@ -351,6 +351,22 @@ Public Class PosOrderTests
     End Sub
 
     <Fact>
+    Public Sub NewOnTheBillShowsTheNewCheckInTheHeader()
+        Run(Sub()
+                Dim th = Order(7, MenuSide)
+                Dim old = th.CurrentJob.ID
+                WhenOpen(Of frmNumEntry)(Sub(ne)
+                                             KeyOf(Of gKeyboardButton)(ne.KeyPad1, "3").PerformClick()
+                                             Raise(KeyOf(Of gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                                         End Sub)
+                Press(DirectCast(th.NavigatorBar, Control), "New")
+                Assert.NotEqual(old, th.CurrentJob.ID)
+                Assert.Equal(JHeader.CheckNumTitle & th.CurrentJob.DisplayID, Named(Of Control)(th.Header, "lblInfo").Text)
+                Assert.Equal(JHeader.GuestCountTitle & "3", Named(Of Control)(th.Header, "lblGuestCount").Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheChecksLogClosesFromItsOwnScreenAndTheBillWindowGoesOn()
         Run(Sub()
                 Dim th = Order(5, MenuItem)

@@ -139,6 +139,14 @@ Public Class StartTests
         PosHost.Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemName = "Soup"))
         PosHost.Click(PosHost.Named(Of Button)(th, "btnSend"))
         Assert.Equal(4.5D, Dramelio.POS.Tables.POSOrderDataSource.Load(th.CurrentJob.ID).NetTotal)
+        ' The wizard's item prints on the check, on the receipt printer the wizard picked.
+        Dim printers = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        Dim keptPrinters = Environment.GetEnvironmentVariable("POS_PRINTER_DIR")
+        Environment.SetEnvironmentVariable("POS_PRINTER_DIR", printers)
+        PosHost.Click(FindAll(Of TableButton)(home.lyt).First(Function(b) b.TableName = "T1"))
+        PosHost.Click(FindAll(Of Button)(DirectCast(th.NavigatorBar, Control)).First(Function(b) b.Visible AndAlso b.Text = "Print"))
+        Environment.SetEnvironmentVariable("POS_PRINTER_DIR", keptPrinters)
+        Assert.Contains("Soup", IO.File.ReadAllText(IO.Path.Combine(printers, "bar")))
         Assert.Equal(2, PosHost.Messages.Count)
 
         ' Every entry of the admin navigator opens a panel of its own in the admin center (a panel

@@ -16,13 +16,20 @@ Public Class PosOrderTests
     ''' A free table is clicked: the guest count is keyed, and the order screen opens on the new check.
     ''' </summary>
     Private Shared Function OpenTable(ByVal tbl As Table, ByVal guests As String) As TableHolder4
+        KeyNextGuestCount(guests)
+        Click(ButtonOf(tbl))
+        Return Holder()
+    End Function
+
+    ''' <summary>
+    ''' The guest count that the next number entry asks for is keyed and entered.
+    ''' </summary>
+    Private Shared Sub KeyNextGuestCount(ByVal guests As String)
         WhenOpen(Of frmNumEntry)(Sub(ne)
                                      KeyOf(Of gKeyboardButton)(ne.KeyPad1, guests).PerformClick()
                                      Raise(KeyOf(Of gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
                                  End Sub)
-        Click(ButtonOf(tbl))
-        Return Holder()
-    End Function
+    End Sub
 
     Private Shared Function Send(ByVal th As TableHolder4) As POSOrder
         Click(Named(Of Button)(th, "btnSend"))
@@ -355,10 +362,7 @@ Public Class PosOrderTests
         Run(Sub()
                 Dim th = Order(7, MenuSide)
                 Dim old = th.CurrentJob.ID
-                WhenOpen(Of frmNumEntry)(Sub(ne)
-                                             KeyOf(Of gKeyboardButton)(ne.KeyPad1, "3").PerformClick()
-                                             Raise(KeyOf(Of gKeyboardButton)(ne.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
-                                         End Sub)
+                KeyNextGuestCount("3")
                 Press(DirectCast(th.NavigatorBar, Control), "New")
                 Assert.NotEqual(old, th.CurrentJob.ID)
                 Assert.Equal(JHeader.CheckNumTitle & th.CurrentJob.DisplayID, Named(Of Control)(th.Header, "lblInfo").Text)

@@ -275,8 +275,11 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         Try
             m_IsBusy = True
             SaveMe(Cancel)
-            ' A blank item in the same category follows the saved one.
-            If Not Cancel Then CurrentLineLineItem = New LineItem With {.CategoryID = CurrentLineLineItem.CategoryID}
+            ' A blank item in the same category follows the saved one, ticked to print as a new item is.
+            If Not Cancel Then
+                CurrentLineLineItem = New LineItem With {.CategoryID = CurrentLineLineItem.CategoryID}
+                chkPrintAble.Checked = True
+            End If
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         Finally

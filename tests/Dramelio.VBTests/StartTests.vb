@@ -136,10 +136,12 @@ Public Class StartTests
         PosHost.Click(FindAll(Of TableButton)(home.lyt).First(Function(b) b.TableName = "T1"))
         Dim th = PosHost.Holder()
         PosHost.Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryName = "Food"))
-        PosHost.Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemName = "Soup"))
+        For Each item In {"Soup", "Salad"}
+            PosHost.Click(FindAll(Of ItemButton)(th).Single(Function(b) b.ItemName = item))
+        Next
         PosHost.Click(PosHost.Named(Of Button)(th, "btnSend"))
-        Assert.Equal(4.5D, Dramelio.POS.Tables.POSOrderDataSource.Load(th.CurrentJob.ID).NetTotal)
-        ' The wizard's item prints on the check, on the receipt printer the wizard picked.
+        Assert.Equal(11D, Dramelio.POS.Tables.POSOrderDataSource.Load(th.CurrentJob.ID).NetTotal)
+        ' The wizard's items print on the check, on the receipt printer the wizard picked.
         Dim printers = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N"))
         Dim keptPrinters = Environment.GetEnvironmentVariable("POS_PRINTER_DIR")
         Environment.SetEnvironmentVariable("POS_PRINTER_DIR", printers)
@@ -147,6 +149,7 @@ Public Class StartTests
         PosHost.Click(FindAll(Of Button)(DirectCast(th.NavigatorBar, Control)).First(Function(b) b.Visible AndAlso b.Text = "Print"))
         Environment.SetEnvironmentVariable("POS_PRINTER_DIR", keptPrinters)
         Assert.Contains("Soup", IO.File.ReadAllText(IO.Path.Combine(printers, "bar")))
+        Assert.Contains("Salad", IO.File.ReadAllText(IO.Path.Combine(printers, "bar")))
         Assert.Equal(2, PosHost.Messages.Count)
 
         ' Every entry of the admin navigator opens a panel of its own in the admin center (a panel
@@ -211,7 +214,11 @@ Public Class StartTests
         addNew("selWarehouses") : nextPage()
         NextEditor(Nothing, "txtCategoryName", "Food")
         PosHost.Click(PosHost.Named(Of Control)(w, "btnAddSpItem"))
-        NextEditor(Nothing, "txtName", "Soup", "txtBasePrice", "4.5")
+        ' Save And New: the next item (Salad) is saved too, with Print On Check left as it comes up.
+        NextEditor(Sub(k)
+                       PosHost.Click(FindAll(Of Button)(k).First(Function(b) b.Visible AndAlso b.Text.Trim = "Save And New"))
+                       Fill(k, "txtName", "Salad", "txtBasePrice", "6.5")
+                   End Sub, "txtName", "Soup", "txtBasePrice", "4.5")
         PosHost.Click(FindAll(Of CategoryButton)(w).Single()) : nextPage()
         NextEditor(Nothing, "txtName", "Bar", "cboPrinters", "bar")
         addNew("SelectorBLK2") : nextPage()
@@ -228,15 +235,19 @@ Public Class StartTests
     ''' </summary>
     Private Shared Sub NextEditor(ByVal before As Action(Of Form), ByVal ParamArray fields() As String)
         PosHost.WhenOpen(Of Dramelio.POS.UI.Forms.frmControlKeyBoard)(Sub(k)
-                                                    For i = 0 To fields.Length - 1 Step 2
-                                                        Dim box = PosHost.Named(Of Control)(k, fields(i))
-                                                        box.Text = fields(i + 1)
-                                                        For Each b As Binding In box.DataBindings
-                                                            b.WriteValue()
-                                                        Next
-                                                    Next
+                                                    Fill(k, fields)
                                                     If before IsNot Nothing Then before(k)
                                                     PosHost.Click(FindAll(Of Button)(k).First(Function(b) b.Visible AndAlso b.Text.Trim = "Save And Close"))
                                                 End Sub)
+    End Sub
+
+    Private Shared Sub Fill(ByVal k As Form, ByVal ParamArray fields() As String)
+        For i = 0 To fields.Length - 1 Step 2
+            Dim box = PosHost.Named(Of Control)(k, fields(i))
+            box.Text = fields(i + 1)
+            For Each b As Binding In box.DataBindings
+                b.WriteValue()
+            Next
+        Next
     End Sub
 End Class

@@ -97,6 +97,8 @@ Public Class AdminEditorTests
                 AdminAccountingTests.UseDatabase()
                 Dim safe = AdminAccountingTests.NewSysAccount(DefaultAccountType.SafeBox)
                 Dim ed As New BaseGridEditor With {.Type = SelectionListType.CashDrawer}
+                Dim loads As Integer
+                AddHandler ed.Selector.ItemsLoaded, Sub() loads += 1
                 Using f As New Form With {.Size = New Size(900, 600), .ShowInTaskbar = False}
                     f.Controls.Add(ed)
                     f.Show()
@@ -108,6 +110,12 @@ Public Class AdminEditorTests
                     AdminAccountingTests.Part(Of Control)(acc, "txtAccountName").Text = "dr" & safe.Name
                     AdminAccountingTests.Part(Of Control)(acc, "btnDrawerSafe").Tag = safe.Account.AccountID
                     Raise(AdminAccountingTests.Part(Of Control)(ed, "btnOk"), "OnClick", EventArgs.Empty)
+                    ' The list's two loads (on showing and after the save) come back to this thread: the
+                    ' form stays until they have, or the next test's screens would run them on a closed grid.
+                    Dim until As Date = Now.AddSeconds(10)
+                    While loads < 2 AndAlso Now < until
+                        Application.DoEvents()
+                    End While
                 End Using
                 Dim drawer = Accountant.GetSysAccounts(DefaultAccountType.Drawer).Cast(Of Dramelio.Interfaces.ISystemAccount).Single(Function(a) a.Name = "dr" & safe.Name)
                 Assert.Equal(safe.Account.AccountID, drawer.OtherAccountID)

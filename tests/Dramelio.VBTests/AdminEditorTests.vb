@@ -112,10 +112,7 @@ Public Class AdminEditorTests
                     Raise(AdminAccountingTests.Part(Of Control)(ed, "btnOk"), "OnClick", EventArgs.Empty)
                     ' The list's two loads (on showing and after the save) come back to this thread: the
                     ' form stays until they have, or the next test's screens would run them on a closed grid.
-                    Dim until As Date = Now.AddSeconds(10)
-                    While loads < 2 AndAlso Now < until
-                        Application.DoEvents()
-                    End While
+                    AdminReportTests.WaitFor(Function() loads >= 2)
                 End Using
                 Dim drawer = Accountant.GetSysAccounts(DefaultAccountType.Drawer).Cast(Of Dramelio.Interfaces.ISystemAccount).Single(Function(a) a.Name = "dr" & safe.Name)
                 Assert.Equal(safe.Account.AccountID, drawer.OtherAccountID)

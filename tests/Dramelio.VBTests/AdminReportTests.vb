@@ -13,7 +13,7 @@ Public Class AdminReportTests
         box.DataBindings("Text").WriteValue()
     End Sub
 
-    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
+    Friend Shared Sub WaitFor(ByVal done As Func(Of Boolean))
         Dim until As Date = Now.AddSeconds(10)
         While Not done() AndAlso Now < until
             Application.DoEvents()

@@ -148,8 +148,9 @@ Public Class StartTests
         PosHost.Click(FindAll(Of TableButton)(home.lyt).First(Function(b) b.TableName = "T1"))
         PosHost.Click(FindAll(Of Button)(DirectCast(th.NavigatorBar, Control)).First(Function(b) b.Visible AndAlso b.Text = "Print"))
         Environment.SetEnvironmentVariable("POS_PRINTER_DIR", keptPrinters)
-        Assert.Contains("Soup", IO.File.ReadAllText(IO.Path.Combine(printers, "bar")))
-        Assert.Contains("Salad", IO.File.ReadAllText(IO.Path.Combine(printers, "bar")))
+        Dim check = IO.File.ReadAllText(IO.Path.Combine(printers, "bar"))
+        Assert.Contains("Soup", check)
+        Assert.Contains("Salad", check)
         Assert.Equal(2, PosHost.Messages.Count)
 
         ' Every entry of the admin navigator opens a panel of its own in the admin center (a panel

@@ -191,6 +191,16 @@ namespace Dramelio.Tests
             Assert.Equal(1, MessageCollection.GetNewMessagesCount(emp.ID));
             Assert.Equal(subject, MessageCollection.GetNewMessages(emp.ID).Single().Subject);
         }
+
+        [Fact]
+        public void ABurstOfLoggedActionsLeavesThePoolFreeForTheScreensLoads()
+        {
+            // The log is saved in the background, some ten seconds after the actions.
+            for (int i = 0; i < 30; i++) Dramelio.Logging.LogItems.Add(Unique("burst"), ActionType.Action);
+            var loaded = new System.Threading.ManualResetEventSlim();
+            System.Threading.ThreadPool.QueueUserWorkItem(_ => loaded.Set());
+            Assert.True(loaded.Wait(2000));
+        }
     
         [Fact]
         public void SaleIsPostedBalancedAndTheDayCloseArchivesItWithTheBalances()

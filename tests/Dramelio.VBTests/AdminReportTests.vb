@@ -18,6 +18,7 @@ Public Class AdminReportTests
         While Not done() AndAlso Now < until
             Application.DoEvents()
         End While
+        Assert.True(done(), "Not done within 10 s")
     End Sub
 
     <Fact>

@@ -10,12 +10,16 @@ namespace Dramelio.Logging
     {
 
 
+        private static int queued;
+
         /// <summary>
-        /// Queues a background save and returns straight away; each call queues a separate worker.
+        /// Queues a background save and returns straight away. One worker at a time waits, so the
+        /// entries added meanwhile are saved with its batch and hold no pool thread of their own.
         /// </summary>
         internal static void LogChanged()
         {
-            ThreadPool.QueueUserWorkItem(AsyncSaving);
+            if (Interlocked.Exchange(ref queued, 1) == 0)
+                ThreadPool.QueueUserWorkItem(AsyncSaving);
         }
 
         /// <summary>
@@ -30,6 +34,8 @@ namespace Dramelio.Logging
                 try
                 {
                     Thread.Sleep(10000);
+                    // An entry added from here on queues the next worker.
+                    Interlocked.Exchange(ref queued, 0);
                     LogItems.Items.Save();
                     break;
                 }

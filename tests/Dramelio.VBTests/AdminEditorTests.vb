@@ -155,11 +155,7 @@ Public Class AdminEditorTests
                     Raise(AdminAccountingTests.Part(Of Control)(ed, "btnOk"), "OnClick", EventArgs.Empty)
                     Dim grid = FindAll(Of DataGridView)(ed.Selector).Single()
                     Dim listed = Function() grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) DirectCast(r.DataBoundItem, Dramelio.Security.Role).RoleName = role)
-                    Dim until As Date = Now.AddSeconds(10)
-                    While Not listed() AndAlso Now < until
-                        Application.DoEvents()
-                    End While
-                    Assert.True(listed())
+                    AdminReportTests.WaitFor(listed)
                 End Using
             End Sub)
     End Sub

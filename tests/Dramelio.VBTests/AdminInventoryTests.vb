@@ -87,10 +87,7 @@ Public Class AdminInventoryTests
                 Using f As Form = ShowOnForm(status)
                     Dim grid = AdminAccountingTests.Part(Of DataGridView)(status, "gvItemsBalance")
                     AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(status, "SelectorBLK1").butn_clicked(New Button With {.Tag = wh.WareHouseID}, EventArgs.Empty)
-                    Dim until As Date = Now.AddSeconds(10)
-                    While grid.Rows.Count = 0 AndAlso Now < until
-                        Application.DoEvents()
-                    End While
+                    AdminReportTests.WaitFor(Function() grid.Rows.Count > 0)
                     Dim line = DirectCast(Assert.Single(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("Name")) = item.Name).DataBoundItem, DataRowView)
                     Assert.Equal(12D, CDec(line("Onhand")))
                 End Using

@@ -26,7 +26,7 @@ namespace Dramelio.Catalog
         public void Load(ObjectStatus CategoryStatus)
         {
             // The status enum is written into the filter as its integer value.
-            this.Load(" CategoryStatus = " + (int)CategoryStatus, "Categories.SortOrder");
+            this.Load(" CategoryStatus = " + (int)CategoryStatus, "Categories.SortOrder, 1");
         }
 
         public void Load(string Condition, string OrderBy)

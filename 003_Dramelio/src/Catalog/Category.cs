@@ -101,6 +101,7 @@ namespace Dramelio.Catalog
             set
             {
                 _Items = value;
+                loaded = true;
             }
         }
         private ItemsCollection _Items = new ItemsCollection();
@@ -555,6 +556,7 @@ namespace Dramelio.Catalog
                 // This relies on _items_org staying index-aligned with _Items. Items with ID 0 are
                 // not put in _remove.
                 if (_items_org[e.NewIndex].ID != 0) _remove.Add(_items_org[e.NewIndex]);
+                _items_org.RemoveAt(e.NewIndex);
             }
         }
 

@@ -64,12 +64,12 @@ namespace Dramelio.Catalog
         // Only a nonzero ID is loaded from the database. ID 0 gives a new, unsaved station.
         public Station(int StationID)
         {
+            this.FontName = "Arial";
             if (StationID != 0)
             {
                 this.Load(StationID);
             }
             base.MyType = Dramelio.Companies.CompanyObjectType.Station;
-            this.FontName = "Arial";
         }
 
         // Parsed lazily from CutCodesListStr and then cached until SetCodes or Fill clears the
@@ -575,7 +575,7 @@ namespace Dramelio.Catalog
             string ln = "";
             for (int i = 0; i <= (realln.Length - 1); i++)
             {
-                if (AConv.ToInt(realln[i]) == 0)
+                if ((AConv.ToInt(realln[i]) == 0) && (ln.Trim().Length == 0))
                 {
                     ln = ln + " ";
                 }
@@ -923,7 +923,7 @@ namespace Dramelio.Catalog
             return null;
         }
 
-        public virtual string ToString()
+        public override string ToString()
         {
             return this.StationName;
         }
@@ -1155,7 +1155,7 @@ namespace Dramelio.Catalog
             this.CommentFontCodesListStr = dr.GetString(13);
             this.ResetFontCodesListStr = dr.GetString(14);
             this.TicketFontCodesStr = dr.GetString(15);
-            this.OpenDrawerCodesStr = dr.GetString(0x10);
+            this.CCCodesStr = dr.GetString(0x10);
             this.CCHeaderCodesStr = dr.GetString(0x11);
             this._CutCodeList = null;
             // A NULL line width (the editor saves an unset 0 as NULL) leaves LineWidth unchanged.
@@ -1212,7 +1212,11 @@ namespace Dramelio.Catalog
                     if (strs.Length == 2)
                     {
                         this._Code = strs[0];
-                        this._Type = (PrinterCodeType)AConv.ToInt(strs[1]);
+                        PrinterCodeType parsedType;
+                        if (Enum.TryParse<PrinterCodeType>(strs[1], out parsedType))
+                        {
+                            this._Type = parsedType;
+                        }
                     }
                 }
                 catch (Exception)

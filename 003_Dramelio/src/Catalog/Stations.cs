@@ -44,9 +44,8 @@ namespace Dramelio.Catalog
         public static Stations GetStationByType(StationType Type)
         {
             Stations TMP = new Stations();
-            // The enum value is appended to the SQL text as it is converted to a string, not
-            // passed as a parameter.
-            TMP.Load("   Type=" + Type, "", null);
+            // The enum's numeric value is passed as a parameter.
+            TMP.Load("   Type=@Type", "", new SqlParameter[] { new SqlParameter("Type", (int)Type) });
             return TMP;
         }
 

@@ -136,7 +136,7 @@ namespace Dramelio.Catalog
             this.Name = reader.GetString(2);
             this.Description = reader.GetString(3);
             this.Price = reader.GetDecimal(4);
-            this.AccountName = reader.GetString(5);
+            this.AccountNumber = reader.GetString(5);
             this.MarketingText = reader.GetString(6);
             this.MarketingNotes = reader.GetString(7);
             this.IsAvaliableOnline = reader.GetBoolean(8);
@@ -160,7 +160,7 @@ namespace Dramelio.Catalog
             this.Name = Convert.ToString(reader[2]);
             this.Description = Convert.ToString(reader[3]);
             this.Price = Convert.ToDecimal(reader[4]);
-            this.AccountName = Convert.ToString(reader[5]);
+            this.AccountNumber = Convert.ToString(reader[5]);
             this.MarketingText = Convert.ToString(reader[6]);
             this.MarketingNotes = Convert.ToString(reader[7]);
             this.IsAvaliableOnline = Convert.ToBoolean(reader[8]);
@@ -179,7 +179,14 @@ namespace Dramelio.Catalog
             // default id equals this ID. Without an owner it reads false and the setter does
             // nothing.
             get { return Parent != null ? Parent.Parent != null ? Parent.Parent.DefaultSubItemID == this.ID ? true : false : false : false; }
-            set { if (Parent != null) if (Parent.Parent != null) Parent.Parent.DefaultSubItemID = this.ID; }
+            set
+            {
+                if (Parent != null) if (Parent.Parent != null)
+                {
+                    if (value) Parent.Parent.DefaultSubItemID = this.ID;
+                    else if (Parent.Parent.DefaultSubItemID == this.ID) Parent.Parent.DefaultSubItemID = 0;
+                }
+            }
         }
 
 

@@ -359,11 +359,11 @@ namespace Dramelio.Clients
                     {
                         throw new Exception("Empty Client Name is not allowed ,please enter the client name ");
                     }
-                    string strSql = "Select Count(ID) from Clients " + Sqls.GetObjJoin("ID", CompanyObjectType.Account) + " where Name=@name and CompanyID=" + Services.CurrentCompanyID;
+                    string strSql = "Select Count(ID) from Clients " + Sqls.GetObjJoin("ID", CompanyObjectType.Account) + " where Name=@name and CompanyID=" + Services.CurrentCompanyID + " and Clients.ID<>@id";
                     Cnt = 0;
                     object ReturnOBJ = DbTools.ExecuteScaller(strSql,
             new SqlParameter[] {
-				new SqlParameter("name", Name) 
+				new SqlParameter("name", Name), new SqlParameter("id", ID)
 			}
            ,
            Dramelio.Data.DataCon.ConnectionString,dcon);
@@ -388,7 +388,7 @@ namespace Dramelio.Clients
                     }
                     else
                     {
-                        if (Cnt > 1)
+                        if (Cnt > 0)
                         {
                             LastError = "There is a client with this Name , Duplication is not avaliable";
                             throw new Exception("There is a client With This Name,Duplication is not avaliable");
@@ -404,7 +404,7 @@ namespace Dramelio.Clients
                     }
                     if (_Items != null)
                     {
-                        if (ID == SpecialItems.ClientID)
+                        if (NewClient || ID == SpecialItems.ClientID)
                         {
                             SpecialItems.Save(dcon, ID);
                         }

@@ -251,7 +251,7 @@ namespace Dramelio.Common.Caching
                 CurrentValues.TryGetValue(itemType, out curItem);
                 Array vers1 = (Array) aRow["Version"];
                 // Rows for item types that were never loaded are skipped.
-                if ((curItem != null))
+                if ((curItem != null) && (curItem.Version != null))
                 {
                     Array vers2 = curItem.Version;
                     for (int i = 0; i <= (vers1.Length - 1); i++)

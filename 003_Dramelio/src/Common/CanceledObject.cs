@@ -229,7 +229,7 @@ namespace Dramelio.Common
             // CaseID and Description go through their setters and can mark the object dirty. The
             // other columns write fields directly.
             this.CaseID = reader.IsDBNull(2) ? 0 : reader.GetInt32(2);
-            this.Description = reader.IsDBNull(3) ? "0" : reader.GetString(3);
+            this.Description = reader.IsDBNull(3) ? "" : reader.GetString(3);
             _CancelReasonID = reader.GetInt32(4);
             this._InvoiceID = reader.IsDBNull(5) ? 0 : reader.GetInt32(5);
             this._EmployeeID = reader.IsDBNull(6) ? 0 : reader.GetInt32(6);

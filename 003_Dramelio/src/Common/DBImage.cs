@@ -114,7 +114,7 @@ namespace Dramelio.Common
                 // Opens its own transaction and rolls it back on any failure before rethrowing;
                 // EndDbTxn runs in every case.
                 BeginDbTxn(ref con);
-                base.Save(con);
+                Save(con);
                 CommitDbTxn();
             }
             catch(Exception ex)
@@ -168,8 +168,9 @@ namespace Dramelio.Common
             MemoryStream outTemp = new MemoryStream(Image, 0, Image.Length, true, true);
             Image img = null;
             using (outTemp)
+            using (Image src = System.Drawing.Image.FromStream(outTemp))
             {
-                img = System.Drawing.Image.FromStream(outTemp);
+                img = new Bitmap(src);
             }
             return img;
         }
@@ -352,7 +353,14 @@ namespace Dramelio.Common
             //now set myEncoderParameter value and fill myEncoderParameters object to save image.
             myEncoderParameter = new EncoderParameter(myEncoder, (byte)2);
             myEncoderParameters.Param[0] = myEncoderParameter;
-            image.Save(nFileName, myImageCodecInfo, myEncoderParameters);
+            try
+            {
+                image.Save(nFileName, myImageCodecInfo, myEncoderParameters);
+            }
+            finally
+            {
+                image.Dispose();
+            }
         }
 
         /// <summary>

@@ -89,8 +89,8 @@ namespace Dramelio.Common
                 _GuestCommentTitle = (string)PrefItem.getValue("GuestCommentTitle", GADataType.String, Services.CurrentCompanyID, "Your comment is very important to us ").Value;
                 _UseArchiveTables = (bool)PrefItem.getValue("_UseArchiveTables", GADataType.Bool, Services.CurrentCompanyID, false).Value;
                 _AutoSelectPriceList = (bool)PrefItem.getValue("AutoSelectPriceList", GADataType.Bool, Services.CurrentCompanyID, false).Value;
-                // This string is read with the Bool data type, unlike the other string settings.
-                _PrintCaseTitle = (string)PrefItem.getValue("PrintCaseTitle", GADataType.Bool, Services.CurrentCompanyID, "Check").Value;
+                // This string is read with the String data type, like the other string settings.
+                _PrintCaseTitle = (string)PrefItem.getValue("PrintCaseTitle", GADataType.String, Services.CurrentCompanyID, "Check").Value;
                 string s = (string)PrefItem.getValue("WeekVacationDays", GADataType.String, Services.CurrentCompanyID, "6,0").Value;
                 // An empty or missing stored value falls back to Saturday and Sunday ("6,0").
                 if (((s == null) || (s.Length == 0)))
@@ -219,8 +219,8 @@ namespace Dramelio.Common
             set
             {
                 _GVersion = value;
-                // The getter loads "x_version" while this setter saves under "_GVersion".
-                PrefItem.saveValue("_GVersion", value, Services.CurrentCompanyID);
+                // The getter loads "x_version" and this setter saves under the same key.
+                PrefItem.saveValue("x_version", value, Services.CurrentCompanyID);
             }
         }
 
@@ -464,7 +464,7 @@ namespace Dramelio.Common
                 return _WeekVacationDays;
             }
             // Saves each day with a trailing comma, for example [Saturday, Sunday] becomes
-            // "Saturday,Sunday,". Names rather than numbers are written, while Init reads entries
+            // "6,0,". Numbers are written, and Init reads entries
             // through AConv.ToInt.
             set
             {
@@ -473,7 +473,7 @@ namespace Dramelio.Common
                 // A null array throws here, after the field has already been assigned.
                 for (int i = 0; i <= (value.Length - 1); i++)
                 {
-                    str = str + value[i] + ",";
+                    str = str + ((int)value[i]) + ",";
                 }
                 PrefItem.saveValue("WeekVacationDays", str, Services.CurrentCompanyID);
             }
@@ -494,8 +494,8 @@ namespace Dramelio.Common
         {
             Notifications notifications = new Notifications();
             string safeObjectCode = (objectCode == null) ? null : objectCode.Replace("'", "''");
-            // The action enum is appended to the query text through its string conversion.
-            IDataReader reader = Dramelio.Data.Tools.DbTools.ExecuteReader("Select * from Notifications where objectcode='" + safeObjectCode + "' and action=" + Action, null, DataCon.ConnectionString);
+            // The action enum is appended to the query text as its numeric value.
+            IDataReader reader = Dramelio.Data.Tools.DbTools.ExecuteReader("Select * from Notifications where objectcode='" + safeObjectCode + "' and action=" + ((int)Action), null, DataCon.ConnectionString);
             try
             {
                 while (reader.Read())

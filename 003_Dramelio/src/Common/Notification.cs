@@ -128,7 +128,7 @@ namespace Dramelio.Common
         /// <summary>
 		/// Constructor
 		/// </summary>
-		public Notification():this(9)
+		public Notification():this(0)
 		{
 		}
         /// <summary>
@@ -151,13 +151,13 @@ namespace Dramelio.Common
 		/// Load a Notification instance from the passed in Notification ID.
 		/// </summary>
 		/// <param name="NotificationID">Notification ID</param>
-		/// <returns>Returns true if the current instance has no ID yet; otherwise the result of loading the Notification from the database.</returns>
+		/// <returns>Returns true if the passed ID is 0; otherwise the result of loading the Notification from the database.</returns>
 		public virtual bool Load(int NotificationID)
 		{
-			// While this instance's NotficationID is still 0, this returns true without querying.
+			// When the passed number is 0, this returns true without querying.
 			// Otherwise the passed number is turned into a filter text and handed to the string
 			// overload.
-			return ((NotficationID == default(Int32)) ? true : Load(" notficationID=" + NotificationID));
+			return ((NotificationID == default(Int32)) ? true : Load(" notficationID=" + NotificationID));
 		}
         #endregion
 

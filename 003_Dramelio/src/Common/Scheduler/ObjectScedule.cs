@@ -174,10 +174,6 @@ namespace Dramelio.Common.Scheduler
                         return false;
                     }
                 }
-                else
-                {
-                    return false;
-                }
                 //check expiry
                 if (ExpDate != DateTime.MinValue)
                 {

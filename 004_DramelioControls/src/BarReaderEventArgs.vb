@@ -208,7 +208,7 @@ Partial Public Class BarReaderEventArgs
                 Return CardReader.CreditCardType.DinersClub
             End If
 
-            If (System.Text.RegularExpressions.Regex.IsMatch(cardNumber, "^(6011)") AndAlso cardNumber.Length = 13) Then
+            If (System.Text.RegularExpressions.Regex.IsMatch(cardNumber, "^(6011)") AndAlso cardNumber.Length = 16) Then
                 Return CardReader.CreditCardType.Discover
             End If
             If (System.Text.RegularExpressions.Regex.IsMatch(cardNumber, "^(3)") AndAlso cardNumber.Length = 13) Then

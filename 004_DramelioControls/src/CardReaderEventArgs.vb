@@ -571,7 +571,7 @@ Public Class CardReaderEventArgs
             If Regex.IsMatch(cardNumber, "^(2014|2149)") And cardNumber.Length = 15 Then
                 Return CardReader.CreditCardType.DinersClub
             End If
-            If Regex.IsMatch(cardNumber, "^(6011)") And cardNumber.Length = 13 Then
+            If Regex.IsMatch(cardNumber, "^(6011)") And cardNumber.Length = 16 Then
                 Return CardReader.CreditCardType.Discover
             End If
             If Regex.IsMatch(cardNumber, "^(3)") And cardNumber.Length = 13 Then

@@ -11,7 +11,7 @@ namespace Dramelio.Common
         {
             // Accepts optional sign, comma groups, decimal point and exponent. For example
             // "1,234.5", "-.5" and "2E+3" match. input.ToString() is called without a null check.
-            Regex regex = new Regex(@"(^[-+]?\d+(,?\d*)*\.?\d*([Ee][-+]\d*)?$)|(^[-+]?\d?(,?\d*)*\.\d+([Ee][-+]\d*)?$)");
+            Regex regex = new Regex(@"(^[-+]?\d[\d,]*(\.\d*)?([Ee][-+]\d*)?$)|(^[-+]?[\d,]*\.\d+([Ee][-+]\d*)?$)");
             return regex.Match(input.ToString()).Success;
         }
         //--------------------------------------------------------------------------------------------------
@@ -64,7 +64,7 @@ namespace Dramelio.Common
             if (Regex.IsMatch(cardNumber, "^(2014|2149)") & (cardNumber.Length == 15))
                 return CreditCardType.DinersClub;
 
-            if (Regex.IsMatch(cardNumber, "^(6011)") & (cardNumber.Length == 13))
+            if (Regex.IsMatch(cardNumber, "^(6011)") & (cardNumber.Length == 16))
                 return CreditCardType.Discover;
 
             // This runs after the Amex and DinersClub rules, so it only catches 13-digit numbers

@@ -76,14 +76,14 @@ namespace Dramelio.Companies
         internal void Load(DataCon dcon)
         {
 
-            bool CloseConnection = true;
+            bool CloseConnection = false;
 
             // When no connection is passed in, a private one is made. Because of the flag this
-            // method only closes a connection that the caller supplied, not the one it created
-            // itself.
+            // method only closes the connection it created itself, not one that the caller
+            // supplied.
             if (dcon == null)
             {
-                CloseConnection = false;
+                CloseConnection = true;
                 dcon = new DataCon(DataCon.ConnectionString);
             }
           

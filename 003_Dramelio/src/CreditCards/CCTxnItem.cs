@@ -75,9 +75,9 @@ namespace Dramelio.CreditCards
             ccString += this.Delm;
             ccString += this.Quantity;
             ccString += this.Delm;
-            // The decimal is formatted with the current culture, so the decimal separator can
-            // differ by machine.
-            ccString += this.Price;
+            // The decimal is formatted with the invariant culture, so the decimal separator is
+            // always a period.
+            ccString += this.Price.ToString(System.Globalization.CultureInfo.InvariantCulture);
             ccString += this.Delm;
             string itemText = ccString;
             string taxableFlag = (!this.IsTaxable ? "N" : "Y");

@@ -68,7 +68,7 @@ namespace Dramelio.CreditCards
          void ParseSIM(string Response, string Delm)
         {
             // Delm must be exactly one character, since Convert.ToChar throws on a longer or empty
-            // string; a reply with fewer than 34 fields throws IndexOutOfRange below.
+            // string; a reply with fewer than 40 fields throws IndexOutOfRange below.
             string[] ret = Response.Split(System.Convert.ToChar(Delm));
 
             ResponseCode = ret[0];			 // "This Response Code indicates the status of the transaction. Can be 1 = Approved,2 = Declined,3 = Error. ");
@@ -92,22 +92,21 @@ namespace Dramelio.CreditCards
             State = ret[18];
             Zip = ret[19];
             Country = ret[20];
-            // Phone reads the same index as Country, so both hold one field and each later field
-            // sits one position earlier than the line above it.
-            Phone = ret[20];
-            Fax = ret[21];
-            Email = ret[22];
-            ShipToFirstName = ret[23];
-            ShipToLastName = ret[24];
-            ShipToCompany = ret[25];
-            Tax = ret[26];
-            Duty = ret[27];
-            Freight = ret[28];
-            TaxExampt = ret[29];
-            PONum = ret[30];
-            MD5Hash = ret[31];
-            CVV2RespCode = ret[32];
-            CVVResultCode = ret[33];
+            // The ship-to address, city, state, zip and country (fields 27 to 31) are not kept.
+            Phone = ret[21];
+            Fax = ret[22];
+            Email = ret[23];
+            ShipToFirstName = ret[24];
+            ShipToLastName = ret[25];
+            ShipToCompany = ret[26];
+            Tax = ret[32];
+            Duty = ret[33];
+            Freight = ret[34];
+            TaxExampt = ret[35];
+            PONum = ret[36];
+            MD5Hash = ret[37];
+            CVV2RespCode = ret[38];
+            CVVResultCode = ret[39];
 
 
         }

@@ -221,6 +221,10 @@ namespace Dramelio.CreditCards
                     dc.Close();
                 }
             }
+            else
+            {
+                ePMT.ChangeStatus(ePaymentStatus.Voided, ResponseType.Waiting, null);
+            }
             return adjustmentItem;
         }
 
@@ -382,7 +386,7 @@ namespace Dramelio.CreditCards
         }
 
         /// <summary>
-        /// Refunds the full authorized amount, which may include the tip allowance, as a negative
+        /// Refunds the requested amount as a negative
         /// credit. It then marks the authorization refunded and reopens the case. Needs the
         /// CloseCreditCard permission on JobCase.
         /// </summary>
@@ -401,9 +405,9 @@ namespace Dramelio.CreditCards
             }
             // A credit is recorded as a negative amount, while ActualAmount keeps the positive
             // value.
-            log = log2.GetAdjustmentItem(log2.Amount * -1M);
+            log = log2.GetAdjustmentItem(Amount * -1M);
             log.Type = ePTransactionType.CREDIT;
-            log.ActualAmount = log2.Amount;
+            log.ActualAmount = Amount;
             log.JObcase = CPMT.ParentCase;
             log.ServiceDesc = "Refunding" + CPMT.ParentCase.Items.ToString();
             log.Requesting();
@@ -421,10 +425,10 @@ namespace Dramelio.CreditCards
                         log2.ChangeStatus(ePaymentStatus.Refunded, ResponseType.Waiting, dc);
                         CPMT.ParentCase.SetStatus(CaseStatus.Opened, "", dc);
                         CasePayment pMT = CPMT.ParentCase.AppliedPayments.GetPMT(PaymentOptionType.AnyCreditDebitPMT);
-                        // The payment is saved before its amount is reduced, so only the in-memory
-                        // object carries the deduction.
-                        pMT.Save(dc);
+                        // The payment is saved after its amount is reduced, so the deduction is
+                        // stored.
                         pMT.Amount -= Amount;
+                        pMT.Save(dc);
                         dc.Commit();
                     }
                     catch (Exception)

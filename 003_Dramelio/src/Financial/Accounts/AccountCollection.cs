@@ -106,7 +106,8 @@ namespace Dramelio.Financial.Accounts
                     case ChartAccountType.PreviousPayable:
                         Account.ParentID = GetDefaultAccount(ChartAccountType.Payable, DocumentType.Financial).AccountID;break;
                     default:
-                        Account.ParentID = GetDefaultAccount(ChartAccountType.Assets, DocumentType.Financial).AccountID;
+                        if (ChartType != ChartAccountType.Assets || docType != DocumentType.Financial)
+                            Account.ParentID = GetDefaultAccount(ChartAccountType.Assets, DocumentType.Financial).AccountID;
                         break;
                 }
 

@@ -572,8 +572,8 @@ namespace Dramelio.Financial.Accounts
             return txn;
         }
         /// <summary>
-        /// Same lookup against the child lines of a Txn. Unlike the JournalEntry overload, setting
-        /// one side does not zero the other, so an existing line can keep a stale opposite amount.
+        /// Same lookup against the child lines of a Txn. As in the JournalEntry overload, setting
+        /// one side zeroes the other, so a line never holds both.
         /// </summary>
         internal static Txn UpdateTxn(int accountID, decimal creditAmount, decimal debitAmount, Txn jEntry, int VariantID, GADocumentType DocType)
         {
@@ -604,12 +604,14 @@ namespace Dramelio.Financial.Accounts
                 if (creditAmount > 0)
                 {
                     txn.Credit = creditAmount;
+                    txn.Debit = 0;
                   
                 }
                 else
                     if (debitAmount > 0)
                     {
                         txn.Debit = debitAmount;
+                        txn.Credit = 0;
                        
                     }
                     else
@@ -756,8 +758,8 @@ namespace Dramelio.Financial.Accounts
 
         /// <summary>
         /// Several types map to fixed names. Any other type falls back to the enum member name.
-        /// UndepositedFundsCheck and UndepositedFundseCheck share a name, so the lookup by name in
-        /// GetSysAccount can find the same row for both.
+        /// UndepositedFundsCheck and UndepositedFundseCheck have distinct names, so the lookup by
+        /// name in GetSysAccount finds a separate row for each.
         /// </summary>
         private static string GetDefaultAccountName(DefaultAccountType Type)
         {
@@ -774,7 +776,7 @@ namespace Dramelio.Financial.Accounts
                 case DefaultAccountType.UndepositedFundsCreditCard:
                     return "Undeposited Funds CC";
                 case DefaultAccountType.UndepositedFundseCheck:
-                    return "Undeposited Funds Check" ;
+                    return "Undeposited Funds eCheck" ;
                 case DefaultAccountType.UndepositedFundsGiftCard:
                     return "Undeposited Funds Gift Card" ;
                 case DefaultAccountType.UndepositedFundsTipCash:

@@ -51,7 +51,7 @@ namespace Dramelio.Financial
             protected set { _AgencyID = value; }
         }
 
-        [DBField( "AgencyName", SqlDbType.Int, false, false )]
+        [DBField( "AgencyName", SqlDbType.NVarChar, false, false )]
         public virtual string AgencyName
         {
             get { return _AgencyName; }

@@ -218,7 +218,7 @@ namespace Dramelio.Financial
         /// <param name="adjTxns">The adj TXNS.</param>
         public virtual void ArchiveToNow(JournalEntry adjTxns)
         {
-            ArchiveToNow(DateTime.Now,adjTxns);
+            ArchiveToNow(this.BusinessDate != DateTime.MinValue ? this.BusinessDate : DateTime.Now,adjTxns);
         }
 
         void Archive_ValidateObject()
@@ -349,6 +349,11 @@ namespace Dramelio.Financial
                                     balance = balance - t.Debit;
                                     open.AddCreditTxn(d.Account.AccountID, t.Debit, GADocumentType.Archiving);
                                     open.AddDebitTxn(Accountant.accAdjustmentCC.AccountID, t.Debit, GADocumentType.Archiving);
+                                    if (t.Credit > 0)
+                                    {
+                                        open.AddDebitTxn(d.Account.AccountID, t.Credit, GADocumentType.Archiving);
+                                        open.AddCreditTxn(Accountant.accAdjustmentCC.AccountID, t.Credit, GADocumentType.Archiving);
+                                    }
                                 }
 
                             }
@@ -405,6 +410,7 @@ namespace Dramelio.Financial
             // before anything is written.
             if (!CanArchive()) throw new System.Exception("There is opened tables,archive failed");
             this.CreateDate=System.DateTime.Now;
+            this.BusinessDate = BusinessDate;
             this.CreatedByID=Services.CurrentUser.ID ;
             try
             {

@@ -33,9 +33,13 @@ namespace Dramelio.Financial.Payrolls
 
         public static Int32 GetEmployeePayroll(Int32 EmployeeID)
         {
-            // The direct cast throws if the employee has no payroll row, or if the value is
-            // DBNull.
-            Int32 ID = (Int32)DbTools.ExecuteScaller("Select PayrollID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
+            // Returns 0 if the employee has no payroll row, or if the value is DBNull.
+            Object obj = DbTools.ExecuteScaller("Select PayrollID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
+            if (obj == null || AConv.IsDBNull(obj))
+            {
+                return 0;
+            }
+            Int32 ID = Convert.ToInt32(obj);
             return ID;
         }
 

@@ -99,7 +99,7 @@ namespace Dramelio.Financial.Payrolls
                 _AgencyID = value;
             }
         }
-        [DBField("Factor", SqlDbType.Int, false, false)]
+        [DBField("Factor", SqlDbType.Decimal, false, false)]
         public virtual decimal Factor
         {
             get

@@ -417,6 +417,7 @@ namespace Dramelio.Inventory
 				base.Save(dcon);
 				if (!closeCon)
 					dcon.Commit();
+				returnval = true;
 			}
 			catch (Exception)
 			{
@@ -515,7 +516,7 @@ namespace Dramelio.Inventory
 					_AutoCalc = reader.GetBoolean(14);
 				if (!reader.IsDBNull(15))
 					TaxAgencyID = reader.GetInt32(15);
-				if (reader.FieldCount > 16)
+				if (reader.FieldCount > 17)
 					if (!reader.IsDBNull(17))
 						Factor = reader.GetDecimal(17);
 			}

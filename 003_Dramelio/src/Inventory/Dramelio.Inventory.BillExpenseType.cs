@@ -109,7 +109,7 @@ namespace Dramelio.Inventory
         /// <summary>
         /// definition fof the definition
         /// </summary>
-        [DBField("Title", SqlDbType.Int, false, false)]
+        [DBField("Title", SqlDbType.NVarChar, false, false)]
         public virtual string Title { get; set; }
         /// <summary>
         /// This is the storage for the parrent account associated with this expense type.

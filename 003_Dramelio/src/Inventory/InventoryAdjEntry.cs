@@ -33,7 +33,7 @@ namespace Dramelio.Inventory
                 this.Load(EntryID);
             }
 
-            this.CreateDate = DateTime.Now;
+            if (this.CreateDate == DateTime.MinValue) this.CreateDate = DateTime.Now;
             // Runs when the object is validated before saving. It fills CreateByID for entries
             // that have no user set.
             this.ValidateObject += new ValidateEventHandler(this.InventoryAdjEntry_ValidateObject);
@@ -111,7 +111,7 @@ namespace Dramelio.Inventory
             set { this._createByID = value; }
         }
 
-        [DBField("Description", SqlDbType.Int, true)]
+        [DBField("Description", SqlDbType.NVarChar, true)]
         public virtual string Description
         {
             get { return this._description; }

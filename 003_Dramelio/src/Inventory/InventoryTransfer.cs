@@ -149,7 +149,7 @@ namespace Dramelio.Inventory
                     item.InventoryTransferID = this.InventoryTransferID;
                     item.Save(dcon);
                 }
-                dcon.Commit();
+                if (!commitDone) dcon.Commit();
 
             }
             catch (Exception exc)
@@ -252,6 +252,7 @@ namespace Dramelio.Inventory
                 {
                     innerdbHandler.Close();
                     innerdbHandler.Dispose();
+                    innerdbHandler = null;
                 }
             }
 

@@ -243,7 +243,7 @@ namespace Dramelio.Inventory
 
         public virtual bool Load(int BillItemID)
         {
-            bool val = base.Load("where InventoryTransferID =" + BillItemID);
+            bool val = base.Load("where BillItemID =" + BillItemID);
             return val;
         }
 
@@ -299,7 +299,7 @@ namespace Dramelio.Inventory
             this._Amount = reader.GetDecimal(9);
             // Unboxing to the enum requires the column to hold the enum's underlying integer type.
             this.Status = (ObjectStatus)reader.GetValue(10);
-            this.Description = Convert.ToString(reader["Description "]);
+            this.Description = Convert.ToString(reader["Description"]);
         }
 
         #endregion

@@ -15,9 +15,12 @@ namespace Dramelio.Inventory
             string sql = "select umg.* from UnitMeasureGroup umg";
             using (IDataReader rdr = DbTools.ExecuteReader(sql, DataCon.ConnectionString))
             {
-                UnitMeasureGroup m = new UnitMeasureGroup();
-                m.Fill(rdr);
-                this.Add(m);
+                while (rdr.Read())
+                {
+                    UnitMeasureGroup m = new UnitMeasureGroup();
+                    m.Fill(rdr);
+                    this.Add(m);
+                }
             }
         }
         /// <summary>

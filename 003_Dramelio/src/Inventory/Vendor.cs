@@ -190,7 +190,7 @@ namespace Dramelio.Inventory
         public  virtual int VendorID { get { return _VendorID; } protected set { _VendorID = value; } }
       
         private string _Name;
-        [DBField("Name", SqlDbType.Int, false, false)]
+        [DBField("Name", SqlDbType.NVarChar, false, false)]
         public  virtual string Name { get { return _Name; } set { _Name = value; } }
       
         private ObjectStatus _Status;
@@ -378,7 +378,7 @@ namespace Dramelio.Inventory
             
 
                
-                    dcon.Commit();
+                    if (!IsLocal) dcon.Commit();
 
                    
 
@@ -426,12 +426,12 @@ namespace Dramelio.Inventory
             reader = DbTools.ExecuteReader
                 ("Select Debit ,TxnDate From Txns where Debit > 0 and DocumentType=" +
                 (int)GADocumentType.BillPaymentCheck + " and  AccountID="
-                 + VendorID + " Order By TxnDate Desc");
+                 + VendorID + " Order By TxnDate Desc, TxnID Desc");
             try
             {
-                // Each row overwrites both fields, so the values kept come from the last row in
-                // TxnDate-descending order.
-                while (reader.Read())
+                // Only the first row is read, so with the descending order (the later entry first
+                // within a day) the values kept come from the newest payment.
+                if (reader.Read())
                 {
                     if (!reader.IsDBNull(0))
                     {
@@ -593,7 +593,9 @@ namespace Dramelio.Inventory
                 // found, which rolls back the edited check.
                 if (MadePayments.Count == 0)
                 {
-                    dcon.CommandText = "Select BillPaymentID from VendorBillsPayments where ExtraAmount > 0 ";
+                    dcon.CommandText = "Select BillPaymentID from VendorBillsPayments VP inner join vendorBills VB On VB.BillID = VP.BillID AND VendorID=@VendorID where ExtraAmount > 0 ";
+                    dcon.Parameters.Clear();
+                    dcon.Parameters.AddWithValue("@VendorID", this.VendorID);
                     object obbill = dcon.ExecuteScalar();
                     int BillPayID = 0;
                     decimal initemAmt = 0;
@@ -604,7 +606,7 @@ namespace Dramelio.Inventory
                     }
                     if (BillPayID == 0)
                     {
-                        dcon.CommandText = "Select Top 1 BillPaymentID from VendorBillsPayments Inner Join VendorBills On VendorBills.BillID  = VendorBillsPayments.BillID where ExtraAmount > 0 Order By CreateDate Desc ";
+                        dcon.CommandText = "Select Top 1 BillPaymentID from VendorBillsPayments Inner Join VendorBills On VendorBills.BillID  = VendorBillsPayments.BillID where ExtraAmount > 0 AND VendorBills.VendorID=@VendorID Order By CreateDate Desc ";
                           obbill = dcon.ExecuteScalar();
 
                         if (!AConv.IsDBNull(obbill))
@@ -653,6 +655,7 @@ namespace Dramelio.Inventory
 
                 dcon.Close();
                 dcon.Dispose();
+                this.DBContext = null;
             }
         }
 
@@ -771,21 +774,23 @@ namespace Dramelio.Inventory
                     }
                     if (BillPayID == 0)
                     {
-                        dcn.CommandText = "Select Top 1 BillPaymentID from VendorBillsPayments Inner Join VendorBills On VendorBills.BillID  = VendorBillsPayments.BillID where ExtraAmount > 0 Order By CreateDate Desc ";
+                        dcn.CommandText = "Select Top 1 BillPaymentID from VendorBillsPayments Inner Join VendorBills On VendorBills.BillID  = VendorBillsPayments.BillID where ExtraAmount > 0 AND VendorBills.VendorID=@VendorID Order By CreateDate Desc ";
+                        dcn.Parameters.Clear();
+                        dcn.Parameters.AddWithValue("@VendorID", this.VendorID);
                         obbill = dcn.ExecuteScalar();
 
                         if (!AConv.IsDBNull(obbill))
                         {
                             BillPayID = obbill.ToInt();
                         }
-                        if (BillPayID > 0)
+                    }
+                    if (BillPayID > 0)
+                    {
+                        dcn.CommandText = "Select ExtraAmount from VendorBillsPayments where BillPaymentID=" + BillPayID + " Order By CreateDate Desc ";
+                        obbill = dcn.ExecuteScalar();
+                        if (!AConv.IsDBNull(obbill))
                         {
-                            dcn.CommandText = "Select ExtraAmount from VendorBillsPayments where BillPaymentID=" + BillPayID + " Order By CreateDate Desc ";
-                            obbill = dcn.ExecuteScalar();
-                            if (!AConv.IsDBNull(obbill))
-                            {
-                                initemAmt = obbill.ToDecimal();
-                            }
+                            initemAmt = obbill.ToDecimal();
                         }
                     }
                     // When no payment row with extra exists, the check stays saved with no bill
@@ -824,6 +829,7 @@ namespace Dramelio.Inventory
                 if (IsLocal == false)
                 {
                     dcn.Dispose();
+                    this.DBContext = null;
                 }
             }
 

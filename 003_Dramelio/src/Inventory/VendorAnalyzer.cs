@@ -210,9 +210,8 @@ namespace Dramelio.Inventory
         public static decimal NetTotal(this ICollection<BillExpense> sender, Bill parenVendorBill)
         {
             decimal NetTotalVal = 0M;
-            // The subtotal is passed as 0, so this call does not take the bill's item total into
-            // account.
-            sender.ProcessExpenses(parenVendorBill, 0, out NetTotalVal);
+            // The subtotal is taken from the bill's items, so the amount due includes them.
+            sender.ProcessExpenses(parenVendorBill, sender.Subtotal(parenVendorBill), out NetTotalVal);
             return NetTotalVal;
         }
 
@@ -431,8 +430,11 @@ namespace Dramelio.Inventory
             // items count against the net total and all other items count towards it.
             foreach (BillExpense item in sender) // Pass 1
             {
-                CalcItemsFromSubTotal(item, subTotal, out netTotalVal);
-                CalcItemsFromNetTotal(item, subTotal, out netTotalVal);
+                decimal itemVal;
+                CalcItemsFromSubTotal(item, subTotal, out itemVal);
+                netTotalVal += itemVal;
+                CalcItemsFromNetTotal(item, subTotal, out itemVal);
+                netTotalVal += itemVal;
             }
 
             // Then Asign to the sub and net values

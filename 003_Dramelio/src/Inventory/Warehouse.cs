@@ -141,7 +141,7 @@ namespace Dramelio.Inventory
             }
         }
 
-        [DBField("Name", SqlDbType.Int, false, false)]
+        [DBField("Name", SqlDbType.NVarChar, false, false)]
         public virtual string Name
         {
             get
@@ -167,7 +167,7 @@ namespace Dramelio.Inventory
             }
         }
 
-        [DBField("Code", SqlDbType.Int, false, false)]
+        [DBField("Code", SqlDbType.NVarChar, false, false)]
         public virtual string Code
         {
             get

@@ -126,9 +126,8 @@ namespace Dramelio.Inventory
             SortBList<ItemAnalysisItem> l;
             string Sql = "Select   LineItems.Name ,vb.Qty,vb.UnitMeasureId From (";
 
-            // Count(QTy) counts the non-null bill lines per item and unit, not the sum of their
-            // quantities: three lines of 5 give 3.
-            Sql +=" select  VendorBillItems.UnitMeasureID ,Count(QTy) QTY,VendorBillItems.WareHouseID,LineItemID from VendorBillItems ";
+            // Adds up the quantities of the bill lines per item and unit: three lines of 5 give 15.
+            Sql +=" select  VendorBillItems.UnitMeasureID ,Cast(Sum(QTy) as int) QTY,VendorBillItems.WareHouseID,LineItemID from VendorBillItems ";
             Sql+=" where(Status = 0)   And WareHouseID="+ WareHouseID;
             Sql+=" Group By VendorBillItems.UnitMeasureID , VendorBillItems.WareHouseID ,LineItemID";
             Sql+= ") vb Inner Join LineItems On vb.LineItemID = LineItems.ID";
@@ -140,7 +139,7 @@ namespace Dramelio.Inventory
                     ItemAnalysisItem obj = new ItemAnalysisItem(r.GetString(0));
                     if (!r.IsDBNull(1))
                     {
-                        // Count returns int, which matches GetInt32 here.
+                        // The sum is cast to int, which matches GetInt32 here.
                         int qty = r.GetInt32(1);
                         obj.ImportedQty = qty.ToString();
                     }
@@ -163,8 +162,8 @@ namespace Dramelio.Inventory
             SortBList<ItemAnalysisItem> l;
             string Sql = null;
             Sql = "Select   LineItems.Name ,vb.Qty From (";
-            // As with imports, this counts sale lines per item rather than adding up quantities.
-            Sql +=" select Count(QTy) qty ,WareHouseID,LineItemID from CaseItems ";
+            // As with imports, this adds up the quantities of the sale lines per item.
+            Sql +=" select Cast(Sum(QTy) as int) qty ,WareHouseID,LineItemID from CaseItems ";
             // Only lines with Itemstatus 0 are counted.
             Sql+="             where  (Itemstatus = 0)  And WareHouseID=" + WareHouseID;
             Sql+=" Group By   WareHouseID ,LineItemID";

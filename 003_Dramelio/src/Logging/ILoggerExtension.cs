@@ -14,9 +14,9 @@ namespace Dramelio.Logging
         public static void Add(this ILogger sender, string log, ActionType action, int objectID, GADocumentType objectType) { sender.Add(log, action, objectID, objectType, 0, 0, DateTime.MinValue); }
         public static void Add(this ILogger sender, string log, ActionType action, int objectID, GADocumentType objectType, int caseID) { sender.Add(log, action, objectID, objectType, caseID, 0, DateTime.MinValue); }
         /// <summary>
-        /// userID is not passed on; the user slot is always sent as zero, so the current user is
+        /// userID is passed on in the user slot; a zero userID means the current user is
         /// recorded.
         /// </summary>
-        public static void Add(this ILogger sender, int userID, string log, ActionType action, int objectID, GADocumentType objectType, int caseID, DateTime actionTime) { sender.Add(log, action, objectID, objectType, caseID, 0, actionTime); }
+        public static void Add(this ILogger sender, int userID, string log, ActionType action, int objectID, GADocumentType objectType, int caseID, DateTime actionTime) { sender.Add(log, action, objectID, objectType, caseID, userID, actionTime); }
     }
 }

@@ -97,7 +97,7 @@ namespace Dramelio.Logging
         public string GetSQL()
         {
             string SQLStr = null;
-            var logActionDate = DateTime.Now.ToString("MM/dd/yyyy HH:mm:ss");
+            var logActionDate = ActionTime.ToString("MM/dd/yyyy HH:mm:ss");
             if (_CaseID == 0)
             {
                 SQLStr = "INSERT INTO LogActions  (UserID, Tdate, [Log] ,[ObjectID] ,[ObjectType] ,[Action] ,[IPAddress] ,[MachineName] ,CompanyID )VALUES (" + _UserID + ",'" + logActionDate + "',@logAction ," + _ObjectID + "," + ((int)_ObjectType) + "," + ((int)_Action) + ",'" + IPAddress + "','" + MachineName + "'," + Common.Services.CurrentCompanyID + ")";

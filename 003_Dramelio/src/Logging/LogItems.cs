@@ -103,11 +103,15 @@ namespace Dramelio.Logging
         {
             LogItem i = new LogItem(Log, Action, 0, GADocumentType.Unspesified, 0);
 
-            if (!IsValid(i))
+            LogItems items = Items;
+            lock (items)
             {
-                return;
+                if (!IsValid(i))
+                {
+                    return;
+                }
+                items.Add(i);
             }
-            Items.Add(i);
             RaiseLogChangedEvent();
         }
 
@@ -115,33 +119,45 @@ namespace Dramelio.Logging
         {
             LogItem i = new LogItem(Log, Action, 0, GADocumentType.Unspesified, CaseID);
 
-            if (!IsValid(i))
+            LogItems items = Items;
+            lock (items)
             {
-                return;
+                if (!IsValid(i))
+                {
+                    return;
+                }
+                items.Add(i);
             }
-            Items.Add(i);
             RaiseLogChangedEvent();
         }
 
         public static void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType)
         {
             LogItem i = new LogItem(Log, Action, ObjectID, ObjectType, 0);
-            if (!IsValid(i))
+            LogItems items = Items;
+            lock (items)
             {
-                return;
+                if (!IsValid(i))
+                {
+                    return;
+                }
+                items.Add(i);
             }
-            Items.Add(i);
             RaiseLogChangedEvent();
         }
 
         public static void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType, int CaseID)
         {
             LogItem i = new LogItem(Log, Action, ObjectID, ObjectType, CaseID);
-            if (!IsValid(i))
+            LogItems items = Items;
+            lock (items)
             {
-                return;
+                if (!IsValid(i))
+                {
+                    return;
+                }
+                items.Add(i);
             }
-            Items.Add(i);
             RaiseLogChangedEvent();
         }
 
@@ -153,11 +169,15 @@ namespace Dramelio.Logging
         {
             LogItem i = new LogItem(UserID, Log, Action, ObjectID, ObjectType, CaseID, ActionTime);
             
-            if (!IsValid(i))
+            LogItems items = Items;
+            lock (items)
             {
-                return;
+                if (!IsValid(i))
+                {
+                    return;
+                }
+                items.Add(i);
             }
-            Items.Add(i);
             RaiseLogChangedEvent();
         }
 
@@ -223,6 +243,7 @@ namespace Dramelio.Logging
                 ownedConnection = false;
                 Dcon = new DataCon(DataCon.ConnectionString);
             }
+            List<LogItem> written = new List<LogItem>();
             try
             {
                 LogItem i;
@@ -231,8 +252,8 @@ namespace Dramelio.Logging
                     int tmpCount = Count;
                     tmpCount.ToString();
                     // Items are saved and removed from the front one at a time, so the buffer only
-                    // ever holds entries that are not yet written. If a save throws, the failed
-                    // entry and everything after it stay buffered.
+                    // ever holds entries that are not yet written. If anything throws before the
+                    // commit, the entries written in this call are put back in front, unsaved.
                     while (Count > 0)
                     {
                         i = this[0];
@@ -242,6 +263,7 @@ namespace Dramelio.Logging
                             i.Save(Dcon);
                             i.ISSaved = true;
                             i.SetSaved(true);
+                            written.Add(this[0]);
                         }
                         this.RemoveAt(0);
                     }
@@ -266,6 +288,10 @@ namespace Dramelio.Logging
             }
             catch (Exception)
             {
+                lock (this)
+                {
+                    InsertRange(0, written);
+                }
                 Dcon.RollBack();
                 throw;
             }

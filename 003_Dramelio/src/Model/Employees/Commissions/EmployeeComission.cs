@@ -328,6 +328,11 @@ namespace Dramelio.Model.Employees.Commissions
                     break;
             }
 
+            if (this.ExpenseTypeID > 0)
+            {
+                v = Expense.Value;
+            }
+
             switch (this.FactorType)
             {
                 case ComissionFactorType.Percentage:

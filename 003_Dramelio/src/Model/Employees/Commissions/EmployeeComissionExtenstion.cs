@@ -27,22 +27,27 @@ namespace Dramelio.Model.Employees.Commissions
 
         #region Apply
         /// <summary>
-        /// Apply hands state to ApplyComission through these static fields, so two concurrent calls
-        /// would overwrite each other's case, expense and payment.
+        /// Apply hands state to ApplyComission through these per-thread static fields, so two concurrent
+        /// calls keep their own case, expense and payment.
         /// </summary>
         private static int archiveID;
+        [ThreadStatic]
         private static CasePayment c_PMT;
+        [ThreadStatic]
         private static CaseExpense c_CExp;
+        [ThreadStatic]
         private static IJobCase c_ComCase;
+        [ThreadStatic]
         private static bool c_IsChanged;
         
         /// <summary>
         /// Runs expense commissions first, then payment commissions. isChanged is only ever set to
-        /// true here, never reset. c_IsChanged is static and never cleared, so once one call sets
-        /// it, later calls also report a change.
+        /// true here, never reset. c_IsChanged is cleared at the start of each call, so it only
+        /// reports a change made by this call.
         /// </summary>
         public static bool Apply(this IList<EmployeeComission> sender, ref bool isChanged, IJobCase comCase, int ArchiveID)
         {
+            c_IsChanged = false;
             c_ComCase = comCase;
             //Apply Expense  comission....
             var comExpenses = comCase.Expenses.GetComissionExpenses();

@@ -232,7 +232,7 @@ namespace Dramelio.Model.Employees.Commissions
 
         private decimal factor;
 
-        [DBField("Factor", SqlDbType.Int, false)]
+        [DBField("Factor", SqlDbType.Decimal, false)]
         public virtual decimal Factor
         {
             get { return factor; }
@@ -374,7 +374,8 @@ namespace Dramelio.Model.Employees.Commissions
 
         public virtual void  Delete ()
         {
- 	       Delete();
+            DbTools.ExecuteNonQuery("Delete from GlobalComissionEmployees where EmployeeComissionID=@ID", DataCon.ConnectionString, new IDataParameter[] { new System.Data.SqlClient.SqlParameter("@ID", GlobalComissionID) });
+            base.Delete(null, "");
         }
         public virtual int Save(DataCon dcon)
         {

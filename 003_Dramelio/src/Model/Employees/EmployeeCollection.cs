@@ -350,8 +350,7 @@ namespace Dramelio.Model.Employees
         }
 
         /// <summary>
-        /// With no employees in the global commission, the filter becomes "EmployeeID In ()", which
-        /// is invalid SQL.
+        /// With no employees in the global commission, no query is run and the count is 0.
         /// </summary>
         public static int GetClockedInCount(GlobalComission glblCommision)
         {
@@ -366,6 +365,10 @@ namespace Dramelio.Model.Employees
                 {
                     st2 = st2 + ",";
                 }
+            }
+            if (string.IsNullOrEmpty(st2))
+            {
+                return 0;
             }
             st2 = " EmployeeID In (" + st2 + ")";
             string sql2 = null;
@@ -444,7 +447,7 @@ namespace Dramelio.Model.Employees
                     // strict > and <, so business dates exactly at those bounds are left out.
                     Dt = new System.DateTime(Dt.Year, Dt.Month, Dt.Day, 0, 0, 0);
                     Dt = Dt.AddDays(1);
-                    System.DateTime Dt2 = new System.DateTime(Dt.Year, Dt.Month, Dt.Day, 23, 59, 59);
+                    System.DateTime Dt2 = Dt.AddSeconds(-1);
                     Dt = Dt.AddDays(-1);
                     Parm = new SqlParameter[] { new SqlParameter("Dt", Dt), new SqlParameter("Dt2", Dt2) };
 

@@ -173,11 +173,6 @@ CREATE TABLE EmployeesSettings (
 )
 GO
 
--- EmployeeSettings.cs saves to EmployeesSettings and reads "EmployeeSettings".
-CREATE VIEW EmployeeSettings AS
-SELECT EmployeeSettingID, EmployeeID, SettingName, SettingValue FROM EmployeesSettings
-GO
-
 CREATE TABLE EmployeesTimeSheet (
     EmployeeTimeSheetID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     EmployeeID int NOT NULL,

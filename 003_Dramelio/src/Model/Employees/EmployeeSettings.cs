@@ -51,7 +51,7 @@ namespace Dramelio.Model.Employees
                 _EmployeeID = value;
             }
         }
-        [DBField("SettingName", System.Data.SqlDbType.Int, false, false)]
+        [DBField("SettingName", System.Data.SqlDbType.NVarChar, false, false)]
         public virtual string SettingName
         {
             get
@@ -63,7 +63,7 @@ namespace Dramelio.Model.Employees
                 _SettingName = value;
             }
         }
-        [DBField("SettingValue", System.Data.SqlDbType.Int, false, false)]
+        [DBField("SettingValue", System.Data.SqlDbType.NVarChar, false, false)]
         public virtual string SettingValue
         {
             get
@@ -135,7 +135,7 @@ namespace Dramelio.Model.Employees
             // Replaces the contents rather than appending. An employee with no rows leaves the
             // collection empty.
             sender.Clear(); 
-            using (System.Data.IDataReader reader = Dramelio.Data.Tools.DbTools.ExecuteReader("Select * from EmployeeSettings where EmployeeID = " + EmployeeID, null, Dramelio.Data.DataCon.ConnectionString))
+            using (System.Data.IDataReader reader = Dramelio.Data.Tools.DbTools.ExecuteReader("Select * from EmployeesSettings where EmployeeID = " + EmployeeID, null, Dramelio.Data.DataCon.ConnectionString))
             {
                 while (reader.Read())
                 {

@@ -122,7 +122,7 @@ namespace Dramelio.Order
 
 		public void Load(int CsID)
 		{
-			DataSet Dset = Services.FillDataSet("Select CaseNotes.ID  CaseNoteID, CaseNotes.CaseID ,CaseNotes.Note ,CaseNotes.Tdate NoteDate , CaseNotes.UserID NoteUserID, Employees.Name NoteUserName from CaseNotes Inner Join Employees On CaseNotes.UserID=Employees.ID where CaseID=" + CsID, false);
+			DataSet Dset = Services.FillDataSet("Select CaseNotes.ID  CaseNoteID, CaseNotes.CaseID ,CaseNotes.CaseID ID ,CaseNotes.Note ,CaseNotes.Tdate NoteDate , CaseNotes.UserID NoteUserID, Employees.Name NoteUserName from CaseNotes Inner Join Employees On CaseNotes.UserID=Employees.ID where CaseID=" + CsID, false);
 			Load(Dset.Tables[0]);
 		}
 

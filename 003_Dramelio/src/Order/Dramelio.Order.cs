@@ -190,7 +190,7 @@ namespace Dramelio.Order
             }
 
 
-            string fullsql = sql + TableRef + " Where " + _SelCond;
+            string fullsql = sql + TableRef + (string.IsNullOrEmpty(_SelCond) ? "" : " Where " + _SelCond);
 
             return fullsql;
         }

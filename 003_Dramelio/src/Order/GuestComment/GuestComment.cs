@@ -35,7 +35,7 @@ namespace Dramelio.Order.GuestComment
         public virtual GuestCommentType Type { get; set; }
         [DBField("Status", SqlDbType.Int)]
         public virtual ObjectStatus Status { get; set; }
-        [DBField("Title", SqlDbType.Int)]
+        [DBField("Title", SqlDbType.NVarChar)]
         public virtual string Title { get; set; }
 
         GuestCommentOptions _Options;

@@ -22,7 +22,7 @@ namespace Dramelio.Order.GuestComment
         }
         [DBField("GuestCommentOptionID", SqlDbType.Int)]
         public virtual int GuestCommentOptionID { get; set; }
-        [DBField("Title", SqlDbType.Int)]
+        [DBField("Title", SqlDbType.NVarChar)]
         public virtual string Title { get; set; }
         // Links this option to its parent GuestComment by that comment's id.
         [DBField("GuestCommentID", SqlDbType.Int, true)]

@@ -132,7 +132,10 @@ namespace Dramelio.Order
                 DBHandler = new DataCon(DataCon.ConnectionString);
             }
 
-            LoadItems(DbTools.ExecuteReader(sql, null, DataCon.ConnectionString, DBHandler, _WithoutTransaction));
+            using (IDataReader dr = DbTools.ExecuteReader(sql, null, DataCon.ConnectionString, DBHandler, _WithoutTransaction))
+            {
+                LoadItems(dr);
+            }
             // Clearing the cached totals makes the next TotalItems read rebuild them or reload
             // them for the case just loaded.
             _TotalItems = null;

@@ -24,6 +24,7 @@ namespace Dramelio.POS.Tables
     public class POSOrder : JobCase, IPOSOrder
     {
         private static Dictionary<int, string> tableNames;
+        private static readonly object tableNamesLock = new object();
         private string _EmployeeName;
         private string _TabName;
         private Table _table;
@@ -205,22 +206,25 @@ namespace Dramelio.POS.Tables
                 {
                     return null;
                 }
-                if (tableNames == null)
+                lock (tableNamesLock)
                 {
-                    tableNames = new Dictionary<int, string>();
-                }
-                if (tableNames.ContainsKey(base.TableID))
-                {
-                    this._TabName = tableNames[base.TableID];
-                }
-                // The cached name stays in _TabName, so a later TableID change keeps the earlier
-                // name unless the new ID is already in the map.
-                if (this._TabName == null)
-                {
-                    // Throws if the table row is missing, because ToString is called on the scalar
-                    // result.
-                    this._TabName = DbTools.ExecuteScaller("Select TableName from Tables Where TableID = " + base.TableID).ToString();
-                    tableNames.Add(base.TableID, this._TabName);
+                    if (tableNames == null)
+                    {
+                        tableNames = new Dictionary<int, string>();
+                    }
+                    if (tableNames.ContainsKey(base.TableID))
+                    {
+                        this._TabName = tableNames[base.TableID];
+                    }
+                    // The cached name stays in _TabName, so a later TableID change keeps the earlier
+                    // name unless the new ID is already in the map.
+                    if (this._TabName == null)
+                    {
+                        // Throws if the table row is missing, because ToString is called on the scalar
+                        // result.
+                        this._TabName = DbTools.ExecuteScaller("Select TableName from Tables Where TableID = " + base.TableID).ToString();
+                        tableNames[base.TableID] = this._TabName;
+                    }
                 }
                 return this._TabName;
             }

@@ -625,9 +625,9 @@ namespace Dramelio.Payments
 						    // only the first leg is written.
 						    if (Item.PaymentAccountID > 0)
 							{ 
-							    UpdateTxn(Item.PaymentAccountID, Item.Amount, 0,AConv.ToInt( Item.CasePaymentID.ToString()  + "6"));                            					         
+							    UpdateTxn(Item.PaymentOptionID, Item.Amount, 0,AConv.ToInt( Item.CasePaymentID.ToString()  + "6"));                            					         
 							
-							    UpdateTxn(Item.PaymentOptionID , 0 , Item.Amount ,AConv.ToInt( Item.CasePaymentID.ToString()  + "7"));                            
+							    UpdateTxn(Item.PaymentAccountID , 0 , Item.Amount ,AConv.ToInt( Item.CasePaymentID.ToString()  + "7"));                            
 						    }			    
 						}						
 					}

@@ -187,6 +187,7 @@ namespace Dramelio.Payments
 
                 // reset cache
                 CacheStorage.ResetItem(CacheItemStatusType.PaymentOptions);
+                ret = true;
                 PaymentOptionCollection.resetCache();
             }
             catch (Exception ex)

@@ -275,7 +275,7 @@ namespace Dramelio.Pricing
             foreach( PriceListClient C in this.Clients)
                 DbTools.ExecuteNonQuery("Delete from CLientPriceLists where PriceListID=" + this.PriceListID , DataCon.ConnectionString);
             DbTools.ExecuteNonQuery("Delete from PriceListItems where PriceListID =" + this.PriceListID, DataCon.ConnectionString);
-            this.Delete();
+            base.Delete(null, "");
         }
 
         #region SharedMethods

@@ -115,7 +115,7 @@ namespace Dramelio.Reminders
         /// <summary>
 		/// Description
 		/// </summary>
-		[DBField("Description", System.Data.SqlDbType.Int, true, false)]
+		[DBField("Description", System.Data.SqlDbType.NVarChar, true, false)]
         public virtual string Description
         {
             get
@@ -133,7 +133,7 @@ namespace Dramelio.Reminders
         /// <summary>
 		/// ReminderName
 		/// </summary>
-		[DBField("ReminderName", System.Data.SqlDbType.Int, false, false)]
+		[DBField("ReminderName", System.Data.SqlDbType.NVarChar, false, false)]
         public virtual string ReminderName
         {
             get
@@ -361,7 +361,7 @@ namespace Dramelio.Reminders
             {
                 case DateFrequentlyType.Daily:
                     currDate = StartDate;
-                    while (currDate.Year == StartDate.Year)
+                    while (currDate.AddDays(1).Year == StartDate.Year)
                     {
                         currDate = currDate.AddDays(1);
                         item = new ReminderItem();
@@ -372,7 +372,7 @@ namespace Dramelio.Reminders
                     break;
                 case DateFrequentlyType.Weekly:
                     currDate = StartDate;
-                    while (currDate.Year == StartDate.Year)
+                    while (currDate.AddDays(7).Year == StartDate.Year)
                     {
 
                         currDate = currDate.AddDays(7);
@@ -384,7 +384,7 @@ namespace Dramelio.Reminders
                     break;
                 case DateFrequentlyType.Biweekly:
                     currDate = StartDate;
-                    while (currDate.Year == StartDate.Year)
+                    while (currDate.AddDays(14).Year == StartDate.Year)
                     {
 
                         currDate = currDate.AddDays(14);
@@ -396,7 +396,7 @@ namespace Dramelio.Reminders
                     break;
                 case DateFrequentlyType.Monthly:
                     var month = StartDate.Month;
-                    for (month = StartDate.Month; month <= 12; month++)
+                    for (month = StartDate.Month; month < 12; month++)
                     {
                         item = new ReminderItem();
                         item.ReminderID = ReminderID;
@@ -409,7 +409,7 @@ namespace Dramelio.Reminders
                     break;
                 case DateFrequentlyType.Bimonthly:
                     currDate = StartDate;
-                    while (currDate.Year == StartDate.Year)
+                    while (currDate.AddMonths(2).Year == StartDate.Year)
                     {
                         // Bimonthly steps from the previous date, so a clamped day carries
                         // forward. From July 31 the dates run September 30, then November 30.

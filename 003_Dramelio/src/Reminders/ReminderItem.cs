@@ -137,7 +137,7 @@ namespace Dramelio.Reminders
         /// <summary>
         /// Description
         /// </summary>
-        [DBField("Description", System.Data.SqlDbType.Int, true, false)]
+        [DBField("Description", System.Data.SqlDbType.NVarChar, true, false)]
         public virtual string Description
         {
             get

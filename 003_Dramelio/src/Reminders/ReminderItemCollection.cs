@@ -48,6 +48,7 @@ namespace Dramelio.Reminders
 
         public void Load(DateTime certainDate)
         {
+            Clear();
             // Between includes both ends, so the day runs from midnight through 23:59:59.
             DateTime dt1 = new DateTime(certainDate.Year, certainDate.Month, certainDate.Day, 0, 0, 0);//start at midnight
             DateTime dt2 = new DateTime(certainDate.Year, certainDate.Month, certainDate.Day, 23, 59, 59);//end at 23:59:59

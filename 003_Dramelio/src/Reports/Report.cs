@@ -524,6 +524,7 @@ namespace Dramelio.Reports
             }
             else if (destSQL.ToLower().IndexOf("startdate") > -1)
             {
+                flag4 = false;
                 for (int m = 0; m <= (Parms.Count - 1); m++)
                 {
                     if (((SqlParameter)Parms[m]).ParameterName.ToLower() == "startdate")
@@ -543,6 +544,7 @@ namespace Dramelio.Reports
             }
             else if (destSQL.ToLower().IndexOf("enddate") > -1)
             {
+                flag4 = false;
                 for (int n = 0; n <= (Parms.Count - 1); n++)
                 {
                     if (((SqlParameter)Parms[n]).ParameterName.ToLower() == "enddate")

@@ -44,7 +44,7 @@ namespace Dramelio.Reports
             string key;
             foreach (Report Rpt in CachedReportsCollection)
             {
-              key = AConv.ToInt(Rpt.GroupType) + "," + Rpt.Type;
+              key = AConv.ToInt(Rpt.GroupType) + "," + AConv.ToInt(Rpt.Type);
               // When two reports share a group and type, only the first in the cached collection's
               // order is kept; later ones are never reachable through this index.
               if (!_CachedReports.ContainsKey(key))
@@ -262,10 +262,15 @@ namespace Dramelio.Reports
         for (int i = 0; i <= col.Count - 1; i++)
         {
           string key2 = col[i].GroupType.ToInt() + "," + col[i].Type.ToInt();
-          // Relies on _CachedReports having been built by the CachedReports read just above.
-          if (!_CachedReports.ContainsKey(key2))
+          // Adds to a copy of the index under the lock and then swaps it in, so readers never see a partial update.
+          lock (typeof (ReportCollection))
           {
-            _CachedReports.Add(key2, col[i]);
+            Dictionary<string, Report> cache = new Dictionary<string, Report>(CachedReports);
+            if (!cache.ContainsKey(key2))
+            {
+              cache.Add(key2, col[i]);
+              _CachedReports = cache;
+            }
           }
           return col[i];
         }

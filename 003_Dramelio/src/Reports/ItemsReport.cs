@@ -179,16 +179,17 @@ namespace Dramelio.Reports
 
         /// <summary>
         /// Builds a query over the hourly sales view that adds a readable hour label as column 0,
-        /// ahead of the view's own columns. For example, hour 0 gives '12 AM', 9 gives '9 AM' and
-        /// 15 gives '15 PM'.
+        /// ahead of the view's own columns. For example, hour 0 gives '12 AM', 9 gives '9 AM', 12
+        /// gives '12 PM' and 15 gives '3 PM'.
         /// </summary>
         private string GetSellingTimeReportSQL()
         {
             string SQL = null;
             string hourstr = " CASE";
             hourstr += " WHEN VB.OrderHour = 0  THEN  '12 AM' ";
-            hourstr += " WHEN VB.OrderHour < 13 THEN  Cast(VB.OrderHour as varchar) +' AM' ";
-            hourstr += " WHEN VB.OrderHour > 12  THEN Cast(VB.OrderHour as varchar)+' PM' ";
+            hourstr += " WHEN VB.OrderHour < 12 THEN  Cast(VB.OrderHour as varchar) +' AM' ";
+            hourstr += " WHEN VB.OrderHour = 12 THEN  '12 PM' ";
+            hourstr += " WHEN VB.OrderHour > 12  THEN Cast(VB.OrderHour - 12 as varchar)+' PM' ";
             hourstr += " END AS HourStr ";
             # region Select Step
 

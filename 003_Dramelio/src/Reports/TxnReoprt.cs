@@ -250,13 +250,13 @@ namespace Dramelio.Reports
         private string GetSellingTimeReportSQL()
         {
             string SQL = null;
-            // Turns OrderHour into a label. For example, 0 gives "12 AM", 9 gives "9 AM" and 15
-            // gives "15 PM", because no 12-hour subtraction is done. Hour 12 falls under "< 13"
-            // and gives "12 AM".
+            // Turns OrderHour into a label. For example, 0 gives "12 AM", 9 gives "9 AM", 12
+            // gives "12 PM" and 15 gives "3 PM".
             const string Froms = " CASE"
                                     + " WHEN VB.OrderHour = 0  THEN  '12 AM' "
-                                    + " WHEN VB.OrderHour < 13 THEN  Cast(VB.OrderHour as varchar) +' AM' "
-                                    + " WHEN VB.OrderHour > 12  THEN Cast(VB.OrderHour as varchar)+' PM' "
+                                    + " WHEN VB.OrderHour < 12 THEN  Cast(VB.OrderHour as varchar) +' AM' "
+                                    + " WHEN VB.OrderHour = 12 THEN  '12 PM' "
+                                    + " WHEN VB.OrderHour > 12  THEN Cast(VB.OrderHour - 12 as varchar)+' PM' "
                                     + " END AS HourStr ";
 
             SQL = " SELECT  "

@@ -32,8 +32,8 @@ namespace Dramelio.Security
 
         #region CSCI Attributes
         private string _ObjectName;
-        // The column is declared Int while the property is a string.
-        [DBField("ObjectName", SqlDbType.Int, false, false)]
+        // The column is declared VarChar to match the string property.
+        [DBField("ObjectName", SqlDbType.VarChar, false, false)]
         public virtual string ObjectName
         {
             get { return _ObjectName; }

@@ -15,6 +15,7 @@ namespace Dramelio.Security
     public class Roles:GDataList<Role >
     {
         private static Dictionary<string, Roles> _CachedRules;
+        private static readonly object _CacheLock = new object();
         readonly string _ParentObjectCode;
         GAObject _Parent;
 
@@ -285,12 +286,16 @@ namespace Dramelio.Security
             return GetEmployeeRole(-1, ActiveOnly);
         }
         /// <summary>
-        /// Only the static field is cleared; the application-state dictionary used during web
-        /// requests is left untouched, and the id argument is not used.
+        /// The static field and the application-state dictionary used during web requests are
+        /// cleared; the id argument is not used.
         /// </summary>
         internal static void ResetCache(int UsID)
         {
-            _CachedRules = null;
+            lock (_CacheLock)
+            {
+                _CachedRules = null;
+                CachedRules = null;
+            }
 
         }
         /// <summary>
@@ -315,16 +320,19 @@ namespace Dramelio.Security
         /// <returns></returns>
         public static Roles GetRoles(int EmployeeID, int ClientID, string ObjectCode, ActionType action, bool ActiveOnly)
         {
-            // The cache key joins every input except ActiveOnly, so a call with ActiveOnly true
-            // and one with false for the same ids share one cached entry. For example employee 5,
-            // client 0, object "Inv", action View gives "5,0,Inv,View".
-            string CacheID = EmployeeID + "," + ClientID + "," + ObjectCode + "," + action.ToString();
+            // The cache key joins every input, so a call with ActiveOnly true and one with false
+            // for the same ids use separate cached entries. For example employee 5, client 0,
+            // object "Inv", action View, ActiveOnly true gives "5,0,Inv,View,True".
+            string CacheID = EmployeeID + "," + ClientID + "," + ObjectCode + "," + action.ToString() + "," + ActiveOnly;
 
           // Cached instances are returned as is, so a caller that changes the returned list
           // changes what later callers get.
+          lock (_CacheLock)
+          {
           if (CachedRules.ContainsKey(CacheID))
           {
               return CachedRules[CacheID];
+          }
           }
 
             string whereClient = "";
@@ -399,13 +407,16 @@ namespace Dramelio.Security
                         Roles Ret = new Roles();
                         Ret.Fill(rdr);
 
-                        // Add throws if another request cached the same key between the check
-                        // above and this line.
-                        CachedRules.Add(CacheID, Ret);
+                        // Another request may have cached the same key since the check above;
+                        // its entry is then replaced.
+                        lock (_CacheLock)
+                        {
+                        CachedRules[CacheID] = Ret;
 
                         // Writing the dictionary back keeps the application-level entry pointing
                         // at the instance that now holds the new key.
                         SaveWebCache(CachedRules);
+                        }
 
                         return Ret;
                         
@@ -542,9 +553,8 @@ namespace Dramelio.Security
         /// </summary>
         public virtual void Clear()
         {
-            // Removing from the list while enumerating it throws once the first item is removed,
-            // unless the list is empty.
-            foreach (Role  item in this)
+            // A copy is enumerated so that items can be removed from the list itself.
+            foreach (Role  item in new List<Role>(this))
             {
                 base.Remove(item);
                 removedList.Add(item);

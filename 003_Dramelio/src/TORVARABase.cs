@@ -128,9 +128,8 @@ namespace Dramelio
         private void CheckNullablity(RoleAttribute att, PropertyDescriptor prop)
         {
             object val = prop.GetValue(this);
-            // The cast throws InvalidCastException when the property value is not a string or
-            // null.
-            CheckNullablity(att, prop.Name, (string)val , prop.PropertyType);
+            // Non-string values are passed as their string form; null stays null.
+            CheckNullablity(att, prop.Name, val == null ? null : val.ToString(), prop.PropertyType);
         }
 
         private void CheckNullablity(RoleAttribute att, string propName, string propValue, Type propType)

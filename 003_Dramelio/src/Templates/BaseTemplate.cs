@@ -61,7 +61,7 @@ namespace Dramelio.Templates
         }
 
 
-        [DBField("TemplateName", SqlDbType.Int, false, false)]
+        [DBField("TemplateName", SqlDbType.NVarChar, false, false)]
         public virtual string TemplateName
         {
             get { return _TemplateName; }
@@ -195,9 +195,11 @@ namespace Dramelio.Templates
 
                         if (i1 != -1)
                         {
-                            // A "<section" with no close tag makes this -1, and the Substring
-                            // below then throws.
+                            // A "<section" with no close tag makes this -1, and the removal
+                            // stops there.
                             i = cnt.IndexOf("</section>", i1 + "<section".Length);
+                            if (i == -1)
+                                break;
                             sect = cnt.Substring(i1, (i - i1) + "</section>".Length);
                             // Replace removes every copy of the same section text at once.
                             cnt = cnt.Replace(sect, "");

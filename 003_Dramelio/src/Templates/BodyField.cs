@@ -109,7 +109,7 @@ namespace Dramelio.Templates
       #region Logic
       private string ParseValue(object Value)
       {
-         string strReturn = Value.ToString();
+         string strReturn = Value != null ? Value.ToString() : string.Empty;
          // If the format string throws, the plain ToString text is kept.
          if (_Format.Trim().Length > 0)
          {

@@ -52,13 +52,14 @@ namespace Dramelio.Templates
         ///</remarks>
         public static void PrintFileAsHTML(string FileName)
         {
-            // Sends the file to the print verb and also runs the MSHTML print dialog, which asks
-            // the shell to print the same file in two ways.
-            ShellExecute(0, "print", FileName, "", "", -1);
-
-            // Quotes are removed from the file name so it cannot break out of the quoted argument;
-            // null becomes an empty path.
-            Microsoft.VisualBasic.Interaction.Shell("rundll32.exe MSHTML.DLL,PrintHTML /1 \"" + (FileName ?? "").Replace("\"", "") + "\"", Microsoft.VisualBasic.AppWinStyle.MinimizedFocus, false, -1);
+            // Sends the file to the print verb; the MSHTML print dialog is used only when the
+            // shell cannot print the file.
+            if (ShellExecute(0, "print", FileName, "", "", 0) <= 32)
+            {
+                // Quotes are removed from the file name so it cannot break out of the quoted argument;
+                // null becomes an empty path.
+                Microsoft.VisualBasic.Interaction.Shell("rundll32.exe MSHTML.DLL,PrintHTML /1 \"" + (FileName ?? "").Replace("\"", "") + "\"", Microsoft.VisualBasic.AppWinStyle.MinimizedFocus, false, -1);
+            }
         }
 
 

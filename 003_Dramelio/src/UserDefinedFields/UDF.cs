@@ -56,14 +56,14 @@ namespace Dramelio.UserDefinedFields
         public const string HideTextTitle = "HideButtonText";
 
         private string title;
-        [DBField("Title", SqlDbType.Int, false, false)]
+        [DBField("Title", SqlDbType.NVarChar, false, false)]
         public virtual string Title
         {
             get { return title; }
             set { title = value; }
         }
         private string defaultValue;
-        [DBField("DefaultValue", SqlDbType.Int, true, false)]
+        [DBField("DefaultValue", SqlDbType.NVarChar, true, false)]
         public virtual string DefaultValue
         {
             get { return defaultValue; }
@@ -77,7 +77,7 @@ namespace Dramelio.UserDefinedFields
             set { attributeType = value; }
         }
         private string objectCode;
-        [DBField("ObjectCode", SqlDbType.Int, false, false)]
+        [DBField("ObjectCode", SqlDbType.NVarChar, false, false)]
         public virtual string ObjectCode
         {
             get { return objectCode; }
@@ -124,13 +124,20 @@ namespace Dramelio.UserDefinedFields
             };
             IDataReader reader = DbTools.ExecuteReader(Sqls.GetIt(SQPE.UDFBase) + "  where  ObjectCode=@ObjectCode", parameters, DataCon.ConnectionString);
             UDFCollection items = new UDFCollection();
-            while (reader.Read())
+            try
             {
-                UDF item = new UDF();
-                // Passing false keeps the reader open so the loop can continue to the next row.
-                // When no fields match, an empty collection is returned.
-                item.Fill(reader, false);
-                items.Add(item);
+                while (reader.Read())
+                {
+                    UDF item = new UDF();
+                    // Passing false keeps the reader open so the loop can continue to the next row.
+                    // When no fields match, an empty collection is returned.
+                    item.Fill(reader, false);
+                    items.Add(item);
+                }
+            }
+            finally
+            {
+                if (reader != null) reader.Dispose();
             }
             return items;
         }

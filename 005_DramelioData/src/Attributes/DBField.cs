@@ -101,10 +101,10 @@ namespace Dramelio.Data.Attributes
                 {
                     // Conversion follows the current culture, so numeric or date text parses
                     // differently between cultures.
-                    object newValue = System.Convert.ChangeType(value, _thisPropertyInfo.PropertyType);
+                    object newValue = System.Convert.ChangeType(value, System.Nullable.GetUnderlyingType(_thisPropertyInfo.PropertyType) ?? _thisPropertyInfo.PropertyType);
                     _thisPropertyInfo.SetValue(instance, newValue, null);
                     object v = _thisPropertyInfo.GetValue(instance, null);
-                    if (v != null && value != null && v.ToString() != value.ToString())
+                    if (v != null && newValue != null && v.ToString() != newValue.ToString())
                     {
                         //object value is not legal for the property for instance
                         throw new Exception("DBProp:Couldnot set the value of " + instance.GetType().Name + "." + _thisPropertyInfo.Name);

@@ -80,6 +80,7 @@ namespace Dramelio.Data.Common
         }
         return 0; // Items are equal when no sort property is set
       });
+      OnListChanged(new ListChangedEventArgs(ListChangedType.Reset, -1));
     }
     /// <summary>
     /// Only clears sort state; items keep their current sorted order.

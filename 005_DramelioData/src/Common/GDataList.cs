@@ -88,8 +88,10 @@ namespace Dramelio.Data.Common
         public void Remove(object value)
         {
         
-            ((IList)(this._list)).Remove(value);
+            if (!this.DeletedList.Contains((T)value))
+                this.DeletedList.Add((T)value);
             RaiseListChanged((T)value, new ListChangedEventArgs(ListChangedType.ItemDeleted, this.list.IndexOf((T)value)));
+            ((IList)(this._list)).Remove(value);
         }
 
         public void CopyTo(Array array, int index)
@@ -325,6 +327,7 @@ namespace Dramelio.Data.Common
                 this.CurrentConnection = null;
             }
             IsBusyInDbTxn = false;
+            savingConIsShard = false;
         }
 
         protected internal void CommitDbTxn()

@@ -30,12 +30,13 @@ namespace Dramelio.Data
             if (attribs.Length == 0) return;
             else 
             {
-                object a = attribs[0];
+                object a = Array.Find(attribs, x => x is DBField) ?? attribs[0];
                 if (typeof(DBField) == a.GetType())
                 {
                     #region
                     DBField fAttrib = (DBField)a;
                     Type rType = System.Type.GetType(propInfo.PropertyType.FullName);
+                    rType = Nullable.GetUnderlyingType(propInfo.PropertyType) ?? rType;
                     if (propInfo.PropertyType.IsEnum)
                         rType = Type.GetType("System.Int32");
                     Type vType = Value.GetType();

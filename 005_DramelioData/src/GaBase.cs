@@ -49,7 +49,7 @@ namespace Dramelio.Data
  
             MemoryStream ms = new MemoryStream();
             xser.Serialize(ms, this);
-            string xml = System.Text.Encoding.ASCII.GetString (ms.ToArray());
+            string xml = System.Text.Encoding.UTF8.GetString (ms.ToArray());
             return xml;
         }
         public virtual Object FromXmlString(String xml)
@@ -317,7 +317,7 @@ namespace Dramelio.Data
             {
                 var val = pr.GetValue(this);
                 if (val != null && val.ToString() != "" && pr.GetValue(this).ToString() != "0")
-                    where = where + " " + pr.FieldName + " = " + val;
+                    where = where + (where == null ? " " : " and ") + pr.FieldName + " = " + val;
             }
             if (where == null)
                 throw new Exception("The Key Field of the object is not set to update the " + fieldName + " with the value " + value);
@@ -456,7 +456,7 @@ namespace Dramelio.Data
             dcon.Open(IsolationLevel.ReadCommitted);
             if (BeforeSaving != null) BeforeSaving(dcon, this.PrimaryKeyValues);
             var aff_rows = 0;
-            if (_markAsDeleted) Delete(dcon, "");
+            if (_markAsDeleted) { Delete(dcon, ""); timeStampFieldName = null; }
             else if (insOrUpd == DataCon.ExceCom.Insert)
             {
                 identity = DbTools.ExecuteScaller(statment, dcon.GetParmaters(), DataCon.ConnectionString, dcon);
@@ -586,7 +586,7 @@ namespace Dramelio.Data
                 {
                     var val = pr.GetValue(this);
                     if (val != null && val.ToString() != "" && val.ToString() != "0")
-                        where = where + " " + pr.FieldName + " = " + val;
+                        where = where + (where == " Where " ? " " : " and ") + pr.FieldName + " = " + val;
                 }
                 if (where == " Where ") where = "";
             }
@@ -630,7 +630,7 @@ namespace Dramelio.Data
                 {
                     var val = pr.GetValue(this);
                     if (val != null && val.ToString() != "" && val.ToString() != "0")
-                        where = where + " " + pr.FieldName + " = " + val;
+                        where = where + (where == " Where " ? " " : " and ") + pr.FieldName + " = " + val;
                 }
                 if (where == " Where ") where = "";
             }
@@ -696,13 +696,19 @@ namespace Dramelio.Data
         {
             Fill(reader, false);
         }
+        private static int FindOrdinal(IDataReader reader, string name)
+        {
+            for (var i = 0; i < reader.FieldCount; i++)
+                if (string.Equals(reader.GetName(i), name, StringComparison.OrdinalIgnoreCase)) return i;
+            return -1;
+        }
         protected internal virtual void Fill(IDataReader reader, Boolean CloseReader)
         {
 
             foreach (KeyValuePair<string ,DBField> kv in gType.DataColumns) 
             {
                 var dbc = kv.Value;
-                var index = reader.GetOrdinal(kv.Key);
+                var index = FindOrdinal(reader, kv.Key);
                 if (index > -1) dbc.SetValue(this, reader.GetValue(index));
             }
 

@@ -234,14 +234,19 @@ namespace Dramelio.Data.Search
                 throw new Exception("Couldn't detect the base join , Less then on assigment is not allowed");
             Parameter JoinBaseParm = new Parameter(fields[0] ,"", fields[1],  DbFieldCompareType.Equal );
             if (fields[1].IndexOf(DbLayerConstant.ParmApprev) != -1)
+            {
+                 JoinBaseParm.setValues(fields[0], fields[1].Trim(), DbFieldCompareType.Equal);
+                 JoinBaseParm.Value = null;
                  JoinBaseParm.ValueType = ParameterType.ToParameter;
+            }
             else
                 JoinBaseParm.ValueType = ParameterType.ToField;
             this.AddJoin(joinTableName, joinTableAlias, type, new Parameter[] { JoinBaseParm });
             if (Condition != "")
             {
                 Parameter condParm = this.ParseParmeterString(Condition);
-                this.AddJoinParm(joinTableName, condParm.FieldName, condParm.CompareType, condParm.Value);
+                condParm.BeginOperator = OperatorType.And;
+                Joins[joinTableName.Trim().ToLower()].Parameters.Add(condParm);
                 
             }
         }
@@ -256,11 +261,13 @@ namespace Dramelio.Data.Search
             {
                 compType = DbFieldCompareType.IsNotDbNull;
                 operatorValue = "isnull";
+                i = input.IndexOf("<>");
             }
             else if (input.ToLower().IndexOf("isnull") != -1 && input.IndexOf("=") != -1)
             {
                 compType = DbFieldCompareType.IsDbNull;
                 operatorValue = "isnull";
+                i = input.IndexOf("=");
             }
             else
             {
@@ -296,19 +303,19 @@ namespace Dramelio.Data.Search
                             }
                             else
                             {
-                                i = input.IndexOf("like");
+                                i = input.ToLower().IndexOf("like");
                                 if (i != -1)
                                 {
                                     compType = DbFieldCompareType.Contains;
-                                    operatorValue = "like";
+                                    operatorValue = input.Substring(i, 4);
                                 }
                                 else
                                 {
-                                    i = input.IndexOf("between");
+                                    i = input.ToLower().IndexOf("between");
                                     if (i != -1)
                                     {
                                         compType = DbFieldCompareType.Between;
-                                        operatorValue = "between";
+                                        operatorValue = input.Substring(i, 7);
                                     }
 
                                 }
@@ -321,15 +328,26 @@ namespace Dramelio.Data.Search
             if ( compType != DbFieldCompareType.IsDbNull && compType != DbFieldCompareType.IsNotDbNull )
             { 
                 fieldName = input.Substring(0, i);
-                parm = new Parameter(fieldName);
+                parm = new Parameter(fieldName, null, compType);
                  fieldName = input.Replace(fieldName , "").Replace(operatorValue , "");
                 if (fieldName.IndexOf(DbLayerConstant.ParmApprev) != -1)
+                {
+                    parm.setValues(parm.FieldName, fieldName.Trim(), compType);
                     parm.ValueType = ParameterType.ToParameter;
+                }
                 else
                 {
                     parm.Value = fieldName.Trim();
                     parm.ValueType = ParameterType.ToValue; 
                 }
+            }
+            else
+            {
+                fieldName = input.Substring(0, i);
+                if (fieldName.ToLower().IndexOf("isnull") != -1)
+                    fieldName = input.Substring(i + (compType == DbFieldCompareType.IsNotDbNull ? 2 : 1));
+                parm = new Parameter(fieldName.Trim(), null, compType);
+                parm.ValueType = ParameterType.ToValue;
             }
             return parm;
         }

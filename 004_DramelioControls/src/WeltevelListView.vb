@@ -1456,9 +1456,14 @@ Imports System.Data.OleDb
         BringToFront()
     End Sub
 
+    Private mMoveStart As Point
+    Private Sub GpMove_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GpMove.MouseDown
+        mMoveStart = e.Location
+    End Sub
+
     Private Sub GpMove_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GpMove.MouseUp
-        Top += e.Y
-        Left += e.X
+        Top += e.Y - mMoveStart.Y
+        Left += e.X - mMoveStart.X
         BringToFront()
     End Sub
 

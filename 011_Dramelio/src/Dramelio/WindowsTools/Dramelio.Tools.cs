@@ -16,6 +16,7 @@ namespace Dramelio.WindowsTools
             this.InitializeComponent();
             // The caption panel moves the window only when the mouse is released, not while
             // dragging.
+            this.zSpltPrt1.Panel2.MouseDown += new MouseEventHandler(Panel2_MouseDown);
             this.zSpltPrt1.Panel2.MouseUp += new MouseEventHandler(Panel2_MouseUp);
             this.Paint += new PaintEventHandler(WeltevelForm_Paint);
             // Double-clicking the caption panel reuses the maximize toggle.
@@ -25,6 +26,11 @@ namespace Dramelio.WindowsTools
         private Button zbtnMax;
         private Button zbtnMin;
         private Button zbtnClose;
+        private Point zDragStart;
+        private void Panel2_MouseDown(object sender, MouseEventArgs e)
+        {
+            this.zDragStart = e.Location;
+        }
         private void WeltevelForm_Paint(object sender, PaintEventArgs e)
         {
             // A zero-height clip at the origin has nothing to repaint.
@@ -73,10 +79,10 @@ namespace Dramelio.WindowsTools
         }
         private void Panel2_MouseUp(object sender, MouseEventArgs e)
         {
-            // e is relative to the caption panel, so releasing at (120, 10) shifts the window 120
-            // right and 10 down.
-            this.Top += e.Y;
-            this.Left += e.X;
+            // e is relative to the caption panel, so pressing at (20, 5) and releasing at (120, 10)
+            // shifts the window 100 right and 5 down.
+            this.Top += e.Y - this.zDragStart.Y;
+            this.Left += e.X - this.zDragStart.X;
             this.BringToFront();
         }
         private void btnOK_Click(object sender, EventArgs e)

@@ -61,16 +61,16 @@ namespace Dramelio.WindowsTools
 
             Command = Command + "" + "\"" + NetworkConnection + "\"" + "   source=dhcp";
 
-            // Shell waits at most 1000 ms for netsh. If that runs out, execution moves on, and the
-            // next command can start before this one finishes.
-            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, 1000);
+            // Shell waits for netsh to finish, so the next command starts only after this one
+            // completes.
+            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, -1);
 
 
             Command = "netsh interface ip set dns  name=";
 
             Command = Command + "" + "\"" + NetworkConnection + "\"" + "   source=dhcp  register=primary";
 
-            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, 1000);
+            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, -1);
 
             Command = "netsh interface ip add dns name=";
 
@@ -78,7 +78,7 @@ namespace Dramelio.WindowsTools
 
             Command = Command + "" + "\"" + "   source=dhcp index=1";
 
-            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, 1000);
+            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, -1);
 
             Command = "netsh interface ip add dns name=" ;
 
@@ -86,7 +86,7 @@ namespace Dramelio.WindowsTools
 
             Command = Command  + "" + "\"" + "   source=dhcp index=2";
 
-            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, 1000);
+            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, -1);
         }
 
         public static void SetNetworkConfiguration(string NetworkConnection, string Ip, string SubNetMask, string Gateway, string PrimaryDNS, string AlternativeDNS)
@@ -106,7 +106,7 @@ namespace Dramelio.WindowsTools
             // the metric.
             Command = Command + "" + NetworkConnection + "\"" + " source=static " + "" + Ip + " "  +"" + SubNetMask + " " + Gateway + " 1";
 
-            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, 1000);
+            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, -1);
 
 
             Command = "netsh interface ip add dns name=" + "" + "\"" + NetworkConnection ;
@@ -115,14 +115,14 @@ namespace Dramelio.WindowsTools
             // index=2.
             Command = Command + "" + "\" " + " addr=" + "" + PrimaryDNS + " index=1";
 
-            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, 1000);
+            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, -1);
 
 
             Command = "netsh interface ip add dns name=" + "" + "\"" + NetworkConnection ;
 
             Command = Command + "" + "\" " + " addr=" + "" + AlternativeDNS + " index=2";
 
-            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, 1000);
+            Microsoft.VisualBasic.Interaction.Shell(Command, Microsoft.VisualBasic.AppWinStyle.MinimizedNoFocus, true, -1);
         
         }
 

@@ -51,6 +51,7 @@ namespace Dramelio.Tests
             // BaseTableLayout.SendTempItems sends them to their stations.
             var picked = new CaseItemCollection(order);
             picked.Add(soup.ID, 0, 2, false, order.PriceListID);
+            picked.Add(soup.ID, 0, 10, false, order.PriceListID);
             picked.Add(beer.ID, 0, 1, false, order.PriceListID);
             Stations stations = Stations.GetItemsStations(picked.Select(i => i.LineItemID.ToString()).ToArray());
             stations.ExtraPrintFields.Add("table", table.Name);
@@ -59,7 +60,23 @@ namespace Dramelio.Tests
             string ticket = File.ReadAllText(Path.Combine(dir, kitchen.PrinterPath));
             Assert.Contains("table " + table.Name, ticket);
             Assert.Contains("   2 " + soup.Name, ticket);
+            Assert.Contains("  10 " + soup.Name, ticket);
             Assert.DoesNotContain(beer.Name, ticket);
+        }
+
+        [Fact]
+        public void StationKeepsItsDrawerAndCardSlipCodesWhenReloaded()
+        {
+            // As 002's StationEditBlock takes a printer template's codes and saves.
+            Station station = NewStation(NewItem());
+            station.SetCodes("|7;Dec", "", "", "", "|1B;Hex", "", "", "", "");
+            station.Save();
+
+            var read = new Station(station.StationID);
+            Assert.Equal("7", read.OpenDrawerCodeList.Single().Code);
+            Station.CodeItem slip = read.CCCodesList.Single();
+            Assert.Equal("1B", slip.Code);
+            Assert.Equal(PrinterCodeType.Hex, slip.Type);
         }
     }
 }

@@ -104,6 +104,17 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ItemOptionKeepsItsNameAndAccountWhenReloaded()
+        {
+            var item = new LineItem { Name = Unique("m"), Type = LineItemType.NonInventoryItem };
+            item.SItems.Add(new SubItem(item.SItems) { Name = "oat", Price = 1.5m, AccountNumber = "4000" });
+            item.Save();
+            SubItem option = new LineItem(item.ID, true).SItems.Cast<SubItem>().Single();
+            Assert.Equal("oat", option.Name);
+            Assert.Equal("4000", option.AccountNumber);
+        }
+
+        [Fact]
         public void SearchEngineJoinsAndFiltersWithParameters()
         {
             var emp = new Employee { Name = Unique("s") };

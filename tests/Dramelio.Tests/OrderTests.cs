@@ -146,6 +146,11 @@ namespace Dramelio.Tests
             Assert.Equal(25m, read.AppliedPayments.GetPMTTotal(PaymentOptionType.OtherCreditCard));
             Assert.True(read.AppliedPayments.GetPMT(PaymentOptionType.OtherCreditCard).ePMT.TransactionID > 0);
 
+            // A card's kind is stored as read off its number.
+            var discover = new CreditCard { CCno = "6011000000000004", ExpDate = DateTime.Today.AddYears(2), ClientID = order.ClientID };
+            discover.Save();
+            Assert.Equal(CreditCardType.Discover, new CreditCard(discover.ID).Type);
+
             // An expired card is declined and its payment taken off the check.
             var expired = new CreditCard { CCno = "4111111111111111", ExpDate = DateTime.Today.AddYears(-1), ClientID = order.ClientID };
             expired.Save();

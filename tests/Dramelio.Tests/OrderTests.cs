@@ -160,6 +160,41 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void VoidedAuthorizationOnAnOpenCheckIsLeftOutOfTheDayCloseCapture()
+        {
+            PrefItem.saveValue("x_url", Environment.GetEnvironmentVariable("CARD_GATEWAY_URL") ?? "http://127.0.0.1:8765/", Services.CurrentCompanyID);
+            POSOrder order = NewOrder(NewItem(10), 1);
+            Invoice bill = order.BillCase();
+            var card = new CreditCard { CCno = "4111111111111111", ExpDate = DateTime.Today.AddYears(2), ClientID = order.ClientID };
+            card.Save();
+            CasePayment pmt = Payment(order, bill, 8, PaymentOptionType.OtherCreditCard);
+            ePaymentLog auth = pmt.ChargeCard(card, bill.ID, ePTransactionType.AUTH_ONLY);
+            Assert.Equal(ResponseType.Approved, auth.ResponseCode);
+
+            // As removing the card payment from the open check and answering Yes does.
+            ePaymentFunctions.Void(pmt);
+            var log = new ePaymentLog();
+            log.Load(auth.ID);
+            Assert.Equal(ePaymentStatus.Voided, log.Status);
+            using (var dc = new DataCon(DataCon.ConnectionString))
+                Assert.DoesNotContain(ePaymentFunctions.GetUnsettledTxns(dc), l => l.ID == auth.ID);
+        }
+
+        [Fact]
+        public void GiftCardPaymentIsDebitedToTheCardsAccount()
+        {
+            var card = new GiftCard { Code = Unique("g"), OpenBalance = 50 };
+            card.Save();
+            POSOrder order = NewOrder(NewItem(10), 1);
+            // As JobPMTAppliedList pays with a gift card: the payment carries the card's account.
+            Payment(order, order.BillCase(), 6, PaymentOptionType.GiftCard).PaymentAccountID = card.GiftCardID;
+            order.Save();
+
+            Assert.Equal(6m, AConv.ToDecimal(Scalar("Select Sum(Debit) from Txns where AccountID=@p0 and CaseID=@p1", card.GiftCardID, order.ID)));
+            Assert.Equal(0m, AConv.ToDecimal(Scalar("Select Sum(Credit) from Txns where AccountID=@p0 and CaseID=@p1", card.GiftCardID, order.ID)));
+        }
+
+        [Fact]
         public void VoidingALineOrTheCheckKeepsItsCancelReason()
         {
             POSOrder order = NewOrder(NewItem(10), 1);

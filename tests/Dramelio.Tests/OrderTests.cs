@@ -28,14 +28,7 @@ namespace Dramelio.Tests
         public OrderTests()
         {
             Services.ConnectionString = DataCon.ConnectionString;
-            // The default charges, as 006 SetupChecker.CreateDefault makes them on a new database.
-            if (AConv.ToInt(Scalar("Select Count(*) from CasesExpenseTypes Where ItemType=@p0", (int)CaseExpenseItemType.SubTotal)) > 0) return;
-            new CaseExpenseType { Title = "Sub Total", ExpenseCalcFrom = CalculationFromType.SubTotal, TableTypes = ApplyTableType.All, Factor = 100,
-                ExpenseCalcType = CalculationType.Precentage, ItemType = CaseExpenseItemType.SubTotal }.Save();
-            new CaseExpenseType { Title = "Net Total", ExpenseCalcFrom = CalculationFromType.NetTotal, TableTypes = ApplyTableType.All, Factor = 100,
-                ExpenseCalcType = CalculationType.Precentage, ItemType = CaseExpenseItemType.NetTotal, SortOrder = 10000 }.Save();
-            new CaseExpenseType { Title = "Discount", ExpenseCalcFrom = CalculationFromType.NetTotal, TableTypes = ApplyTableType.All, Factor = 100,
-                ExpenseCalcType = CalculationType.Precentage, ItemType = CaseExpenseItemType.Discount, SortOrder = 999 }.Save();
+            SeedDefaultCharges();
         }
 
         static LineItem NewItem(decimal price)

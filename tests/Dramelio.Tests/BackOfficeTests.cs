@@ -11,7 +11,9 @@ using Dramelio.Inventory;
 using Dramelio.Messageing;
 using Dramelio.Reminders;
 using Dramelio.Model.Employees;
+using Dramelio.Model.Employees.Commissions;
 using Dramelio.Order;
+using Dramelio.Order.Expenses;
 using Dramelio.Payments;
 using Dramelio.POS.Tables;
 using Dramelio.Security;
@@ -25,6 +27,11 @@ namespace Dramelio.Tests
     [Collection("db")]
     public class BackOfficeTests : DbTest
     {
+        public BackOfficeTests()
+        {
+            SeedDefaultCharges();
+        }
+
         Employee NewEmployee(string code = null)
         {
             var emp = new Employee { Name = Unique("e"), Code = code, HourlyRate = 10 };
@@ -92,6 +99,30 @@ namespace Dramelio.Tests
             Assert.Equal(48.38m, new Bill(bill.BillID).UnPaidAmount);
             Assert.Equal(60m, new Vendor(vendor.VendorID).LastPaymentAmount);
             Assert.Equal(DateTime.Today, new Vendor(vendor.VendorID).LastPaymentDate.Date);
+
+            // The rest and 1.62 over it, then with no bill open a further check, both dated tomorrow:
+            // the later check of the newest day is the last payment, and it adds to the 1.62 paid over.
+            new Vendor(vendor.VendorID).MakePayment(Accountant.accUndepositedFundAcc.AccountID, bill.BillID, 50, "rest", DateTime.Today.AddDays(1), "102", null);
+            new Vendor(vendor.VendorID).MakePayment(Accountant.accUndepositedFundAcc.AccountID, 0, 10, "ahead", DateTime.Today.AddDays(1), "103", null);
+            Assert.Equal(10m, new Vendor(vendor.VendorID).LastPaymentAmount);
+            Assert.Equal(DateTime.Today.AddDays(1), new Vendor(vendor.VendorID).LastPaymentDate.Date);
+            Assert.Equal(11.62m, new Vendor(vendor.VendorID).ExtraAmount);
+        }
+
+        [Fact]
+        public void WarehouseDetailAddsUpTheQuantitiesItsBillsBroughtIn()
+        {
+            var item = new LineItem { Name = Unique("w"), Type = LineItemType.InventoryItem };
+            item.Save();
+            var w = new Warehouse { Name = Unique("w"), Code = Unique("c") };
+            w.Save();
+            var vendor = new Vendor { Name = Unique("v") };
+            vendor.Save();
+            var bill = new Bill { VendorID = vendor.VendorID };
+            bill.BillItems.Add(new BillItem(bill) { LineItemID = item.ID, WareHouseID = w.WareHouseID, UnitCost = 1, Qty = 5 });
+            bill.BillItems.Add(new BillItem(bill) { LineItemID = item.ID, WareHouseID = w.WareHouseID, UnitCost = 1, Qty = 5 });
+            bill.Save();
+            Assert.Equal("10", new WarehouseAnalyzer { WareHouseID = w.WareHouseID }.GetItemsImports().Single().ImportedQty);
         }
 
         [Fact]
@@ -149,6 +180,17 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void CommissionOnAChargeForOwnOrdersIsWorkedOnTheEmployeesShare()
+        {
+            // A 10 % charge on the sub total: 10 on a check of 100.
+            var charge = new CaseExpense(new JobCase()) { ExpenseCalcType = CalculationType.Precentage, ExpenseCalcFrom = CalculationFromType.SubTotal, Factor = 10 };
+            charge.ProcessExpense(100, 100);
+            var rule = new EmployeeComission { ExpenseTypeID = 1, Type = ComissionType.HisOrders, FactorType = ComissionFactorType.Percentage, Factor = 50 };
+            // A rule on that charge, for own orders: half of the charge on the 40 that the employee rang up, 4, so 2.
+            Assert.Equal(2m, rule.GetComission(charge, 40m));
+        }
+
+        [Fact]
         public void PayrollRunTakesCashFromTheSafeAndTheCheckFromTheBankAndOwesTheAgencyBothDeductions()
         {
             var safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBoxAccount);
@@ -190,6 +232,15 @@ namespace Dramelio.Tests
             MessageCollection.SendMessage(Admin.ID, new ArrayList { emp.ID }, new ArrayList(), new ArrayList(), subject, "hello");
             Assert.Equal(1, MessageCollection.GetNewMessagesCount(emp.ID));
             Assert.Equal(subject, MessageCollection.GetNewMessages(emp.ID).Single().Subject);
+        }
+
+        [Fact]
+        public void WeeklyReminderFromLateDecemberIsDueOnlyWithinItsYear()
+        {
+            var r = new Reminder { ReminderName = Unique("r"), Frequently = DateFrequentlyType.Weekly, StartDate = new DateTime(DateTime.Today.Year, 12, 20) };
+            r.Save();
+            // 20 and 27 December, none in January.
+            Assert.Equal(new[] { r.StartDate, r.StartDate.AddDays(7) }, new ReminderItemCollection(r.ReminderID, null).Select(i => i.DueDate).OrderBy(d => d));
         }
 
         [Fact]

@@ -31,6 +31,9 @@ Public Class ControlsCardReaderTests
                     Assert.Equal("JOHN", e.FirstName)
                     Assert.Equal(New Date(2049, 12, 31), e.ExpirationDate)
                     Assert.Single(errors)
+
+                    Swipe(f, "%B6011111111111117^DOE/JOHN^4912101000?;6011111111111117=4912101000?")
+                    Assert.Equal(CardReader.CreditCardType.Discover, swiped(1).CreditCardType)
                 End Using
             End Sub)
     End Sub

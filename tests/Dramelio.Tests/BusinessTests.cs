@@ -193,7 +193,7 @@ namespace Dramelio.Tests
             var table = new Table { Name = Unique("t"), TableType = TableType.DinnerInHouse };
             table.Save();
             POSOrder order = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, null);
-            order.Items.Add(top.ID, 0, 50, false, 0);
+            order.Items.Add(top.ID, 0, 50, false, 0).AddDate = DateTime.Today.AddHours(15);
             order.Save();
 
             var report = new ItemsReport(ReportType.BestSellingItems, 0);
@@ -202,6 +202,10 @@ namespace Dramelio.Tests
             Assert.Equal(50, row.SalesQty);
             Assert.Equal(200m, row.Value);
             Assert.Equal(report.ReportList.Max(i => i.SalesQty), report.ReportList[0].SalesQty);
+
+            var hourly = new ItemsReport(ReportType.BestSellingTime, 0);
+            hourly.Search(null);
+            Assert.Equal("3 PM", hourly.ReportList.Single(i => i.OrderHour == 15).ItemName);
         }
 
         [Fact]

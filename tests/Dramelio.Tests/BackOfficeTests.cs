@@ -22,7 +22,7 @@ using Xunit;
 namespace Dramelio.Tests
 {
     /// <summary>
-    /// The back office of 003 (issue 7) over the SQL Server stand-in.
+    /// The back office of 003 over the SQL Server stand-in.
     /// </summary>
     [Collection("db")]
     public class BackOfficeTests : DbTest

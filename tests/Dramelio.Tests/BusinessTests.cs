@@ -110,7 +110,7 @@ namespace Dramelio.Tests
         [Fact]
         public void ItemKeepsAnOptionGivenOnlyItsNameAndPrice()
         {
-            // As the modifier editor's Add New Option makes it (issue 37).
+            // As the modifier editor's Add New Option makes it.
             var item = new LineItem { Name = Unique("m"), Type = LineItemType.NonInventoryItem };
             item.SItems.Add(new SubItem(item.SItems) { Name = "oat", Price = 1.5m });
             item.Save();
@@ -147,7 +147,7 @@ namespace Dramelio.Tests
     }
 
     /// <summary>
-    /// The statements of Sqls (issue 5) as their callers run them, and a report over inserted sales.
+    /// The statements of Sqls as their callers run them, and a report over inserted sales.
     /// </summary>
     [Collection("db")]
     public class QueryTests : DbTest

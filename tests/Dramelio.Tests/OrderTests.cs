@@ -18,7 +18,7 @@ using Xunit;
 namespace Dramelio.Tests
 {
     /// <summary>
-    /// Orders (issue 6) over the SQL Server stand-in, driven as 002's table screens drive them
+    /// Orders over the SQL Server stand-in, driven as 002's table screens drive them
     /// (POSTools/TableButton open, TableHolder4 add and pay, JobsHandler split and merge, the void
     /// dialog). The card tests need the card gateway stand-in: CARD_GATEWAY_URL.
     /// </summary>

@@ -10,7 +10,7 @@ using Xunit;
 namespace Dramelio.Tests
 {
     /// <summary>
-    /// Station printing (issue 14) through the printer stand-in (stubs/WinSpool), which keeps what each
+    /// Station printing through the printer stand-in (stubs/WinSpool), which keeps what each
     /// printer receives in a file named after it, in the folder POS_PRINTER_DIR names.
     /// </summary>
     [Collection("db")]

@@ -50,7 +50,7 @@ namespace Dramelio.Logging
             }
         }
 
-        private static LogChangedEventHandler si;
+        private static LogChangedEventHandler logChangedEvent;
         /// <summary>
         /// Lock-free add and remove: the handler is swapped with CompareExchange and retried until
         /// no other thread has changed it in between.
@@ -59,36 +59,36 @@ namespace Dramelio.Logging
         {
             add
             {
-                LogChangedEventHandler handler2;
-                LogChangedEventHandler logChanged = si;
+                LogChangedEventHandler previous;
+                LogChangedEventHandler logChanged = logChangedEvent;
                 do
                 {
-                    handler2 = logChanged;
-                    LogChangedEventHandler handler3 = (LogChangedEventHandler)Delegate.Combine(handler2, value);
-                    logChanged = Interlocked.CompareExchange(ref si, handler3, handler2);
+                    previous = logChanged;
+                    LogChangedEventHandler updated = (LogChangedEventHandler)Delegate.Combine(previous, value);
+                    logChanged = Interlocked.CompareExchange(ref logChangedEvent, updated, previous);
                 }
-                while (logChanged != handler2);
+                while (logChanged != previous);
             }
             remove
             {
-                LogChangedEventHandler handler2;
-                LogChangedEventHandler logChanged = si;
+                LogChangedEventHandler previous;
+                LogChangedEventHandler logChanged = logChangedEvent;
                 do
                 {
-                    handler2 = logChanged;
-                    LogChangedEventHandler handler3 = (LogChangedEventHandler)Delegate.Remove(handler2, value);
-                    logChanged = Interlocked.CompareExchange(ref si, handler3, handler2);
+                    previous = logChanged;
+                    LogChangedEventHandler updated = (LogChangedEventHandler)Delegate.Remove(previous, value);
+                    logChanged = Interlocked.CompareExchange(ref logChangedEvent, updated, previous);
                 }
-                while (logChanged != handler2);
+                while (logChanged != previous);
             }
         }
 
         private static void RaiseLogChangedEvent()
         {
             // Raised after every accepted Add. Rejected duplicates raise nothing.
-            if (si != null)
+            if (logChangedEvent != null)
             {
-                si();
+                logChangedEvent();
             }
         }
 

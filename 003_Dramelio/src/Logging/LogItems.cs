@@ -234,13 +234,13 @@ namespace Dramelio.Logging
         public void Save(DataCon Dcon) {
             if (!IsDirty())
                 return;
-            bool ownedConnection = true;
+            bool callerOwnsConnection = true;
 
             // With no connection passed in, this method creates the connection, commits it and
             // closes it. A connection passed in by the caller is left open and uncommitted here.
             if (Dcon == null)
             {
-                ownedConnection = false;
+                callerOwnsConnection = false;
                 Dcon = new DataCon(DataCon.ConnectionString);
             }
             List<LogItem> written = new List<LogItem>();
@@ -281,7 +281,7 @@ namespace Dramelio.Logging
                     // exception they remain queued for the next Save.
                     MChangeCaseIdList.Clear();
                 }
-                if (!ownedConnection)
+                if (!callerOwnsConnection)
                 {
                     Dcon.Commit();
                 }
@@ -297,7 +297,7 @@ namespace Dramelio.Logging
             }
             finally
             {
-                if (!ownedConnection)
+                if (!callerOwnsConnection)
                 {
                     Dcon.Close();
                 }

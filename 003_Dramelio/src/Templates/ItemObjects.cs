@@ -64,27 +64,27 @@ namespace Dramelio.Templates
         {
             add
             {
-                DataNeededEventHandler handler2;
+                DataNeededEventHandler previous;
                 DataNeededEventHandler handler = this.DataNeededEvent;
                 do
                 {
-                    handler2 = handler;
-                    DataNeededEventHandler handler3 = (DataNeededEventHandler)System.Delegate.Combine(handler2, value);
-                    handler = System.Threading.Interlocked.CompareExchange<DataNeededEventHandler>(ref this.DataNeededEvent, handler3, handler2);
+                    previous = handler;
+                    DataNeededEventHandler updated = (DataNeededEventHandler)System.Delegate.Combine(previous, value);
+                    handler = System.Threading.Interlocked.CompareExchange<DataNeededEventHandler>(ref this.DataNeededEvent, updated, previous);
                 }
-                while (handler != handler2);
+                while (handler != previous);
             }
             remove
             {
-                DataNeededEventHandler handler2;
+                DataNeededEventHandler previous;
                 DataNeededEventHandler handler = this.DataNeededEvent;
                 do
                 {
-                    handler2 = handler;
-                    DataNeededEventHandler handler3 = (DataNeededEventHandler)System.Delegate.Remove(handler2, value);
-                    handler = System.Threading.Interlocked.CompareExchange<DataNeededEventHandler>(ref this.DataNeededEvent, handler3, handler2);
+                    previous = handler;
+                    DataNeededEventHandler updated = (DataNeededEventHandler)System.Delegate.Remove(previous, value);
+                    handler = System.Threading.Interlocked.CompareExchange<DataNeededEventHandler>(ref this.DataNeededEvent, updated, previous);
                 }
-                while (handler != handler2);
+                while (handler != previous);
             }
         }
 
@@ -92,27 +92,27 @@ namespace Dramelio.Templates
         {
             add
             {
-                DataTypeNeededEventHandler handler2;
+                DataTypeNeededEventHandler previous;
                 DataTypeNeededEventHandler handler = this.DataTypeNeededEvent;
                 do
                 {
-                    handler2 = handler;
-                    DataTypeNeededEventHandler handler3 = (DataTypeNeededEventHandler)System.Delegate.Combine(handler2, value);
-                    handler = System.Threading.Interlocked.CompareExchange<DataTypeNeededEventHandler>(ref this.DataTypeNeededEvent, handler3, handler2);
+                    previous = handler;
+                    DataTypeNeededEventHandler updated = (DataTypeNeededEventHandler)System.Delegate.Combine(previous, value);
+                    handler = System.Threading.Interlocked.CompareExchange<DataTypeNeededEventHandler>(ref this.DataTypeNeededEvent, updated, previous);
                 }
-                while (handler != handler2);
+                while (handler != previous);
             }
             remove
             {
-                DataTypeNeededEventHandler handler2;
+                DataTypeNeededEventHandler previous;
                 DataTypeNeededEventHandler handler = this.DataTypeNeededEvent;
                 do
                 {
-                    handler2 = handler;
-                    DataTypeNeededEventHandler handler3 = (DataTypeNeededEventHandler)System.Delegate.Remove(handler2, value);
-                    handler = System.Threading.Interlocked.CompareExchange<DataTypeNeededEventHandler>(ref this.DataTypeNeededEvent, handler3, handler2);
+                    previous = handler;
+                    DataTypeNeededEventHandler updated = (DataTypeNeededEventHandler)System.Delegate.Remove(previous, value);
+                    handler = System.Threading.Interlocked.CompareExchange<DataTypeNeededEventHandler>(ref this.DataTypeNeededEvent, updated, previous);
                 }
-                while (handler != handler2);
+                while (handler != previous);
             }
         }
         #endregion

@@ -239,31 +239,31 @@ namespace Dramelio.Data.Common
         {
             add
             {
-	            System.ComponentModel.ListChangedEventHandler onListChanged2;
-	            System.ComponentModel.ListChangedEventHandler onListChanged3 = this.onListChanged;
+	            System.ComponentModel.ListChangedEventHandler previous;
+	            System.ComponentModel.ListChangedEventHandler current = this.onListChanged;
 	            // Lock-free subscribe. If another thread swapped the delegate between the read and
 	            // the CompareExchange, the loop retries with the newer value so no handler is
 	            // lost.
 	            do
 	            {
-		            onListChanged2 = onListChanged3;
-		            System.ComponentModel.ListChangedEventHandler value2 = (System.ComponentModel.ListChangedEventHandler)System.Delegate.Combine(onListChanged2, value);
-		            onListChanged3 = System.Threading.Interlocked.CompareExchange(ref this.onListChanged, value2, onListChanged2);
-	            }while((object)(onListChanged3) != (object)(onListChanged2));
+		            previous = current;
+		            System.ComponentModel.ListChangedEventHandler updated = (System.ComponentModel.ListChangedEventHandler)System.Delegate.Combine(previous, value);
+		            current = System.Threading.Interlocked.CompareExchange(ref this.onListChanged, updated, previous);
+	            }while((object)(current) != (object)(previous));
    
             }
 
             remove
             {
-	            System.ComponentModel.ListChangedEventHandler onListChanged2;
-	            System.ComponentModel.ListChangedEventHandler onListChanged3 = this.onListChanged;
+	            System.ComponentModel.ListChangedEventHandler previous;
+	            System.ComponentModel.ListChangedEventHandler current = this.onListChanged;
 	            // Same retry loop as add, but it takes the handler out.
 	            do
 	            {
-		            onListChanged2 = onListChanged3;
-		            System.ComponentModel.ListChangedEventHandler value2 = (System.ComponentModel.ListChangedEventHandler)System.Delegate.Remove(onListChanged2, value);
-		            onListChanged3 = System.Threading.Interlocked.CompareExchange(ref this.onListChanged, value2, onListChanged2);
-	            }while((object)(onListChanged3) != (object)(onListChanged2));
+		            previous = current;
+		            System.ComponentModel.ListChangedEventHandler updated = (System.ComponentModel.ListChangedEventHandler)System.Delegate.Remove(previous, value);
+		            current = System.Threading.Interlocked.CompareExchange(ref this.onListChanged, updated, previous);
+	            }while((object)(current) != (object)(previous));
    
 
             }

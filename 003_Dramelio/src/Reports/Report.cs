@@ -290,25 +290,25 @@ namespace Dramelio.Reports
             }
             if (tempSQL.IndexOf("--!NoDateArchiveConst--") > -1)
             {
-                string str3 = "";
+                string constraint = "";
                 if ((StartDate != DateTime.MinValue) || (endDate != DateTime.MinValue))
                 {
-                    str3 = this.GetDArcOpConstraint(StartDate, endDate, Parms);
+                    constraint = this.GetDArcOpConstraint(StartDate, endDate, Parms);
                 }
-                tempSQL = tempSQL.Replace("--!NoDateArchiveConst--", str3);
+                tempSQL = tempSQL.Replace("--!NoDateArchiveConst--", constraint);
             }
             if (tempSQL.IndexOf("--!ArchJoin--") > -1)
             {
-                string str4 = "";
+                string joinWord = "";
                 if ((StartDate != DateTime.MinValue) || (endDate != DateTime.MinValue))
                 {
-                    str4 = " Inner ";
+                    joinWord = " Inner ";
                 }
                 else
                 {
-                    str4 = " Left  ";
+                    joinWord = " Left  ";
                 }
-                tempSQL = tempSQL.Replace("--!ArchJoin--", str4);
+                tempSQL = tempSQL.Replace("--!ArchJoin--", joinWord);
             }
         }
 
@@ -320,10 +320,10 @@ namespace Dramelio.Reports
         private DataTable BaseSearch(DateTime StartDate, DateTime EndDate, string CustomValue1, string CustomValue2, string CustomValue3, ArrayList Parms, string DestSQl)
         {
             string whereClause = null;
-            bool flag = false;
+            bool hasDateCondition = false;
             this.BeforeSearch(ref DestSQl);
             string bfSQL = DestSQl;
-            bool flag3 = false;
+            bool hasCompanyIdParm = false;
             DataTable dataTable = null;
             if (Parms == null)
             {
@@ -337,12 +337,12 @@ namespace Dramelio.Reports
             if (((StartDate > DateTime.MinValue) && (EndDate > DateTime.MinValue)) && !string.IsNullOrEmpty(this.DateField))
             {
                 whereClause = whereClause + this.DateField + " Between @StartDate And @Enddate ";
-                flag = true;
+                hasDateCondition = true;
             }
             else if ((StartDate > DateTime.MinValue) && !string.IsNullOrEmpty(this.DateField))
             {
                 whereClause = whereClause + this.DateField + " = @StartDate  ";
-                flag = true;
+                hasDateCondition = true;
             }
             // Each non-empty custom value becomes a parameter named after its field. The loop
             // below then turns it into a condition.
@@ -363,17 +363,17 @@ namespace Dramelio.Reports
             this.CheckArchConst(ref bfSQL, StartDate, EndDate, Parms);
             for (int i = 0; i <= (Parms.Count - 1); i++)
             {
-                SqlParameter parameter1 = (SqlParameter)Parms[i];
+                SqlParameter parm = (SqlParameter)Parms[i];
                 // A parameter the report SQL already references as @name is left to that
                 // reference. Any other parameter becomes a "name=@name" condition. The check
                 // always runs against SQL, even when TotalSQL is being searched.
-                if (this.SQL.ToLower().IndexOf("@" + parameter1.ParameterName.ToLower()) == -1)
+                if (this.SQL.ToLower().IndexOf("@" + parm.ParameterName.ToLower()) == -1)
                 {
                     // The name is concatenated into the statement text, so anything that is not a
                     // plain, optionally dotted identifier is rejected with ArgumentException.
-                    if (!IsColumnName(parameter1.ParameterName))
+                    if (!IsColumnName(parm.ParameterName))
                     {
-                        throw new ArgumentException("Invalid column name: " + parameter1.ParameterName, "Parms");
+                        throw new ArgumentException("Invalid column name: " + parm.ParameterName, "Parms");
                     }
                     if (!string.IsNullOrEmpty(whereClause))
                     {
@@ -381,27 +381,27 @@ namespace Dramelio.Reports
                     }
                     // For "t.Col" the condition is "t.Col=@Col" and the parameter is renamed to
                     // "Col", so its name matches the placeholder.
-                    if (parameter1.ParameterName.IndexOf(".") > -1)
+                    if (parm.ParameterName.IndexOf(".") > -1)
                     {
-                        string parameterName = parameter1.ParameterName.Substring(parameter1.ParameterName.IndexOf(".") + 1);
-                        whereClause = whereClause + parameter1.ParameterName + "=@" + parameterName;
-                        parameter1.ParameterName = parameterName;
+                        string parameterName = parm.ParameterName.Substring(parm.ParameterName.IndexOf(".") + 1);
+                        whereClause = whereClause + parm.ParameterName + "=@" + parameterName;
+                        parm.ParameterName = parameterName;
                     }
                     else
                     {
-                        whereClause = whereClause + parameter1.ParameterName + "=@" + parameter1.ParameterName;
+                        whereClause = whereClause + parm.ParameterName + "=@" + parm.ParameterName;
                     }
                 }
                 // Any parameter whose name contains "companyid" counts here, whether or not it
                 // became a condition.
-                if (parameter1.ParameterName.ToLower().IndexOf("companyid") != -1)
+                if (parm.ParameterName.ToLower().IndexOf("companyid") != -1)
                 {
-                    flag3 = true;
+                    hasCompanyIdParm = true;
                 }
             }
             // This is added after the loop, so CompanyID never becomes a condition. It only
             // filters when the SQL itself uses @CompanyID.
-            if (!flag3)
+            if (!hasCompanyIdParm)
             {
                 SqlParameter parameter2 = new SqlParameter("CompanyID", Services.CurrentCompanyID);
                 Parms.Add(parameter2);
@@ -409,7 +409,7 @@ namespace Dramelio.Reports
             bfSQL = bfSQL.Replace("  ", " ");
             string destSQL = bfSQL;
             bool flag4 = false;
-            int num2 = 0;
+            int archiveId = 0;
             for (int j = 0; j <= (Parms.Count - 1); j++)
             {
                 if (((SqlParameter)Parms[j]).ParameterName.ToLower().Trim() == "archiveid")
@@ -417,7 +417,7 @@ namespace Dramelio.Reports
                     // The cast needs a boxed int. An ArchiveID parameter holding another type
                     // throws InvalidCastException here. A value above zero later turns the union
                     // marker into an always-false condition.
-                    num2 = (int)((SqlParameter)Parms[j]).Value;
+                    archiveId = (int)((SqlParameter)Parms[j]).Value;
                 }
             }
             if (!string.IsNullOrEmpty(whereClause))
@@ -468,7 +468,7 @@ namespace Dramelio.Reports
                                 whereClause = " where " + whereClause;
                                 destSQL = destSQL.Replace("--unionWhereClause--", whereClause);
                             }
-                            else if (num2 > 0)
+                            else if (archiveId > 0)
                             {
                                 destSQL = destSQL.Replace("--unionWhereClause--", " where  0 > 1");
                             }
@@ -492,7 +492,7 @@ namespace Dramelio.Reports
                     // For UNION ALL statements, only the union marker receives conditions, and
                     // only when a date condition was built. Custom-field conditions on their own
                     // are dropped.
-                    if (flag)
+                    if (hasDateCondition)
                     {
                         whereClause = " where " + whereClause;
                     }
@@ -500,7 +500,7 @@ namespace Dramelio.Reports
                     {
                         whereClause = "";
                     }
-                    if (num2 > 0)
+                    if (archiveId > 0)
                     {
                         destSQL = destSQL.Replace("--unionWhereClause--", " where  0 > 1");
                     }
@@ -615,7 +615,7 @@ namespace Dramelio.Reports
         // both dates.
         private string GetDArcConstraint(DateTime StDate, DateTime enDate, ArrayList Parms)
         {
-            int num = 0;
+            int archiveId = 0;
             if (Parms != null)
             {
                 for (int i = 0; i <= (Parms.Count - 1); i++)
@@ -623,12 +623,12 @@ namespace Dramelio.Reports
                     SqlParameter parameter = (SqlParameter)Parms[i];
                     if (parameter.ParameterName.ToLower().IndexOf("archiveid") > -1)
                     {
-                        num = AConv.ToInt(parameter.Value);
+                        archiveId = AConv.ToInt(parameter.Value);
                         break;
                     }
                 }
             }
-            if (num > 0)
+            if (archiveId > 0)
             {
                 return " Archives.ArchiveID=@ArchiveID";
             }
@@ -643,7 +643,7 @@ namespace Dramelio.Reports
         // existing condition.
         private string GetDArcOpConstraint(DateTime StDate, DateTime enDate, ArrayList Parms)
         {
-            int num = 0;
+            int archiveId = 0;
             if (Parms != null)
             {
                 for (int i = 0; i <= (Parms.Count - 1); i++)
@@ -651,12 +651,12 @@ namespace Dramelio.Reports
                     SqlParameter parameter = (SqlParameter)Parms[i];
                     if (parameter.ParameterName.ToLower().IndexOf("archiveid") > -1)
                     {
-                        num = AConv.ToInt(parameter.Value);
+                        archiveId = AConv.ToInt(parameter.Value);
                         break;
                     }
                 }
             }
-            if (num > 0)
+            if (archiveId > 0)
             {
                 return " And Archives.ArchiveID=@ArchiveID ";
             }
@@ -873,9 +873,9 @@ namespace Dramelio.Reports
         private void SetAtt(bool IsTotals, string Fstr)
         {
             int startIndex = 0;
-            int num2 = 0;
+            int searchFrom = 0;
             string s = null;
-            int num3 = 0;
+            int tagEnd = 0;
             if (IsTotals && (this.TotalExtendedProperites == null))
             {
                 return;
@@ -892,20 +892,20 @@ namespace Dramelio.Reports
             {
                 s = this.TotalExtendedProperites;
             }
-            startIndex = s.IndexOf(Fstr, num2);
+            startIndex = s.IndexOf(Fstr, searchFrom);
             if (startIndex > -1)
             {
-                num3 = s.IndexOf(">", startIndex);
-                if (num3 > -1)
+                tagEnd = s.IndexOf(">", startIndex);
+                if (tagEnd > -1)
                 {
-                    string str2 = s.Substring(startIndex + Fstr.Length, num3 - (startIndex + Fstr.Length)).Trim();
+                    string tagBody = s.Substring(startIndex + Fstr.Length, tagEnd - (startIndex + Fstr.Length)).Trim();
                     char[] separator = new char[] { '|' };
-                    string[] strArray = str2.Split(separator, StringSplitOptions.RemoveEmptyEntries);
+                    string[] strArray = tagBody.Split(separator, StringSplitOptions.RemoveEmptyEntries);
                     for (int i = 0; i <= (strArray.Length - 1); i++)
                     {
                         s = strArray[i];
                         string name = null;
-                        string str5 = null;
+                        string value = null;
                         int index = 0;
                         startIndex = s.IndexOf(":");
                         if (startIndex > -1)
@@ -920,20 +920,20 @@ namespace Dramelio.Reports
                             if (startIndex > -1)
                             {
                                 name = s.Substring(0, startIndex);
-                                str5 = s.Substring(startIndex).Replace("=", "");
+                                value = s.Substring(startIndex).Replace("=", "");
                             }
                         }
                         // Fstr alone decides the target. Both checks are made for every entry.
                         if (Fstr.ToLower().IndexOf("<cln") > -1)
                         {
-                            this.AddColnProp(IsTotals, index, name, str5);
+                            this.AddColnProp(IsTotals, index, name, value);
                         }
                         if (Fstr.ToLower().IndexOf("<chart") > -1)
                         {
-                            this.AddChartProp(index, name, str5);
+                            this.AddChartProp(index, name, value);
                         }
                     }
-                    num2 = startIndex;
+                    searchFrom = startIndex;
                 }
             }
         }
@@ -999,13 +999,13 @@ namespace Dramelio.Reports
                 }
                 if (this.ReportID == 0)
                 {
-                    int num = 0;
-                    object obj2 = DbTools.ExecuteScaller("Select Max(Type) from Reports", (IDataParameter[])null, DataCon.ConnectionString);
-                    if ((obj2 != null) && !AConv.IsDBNull(obj2))
+                    int newType = 0;
+                    object maxType = DbTools.ExecuteScaller("Select Max(Type) from Reports", (IDataParameter[])null, DataCon.ConnectionString);
+                    if ((maxType != null) && !AConv.IsDBNull(maxType))
                     {
-                        num = AConv.ToInt(obj2) + 1;
+                        newType = AConv.ToInt(maxType) + 1;
                     }
-                    this.Type = (CustomReportType)num;
+                    this.Type = (CustomReportType)newType;
                 }
                 base.Save(dcon);
                 CacheStorage.ResetItem(CacheItemStatusType.Reports);

@@ -208,14 +208,14 @@ namespace Dramelio.Common.Caching
                 CurrentValues.TryGetValue(itemType, out curItem);
 
                 if (((curItem == null) || (curItem.Version == null))) return true;
-                Array vers1 = GetDbVersion(itemType);
-                if ((vers1 == null)) return true;
-                Array vers2 = curItem.Version;
+                Array dbVersion = GetDbVersion(itemType);
+                if ((dbVersion == null)) return true;
+                Array cachedVersion = curItem.Version;
                 // The loop stops at the first differing element. Equal stamps return false, so the
                 // database is queried once on every cache hit.
-                for (int i = 0; i <= (vers1.Length - 1); i++)
+                for (int i = 0; i <= (dbVersion.Length - 1); i++)
                 {
-                    if (((AConv.ToInt(vers2.GetValue(i)) != AConv.ToInt(vers1.GetValue(i))))) return true;
+                    if (((AConv.ToInt(cachedVersion.GetValue(i)) != AConv.ToInt(dbVersion.GetValue(i))))) return true;
                 }
                 return false;
             }
@@ -249,16 +249,16 @@ namespace Dramelio.Common.Caching
                 CacheStorageItem curItem = null;
                 int itemType = AConv.ToInt(aRow["EnumValue"]);
                 CurrentValues.TryGetValue(itemType, out curItem);
-                Array vers1 = (Array) aRow["Version"];
+                Array dbVersion = (Array) aRow["Version"];
                 // Rows for item types that were never loaded are skipped.
                 if ((curItem != null) && (curItem.Version != null))
                 {
-                    Array vers2 = curItem.Version;
-                    for (int i = 0; i <= (vers1.Length - 1); i++)
+                    Array cachedVersion = curItem.Version;
+                    for (int i = 0; i <= (dbVersion.Length - 1); i++)
                     {
                         // The event fires once for each differing element, so a single item can be
                         // reported several times in one pass.
-                        if ((!(AConv.ToInt(vers2.GetValue(i)) == AConv.ToInt(vers1.GetValue(i)))))
+                        if ((!(AConv.ToInt(cachedVersion.GetValue(i)) == AConv.ToInt(dbVersion.GetValue(i)))))
                         {
                             if (CacheItemReset != null)
                                 CacheItemReset((CacheItemStatusType) itemType);

@@ -305,7 +305,7 @@ namespace Dramelio.Catalog
 
         public virtual ItemsCollection GetItemsByStatus(ObjectStatus ItemStatus)
         {
-            ItemsCollection tmp1 = new ItemsCollection();
+            ItemsCollection filtered = new ItemsCollection();
             // The list is refilled only when it is non-null and empty. A populated list is
             // filtered as it is.
             if (_Items != null && _Items.Count == 0)
@@ -347,15 +347,15 @@ namespace Dramelio.Catalog
             {
                 if(ItemStatus == ObjectStatus.Unspesified || item.Active == ItemStatus)
                 {
-                    tmp1.Add(item);
+                    filtered.Add(item);
                 }
             }
-            return tmp1;
+            return filtered;
         }
         public static ItemsCollection GetCachedItemsByStatus(ObjectStatus ItemStatus, int CategoryID)
         {
             ItemsCollection collection = new ItemsCollection();
-            ItemsCollection tmp1 = new ItemsCollection();
+            ItemsCollection filtered = new ItemsCollection();
             CategoriesCollection cachedRoles = CacheStorage.GetItem<CategoriesCollection>(CacheItemStatusType.Categories);
             if (cachedRoles != null)
             {
@@ -381,10 +381,10 @@ namespace Dramelio.Catalog
             {
                 if (ItemStatus == ObjectStatus.Unspesified || item.Active == ItemStatus)
                 {
-                    tmp1.Add(item);
+                    filtered.Add(item);
                 }
             }
-            return tmp1;
+            return filtered;
         }
         public static ItemsCollection GetItemsByStatus(ObjectStatus ItemStatus, int CategoryID)
         {

@@ -73,7 +73,7 @@ namespace Dramelio.Common
         {
             if (!initFlag)
             {
-                int num2;
+                int i;
                 _GLogin = (string)PrefItem.getValue("x_login", GADataType.String, Services.CurrentCompanyID, "Not Set").Value;
                 _GTxnKey = (string)PrefItem.getValue("x_tran_key", GADataType.String, Services.CurrentCompanyID, "Not Set").Value;
                 _GVersion = (string)PrefItem.getValue("x_version", GADataType.String, Services.CurrentCompanyID, "3.1").Value;
@@ -101,11 +101,11 @@ namespace Dramelio.Common
                 // comma the setter writes.
                 string[] strArray = s.Split(new char[] { Convert.ToChar(",") }, StringSplitOptions.RemoveEmptyEntries);
                 _WeekVacationDays = new DayOfWeek[0];
-                for (num2 = 0; (num2 <= (strArray.Length - 1)); num2++)
+                for (i = 0; (i <= (strArray.Length - 1)); i++)
                 {
                     // The array grows by one slot per entry, so "6,0" produces [Saturday, Sunday].
                     Array.Resize<DayOfWeek>(ref _WeekVacationDays, (_WeekVacationDays.Length + 1));
-                    _WeekVacationDays[_WeekVacationDays.Length - 1] = (DayOfWeek)AConv.ToInt(strArray[num2]);
+                    _WeekVacationDays[_WeekVacationDays.Length - 1] = (DayOfWeek)AConv.ToInt(strArray[i]);
                 }
                 initFlag = true;
             }

@@ -200,9 +200,9 @@ namespace Dramelio.Financial.Accounts
             int accountid = CheckAccountExist(accName, acType, accID, accNum);
             if (accountid!=0)
             {
-                Account a1 = new Account();
-                a1.Load(accountid);
-                return a1;
+                Account account = new Account();
+                account.Load(accountid);
+                return account;
                 
             }
 

@@ -354,26 +354,26 @@ namespace Dramelio.Model.Employees
         /// </summary>
         public static int GetClockedInCount(GlobalComission glblCommision)
         {
-            string st2 = null;
+            string idCondition = null;
 
             // Builds a comma list of IDs, for example 3, 7, 9 gives "3,7,9".
             for (int i = 0; i <= glblCommision.Employees.Count - 1; i++)
             {
 
-                st2 = st2 + glblCommision.Employees[i].ID;
+                idCondition = idCondition + glblCommision.Employees[i].ID;
                 if (i < glblCommision.Employees.Count - 1)
                 {
-                    st2 = st2 + ",";
+                    idCondition = idCondition + ",";
                 }
             }
-            if (string.IsNullOrEmpty(st2))
+            if (string.IsNullOrEmpty(idCondition))
             {
                 return 0;
             }
-            st2 = " EmployeeID In (" + st2 + ")";
+            idCondition = " EmployeeID In (" + idCondition + ")";
             string sql2 = null;
             sql2 = Sqls.GetIt(SQPE.EmpsCount) + " Where ARchiveID iS Null and ClockIn Is Not Null and ClockOut Is Null ";
-            sql2 += " And " + st2;
+            sql2 += " And " + idCondition;
             object count = DbTools.ExecuteScaller(sql2, null, DataCon.ConnectionString);
             return (count == null || AConv.IsDBNull(count)) ? 0 : count.ToInt();
 
@@ -410,22 +410,22 @@ namespace Dramelio.Model.Employees
         public static EmployeeCollection GetClockedInEmployees(GlobalComission GlbCom, System.DateTime Dt, int ARchiveID, DataCon con)
         {
 
-            string st2 = null;
+            string idCondition = null;
 
             for (int i = 0; i <= GlbCom.Employees.Count - 1; i++)
             {
 
-                st2 = st2 + GlbCom.Employees[i].ID;
+                idCondition = idCondition + GlbCom.Employees[i].ID;
                 if (i < GlbCom.Employees.Count - 1)
                 {
-                    st2 = st2 + ",";
+                    idCondition = idCondition + ",";
                 }
             }
             EmployeeCollection employeeCollection = new EmployeeCollection();
             // No employees means no query and an empty collection.
-            if (!string.IsNullOrEmpty(st2))
+            if (!string.IsNullOrEmpty(idCondition))
             {
-                st2 = " EmployeeID In (" + st2 + ")";
+                idCondition = " EmployeeID In (" + idCondition + ")";
                 string sql2 = null;
                 SqlParameter[] Parm = new SqlParameter[] { };
                 // Order matters: a positive archive ID wins over a date, and MinValue with no
@@ -456,7 +456,7 @@ namespace Dramelio.Model.Employees
 
                 try
                 {
-                    sql2 = sql2 + " and " + st2;
+                    sql2 = sql2 + " and " + idCondition;
                     using (IDataReader rdr = DbTools.ExecuteReader(sql2, Parm, DataCon.ConnectionString, con))
                     {
                         while (rdr.Read())

@@ -78,10 +78,7 @@ namespace Dramelio.Catalog
         // Returns whatever the base load reports for the single-row filter on SubItemRecieptID.
         public virtual bool Load(int SubItemRecieptID)
         {
-            bool functionReturnValue = false;
-            functionReturnValue = base.Load("SubItemRecieptID=" + SubItemRecieptID);
-
-            return functionReturnValue;
+            return base.Load("SubItemRecieptID=" + SubItemRecieptID);
         }
 
         private decimal db;

@@ -23,8 +23,7 @@ namespace Dramelio.Templates
         {
             get
             {
-                bool functionReturnValue = _SplitWithNewPage;
-                return functionReturnValue;
+                return _SplitWithNewPage;
             }
             set
             {

@@ -108,8 +108,7 @@ namespace Dramelio.Templates
         {
             get
             {
-                int functionReturnValue = _MinRecords;
-                return functionReturnValue;
+                return _MinRecords;
 
             }
             set

@@ -52,9 +52,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_ReOpenCase;
-				return functionReturnValue;
+				return m_ReOpenCase;
 			}
 			set
 			{
@@ -66,9 +64,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_AddCase;
-				return functionReturnValue;
+				return m_AddCase;
 			}
 			set
 			{
@@ -80,9 +76,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_AUAddUser;
-				return functionReturnValue;
+				return m_AUAddUser;
 			}
 			set
 			{
@@ -94,9 +88,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_AUEditUser;
-				return functionReturnValue;
+				return m_AUEditUser;
 			}
 			set
 			{
@@ -108,9 +100,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_AUAssignUserToGroup;
-				return functionReturnValue;
+				return m_AUAssignUserToGroup;
 			}
 			set
 			{
@@ -122,9 +112,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_AGAdd;
-				return functionReturnValue;
+				return m_AGAdd;
 			}
 			set
 			{
@@ -136,9 +124,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_AGEdit;
-				return functionReturnValue;
+				return m_AGEdit;
 			}
 			set
 			{
@@ -149,9 +135,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				bool functionReturnValue = default(bool);
-				functionReturnValue = m_ACAdd;
-				return functionReturnValue;
+				return m_ACAdd;
 			}
 			set
 			{
@@ -239,9 +223,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				int functionReturnValue = 0;
-				functionReturnValue = m_ID;
-				return functionReturnValue;
+				return m_ID;
 			}
 			set
 			{
@@ -253,9 +235,7 @@ namespace Dramelio.Model.Employees.Groups
 		{
 			get
 			{
-				int functionReturnValue = 0;
-				functionReturnValue = m_GroupID;
-				return functionReturnValue;
+				return m_GroupID;
 			}
 			set
 			{

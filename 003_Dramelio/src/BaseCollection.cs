@@ -28,9 +28,7 @@ namespace Dramelio
 
         public IEnumerator GetEnumerator()
         {
-            IEnumerator ienum2 = (IEnumerator)_internalCollection.GetEnumerator();
-
-            return ienum2;
+            return _internalCollection.GetEnumerator();
         }
 
         public void Insert(int i, T employee)

@@ -84,14 +84,12 @@ namespace Dramelio.Model.Employees
         {
             get
             {
-                int num1 = _internalCollection.Count;
-                return num1;
+                return _internalCollection.Count;
             }
         }
         public IEnumerator GetEnumerator()
         {
-            IEnumerator enumerator1 = (IEnumerator)_internalCollection.GetEnumerator();
-            return enumerator1;
+            return _internalCollection.GetEnumerator();
 
 
         }
@@ -517,8 +515,7 @@ namespace Dramelio.Model.Employees
         }
         public int IndexOf(Employee employee)
         {
-            int num1 = _internalCollection.IndexOf(employee);
-            return num1;
+            return _internalCollection.IndexOf(employee);
 
 
         }

@@ -70,13 +70,9 @@ namespace Dramelio.Common
         /// </summary>
 		public virtual Dramelio.Model.Employees.Employee Employee {
 			get {
-				Dramelio.Model.Employees.Employee temp;
-				temp = _employee;
-				Dramelio.Model.Employees.Employee temp1;
 				// Fetched only on the first read, from the EmployeeID at that moment, and then
 				// cached. Changing EmployeeID later does not refresh the cached employee.
-				temp1 = temp ?? new Dramelio.Model.Employees.Employee(EmployeeID,true);
-				_employee = temp1;
+				_employee = _employee ?? new Dramelio.Model.Employees.Employee(EmployeeID,true);
 				return _employee;
 			}
 			// Derived types can replace the cached employee here. Setting it to null makes the

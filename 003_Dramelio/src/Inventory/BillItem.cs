@@ -125,8 +125,7 @@ namespace Dramelio.Inventory
                 if (_UnitMeasure == null)
                 {
                     // Cached on first use. Later changes to UnitMeasureID do not refresh it.
-                    var UnitMeasureAnonymousClass = new UnitMeasure(UnitMeasureID);
-                    _UnitMeasure = UnitMeasureAnonymousClass;
+                    _UnitMeasure = new UnitMeasure(UnitMeasureID);
                 }
                 return _UnitMeasure;
             }
@@ -346,8 +345,7 @@ namespace Dramelio.Inventory
                 if (this._mLineLineItem == null)
                 {
                     // Cached per LineItemID. Only the LineItemID setter clears the cache.
-                    var LineItemAnonymousClass = new Dramelio.Catalog.LineItem(this.LineItemID, true);
-                    this._mLineLineItem = LineItemAnonymousClass;
+                    this._mLineLineItem = new Dramelio.Catalog.LineItem(this.LineItemID, true);
                 }
                 return this._mLineLineItem;
             }

@@ -285,8 +285,7 @@ namespace Dramelio.Reports
             }
             if (tempSQL.IndexOf("--!ArchiveConst--") > -1)
             {
-                string str2 = this.GetDArcOpConstraint(StartDate, endDate, Parms);
-                tempSQL = tempSQL.Replace("--!ArchiveConst--", str2);
+                tempSQL = tempSQL.Replace("--!ArchiveConst--", this.GetDArcOpConstraint(StartDate, endDate, Parms));
             }
             if (tempSQL.IndexOf("--!NoDateArchiveConst--") > -1)
             {
@@ -403,8 +402,7 @@ namespace Dramelio.Reports
             // filters when the SQL itself uses @CompanyID.
             if (!hasCompanyIdParm)
             {
-                SqlParameter parameter2 = new SqlParameter("CompanyID", Services.CurrentCompanyID);
-                Parms.Add(parameter2);
+                Parms.Add(new SqlParameter("CompanyID", Services.CurrentCompanyID));
             }
             bfSQL = bfSQL.Replace("  ", " ");
             string destSQL = bfSQL;
@@ -440,9 +438,8 @@ namespace Dramelio.Reports
                     // Without a marker, the last 20 space-separated words are searched for WHERE,
                     // and only for statements of more than 8 words. The result decides between
                     // appending "where" and "and".
-                    string str5 = destSQL.ToLower();
                     char[] separator = new char[1] { Convert.ToChar(" ") };
-                    string[] strArray = str5.Split(separator);
+                    string[] strArray = destSQL.ToLower().Split(separator);
                     if (strArray.Length > 8)
                     {
                         for (int k = Math.Max(0, strArray.Length - 20); k <= (strArray.Length - 1); k++)

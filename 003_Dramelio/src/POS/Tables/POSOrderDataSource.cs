@@ -43,8 +43,7 @@ namespace Dramelio.POS.Tables
         public static JobCase LoadForCode(string p)
         {
             int id = AConv.ToInt(DbTools.ExecuteScaller("select caseid from bills where code=@code", new IDataParameter[] { new SqlParameter("@code", (object)p ?? DBNull.Value) }, DataCon.ConnectionString));
-            JobCase case2 = JobCaseDataSource.Load(id);
-            return case2;
+            return JobCaseDataSource.Load(id);
         }
 
         /// <summary>

@@ -1155,18 +1155,18 @@ namespace Dramelio.Catalog
             this.CommentFontCodesListStr = dr.GetString(13);
             this.ResetFontCodesListStr = dr.GetString(14);
             this.TicketFontCodesStr = dr.GetString(15);
-            this.CCCodesStr = dr.GetString(0x10);
-            this.CCHeaderCodesStr = dr.GetString(0x11);
+            this.CCCodesStr = dr.GetString(16);
+            this.CCHeaderCodesStr = dr.GetString(17);
             this._CutCodeList = null;
             // A NULL line width (the editor saves an unset 0 as NULL) leaves LineWidth unchanged.
-            if (!dr.IsDBNull(0x12))
+            if (!dr.IsDBNull(18))
             {
-                this.LineWidth = dr.GetInt32(0x12);
+                this.LineWidth = dr.GetInt32(18);
             }
             // A NULL font size falls back to 8 and a NULL font name falls back to "Arial".
-            if (!dr.IsDBNull(0x13))
+            if (!dr.IsDBNull(19))
             {
-                this.FontSize = dr.GetValue(0x13).ToInt();
+                this.FontSize = dr.GetValue(19).ToInt();
             }
             else
             {

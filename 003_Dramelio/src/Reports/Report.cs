@@ -532,7 +532,7 @@ namespace Dramelio.Reports
                 }
                 if (!flag4)
                 {
-                    this.addParm("StartDate", new DateTime(0x708, 1, 1), ref Parms);
+                    this.addParm("StartDate", new DateTime(1800, 1, 1), ref Parms);
                 }
             }
             if (EndDate > DateTime.MinValue)
@@ -552,7 +552,7 @@ namespace Dramelio.Reports
                 }
                 if (!flag4)
                 {
-                    this.addParm("EndDate", new DateTime(0x708, 1, 1), ref Parms);
+                    this.addParm("EndDate", new DateTime(1800, 1, 1), ref Parms);
                 }
             }
             if (!string.IsNullOrEmpty(destSQL))
@@ -953,7 +953,7 @@ namespace Dramelio.Reports
             if ((StDate != DateTime.MinValue) && (EndDate != DateTime.MinValue))
             {
                 StDate = new DateTime(StDate.Year, StDate.Month, StDate.Day, 0, 0, 0);
-                EndDate = new DateTime(EndDate.Year, EndDate.Month, EndDate.Day, 0x17, 0x3b, 0x3b);
+                EndDate = new DateTime(EndDate.Year, EndDate.Month, EndDate.Day, 23, 59, 59);
             }
         }
 

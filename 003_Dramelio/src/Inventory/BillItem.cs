@@ -26,27 +26,27 @@ namespace Dramelio.Inventory
 
         #region protected data
 
-        protected string Description_Renamed;
+        protected string _Description;
 
-        protected int UnitMeasureID_Renamed;
+        protected int _UnitMeasureID;
 
-        protected internal int BillItemID_Renamed;
+        protected internal int _BillItemID;
         // Used by database to save object
         protected LineItem _mLineLineItem;
         protected int _LineItemID;
         protected LineItemTransaction _LineItemTxn;
         protected Bill _ParentBill;
         protected UnitMeasure _UnitMeasure;
-        protected ObjectStatus Status_Renamed;
-        protected int BillID_Renamed; // Used by database to save object
+        protected ObjectStatus _Status;
+        protected int _BillID; // Used by database to save object
 
-        protected decimal Qty_Renamed;
-        protected decimal UnitCost_Renamed;
-        protected DateTime CreateDate_Renamed;
-        protected int CreateByID_Renamed;
+        protected decimal _Qty;
+        protected decimal _UnitCost;
+        protected DateTime _CreateDate;
+        protected int _CreateByID;
         protected decimal _Amount;
 
-        protected int WareHouseID_Renamed;
+        protected int _WareHouseID;
         #endregion
 
         #region New Constructors													-------------------------------------
@@ -97,11 +97,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return Description_Renamed;
+                return _Description;
             }
             set
             {
-                Description_Renamed = value;
+                _Description = value;
             }
         }
 
@@ -110,11 +110,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return UnitMeasureID_Renamed;
+                return _UnitMeasureID;
             }
             set
             {
-                UnitMeasureID_Renamed = value;
+                _UnitMeasureID = value;
             }
         }
 
@@ -140,11 +140,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return BillItemID_Renamed;
+                return _BillItemID;
             }
             set
             {
-                BillItemID_Renamed = value;
+                _BillItemID = value;
             }
         }
 
@@ -214,11 +214,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return Status_Renamed;
+                return _Status;
             }
             set
             {
-                Status_Renamed = value;
+                _Status = value;
             }
         }
 
@@ -228,11 +228,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return BillID_Renamed;
+                return _BillID;
             }
             set
             {
-                BillID_Renamed = value;
+                _BillID = value;
             }
         }
 
@@ -241,11 +241,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return Qty_Renamed;
+                return _Qty;
             }
             set
             {
-                Qty_Renamed = value;
+                _Qty = value;
             }
         }
 
@@ -254,11 +254,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return UnitCost_Renamed;
+                return _UnitCost;
             }
             set
             {
-                UnitCost_Renamed = value;
+                _UnitCost = value;
             }
         }
 
@@ -280,11 +280,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return CreateDate_Renamed;
+                return _CreateDate;
             }
             set
             {
-                CreateDate_Renamed = value;
+                _CreateDate = value;
             }
         }
 
@@ -293,11 +293,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return CreateByID_Renamed;
+                return _CreateByID;
             }
             set
             {
-                CreateByID_Renamed = value;
+                _CreateByID = value;
             }
         }
 
@@ -323,11 +323,11 @@ namespace Dramelio.Inventory
         {
             get
             {
-                return WareHouseID_Renamed;
+                return _WareHouseID;
             }
             set
             {
-                WareHouseID_Renamed = value;
+                _WareHouseID = value;
             }
         }
 

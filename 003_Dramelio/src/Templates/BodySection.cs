@@ -179,9 +179,10 @@ namespace Dramelio.Templates
         private SpecialFields SpecialFieldsController;
 
         /// <summary>
-        /// For special fields, gives the field a snapshot of the counters after this value is
-        /// added. With values 5 and 7, the first field sees number 2 and total 5, the second number
-        /// 3 and total 12.
+        /// For special fields, gives the field the item number before the counters move on, so
+        /// the rows are numbered 1, 2, 3. With values 5 and 7, the first field sees number 1 and the
+        /// second number 2. The total (5, then 12) grows in this section's counters only: the
+        /// field's total stays 0, as CopyFrom fills a copy of the field's struct.
         /// </summary>
         private void PopulateSpecialField(ref BodyField Fld)
         {

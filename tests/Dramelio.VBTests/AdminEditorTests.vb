@@ -6,7 +6,7 @@ Imports Dramelio.POS.UI
 Imports Xunit
 
 ''' <summary>
-''' The admin editors create what they edit (issue 21): menu categories and items, price lists,
+''' The admin editors create what they edit: menu categories and items, price lists,
 ''' a grid editor's first row, accounts and roles, against the SQL Server stand-in.
 ''' </summary>
 <Collection("db")>
@@ -27,7 +27,7 @@ Public Class AdminEditorTests
                 Dim before As Integer = blanks()
                 Dim cb As New CategoryBlock
                 Using f As Form = ShowOnForm(cb)
-                    ' Save And New with nothing typed stores a category with no name (issue 37); the
+                    ' Save And New with nothing typed stores a category with no name; the
                     ' names typed next, the first with no code (as the setup wizard's), are saved in turn.
                     cb.PreformSaveNew(False)
                     For Each n In names
@@ -162,7 +162,7 @@ Public Class AdminEditorTests
 End Class
 
 ''' <summary>
-''' The table map in Admin mode, opened from the header's menu (issue 21).
+''' The table map in Admin mode, opened from the header's menu.
 ''' </summary>
 <Collection("pos")>
 Public Class AdminTableMapTests
@@ -221,7 +221,7 @@ Public Class AdminTableMapTests
 End Class
 
 ''' <summary>
-''' A modifier made in Menu Catalog's item editor (issue 37), ordered with its item.
+''' A modifier made in Menu Catalog's item editor, ordered with its item.
 ''' </summary>
 <Collection("pos")>
 Public Class AdminItemModifierTests

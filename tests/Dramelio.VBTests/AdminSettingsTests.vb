@@ -46,7 +46,7 @@ Public Class AdminSettingsTests
 End Class
 
 ''' <summary>
-''' A payment method added in the accounting settings' list while the program runs (issue 37).
+''' A payment method added in the accounting settings' list while the program runs.
 ''' </summary>
 <Collection("pos")>
 Public Class AdminPaymentMethodTests

@@ -5,7 +5,7 @@ Imports Dramelio.POS.UI.Forms
 Imports Xunit
 
 ''' <summary>
-''' Delivery, reservations, the setup wizard and the entries the screens refuse (issue 10), reached
+''' Delivery, reservations, the setup wizard and the entries the screens refuse, reached
 ''' as the program joins them.
 ''' </summary>
 <Collection("pos")>

@@ -6,7 +6,7 @@ Imports Dramelio.POS.UI.Forms
 Imports Xunit
 
 ''' <summary>
-''' Checks taken at a table through the order screen (issue 10): open, add from the menu, split,
+''' Checks taken at a table through the order screen: open, add from the menu, split,
 ''' merge and settle, as the home screen's table layout reaches them.
 ''' </summary>
 <Collection("pos")>

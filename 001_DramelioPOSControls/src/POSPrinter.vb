@@ -285,9 +285,9 @@ Public Class POSPrinter
 
             For Each itm1 In CType(job, Dramelio.Order.JobCase).Expenses
                 Dim expn = CType(itm1, Dramelio.Order.Expenses.CaseExpense)
-                ' Only expenses of ItemType 6 with a zero value are left off the check. Every
+                ' Only discounts with a zero value are left off the check. Every
                 ' other expense prints, including zero values of other types.
-                If expn.ItemType = 6 AndAlso expn.Value = 0 Then
+                If expn.ItemType = Dramelio.Catalog.CaseExpenseItemType.Discount AndAlso expn.Value = 0 Then
                 Else
                     Str &= FormatString("", ColumnSetup(0), HorizontalPrintAlignment.Left)
                     Str &= FormatInt(expn.Title, ColumnSetup(1))
@@ -316,9 +316,9 @@ Public Class POSPrinter
 
             If basePOSPreferences.PrintTipes Then
                 For Each item In CType(job.AppliedPayments, Dramelio.Data.Common.GDataList(Of Dramelio.Payments.CasePayment))
-                    ' Only payments of type 5 or 6 are listed. The fixed widths give 1 + 20 + 24 =
+                    ' Only tip payments (cash or card) are listed. The fixed widths give 1 + 20 + 24 =
                     ' 45 columns whatever the station width.
-                    If item.PaymentType = 6 Or item.PaymentType = 5 Then
+                    If item.PaymentType = Dramelio.Payments.PaymentOptionType.TipCard Or item.PaymentType = Dramelio.Payments.PaymentOptionType.TipCash Then
                         Str &= " " & FormatInt(item.PaymentType.ToString, 20)
                         Str &= FormatDecimal(item.Amount, 24, "$")
                         Str &= vbNewLine
@@ -355,11 +355,11 @@ Public Class POSPrinter
                 Str &= vbNewLine
                 Str &= FillString("-", Stat.LineWidth)
                 Str &= vbNewLine
-                ' The comment card lists the guest comments held in the current POS cache. Type 0
-                ' prints its options under the title, and every other type gets three blank rules
-                ' to write on.
+                ' The comment card lists the guest comments held in the current POS cache. An MSQ
+                ' comment prints its options under the title, and every other type gets three blank
+                ' rules to write on.
                 For Each comment As Dramelio.Order.GuestComment.GuestComment In Common.Caching.CacheStorage.GetItem(Of GuestCommentCollection)(Common.Caching.CacheItemStatusType.Current_POS)
-                    If comment.Type = 0 Then
+                    If comment.Type = Dramelio.Order.GuestComment.GuestCommentType.MSQ Then
                         Str &= comment.Title & ": " & vbNewLine & "  " & comment.Options.ToString
                     Else
                         Str &= comment.Title & ": " & vbNewLine

@@ -342,8 +342,8 @@ Public Class InvoiceQB
                 invLine1.Desc.SetValue(anItem.Description & " " & anItem.ExtraDesc)
                 invLine1.OverrideItemAccountRef.FullName.SetValue(anItem.Account)
                 invLine1.Amount.SetValue(CDbl(anItem.Amount))
-                ' Items whose Type is 6 are sent without a Quantity. All others send Qty.
-                If anItem.Type <> 6 Then
+                ' Discount lines are sent without a Quantity. All others send Qty.
+                If anItem.Type <> Dramelio.Catalog.LineItemType.Discount Then
                     invLine1.Quantity.SetValue(CDbl(anItem.Qty))
                 End If
             Next
@@ -407,8 +407,8 @@ Public Class InvoiceQB
                 invLine1.Desc.SetValue(anItem.Description & " " & anItem.ExtraDesc)
                 invLine1.OverrideItemAccountRef.FullName.SetValue(anItem.Account)
                 invLine1.Amount.SetValue(CDbl(anItem.Amount))
-                ' Items whose Type is 6 are sent without a Quantity.
-                If anItem.Type <> 6 Then
+                ' Discount lines are sent without a Quantity.
+                If anItem.Type <> Dramelio.Catalog.LineItemType.Discount Then
                     invLine1.Quantity.SetValue(CDbl(anItem.Qty))
                 End If
             Next

@@ -82,29 +82,29 @@ Public Class KeyBoatdButton : Inherits GAButton
                 End If
                 If Me.IsFunctionKey Then
                     If Me.EnterKeywords.Contains(Text) Then
-                        m_KeyCode = 13
+                        m_KeyCode = Keys.Enter
                     Else
                         Select Case Text
                             Case "esc"
-                                m_KeyCode = 27
+                                m_KeyCode = Keys.Escape
                             Case "enter"
-                                m_KeyCode = 13
+                                m_KeyCode = Keys.Enter
                             Case "shift"
-                                ' Shift and Alt use the modifier flags (Keys.Shift = 65536,
-                                ' Keys.Alt = 262144), not ShiftKey or Menu. PerformClick
-                                ' compares against Keys.Shift, so changing this value stops
-                                ' the shift toggle look.
-                                m_KeyCode = 65536
+                                ' Shift and Alt use the modifier flags Keys.Shift and
+                                ' Keys.Alt, not ShiftKey or Menu. PerformClick compares
+                                ' against Keys.Shift, so changing this value stops the
+                                ' shift toggle look.
+                                m_KeyCode = Keys.Shift
                             Case "alt"
-                                m_KeyCode = 262144
+                                m_KeyCode = Keys.Alt
                             Case "ctrl"
-                                m_KeyCode = 17
+                                m_KeyCode = Keys.ControlKey
                             Case "space"
-                                m_KeyCode = 32
+                                m_KeyCode = Keys.Space
                             Case "bspace", "bk"
-                                m_KeyCode = 8
+                                m_KeyCode = Keys.Back
                             Case "tab"
-                                m_KeyCode = 9
+                                m_KeyCode = Keys.Tab
                         End Select
 
                     End If

@@ -75,9 +75,9 @@ Public Class gKeyboardButton
                     Else
                         Select Case curText
                             Case "esc"
-                                m_KeyCode = 27
+                                m_KeyCode = Keys.Escape
                             Case "enter"
-                                m_KeyCode = 13
+                                m_KeyCode = Keys.Enter
                             Case "shift"
                                 m_KeyCode = Keys.Shift
                             Case "alt"
@@ -85,7 +85,7 @@ Public Class gKeyboardButton
                             Case "ctrl"
                                 m_KeyCode = Keys.ControlKey
                             Case "space"
-                                m_KeyCode = 32
+                                m_KeyCode = Keys.Space
                             Case "bspace", "bk"
                                 m_KeyCode = Keys.Back
                             Case "tab"

@@ -104,7 +104,7 @@ Public Class ReportPrinter
             cPrinter.PorportionalColumns = True
             ' Margins are left, right, top, bottom in hundredths of an inch, so 30 gives 0.3 inch
             ' at each side.
-            cPrinter.PrintMargins = New System.Drawing.Printing.Margins(CInt(30), CInt(30), CInt(20), CInt(20))
+            cPrinter.PrintMargins = New System.Drawing.Printing.Margins(30, 30, 20, 20)
             cPrinter.SubTitle = Report.ReportTitle & vbCrLf
             cPrinter.Title = comnapyName
             cPrinter.PageNumberOnSeparateLine = True
@@ -178,7 +178,7 @@ Public Class ReportPrinter
             ' proportionally.
             cPrinter.ColumnWidths.Add(Me.Grid(0).Columns(0).Name, 100)
             ' Zero side margins use the full paper width; top and bottom are 0.05 and 0.1 inch.
-            cPrinter.PrintMargins = New System.Drawing.Printing.Margins(CInt(0), CInt(0), CInt(5), CInt(10))
+            cPrinter.PrintMargins = New System.Drawing.Printing.Margins(0, 0, 5, 10)
             cPrinter.SubTitle = Report.ReportTitle & vbCrLf
             cPrinter.Title = comnapyName
             Dim defaultThermialStyle As New DataGridViewCellStyle

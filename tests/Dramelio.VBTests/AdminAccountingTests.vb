@@ -66,7 +66,7 @@ Public Class AdminAccountingTests
     ''' The control of a panel by its designer name.
     ''' </summary>
     Friend Shared Function Part(Of T As Control)(ByVal panel As Control, ByVal name As String) As T
-        Return DirectCast(DirectCast(panel, Control).Controls.Find(name, True).Single, T)
+        Return DirectCast(panel.Controls.Find(name, True).Single, T)
     End Function
 
     Friend Shared Function NewAccount() As Integer

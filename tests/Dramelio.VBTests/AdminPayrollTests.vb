@@ -58,7 +58,7 @@ Public Class AdminPayrollTests
                     End Sub)
                 Dim center As New Dramelio.POS.Controls.EmpCenterBlk
                 Using f As Form = ShowOnForm(center)
-                    Dim menu = DirectCast(center.Controls.Find("Panel3", True).Single.ContextMenuStrip, ContextMenuStrip)
+                    Dim menu = center.Controls.Find("Panel3", True).Single.ContextMenuStrip
                     Dim payrollMenu = menu.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Payroll")
                     Dim proceed = payrollMenu.DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Proceed Payroll")
                     proceed.DropDownItems.OfType(Of ToolStripItem).Single(Function(i) i.Text = name).PerformClick()

@@ -159,8 +159,8 @@ Public Class BarCodeReader
                         oStr = ""
 
                         ResetFlags()
-                        Dim xxx As New CardReaderEventArgs(tempStr1)
-                        RaiseEvent CardSwiped(tempStr1, xxx)
+                        Dim args As New CardReaderEventArgs(tempStr1)
+                        RaiseEvent CardSwiped(tempStr1, args)
                     Case Else
                         oStr += Microsoft.VisualBasic.ChrW(kValue).ToString
                 End Select
@@ -280,8 +280,8 @@ continuShit:
                         starting = False
                         Dim tempStr1 As String = buffer
                         buffer = ""
-                        Dim xxx As New CardReaderEventArgs(tempStr1)
-                        RaiseEvent CardSwiped(tempStr1, xxx)
+                        Dim args As New CardReaderEventArgs(tempStr1)
+                        RaiseEvent CardSwiped(tempStr1, args)
                     End If
                     If e.KeyCode = Keys.Return Then
                         buffer = buffer.Replace(Chr(16), "")
@@ -290,8 +290,8 @@ continuShit:
                         starting = False
                         Dim tempStr1 As String = buffer
                         buffer = ""
-                        Dim xxx As New CardReaderEventArgs(tempStr1)
-                        RaiseEvent CardSwiped(tempStr1, xxx)
+                        Dim args As New CardReaderEventArgs(tempStr1)
+                        RaiseEvent CardSwiped(tempStr1, args)
                     Else
                         buffer += str
                     End If

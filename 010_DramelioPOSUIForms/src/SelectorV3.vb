@@ -431,8 +431,8 @@ Public Class SelectorV3
 
                 Case SelectionListType.Tables
                     Me.Caption = "Please Select Table " & IIf(Me.AdminMode, " Or Add New ", "")
-                    For Each ttt As Tables.Table In Tables.Tables.GetTables(ObjectStatus.Active, False)
-                        Me.AddButton(ttt.TableID, ttt.Name)
+                    For Each tbl As Tables.Table In Tables.Tables.GetTables(ObjectStatus.Active, False)
+                        Me.AddButton(tbl.TableID, tbl.Name)
                     Next
                 Case SelectionListType.PriceList
                     Me.Caption = "Please Select Price List " & IIf(Me.AdminMode, " Or Add New ", "")

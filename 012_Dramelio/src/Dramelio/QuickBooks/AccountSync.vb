@@ -261,24 +261,24 @@ Public Class AccountSync
     Private Sub SyncDBObject(ByVal SM As QBSessionManager, ByVal Acc As IFinancialAccount)
         CrAcc = Acc
         Dim QbObject As IAccountRet = QBCheckExist(SM)
-        Dim Val As Boolean = IIf(QbObject Is Nothing, False, True)
+        Dim inQB As Boolean = IIf(QbObject Is Nothing, False, True)
         Dim ok As Boolean = False
         Select Case SyncType
             Case SyncType.DBMaster
-                If Val = False Then
+                If inQB = False Then
                     AddQBObject(Acc)
                 Else
                 End If
             Case SyncType.QBMaster
-                If Val Then
+                If inQB Then
                 Else
                 End If
             Case SyncType.Updated_Item
-                If Val Then
+                If inQB Then
                 Else
                 End If
             Case SyncType.DuplicateCheck
-                If Val Then
+                If inQB Then
                 Else
                 End If
         End Select
@@ -288,22 +288,22 @@ Public Class AccountSync
 
 
     Public Sub SyncQBObject(ByVal SM As QBSessionManager, ByVal QbSyncObject As IQBBase)
-        Dim Val As Boolean = IIf(QbSyncObject Is Nothing, False, True)
+        Dim hasQbObject As Boolean = IIf(QbSyncObject Is Nothing, False, True)
         Select Case SyncType
             Case SyncType.DBMaster
-                If Not Val Then
+                If Not hasQbObject Then
                 Else
                 End If
             Case SyncType.QBMaster
-                If Val Then
+                If hasQbObject Then
                 Else
                 End If
             Case SyncType.Updated_Item
-                If Val Then
+                If hasQbObject Then
                 Else
                 End If
             Case SyncType.DuplicateCheck
-                If Val Then
+                If hasQbObject Then
                 Else
                 End If
         End Select

@@ -116,7 +116,6 @@ Public Class CCSignSlipBlock
                 ' Shows a 1-based position, e.g. index 0 of 3 payments reads "1 / 3".
                 lblWaitingSignTitle.Text = WaitPhraze & " " & (value + 1) & " / " & pmts.Length
 
-                Dim Tdis As String = ""
                 For Each pmt As CasePayment In CurrentPMT.Children
                     If pmt.PaymentType = PaymentOptionType.Tips_Adjustment Then
                         lblSignCCAmount.Text &= vbCrLf & "Tips Adjusted " & pmt.Amount.ToString("C")

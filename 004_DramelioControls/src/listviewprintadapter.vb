@@ -1298,8 +1298,6 @@ Public Class ListViewPrintAdapter
 
                         Dim CellText As String = currentRow(ColIndex).ToString
 
-                        Dim Tmp As String = "000.00"
-
                         ' The column format is applied only to text that Val reads as nonzero, or
                         ' to text that is exactly "0". Any other text prints as it is.
                         If DataGrid.ColumnsControls(ColIndex).Format <> "" _

@@ -1008,7 +1008,6 @@ Partial Public Class POSDataGrid
         End If
 
         StrReturn += vbCrLf
-        Dim tmpTmp As String = ""
         For Each row As DataGridViewRow In Rows
             tmp = ""
             For iC As Integer = 0 To PrintingColumns.Count - 1

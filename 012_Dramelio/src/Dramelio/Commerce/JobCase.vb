@@ -82,8 +82,6 @@ Namespace Dramelio.Commerce
                 InvoiceAddRequest.TxnDate.SetValue(Today)
 
                 ' Provide a Customer Address
-                Dim sJobID As String = 334
-
                 InvoiceAddRequest.RefNumber.SetValue(334)
                 InvoiceAddRequest.BillAddress.Addr1.SetValue(BInfo.Addr1)
                 InvoiceAddRequest.BillAddress.Addr2.SetValue(BInfo.Addr2)

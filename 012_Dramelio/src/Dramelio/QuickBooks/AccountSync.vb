@@ -262,7 +262,6 @@ Public Class AccountSync
         CrAcc = Acc
         Dim QbObject As IAccountRet = QBCheckExist(SM)
         Dim inQB As Boolean = IIf(QbObject Is Nothing, False, True)
-        Dim ok As Boolean = False
         Select Case SyncType
             Case SyncType.DBMaster
                 If inQB = False Then

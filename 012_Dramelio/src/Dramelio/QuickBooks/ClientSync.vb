@@ -132,7 +132,6 @@ Public Class ClientSync
         Dim qbCust As QBFC7Lib.ICustomerRet = QBCheckExist(SM)
         ' Step 2 acts on whether a QB customer with the current client's name exists.
         Dim cExist As Boolean = IIf(qbCust Is Nothing, False, True)
-        Dim Updated As Boolean = False
         'Step 2 sync data
         Select Case SyncType
             Case 3
@@ -246,7 +245,6 @@ Public Class ClientSync
 
             If LstObjects IsNot Nothing Then LstObjects.Clear()
             RaiseEvent SyncStart(Nothing, If(QBClients IsNot Nothing, QBClients.Count, 0))
-            Dim x As Integer = 0
             Select Case SyncType
                 ' Import runs first only for the QB-master modes. In two-way QB-master mode the
                 ' Finished label jumps on into the export block, so both directions run in one

@@ -42,7 +42,6 @@ Namespace Dramelio.QuickBooks
             Try
                 Dim msgSet As IMsgSetRequest = QbServices.getLatestMsgSetRequest(QBManger)
                 Dim acctAdd As IPaymentMethodQuery = msgSet.AppendPaymentMethodQueryRq
-                Dim content As String = "ListIDList"
                 Dim responseSet As IMsgSetResponse = QBManger.DoRequests(msgSet)
                 If ((responseSet.ResponseList Is Nothing = False) AndAlso (responseSet.ResponseList.Count > 0) AndAlso (responseSet.ResponseList.GetAt(0).StatusCode = 0)) Then
                     Dim response As IResponse = responseSet.ResponseList.GetAt(0)

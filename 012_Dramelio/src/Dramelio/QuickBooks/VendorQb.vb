@@ -194,7 +194,6 @@ Namespace Dramelio.QuickBooks
 			' Only Newest with the vendor missing from QuickBooks writes anything, and the result
 			' of AddQBObject is not checked.
 			Dim bExists As Boolean = IIf(oEmployee Is Nothing, False, True)
-			Dim QBIsDirty As Boolean = False
 			Select Case SyncType
 				Case SyncType.DBMaster
 					If Not bExists Then

@@ -251,7 +251,6 @@ Public Class PaymentSync
             ' Auto-apply lets the accounting software apply the amount to the customer's open
             ' invoices.
             RcPmtRq.ORApplyPayment.IsAutoApply.SetValue(True)
-            Dim t As String = "IsAutoApply"
 
             ' Leftover error recovery state is cleared before DoRequests.
             ClearErrorRecovery()

@@ -101,64 +101,22 @@ namespace Dramelio.Logging
 
         public static void Add(string Log, ActionType Action)
         {
-            LogItem i = new LogItem(Log, Action, 0, GADocumentType.Unspesified, 0);
-
-            LogItems items = Items;
-            lock (items)
-            {
-                if (!IsValid(i))
-                {
-                    return;
-                }
-                items.Add(i);
-            }
-            RaiseLogChangedEvent();
+            AddValid(new LogItem(Log, Action, 0, GADocumentType.Unspesified, 0));
         }
 
         public static void Add(string Log, ActionType Action, int CaseID)
         {
-            LogItem i = new LogItem(Log, Action, 0, GADocumentType.Unspesified, CaseID);
-
-            LogItems items = Items;
-            lock (items)
-            {
-                if (!IsValid(i))
-                {
-                    return;
-                }
-                items.Add(i);
-            }
-            RaiseLogChangedEvent();
+            AddValid(new LogItem(Log, Action, 0, GADocumentType.Unspesified, CaseID));
         }
 
         public static void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType)
         {
-            LogItem i = new LogItem(Log, Action, ObjectID, ObjectType, 0);
-            LogItems items = Items;
-            lock (items)
-            {
-                if (!IsValid(i))
-                {
-                    return;
-                }
-                items.Add(i);
-            }
-            RaiseLogChangedEvent();
+            AddValid(new LogItem(Log, Action, ObjectID, ObjectType, 0));
         }
 
         public static void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType, int CaseID)
         {
-            LogItem i = new LogItem(Log, Action, ObjectID, ObjectType, CaseID);
-            LogItems items = Items;
-            lock (items)
-            {
-                if (!IsValid(i))
-                {
-                    return;
-                }
-                items.Add(i);
-            }
-            RaiseLogChangedEvent();
+            AddValid(new LogItem(Log, Action, ObjectID, ObjectType, CaseID));
         }
 
         /// <summary>
@@ -167,8 +125,15 @@ namespace Dramelio.Logging
         /// </summary>
         public void Add(string Log, ActionType Action, int ObjectID, GADocumentType ObjectType, int CaseID, int UserID, DateTime ActionTime)
         {
-            LogItem i = new LogItem(UserID, Log, Action, ObjectID, ObjectType, CaseID, ActionTime);
-            
+            AddValid(new LogItem(UserID, Log, Action, ObjectID, ObjectType, CaseID, ActionTime));
+        }
+
+        /// <summary>
+        /// Buffers the entry unless IsValid rejects it, under the lock that Save holds, and raises
+        /// LogChanged for an accepted one.
+        /// </summary>
+        private static void AddValid(LogItem i)
+        {
             LogItems items = Items;
             lock (items)
             {

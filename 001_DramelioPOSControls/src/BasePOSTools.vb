@@ -47,11 +47,13 @@ Public Class BasePOSTools
                 value = NT.ResultValue
 
             End If
+            NT.Dispose()
         Else
             If A.ShowDialog = Microsoft.VisualBasic.MsgBoxResult.Ok Then
                 value = A.PosTextBox1.Text
             End If
         End If
+        A.Dispose()
 
     End Sub
 
@@ -90,13 +92,14 @@ Public Class BasePOSTools
 
             NT.Text = Title
             NT.KeyPad1.Text = TBOX.Text
-            ' CDec throws on empty or non-numeric text, so a numeric box must already hold a
-            ' parsable decimal before the pad opens.
-            NT.KeyPad1.Value = CDec(TBOX.Text)
+            ' CDec throws on empty or non-numeric text, so an empty box leaves the pad value
+            ' unset; any other text must be a parsable decimal before the pad opens.
+            If TBOX.Text <> "" Then NT.KeyPad1.Value = CDec(TBOX.Text)
 
             If NT.ShowDialog = Microsoft.VisualBasic.MsgBoxResult.Ok Then
                 value = NT.ResultValue
             End If
+            NT.Dispose()
         Else
             If A.ShowDialog = Microsoft.VisualBasic.MsgBoxResult.Ok Then
                 value = A.PosTextBox1.Text
@@ -145,7 +148,7 @@ Public Class BasePOSTools
             frm.Mode = SpecialEntryBlock.SpecialEntryMode.EditEntry
             frm.txtComment.Text = JEntry.Memo
             frm.AccountID = GetEntryAccountID(JEntry, True)
-            frm.txtCheckNum.Text = JEntry.Memo
+            frm.txtCheckNum.Text = JEntry.CheckID
             frm.cboayType.SelectedValue = GetEntryAccountID(JEntry, False)
             frm.txtPrice.Text = JEntry.Value
 
@@ -356,10 +359,10 @@ Public Class BasePOSTools
 
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                     JEntry.Memo = frm.txtComment.Text
-                    tx(0).AccountID = frm.AccountID
-                    tx(0).Credit = frm.Price
+                    JEntry.GetCreditTxns()(0).AccountID = frm.AccountID
+                    tx(0).Debit = frm.Price
 
-                    JEntry.GetCreditTxns()(0).Debit = frm.Price
+                    JEntry.GetCreditTxns()(0).Credit = frm.Price
                     JEntry.Save()
                 End If
 

@@ -372,7 +372,7 @@ Public Class ChartProvider
             ZCh.Dock = DockStyle.Fill
             pane.Title.Text = Me.Title
             pane.XAxis.Title.Text = TitleX
-            pane.YAxis.Title.Text = TitleX
+            pane.YAxis.Title.Text = TitleY
 
             Dim txtfont2 As FontSpec = New FontSpec("arial", 9.0F, System.Drawing.Color.Black, True, False, False)
             Dim NumFont As FontSpec = New FontSpec("arial", 8.0F, System.Drawing.Color.Black, False, False, False)
@@ -420,6 +420,7 @@ Public Class ChartProvider
 
             ' use our new function to put values above the bars
 
+            pane.GraphObjList.Clear()
             BarItem.CreateBarLabels(pane, False, "f0", "Arial", 8, System.Drawing.Color.Black, True, False, False)
 
             Dim I1 As Integer
@@ -428,7 +429,7 @@ Public Class ChartProvider
                     Dim text As TextObj = CType(pane.GraphObjList(I1), TextObj)
                     ' Label I1 is matched to item I1 by position in GraphObjList. This holds only
                     ' while that list contains nothing but the labels from CreateBarLabels, and
-                    ' this code clears only CurveList.
+                    ' this code clears that list before creating them.
                     If I1 < itList.Count Then
                         Dim D As Date
                         D = itList(I1).theValue3
@@ -461,7 +462,7 @@ Public Class ChartProvider
             ZCh.Dock = DockStyle.Fill
             pane.Title.Text = Me.Title
             pane.XAxis.Title.Text = TitleX
-            pane.YAxis.Title.Text = TitleX
+            pane.YAxis.Title.Text = TitleY
 
             Dim txtfont2 As FontSpec = New FontSpec("arial", 9.0F, System.Drawing.Color.Black, True, False, False)
             Dim NumFont As FontSpec = New FontSpec("arial", 8.0F, System.Drawing.Color.Black, False, False, False)
@@ -507,6 +508,7 @@ Public Class ChartProvider
 
             ' use our new function to put values above the bars
 
+            pane.GraphObjList.Clear()
             BarItem.CreateBarLabels(pane, False, "f0", "Arial", 8, System.Drawing.Color.Black, True, False, False)
 
             Dim I1 As Integer
@@ -560,8 +562,8 @@ Public Class ChartProvider
             Dim list As PointPairList = New PointPairList()
             Dim listTxt As PointPairList = New PointPairList()
             Dim i As Integer = 0
-            Dim LMax1 As Integer = 0
-            Dim LMin1 As Integer = 0
+            Dim LMax1 As Double = 0
+            Dim LMin1 As Double = 0
             For Each itm As Templates.ItemObject In Me.ItList
                 i += 1
                 ' x must convert with CDbl. The item name travels as the point's tag.
@@ -641,8 +643,8 @@ Public Class ChartProvider
             Dim list As PointPairList = New PointPairList()
             Dim listTxt As PointPairList = New PointPairList()
             Dim i As Integer = 0
-            Dim LMax1 As Integer = 0
-            Dim LMin1 As Integer = 0
+            Dim LMax1 As Double = 0
+            Dim LMin1 As Double = 0
             For Each row As System.Data.DataRow In Me.Table.Rows
                 i = i + 1
                 ' This column must convert to Double. A DateTime column fails the cast and ends in

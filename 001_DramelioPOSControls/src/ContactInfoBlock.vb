@@ -2,6 +2,7 @@ Public Class ContactInfoBlock
 #Region " Private Members "
 
     Private m_info As Dramelio.Common.AddressBook
+    Private m_rowHeights As New System.Collections.Generic.Dictionary(Of Integer, Single)
 
 #End Region
 
@@ -15,6 +16,8 @@ Public Class ContactInfoBlock
             m_info = value
             If value IsNot Nothing Then
                 ContactInfoItemBindingSource1.DataSource = value
+            Else
+                ContactInfoItemBindingSource1.DataSource = GetType(Dramelio.Common.AddressBook)
             End If
         End Set
     End Property
@@ -81,7 +84,7 @@ Public Class ContactInfoBlock
 
     ''' <summary>
     ''' Every field row is Absolute-sized, so a height of 0 collapses a hidden field's row and a
-    ''' shown field's row is set to 25.
+    ''' shown field's row is restored to its designed height.
     ''' </summary>
     Private Sub txtName_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.VisibleChanged, _
         txtAddress.VisibleChanged, txtZip.VisibleChanged, txtCity.VisibleChanged, txtState.VisibleChanged, txtNotes.VisibleChanged, _
@@ -92,8 +95,13 @@ Public Class ContactInfoBlock
 
         If index > -1 Then
             If CType(sender, Control).Visible Then
-                TableLayoutPanel1.RowStyles(index).Height = 25
+                If m_rowHeights.ContainsKey(index) Then
+                    TableLayoutPanel1.RowStyles(index).Height = m_rowHeights(index)
+                End If
             Else
+                If TableLayoutPanel1.RowStyles(index).Height > 0 Then
+                    m_rowHeights(index) = TableLayoutPanel1.RowStyles(index).Height
+                End If
                 TableLayoutPanel1.RowStyles(index).Height = 0
             End If
         End If

@@ -86,6 +86,7 @@ Partial Class ContactInfoLabelBlock
         '
         'txtPhone
         '
+        Me.txtPhone.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.ContactInfoItemBindingSource1, "Phone", True))
         Me.txtPhone.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtPhone.Location = New System.Drawing.Point(1, 26)
         Me.txtPhone.Margin = New System.Windows.Forms.Padding(1)

@@ -10,21 +10,26 @@ Public Class ContactInfoLabelBlock
         End Get
         Set(ByVal Value As AddressBook)
             m_info = Value
-            ' Nothing is stored, but it does not reach the binding source.
+            ' Nothing clears the binding source, keeping its item type so the bindings stay valid.
             If Not Value Is Nothing Then
                 Me.ContactInfoItemBindingSource1.DataSource = Value
+            Else
+                Me.ContactInfoItemBindingSource1.DataSource = GetType(AddressBook)
             End If
         End Set
     End Property
 
+    Private m_showFax As Boolean = True
+
     <System.ComponentModel.DefaultValue(True)> _
     Public Property ShowFax() As Boolean
         Get
-            ' Visible reads False while this control or any parent is hidden, so this can return
-            ' False after being set to True.
-            Return Me.txtFax.Visible
+            ' The stored value is returned, since Visible reads False while this control or any
+            ' parent is hidden.
+            Return m_showFax
         End Get
         Set(ByVal Value As Boolean)
+            m_showFax = Value
             Me.txtFax.Visible = Value
         End Set
     End Property

@@ -82,6 +82,7 @@ Public Class EmployeeComissionBLK
             EmpComission.Delete()
         Catch ex As Exception
             UI.Forms.GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+            Cancel = True
         End Try
     End Sub
 
@@ -110,7 +111,7 @@ Public Class EmployeeComissionBLK
     End Sub
 
     Private Sub EmployeeComissionBindingSource_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.BindingManagerDataErrorEventArgs) Handles EmployeeComissionBindingSource.DataError
-        Stop
+        UI.Forms.GAMsgBox.ShowMsgbox(e.Exception.Message, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub SaveMe()
@@ -168,7 +169,7 @@ Public Class EmployeeComissionBLK
 
         Try
             SaveMe()
-            Me.ParentForm.Dispose()
+            EmpComission = New Model.Employees.Commissions.EmployeeComission
         Catch ex As Exception
             UI.Forms.GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
             Cancel = True

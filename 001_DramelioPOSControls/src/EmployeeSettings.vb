@@ -20,6 +20,9 @@ Public Class EmployeeSettings
             Cancel = True
             Exit Sub
         End If
+        Dim oldCode = CurrentUser.Code
+        Dim oldUserName = CurrentUser.UserName
+        Dim oldPassword = CurrentUser.Password
         Try
             CurrentUser.Code = Val(txtNewCode.Text)
             CurrentUser.UserName = txtUserName.Text
@@ -39,7 +42,11 @@ Public Class EmployeeSettings
             CurrentUser.Save()
             CommonPOSTools.RaiseLoggOffTimerChanged(Me, True)
         Catch ex As Exception
+            CurrentUser.Code = oldCode
+            CurrentUser.UserName = oldUserName
+            CurrentUser.Password = oldPassword
             GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+            ParentForm.DialogResult = Windows.Forms.DialogResult.None
             Cancel = True
         End Try
 

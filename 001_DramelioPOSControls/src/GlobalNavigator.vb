@@ -153,6 +153,7 @@ Partial Public Class GlobalNavigator
         sc = GetEStr(NavSelType.TaskList)
         Dim nd As TreeNode = tvNav.Nodes.Add(sc, "Task List", sc, sc)
 
+        If EmpEmployees Then
         sc = GetEStr(NavSelType.EmployeesNavCenter)
         nd = tvNav.Nodes.Add(sc, "Employees", sc, sc)
         sc = GetEStr(NavSelType.Employees)
@@ -168,6 +169,7 @@ Partial Public Class GlobalNavigator
         sc = GetEStr(NavSelType.EmployeeEdit)
         nd.Nodes.Add(sc, "Employee List", sc, sc)
         nd.Expand()
+        End If
 
         sc = GetEStr(NavSelType.InventoryNavCenter)
         nd = tvNav.Nodes.Add(sc, "Inventory", sc, sc)
@@ -363,9 +365,9 @@ Partial Public Class GlobalNavigator
         Try
             If nd Is Nothing Then Exit Sub
             If Val(nd.Name) > 0 Then
-                ' Repeats are detected by display text, not key. Nodes with the same text, such as
-                ' the two "Summary" entries, therefore count as one selection.
-                If m_SelText = nd.Text Then
+                ' Repeats are detected by display text and key together, so nodes with the same
+                ' text, such as the two "Summary" entries, still count as separate selections.
+                If m_SelText = nd.Text AndAlso CInt(Val(nd.Name)) = CInt(m_SelectedType) Then
                     Exit Sub
                 End If
                 m_SelText = nd.Text
@@ -555,8 +557,10 @@ Partial Public Class GlobalNavigator
                         v = CInt(v / 6)
                         If v = 0 Then v = 1
                         If v < 0 Then v = v * -1
+                        Dim before As Integer = sp.SplitterDistance
                         sp.SplitterDistance += v
                         sp.Panel2.Refresh()
+                        If sp.SplitterDistance <= before Then Exit While
                     End While
                 End If
             Catch ex As Exception

@@ -29,8 +29,11 @@ Public Class LightDataGrid
             ' swallowed and nothing moves.
             frstSelectedIndx = CurrentRow.Index
             If frstSelectedIndx = RowCount - 1 Then Return
-            ' Moving the current cell to column 0 of the next row makes that row current.
-            CurrentCell = Rows(frstSelectedIndx + 1).Cells(0)
+            ' Moving the current cell to the first visible column of the next visible row makes that row current.
+            Dim nextIndx As Integer = Rows.GetNextRow(frstSelectedIndx, DataGridViewElementStates.Visible)
+            Dim firstCol As DataGridViewColumn = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+            If nextIndx = -1 OrElse firstCol Is Nothing Then Return
+            CurrentCell = Rows(nextIndx).Cells(firstCol.Index)
         Catch ex As Exception
 
         End Try

@@ -86,6 +86,7 @@ Public Class MDISwitcherPanel
     Dim btn As POSRadioButton = DirectCast(sender, POSRadioButton)
     Dim ColorBorder As Color = Color.FromArgb(178, 211, 255)
     Dim ColorBack As Color = Color.FromArgb(221, 236, 255)
+    Dim oldFont As Font = btn.Font
     If btn.Checked = True Then
       btn.Font = New Font(btn.Font, FontStyle.Bold)
       btn.FadeApperance.BorderColor = basePOSPreferences.DefaultLighterBackColor
@@ -102,6 +103,8 @@ Public Class MDISwitcherPanel
       btn.FadeApperance.UsePathPainting = False
 
     End If
+    ' The previous font is released unless it is the shared default or the parent's font.
+    If oldFont IsNot Control.DefaultFont AndAlso (btn.Parent Is Nothing OrElse oldFont IsNot btn.Parent.Font) Then oldFont.Dispose()
     ' The hover border matches the normal border, so hovering doesn't change the outline.
     btn.FadeApperance.BorderMouseOverColor = btn.FadeApperance.BorderColor
     btn.Refresh()

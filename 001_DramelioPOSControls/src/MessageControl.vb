@@ -103,7 +103,7 @@ Public Class MessageControl
                 str &= ">> Date :" & o.MessageDate.ToShortDateString & " " & o.MessageDate.ToShortTimeString & vbCrLf
                 str &= ">> From :" & o.FromEmployee & vbCrLf
                 str &= "------------------------------------------------------------------------" & vbCrLf
-                str &= ">> " & o.MessageContent.Replace(vbCrLf, ">>" & vbCrLf)
+                str &= ">> " & o.MessageContent.Replace(vbCrLf, vbCrLf & ">> ")
                 m.txtMessage.Text = str
                 m.txtMessage.SelectionStart = 0
                 m.txtMessage.SelectionLength = 0
@@ -201,14 +201,14 @@ Public Class MessageControl
         ' CurrentSel can match no box, and then nothing is removed.
         If txt Is Nothing Or list Is Nothing Then Exit Sub
         Dim Pos As Integer = txt.SelectionStart
-        ' Each piece after the split is one entry without its "<". Running lengths find the entry
-        ' at the caret. Example: "<5>; <12>; " with caret 6 gives pieces of 4 and 5, sums 4 and 9,
-        ' so index 1 (12) is removed.
+        ' Each piece after the split is one entry without its "<". Running lengths, counting each
+        ' "<", find the entry at the caret. Example: "<5>; <12>; " with caret 6 gives pieces of 4
+        ' and 5, sums 5 and 10, so index 1 (12) is removed.
         Dim a() As String = txt.Text.Split(New Char() {"<"c}, StringSplitOptions.RemoveEmptyEntries)
         Dim IDX As Integer = -1
         Dim ccofs As Integer
         For i As Integer = 0 To a.Length - 1
-            ccofs += a(i).Length
+            ccofs += a(i).Length + 1
             If ccofs >= Pos Then IDX = i : Exit For
         Next
         If IDX > -1 Then

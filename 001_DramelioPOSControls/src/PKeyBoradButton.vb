@@ -81,13 +81,14 @@ Public Class PKeyBoradButton
         ' Numeric labels use a separate number pad. The shared form is prepared but not shown on
         ' this path.
         If TBOX.Numeric Then
-            Dim frm As New frmNumEntry
+            Using frm As New frmNumEntry
             frm.Text = Title
             frm.KeyPad1.Text = TBOX.Text
             frm.KeyPad1.Value = TBOX.Text
             If frm.ShowDialog() = MsgBoxResult.Ok Then
                 Return frm.ResultValue
             End If
+            End Using
         Else
             If frmKey.ShowDialog() = MsgBoxResult.Ok Then
                 Return frmKey.PosTextBox1.Text
@@ -98,23 +99,25 @@ Public Class PKeyBoradButton
 
     Public Shared Function GetKeyboardValue(ByVal Title As String, ByVal LBOX As Dramelio.POS.UI.POSLabel) As String
         ' Unlike the gLabel overload, this one builds a new form on every call.
-        Dim frm As New frmKeyboardEntry
+        Using frm As New frmKeyboardEntry
         frm.PosTextBox1.Text = LBOX.Text
         frm.PosTextBox1.PasswordChar = CType(LBOX, Dramelio.Controls.gLabel).Parameters.PasswordChar
         frm.PosTextBox1.Numeric = CType(LBOX, Dramelio.Controls.gLabel).Numeric
         frm.PosLabel1.Text = Title
         If CType(LBOX, Dramelio.Controls.gLabel).Numeric Then
-            Dim frm2 As New frmNumEntry
+            Using frm2 As New frmNumEntry
             frm2.Text = Title
             frm2.KeyPad1.Text = LBOX.Text
             If frm2.ShowDialog() = MsgBoxResult.Ok Then
                 Return frm2.ResultValue
             End If
+            End Using
         Else
             If frm.ShowDialog() = MsgBoxResult.Ok Then
                 Return frm.PosTextBox1.Text
             End If
         End If
+        End Using
         Return KeyBoardNoValue
     End Function
 

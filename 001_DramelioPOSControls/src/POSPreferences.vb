@@ -30,7 +30,7 @@ Public Class POSPreferences
     Public Shared Sub UpdateProgress(Max As Integer, Value As Decimal, text As String)
         ' Errors are swallowed so that a progress update can never stop the caller's work.
         Try
-            If Progress Is Nothing OrElse (Progress.IsDisposed) Then
+            If POSPreferences.m_Prog Is Nothing OrElse (POSPreferences.m_Prog.IsDisposed) Then
                 POSPreferences.ShowProgress(text)
             End If
             ' A Max of -1 keeps the current maximum.
@@ -156,7 +156,7 @@ Public Class POSPreferences
     Private Shared Sub ShowThisDialogForm()
         Try
             If Progress.InvokeRequired Then
-                Dim d As New frmProgress.AsyncDelg(AddressOf POSPreferences.ShowThisForm)
+                Dim d As New frmProgress.AsyncDelg(AddressOf POSPreferences.ShowThisDialogForm)
                 Progress.Invoke(d)
 
             Else

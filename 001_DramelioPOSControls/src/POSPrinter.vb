@@ -181,7 +181,7 @@ Public Class POSPrinter
             Str &= Text
             ' The loop runs from 0 to ExtrFeedLines inclusive, so a value of 3 feeds 4 blank
             ' lines.
-            For i As Integer = 0 To thisMachineSettings.RecieptStation.ExtrFeedLines
+            For i As Integer = 0 To Stat.ExtrFeedLines
                 Str &= vbNewLine
             Next
             Str &= Footer & vbNewLine
@@ -261,9 +261,10 @@ Public Class POSPrinter
                 Str &= " " & FormatDecimal(item.Amount, ColumnSetup(3), "")
                 Str &= vbNewLine
                 For Each child As Dramelio.Order.OrderItems.CaseItem In item.Children
-                    ' A child without its own CheckPrint attribute keeps the value left in
-                    ' isVisible, so it prints whenever its parent printed. A child that is visible
+                    ' A child without its own CheckPrint attribute follows its parent, so it
+                    ' prints whenever its parent printed. A child that is visible
                     ' and has an extended price of zero or less is still left off.
+                    isVisible = True
                     If Not child.LineLineItem.Attributes("CheckPrint") Is Nothing Then
                         isVisible = child.LineLineItem.Attributes("CheckPrint").Value
                     End If
@@ -375,7 +376,7 @@ Public Class POSPrinter
             End If
 
 
-            For i As Integer = 0 To thisMachineSettings.RecieptStation.ExtrFeedLines
+            For i As Integer = 0 To Stat.ExtrFeedLines
                 Str &= vbNewLine
             Next
             Str &= Stat.ResetFontCodeList.GetCodes
@@ -390,22 +391,23 @@ Public Class POSPrinter
     End Sub
 
     ''' <summary>
-    ''' Val parses the text, and "{0:00}" pads it to at least two digits. Leading zero digits then
+    ''' Val parses the text, and "{0:00.##;-0.##}" pads a positive value to at least two digits,
+    ''' keeping a minus sign and up to two decimals. Leading zero digits then
     ''' become spaces and the result is right-padded to the given length. For example, "3" gives
     ''' "03", then " 3", then " 3 " at length 3. Zero gives only spaces, and a result longer than
     ''' length is not trimmed.
     ''' </summary>
     Private Shared Function FormatNum(ByVal str As String, ByVal length As Integer) As String
         Dim ns As String = ""
-        ns = String.Format("{0:00}", Val(str))
+        ns = String.Format("{0:00.##;-0.##}", Val(str))
         FormatNum = ""
         Dim leading As Boolean = True
         For i As Integer = 0 To ns.Length - 1
-            If leading AndAlso Val(ns(i)) = 0 Then
+            If leading AndAlso ns(i) = "0"c Then
                 FormatNum &= " "
             Else
                 leading = False
-                FormatNum &= Val(ns(i)).ToString
+                FormatNum &= ns(i)
             End If
         Next
         If FormatNum.Length < length Then
@@ -433,7 +435,7 @@ Public Class POSPrinter
             ' An empty list still prints the title, both rules and the feed lines.
             Str &= FillString("=", stat.LineWidth) & vbNewLine
 
-            ' Unlike the report and the check, this uses the given station's own ExtrFeedLines and
+            ' Like the report and the check, this uses the given station's own ExtrFeedLines and
             ' feeds ExtrFeedLines + 1 lines.
             For i As Integer = 0 To stat.ExtrFeedLines
                 Str &= vbNewLine

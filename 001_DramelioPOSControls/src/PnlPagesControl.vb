@@ -37,7 +37,7 @@ Public Class PnlPagesControl
         Set(ByVal value As Integer)
             ' An index outside Controls throws before the stored index changes.
             SelectedPanel = Controls.Item(value)
-            m_SelectedIndex = value
+            m_SelectedIndex = Controls.IndexOf(SelectedPanel)
         End Set
     End Property
 
@@ -50,14 +50,13 @@ Public Class PnlPagesControl
             Return
         End If
         SelectedPanel.Size = Size
-        ' BringToFront below moves the panel to index 0 of Controls, so this index is its position
-        ' before that move.
-        m_SelectedIndex = Controls.IndexOf(SelectedPanel)
         For Each p As Control In Controls
             If p IsNot SelectedPanel Then p.Visible = False
             If p.Dock <> DockStyle.Fill Then p.Dock = DockStyle.Fill
         Next
         SelectedPanel.BringToFront()
+        ' BringToFront moves the panel to index 0 of Controls, so the index is read after that move.
+        m_SelectedIndex = Controls.IndexOf(SelectedPanel)
         SelectedPanel.Visible = True
 
         RaiseEvent SelectedIndexChanged(Me, New EventArgs)

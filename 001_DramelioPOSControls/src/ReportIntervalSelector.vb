@@ -41,22 +41,21 @@ Public Class ReportIntervalSelector
             Try
                 busy = True
 
+                ' Checking an item raises its CheckedChanged handler, which updates the button text
+                ' and unchecks the others. This happens only if the item was not already checked.
+                Select Case value
+                    Case ReporterOptionsV2.OptionType.Today
+                        Me.TSMToday.Checked = True
+                    Case ReporterOptionsV2.OptionType.Interval
+                        Me.TSMInterval.Checked = True
+                    Case ReporterOptionsV2.OptionType.Archive
+                        Me.TSMArchive.Checked = True
+                End Select
             Catch ex As Exception
                 Throw ex
             Finally
                 busy = False
             End Try
-
-            ' Checking an item raises its CheckedChanged handler, which updates the button text
-            ' and unchecks the others. This happens only if the item was not already checked.
-            Select Case value
-                Case ReporterOptionsV2.OptionType.Today
-                    Me.TSMToday.Checked = True
-                Case ReporterOptionsV2.OptionType.Interval
-                    Me.TSMInterval.Checked = True
-                Case ReporterOptionsV2.OptionType.Archive
-                    Me.TSMArchive.Checked = True
-            End Select
 
         End Set
     End Property
@@ -72,11 +71,9 @@ Public Class ReportIntervalSelector
         ' Sender is late-bound. Unchecking also fires this handler, so the Checked test stops the
         ' loop below from re-entering it.
         If sender.checked AndAlso Not sender.tag Is Nothing Then
-            If busy Then Exit Sub
-
             ' Implicit string-to-enum conversion of the Tag.
             m_Type = sender.tag
-            RaiseEvent SelectionChanged(sender, e, m_Type)
+            If Not busy Then RaiseEvent SelectionChanged(sender, e, m_Type)
 
             Me.btnShowReport.Text = sender.text
             ' Keeps at most one item checked. The TypeOf test skips the separators.

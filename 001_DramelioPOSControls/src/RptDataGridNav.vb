@@ -64,9 +64,9 @@ Public Class RptDataGridNav
     Private Sub lblPages_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblPages.Click
         Dim frm As New UI.Forms.frmNumEntry
         frm.KeyPad1.Format = Global.Dramelio.Controls.StringFormatType.NoDigit
-        frm.KeyPad1.Value = DataGrid.PageIndex
+        frm.KeyPad1.Value = DataGrid.PageIndex + 1
         frm.Text = "Enter page #"
-        frm.KeyPad1.Value = DataGrid.PageIndex
+        frm.KeyPad1.Value = DataGrid.PageIndex + 1
         If frm.ShowDialog() = MsgBoxResult.Ok Then
             Dim no = CInt(frm.ResultValue)
             ' The keypad value is 1-based. Zero, negative values or anything past PageCount + 1
@@ -75,6 +75,7 @@ Public Class RptDataGridNav
                 DataGrid.PageIndex = no - 1
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Public Sub New()
@@ -107,5 +108,6 @@ Public Class RptDataGridNav
             ' Val yields 0 when the text has no leading number.
             DataGrid.PageSize = CInt(Val(frm.ResultValue))
         End If
+        frm.Dispose()
     End Sub
 End Class

@@ -87,7 +87,7 @@ Public Class SalesReportChart
                          & "(Txns.DocumentType = " & GADocumentType.CreditMemo _
                          & "  or Txns.DocumentType=" & GADocumentType.Invoice _
                          & "  or CheckID Is Not Null) And credit > 0" _
-                         & "  And Arcs.BusinessDate Between @StartDate and @EndDate  "
+                         & If(hasDates, "  And Arcs.BusinessDate Between @StartDate and @EndDate  ", "  ")
 
         Sql &= " Group By  SubString( CONVERT(char(8), Arcs.BusinessDate, 112) ,0,7)+'02'  ) d"
 
@@ -203,7 +203,7 @@ Public Class SalesReportChart
            & " Inner Join Cases Cas On Cas.ID = CE.CaseID  " _
            & SQLS.Sqls.GetOIDRule("Cas.ID") _
            & " where ItemType =13 and" _
-           & " OpenDate Between @StartDate And @EndDate  " _
+           & If(hasDates, " OpenDate Between @StartDate And @EndDate  ", " 1=1 ") _
            & " Group By " _
            & GetGroupByDateSQL() & " ) dtTable "
             Case DateFrequentlyType.Weekly
@@ -216,7 +216,7 @@ Public Class SalesReportChart
                           & " Inner Join Cases Cas On Cas.ID = CE.CaseID  " _
                           & SQLS.Sqls.GetOIDRule("Cas.ID") _
                           & "  where ItemType =13 and" _
-                          & " OpenDate Between @StartDate And @EndDate  " _
+                          & If(hasDates, " OpenDate Between @StartDate And @EndDate  ", " 1=1 ") _
                           & " Group By " _
                           & GetGroupByDateSQL() & " ) dtTable "
             Case Else
@@ -230,7 +230,7 @@ Public Class SalesReportChart
                                  & " Inner Join Cases Cas On Cas.ID = CE.CaseID  " _
                                  & SQLS.Sqls.GetOIDRule("Cas.ID") _
                                  & " where ItemType =13 and" _
-                                 & " OpenDate Between @StartDate And @EndDate  " _
+                                 & If(hasDates, " OpenDate Between @StartDate And @EndDate  ", " 1=1 ") _
                                  & " Group By " _
                                  & GetGroupByDateSQL() & " ) dtTable "
         End Select
@@ -392,9 +392,9 @@ Public Class SalesReportChart
 
                         dObj = Me.SalesList(i).theValue3
                         sTxt.Text = sTxt.Text & " "
-                    ElseIf i < Me.ExpenseList.Count Then
+                    ElseIf i < Me.SalesList.Count + Me.ExpenseList.Count Then
 
-                        dObj = Me.ExpenseList(i).theValue3
+                        dObj = Me.ExpenseList(i - Me.SalesList.Count).theValue3
                     Else
                         GoTo NxtItem
                     End If

@@ -169,9 +169,9 @@ Partial Public Class ScrollPanel
         Else
             moveDelta = ButtonSize.Width
         End If
-        Dim newLeft As Integer = Left - moveDelta
+        Dim newLeft As Integer = Left + moveDelta
 
-        If newLeft < MaxLeft Then
+        If newLeft > 0 Then
 
             newLeft = 0
         End If
@@ -467,7 +467,12 @@ Partial Public Class ScrollPanel
     End Sub
     Private Sub ScrollPanel_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded
         Dim co As Control = e.Control
-        ValidateCtl(co)
+        Try
+            ValidateCtl(co)
+        Catch ex As Exception
+            Controls.Remove(co)
+            Throw
+        End Try
         ' Removing first keeps a control that is added again from being subscribed twice.
         ' Children share the panel's mouse handlers, so a drag that starts on a child also
         ' scrolls the panel.

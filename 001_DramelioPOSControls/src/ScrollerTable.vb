@@ -132,7 +132,7 @@ Public Class ScrollerTable
     End Property
 
     ''' <summary>
-    ''' Vertical gives the rows needed for the items, rounded by CInt, but never fewer than
+    ''' Vertical gives the rows needed for the items, rounded up, but never fewer than
     ''' RowsCount. Horizontal always uses RowsCount.
     ''' </summary>
     Private ReadOnly Property [ActualRowCount]() As Integer
@@ -140,7 +140,7 @@ Public Class ScrollerTable
             Dim R As Integer = Me.RowHeight
             If Me.IsVertical Then
                 Dim cnt As Integer = Me.iControls.Count
-                R = CInt(cnt / Me.ColumnCount)
+                R = CInt(Math.Ceiling(CDec(cnt / Me.ColumnCount)))
                 If Me.RowsCount < R Then
                     Return R
                 Else
@@ -269,6 +269,7 @@ Public Class ScrollerTable
 
                     Me.tblCats.Dock = DockStyle.Fill
                     If Me.ColumnCount <> Me.tblCats.ColumnStyles.Count Then
+                        Me.tblCats.ColumnStyles.Clear()
                         Dim colcntr As Integer
                         For colcntr = 0 To Me.ColumnCount - 1
                             Me.tblCats.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, (100 / Me.ColumnCount)))
@@ -498,7 +499,7 @@ Public Class ScrollerTable
                             If Not iCtrlFader.FadeApperance.BackColor = Color.Black Then iCtrlFader.FadeApperance.BackColor = Color.Black
                             If Not iCtrlFader.FadeApperance.BackColorDark = Color.Black Then iCtrlFader.FadeApperance.BackColorDark = Color.Black
                         Else
-                            If Not col.BackColor = iCntr.TempColor1 Then col.BackColor = iCntr.TempColor1
+                            If Not col.BackColor = Color.Black Then col.BackColor = Color.Black
                         End If
                     End If
                 Catch ex As Exception
@@ -1148,6 +1149,7 @@ Public Class ScrollerTable
         Set(ByVal Value As Boolean)
             If Me.m_IsVertical = Value Then Exit Property
             Me.m_IsVertical = Value
+            Me.isDirty = True
             Me.BuildInterface(Me.iControls.Count)
 
             If Value Then
@@ -1285,7 +1287,7 @@ Public Class ScrollerTable
 
 #Region "Move Buttons / Mouse"
 
-    Private Sub tblCatsControls_MouseWheal(ByVal sender As System.EventArgs, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tblCats.MouseWheel
+    Private Sub tblCatsControls_MouseWheal(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tblCats.MouseWheel
         Me.DoMove()
     End Sub
 

@@ -279,7 +279,7 @@ Partial Public Class SelectorBLK
         For Each ctl As Control In Me.Controls
             ' Only the first control tagged -1 is removed. Exit For also stops the enumeration
             ' right after the collection is changed.
-            If ctl.Tag = -1 Then Me.Controls.Remove(ctl) : Exit For
+            If ctl.Tag = -1 AndAlso ctl IsNot m_AllButton Then Me.Controls.Remove(ctl) : Exit For
         Next
     End Sub
     Private ht As Integer = 40
@@ -318,6 +318,10 @@ Partial Public Class SelectorBLK
             waitLoading = True
             ' Clearing also removes the All and Add New buttons, which is why both are added back
             ' after the Select Case.
+            For i As Integer = Me.Controls.Count - 1 To 0 Step -1
+                Dim oldBtn As Control = Me.Controls(i)
+                If oldBtn IsNot m_AllButton Then oldBtn.Dispose()
+            Next
             Me.Controls.Clear()
             Select Case Type
                 Case SelectionListType.EmployeeState
@@ -594,7 +598,8 @@ Partial Public Class SelectorBLK
 
         Me.Dock = DockStyle.Fill
 
-        ' This handler is added on every ShowInform call and is never removed here.
+        ' This handler is detached before it is attached, so it runs once per click.
+        RemoveHandler ItemClick, AddressOf Form_Done
         AddHandler ItemClick, AddressOf Form_Done
         If Modal Then
             ' When shown non-modally, ret is never assigned and DialogResult.None is returned.

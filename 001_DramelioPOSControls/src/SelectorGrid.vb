@@ -114,7 +114,6 @@ Public Class SelectorGrid
                 Else
                     col.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
                 End If
-                col.AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
                 dg.Columns.Add(col)
             Next
         End If

@@ -70,8 +70,8 @@ Public Class SelectorV2
             If m_AllButton Is Nothing Then
                 m_AllButton = New Dramelio.POS.UI.POSRadioButton
                 m_AllButton.Text = "All"
-                ' Tagged -1, the same tag as the Add New button. RemoveAdminControl removes the
-                ' first control tagged -1.
+                ' Tagged -1, the same tag as the Add New button. RemoveAdminControl skips it and
+                ' removes the first other control tagged -1.
                 m_AllButton.Tag = -1
                 m_AllButton.FadeApperance.ColorStyle = 3
                 m_AllButton.FadeApperance.ColorStyle = 0
@@ -304,7 +304,7 @@ Public Class SelectorV2
 
     Private Sub RemoveAdminControl()
         For Each cntrl As Control In Me.Controls
-            If cntrl.Tag = -1 Then
+            If cntrl.Tag = -1 AndAlso cntrl IsNot m_AllButton Then
                 ' Exits right after removing, because the For Each cannot continue over a
                 ' collection it has just changed.
                 Me.Controls.Remove(cntrl)
@@ -329,6 +329,7 @@ Public Class SelectorV2
             ht = value
             ' Resizes every existing button, including All and Add New, not only ones added later.
             For Each c As Control In Me.Controls
+                c.MinimumSize = New Size(0, value)
                 c.Height = value
             Next
 
@@ -342,7 +343,14 @@ Public Class SelectorV2
         Try
             waitLoading = True
             ' Also removes the All and Add New buttons. Both are re-added after the list is built.
+            Dim oldControls As New List(Of Control)
+            For Each oc As Control In Me.Controls
+                If oc IsNot m_AllButton Then oldControls.Add(oc)
+            Next
             Me.Controls.Clear()
+            For Each oc As Control In oldControls
+                oc.Dispose()
+            Next
             Select Case CType(Type, Integer)
 
                 Case SelectionListType.Employee
@@ -683,6 +691,7 @@ Public Class SelectorV2
 
         Me.Dock = DockStyle.Fill
         ' Closes the form on the first item click.
+        RemoveHandler ItemClick, AddressOf Form_Done
         AddHandler ItemClick, AddressOf Form_Done
 
         If Modal Then

@@ -54,9 +54,7 @@ Public Class SelectorV2Block
         End Get
         Set(ByVal value As Boolean)
             m_ShowArrows = value
-            If value = True Then
-                tblFunctions.Visible = value
-            End If
+            tblFunctions.Visible = value
         End Set
     End Property
 

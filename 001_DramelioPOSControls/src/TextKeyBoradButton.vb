@@ -48,7 +48,7 @@ Public Class TextKeyBoradButton
     Shared CachedForm As New Dramelio.POS.UI.Forms.frmKeyboardEntry
 
     Private Sub TextKeyBoradButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
-        Dim NewValue As String = GetKeyboardValue(m_KeyboardFormTitle, TextBox)
+        Dim NewValue As String = If(m_TextBox Is Nothing AndAlso m_LabelBox IsNot Nothing, GetKeyboardValue(m_KeyboardFormTitle, m_LabelBox), GetKeyboardValue(m_KeyboardFormTitle, TextBox))
 
         If (NewValue <> KeyBoardNoValue) Then
 
@@ -83,7 +83,7 @@ Public Class TextKeyBoradButton
 
         If TBOX.Numeric Then
             '|->Open Numerik Stuff
-            Dim dlg As New Dramelio.POS.UI.Forms.frmNumEntry
+            Using dlg As New Dramelio.POS.UI.Forms.frmNumEntry
 
             With dlg
                 .Text = Title
@@ -98,6 +98,7 @@ Public Class TextKeyBoradButton
                     Return CStr(dlg.ResultValue)
                 End If
             End With
+            End Using
             '->|
         Else
             '|->Open Keyboard
@@ -115,7 +116,7 @@ Public Class TextKeyBoradButton
 
         ' A new local form that hides the shared one. Label entry never touches the shared
         ' form's state.
-        Dim CachedForm As New Dramelio.POS.UI.Forms.frmKeyboardEntry
+        Using CachedForm As New Dramelio.POS.UI.Forms.frmKeyboardEntry
         CachedForm.PosTextBox1.Text = LBOX.Text
         CachedForm.PosTextBox1.PasswordChar = CChar(LBOX.Parameters.PasswordChar)
         CachedForm.PosTextBox1.Numeric = LBOX.Numeric
@@ -123,7 +124,7 @@ Public Class TextKeyBoradButton
 
         If LBOX.Numeric Then
             '|->Open Numerik Stuff
-            Dim dlg As New Dramelio.POS.UI.Forms.frmNumEntry
+            Using dlg As New Dramelio.POS.UI.Forms.frmNumEntry
 
             With dlg
                 .Text = Title
@@ -133,6 +134,7 @@ Public Class TextKeyBoradButton
                     Return CStr(dlg.ResultValue)
                 End If
             End With
+            End Using
             '->|
         Else
             '|->Open Keyboard
@@ -143,6 +145,7 @@ Public Class TextKeyBoradButton
 
 
         End If
+        End Using
         Return KeyBoardNoValue
 
     End Function

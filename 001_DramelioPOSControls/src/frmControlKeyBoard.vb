@@ -202,10 +202,11 @@ Public Class frmControlKeyBoard
             DisableControls()
             RaiseEvent SaveNew(sender, CancelClosing)
         Catch ex As Exception
-
+            UI.Forms.GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+            CancelClosing = True
         Finally
             EnableControls()
-            CloseNow()
+            If Not CancelClosing Then CloseNow()
 
         End Try
     End Sub
@@ -220,10 +221,12 @@ Public Class frmControlKeyBoard
                 DisableControls()
                 RaiseEvent DeleteItem(sender, CancelClosing)
             Catch ex As Exception
+                UI.Forms.GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+                CancelClosing = True
             Finally
 
                 EnableControls()
-                CloseNow()
+                If Not CancelClosing Then CloseNow()
             End Try
 
         End If

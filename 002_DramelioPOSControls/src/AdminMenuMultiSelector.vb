@@ -62,7 +62,7 @@ Public Property ShowUOM() As Boolean
         Get
             Dim items As New ArrayList
             For Each c As Category In cboCategory.CheckedItems
-                items.Add(c.CategoryID)
+                If c IsNot cboCategory.Items(0) Then items.Add(c.CategoryID)
             Next
             ' With nothing ticked this returns an empty Integer array.
             Return items.ToArray(GetType(Integer))

@@ -112,7 +112,7 @@ Partial Public Class BaseTableLayout
     Private Sub CheckEmpCanViewOtherChecks()
         m_IsEmployeeCanViewOtherChecks = False
         If Not Dramelio.Common.Services.CurrentUser.IsAuthorized(Dramelio.ActionType.ViewEmployeeOrder, GetType(Dramelio.Order.CaseEmployee).Name) Then
-            If mJob.CreatorID <> Dramelio.Common.Services.CurrentUser.ID Then
+            If mJob IsNot Nothing AndAlso mJob.CreatorID <> Dramelio.Common.Services.CurrentUser.ID Then
                 For Each emp As Dramelio.Order.CaseEmployee In mJob.Employees
                     If emp.UserID = Dramelio.Common.Services.CurrentUser.ID Then
                         m_IsEmployeeCanViewOtherChecks = True
@@ -137,7 +137,7 @@ Partial Public Class BaseTableLayout
         m_IsEmployeeCanChangeOtherChecks = False
         Dim emp As Dramelio.Model.Employees.Employee = Dramelio.Common.Services.CurrentUser
         If Not emp.IsAuthorized(Dramelio.ActionType.ChangeEmployeeOrder, GetType(Dramelio.Order.CaseEmployee).Name) Then
-            If mJob.CreatorID <> emp.ID Then
+            If mJob IsNot Nothing AndAlso mJob.CreatorID <> emp.ID Then
                 For Each emp2 As Dramelio.Order.CaseEmployee In mJob.Employees
                     If emp2.UserID = emp.ID Then
                         m_IsEmployeeCanChangeOtherChecks = True
@@ -179,11 +179,12 @@ Partial Public Class BaseTableLayout
             Return mJob
         End Get
         Set(ByVal value As Dramelio.POS.Tables.POSOrder)
+            Dim prevJob As Dramelio.POS.Tables.POSOrder = mJob
             Try
                 SuspendLayout()
                 mJob = value
-                ' mJob is already assigned when this check runs. A denied job therefore stays
-                ' in mJob while the exception propagates, and Finally still resumes layout.
+                ' mJob is already assigned when this check runs. A denied job is replaced by
+                ' the previous one before the exception propagates, and Finally still resumes layout.
                 CheckEmpCanViewOtherChecks()
                 ' A check waiting for a card signature shows the signature block over the
                 ' whole control. Items, menus and navigator are disabled until a job with
@@ -207,6 +208,9 @@ Partial Public Class BaseTableLayout
 
                 RaiseEvent TableChanged(Me, value)
             Catch ex As Exception
+                If Not m_IsEmployeeCanViewOtherChecks Then
+                    mJob = prevJob
+                End If
                 Throw
             Finally
                 ResumeLayout()
@@ -635,6 +639,7 @@ Partial Public Class BaseTableLayout
         Else
             TempCS = New Dramelio.Order.OrderItems.CaseItemCollection(Nothing)
             TempCS.Add(SpecificItem.Clone)
+            TempCS(TempCS.Count - 1).Status = Dramelio.Common.ObjectStatus.Active
             [this].SendTempItems(True, False)
             ' The item is marked Active only after its clone has been sent.
             SpecificItem.Status = Dramelio.Common.ObjectStatus.Active
@@ -787,6 +792,7 @@ Partial Public Class BaseTableLayout
 
                 Dim indx As Integer = [this].ItemsBLK.SelectedIndex
                 [this].ItemsBLK.CurrentItems.RemoveAt([this].ItemsBLK.SelectedIndex)
+                [this].RefreshTotals()
                 ' If the removed row was the last one and rows remain, the selection moves
                 ' down. For example, removing index 2 of 3 leaves Count 2 = indx. Whenever
                 ' rows remain the method exits here, so the code below runs only when the list

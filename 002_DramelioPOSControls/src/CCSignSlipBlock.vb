@@ -157,6 +157,7 @@ Public Class CCSignSlipBlock
                 ' Payments are reloaded and the index reset to the first one each time the panel
                 ' is shown.
                 pmts = ParentHolder.CurrentJob.AppliedPayments.GetCCAdjustablePMTs
+                CurrentPMT = Nothing
                 KPSign.Dock = DockStyle.None
                 ' Centres the undocked keypad, e.g. (771 / 2) - (271 / 2) = 250.
                 KPSign.Left = tblSign.Width / 2 - KPSign.Width / 2

@@ -97,7 +97,7 @@ Public Class CancelObjectBlk
         frm.Height = Me.Height + 200
         Me.Height = frm.pnlControls.Height - 5
         POSForms.ShowForm(frm, True)
-
+        Return frm.DialogResult
     End Function
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

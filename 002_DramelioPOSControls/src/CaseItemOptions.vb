@@ -22,9 +22,9 @@ Public Class CaseItemOptions
     Public Property Comment() As String
         Get
             Dim S As String = Me.txtComment.Text
-            ' Every occurrence of the watermark text is removed, so the unedited box reads as an
+            ' A box holding only the watermark text reads as an
             ' empty comment.
-            S = S.Replace(txtComment.WaterMarkText, "")
+            If S = txtComment.WaterMarkText Then S = ""
             Return S
         End Get
         Set(ByVal Value As String)
@@ -87,8 +87,20 @@ Public Class CaseItemOptions
             ' early return or an error.
             Me.TableLayoutPanel2.Visible = False
 
+            Dim OldOptions(Me.FlowOptions.Controls.Count - 1) As Control
+            Me.FlowOptions.Controls.CopyTo(OldOptions, 0)
             Me.FlowOptions.Controls.Clear()
+            For Each Old As Control In OldOptions
+                Old.Dispose()
+            Next
+            Dim OldBtns(Me.flowSUbItems.ControlsPanel.Controls.Count - 1) As Control
+            Me.flowSUbItems.ControlsPanel.Controls.CopyTo(OldBtns, 0)
             Me.flowSUbItems.ClearControls()
+            For Each Old As Control In OldBtns
+                Dim OldFont As Font = Old.Font
+                Old.Dispose()
+                OldFont.Dispose()
+            Next
             ' With no line item both panels stay empty.
             If m_ItemID = 0 Then
                 Return
@@ -209,7 +221,7 @@ Public Class CaseItemOptions
     Public ReadOnly Property IsNotCustomizable() As Boolean
         Get
             ' True only when the item has no children and neither panel got any control.
-            If Me.CaseItem.Children.Count = 0 AndAlso Me.FlowOptions.Controls.Count = 0 AndAlso Me.flowSUbItems.Controls.Count = 0 Then
+            If Me.CaseItem.Children.Count = 0 AndAlso Me.FlowOptions.Controls.Count = 0 AndAlso Me.flowSUbItems.ControlsPanel.Controls.Count = 0 Then
                 Return True
             Else
                 Return False

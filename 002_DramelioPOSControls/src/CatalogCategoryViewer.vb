@@ -87,7 +87,8 @@ Partial Public Class CatalogCategoryViewer
         Try
             scBLK.SuspendLayout()
             Dim btn As CategoryButton
-            For Each btn In scBLK.Controls
+            For i As Integer = scBLK.Controls.Count - 1 To 0 Step -1
+                btn = CType(scBLK.Controls(i), CategoryButton)
                 If btn.ItemsList.Count = 0 Then
                     scBLK.Controls.Remove(btn)
                 End If
@@ -186,9 +187,13 @@ Partial Public Class CatalogCategoryViewer
     Private Delegate Sub SetButtonImageDelegate(ByVal btn As CategoryButton)
     Private Sub SetImages()
         Try
+            If scBLK.InvokeRequired Then
+                scBLK.Invoke(New BaseControl.CommonDelegate(AddressOf SetImages))
+                Return
+            End If
 
             For Each CatBtn As CategoryButton In scBLK.Controls
-                If CatBtn.Category.Image Is Nothing Then
+                If CatBtn.Category.Image IsNot Nothing Then
                     CatBtn.Image = CatBtn.Category.Image
                 End If
             Next
@@ -226,7 +231,7 @@ Partial Public Class CatalogCategoryViewer
             If ConnectionString = "" Then Return
             Dim ds As CategoriesCollection
             ds = Me.CategoriesList
-            Me.scBLK.Controls.Clear()
+            ClearButtons()
             ' Add your items
 
             Dim mL As New ArrayList
@@ -415,9 +420,17 @@ Partial Public Class CatalogCategoryViewer
                 Return
             End If
             m_Cats = Nothing
-            Me.scBLK.Controls.Clear()
+            ClearButtons()
             Me.LoadCategories(False)
         End If
+    End Sub
+
+    Private Sub ClearButtons()
+        For i As Integer = scBLK.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = scBLK.Controls(i)
+            If c IsNot m_AllButton AndAlso c IsNot crCatButton Then c.Dispose()
+        Next
+        scBLK.Controls.Clear()
     End Sub
 #End Region
 
@@ -476,7 +489,7 @@ Partial Public Class CatalogCategoryViewer
         ' after an error.
         If Not isImageSet Then
             Try
-                ' SetImages runs on a thread-pool thread, not the UI thread.
+                ' SetImages is queued on a thread-pool thread and does its work on the UI thread.
                 Call System.Threading.ThreadPool.QueueUserWorkItem(New WaitCallback(AddressOf SetImages))
             Catch ex As Exception
             End Try

@@ -108,7 +108,7 @@ Public Class ChildItemEditor
     Dim stStationName As String
     Dim strCatName As String = ""
     Private Sub loadCategories()
-        CommonPOSTools.GetEnumValues(GetType(Dramelio.Common.ObjectStatus), cboCatStatus)
+        If cboCatStatus.Items.Count = 0 Then CommonPOSTools.GetEnumValues(GetType(Dramelio.Common.ObjectStatus), cboCatStatus)
         Dim mCats As New Dramelio.Catalog.CategoriesCollection
         mCats.Load()
         CategoriesBindingSource.DataSource = mCats

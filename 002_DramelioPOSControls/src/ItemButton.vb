@@ -56,9 +56,9 @@ Public Class ItemButton
     ' pre initializer= setup the btn
     Private Sub NewInstanceByVal(ByVal ItemName As String, ByVal ItemID As Integer, ByVal Back As Integer, ByVal Fore As Integer, ByVal prtCategoryID As Integer, ByVal Status As Common.ObjectStatus)
         PreInitNormalMode()
-        ' Sets the field directly, so Tag stays Nothing and Edit will not copy the edited name and
+        ' Goes through the property so Tag gets the id and Edit copies the edited name and
         ' status back.
-        m_ItemID = ItemID
+        Me.ItemID = ItemID
         ItemStatus = Status
 
         ' A failing colour conversion is swallowed, so the button keeps its defaults and

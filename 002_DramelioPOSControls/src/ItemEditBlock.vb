@@ -208,7 +208,7 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         ' The bound combos fill only once this editor has its binding context, which under Mono it
         ' makes when first asked; the editors are built before they are put on a form.
         cboCategory.BindingContext = Me.BindingContext
-        CommonPOSTools.GetEnumValues(GetType(ObjectStatus), Me.cboCatStatus)
+        If Me.cboCatStatus.Items.Count = 0 Then CommonPOSTools.GetEnumValues(GetType(ObjectStatus), Me.cboCatStatus)
         Dim tmp As New CategoriesCollection
         tmp.LoadLight("", "Name")
         CategoriesBindingSource.DataSource = tmp
@@ -343,9 +343,9 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
             If childItem Is Nothing Then
                 Continue For
             End If
-            ' With Name, Sort Order and the delete column there are three columns, so only index 0
-            ' opens the editor and indexes 1 and 2 remove the child.
-            If e.ColumnIndex < gvChildrens.ColumnCount - 2 Then
+            ' With Name, Sort Order and the delete column there are three columns, so indexes 0
+            ' and 1 open the editor and only index 2 removes the child.
+            If e.ColumnIndex < gvChildrens.ColumnCount - 1 Then
                 'edit this item
                 Try
                     m_IsBusy = True
@@ -359,9 +359,8 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
                 End Try
             Else
                 Try
-                    ' Removes the child at the binding source's current position, not the row
-                    ' passed in dr.
-                    Me.CurrentLineLineItem.Children.RemoveAt(CrChildrenBs.IndexOf(CrChildrenBs.Current))
+                    ' Removes the child bound to the row passed in dr.
+                    Me.CurrentLineLineItem.Children.RemoveAt(CrChildrenBs.IndexOf(childItem))
                     CrChildrenBs.ResetBindings(False)
                 Catch ex As Exception
                     GAMsgBox.ShowMsgbox(ex)

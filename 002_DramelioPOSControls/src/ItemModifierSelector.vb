@@ -111,6 +111,10 @@ Public Class ItemModifierSelector
 
             tbl.SuspendLayout()
 
+            Do While tbl.pnl.Controls.Count > 0
+                tbl.pnl.Controls(0).Dispose()
+            Loop
+
             lblOptionName.Parameters.Colors.BackColors = New Color() {basePOSPreferences.DefaultLighterBackColor, basePOSPreferences.DefaultLighterBackColor}
             lblOptionName.Parameters.Colors.ForeColor = Color.White
             lblOptionName.TextAlign = ContentAlignment.MiddleCenter
@@ -189,7 +193,7 @@ Public Class ItemModifierSelector
 
             If x > length Then
                 Dim r As Integer = output.LastIndexOf(" ")
-                If r <> -1 Then
+                If r <> -1 AndAlso r > output.LastIndexOf(vbLf) Then
                     output = output.Substring(0, r).Trim & vbCrLf & output.Substring(r).Trim
                     If s.Length > x Then
                         s = s.Substring(x)

@@ -62,7 +62,7 @@ Public Class ItemPriceEditBlock
                 Dim pl As PriceList = c.Tag
                 ' Text that won't convert to Decimal throws here, after earlier lists have already
                 ' been saved.
-                Dim prc As Decimal = c.Text
+                Dim prc As Decimal = If(c.Text = "", 0D, CDec(c.Text))
                 Dim li As PriceListItem = Nothing
                 For Each pi As PriceListItem In pl.Items
                     If pi.ItemID = ItemID Then
@@ -70,7 +70,7 @@ Public Class ItemPriceEditBlock
                         Exit For
                     End If
                 Next
-                If li Is Nothing And prc > 0 Then
+                If li Is Nothing And prc <> 0 Then
                     li = New PriceListItem
                     li.ItemID = ItemID
                     li.PriceListID = pl.PriceListID

@@ -40,6 +40,7 @@ Partial Public Class ItemPriceList
             If ndlg.ShowDialog = MsgBoxResult.Ok Then
                 gvPL.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = ndlg.ResultValue
             End If
+            ndlg.Dispose()
         End If
     End Sub
 
@@ -49,7 +50,9 @@ Partial Public Class ItemPriceList
             Dim row As DataGridViewRow
             For Each row In gvPL.Rows
                 Dim pl As Dramelio.Pricing.PriceList = row.DataBoundItem
-                ' An empty price cell converts to 0, which removes this list's entry for the item.
+                ' A cell never filled (row not yet painted) leaves the list's stored entry as it is.
+                If row.Cells(3).Value Is Nothing Then Continue For
+                ' A price of 0 removes this list's entry for the item.
                 Dim PF As Decimal = CDec(row.Cells(3).Value)
                 Dim pli As Pricing.PriceListItem = Nothing
                 For Each item As Pricing.PriceListItem In pl.Items
@@ -69,10 +72,10 @@ Partial Public Class ItemPriceList
 
                 If PF = 0 Then
                     If Not pli Is Nothing Then pl.Items.Remove(pli)
-                Else
+                ElseIf Not pli Is Nothing Then
                     pli.PriceFactor = PF
                 End If
-                ' Every list is saved on each call, whether or not its price changed.
+                ' Every list with a filled price cell is saved on each call, whether or not its price changed.
                 pl.Save()
             Next row
 

@@ -334,14 +334,14 @@ Partial Public Class ItemsMenuBlock
                     Case HorizontalAlignment.Left
                         ' The number strip is 50 wide. On the right the splitter is at Width - 50,
                         ' for example 940 - 50 = 890.
-                        spMain.SplitterDistance = 50
                         spMain.Panel1.Controls.Add(spNums)
                         spMain.Panel2.Controls.Add(tbAll)
+                        spMain.SplitterDistance = 50
 
                     Case HorizontalAlignment.Right
-                        spMain.SplitterDistance = spMain.Width - 50
                         spMain.Panel2.Controls.Add(spNums)
                         spMain.Panel1.Controls.Add(tbAll)
+                        spMain.SplitterDistance = spMain.Width - 50
 
                 End Select
             Catch ex As Exception
@@ -475,12 +475,12 @@ Partial Public Class ItemsMenuBlock
         RaiseEvent AddNewCategory(sender)
     End Sub
     Private Sub RaiseEditCategoryEvent(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' The editor opens on the current category, while the raised event reports the category id
-        ' of the sender, which must be a CategoryButton.
+        ' The editor opens on the current category, and the raised event reports the same
+        ' category id.
         Dim frm As New CategoryBlock(Me.crCategoryID)
         Try
             If frm.ShowControlInForm("", True) = Windows.Forms.DialogResult.OK Then
-                RaiseEvent EditCategory(sender, DirectCast(sender, CategoryButton).CategoryID)
+                RaiseEvent EditCategory(sender, Me.crCategoryID)
                 If Me.Mode = LayoutMode.Assign Then
                     Me.LoadCategories(False)
                 End If
@@ -653,6 +653,8 @@ Partial Public Class ItemsMenuBlock
         ' its admin buttons.
         If Mode = LayoutMode.Assign AndAlso Not sender Is Nothing AndAlso _
     Not sender.btnAddNewCat Is Nothing Then
+            RemoveHandler sender.btnEditCat.Click, AddressOf RaiseEditCategoryEvent
+            RemoveHandler sender.btnAddNewCat.Click, AddressOf RaiseNewItemEvent
             AddHandler sender.btnEditCat.Click, AddressOf RaiseEditCategoryEvent
             AddHandler sender.btnAddNewCat.Click, AddressOf RaiseNewItemEvent
         End If

@@ -63,11 +63,11 @@ Public Class ItemsPages
 #Region "Methods"
     Public Sub BindData()
         Try
-            ' Decimal.ToInt32 truncates, so this is the index of the last page. For example, 150
-            ' items with PageSize 70 give 2.14, so MaxPage is 2 (pages 0, 1 and 2). Any exception,
+            ' Dividing the last item index by PageSize gives the index of the last page. For example, 150
+            ' items with PageSize 70 give 149 \ 70 = 2, so MaxPage is 2 (pages 0, 1 and 2). Any exception,
             ' including a PageSize of zero or a missing ItemsSource, is swallowed and the panel is
             ' left as it was.
-            MaxPage = Decimal.ToInt32(CDec(ItemsSource.Count) / CDec(PageSize))
+            MaxPage = (ItemsSource.Count - 1) \ PageSize
             m_CurrentPageIndex = Nothing
             BindPage(0)
         Catch ex As Exception
@@ -168,6 +168,7 @@ Public Class ItemsPages
     Private Sub MoveNext()
         ' MaxPage is a page index, not a page count.
         If CurrentPageIndex = MaxPage Then Return
+        If (CurrentPageIndex + 1) * PageSize >= ItemsSource.Count Then Return
         BindPage(CurrentPageIndex + 1)
     End Sub
 
@@ -192,7 +193,15 @@ Public Class ItemsPages
             CurrentPageEndIndex = (CurrentPageStartIndex + PageSize) - 1
             If CurrentPageEndIndex > ItemsSource.Count - 1 Then CurrentPageEndIndex = ItemsSource.Count - 1
             ctlPanel.SuspendLayout()
+            Dim oldCtls(ctlPanel.Controls.Count - 1) As Control
+            ctlPanel.Controls.CopyTo(oldCtls, 0)
             ctlPanel.Controls.Clear()
+            For Each oldCtl As Control In oldCtls
+                If TypeOf oldCtl Is ItemButton AndAlso DirectCast(oldCtl, ItemButton).Image IsNot Nothing Then
+                    DirectCast(oldCtl, ItemButton).Image.Dispose()
+                End If
+                oldCtl.Dispose()
+            Next
             ' ReDim takes the upper bound, so the array holds end - start + 1 buttons, filled in
             ' order through cntr.
             ReDim ctls(CurrentPageEndIndex - CurrentPageStartIndex)
@@ -331,11 +340,13 @@ Public Class ItemsPages
     Private Sub Btn_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         If isSearching Then
             If SelectedIndexs.Contains(pnl.Controls.IndexOf(sender)) Then
-                Dim gr As New Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.FromArgb(50, 255, 255, 255), Color.FromArgb(20, Drawing.Color.DarkGray), Drawing2D.LinearGradientMode.Vertical)
-                e.Graphics.FillRectangle(gr, e.ClipRectangle)
+                Using gr As New Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.FromArgb(50, 255, 255, 255), Color.FromArgb(20, Drawing.Color.DarkGray), Drawing2D.LinearGradientMode.Vertical)
+                    e.Graphics.FillRectangle(gr, e.ClipRectangle)
+                End Using
             Else
-                Dim gr As New Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.FromArgb(90, 0, 0, 0), Drawing.Color.Gainsboro, Drawing2D.LinearGradientMode.Vertical)
-                e.Graphics.FillRectangle(gr, e.ClipRectangle)
+                Using gr As New Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.FromArgb(90, 0, 0, 0), Drawing.Color.Gainsboro, Drawing2D.LinearGradientMode.Vertical)
+                    e.Graphics.FillRectangle(gr, e.ClipRectangle)
+                End Using
             End If
         End If
 

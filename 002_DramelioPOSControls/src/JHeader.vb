@@ -172,7 +172,7 @@ Public Class JHeader
                 If Not GetParentForm() Is Nothing AndAlso GetParentForm.KeyPreview Then
                     reverseKeypreview = True
                     Me.ParentController.MultiPMTControl.CardReader.Enabled = False
-                    ParentForm.KeyPreview = False
+                    GetParentForm.KeyPreview = False
                 End If
 
                 .TextKeyEntry.BringToFront()
@@ -263,6 +263,7 @@ Public Class JHeader
 
 
         End If
+        num.Dispose()
     End Sub
     <System.ComponentModel.Browsable(False)> _
     Property ParentController() As ITableHolder

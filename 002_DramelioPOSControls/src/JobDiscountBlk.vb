@@ -87,6 +87,9 @@ Public Class JobDiscountBlk
     Private Sub Done()
         ParentController.UpdateCase(False)
         ParentController.ItemsBLK.RefreshTotals()
+        If ParentController.IsMainFormParent = False AndAlso MyForm.Modal = True Then
+            MyForm.DialogResult = System.Windows.Forms.DialogResult.OK
+        End If
 
     End Sub
     ''' <summary>

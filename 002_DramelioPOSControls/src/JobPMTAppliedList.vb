@@ -62,6 +62,9 @@ Public Class JobPMTAppliedList
     End Sub
 
     Private Sub CheckCharge(ByVal pmt As CasePayment, ByVal CCard As CreditCard, ByVal GFCard As GiftCard)
+        CheckCharge(pmt, CCard, GFCard, 0D)
+    End Sub
+    Private Sub CheckCharge(ByVal pmt As CasePayment, ByVal CCard As CreditCard, ByVal GFCard As GiftCard, ByVal Tips As Decimal)
         ' An unsaved card (ID 0) is saved under the job's client first, so pmt.CCardID gets a real
         ' ID.
         If CCard IsNot Nothing AndAlso CCard.ID = 0 Then
@@ -72,14 +75,18 @@ Public Class JobPMTAppliedList
             pmt.CCardID = CCard.ID
             Dim Rs As ePaymentLog = pmt.ChargeCard(CCard, 0, ePTransactionType.Sale)
             If Rs.ResponseCode <> ResponseType.Approvedr_Transaction_Approved Then Throw New Exception(Rs.ResponseMsg)
-            ' Prints only after approval and needs the job to have at least one invoice.
-            POSPrinter.PrintCCReciept(CCard, thisMachineSettings.RecieptStation, pmt.Amount, ParentHolder.CurrentJob, ParentHolder.CurrentJob.Invoices(0).ID, Nothing)
+            ' Prints only after approval; a job without an invoice or a print failure skips the
+            ' receipt so the charged payment is still added.
+            Try
+                POSPrinter.PrintCCReciept(CCard, thisMachineSettings.RecieptStation, pmt.Amount, ParentHolder.CurrentJob, ParentHolder.CurrentJob.Invoices(0).ID, Nothing)
+            Catch ex As Exception
+            End Try
 
         End If
         If GFCard IsNot Nothing Then
             ' Sums this amount with earlier payments on the same gift card, so validation sees the
             ' card's total use. With 20 already applied and 15 new, 35 is validated.
-            Dim val As Decimal = pmt.Amount
+            Dim val As Decimal = pmt.Amount + Tips
             For Each ppmt As CasePayment In CurrentPayments
                 If ppmt.PaymentAccountID = GFCard.GiftCardID Then val += ppmt.Amount
             Next
@@ -104,7 +111,7 @@ Public Class JobPMTAppliedList
         If args.GFCard IsNot Nothing Then pmt.PaymentAccountID = args.GFCard.GiftCardID
         ' Charging or validating before the Add means a declined card or invalid gift card throws,
         ' and the payment is never listed.
-        CheckCharge(pmt, args.CCard, args.GFCard)
+        CheckCharge(pmt, args.CCard, args.GFCard, If(args.Tips > 0 AndAlso args.PayType <> PaymentOptionType.Tips, args.Tips, 0D))
 
         CurrentPayments.Add(pmt)
         ' The tip becomes a child of the payment, not a separate entry in CurrentPayments. Check
@@ -195,6 +202,7 @@ Public Class JobPMTAppliedList
         Try
 
 
+            If e.RowIndex < 0 Then Exit Sub
             If e.ColumnIndex = RemoveCln.Index Or e.ColumnIndex = clnRemoveTxt.Index Then
                 ' The row index matches CurrentPayments because the grid is bound to that same
                 ' collection.

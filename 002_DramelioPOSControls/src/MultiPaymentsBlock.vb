@@ -153,7 +153,7 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
                 Dramelio.Data.GABaseExtenstion.Save(CrCreditCard)
 
                 ' Track 1 is stored without its first character when it has one.
-                CrCreditCard.Track1 = IIf(e.RawTk1.Length > 0, e.RawTk1.Substring(1), e.RawTk1).ToString
+                CrCreditCard.Track1 = If(e.RawTk1.Length > 0, e.RawTk1.Substring(1), e.RawTk1).ToString
                 CrCreditCard.Track2 = e.Tk2
             End If
 
@@ -357,6 +357,7 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
                     Me.lblTipTitle.Text = "Tips Cash:"
                     Me.CommonHeader1.Text = "Ticket Transaction [Cash And Credit Card]"
                 Case Dramelio.Payments.PaymentOptionType.GiftCard
+                    kp.Show2TextBoxes = False
                     Me.txtCardNo.Visible = True
                     kp.ShowFirstTitles = True
                     kp.FirstTitle = "Gift Card Amount"
@@ -367,6 +368,7 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
                     Me.lblTipTitle.Visible = False
 
                 Case Else
+                    kp.Show2TextBoxes = False
                     Me.CommonHeader1.Text = "Ticket Transaction [" & value.ToString & "]"
                     Me.txtTipValue.Visible = True
                     Me.lblTipTitle.Text = "Tips:"
@@ -628,10 +630,10 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
                         JAPControl.AddPMT(Value, Me.PayType, Nothing, CrGiftCard, 0)
                     Case Dramelio.Payments.PaymentOptionType.CashOut
                         JAPControl.AddPMT(Value, Me.PayType, txtTipValue.Value)
-                    ' Cash and card together post two payments: Value as cash and kp.Value2 as
+                    ' Cash and card together post two payments: kp.Value as cash and kp.Value2 as
                     ' credit card.
                     Case Dramelio.Payments.PaymentOptionType.CashAndCreditCard
-                        JAPControl.AddPMT(Value, Dramelio.Payments.PaymentOptionType.CashOut, Me.txtTipValue.Value)
+                        JAPControl.AddPMT(kp.Value, Dramelio.Payments.PaymentOptionType.CashOut, Me.txtTipValue.Value)
                         JAPControl.AddPMT(kp.Value2, Dramelio.Payments.PaymentOptionType.CreditCard, CrCreditCard, Nothing, Me.txtTipValue.Value)
                     Case Else
                         JAPControl.AddPMT(Value, Me.PayType, CrCreditCard, Nothing, Me.txtTipValue.Value)
@@ -813,6 +815,7 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
                 If tr < 0 Then
                     tr = 0
                 End If
+                waitrefresh = True
                 kp.Text2 = tr
             End If
 
@@ -840,6 +843,7 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
                 If tr < 0 Then
                     tr = 0
                 End If
+                waitrefresh = True
                 kp.Text = tr
             End If
         Catch ex As Exception

@@ -136,6 +136,7 @@ Public Class NewtbItems
 
     Private Sub gvItems_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvItems.CellClick
 
+        If e.RowIndex < 0 Then Exit Sub
         Dim ci As CaseItem = gvItems.Rows(e.RowIndex).DataBoundItem
         If Mode = POS.UI.ControlMode.Edit Then
             Select Case e.ColumnIndex
@@ -238,11 +239,13 @@ Public Class NewtbItems
             Return Nothing
         End Get
         Set(ByVal value As Dramelio.Order.OrderItems.CaseItem)
-            For I As Integer = 0 To gvItems.SelectedRows.Count - 1
+            For I As Integer = 0 To gvItems.Rows.Count - 1
                 Dim ics As CaseItemCollection = CaseItemsBindingSource.DataSource
-                gvItems.SelectedRows(I).Selected = True
-                CaseItemsBindingSource.ResetBindings(False)
-                Exit Property
+                If gvItems.Rows(I).DataBoundItem Is value Then
+                    CaseItemsBindingSource.ResetBindings(False)
+                    gvItems.Rows(I).Selected = True
+                    Exit Property
+                End If
             Next
         End Set
     End Property

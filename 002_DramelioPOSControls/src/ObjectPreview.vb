@@ -95,7 +95,7 @@ Public Class ObjectPreview
             If value Is Nothing Then Return
             Reset()
             Me.m_OrgItemRadion = value
-            Me.m_OrgItemRadion = New ItemButtonBase
+            Me.m_rdPreview = New POSRadioButton
             SetBrnPrewiew()
         End Set
     End Property
@@ -162,6 +162,9 @@ Public Class ObjectPreview
                 ElseIf c Is m_rdgPButton Then
                     TableLayoutPanel1.Controls.Remove(c)
                     Continue For
+                ElseIf c Is m_rDBtnPreview Then
+                    TableLayoutPanel1.Controls.Remove(c)
+                    Continue For
                 End If
             Next
             Me.BrowseFile1.FilePath = ""
@@ -169,6 +172,11 @@ Public Class ObjectPreview
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         Finally
+            m_btnPreview = Nothing
+            m_rdPreview = Nothing
+            m_rdgPreview = Nothing
+            m_rdgPButton = Nothing
+            m_rDBtnPreview = Nothing
             isreseting = False
         End Try
 
@@ -245,6 +253,7 @@ Public Class ObjectPreview
         If Not m_rdPreview Is Nothing Then ctl = Me.m_rdPreview
         If Not m_rdgPreview Is Nothing Then ctl = Me.m_rdgPreview
         If Not m_rdgPButton Is Nothing Then ctl = Me.m_rdgPButton
+        If Not Me.m_rDBtnPreview Is Nothing Then ctl = Me.m_rDBtnPreview
 
         If ctl Is Nothing Then Throw New Exceptions.TORVARAExecption("Preview Control Is not set")
         Return ctl
@@ -330,7 +339,7 @@ Public Class ObjectPreview
             ' Any error while styling is swallowed here. A bad attribute can leave the preview
             ' partly styled with no message.
             Try
-                If TypeOf Me.PreviewControl Is Dramelio.Controls.gRadioButton Or TypeOf Me.PreviewControl Is Dramelio.Controls.gButton Then
+                If TypeOf Me.PreviewControl Is Dramelio.Controls.gRadioButton Or TypeOf Me.PreviewControl Is Dramelio.Controls.gButton Or TypeOf Me.PreviewControl Is UI.POSButton Or TypeOf Me.PreviewControl Is UI.POSRadioButton Then
                     If TypeOf Me.PreviewControl Is Dramelio.Controls.gRadioButton Then
                         Dim o As Dramelio.Controls.gRadioButton = Me.PreviewControl
                         ' isItem is True only for a Catalog.LineItem, which selects the item
@@ -391,6 +400,7 @@ Public Class ObjectPreview
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As Dramelio.POS.UI.POSButton, ByVal mWidth As Integer, ByVal mHeight As Integer)
         Dim medSet As Boolean
         Dim ih As Integer, iw As Integer
+        Dim fileImg As Image = Nothing
         For Each udf As UserDefinedFields.UDFItem In value.Attributes
             If udf.Value Is Nothing Then Continue For
             Select Case udf.Title
@@ -413,7 +423,10 @@ Public Class ObjectPreview
                 Case "Image"
                     ' A missing file leaves the current image in place. Image.FromFile keeps the
                     ' file open for as long as the image lives.
-                    If System.IO.File.Exists(udf.Value) Then btn.Image = Drawing.Image.FromFile(udf.Value)
+                    If System.IO.File.Exists(udf.Value) Then
+                        fileImg = Drawing.Image.FromFile(udf.Value)
+                        btn.Image = fileImg
+                    End If
                 Case "ImageHeight"
                     ih = CInt(udf.Value)
                 Case "ImageWidth"
@@ -431,15 +444,17 @@ Public Class ObjectPreview
         If btn.Image IsNot Nothing Then
             If ih > mHeight Then
                 ih = mHeight
-                If iw > mWidth Then
-                    iw = mWidth
-                End If
+            End If
+            If iw > mWidth Then
+                iw = mWidth
             End If
             Try
                 ' When either size is 0, for example because no ImageHeight or ImageWidth
                 ' attribute was read, the Bitmap constructor throws. The original image is then
                 ' kept unchanged.
-                btn.Image = New Drawing.Bitmap(btn.Image, New Drawing.Size(iw, ih))
+                Dim oldImg As Image = btn.Image
+                btn.Image = New Drawing.Bitmap(oldImg, New Drawing.Size(iw, ih))
+                If oldImg Is fileImg Then oldImg.Dispose()
             Catch ex As Exception
 
             End Try
@@ -634,6 +649,10 @@ checkColors:
 
                         End If
 
+                    Case "ImageHeight"
+                        ih = CInt(Val(udf.Value))
+                    Case "ImageWidth"
+                        iw = CInt(Val(udf.Value))
                     Case "HideButtonText"
                         btn.Text = IIf(udf.Value, "", btn.Text)
                         If Not objPrv Is Nothing Then
@@ -652,12 +671,14 @@ checkColors:
             Next
 
             If cc2.Count = 3 Then cc2.Add(Color.WhiteSmoke)
+            If isItem Then cc3 = cc2
+            btn.Parameters.Colors.BackColors = cc3.ToArray(GetType(Color))
             If btn.Image IsNot Nothing Then
                 If ih > mHeight Then
                     ih = mHeight
-                    If iw > mWidth Then
-                        iw = mWidth
-                    End If
+                End If
+                If iw > mWidth Then
+                    iw = mWidth
                 End If
                 Try
                     btn.Image = New Drawing.Bitmap(btn.Image, New Drawing.Size(iw, ih))
@@ -713,9 +734,9 @@ checkColors:
         If btn.Image IsNot Nothing Then
             If ih > mHeight Then
                 ih = mHeight
-                If iw > mWidth Then
-                    iw = mWidth
-                End If
+            End If
+            If iw > mWidth Then
+                iw = mWidth
             End If
             Try
                 btn.Image = New Drawing.Bitmap(btn.Image, New Drawing.Size(iw, ih))
@@ -882,7 +903,7 @@ checkColors:
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         If m_CurrentObject Is Nothing Then Return
         CurrentObject.Attributes.Add("BackColor", Nothing)
-        CurrentObject.Attributes.Add("BackColor", Nothing)
+        If Not CurrentObject.Attributes.Item("BackColorMed") Is Nothing Then CurrentObject.Attributes.Add("BackColorMed", Nothing)
         CurrentObject.Attributes.Add("ForeColor", Nothing)
         ResetButtonColors()
     End Sub

@@ -437,7 +437,7 @@ Public Class POSTabSelectorScroller
         Try
             EditCrCategory(catalog.crCatButton)
         Catch ex As Exception
-
+            GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -533,6 +533,7 @@ Public Class POSTabSelectorScroller
         If Not EditorPanel.Controls.Contains(editor) Then
             Dim ctl As Control = EditorPanel.GetControlFromPosition(0, 0)
             If Not ctl Is Nothing Then EditorPanel.Controls.Remove(ctl)
+            If TypeOf ctl Is CategoryBlock Then ctl.Dispose()
             EditorPanel.Controls.Add(editor, 0, 0)
             EditorPanel.SetColumnSpan(editor, 4)
         End If
@@ -541,6 +542,10 @@ Public Class POSTabSelectorScroller
         IsEditButton = False
         EditorPanel.Show()
         EditorPanel.BringToFront()
+    End Sub
+
+    Private Sub POSTabSelectorScroller_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler Dramelio.Common.Services.UserLoggedIn, AddressOf EmployeeChanged
     End Sub
 
     Private Sub Reset()
@@ -582,6 +587,7 @@ Public Class POSTabSelectorScroller
         Me.IgnoreBackGround = True
         InitializeComponent()
         PostInit()
+        catalog.ItemsPanel = Me.pnlControls
         Mode = newMode
         AddHandler Dramelio.Common.Services.UserLoggedIn, AddressOf EmployeeChanged
     End Sub
@@ -589,6 +595,7 @@ Public Class POSTabSelectorScroller
         Me.IgnoreBackGround = True
         InitializeComponent()
         PostInit()
+        catalog.ItemsPanel = Me.pnlControls
         ' The category type is set while catalog loading is suspended.
         catalog.SuspendLoading()
         CategoryType = CatType
@@ -604,6 +611,7 @@ Public Class POSTabSelectorScroller
         ' with AndAlso, so btnAddNewCat is not read when sender is Nothing.
         If (Me.Mode = LayoutMode.Admin AndAlso IIf(Not sender Is Nothing AndAlso Not sender.btnAddNewCat Is Nothing, 1, 0)) Then
 
+            RemoveHandler sender.btnAddNewCat.Click, AddressOf RaiseNewItemEvent
             AddHandler sender.btnAddNewCat.Click, AddressOf RaiseNewItemEvent
 
 

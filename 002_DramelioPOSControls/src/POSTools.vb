@@ -236,11 +236,13 @@ Public Class POSTools
             basePOSPreferences.ResetTimer()
             Select Case type
                 Case CommonHeaderButtonType.chbtReportsCenter
-                    Dim RepCenter As New Dramelio.POS.Controls.Admin.AdminReportCenter
-                    RepCenter.ShowDialog()
+                    Using RepCenter As New Dramelio.POS.Controls.Admin.AdminReportCenter
+                        RepCenter.ShowDialog()
+                    End Using
                 Case CommonHeaderButtonType.chbtReportsList
-                    Dim repslist As New Dramelio.POS.Controls.Admin.ReportsList
-                    repslist.ShowDialog()
+                    Using repslist As New Dramelio.POS.Controls.Admin.ReportsList
+                        repslist.ShowDialog()
+                    End Using
                 Case CommonHeaderButtonType.chbtTasks
                     ' The accounting form is cached, so its state carries over between clicks
                     ' until it is disposed.
@@ -333,8 +335,6 @@ Public Class POSTools
             str = "Data Source=10.10.10.10;Initial Catalog=pos;Persist Security Info=True;User ID=sa;Password=YOUR_PASSWORD;Enlist=false;timeout=500;"
             Services.ConnectionString = str
             Data.DataCon.ConnectionString = Services.ConnectionString
-            Dramelio.Model.Employees.Employee.AuthnicateUser("809")
-            MsgBox("ff")
         End If
 
     End Sub
@@ -490,7 +490,7 @@ Public Class POSTools
 
             Next
 
-            If TbHold Is Nothing Then
+            If TbHold Is Nothing OrElse TbHold.IsBusy Then
                 TbHold = GetNewTableHolderInstance()
                 CachedTableHolders.Add(TbHold)
             End If
@@ -552,10 +552,10 @@ Public Class POSTools
         Else
             If ItemEditors.Count > 5 Then
                 Dim i As Integer = 0
-                For Each otherEditor As ItemEditBlock In ItemEditors
+                For Each otherEditor As ItemEditBlock In ItemEditors.ToArray()
                     If IIf(otherEditor IsNot Itemedr AndAlso Not otherEditor.IsBusy AndAlso ItemEditors.Count > 4, 1, 0) <> 0 Then
-                        otherEditor = Nothing
                         ItemEditors.Remove(otherEditor)
+                        otherEditor = Nothing
                         i = i + 1
 
                     End If
@@ -602,7 +602,7 @@ Public Class POSTools
     End Function
     Public Shared Function ShowChildItemEditor(ByVal ItemID As Integer, ByVal CategoryID As Integer, ByVal StationID As Integer, ByVal ItemBtn As ItemButton) As ChildItemEditor
 
-        Dim ItemEdr As New ChildItemEditor
+        Dim ItemEdr As ChildItemEditor = Nothing
         Dim idx As Integer = 0
         Dim HasAvMl As Boolean = False
         For Each ItemEdr In ChildIteditors
@@ -627,12 +627,12 @@ Public Class POSTools
             ItemEdr = New ChildItemEditor
             m_ChldItemEditors.Add(ItemEdr)
         Else
-            If ItemEditors.Count > 5 Then
+            If ChildIteditors.Count > 5 Then
                 Dim i As Integer = 0
-                For Each otherEditor As ChildItemEditor In ChildIteditors
-                    If IIf(otherEditor IsNot ItemEdr AndAlso Not otherEditor.IsBusy AndAlso ItemEditors.Count > 4, 1, 0) <> 0 Then
-                        otherEditor = Nothing
+                For Each otherEditor As ChildItemEditor In ChildIteditors.ToArray()
+                    If IIf(otherEditor IsNot ItemEdr AndAlso Not otherEditor.IsBusy AndAlso ChildIteditors.Count > 4, 1, 0) <> 0 Then
                         ChildIteditors.Remove(otherEditor)
+                        otherEditor = Nothing
                         i = i + 1
 
                     End If

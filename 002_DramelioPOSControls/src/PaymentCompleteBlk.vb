@@ -22,6 +22,7 @@ Public Class PaymentCompleteBlk
         AddHandler frm.VisibleChanged, AddressOf Form_Activate
         Me.Dock = DockStyle.Fill
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub Form_Activate(sender As Object, e As EventArgs)
         Me.kp.Focus()

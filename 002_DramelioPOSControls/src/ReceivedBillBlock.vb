@@ -214,10 +214,22 @@ Public Class ReceivedBillBlock
                 End If
 
 
-                ' Every expense line gets the full new price rather than a share. For example,
-                ' lines of 40 and 60 with price 120 both become 120.
+                ' Each expense line gets its share of the new price in proportion to its old
+                ' amount. For example, lines of 40 and 60 with price 120 become 48 and 72.
+                Dim OldTotal As Decimal = 0
+                Dim Assigned As Decimal = 0
                 For i As Integer = 0 To TmpClass.Expenses.Count - 1
-                    TmpClass.Expenses(i).Amount = EditForm.Price
+                    OldTotal += CDec(TmpClass.Expenses(i).Amount)
+                Next
+                For i As Integer = 0 To TmpClass.Expenses.Count - 1
+                    If i = TmpClass.Expenses.Count - 1 Then
+                        TmpClass.Expenses(i).Amount = CDec(EditForm.Price) - Assigned
+                    ElseIf OldTotal <> 0 Then
+                        TmpClass.Expenses(i).Amount = Math.Round(CDec(TmpClass.Expenses(i).Amount) * CDec(EditForm.Price) / OldTotal, 2)
+                    Else
+                        TmpClass.Expenses(i).Amount = 0
+                    End If
+                    Assigned += CDec(TmpClass.Expenses(i).Amount)
                 Next
                 TmpClass.Value = EditForm.Price
 

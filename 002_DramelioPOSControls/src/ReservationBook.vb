@@ -103,7 +103,7 @@ Public Class ReservationBook : Inherits POSBaseControl
     Private Sub btnNewReservation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewReservation.Click
         Dim resE As New ReservationFull
         Try
-            Dim frm As New frmDelveryBase
+            Using frm As New frmDelveryBase
             frm.IsReservation = True
             frm.KPPhone.UseLabels = True
             If frm.ShowDialog = MsgBoxResult.Ok Then
@@ -113,8 +113,8 @@ Public Class ReservationBook : Inherits POSBaseControl
                     ResEntry = New ReservationFull
                     AddHandler ResEntry.FormClosed, AddressOf Reload
                 End If
-                ResEntry.Entry.PplCount = 1
                 ResEntry.Entry = New ReservationEntry
+                ResEntry.Entry.PplCount = 1
                 ResEntry.Entry.ClientID = frm.ClientID
                 ' The phone number is copied only when the lookup matched no client (ClientID 0).
                 If frm.ClientID = 0 Then ResEntry.Entry.Phone = frm.PhoneNumber Else ResEntry.Entry = ResEntry.Entry
@@ -122,6 +122,7 @@ Public Class ReservationBook : Inherits POSBaseControl
                 ResEntry.Entry.ReservationTime = txtDate.Value
                 ResEntry.ShowInMDIMaster(True)
             End If
+            End Using
 
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)

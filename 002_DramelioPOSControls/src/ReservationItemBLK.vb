@@ -19,7 +19,7 @@ Public Class ReservationItemBLK
                 Dim Minute As Integer = value.ReservationTime.Minute
 
                 ' Example: a time of 18:30 checks PM and shows "06:30" on the counter.
-                If (Hour > 12) Then
+                If (Hour >= 12) Then
                     Me.rdPM.Checked = True
                 Else
                     Me.rdAM.Checked = True
@@ -70,7 +70,7 @@ Public Class ReservationItemBLK
 
             ' With PM checked, 6 becomes 18, so Entry.Hour is saved as 24-hour text such as
             ' "18:30".
-            If (rdPM.Checked) Then
+            If (rdPM.Checked AndAlso Hour < 12) Then
                 Hour += 12
             End If
 

@@ -108,6 +108,7 @@ Public Class StationEditBlock
         ' Index 0 is the "Loading..." placeholder from the designer. It remains until the async
         ' load replaces it.
         cboTemps.SelectedIndex = 0
+        Dim hTemps As IntPtr = cboTemps.Handle
         Dim thLoadTemplates As Threading.Thread = GetNewThread(AddressOf AsyncLoading)
         thLoadTemplates.Start()
 
@@ -131,6 +132,7 @@ Public Class StationEditBlock
                 End If
             End If
         Catch ex As Exception
+            Return
 
         End Try
 
@@ -230,11 +232,11 @@ Public Class StationEditBlock
     End Sub
 
     Private Sub item_Clicked(ByVal sender As Object, ByVal qty As Integer, ByVal itemid As Integer)
-        Dim uc As UserControl = New UserControl
+        Dim uc As Control = CType(sender, Control)
         Dim itm As New LineItemStation
         itm.Load(itemid)
         CurrentStation.Items.Add(itm)
-        uc.ParentForm.Dispose()
+        uc.FindForm().Dispose()
         StationItemsBS.DataSource = CurrentStation.Items
     End Sub
     Private Sub btnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddItem.Click
@@ -244,6 +246,9 @@ Public Class StationEditBlock
         ucItemsMenu.LoadCategories()
         AddHandler ucItemsMenu.LineItem_Clicked, AddressOf item_Clicked
         ucItemsMenu.Dock = DockStyle.Fill
+        ' Loaded now, or the selector clears its controls, the menu too, when it is shown.
+        bottomMenu.LoadControls()
+        bottomMenu.Controls.Add(ucItemsMenu)
 
         If bottomMenu.ShowInform(True) = DialogResult.OK Then
         End If

@@ -393,7 +393,7 @@ Public Class TableButton
 
             RaiseEvent ButtonClicking(Me, New System.EventArgs)
             ' Background processing stays suspended until RaiseAfterClickEvent runs. The early
-            ' exits below do not resume it.
+            ' exits below resume it themselves.
             If Not ParentLYT Is Nothing Then
                 ParentLYT.SuspendBKProcess = True
             End If
@@ -410,6 +410,7 @@ Public Class TableButton
                             If GAMsgBox.ShowMsgbox("You are not clocked in do you wanna clock in  now ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                 Common.Services.CurrentUser.ClockIn()
                             Else
+                                ResumeBKProcess()
                                 Exit Sub
                             End If
                         End If
@@ -435,8 +436,11 @@ Public Class TableButton
                                     tmpc.CandiateInfo.Addr1 = mfr.CandInfo.Addr1
                                     tmpc.CandiateInfo.Addr2 = mfr.CandInfo.Addr2
                                 End If
+                                mfr.Dispose()
                                 POSTools.ShowCase(tmpc.ID, Me.TableName, Me)
                             Else
+                                mfr.Dispose()
+                                ResumeBKProcess()
                                 Exit Sub
                             End If
                         ElseIf Me.TableType = TableType.Quick Then
@@ -457,11 +461,14 @@ Public Class TableButton
                                 If ic.KeyPad1.Value > 0 Then
                                     POSTools.ShowCase(CType(Table.GetNewJob(CType(ic.KeyPad1.Value, Integer), Me.TableID, ic.SelectedPriceListID, Me.TableType, Nothing), Order.JobCase).ID, Me.TableName, Me)
                                 Else
+                                    ic.Dispose()
                                     Throw New Exception("Invalid Guest Count, please try again")
                                 End If
                             Else
                                 'action canceled By user
+                                ResumeBKProcess()
                             End If
+                            ic.Dispose()
                         End If
                     ElseIf Me.Status = Order.CaseStatus.Ordering Or Me.Status = Order.CaseStatus.WaitingForApprove Then
                         ' A table marked Ordering that holds more than one check takes the
@@ -481,6 +488,9 @@ Multi_Case:
                         Next
 
                         ms.ShowDialog()
+                        ms.Dispose()
+                        ' The checks are opened without this button, so nothing else resumes it.
+                        ResumeBKProcess()
                     End If
                     SetInterface()
                     If Not (mnf Is Nothing OrElse Not mnf.IsDisposed = False) Then mnf.Dispose()
@@ -498,9 +508,11 @@ Multi_Case:
                     Dim tt As New Table(ms.Table.TableID)
                     SetTableInfo(ParentLYT, tt, False)
                     ms.Dispose()
+                    ResumeBKProcess()
                 Case LayoutMode.SelectTables
                     ' In selection mode a click only reports the table ID. No order is opened.
                     RaiseEvent SelectionChanged(Me.TableID)
+                    ResumeBKProcess()
                 Case Else
             End Select
         Catch ex As Exception
@@ -529,6 +541,7 @@ Multi_Case:
                             If GAMsgBox.ShowMsgbox("You are not clocked in do you wanna clock in  now ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                 Common.Services.CurrentUser.ClockIn()
                             Else
+                                ResumeBKProcess()
                                 Exit Sub
                             End If
                         End If
@@ -562,8 +575,10 @@ Multi_Case:
                     Dim tt As New Table(ms.Table.TableID)
                     SetTableInfo(ParentLYT, tt, False)
                     ms.Dispose()
+                    ResumeBKProcess()
                 Case LayoutMode.SelectTables
                     RaiseEvent SelectionChanged(Me.TableID)
+                    ResumeBKProcess()
                 Case Else
             End Select
         Catch ex As Exception
@@ -592,6 +607,12 @@ Multi_Case:
         ' Restarts the preference timer, so a click counts as activity.
         basePOSPreferences.ResetTimer()
         RaiseEvent ButtonClicked(Me, New System.EventArgs)
+    End Sub
+
+    Private Sub ResumeBKProcess()
+        If Not ParentLYT Is Nothing Then
+            ParentLYT.SuspendBKProcess = False
+        End If
     End Sub
 
 

@@ -17,16 +17,16 @@ Public Class TableInfoBLK
         ' Nothing is shown until a controller and its current job exist.
         If ParentController Is Nothing Then Return
         If CurrentJob Is Nothing Then Return
-        ' While the activity page is visible, a refresh also reloads the log.
-        If PnlPagesControl1.SelectedPanel Is pnlActivity Then
-            GetUserLog()
-        End If
         ' Off the UI thread this re-runs the whole refresh through Invoke and returns, so no label
         ' below is set from the calling thread.
         If lblTableName.InvokeRequired Then
             Dim ad As New BaseControl.CommonDelegate(AddressOf RefreshInfo)
             lblTableName.Invoke(ad)
             Return
+        End If
+        ' While the activity page is visible, a refresh also reloads the log.
+        If PnlPagesControl1.SelectedPanel Is pnlActivity Then
+            GetUserLog()
         End If
 
         lblTableName.Text = TableName
@@ -79,13 +79,14 @@ Public Class TableInfoBLK
         ' The main employee is written first and every other employee is appended after a comma.
         If CurrentJob.Employees.MainEmployee IsNot Nothing Then
             lblMainEmployee.Text = "" & CurrentJob.Employees.MainEmployee.UserName
+        Else
+            lblMainEmployee.Text = ""
         End If
 
 
         For Each item In CurrentJob.Employees
-            ' IndexOf is a substring test, so a name already contained in the text is skipped. For
-            ' example, "Ann" is not added when "Joanne" is already shown.
-            If lblMainEmployee.Text.IndexOf(item.Name) = -1 Then
+            ' A name is skipped only when it is already one of the comma-separated names shown.
+            If Array.IndexOf(lblMainEmployee.Text.Split(","c), item.Name) = -1 Then
                 lblMainEmployee.Text &= "," & item.Name
             End If
         Next
@@ -107,9 +108,11 @@ Public Class TableInfoBLK
         End If
 
         Dim dt = CurrentJob.Items.GetLastOrderTime
-        ' A default DateTime means there is no order time, and the label keeps its previous text.
+        ' A default DateTime means there is no order time, and the label is cleared.
         If dt <> Nothing Then
             lblLastOrder.Text = dt.ToShortDateString + " " + dt.ToShortTimeString
+        Else
+            lblLastOrder.Text = ""
         End If
 
 
@@ -204,7 +207,7 @@ Public Class TableInfoBLK
         If ParentController.IsEmployeeCanChangeOtherChecks = False Then Return
 
 
-        Dim dlg As New Dramelio.POS.UI.Forms.frmNumEntry
+        Using dlg As New Dramelio.POS.UI.Forms.frmNumEntry
         dlg.Dock = DockStyle.None
         ' The dialog is sized from the keypad, 4% wider and 10% taller. A 300 by 200 keypad gives
         ' a 312 by 220 dialog.
@@ -223,6 +226,7 @@ Public Class TableInfoBLK
             ParentController.UpdateCase(False)
             RefreshInfo()
         End If
+        End Using
     End Sub
 
 

@@ -48,6 +48,9 @@ Public Class frmSelect
    
     Private Sub LoadControls()
         ' Clearing first keeps a reload after Add New from leaving duplicate buttons.
+        For i As Integer = flowControls.Controls.Count - 1 To 0 Step -1
+            flowControls.Controls(i).Dispose()
+        Next
         flowControls.Controls.Clear()
 
         Const BUTTON_HEIGHT As Integer = 40

@@ -59,8 +59,6 @@ Public Class frmSelectCase
             Dim thf As New TableHolder4(Table.GetNewJob(CInt(frm.KeyPad1.Value), Me.Tables(0).TableID, frm.SelectedPriceListID, Me.Tables(0).Table.TableType, Nothing))
             thf.TableName = Me.Tables(0).TableName
             thf.ShowInForm(True, True, Nothing)
-
-            thf.ShowInForm(True, True, Nothing)
             Me.Dispose()
         End If
     End Sub
@@ -73,6 +71,7 @@ Public Class frmSelectCase
     Private Sub gvCases_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvCases.CellClick
         ' In selection mode the caller reads SelectedJobID and SelectedIndex once the dialog
         ' returns OK.
+        If e.RowIndex < 0 Then Return
         If IsSelectionMode Then
             SelectedIndex = e.RowIndex
             SelectedJobID = CType(gvCases.Rows(e.RowIndex).DataBoundItem, POSOrder).ID

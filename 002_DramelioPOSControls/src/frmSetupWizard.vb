@@ -81,8 +81,8 @@ Public Class frmSetupWizard
         Next
         If Command().ToLower.Trim.IndexOf("debugingbytester") = -1 Then
             tbWz.ItemSize = New Size(1, 1)
+            tbWz.ItemSize = New Size(0, 1)
         End If
-        tbWz.ItemSize = New Size(0, 1)
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click

@@ -162,7 +162,7 @@ Partial Public Class BarReaderEventArgs
     Public ReadOnly Property Tk2Items() As String()
         Get
             If m_Tk2Items Is Nothing Then
-                m_Tk2Items = Tk2.Split("^"c)
+                m_Tk2Items = If(Tk2, "").Split("^"c)
             End If
 
             Return m_Tk2Items
@@ -171,7 +171,7 @@ Partial Public Class BarReaderEventArgs
     Public ReadOnly Property Tk3Items() As String()
         Get
             If m_Tk3Items Is Nothing Then
-                m_Tk3Items = Tk3.Split("^"c)
+                m_Tk3Items = If(Tk3, "").Split("^"c)
             End If
 
             Return m_Tk3Items

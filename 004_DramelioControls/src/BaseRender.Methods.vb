@@ -23,7 +23,9 @@ Partial Public MustInherit Class BaseRender
             shawdow = Color.FromArgb(crGCtl.Parameters.TextTheme.ShadowOpacity, crGCtl.Parameters.TextTheme.ShadowForeColor)
         End If
             MainTxtBounds.Offset(1, 1)
-            currentGraphics.DrawString(drawTxt, fnt, New SolidBrush(shawdow), MainTxtBounds, format)
+            Using shadowBrush As New SolidBrush(shawdow)
+                currentGraphics.DrawString(drawTxt, fnt, shadowBrush, MainTxtBounds, format)
+            End Using
     End Sub
     ''' <summary>
     ''' GDI TextRenderer variant. Unlike DrawShadowText, it does not skip empty text.

@@ -51,9 +51,8 @@ Public MustInherit Class BaseRender
         ValidateBaseControl(sender)
         m_status = MouseStatusType.Hover
         parms.MStatus = m_status
-        ' Update paints only areas that are already invalidated; it does not invalidate anything
-        ' itself.
-        currentControl.Update()
+        ' Refresh invalidates and paints at once, so the hover state is drawn.
+        currentControl.Refresh()
     End Sub
 
     Public Sub OnMouseDown(sender As Windows.Forms.Control, e As Windows.Forms.MouseEventArgs) Implements IPaintRender.OnMouseDown
@@ -177,13 +176,13 @@ Public MustInherit Class BaseRender
             Else
                 ' Only the X and Y of this rectangle are used, to shift the clip and shift it
                 ' back.
-                Dim rectangleOffset As New Rectangle(-currentControl.Left, currentControl.Top, parent.Width, parent.Height)
+                Dim rectangleOffset As New Rectangle(-currentControl.Left, -currentControl.Top, parent.Width, parent.Height)
                 ' Maps the rectangle into parent coordinates. Example: a control at (20, 10) and a
                 ' rectangle (0, 0, 50, 30) give (20, 10, 50, 30).
                 Dim rectangle2 As New Rectangle(rectangle.Left + currentControl.Left, rectangle.Top + currentControl.Top, rectangle.Width, rectangle.Height)
                 Dim graphics3 As Graphics = graphics2
                 ' graphics3 is the same object as e.Graphics, so this translation applies to the
-                ' caller's Graphics and is not undone in this method.
+                ' caller's Graphics and is undone before this method returns.
                 graphics3.TranslateTransform(-currentControl.Left, -currentControl.Top)
                 Dim paintEventArgs As New PaintEventArgs(graphics3, rectangle2)
 
@@ -207,6 +206,7 @@ Public MustInherit Class BaseRender
                         End If
                     End Try
                 Finally
+                    graphics3.TranslateTransform(currentControl.Left, currentControl.Top)
 
                     If Not (paintEventArgs Is Nothing) Then
                         DirectCast(paintEventArgs, IDisposable).Dispose()

@@ -131,6 +131,15 @@ Partial Public Class CardReader
         ' handler.
         Me.Invalidate()
     End Sub
+    Private Sub CardReader_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If myParentForm IsNot Nothing Then
+            RemoveHandler myParentForm.KeyUp, AddressOf Form_KeyUp
+            RemoveHandler myParentForm.KeyPress, AddressOf Form_KeypRESS
+            If myParentForm.IsMdiContainer Then RemoveHandler myParentForm.MdiChildActivate, AddressOf Form_MDIChildChanged
+            myParentForm.KeyPreview = ParentFormKeyPreview
+            myParentForm = Nothing
+        End If
+    End Sub
 
     Public ReadOnly Property IsBusy() As Boolean
         Get
@@ -188,7 +197,7 @@ Partial Public Class CardReader
     End Sub
 
     Private Sub Form_KeypRESS(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Not ParentForm.Visible Or Not Me.Visible Then
+        If ParentForm Is Nothing OrElse Not ParentForm.Visible OrElse Not Me.Visible Then
             Return
         End If
 
@@ -225,6 +234,7 @@ Partial Public Class CardReader
     End Sub
 
     Private Sub Form_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If ParentForm Is Nothing Then Return
 
         Console.WriteLine("key press handling")
         Console.WriteLine(Me.ParentForm.Visible)

@@ -97,12 +97,12 @@ Public Class CheckedRenderParameters
                 ' BackColors must be set by this point. If neither this theme nor
                 ' CheckedColors has back colours, Length is read on Nothing. The loop runs
                 ' Length - 2 times, and the 0 and 1 ends are added around it, giving one
-                ' position per colour. For 3 colours: 0, 0.333, 1. For 4 colours: 0, 0.25,
-                ' 0.5, 1, so the last step is wider than the others. With a single colour the
-                ' loop is skipped and two positions are stored.
+                ' position per colour. For 3 colours: 0, 0.5, 1. For 4 colours: 0, 0.333,
+                ' 0.667, 1, so the steps are even. With a single colour the loop is skipped and
+                ' two positions are stored; renderers fill one colour flat and do not read them.
                 While i <= Me.m_CrTheme.BackColors.Length - 3
                     ' 1.0 is a Double; the running sum is rounded to Single on each step.
-                    position = CSng(position + 1.0 / Me.m_CrTheme.BackColors.Length)
+                    position = CSng(position + 1.0 / (Me.m_CrTheme.BackColors.Length - 1))
                     positionLst.Add(position)
 
                     i += 1
@@ -129,7 +129,7 @@ Public Class CheckedRenderParameters
     Public Property CheckedColors() As ColorTheme
         Get
             ' Created on first read and wired to RaiseResetEvent. A theme assigned through the
-            ' setter is stored as it is, and no handler is added to it.
+            ' setter is wired the same way.
             If m_CheckedColors Is Nothing Then
                 m_CheckedColors = New ColorTheme()
                 AddHandler m_CheckedColors.ResetCache, AddressOf RaiseResetEvent
@@ -138,14 +138,17 @@ Public Class CheckedRenderParameters
             Return m_CheckedColors
         End Get
         Set(value As ColorTheme)
+            If m_CheckedColors IsNot Nothing Then RemoveHandler m_CheckedColors.ResetCache, AddressOf RaiseResetEvent
             m_CheckedColors = value
+            If m_CheckedColors IsNot Nothing Then AddHandler m_CheckedColors.ResetCache, AddressOf RaiseResetEvent
+            Me.m_CrTheme = Nothing
         End Set
     End Property
 
     <Description("Fade Appeance Settings"), DefaultValue(GetType(ColorTheme), ""), DesignerSerializationVisibility(DesignerSerializationVisibility.Content), Browsable(True)> _
     Public Property UnCheckedColors() As ColorTheme
         Get
-            ' As with CheckedColors, only the lazily created theme is wired to
+            ' As with CheckedColors, the lazily created or assigned theme is wired to
             ' RaiseResetEvent.
             If m_UnCheckedColors Is Nothing Then
                 m_UnCheckedColors = New ColorTheme()
@@ -155,7 +158,10 @@ Public Class CheckedRenderParameters
             Return m_UnCheckedColors
         End Get
         Set(value As ColorTheme)
+            If m_UnCheckedColors IsNot Nothing Then RemoveHandler m_UnCheckedColors.ResetCache, AddressOf RaiseResetEvent
             m_UnCheckedColors = value
+            If m_UnCheckedColors IsNot Nothing Then AddHandler m_UnCheckedColors.ResetCache, AddressOf RaiseResetEvent
+            Me.m_CrTheme = Nothing
         End Set
     End Property
 
@@ -178,12 +184,12 @@ Public Class CheckedRenderParameters
     Protected Overrides Sub ApplyStyle()
         Try
             isBusyApplyingColorStyle = True
-            ' Setting the stored hover and checked themes to Nothing makes their getters build
-            ' fresh ones, so a preset starts from defaults. UnCheckedColors is not cleared, so
-            ' values it received from an earlier preset remain.
+            ' Setting the stored hover, checked and unchecked themes to Nothing makes their
+            ' getters build fresh ones, so a preset starts from defaults.
             If ColorStyle <> FadedColorStyle.None Then
                 Me.m_MouseHoverColors = Nothing
                 Me.m_CheckedColors = Nothing
+                Me.m_UnCheckedColors = Nothing
             End If
 
             Dim colorList As ArrayList = New ArrayList()

@@ -27,9 +27,9 @@ Public NotInheritable Class ColorData
         ' FromArgb keeps the RGB and sets alpha to 50 of 255, about 20% opaque; a BackColor of
         ' (200,200,200) gives ARGB (50,200,200,200).
         CD.buttonShadow = Color.FromArgb(50, CTl.BackColor)
-        CD.buttonShadow = Color.FromArgb(50, CTl.BackColor)
+        CD.highlight = CTl.BackColor
         CD.constrastButtonShadow = Color.FromArgb(50, CTl.BackColor)
-        CD.buttonShadow = Color.FromArgb(50, CTl.BackColor)
+        CD.buttonShadowDark = Color.FromArgb(50, CTl.BackColor)
 
         Return CD
 

@@ -51,9 +51,21 @@ Public Class ComboBoxWeltevel
         Items.Clear()
         ' Single quotes are doubled so typed text stays inside the Like literal, e.g. O'Ne becomes
         ' 'O''Ne%'. DataField is inserted unquoted, so it must be a plain column name.
-        Dim rows() As DataRow = mDataTable.Select(DataField + " Like '" + (Text.Trim.Replace("'", "''")) + "%'")
+        Dim rows() As DataRow = mDataTable.Select(DataField + " Like '" + EscapeLikeValue(Text.Trim.Replace("'", "''")) + "%'")
         For Each item As DataRow In rows
             Items.Add(item(DataField))
         Next
     End Sub
+
+    Private Shared Function EscapeLikeValue(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In value
+            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 End Class

@@ -30,7 +30,7 @@ Namespace ContainerRenders
                 ' One pixel larger on each side than the clip: a clip of 0,0,100,50 gives
                 ' -1,-1,102,52.
                 Dim BorderArea As New Rectangle(CInt(ContainerArea.X - 1), CInt(ContainerArea.Y - 1), CInt(ContainerArea.Width + 2), CInt(ContainerArea.Height + 2))
-                Dim gBrush As New System.Drawing.Drawing2D.LinearGradientBrush(BorderArea, TopColor, BottoColor, parms.GradiantType)
+                Using gBrush As New System.Drawing.Drawing2D.LinearGradientBrush(BorderArea, TopColor, BottoColor, parms.GradiantType)
 
                 Dim gclrblend As New System.Drawing.Drawing2D.ColorBlend()
                 gclrblend.Colors = BorderColors
@@ -38,7 +38,9 @@ Namespace ContainerRenders
                 Dim Span As Single = 0.0
                 If BorderColors.Length = 1 Then
                     ' A blend needs at least two stops, so a single color is painted solid.
-                    e.Graphics.FillRectangle(New SolidBrush(BorderColors(0)), e.ClipRectangle)
+                    Using solidBrush As New SolidBrush(BorderColors(0))
+                        e.Graphics.FillRectangle(solidBrush, e.ClipRectangle)
+                    End Using
                 Else
                     Dim positions As New List(Of Single)
                     positions.Add(0)
@@ -55,6 +57,7 @@ Namespace ContainerRenders
                     gBrush.InterpolationColors = gclrblend
                     e.Graphics.FillRectangle(gBrush, e.ClipRectangle)
                 End If
+                End Using
             Catch ex As Exception
 
             End Try

@@ -46,6 +46,8 @@ Public MustInherit Class ContinaerBaseRender
             For Each bkcolor As Color In Me.crGCtl.Parameters.Colors.BackColors
                 rt.Add(bkcolor)
             Next
+            ' The BackColors setter stores an empty list as Nothing, so there is a first colour.
+            rt(0) = Me.currentControl.BackColor
             Me.crGCtl.Parameters.Colors.BackColors = rt.ToArray(GetType(Color))
         Else
             Me.crGCtl.Parameters.Colors.BackColors = New Color() {Me.currentControl.BackColor}

@@ -17,10 +17,17 @@ Public Class ControlStateTheme
     Private m_GradientCenterAlignment As ContentAlignment = ContentAlignment.TopCenter
     Private Parent As IFadedBase
     ''' <summary>
-    ''' Compares against a ColorsStyle, not another ControlStateTheme; any other type throws
-    ''' InvalidCastException. Only the back colors are compared.
+    ''' Compares against a ColorsStyle or another ControlStateTheme; any other type, or Nothing,
+    ''' returns False. Only the back colors are compared.
     ''' </summary>
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
+        If TypeOf obj Is ControlStateTheme Then
+            Dim other As ControlStateTheme = DirectCast(obj, ControlStateTheme)
+            Return other.BackColor = Me.BackColor AndAlso other.BackColorMedium = Me.BackColorMedium AndAlso other.BackColorDark = Me.BackColorDark
+        End If
+        If Not TypeOf obj Is ColorsStyle Then
+            Return False
+        End If
         Dim cs As ColorsStyle = DirectCast(obj, ColorsStyle)
         If cs.BackColor <> Me.BackColor Then
             Return False

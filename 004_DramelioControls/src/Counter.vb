@@ -152,7 +152,7 @@ Public Class Counter
 
     Private Function GetIndex(ByVal Value As String)
         For i As Integer = 0 To list.Count - 1
-            If list(i) = Value Then
+            If CStr(list(i)) = Value Then
                 Return i
             End If
         Next
@@ -188,7 +188,9 @@ Public Class Counter
             Dim i As Integer = Min
             Do While i <= Max
                 list.Add(CInt(i))
-                i = CInt(i + Increameant)
+                Dim nextI As Integer = CInt(i + Increameant)
+                If nextI <= i Then Exit Do
+                i = nextI
             Loop
         Else
             ' Each hour from Min to Max gets five entries; Min 8, Max 9 gives 08:00, 08:15, 08:30,
@@ -209,7 +211,9 @@ Public Class Counter
             Next
         End If
         index = 0
-        txt.Text = list(index)
+        If list.Count > 0 Then
+            txt.Text = list(index)
+        End If
 
         ' Minutes snap to an entry: 10 gives 00, 20 gives 15, 35 gives 45, 50 gives 59. If the
         ' hour is outside Min to Max, the first entry stays.

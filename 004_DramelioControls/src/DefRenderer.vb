@@ -24,7 +24,9 @@ Public Class DefRenderer
     Public Overrides Sub DrawBackground(sender As Control, e As PaintEventArgs)
         ' A transparent back colour skips the fill, leaving whatever was painted beneath.
         If currentControl.BackColor <> Color.Transparent Then
-            e.Graphics.FillRectangle(New SolidBrush(currentControl.BackColor), currentControl.ClientRectangle)
+            Using br As New SolidBrush(currentControl.BackColor)
+                e.Graphics.FillRectangle(br, currentControl.ClientRectangle)
+            End Using
         End If
     End Sub
 
@@ -118,7 +120,9 @@ Public Class DefRenderer
             ' The backing starts 1 pixel before the image and is 4 pixels larger, so it shows 1
             ' pixel left and top and 3 pixels right and bottom.
             Dim r As RectangleF = New RectangleF(imgX - 1, imgY - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4)
-            e.Graphics.FillRectangle(New SolidBrush(crGCtl.Parameters.ImageBackColor), r)
+            Using br As New SolidBrush(crGCtl.Parameters.ImageBackColor)
+                e.Graphics.FillRectangle(br, r)
+            End Using
         End If
         Dim imgAttr As New Imaging.ImageAttributes
         Dim cmx As New Imaging.ColorMatrix
@@ -190,6 +194,8 @@ Public Class DefRenderer
             ' The shadow is drawn first so the main text lands on top of it.
             graphic.DrawString(crGCtl.WaterMarkText, fnt, bb, r, stFormat)
             graphic.DrawString(crGCtl.WaterMarkText, fnt, b, rec, stFormat)
+            bb.Dispose()
+            b.Dispose()
         Else
             Dim tf As System.Windows.Forms.TextFormatFlags
             tf = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
@@ -207,8 +213,10 @@ Public Class DefRenderer
                 Dim bb As Brush = New SolidBrush(shcolr)
                 graphic.DrawString(crGCtl.WaterMarkText, fnt, bb, r, stFormat)
                 System.Windows.Forms.TextRenderer.DrawText(graphic, crGCtl.WaterMarkText, fnt, rec, colr, tf)
+                bb.Dispose()
             End If
         End If
+        If Not (stFormat Is Nothing) Then stFormat.Dispose()
     End Sub
     Public Overrides Sub DrawText(sender As Control, e As PaintEventArgs)
         ' DrawText rebinds both fields to sender, and the other draw methods read whatever these
@@ -243,22 +251,23 @@ Public Class DefRenderer
         Dim txtBounds As Rectangle = currentControl.ClientRectangle
         BorderSize = BufferX
         BorderSize += parms.BorderWidth * 2
-        Dim crH As Single = txtBounds.Height - crGCtl.Parameters.BorderWidth * 2
+        Dim crH As Single = txtBounds.Height - BorderSize * 2
         ' With a 100x30 client area, BufferX 4, BufferY 4, BorderWidth 1 and no press, the bounds
-        ' are X 6, Y 6, width 95 and height 28. currentControlLoc is never assigned, so Y is just
+        ' are X 6, Y 6, width 88 and height 18. currentControlLoc is never assigned, so Y is just
         ' BorderSize.
-        txtBounds = New Rectangle(txtBounds.X + BorderSize + tx, currentControlLoc + BorderSize, txtBounds.Width - (crGCtl.Parameters.BorderWidth) - BufferY, crH)
+        txtBounds = New Rectangle(txtBounds.X + BorderSize + tx, currentControlLoc + BorderSize, txtBounds.Width - BorderSize * 2, crH)
 
         ' Space for the image is removed before any rotation, in unrotated coordinates.
         ParseTextRec(e, txtBounds)
 
         Dim crx As Single
+        Dim state As Drawing2D.GraphicsState = e.Graphics.Save()
 
         If crGCtl.Parameters.Orientation = Orientation.Vertical Then
             ' Vertical text is drawn by moving the origin to the bottom-left corner and rotating
-            ' 270 degrees, so the text reads from bottom to top. The transform is not reset
-            ' afterwards, so anything drawn later on this Graphics, such as the watermark in
-            ' OnPaint, uses the rotated frame.
+            ' 270 degrees, so the text reads from bottom to top. The graphics state is restored
+            ' once the text is drawn, so anything drawn later on this Graphics, such as the
+            ' watermark in OnPaint, uses the unrotated frame.
             e.Graphics.TranslateTransform(0, currentControl.Height)
             e.Graphics.RotateTransform(270)
             ' In the rotated frame the control's height is the horizontal run, so the text bounds
@@ -272,6 +281,7 @@ Public Class DefRenderer
         Else
             DrawTextNotCompatiblity(drawTxt, fnt, colr, txtBounds, currentControl, e, ColorData, crGCtl.Parameters.UseMnemonic, 0)
         End If
+        e.Graphics.Restore(state)
     End Sub
     Friend Shadows Sub DrawTextNotCompatiblity(ByVal drawTxt As String, ByVal fnt As Font, ByVal c As Color, ByVal textBounds As Rectangle, ByVal Ctl As Control, ByVal e As PaintEventArgs, ByVal colors As ColorData, ByVal UseMnemonic As Boolean, ByVal crLoc As Integer)
         Dim g As Graphics = e.Graphics

@@ -34,7 +34,7 @@ Public Class FDButtonRenderer
 
             ' Nothing means no background is painted. An empty array falls back to the
             ' control's BackColor, so SurroundColors always gets at least one colour.
-            If BackCrs Is Nothing Then Return
+            If BackCrs Is Nothing Then Gp.Dispose() : Return
             If BackCrs.Length = 0 Then
                 ReDim Preserve BackCrs(0)
                 BackCrs(0) = currentControl.BackColor
@@ -44,6 +44,8 @@ Public Class FDButtonRenderer
             Gpbr.SurroundColors = BackCrs
 
             e.Graphics.FillPath(Gpbr, Gp)
+            Gpbr.Dispose()
+            Gp.Dispose()
         Catch ex As Exception
         Finally
         End Try
@@ -127,9 +129,11 @@ Public Class FDButtonRenderer
             ' only those two edges are outlined.
             If Not Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
                 Dim Rect As New RectangleF(imX - 1, imY - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4)
-                e.Graphics.FillRectangle(New SolidBrush(crGCtl.Parameters.ImageBackColor), Rect)
-                e.Graphics.DrawLine(New Pen(crGCtl.Parameters.CrTheme.BorderColor), Rect.Left, Rect.Bottom, Rect.Right, Rect.Bottom)
-                e.Graphics.DrawLine(New Pen(crGCtl.Parameters.CrTheme.BorderColor), Rect.Right, Rect.Top, Rect.Right, Rect.Bottom)
+                Using imBr As New SolidBrush(crGCtl.Parameters.ImageBackColor), imPn As New Pen(crGCtl.Parameters.CrTheme.BorderColor)
+                    e.Graphics.FillRectangle(imBr, Rect)
+                    e.Graphics.DrawLine(imPn, Rect.Left, Rect.Bottom, Rect.Right, Rect.Bottom)
+                    e.Graphics.DrawLine(imPn, Rect.Right, Rect.Top, Rect.Right, Rect.Bottom)
+                End Using
             End If
             Dim resizedImage As Image
             Dim attr As New ImageAttributes()
@@ -145,6 +149,7 @@ Public Class FDButtonRenderer
             Else
                 ControlPaint.DrawImageDisabled(e.Graphics, crGCtl.Image, imX, imY, Color.Gray)
             End If
+            attr.Dispose()
         End If
     End Sub
 
@@ -305,8 +310,11 @@ Public Class FDButtonRenderer
             bkRec.Width += 1
 
             Dim rcf As RectangleF = New RectangleF(bkRec.X + tst, bkRec.Y + tst, bkRec.Width + tst, bkRec.Height + tst)
-            Gr.DrawString(crGCtl.WaterMarkText, Fnt, New SolidBrush(clrBack), rcf, Fmt)
+            Using shBr As New SolidBrush(clrBack)
+                Gr.DrawString(crGCtl.WaterMarkText, Fnt, shBr, rcf, Fmt)
+            End Using
             Gr.DrawString(crGCtl.WaterMarkText, Fnt, bkCOlr, bkRec, Fmt)
+            bkCOlr.Dispose()
         Else
             Dim flag As TextFormatFlags = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
             If Not currentControl.Enabled Then
@@ -321,7 +329,9 @@ Public Class FDButtonRenderer
                 End If
             Else
                 Dim rcf As RectangleF = New RectangleF(bkRec.X + tst, bkRec.Y + tst, bkRec.Width + tst, bkRec.Height + tst)
-                Gr.DrawString(crGCtl.WaterMarkText, Fnt, New SolidBrush(clrBack), rcf, Fmt)
+                Using shBr As New SolidBrush(clrBack)
+                    Gr.DrawString(crGCtl.WaterMarkText, Fnt, shBr, rcf, Fmt)
+                End Using
                 TextRenderer.DrawText(Gr, crGCtl.WaterMarkText, Fnt, bkRec, Clr, flag)
             End If
         End If

@@ -87,14 +87,16 @@ Public Class FaderRenderer
             ' The brush rectangle is 2 px larger than the filled area, so the gradient's end
             ' colours sit just past the painted edges.
             Dim rec As New Rectangle(TMPrec.X, TMPrec.Y, TMPrec.Width + 2, TMPrec.Height + 2)
-            Dim brush As New LinearGradientBrush(rec, Color.White, Color.White, parms.GradiantType)
+            Using brush As New LinearGradientBrush(rec, Color.White, Color.White, parms.GradiantType)
 
             If backColors.Length > 1 Then
                 Dim blend As New ColorBlend
                 blend.Colors = backColors
                 ' The parent colour goes down first so that translucent gradient colours blend
                 ' with it.
-                e.Graphics.FillRectangle(New SolidBrush(GetParentColor), TMPrec)
+                Using parentBrush As New SolidBrush(GetParentColor)
+                    e.Graphics.FillRectangle(parentBrush, TMPrec)
+                End Using
                 ' ColorBlend needs Positions to be the same length as Colors, starting at 0 and
                 ' ending at 1. Otherwise setting InterpolationColors throws.
                 blend.Positions = crGCtl.Parameters.CrTheme.positions
@@ -112,8 +114,11 @@ Public Class FaderRenderer
                                         borderColor, IIf(theme.DrawBottomBorder, borderWidth, 0), bordestyle)
 
             Else
-                e.Graphics.FillRectangle(New Drawing.SolidBrush(GetParentColor), TMPrec)
+                Using parentBrush As New Drawing.SolidBrush(GetParentColor)
+                    e.Graphics.FillRectangle(parentBrush, TMPrec)
+                End Using
             End If
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -199,11 +204,13 @@ Public Class FaderRenderer
         If y < 0 Then y = 0
         If y > rec.Height - crGCtl.Image.Height Then y = rec.Height - crGCtl.Image.Height
 
-        If Not Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
-            e.Graphics.FillRectangle(New SolidBrush(crGCtl.Parameters.ImageBackColor), New RectangleF(x - 1, y - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4))
+        If Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
+            Using imageBackBrush As New SolidBrush(crGCtl.Parameters.ImageBackColor)
+                e.Graphics.FillRectangle(imageBackBrush, New RectangleF(x - 1, y - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4))
+            End Using
         End If
 
-        Dim ia As New System.Drawing.Imaging.ImageAttributes()
+        Using ia As New System.Drawing.Imaging.ImageAttributes()
         Dim _ColorMatrix As New Imaging.ColorMatrix
 
         ' The pressed offset is applied after clamping, so it can push the image 2 px past the
@@ -219,6 +226,7 @@ Public Class FaderRenderer
         Else
             ControlPaint.DrawImageDisabled(e.Graphics, crGCtl.Image, x, y, Color.Gray)
         End If
+        End Using
 
     End Sub
 
@@ -251,10 +259,10 @@ Public Class FaderRenderer
         ' The shadow offset scales with font size: 8.5 pt gives 1 px and 17 pt gives 2 px.
         Dim ydiff As Single = fnt.Size / 8.5
 
-        Dim stringFormat As StringFormat = Painter.CreateStringFormat(crGCtl.WaterMarkText, currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
+        Using stringFormat As StringFormat = Painter.CreateStringFormat(crGCtl.WaterMarkText, currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
         If crGCtl.Parameters.UseCompatibletextRendering Then
 
-            Dim fBrush As Brush = New SolidBrush(fcolor)
+            Using fBrush As Brush = New SolidBrush(fcolor)
 
             ' ContentAlignment values are bit flags. This test is true only for left or right
             ' alignments, which get nudged 1 px left.
@@ -265,9 +273,12 @@ Public Class FaderRenderer
             Dim rf As New RectangleF(rec.X + ydiff, rec.Y + ydiff, rec.Width + ydiff, rec.Height + ydiff)
 
             ' The shadow is drawn first so the main text lands on top of it.
-            g.DrawString(crGCtl.WaterMarkText, fnt, New SolidBrush(rcolor), rf, stringFormat)
+            Using shadowBrush As New SolidBrush(rcolor)
+                g.DrawString(crGCtl.WaterMarkText, fnt, shadowBrush, rf, stringFormat)
+            End Using
 
             g.DrawString(crGCtl.WaterMarkText, fnt, fBrush, rec, stringFormat)
+            End Using
         Else
 
             Dim flags As TextFormatFlags = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
@@ -285,7 +296,9 @@ Public Class FaderRenderer
                 ' Even on the TextRenderer path, the shadow is drawn with GDI+ DrawString while
                 ' the text uses GDI.
                 Dim rf As New RectangleF(rec.X + ydiff, rec.Y + ydiff, rec.Width + ydiff, rec.Height + ydiff)
-                g.DrawString(crGCtl.WaterMarkText, fnt, New SolidBrush(rcolor), rf, stringFormat)
+                Using shadowBrush As New SolidBrush(rcolor)
+                    g.DrawString(crGCtl.WaterMarkText, fnt, shadowBrush, rf, stringFormat)
+                End Using
                 TextRenderer.DrawText(g, crGCtl.WaterMarkText, fnt, rec, fcolor, flags)
 
 
@@ -294,6 +307,7 @@ Public Class FaderRenderer
         End If
 
 
+        End Using
     End Sub
 #End Region
 

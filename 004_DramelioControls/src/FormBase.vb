@@ -65,9 +65,9 @@ Partial Public Class FormBase
                     Do Until Me.Opacity = 1
                         Dim NOP As Double
                         NOP = 1 - Me.Opacity
-                        ' The ceiling of half of any remaining amount between 0 and 1 is 1, so
-                        ' opacity goes from 0 to 1 in one pass.
-                        NOP = CDbl(Decimal.Ceiling(CType(NOP * 50 / 100, Decimal)))
+                        ' Each pass adds half the remaining amount, rounded up to the next hundredth,
+                        ' so opacity rises in steps and reaches 1.
+                        NOP = CDbl(Decimal.Ceiling(CType(NOP * 50, Decimal))) / 100
                         Me.Opacity = Me.Opacity + NOP
                         Me.Refresh()
                     Loop
@@ -85,6 +85,8 @@ Partial Public Class FormBase
                 MyBase.Left = My.Computer.Screen.WorkingArea.Width
         End Select
 
+        ' The window handle must exist so the queued animation is marshalled to the UI thread.
+        Dim hwnd As IntPtr = Me.Handle
         System.Threading.ThreadPool.QueueUserWorkItem(AddressOf AnimateIn)
     End Sub
 

@@ -13,10 +13,10 @@ Public Class GALayoutControl
             Return m_BorderWidth
         End Get
         Set(ByVal value As Integer)
+            ' All four sides become the top padding without the previous width, plus value. Top 3 with width 2 gives 5
+            ' everywhere, and each further set replaces the previous width.
+            Me.Padding = New Padding(Padding.Top - m_BorderWidth + value)
             m_BorderWidth = value
-            ' All four sides become the current top padding plus value. Top 3 with width 2 gives 5
-            ' everywhere, and each further set adds on top.
-            Me.Padding = New Padding(Padding.Top + value)
         End Set
     End Property
     Public Property BorderColor() As Color

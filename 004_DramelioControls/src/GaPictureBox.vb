@@ -45,12 +45,16 @@ Public Class GaPictureBox
             ' 0 to 52, and rect2 starts at 52 and is 85 high; the part past the clip is not drawn.
             Dim lfloatHalf As Double = pevent.ClipRectangle.Height / 2
             Dim rect1 As New Rectangle(pevent.ClipRectangle.X, pevent.ClipRectangle.Y, pevent.ClipRectangle.Width, CInt(lfloatHalf + 2))
-            Dim rect2 As New Rectangle(pevent.ClipRectangle.X, rect1.Height, pevent.ClipRectangle.Width, CInt(lfloatHalf + 35))
+            Dim rect2 As New Rectangle(pevent.ClipRectangle.X, pevent.ClipRectangle.Y + rect1.Height, pevent.ClipRectangle.Width, CInt(lfloatHalf + 35))
 
             ' The top band fades from high to medium and the bottom band from medium to low, so
             ' both meet on the medium color.
-            pevent.Graphics.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(rect1, InactiveGradientHighColor, InactiveGradiantMediumColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical), rect1)
-            pevent.Graphics.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(rect2, InactiveGradiantMediumColor, InactiveGradientLowColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical), rect2)
+            Using brush1 As New System.Drawing.Drawing2D.LinearGradientBrush(rect1, InactiveGradientHighColor, InactiveGradiantMediumColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
+                pevent.Graphics.FillRectangle(brush1, rect1)
+            End Using
+            Using brush2 As New System.Drawing.Drawing2D.LinearGradientBrush(rect2, InactiveGradiantMediumColor, InactiveGradientLowColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
+                pevent.Graphics.FillRectangle(brush2, rect2)
+            End Using
         Else
             MyBase.OnPaintBackground(pevent)
         End If

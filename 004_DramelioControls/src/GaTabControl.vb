@@ -15,9 +15,9 @@ Public Class GATabControl
     ''' </summary>
     Private Function PaintRoundedRectangle(ByVal e As DrawItemEventArgs, ByVal Mstatus As MouseStatusType)
 
-        ' Only a state exactly equal to Selected counts. Selected combined with other flags such
-        ' as Focus is treated as unselected.
-        Dim GB As Boolean = IIf(e.State = DrawItemState.Selected, True, False)
+        ' Any state that includes the Selected flag counts. Selected combined with other flags such
+        ' as Focus is treated as selected.
+        Dim GB As Boolean = IIf((e.State And DrawItemState.Selected) = DrawItemState.Selected, True, False)
 
         Dim Co As Color
         If GB Then
@@ -52,8 +52,12 @@ Public Class GATabControl
 
         ' The red sliver at the left edge is filled before the face, so the face covers any
         ' overlap.
-        e.Graphics.FillPolygon(New SolidBrush(Color.Red), PL)
-        e.Graphics.FillPolygon(New SolidBrush(Co), PC)
+        Using redBrush As New SolidBrush(Color.Red)
+            e.Graphics.FillPolygon(redBrush, PL)
+        End Using
+        Using faceBrush As New SolidBrush(Co)
+            e.Graphics.FillPolygon(faceBrush, PC)
+        End Using
 
         If GB Then
             e.Graphics.DrawString("Slected", Font, Black, e.Bounds.X, e.Bounds.Y)

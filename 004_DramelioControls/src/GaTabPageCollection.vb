@@ -30,6 +30,7 @@ Public Class GaTabPageCollection : Inherits System.Collections.Generic.List(Of G
         ' CType throws InvalidCastException for any object that is not a GaTabPage.
         Dim value As GaTabPage = CType(obj, GaTabPage)
         Add(value)
+        Return owner.Controls.IndexOf(value)
     End Function
 
     ''' <summary>Removes the given tab page.</summary>
@@ -48,7 +49,7 @@ Public Class GaTabPageCollection : Inherits System.Collections.Generic.List(Of G
         If page Is Nothing Then
             Throw New ArgumentNullException("value")
         End If
-        Return (IndexOf(page) <> -1)
+        Return (owner.Controls.IndexOf(page) <> -1)
     End Function
 
     ''' <summary>Gets the number of elements contained in the Collection.</summary>
@@ -69,7 +70,7 @@ Public Class GaTabPageCollection : Inherits System.Collections.Generic.List(Of G
     ''' <summary>Removes the element at the specified Index.</summary>
     ''' <param name="index">element index.</param>
     Private Sub IListRemoveAt(ByVal Index As Integer) Implements System.Collections.IList.RemoveAt
-        Dim tp As GaTabPage = Me(Index)
+        Dim tp As GaTabPage = CType(owner.Controls(Index), GaTabPage)
         Remove(tp)
     End Sub
 

@@ -35,11 +35,7 @@ Public Class GradiantPanel
 
             ' Any renderer other than the default one paints alone and returns before the gradient
             ' code.
-            If TypeOf Render Is DefaultContainerRenderer Then
-                MyBase.OnPaint(e)
-
-            Else
-
+            If TypeOf Render IsNot DefaultContainerRenderer Then
                 Render.OnPaint(Me, e)
                 Return
             End If
@@ -52,10 +48,13 @@ Public Class GradiantPanel
                 bRect = e.ClipRectangle
                 ' A clip rectangle with no area has nothing to fill, so painting stops before a
                 ' brush is made.
-                If bRect.Width = 0 AndAlso bRect.Height = 0 Then Exit Sub
+                If bRect.Width = 0 OrElse bRect.Height = 0 Then Exit Sub
                 e.Graphics.Flush()
                 e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighSpeed
-                e.Graphics.FillRectangle(New Drawing2D.LinearGradientBrush(e.ClipRectangle, Me.Color1, Me.Color2, Me.GradStyle), e.ClipRectangle)
+                Using gradBrush As New Drawing2D.LinearGradientBrush(Me.ClientRectangle, Me.Color1, Me.Color2, Me.GradStyle)
+                    e.Graphics.FillRectangle(gradBrush, e.ClipRectangle)
+                End Using
+                MyBase.OnPaint(e)
             Else
                 MyBase.OnPaint(e)
             End If

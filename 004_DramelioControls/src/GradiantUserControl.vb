@@ -12,7 +12,9 @@ Public Class GradiantUserControl
          If IsGradiant Then
             e.Graphics.Flush()
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighSpeed
-            e.Graphics.FillRectangle(New Drawing2D.LinearGradientBrush(e.ClipRectangle, Me.Color1, Me.Color2, Me.GradStyle), e.ClipRectangle)
+            Using gradBrush As New Drawing2D.LinearGradientBrush(Me.ClientRectangle, Me.Color1, Me.Color2, Me.GradStyle)
+               e.Graphics.FillRectangle(gradBrush, e.ClipRectangle)
+            End Using
          Else
             MyBase.OnPaint(e)
          End If

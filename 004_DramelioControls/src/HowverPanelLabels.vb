@@ -13,12 +13,14 @@ Public Class HowverPanelLabels
     Public Overloads Function Add(ByVal lbl As HowverPanelLabel) As Object
         lbl.myParent = myParent
         myParent.Controls.Add(lbl)
-        Return Nothing
+        MyBase.Add(lbl)
+        myParent.ReBuild()
+        Return Me.Count - 1
     End Function
 
     Public Overloads Function Add(ByVal lbl As Object) As Integer
         Dim label As HowverPanelLabel = CType(lbl, HowverPanelLabel)
-        ' The other overload always returns Nothing, which CInt turns into 0.
+        ' The other overload returns the new label's index in this list.
         Return CInt(Add(label))
     End Function
 
@@ -26,7 +28,7 @@ Public Class HowverPanelLabels
         Dim label As HowverPanelLabel = CType(lbl, HowverPanelLabel)
         label.myParent = myParent
         myParent.Controls.Add(label)
-        ' Unlike Add, Insert also records the label in this list and then calls ReBuild.
+        ' Like Add, Insert records the label in this list and then calls ReBuild.
         MyBase.Insert(index, label)
         myParent.ReBuild()
     End Sub
@@ -40,7 +42,9 @@ Public Class HowverPanelLabels
 
     Public Overloads Sub RemoveAt(ByVal Index As Integer)
         ' Index refers to the order of the panel's Controls.
+        Dim label As HowverPanelLabel = TryCast(myParent.Controls(Index), HowverPanelLabel)
         myParent.Controls.RemoveAt(Index)
+        MyBase.Remove(label)
         myParent.ReBuild()
     End Sub
 End Class

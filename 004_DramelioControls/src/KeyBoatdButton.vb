@@ -113,12 +113,12 @@ Public Class KeyBoatdButton : Inherits GAButton
                     ' Keys.D9; for example "7" gives 7 + 48 = 55 = Keys.D7.
                     m_KeyCode = CInt(Val(Me.Text) + 48)
                 Else
-                    m_KeyCode = GeneralFunctions.GetKyesEnumValue(Me.Text)
+                    m_KeyCode = GeneralFunctions.GetKyesEnumValue(If(Me.Text = "" AndAlso Not Tag Is Nothing, Me.Tag.ToString.Trim, Me.Text))
                 End If
                 Me.Invalidate() ' Force Refresh
-            Else
-                Return CType(m_KeyCode, System.Windows.Forms.Keys)
             End If
+            If m_KeyCode = -1 Then Return Keys.None
+            Return CType(m_KeyCode, System.Windows.Forms.Keys)
 
         End Get
     End Property
@@ -408,6 +408,8 @@ Public Class KeyBoatdButton : Inherits GAButton
                             Txt = Shifter & "{7}"
                         Case "@"
                             Txt = Shifter & "{2}"
+                        Case "%", "^", "~", "{", "}"
+                            Txt = "{" & Me.Text & "}"
                     End Select
                     SendKeys.Send(Txt)
                 End If

@@ -24,4 +24,8 @@
         pnlHov.Left = Me.Width - pnlHov.Width
         pnlHov.Top = 0
     End Sub
+
+    Private Sub ListBoxWeltevel_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        hv.Dispose()
+    End Sub
 End Class

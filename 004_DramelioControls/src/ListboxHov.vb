@@ -39,17 +39,20 @@ Public Class ListboxHov
         Me.AutoSize = True
 
         Dim hei As Integer
+        Dim wid As Integer = 0
         Dim t As Integer = 0
         lst.Items.Clear()
         For t = 0 To ParentLst.Items.Count - 1
             lst.Items.Add(ParentLst.Items.Item(t).ToString)
+            hei = hei + lst.ItemHeight
+            wid = Math.Max(wid, TextRenderer.MeasureText(ParentLst.Items.Item(t).ToString, lst.Font).Width)
         Next
         If hei >= My.Computer.Screen.WorkingArea.Height Then
             hei = My.Computer.Screen.WorkingArea.Height - 30
         End If
         Me.Height = hei
         DHieght = hei + 100
-        DWidth = 0
+        DWidth = wid
 
         DWidth = DWidth + 101
         If DWidth > My.Computer.Screen.WorkingArea.Width Then

@@ -75,7 +75,7 @@ Imports System.Timers
     Private Delegate Function GetControlPointDelegate(ByVal Ctl As Control) As Point
 
     Private Function GetControlPoint(ByVal Ctl As Control) As Point
-        ' Elapsed runs off the UI thread, so PointToScreen is marshalled to the control's thread
+        ' When called off the control's thread, PointToScreen is marshalled to that thread
         ' with Invoke.
         If Ctl.InvokeRequired Then
             Dim rtn As Object
@@ -201,6 +201,7 @@ Imports System.Timers
         aTimer = New System.Timers.Timer(10000)
         AddHandler aTimer.Elapsed, New ElapsedEventHandler(AddressOf Timer1_Tick)
         aTimer.AutoReset = True
+        aTimer.SynchronizingObject = Me
         aTimer.Interval = 5000
         aTimer.Enabled = False
         aTimer.Stop()

@@ -43,13 +43,14 @@ Public Class NumericTextBoxWeltevel
     <DefaultValue(GetType(Boolean), "False")> _
     Public Property ShowTitle() As Boolean
         Get
-            Return lblTitle.Visible
+            Return mShowTitle
         End Get
         Set(ByVal value As Boolean)
+            mShowTitle = value
             lblTitle.Visible = value
             ' Showing the caption copies the stored title into it. Hiding it clears the label
             ' text, but mTitle keeps its value.
-            If lblTitle.Visible Then
+            If mShowTitle Then
                 lblTitle.Text = Me.mTitle
                 lblTitle.Left = 2
             Else
@@ -118,7 +119,7 @@ Public Class NumericTextBoxWeltevel
         Set(ByVal value As String)
             ' The title is always stored, so turning ShowTitle on later still shows it.
             mTitle = value
-            If lblTitle.Visible Then
+            If mShowTitle Then
                 lblTitle.Text = value
                 lblTitle.Left = 2
             Else
@@ -128,6 +129,7 @@ Public Class NumericTextBoxWeltevel
         End Set
     End Property
     Private mTitle As String = ""
+    Private mShowTitle As Boolean = False
 
     ''' <summary>
     ''' Used to change the color of the control text title
@@ -378,7 +380,7 @@ Public Class NumericTextBoxWeltevel
                 End If
                 ' Leaving also resets the font style to Regular, but only when focus colours are
                 ' used.
-                Font = New Font(Font, FontStyle.Regular)
+                If Font.Style <> FontStyle.Regular Then Font = New Font(Font, FontStyle.Regular)
             End If
 
             If mNumeric Then SetMyText(-2020)
@@ -419,7 +421,7 @@ Public Class NumericTextBoxWeltevel
     Private Sub WeltevelNumricTextBox_Resize(ByVal sender As Object, _
     ByVal e As System.EventArgs) Handles Me.Resize
         ' Hiding the caption also clears its text, as ShowTitle does.
-        If lblTitle.Visible Then
+        If mShowTitle Then
             lblTitle.Left = 20
         Else
             lblTitle.Text = ""
@@ -489,9 +491,14 @@ Public Class NumericTextBoxWeltevel
 
 
             Else
-                PreformFormat(sender)
-                ' Removes every character with code 127 from the text.
-                MyBase.Text = MyBase.Text.Replace(Chr(127), "")
+                Try
+                    m_IsWorking = True
+                    PreformFormat(sender)
+                    ' Removes every character with code 127 from the text.
+                    MyBase.Text = MyBase.Text.Replace(Chr(127), "")
+                Finally
+                    m_IsWorking = False
+                End Try
             End If
 
 

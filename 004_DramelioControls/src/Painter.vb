@@ -94,8 +94,11 @@ Public Class Painter
             ' text so the text stays on top.
             Dim drawBounds As New RectangleF(textBounds.X + shadowOffset, textBounds.Y + shadowOffset, textBounds.Width + shadowOffset, textBounds.Height + shadowOffset)
 
-            gr.DrawString(Ctl.FadeApperance.WaterMarkText, fnt, New SolidBrush(shadowColor), drawBounds, format)
+            Using shadowBrush As New SolidBrush(shadowColor)
+                gr.DrawString(Ctl.FadeApperance.WaterMarkText, fnt, shadowBrush, drawBounds, format)
+            End Using
             gr.DrawString(Ctl.FadeApperance.WaterMarkText, fnt, foreBrush, textBounds, format)
+            foreBrush.Dispose()
         Else
 
 
@@ -106,8 +109,9 @@ Public Class Painter
                     TextRenderer.DrawText(gr, Ctl.FadeApperance.WaterMarkText, fnt, textBounds, colors.buttonShadow, flags)
                 Else
                     textBounds.Offset(1, 1)
-                    textBounds.Offset(-1, -1)
                     TextRenderer.DrawText(gr, Ctl.FadeApperance.WaterMarkText, fnt, textBounds, colors.highlight, flags)
+                    textBounds.Offset(-1, -1)
+                    TextRenderer.DrawText(gr, Ctl.FadeApperance.WaterMarkText, fnt, textBounds, colors.buttonShadow, flags)
                 End If
             Else
 
@@ -148,13 +152,15 @@ Public Class Painter
         Dim MainTextBoundsF As RectangleF = New RectangleF(MainTxtBounds.X + shadowOffset, MainTxtBounds.Y + shadowOffset, _
         MainTxtBounds.Width + shadowOffset, MainTxtBounds.Height + shadowOffset)
 
-        If UseCompatTxtRendring Then
-            gr.DrawString(drawTxt, fnt, New SolidBrush(shadowColor), MainTextBoundsF, format)
-        Else
-            MainTextBoundsF = New RectangleF(MainTxtBounds.X + shadowOffset, MainTxtBounds.Y + shadowOffset, _
-            MainTxtBounds.Width + shadowOffset, MainTxtBounds.Height + shadowOffset)
-            gr.DrawString(drawTxt, fnt, New SolidBrush(shadowColor), MainTextBoundsF, format)
-        End If
+        Using shadowBrush As New SolidBrush(shadowColor)
+            If UseCompatTxtRendring Then
+                gr.DrawString(drawTxt, fnt, shadowBrush, MainTextBoundsF, format)
+            Else
+                MainTextBoundsF = New RectangleF(MainTxtBounds.X + shadowOffset, MainTxtBounds.Y + shadowOffset, _
+                MainTxtBounds.Width + shadowOffset, MainTxtBounds.Height + shadowOffset)
+                gr.DrawString(drawTxt, fnt, shadowBrush, MainTextBoundsF, format)
+            End If
+        End Using
     End Sub
 
     ''' <summary>
@@ -675,10 +681,14 @@ Public Class Painter
         Dim usePaints As Boolean = True
         Using g = Graphics.FromImage(myImg)
             If usePaints Then
-                g.FillRectangle(New SolidBrush(color4), e.ClipRectangle)
+                Using fillBrush As New SolidBrush(color4)
+                    g.FillRectangle(fillBrush, e.ClipRectangle)
+                End Using
 
                 If Not e.FadeApperance.IsFaded Then
-                    g.FillRectangle(New SolidBrush(colorBack), e.ActualRec)
+                    Using backBrush As New SolidBrush(colorBack)
+                        g.FillRectangle(backBrush, e.ActualRec)
+                    End Using
                 Else
                     Dim rec = e.ActualRec
 
@@ -699,6 +709,7 @@ Public Class Painter
                             Dim br As New LinearGradientBrush(rec, colorDark, colorBack, e.CTable.GradiantType)
 
                             g.FillRectangle(br, rec)
+                            br.Dispose()
 
                         Else
 
@@ -714,8 +725,10 @@ Public Class Painter
                                 br.SurroundColors = surroundColors
                                 br.CenterPoint = GetGradientPoint(e)
                                 br.CenterColor = colorMedium
-                                br.FocusScales = br.CenterPoint
+                                br.FocusScales = New PointF(br.CenterPoint.X / e.ClipRectangle.Width, br.CenterPoint.Y / e.ClipRectangle.Height)
                                 g.FillPath(br, path)
+                                br.Dispose()
+                                path.Dispose()
                             Else
                                 Dim cbl As New ColorBlend
                                 cbl.Colors = colors
@@ -729,16 +742,17 @@ Public Class Painter
                                 flt.Add(0)
                                 Dim finalCl As Single = 0
                                 ' Positions start at 0 and end at 1 with evenly spaced steps
-                                ' between them. For three colours they are 0, 1/3 and 1; for two
+                                ' between them. For three colours they are 0, 1/2 and 1; for two
                                 ' colours they are 0 and 1.
                                 For i = 0 To colors.Length - 3
-                                    finalCl = finalCl + (1 / colors.Length)
+                                    finalCl = finalCl + (1 / (colors.Length - 1))
                                     flt.Add(finalCl)
                                 Next
                                 flt.Add(1)
                                 cbl.Positions = flt.ToArray
                                 br.InterpolationColors = cbl
                                 g.FillRectangle(br, e.ClipRectangle)
+                                br.Dispose()
                             End If
 
                         End If
@@ -752,6 +766,7 @@ Public Class Painter
                 e.Graphics.DrawImage(myImg, e.ClipRectangle.X, e.ClipRectangle.Y)
             End If
         End Using
+        myImg.Dispose()
 
     End Sub
 
@@ -823,8 +838,6 @@ Public Class Painter
             e.FadeApperance.DrawBorder(e)
 
             e.Graphics.FillPath(br, Path)
-            Dim ctl As Control = CType(e.FadeApperance.Control, Control)
-            Dim myImg As New Bitmap(ctl.Width, ctl.Height)
 
             br.Dispose()
 
@@ -909,6 +922,7 @@ Public Class Painter
             ' the order of l above is the corner order GetBorderPath relies on.
             e.Rectangles = l
             PaintPathGradients(e, ðPath)
+            ðPath.Dispose()
 
 
         Catch ex As Exception

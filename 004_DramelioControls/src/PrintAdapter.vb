@@ -65,8 +65,7 @@ Imports System.Windows.Forms.Control
             Return _PagesAcross
         End Get
         Set(ByVal Value As Integer)
-            ' The value can also be raised during printing when the columns need more pages
-            ' across.
+            ' The value is also reset during printing to the pages across that the columns need.
             If Value < 1 Then
                 Throw New ArgumentOutOfRangeException("PagesAcross", "Must be one or more pages across")
             End If
@@ -380,7 +379,7 @@ Imports System.Windows.Forms.Control
             _HeaderRectangle = e.MarginBounds
             ' The header rectangle is set from the margin bounds of the first page and reused for
             ' every later page.
-            _HeaderRectangle.Height = CInt(e.MarginBounds.Height * (_HeaderHeightPercent * 0.007))
+            _HeaderRectangle.Height = CInt(e.MarginBounds.Height * (_HeaderHeightPercent * 0.01))
 
             _FooterRectangle = e.MarginBounds
             _FooterRectangle.Height = CInt(e.MarginBounds.Height * (_FooterHeightPercent * 0.01))
@@ -390,9 +389,9 @@ Imports System.Windows.Forms.Control
 
             _PageContentRectangle = e.MarginBounds
             ' The content starts below the header plus the section spacing. For a margin height of
-            ' 1000, header 10 and spacing 10, that is 70 + 20 = 90 below the margin top.
+            ' 1000, header 10 and spacing 10, that is 100 + 20 = 120 below the margin top.
             _PageContentRectangle.Y += CInt(_HeaderRectangle.Height + e.MarginBounds.Height * (_InterSectionSpacingPercent * 0.002))
-            _PageContentRectangle.Height = CInt(e.MarginBounds.Height * 0.787)
+            _PageContentRectangle.Height = CInt(_FooterRectangle.Y - _PageContentRectangle.Y - e.MarginBounds.Height * (_InterSectionSpacingPercent * 0.002))
             ' The row height is measured once per job from the print font plus 3.3 of padding. A
             ' font change takes effect only on the next print.
             _Rowheight = e.Graphics.MeasureString("a", _PrintFont).Height + 3.3
@@ -441,9 +440,9 @@ Imports System.Windows.Forms.Control
                     End If
                 End If
 
-                ' A column that would run past the margin width is moved to the left margin after
+                ' A column that would run past the right margin is moved to the left margin after
                 ' NextPage, so it starts the next page across.
-                If _ColumnBounds.RightExtents + CurrentColumnBounds.Width > e.MarginBounds.Width Then
+                If _ColumnBounds.RightExtents + CurrentColumnBounds.Width > e.MarginBounds.Right Then
                     _ColumnBounds.NextPage()
                     CurrentColumnBounds.Left = e.MarginBounds.Left
                 End If
@@ -481,9 +480,9 @@ Imports System.Windows.Forms.Control
                 End If
             End If
 
-            ' PagesAcross is only ever raised here, never lowered, so every column page that the
-            ' bounds produced gets printed.
-            If _ColumnBounds.TotalPages > PagesAcross Then
+            ' PagesAcross is set here to the number of column pages that the bounds produced, so
+            ' each of them gets printed.
+            If _ColumnBounds.TotalPages <> PagesAcross Then
                 PagesAcross = _ColumnBounds.TotalPages
             End If
 
@@ -497,7 +496,7 @@ Imports System.Windows.Forms.Control
         r = _CurrentPrintGridLine
         ' Row numbers are 1-based here and the upper bound is inclusive. PrintingGridLine reads
         ' Items(RowNumber - 1).
-        For i = _CurrentPrintGridLine To Min(_CurrentPrintGridLine + RowsPerPage(_PrintFont, e.Graphics), _DataGrid.Items.Count)
+        For i = _CurrentPrintGridLine To Min(_CurrentPrintGridLine + RowsPerPage(_PrintFont, e.Graphics) - 2, _DataGrid.Items.Count)
             PrintingGridLine(e, i)
         Next i
         ' After the loop, i is one past the last row printed, so it is the first row of the next
@@ -553,7 +552,7 @@ Imports System.Windows.Forms.Control
     Private _ColumnHeaderHeight As Integer
 
     Private Sub PrintingBackGround(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        If mPrintBackGround = False Then
+        If mPrintBackGround = False OrElse mpLogo Is Nothing Then
             Exit Sub
         End If
 
@@ -561,7 +560,7 @@ Imports System.Windows.Forms.Control
         Dim newImage As Image
         Dim myRectangle As Rectangle
 
-        ' PrintBackGround requires a logo. There is no null check here, unlike PrintingLogo.
+        ' Without a logo nothing is drawn, as in PrintingLogo.
         oldImage = mpLogo.Clone
         newImage = mpLogo.Clone
 
@@ -570,6 +569,8 @@ Imports System.Windows.Forms.Control
                           _HeaderRectangle.Y + 100, _
                           _PageContentRectangle.Width, _
                           _PageContentRectangle.Height)
+        oldImage.Dispose()
+        newImage.Dispose()
 
         Dim myRectangle2 As New Rectangle(220, 30, 100, 50)
         Dim Pen1 As New Pen(Color.FromArgb(255, 0, 255, 0), 10)
@@ -581,12 +582,19 @@ Imports System.Windows.Forms.Control
         myRectangle2.X -= 20
         myRectangle2.Height += 50
 
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(0, 10, 0, 255)), myRectangle2)
+        Using ClearBrush As New SolidBrush(Color.FromArgb(0, 10, 0, 255))
+            e.Graphics.FillRectangle(ClearBrush, myRectangle2)
+        End Using
         myRectangle2.Y += 60
 
         ' The semi-transparent white fill, starting 60 below the page top, fades the stretched
         ' logo behind the rows.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(199, 255, 255, 255)), myRectangle2)
+        Using FadeBrush As New SolidBrush(Color.FromArgb(199, 255, 255, 255))
+            e.Graphics.FillRectangle(FadeBrush, myRectangle2)
+        End Using
+        Pen1.Dispose()
+        pen2.Dispose()
+        pen3.Dispose()
 
     End Sub
 
@@ -619,15 +627,17 @@ Imports System.Windows.Forms.Control
 
 
         If _HeaderRectangle.Height > 0 Then
-            e.Graphics.FillRectangle(HeaderBrush, _HeaderRectangle)
-            e.Graphics.DrawRectangle(HeaderPen, _HeaderRectangle)
+            Using HeaderFill As Brush = HeaderBrush, HeaderLine As Pen = HeaderPen
+                e.Graphics.FillRectangle(HeaderFill, _HeaderRectangle)
+                e.Graphics.DrawRectangle(HeaderLine, _HeaderRectangle)
 
-            DrawCellString(mHeaderTextLeft, CellTextHorizontalAlignment.LeftAlign, CellTextVerticalAlignment.MiddleAlign, _
-                    _HeaderRectangle, False, e.Graphics, _PrintFont, HeaderBrush)
-            DrawCellString(_HeaderText, CellTextHorizontalAlignment.CentreAlign, CellTextVerticalAlignment.MiddleAlign, _
-                    _HeaderRectangle, False, e.Graphics, _HeaderFont, HeaderBrush)
-            DrawCellString(mHeaderTextRight, CellTextHorizontalAlignment.RightAlign, CellTextVerticalAlignment.MiddleAlign, _
-                                _HeaderRectangle, False, e.Graphics, _PrintFont, HeaderBrush)
+                DrawCellString(mHeaderTextLeft, CellTextHorizontalAlignment.LeftAlign, CellTextVerticalAlignment.MiddleAlign, _
+                        _HeaderRectangle, False, e.Graphics, _PrintFont, HeaderFill)
+                DrawCellString(_HeaderText, CellTextHorizontalAlignment.CentreAlign, CellTextVerticalAlignment.MiddleAlign, _
+                        _HeaderRectangle, False, e.Graphics, _HeaderFont, HeaderFill)
+                DrawCellString(mHeaderTextRight, CellTextHorizontalAlignment.RightAlign, CellTextVerticalAlignment.MiddleAlign, _
+                                    _HeaderRectangle, False, e.Graphics, _PrintFont, HeaderFill)
+            End Using
 
         End If
 
@@ -641,8 +651,10 @@ Imports System.Windows.Forms.Control
         If mFooterPrint Then
 
             If _FooterRectangle.Height > 0 Then
-                e.Graphics.FillRectangle(FooterBrush, _FooterRectangle)
-                e.Graphics.DrawRectangle(FooterPen, _FooterRectangle)
+                Using FooterFill As Brush = FooterBrush, FooterLine As Pen = FooterPen
+                    e.Graphics.FillRectangle(FooterFill, _FooterRectangle)
+                    e.Graphics.DrawRectangle(FooterLine, _FooterRectangle)
+                End Using
 
                 ' The user name is appended only while the text is exactly "Printed By ". Once
                 ' changed, the text no longer matches, so later pages do not append it again.
@@ -744,9 +756,11 @@ Imports System.Windows.Forms.Control
                                 ' 1. BuildGroupIndex must have run for this job, which BeginPrint
                                 ' ensures.
                                 If IsIndexGroup(RowNumber - 1) Then
-                                    DrawCellString(.GetValue(i).ToString(), HorizontalTextAlignment, _
-                                        CellTextVerticalAlignment.MiddleAlign, CellRectangle, True, e.Graphics, _
-                                        mGroupFont, New SolidBrush(mGroupColor))
+                                    Using GroupBrush As New SolidBrush(mGroupColor)
+                                        DrawCellString(.GetValue(i).ToString(), HorizontalTextAlignment, _
+                                            CellTextVerticalAlignment.MiddleAlign, CellRectangle, True, e.Graphics, _
+                                            mGroupFont, GroupBrush)
+                                    End Using
                                 Else
                                     DrawCellString(.GetValue(i).ToString(), HorizontalTextAlignment, _
                                            CellTextVerticalAlignment.MiddleAlign, CellRectangle, True, e.Graphics, _
@@ -793,20 +807,22 @@ Imports System.Windows.Forms.Control
         _ColumnHeaderHeight = ColumnHeaderBottom - ColumnHeaderTop
 
 
-        For Column = MColStart To MColEnd Step MStep
-            If _ColumnBounds.Item(Column).Page = _CurrentPageAcross Then
-                ColumnHeaderRect = New Rectangle( _
-                    _ColumnBounds.Item(Column).Left, _
-                    ColumnHeaderTop, _
-                    _ColumnBounds.Item(Column).Width, _
-                    ColumnHeaderBottom - ColumnHeaderTop)
-                If ColumnHeaderRect.Width > 0 Then
-                    DrawCellString(GetColumnHeadingText(Column), CellTextHorizontalAlignment.CentreAlign, _
-                    CellTextVerticalAlignment.BottomAlign, ColumnHeaderRect, True, e.Graphics, _
-                    _PrintFont, ColumnHeaderBrush)
+        Using ColumnFill As Brush = ColumnHeaderBrush
+            For Column = MColStart To MColEnd Step MStep
+                If _ColumnBounds.Item(Column).Page = _CurrentPageAcross Then
+                    ColumnHeaderRect = New Rectangle( _
+                        _ColumnBounds.Item(Column).Left, _
+                        ColumnHeaderTop, _
+                        _ColumnBounds.Item(Column).Width, _
+                        ColumnHeaderBottom - ColumnHeaderTop)
+                    If ColumnHeaderRect.Width > 0 Then
+                        DrawCellString(GetColumnHeadingText(Column), CellTextHorizontalAlignment.CentreAlign, _
+                        CellTextVerticalAlignment.BottomAlign, ColumnHeaderRect, True, e.Graphics, _
+                        _PrintFont, ColumnFill)
+                    End If
                 End If
-            End If
-        Next Column
+            Next Column
+        End Using
 
     End Sub
 
@@ -846,9 +862,9 @@ Imports System.Windows.Forms.Control
     Private Function RowsPerPage(ByVal GridLineFont As Font, _
         ByVal e As Graphics) As Integer
 
-        ' The result is rounded to an Integer. For a content height of 787 and a step of 20.3,
-        ' 38.77 + 1 rounds to 40.
-        Return _PageContentRectangle.Height / ((_CellGutter * 2) + _Rowheight) + 1
+        ' The result is rounded down to whole row steps. For a content height of 787 and a step of
+        ' 20.3, 38.77 gives 38.
+        Return System.Math.Floor(_PageContentRectangle.Height / ((_CellGutter * 2) + _Rowheight))
 
     End Function
 
@@ -868,7 +884,9 @@ Imports System.Windows.Forms.Control
         ' whatever brush is passed.
         If DrawRectangle Then
             Target.FillRectangle(FillColour, BoundingRect)
-            Target.DrawRectangle(GridPen, BoundingRect)
+            Using CellPen As Pen = GridPen
+                Target.DrawRectangle(CellPen, BoundingRect)
+            End Using
         End If
 
         If HorizontalAlignment = CellTextHorizontalAlignment.LeftAlign Then
@@ -912,9 +930,9 @@ Imports System.Windows.Forms.Control
         'Note input AND NearestMultiple must not be negative
 
         If Input Mod NearestMultiple > NearestMultiple / 2 Then
-            Return (Input / NearestMultiple * NearestMultiple) + NearestMultiple
+            Return (System.Math.Floor(Input / NearestMultiple) * NearestMultiple) + NearestMultiple
         Else
-            Return Input / NearestMultiple * NearestMultiple
+            Return System.Math.Floor(Input / NearestMultiple) * NearestMultiple
         End If
 
     End Function
@@ -983,10 +1001,10 @@ Imports System.Windows.Forms.Control
         Dim c As Integer = 0
         Dim Ind As Integer = 0
         Dim GrpName As String
-        ' Resetting to one element drops entries from any earlier print. Item index 0 is always
-        ' recorded, so the first row is always reported as a group row.
+        ' Resetting to one element drops entries from any earlier print. Slot 0 holds -1, which
+        ' matches no item, so only the rows found below are reported as group rows.
         ReDim Preserve GroupIndexAr(0)
-        GroupIndexAr(0) = 0
+        GroupIndexAr(0) = -1
 
         For Each itm In _DataGrid.Items
             If Me.DataGrid.RightToLeftLayout = True Then

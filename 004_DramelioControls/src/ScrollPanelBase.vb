@@ -155,8 +155,6 @@ Public Class ScrollPanelBase
             pos = Me.Left - size
             If pos < MaxLeft Then
                 pos = MaxLeft
-            ElseIf pos = MaxLeft Then
-                pos = 0
             End If
         End If
 
@@ -354,12 +352,13 @@ Public Class ScrollPanelBase
         at = Me.Top
 
         If Me.Top > newBottom Then
-            fromTopMode = False
-            at = CInt((Me.Top + newBottom) * 10 / 100)
-        Else
             fromTopMode = True
-            at = CInt((newBottom + Me.Top) * 10 / 100)
+            at = CInt((Me.Top - newBottom) * 10 / 100)
+        Else
+            fromTopMode = False
+            at = CInt((newBottom - Me.Top) * 10 / 100)
         End If
+        If at < 1 Then at = 1
 
         While limitReached = False
             If fromTopMode Then
@@ -374,7 +373,7 @@ Public Class ScrollPanelBase
             If fromTopMode Then
                 limitReached = CBool(IIf(Me.Top <= newBottom, True, False))
             Else
-                limitReached = CBool(IIf(Me.Top <= newBottom, True, False))
+                limitReached = CBool(IIf(Me.Top >= newBottom, True, False))
             End If
 
 
@@ -689,6 +688,13 @@ Public Class ScrollPanelBase
         ResizeAllButtons()
     End Sub
 
+    Private Sub ScrollPanel_ControlRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlRemoved
+        RemoveHandler e.Control.VisibleChanged, AddressOf ctl_VisbilityChanged
+        RemoveHandler e.Control.MouseDown, AddressOf tblCats_MouseClick
+        RemoveHandler e.Control.MouseUp, AddressOf tblCats_MouseUP
+        RemoveHandler e.Control.MouseMove, AddressOf tblCats_MouseMove
+    End Sub
+
     Private Sub MDISwitcherPanel_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         ResizeAllButtons()
     End Sub
@@ -765,7 +771,7 @@ Public Class ScrollPanelBase
         MyBase.New()
 
         ControlsType = ScrollPanelControlType.RadioButtons
-        Me.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.FlowDirection = System.Windows.Forms.FlowDirection.LeftToRight
         ' Built-in scrolling is off because scrolling is done by moving the panel. AutoSize
         ' lets the panel grow past the parent's bounds.
         Me.AutoScroll = False

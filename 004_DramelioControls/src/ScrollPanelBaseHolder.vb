@@ -345,7 +345,13 @@ Public Class ScrollPanelBaseHolder
     End Sub
 
     Private Sub ScrollPanelBlock_MouseWheel(sender As Object, e As MouseEventArgs) Handles MyBase.MouseWheel
-        If IsVertical = True Then
+        If e.Delta > 0 Then
+            If IsVertical = True Then
+                Me.pnl.MoveTop()
+            Else
+                Me.pnl.MoveLeft()
+            End If
+        ElseIf IsVertical = True Then
             Me.pnl.MoveBottom()
         Else
             Me.pnl.MoveRight()

@@ -481,7 +481,7 @@ Public Class ScrollTBlyt
         End Try
         ' Restarts the countdown, so each click gives the letter a full display period.
         crSecnond = 0
-        lblCrAlpha.Refresh()
+        If Not lblCrAlpha Is Nothing Then lblCrAlpha.Refresh()
         ChangeTimerEnable(True)
     End Sub
     Dim crSecnond As Integer = 0

@@ -7,6 +7,7 @@ Partial Public Class ScrollTableLayout
     Private m_ShowMoveButtons As Boolean
     Private m_ShowAlphabetBar As Boolean
     Private m_AlphaBuilt As Boolean
+    Private m_ButtonImageSize As Integer = 32
     Private lblCrAlpha As gLabel
 
     Private prntMainControl As Control
@@ -19,6 +20,7 @@ Partial Public Class ScrollTableLayout
             Return m_Isvertical
         End Get
         Set(ByVal value As Boolean)
+            Dim oldValue As Boolean = m_Isvertical
             Try
                 ' The inner holder is assigned first, so the local flag and the arrow images
                 ' change only after the holder accepts the new orientation.
@@ -26,7 +28,7 @@ Partial Public Class ScrollTableLayout
                 m_Isvertical = value
                 SetButtonImage()
             Catch ex As Exception
-                m_Isvertical = Not value
+                m_Isvertical = oldValue
             End Try
         End Set
     End Property
@@ -511,7 +513,7 @@ Partial Public Class ScrollTableLayout
         ' Resetting the counter restarts the countdown on every click. With a 1000 ms interval and
         ' maxSeconds 3, the selection clears on the fourth tick, because 4 > 3.
         crSecnond = 0
-        lblCrAlpha.Refresh()
+        If Not lblCrAlpha Is Nothing Then lblCrAlpha.Refresh()
         ChangeTimerEnable(True)
 
 
@@ -554,38 +556,44 @@ Partial Public Class ScrollTableLayout
     Private Sub SetButtonImage()
         If Me.IsVertical Then
             If btnMoveNext.Width >= 34 Then
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_32
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_32
+                    m_ButtonImageSize = 32
                 End If
             ElseIf btnMoveNext.Width > 25 Then
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_24 Then
+                If m_ButtonImageSize <> 24 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_24
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_24
+                    m_ButtonImageSize = 24
                 End If
             Else
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_16 Then
+                If m_ButtonImageSize <> 16 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_16
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_16
+                    m_ButtonImageSize = 16
                 End If
             End If
 
 
         Else
             If btnMoveNext.Width >= 34 Then
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_32
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_32
+                    m_ButtonImageSize = 32
                 End If
             ElseIf btnMoveNext.Width > 25 Then
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_24 Then
+                If m_ButtonImageSize <> 24 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_24
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_24
+                    m_ButtonImageSize = 24
                 End If
             Else
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_16 Then
+                If m_ButtonImageSize <> 16 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_16
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_16
+                    m_ButtonImageSize = 16
                 End If
             End If
         End If

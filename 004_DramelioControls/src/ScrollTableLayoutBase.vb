@@ -207,6 +207,7 @@ Public Class ScrollTableLayoutBase
             Bottom2Top = True
         End If
         Do
+            If shl = 0 Then shl = -1
             If Bottom2Top Then
                 Me.Top = Me.Top - shl
             Else
@@ -229,6 +230,7 @@ Public Class ScrollTableLayoutBase
             shl = ((newBottom - Me.Top) * 10 / 100)
         End If
         Do
+            If shl = 0 Then shl = 1
             If Top2Bottom Then
                 Me.Top = Me.Top - shl
             Else
@@ -251,8 +253,8 @@ Public Class ScrollTableLayoutBase
             Height = GetButtonHeight()
         End If
         Dim newTop As Integer = Me.Top - Height
-        ' A step past MaxTop sends the panel back to Top = 0 rather than stopping at the limit.
-        If newTop < MaxTop Then newTop = 0
+        ' A step past MaxTop stops the panel at the limit.
+        If newTop < MaxTop Then newTop = MaxTop
         If m_EnableSmoothScroll Then
             ScrollBottom(newTop)
         Else
@@ -613,6 +615,7 @@ Public Class ScrollTableLayoutBase
                     System.Drawing.Color.Gainsboro, _
                     System.Drawing.Drawing2D.LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(LBrush, e.ClipRectangle)
+                LBrush.Dispose()
             Else
                 Dim LBrush As New System.Drawing.Drawing2D.LinearGradientBrush( _
                     e.ClipRectangle, _
@@ -620,6 +623,7 @@ Public Class ScrollTableLayoutBase
                     Color.FromArgb(20, Color.DarkGray), _
                     System.Drawing.Drawing2D.LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(LBrush, e.ClipRectangle)
+                LBrush.Dispose()
             End If
         End If
     End Sub
@@ -635,6 +639,10 @@ Public Class ScrollTableLayoutBase
             sCtl.Controls.AddRange(ctls)
             ResizeAllButtons(sCtl.Controls)
             Controls.AddRange(ctls)
+            If Not IsDocked Then
+                ResizeAllButtons()
+                RaiseEvent ValidateScrollButtons(Me, Nothing)
+            End If
         Catch ex As Exception
             Throw
         Finally

@@ -107,7 +107,7 @@ Public Class SelectionFlatApperance
             End If
             If anyLeft() = True Then
                 X = BaseControl.Padding.Left + BorderWidth
-            ElseIf anyMiddle() = True Then
+            ElseIf anyRight() = False Then
                 ' Centers the image on the control width. For example, a width of 100 and an image
                 ' width of 20 give X = 40. The measured text width then shifts it.
                 X = (BaseControl.Size.Width / 2) - (BaseControl.Image.Width / 2)
@@ -266,6 +266,7 @@ Public Class SelectionFlatApperance
         Dim Y As Single
         Y = (pevent.ClipRectangle.Height / 2) - (newImage.Height / 2)
         pevent.Graphics.DrawImage(newImage, New PointF(X, Y))
+        newImage.Dispose()
 
         Dim SelectImg As Bitmap = Nothing
         If TypeOf BaseControl Is RadioButton Then
@@ -282,6 +283,7 @@ Public Class SelectionFlatApperance
             Y = (BaseControl.Size.Height / 2) - (SelectImg.Height / 2)
             pevent.Graphics.DrawImage(SelectImg, New PointF(X, Y))
         End If
+        SelectImg.Dispose()
 
     End Sub
 

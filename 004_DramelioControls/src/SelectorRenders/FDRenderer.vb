@@ -45,7 +45,9 @@ Namespace SelectorRenders
             Dim backColors As Color() = crGCtl.Parameters.CrTheme.BackColors
 
             If backColors Is Nothing Then
-                e.Graphics.FillRectangle(New SolidBrush(currentControl.BackColor), rect)
+                Using backBrush As New SolidBrush(currentControl.BackColor)
+                    e.Graphics.FillRectangle(backBrush, rect)
+                End Using
             Else
                 ' HideBorders uses RoundSize as the inset of the checked strip. Every themed paint
                 ' sets it back to 5.
@@ -55,15 +57,19 @@ Namespace SelectorRenders
                     Dim gBrush1 As New LinearGradientBrush(gRec, Color.White, Color.White, parms.GradiantType)
 
                     If backColors.Length = 1 Then
-                        e.Graphics.FillRectangle(New SolidBrush(backColors(0)), rect)
+                        gBrush1.Dispose()
+                        If lastBrush IsNot Nothing Then lastBrush.Dispose()
                         lastBrush = New SolidBrush(backColors(0))
+                        e.Graphics.FillRectangle(lastBrush, rect)
                     Else
 
                         Dim BlendData = New ColorBlend()
                         BlendData.Colors = backColors
                         ' The parent colour is painted under the gradient so that translucent
                         ' theme colours blend with the parent, not with stale pixels.
-                        e.Graphics.FillRectangle(New SolidBrush(GetParentColor()), rect)
+                        Using parentBrush As New SolidBrush(GetParentColor())
+                            e.Graphics.FillRectangle(parentBrush, rect)
+                        End Using
                         If backColors.Length > 1 Then
                             ' ColorBlend needs exactly one position per colour, starting at 0 and
                             ' ending at 1. Otherwise setting InterpolationColors throws.
@@ -78,6 +84,7 @@ Namespace SelectorRenders
                         ControlPaint.DrawBorder(e.Graphics, rect, borderColor, IIf(theme.DrawLeftBorder, bWidth, 0), bStyle, borderColor, IIf(theme.DrawTopBorder, bWidth, 0), bStyle, borderColor, IIf(theme.DrawRightBorder, bWidth, 0), bStyle, borderColor, IIf(theme.DrawBottomBorder, bWidth, 0), bStyle)
                         ' Kept so that HideBorders can repaint edge strips with the same fill. It
                         ' stays Nothing when BackColors is Nothing.
+                        If lastBrush IsNot Nothing Then lastBrush.Dispose()
                         lastBrush = gBrush1
                     End If
 
@@ -175,6 +182,7 @@ Namespace SelectorRenders
             Else
                 ControlPaint.DrawImageDisabled(e.Graphics, crGCtl.Image, xloc, yloc, Color.Gray)
             End If
+            imgAttr.Dispose()
 
         End Sub
 
@@ -222,8 +230,11 @@ Namespace SelectorRenders
                 crec.Width += 1
                 Dim rec As New RectangleF(crec.X + offset, crec.Y + offset, crec.Width + offset, crec.Height + offset)
                 ' The shadow is drawn first so the main text covers it.
-                g.DrawString(crGCtl.WaterMarkText, fnt, New SolidBrush(shadowColor), rec, SF)
+                Using shadowBrush As New SolidBrush(shadowColor)
+                    g.DrawString(crGCtl.WaterMarkText, fnt, shadowBrush, rec, SF)
+                End Using
                 g.DrawString(crGCtl.WaterMarkText, fnt, foreBrush, crec, SF)
+                foreBrush.Dispose()
             Else
                 Dim textFlags As TextFormatFlags = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
                 If Not currentControl.Enabled Then
@@ -238,10 +249,13 @@ Namespace SelectorRenders
                     End If
                 Else
                     Dim rec As New RectangleF(crec.X + offset, crec.Y + offset, crec.Width + offset, crec.Height + offset)
-                    g.DrawString(crGCtl.WaterMarkText, fnt, New SolidBrush(shadowColor), rec, SF)
+                    Using shadowBrush As New SolidBrush(shadowColor)
+                        g.DrawString(crGCtl.WaterMarkText, fnt, shadowBrush, rec, SF)
+                    End Using
                     TextRenderer.DrawText(g, crGCtl.WaterMarkText, fnt, crec, markColor, textFlags)
                 End If
             End If
+            SF.Dispose()
         End Sub
 
         Public Overrides Sub DrawText(sender As System.Windows.Forms.Control, e As System.Windows.Forms.PaintEventArgs)

@@ -3,6 +3,7 @@ Public Class ContactInfoLabelBlock
     Inherits System.Windows.Forms.UserControl
 
     Private m_info As AddressBook
+    Private m_rowHeights As New System.Collections.Generic.Dictionary(Of Integer, Single)
 
     Public Property Item() As AddressBook
         Get
@@ -79,8 +80,8 @@ Public Class ContactInfoLabelBlock
     End Property
 
     ''' <summary>
-    ''' Collapses a hidden field's row to height 0 so the rows below move up, and gives a shown row
-    ''' 25. This also runs when the block's own visibility changes.
+    ''' Collapses a hidden field's row to height 0 so the rows below move up, and restores a shown
+    ''' row to its designed height. This also runs when the block's own visibility changes.
     ''' </summary>
     Private Sub txtName_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAddress.VisibleChanged, txtCity.VisibleChanged, txtName.VisibleChanged, txtEmail.VisibleChanged, txtNotes.VisibleChanged, txtPhone.VisibleChanged, txtState.VisibleChanged, txtZip.VisibleChanged, txtFax.VisibleChanged
 
@@ -88,8 +89,13 @@ Public Class ContactInfoLabelBlock
         ' Senders without a row position in the panel are skipped.
         If iRow > -1 Then
             If CType(sender, Control).Visible Then
-                Me.TableLayoutPanel1.RowStyles(iRow).Height = 25
+                If m_rowHeights.ContainsKey(iRow) Then
+                    Me.TableLayoutPanel1.RowStyles(iRow).Height = m_rowHeights(iRow)
+                End If
             Else
+                If Me.TableLayoutPanel1.RowStyles(iRow).Height > 0 Then
+                    m_rowHeights(iRow) = Me.TableLayoutPanel1.RowStyles(iRow).Height
+                End If
                 Me.TableLayoutPanel1.RowStyles(iRow).Height = 0
             End If
         End If

@@ -22,13 +22,17 @@ Public Class ContactInfoBlock
         End Set
     End Property
 
+    Private m_showFax As Boolean = True
+
     <System.ComponentModel.DefaultValue(True)> _
     Public Property ShowFax() As Boolean
         Get
-            ' Visible reads False while this control or a parent is not shown.
-            Return txtFax.Visible
+            ' The stored value is returned, since Visible reads False while this control or a
+            ' parent is not shown.
+            Return m_showFax
         End Get
         Set(ByVal value As Boolean)
+            m_showFax = value
             txtFax.Visible = value
         End Set
     End Property

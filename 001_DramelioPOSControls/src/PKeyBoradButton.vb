@@ -84,7 +84,7 @@ Public Class PKeyBoradButton
             Using frm As New frmNumEntry
             frm.Text = Title
             frm.KeyPad1.Text = TBOX.Text
-            frm.KeyPad1.Value = TBOX.Text
+            If TBOX.Text <> "" Then frm.KeyPad1.Value = TBOX.Text
             If frm.ShowDialog() = MsgBoxResult.Ok Then
                 Return frm.ResultValue
             End If

@@ -74,6 +74,16 @@ Public Class PosUiDialogTests
                           End Sub)
                 Assert.Equal(MsgBoxResult.Cancel, f2.ShowDialog())
                 Assert.Equal(0D, f2.ResultValue)
+
+                ' An empty numeric box opens the pad too and takes the number typed there.
+                Dim typed As String = Nothing
+                OnceShown(Sub()
+                              Dim pad = Application.OpenForms.OfType(Of frmNumEntry)().Last()
+                              KeyOf(Of gKeyboardButton)(pad.KeyPad1, "7").PerformClick()
+                              Raise(KeyOf(Of gKeyboardButton)(pad.KeyPad1, "enter"), "OnClick", EventArgs.Empty)
+                          End Sub)
+                Dramelio.POS.Controls.BasePOSTools.GetKeyboardValue("Qty", New Dramelio.POS.UI.POSTextBox With {.Numeric = True}, typed)
+                Assert.Equal("7", typed)
             End Sub)
     End Sub
 

@@ -294,7 +294,7 @@ Partial Public Class SelectorBLK
             ht = value
             ' Existing buttons are resized too; new buttons pick up ht in AddButton.
             For Each ctl As Control In Me.Controls()
-
+                ctl.MinimumSize = New Drawing.Size(0, value)
                 ctl.Height = value
             Next
 

@@ -255,7 +255,15 @@ Public Class SelectorV3
         If Services.ConnectionString = "" Then Return
         Try
             waitLoading = True
+            ' The removed buttons are disposed; the All button is kept, as it is added back below.
+            Dim oldButtons As New List(Of Control)
+            For Each ctl As Control In Panel1.iControls
+                If ctl IsNot m_AllButton Then oldButtons.Add(ctl)
+            Next
             Panel1.ClearControls()
+            For Each ctl As Control In oldButtons
+                ctl.Dispose()
+            Next
             ' The panel is hidden and its layout suspended while many buttons are added; the
             ' Finally block restores both even on error.
             Panel1.Visible = False
@@ -602,6 +610,7 @@ Public Class SelectorV3
         prtForm.FormBorderStyle = FormBorderStyle.None
         If Caption <> "" Then prtForm.Caption = Caption
         Me.Dock = DockStyle.Fill
+        RemoveHandler ItemClick, AddressOf Form_Done
         AddHandler ItemClick, AddressOf Form_Done
         ' A modal call returns the dialog result; a non-modal call returns None at once.
         If Modal Then Return prtForm.ShowDialog()

@@ -281,10 +281,11 @@ Public Class frmControlKeyBoard
                 Call DisableControls()
                 RaiseEvent DeleteItem(sender, CancelClosing)
             Catch ex As Exception
-
+                GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
+                CancelClosing = True
             Finally
                 Call EnableControls()
-                CloseNow()
+                If Not CancelClosing Then CloseNow()
             End Try
         End If
 

@@ -420,7 +420,7 @@ Public Class POSTools
 
     Public Shared Sub NewCheck(ByVal tblBtn As TableButton, ByVal MF As Form)
         If tblBtn.TableType = TableType.Delivery Then
-            Dim DBase As New frmDelveryBase
+            Using DBase As New frmDelveryBase
             ' DialogResult.OK and MsgBoxResult.Ok both have the value 1, so this comparison is
             ' true when the dialog closes with OK.
             If DBase.ShowDialog() = MsgBoxResult.Ok Then
@@ -441,14 +441,17 @@ Public Class POSTools
                 End If
                 ShowCase(Job.ID, tblBtn.TableName, tblBtn)
             Else
+                ' Cancelled: the click that suspended the layout's background work resumes it.
+                If Not tblBtn.ParentLYT Is Nothing Then tblBtn.ParentLYT.SuspendBKProcess = False
                 Exit Sub
             End If
+            End Using
         ElseIf tblBtn.TableType = TableType.TakeOut Then
             ' Take-out orders skip the guest prompt and always use a guest count of 1 and this
             ' machine's default price list.
             ShowCase(CType(Table.GetNewJob(1, tblBtn.TableID, thisMachineSettings.DefaultPriceListID, tblBtn.TableType, Nothing), JobCase).ID, tblBtn.TableName, tblBtn)
         Else
-            Dim strchoice As New frmNumEntry
+            Using strchoice As New frmNumEntry
             strchoice.KeyPad1.ShowFooter = True
             strchoice.KeyPad1.ShowCancel = True
             strchoice.SetShorPriceList(New Table(tblBtn.TableID).PreferedPriceListID)
@@ -464,7 +467,10 @@ Public Class POSTools
                 Else
                     Throw New Exception("Invalid Guest Count, please try again")
                 End If
+            ElseIf Not tblBtn.ParentLYT Is Nothing Then
+                tblBtn.ParentLYT.SuspendBKProcess = False
             End If
+            End Using
 
 
         End If

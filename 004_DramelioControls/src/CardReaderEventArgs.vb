@@ -512,7 +512,7 @@ Public Class CardReaderEventArgs
         End Get
     End Property
     ''' <summary>
-    ''' Split on '^' once and cached. Tk3Items needs Tk3 to be set.
+    ''' Split on '^' once and cached. A track that was not read gives one empty item.
     ''' </summary>
     Public ReadOnly Property Tk1Items() As String()
         Get
@@ -525,7 +525,7 @@ Public Class CardReaderEventArgs
     Public ReadOnly Property Tk2Items() As String()
         Get
             If m_Tk2Items Is Nothing Then
-                m_Tk2Items = Tk2.Split("^"c)
+                m_Tk2Items = If(Tk2, "").Split("^"c)
             End If
             Return m_Tk2Items
         End Get
@@ -533,7 +533,7 @@ Public Class CardReaderEventArgs
     Public ReadOnly Property Tk3Items() As String()
         Get
             If m_Tk3Items Is Nothing Then
-                m_Tk3Items = Tk3.Split("^"c)
+                m_Tk3Items = If(Tk3, "").Split("^"c)
             End If
             Return m_Tk3Items
         End Get

@@ -34,6 +34,12 @@ Public Class ControlsCardReaderTests
 
                     Swipe(f, "%B6011111111111117^DOE/JOHN^4912101000?;6011111111111117=4912101000?")
                     Assert.Equal(CardReader.CreditCardType.Discover, swiped(1).CreditCardType)
+
+                    ' A reader closed while its form stays open lets go of the form's keys.
+                    cr.Dispose()
+                    Swipe(f, "%B4111111111111111^DOE/JOHN^4912101000?;4111111111111111=4912101000?")
+                    Assert.Equal(2, swiped.Count)
+                    Assert.False(f.KeyPreview)
                 End Using
             End Sub)
     End Sub

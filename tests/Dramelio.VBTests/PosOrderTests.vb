@@ -203,7 +203,12 @@ Public Class PosOrderTests
                 Dim kitchen As New Station With {.StationName = Unique("k"), .PrinterPath = Unique("kitchen"), .LineWidth = 40}
                 kitchen.Save()
                 item.Save(kitchen.StationID.ToString())
-                Dim th = OpenTable(NewTable(Dramelio.TableType.DinnerInHouse, 0), "2")
+                Dim tbl = NewTable(Dramelio.TableType.DinnerInHouse, 0)
+                ' A guest count cancelled opens nothing and leaves the tables refreshing.
+                WhenOpen(Of frmNumEntry)(Sub(ne) ne.DialogResult = DialogResult.Cancel)
+                Click(ButtonOf(tbl))
+                Assert.False(Layout.SuspendBKProcess)
+                Dim th = OpenTable(tbl, "2")
                 Assert.Equal(2, th.CurrentJob.GuestCount)
 
                 Click(FindAll(Of CategoryButton)(th).Single(Function(c) c.CategoryID = item.CategoryID))

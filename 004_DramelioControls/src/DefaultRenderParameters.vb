@@ -118,12 +118,12 @@ Public Class DefaultRenderParameters
                 Dim f As New List(Of Single)
                 f.Add(0.0F)
                 Dim d As Single = 0.0F
-                ' For n BackColors this loop runs n - 2 times in steps of 1/n, and 0 and 1 are
-                ' added around it. With 3 colours the positions are {0, 0.333, 1}, and with 4 they
-                ' are {0, 0.25, 0.5, 1}. With 1 or 2 colours the loop does not run and the
+                ' For n BackColors this loop runs n - 2 times in steps of 1/(n - 1), and 0 and 1
+                ' are added around it. With 3 colours the positions are {0, 0.5, 1}, and with 4
+                ' they are {0, 0.333, 0.667, 1}. With 1 or 2 colours the loop does not run and the
                 ' positions are {0, 1}, so a single colour gets two positions.
                 For i As Integer = 0 To (m_CrTheme.BackColors.Length - 3)
-                    d = CSng(d + (1.0# / m_CrTheme.BackColors.Length))
+                    d = CSng(d + (1.0# / (m_CrTheme.BackColors.Length - 1)))
                     f.Add(d)
                 Next
                 f.Add(1.0F)

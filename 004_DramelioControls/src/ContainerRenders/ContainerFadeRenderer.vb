@@ -45,11 +45,11 @@ Namespace ContainerRenders
                     Dim positions As New List(Of Single)
                     positions.Add(0)
                     Span = 0.0
-                    ' Stops are 0, then Length - 2 steps of 1/Length, then 1, so their count
-                    ' equals the color count, as ColorBlend requires. Four colors give 0, 0.25,
-                    ' 0.5, 1; two colors give 0, 1.
+                    ' Stops are 0, then Length - 2 steps of 1/(Length - 1), then 1, so their count
+                    ' equals the color count, as ColorBlend requires. Four colors give 0, 0.333,
+                    ' 0.667, 1; two colors give 0, 1.
                     For x As Integer = 0 To BorderColors.Length - 3
-                        Span = CSng(Span + 1 / BorderColors.Length)
+                        Span = CSng(Span + 1 / (BorderColors.Length - 1))
                         positions.Add(Span)
                     Next
                     positions.Add(1)

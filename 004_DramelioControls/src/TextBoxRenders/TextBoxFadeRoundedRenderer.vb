@@ -117,15 +117,15 @@ Public Class TextBoxFadeRoundedRenderer
             If colors.Length = 1 Then Exit Sub
 
             ' ColorBlend needs exactly one position per colour, starting at 0 and ending at 1. For
-            ' 4 colours the loop adds two interior steps of 1/4, giving 0, 0.25, 0.5, 1. The last
-            ' band is therefore the widest.
+            ' 4 colours the loop adds two interior steps of 1/3, giving 0, 0.333, 0.667, 1, so the
+            ' bands are even.
             Dim oarray As New List(Of Single)
 
             oarray.Add(0.0F)
             Dim n As Single = 0
             For z = 0 To colors.Length - 3
 
-                n = n + 1 / colors.Length
+                n = n + 1 / (colors.Length - 1)
                 oarray.Add(n)
 
             Next

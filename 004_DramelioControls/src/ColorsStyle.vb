@@ -3,10 +3,11 @@ Imports System.Drawing
 <TypeConverter(GetType(BaseFadedControlConverter))> _
 Public Structure ColorsStyle
     ''' <summary>
-    ''' obj must be a boxed ColorsStyle; any other type throws InvalidCastException. Only the three
-    ''' back colors are compared. Fore color, gradient type and center alignment are ignored.
+    ''' Any other type, or Nothing, returns False. Only the three back colors are compared. Fore
+    ''' color, gradient type and center alignment are ignored.
     ''' </summary>
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
+        If Not TypeOf obj Is ColorsStyle Then Return False
         Dim cs As ColorsStyle = DirectCast(obj, ColorsStyle)
         If cs.BackColor <> Me.BackColor Then
             Return False

@@ -101,10 +101,11 @@ Public Class AddressBook
             ElseIf cboType.SelectedIndex = 3 Then
                 SearchCriteria = "Email"
             End If
-            ' Quotes are doubled so the text stays literal in the Select expression. For example,
-            ' O'Brien becomes '%O''Brien%'.
-            Dim strfilter As String = SearchCriteria & " Like '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'"
-            If SearchCriteria2 <> "" Then strfilter &= " or " & SearchCriteria2 & " Like '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'"
+            ' Quotes are doubled and *, %, [ and ] are bracketed, so the text stays literal in the
+            ' Select expression. For example, O'Brien becomes '%O''Brien%' and 5*2 becomes '%5[*]2%'.
+            Dim strText As String = System.Text.RegularExpressions.Regex.Replace(txtSearch.Text.Trim.Replace("'", "''"), "[*%\[\]]", "[$0]")
+            Dim strfilter As String = SearchCriteria & " Like '%" & strText & "%'"
+            If SearchCriteria2 <> "" Then strfilter &= " or " & SearchCriteria2 & " Like '%" & strText & "%'"
             ' Columns.Contains needs the bare name, so "[Full Name]" is checked as "Full Name".
             If Not dt.Columns.Contains(SearchCriteria.Replace("[", "").Replace("]", "")) Then
                 GAMsgBox.ShowMsgbox("Please Select The Filter Type", MsgBoxStyle.Information)

@@ -344,13 +344,14 @@ Public Class FaderRenderer
         ' BufferX 4 and BorderWidth 1 give a text origin of (6 + shift, 6).
         x = x + (parms.BorderWidth * 2)
 
-        Dim yy As Single = rec.Height - (crGCtl.Parameters.BorderWidth * 2)
-        rec = New Rectangle(rec.X + x + shift, y + x, rec.Width - crGCtl.Parameters.BorderWidth - BufferY, yy)
+        Dim yy As Single = rec.Height - x * 2
+        rec = New Rectangle(rec.X + x + shift, y + x, rec.Width - x * 2, yy)
         ParseTextRec(e, rec)
 
         ' Translating to the bottom and rotating by 270 makes the text run bottom to top. Width
-        ' and height are swapped to fit the rotated space. The transform stays on the Graphics, so
-        ' anything drawn later in this paint is rotated as well.
+        ' and height are swapped to fit the rotated space. The graphics state is restored after
+        ' the text, so the watermark drawn later in this paint is not rotated.
+        Dim state As Drawing2D.GraphicsState = e.Graphics.Save()
         If crGCtl.Parameters.Orientation = Orientation.Vertical Then
             e.Graphics.TranslateTransform(0, currentControl.Height)
             e.Graphics.RotateTransform(270)
@@ -364,6 +365,7 @@ Public Class FaderRenderer
         Else
             DrawTextNotCompatiblity(text, fnt, foreColor, rec, currentControl, e, ColorData, crGCtl.Parameters.UseMnemonic, 0)
         End If
+        e.Graphics.Restore(state)
 
     End Sub
 

@@ -273,11 +273,12 @@ Namespace SelectorRenders
             ' the inset is 5 px.
             Dim gBottom As Single = BufferX
             gBottom += parms.BorderWidth * 2
-            Dim gbottomDown As Single = crec.Height - (crGCtl.Parameters.BorderWidth * 2)
-            ed = New Rectangle(crec.X + gBottom + addFromTop, gTop + gBottom, crec.Width - crGCtl.Parameters.BorderWidth - BufferY, gbottomDown)
+            Dim gbottomDown As Single = crec.Height - gBottom * 2
+            ed = New Rectangle(crec.X + gBottom + addFromTop, gTop + gBottom, crec.Width - gBottom * 2, gbottomDown)
+            Dim state As Drawing2D.GraphicsState = e.Graphics.Save()
             If crGCtl.Parameters.Orientation = Orientation.Vertical Then
-                ' The transform stays on e.Graphics after this method returns, so everything drawn
-                ' later in the same paint pass, including the watermark, is also rotated.
+                ' The graphics state is restored once the text is drawn, so the watermark drawn
+                ' later in the same paint pass is not rotated.
                 ' Translating by the height first keeps the 270 degree rotation inside the
                 ' control, and the text reads bottom to top.
                 e.Graphics.TranslateTransform(0, currentControl.Height)
@@ -298,6 +299,7 @@ Namespace SelectorRenders
             Else
                 DrawTextNotCompatiblity(txt, fnt, foreColor, ed, currentControl, e, ColorData, crGCtl.Parameters.UseMnemonic, 0)
             End If
+            e.Graphics.Restore(state)
         End Sub
 
         Friend Sub DrawTextNotCompatiblity(ByVal drawTxt As String, ByVal fnt As Font, ByVal c As Color, ByVal textBounds As Rectangle, ByVal Ctl As Control, ByVal e As PaintEventArgs, ByVal colors As ColorData, ByVal UseMnemonic As Boolean, crLoc As Integer)

@@ -277,12 +277,13 @@ Public Class FDRoundRenderer
         Dim XMod As Single = Me.BufferX
         XMod += (parms.BorderWidth * 2)
         Dim YMod As Single
-        Dim actHeight As Single = rectg.Height - (crGCtl.Parameters.BorderWidth * 2)
+        Dim actHeight As Single = rectg.Height - XMod * 2
         ' YMod is never assigned, so the top inset equals XMod. Example: BufferX 4, border 1 gives
         ' XMod 6, so the rectangle starts at (6, 6), or (8, 6) when pressed.
-        rectg = New Rectangle(CType(rectg.X + XMod + mxplust, Integer), CType(YMod + XMod, Integer), CType(rectg.Width - crGCtl.Parameters.BorderWidth - BufferY, Integer), CType(actHeight, Integer))
-        ' The rotation set here is never reset in this method, so DrawWaterMark and HideBorders,
-        ' which run after DrawText in OnPaint, also draw in the rotated space.
+        rectg = New Rectangle(CType(rectg.X + XMod + mxplust, Integer), CType(YMod + XMod, Integer), CType(rectg.Width - XMod * 2, Integer), CType(actHeight, Integer))
+        ' The rotation set here is undone once the text is drawn, so DrawWaterMark and HideBorders,
+        ' which run after DrawText in OnPaint, draw in the unrotated space.
+        Dim state As Drawing2D.GraphicsState = e.Graphics.Save()
         If crGCtl.Parameters.Orientation = Orientation.Vertical Then
             'Swap
             Dim cry As Integer = 0
@@ -313,6 +314,7 @@ Public Class FDRoundRenderer
         Else
             DrawTextNotCompatiblity(TxtDraw, fnt, txtColor, rectg, currentControl, e, Me.ColorData, crGCtl.Parameters.UseMnemonic, 0)
         End If
+        e.Graphics.Restore(state)
     End Sub
 
 

@@ -140,6 +140,7 @@ Public Class DefRenderer
             ' with halves going to even.
             ControlPaint.DrawImageDisabled(e.Graphics, crGCtl.Image, CInt(imgX), CInt(imgY), Color.Gray)
         End If
+        imgAttr.Dispose()
     End Sub
 
     Public Overrides Sub DrawWaterMark(sender As Control, e As PaintEventArgs)

@@ -154,6 +154,7 @@ Public Class SelectionFlatApperance
             ' The size always comes from BaseControl.Image, so an UnCheckedImage of another size
             ' is stretched to fit it.
             pevent.Graphics.DrawImage(gImage, X, Y, BaseControl.Image.Width, BaseControl.Image.Height)
+            CAttrib.Dispose()
           
             textStartX = X
         End If

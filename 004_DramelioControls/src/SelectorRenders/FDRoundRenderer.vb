@@ -48,7 +48,9 @@ Public Class FDRoundRenderer
         Dim cols = crGCtl.Parameters.CrTheme.BackColors
         ' With no theme colours, lastBrush is left as it was.
         If cols Is Nothing Then
-            e.Graphics.FillRectangle(New SolidBrush(Ctl.BackColor), Rec)
+            Using backBrush As New SolidBrush(Ctl.BackColor)
+                e.Graphics.FillRectangle(backBrush, Rec)
+            End Using
             Return
         End If
         ' HideBorders uses this value to place its strip when checked.
@@ -61,8 +63,10 @@ Public Class FDRoundRenderer
             ' A single colour gets a flat fill and no rounded border, and the solid brush becomes
             ' lastBrush.
             If cols.Length = 1 Then
-                e.Graphics.FillRectangle(New SolidBrush(cols(0)), Rec)
+                txtBrush.Dispose()
+                If lastBrush IsNot Nothing Then lastBrush.Dispose()
                 lastBrush = New SolidBrush(cols(0))
+                e.Graphics.FillRectangle(lastBrush, Rec)
                 Return
             End If
             ' GDI+ requires Positions to have the same count as Colors, starting at 0 and ending
@@ -70,7 +74,9 @@ Public Class FDRoundRenderer
             Dim txtCB = New ColorBlend() ' set the colorblend 
             txtCB.Colors = cols
             ' Fill with a background color here
-            e.Graphics.FillRectangle(New SolidBrush(GetParentColor()), Rec)
+            Using parentBrush As New SolidBrush(GetParentColor())
+                e.Graphics.FillRectangle(parentBrush, Rec)
+            End Using
             ' An empty colour array skips this, leaving the white-to-white brush.
             If cols.Length > 1 Then
                 txtCB.Positions = crGCtl.Parameters.CrTheme.positions
@@ -82,9 +88,14 @@ Public Class FDRoundRenderer
             ' Inset one pixel further than the border path so the fill sits inside it. Example:
             ' width 100 gives a border from x 1 to 99 and a fill from x 2 to 98.
             Dim completeRec = RoundedRectangle.Create(2, 2, recWidth - 2, recHeight - 2, 3)
-            e.Graphics.DrawPath(New Pen(crGCtl.Parameters.CrTheme.BorderColor), r)
+            Using borderPen As New Pen(crGCtl.Parameters.CrTheme.BorderColor)
+                e.Graphics.DrawPath(borderPen, r)
+            End Using
             e.Graphics.FillPath(txtBrush, completeRec)
+            r.Dispose()
+            completeRec.Dispose()
             ' Kept so HideBorders can repaint the right edge with the same gradient.
+            If lastBrush IsNot Nothing Then lastBrush.Dispose()
             lastBrush = txtBrush
         Catch ex As Exception
             Throw ex
@@ -186,6 +197,7 @@ Public Class FDRoundRenderer
             ' Disabled drawing takes integer coordinates, so the position is rounded.
             ControlPaint.DrawImageDisabled(e.Graphics, crGCtl.Image, CType(imgX, Integer), CType(imgY, Integer), Color.Gray)
         End If
+        ImagAttribs.Dispose()
     End Sub
 
     Public Overrides Sub DrawWaterMark(ByVal sender As Control, ByVal e As PaintEventArgs)
@@ -236,8 +248,11 @@ Public Class FDRoundRenderer
             ' The shadow rectangle is shifted and enlarged by offset, so it is not clipped shorter
             ' than the text.
             textrectangleF = New RectangleF(textBounds.X + offset, textBounds.Y + offset, textBounds.Width + offset, textBounds.Height + offset)
-            g.DrawString(crGCtl.WaterMarkText, font, New SolidBrush(ShColor), textrectangleF, stringFormat)
+            Using shadowBrush As New SolidBrush(ShColor)
+                g.DrawString(crGCtl.WaterMarkText, font, shadowBrush, textrectangleF, stringFormat)
+            End Using
             g.DrawString(crGCtl.WaterMarkText, font, sb, textBounds, stringFormat)
+            sb.Dispose()
         Else
             Dim textFormatFlags As TextFormatFlags = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
             If Not currentControl.Enabled Then
@@ -252,10 +267,13 @@ Public Class FDRoundRenderer
                 End If
             Else
                 Dim rfs As RectangleF = New RectangleF(textBounds.X + offset, textBounds.Y + offset, textBounds.Width + offset, textBounds.Height + offset)
-                g.DrawString(crGCtl.WaterMarkText, font, New SolidBrush(ShColor), rfs, stringFormat)
+                Using shadowBrush As New SolidBrush(ShColor)
+                    g.DrawString(crGCtl.WaterMarkText, font, shadowBrush, rfs, stringFormat)
+                End Using
                 TextRenderer.DrawText(g, crGCtl.WaterMarkText, font, textBounds, ForeColor, textFormatFlags)
             End If
         End If
+        stringFormat.Dispose()
 
 
     End Sub

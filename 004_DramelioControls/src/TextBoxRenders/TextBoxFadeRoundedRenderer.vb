@@ -114,7 +114,7 @@ Public Class TextBoxFadeRoundedRenderer
             ' This runs before the single-colour exit. With only one back colour, only this
             ' transparent background is painted and the rounded shape is not filled.
             PaintTransparentBackground(e, e.ClipRectangle, Nothing)
-            If colors.Length = 1 Then Exit Sub
+            If colors.Length = 1 Then Gbrush.Dispose() : path.Dispose() : Exit Sub
 
             ' ColorBlend needs exactly one position per colour, starting at 0 and ending at 1. For
             ' 4 colours the loop adds two interior steps of 1/3, giving 0, 0.333, 0.667, 1, so the
@@ -135,6 +135,8 @@ Public Class TextBoxFadeRoundedRenderer
             ' last positions are not 0 and 1.
             Gbrush.InterpolationColors = cb
             e.Graphics.FillPath(Gbrush, path)
+            Gbrush.Dispose()
+            path.Dispose()
         Catch ex As Exception
             Throw ex
         Finally
@@ -212,10 +214,12 @@ Public Class TextBoxFadeRoundedRenderer
         If Not Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
             ' The plate starts one pixel up and left of the image and is 4 pixels larger than it.
             Dim bg As New RectangleF(X - 1, y - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4)
-            e.Graphics.FillRectangle(New SolidBrush(crGCtl.Parameters.ImageBackColor), bg)
+            Using imBr As New SolidBrush(crGCtl.Parameters.ImageBackColor), imPn As New Pen(crGCtl.Parameters.CrTheme.BorderColor)
+                e.Graphics.FillRectangle(imBr, bg)
 
-            e.Graphics.DrawLine(New Pen(crGCtl.Parameters.CrTheme.BorderColor), bg.Left, bg.Height, bg.Width, bg.Height)
-            e.Graphics.DrawLine(New Pen(crGCtl.Parameters.CrTheme.BorderColor), bg.Width, bg.Top, bg.Width, bg.Height)
+                e.Graphics.DrawLine(imPn, bg.Left, bg.Height, bg.Width, bg.Height)
+                e.Graphics.DrawLine(imPn, bg.Width, bg.Top, bg.Width, bg.Height)
+            End Using
         End If
         Dim iaEnabled As New ImageAttributes()
         Dim cm As New ColorMatrix()
@@ -230,6 +234,7 @@ Public Class TextBoxFadeRoundedRenderer
         Else
             ControlPaint.DrawImageDisabled(e.Graphics, crGCtl.Image, CInt(X), CInt(y), Color.Gray)
         End If
+        iaEnabled.Dispose()
     End Sub
 
 
@@ -267,8 +272,11 @@ Public Class TextBoxFadeRoundedRenderer
                 MainTXTRect.Width += 1
                 Dim fRect As New RectangleF(MainTXTRect.X + fntSize, MainTXTRect.Y + fntSize, MainTXTRect.Width + fntSize, MainTXTRect.Height + fntSize)
                 ' draw the text
-                g.DrawString(crGCtl.WaterMarkText, crFont, New SolidBrush(sfc), fRect, stringformat)
+                Using shBr As New SolidBrush(sfc)
+                    g.DrawString(crGCtl.WaterMarkText, crFont, shBr, fRect, stringformat)
+                End Using
                 g.DrawString(crGCtl.WaterMarkText, crFont, bf, MainTXTRect, stringformat)
+                bf.Dispose()
             Else
                 Dim tff As TextFormatFlags = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
 
@@ -287,10 +295,13 @@ Public Class TextBoxFadeRoundedRenderer
                     ' StringFormat, while the text itself uses TextRenderer and the format flags.
                     Dim fRect As New RectangleF(MainTXTRect.X + fntSize, MainTXTRect.Y + fntSize, MainTXTRect.Width + fntSize, MainTXTRect.Height + fntSize)
                     ' draw the text
-                    g.DrawString(crGCtl.WaterMarkText, crFont, New SolidBrush(sfc), fRect, stringformat)
+                    Using shBr As New SolidBrush(sfc)
+                        g.DrawString(crGCtl.WaterMarkText, crFont, shBr, fRect, stringformat)
+                    End Using
                     TextRenderer.DrawText(g, crGCtl.WaterMarkText, crFont, MainTXTRect, fc, tff)
                 End If
             End If
+            stringformat.Dispose()
         End If
     End Sub
 
@@ -461,7 +472,9 @@ Public Class TextBoxFadeRoundedRenderer
         Dim fRect As New RectangleF(MainTxtBounds.X + ShadowOffset, MainTxtBounds.Y + ShadowOffset, MainTxtBounds.Width, MainTxtBounds.Height)
         ' The shadow uses exactly the text bounds, with no offset.
         fRect = MainTxtBounds
-        g.DrawString(drawTxt, fnt, New SolidBrush(clrShadow), fRect, format)
+        Using shadowBrush As New SolidBrush(clrShadow)
+            g.DrawString(drawTxt, fnt, shadowBrush, fRect, format)
+        End Using
 
 
 

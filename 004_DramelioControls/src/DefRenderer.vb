@@ -116,7 +116,7 @@ Public Class DefRenderer
             imgY = inr.Height - crGCtl.Image.Height
         End If
 
-        If Not Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
+        If Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
             ' The backing starts 1 pixel before the image and is 4 pixels larger, so it shows 1
             ' pixel left and top and 3 pixels right and bottom.
             Dim r As RectangleF = New RectangleF(imgX - 1, imgY - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4)

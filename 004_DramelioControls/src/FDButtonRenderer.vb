@@ -124,10 +124,10 @@ Public Class FDButtonRenderer
             If imX > Rec.Width - crGCtl.Image.Width Then imX = Rec.Width - crGCtl.Image.Width
             If imY < 0 Then imY = 0
             If imY > Rec.Height - crGCtl.Image.Height Then imY = Rec.Height - crGCtl.Image.Height
-            ' The backing frame is drawn only when IsClrExist returns False. It starts 1px
+            ' The backing frame is drawn only when an image back colour is set. It starts 1px
             ' above and left of the image and reaches 3px past its right and bottom edges;
             ' only those two edges are outlined.
-            If Not Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
+            If Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
                 Dim Rect As New RectangleF(imX - 1, imY - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4)
                 Using imBr As New SolidBrush(crGCtl.Parameters.ImageBackColor), imPn As New Pen(crGCtl.Parameters.CrTheme.BorderColor)
                     e.Graphics.FillRectangle(imBr, Rect)

@@ -211,7 +211,7 @@ Public Class TextBoxFadeRoundedRenderer
         If y < 0 Then y = 0
         If y > e.ClipRectangle.Height - crGCtl.Image.Height Then y = e.ClipRectangle.Height - crGCtl.Image.Height
 
-        If Not Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
+        If Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
             ' The plate starts one pixel up and left of the image and is 4 pixels larger than it.
             Dim bg As New RectangleF(X - 1, y - 1, crGCtl.Image.Width + 4, crGCtl.Image.Height + 4)
             Using imBr As New SolidBrush(crGCtl.Parameters.ImageBackColor), imPn As New Pen(crGCtl.Parameters.CrTheme.BorderColor)

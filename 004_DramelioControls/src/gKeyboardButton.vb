@@ -97,7 +97,7 @@ Public Class gKeyboardButton
                     ' Keys.D7.
                     m_KeyCode = Val(Text) + 48
                 Else
-                    m_KeyCode = GeneralFunctions.GetKyesEnumValue(Text)
+                    m_KeyCode = GeneralFunctions.GetKyesEnumValue(curText)
                 End If
                 Invalidate()
                 Return m_KeyCode
@@ -339,6 +339,7 @@ Public Class gKeyboardButton
                             Case ")" : Key = Letter + "{0}"
                             Case "&" : Key = Letter + "{7}"
                             Case "@" : Key = Letter + "{2}"
+                            Case "%", "^", "~", "{", "}" : Key = "{" + Text + "}"
                         End Select
                         SendKeys.Send(Key)
                     End If

@@ -119,7 +119,9 @@ Public Class Painter
                 ' TextRenderer, so their layout can differ slightly.
                 Dim drawBounds As New RectangleF(textBounds.X + shadowOffset, textBounds.Y + shadowOffset, textBounds.Width + shadowOffset, textBounds.Height + shadowOffset)
 
-                gr.DrawString(Ctl.FadeApperance.WaterMarkText, fnt, New SolidBrush(shadowColor), drawBounds, format)
+                Using shadowBrush As New SolidBrush(shadowColor)
+                    gr.DrawString(Ctl.FadeApperance.WaterMarkText, fnt, shadowBrush, drawBounds, format)
+                End Using
                 TextRenderer.DrawText(gr, Ctl.FadeApperance.WaterMarkText, fnt, textBounds, foreColor, flags)
             End If
         End If
@@ -826,7 +828,9 @@ Public Class Painter
         Dim colorBack As Color = e.CTable.BackColor
         If Not e.FadeApperance.IsFaded Then
             e.FadeApperance.DrawBorder(e)
-            e.Graphics.FillRectangle(New SolidBrush(colorDark), e.ClipRectangle)
+            Using darkBrush As New SolidBrush(colorDark)
+                e.Graphics.FillRectangle(darkBrush, e.ClipRectangle)
+            End Using
         Else
 
             Dim BackCl = e.FadeApperance.GetParentBackColor

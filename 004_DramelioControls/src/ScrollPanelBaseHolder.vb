@@ -16,6 +16,7 @@ Public Class ScrollPanelBaseHolder
     Dim m_ShowArrows As Boolean = True
     Dim m_UseOneScrollButton As Boolean
     Dim tempindex As Integer
+    Dim m_ButtonImageSize As Integer = 32
     ''' <summary>
     ''' In horizontal mode the arrow image follows button height: 34 px or more gets 32 px arrows,
     ''' 26 to 33 px gets 24 px arrows, and smaller gets 16 px arrows. In vertical mode 32 px arrows
@@ -24,37 +25,43 @@ Public Class ScrollPanelBaseHolder
     Private Sub SetButtonImage()
         If IsVertical Then
             If btnMoveNext.Width >= 34 Then
-                If btnMoveNext.Image IsNot My.Resources.arrow_solid_down_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrow_solid_down_32
                     btnMovePrevouis.Image = My.Resources.arrows_arrow_solid_up_32
+                    m_ButtonImageSize = 32
                 End If
             ElseIf btnMoveNext.Width > 25 Then
-                If btnMoveNext.Image IsNot My.Resources.arrow_solid_down_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrow_solid_down_32
                     btnMovePrevouis.Image = My.Resources.arrows_arrow_solid_up_32
+                    m_ButtonImageSize = 32
                 End If
             Else
-                If btnMoveNext.Image IsNot My.Resources.arrow_solid_down_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrow_solid_down_32
                     btnMovePrevouis.Image = My.Resources.arrows_arrow_solid_up_32
+                    m_ButtonImageSize = 32
                 End If
             End If
         Else
             If btnMoveNext.Height >= 34 Then
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_32
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_32
+                    m_ButtonImageSize = 32
                 End If
             ElseIf btnMoveNext.Height > 25 Then
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_24 Then
+                If m_ButtonImageSize <> 24 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_24
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_24
+                    m_ButtonImageSize = 24
                 End If
 
             Else
-                If btnMoveNext.Image IsNot My.Resources.arrows_arrow_solid_right_16 Then
+                If m_ButtonImageSize <> 16 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_16
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_16
+                    m_ButtonImageSize = 16
                 End If
 
             End If
@@ -70,6 +77,7 @@ Public Class ScrollPanelBaseHolder
         pnl.BackColor = Color.Transparent
         btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_32
         btnMovePrevouis.Image = My.Resources.arrow_solid_left_32
+        m_ButtonImageSize = 32
         ' The buttons are undocked so tblFunctions_SizeChanged can set their Size, Top and Left by
         ' hand. A Dock value would override those settings.
         btnMovePrevouis.Dock = DockStyle.None
@@ -105,6 +113,8 @@ Public Class ScrollPanelBaseHolder
                 ' change.
                 pnl.Top = 0
                 pnl.Left = 0
+                ' The arrows point another way now, so they are set again whatever their size.
+                m_ButtonImageSize = 0
                 SetButtonImage()
 
             Catch ex As Exception

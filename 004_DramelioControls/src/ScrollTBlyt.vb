@@ -13,14 +13,15 @@ Public Class ScrollTBlyt
             Return m_Isvertical
         End Get
         Set(ByVal value As Boolean)
-            ' Exceptions are swallowed, so this setter never throws. On failure the field is left
-            ' as the opposite of value, while innerddTbl may already hold the new value.
+            ' Exceptions are swallowed, so this setter never throws. On failure the field keeps
+            ' its previous value, while innerddTbl may already hold the new value.
+            Dim oldValue As Boolean = m_Isvertical
             Try
                 m_Isvertical = value
                 innerddTbl.IsVertical = value
                 SetButtonImage()
             Catch ex As Exception
-                m_Isvertical = (Not value)
+                m_Isvertical = oldValue
             End Try
         End Set
     End Property
@@ -507,6 +508,7 @@ Public Class ScrollTBlyt
         Me.innerTbl.pnl.isSearching = False
         Me.innerTbl.pnl.Refresh()
     End Sub
+    Private m_ButtonImageSize As Integer = 32
     ''' <summary>
     ''' Picks the arrow size from the button's width in vertical mode and from its height otherwise.
     ''' 34 and up gives 32 px images, 26 to 33 gives 24 px, and 25 and below gives 16 px. Example:
@@ -515,36 +517,42 @@ Public Class ScrollTBlyt
     Private Sub SetButtonImage()
         If Me.IsVertical Then
             If btnMoveNext.Width >= 34 Then
-                If Not btnMoveNext.Image Is My.Resources.arrows_arrow_solid_right_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_32
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_32
+                    m_ButtonImageSize = 32
                 End If
             ElseIf btnMoveNext.Width > 25 Then
-                If Not btnMoveNext.Image Is My.Resources.arrows_arrow_solid_right_24 Then
+                If m_ButtonImageSize <> 24 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_24
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_24
+                    m_ButtonImageSize = 24
                 End If
             Else
-                If Not btnMoveNext.Image Is My.Resources.arrows_arrow_solid_right_16 Then
+                If m_ButtonImageSize <> 16 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_16
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_16
+                    m_ButtonImageSize = 16
                 End If
             End If
         Else
             If btnMoveNext.Height >= 34 Then
-                If Not btnMoveNext.Image Is My.Resources.arrows_arrow_solid_right_32 Then
+                If m_ButtonImageSize <> 32 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_32
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_32
+                    m_ButtonImageSize = 32
                 End If
             ElseIf btnMoveNext.Height > 25 Then
-                If Not btnMoveNext.Image Is My.Resources.arrows_arrow_solid_right_24 Then
+                If m_ButtonImageSize <> 24 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_24
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_24
+                    m_ButtonImageSize = 24
                 End If
             Else
-                If Not btnMoveNext.Image Is My.Resources.arrows_arrow_solid_right_16 Then
+                If m_ButtonImageSize <> 16 Then
                     btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_16
                     btnMovePrevouis.Image = My.Resources.arrow_solid_left_16
+                    m_ButtonImageSize = 16
                 End If
             End If
         End If
@@ -556,6 +564,7 @@ Public Class ScrollTBlyt
         ' Starts with 32 px arrows; SetButtonImage swaps them once the strip's size changes.
         btnMoveNext.Image = My.Resources.arrows_arrow_solid_right_32
         btnMovePrevouis.Image = My.Resources.arrow_solid_left_32
+        m_ButtonImageSize = 32
         btnMovePrevouis.Dock = DockStyle.None
         btnMoveNext.Dock = DockStyle.None
         btnMovePrevouis.Left = 1

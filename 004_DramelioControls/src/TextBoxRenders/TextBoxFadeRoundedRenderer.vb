@@ -196,7 +196,7 @@ Public Class TextBoxFadeRoundedRenderer
 
         If anyLeft() Then
             X = currentControl.Padding.Left + crGCtl.Parameters.BorderWidth
-        ElseIf anyMiddle() Then
+        ElseIf anyCenter() Then
             X = CType(currentControl.Size.Width / 2 - (crGCtl.Image.Width / 2), Single)
             If crGCtl.TextImageRelation = TextImageRelation.ImageBeforeText Then X = X - e.Graphics.MeasureString(currentControl.Text, currentControl.Font, e.ClipRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Width
             If crGCtl.TextImageRelation = TextImageRelation.TextBeforeImage Then X = X + e.Graphics.MeasureString(currentControl.Text, currentControl.Font, e.ClipRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Width

@@ -87,8 +87,7 @@ Public Class ListViewPrintAdapter
             Return Me._HeaderHeightPercent
         End Get
         Set(ByVal Value As Integer)
-            ' Accepts 0 through 29; 30 itself is rejected. PrintPage uses only 0.7 of this value
-            ' for the header height.
+            ' Accepts 0 through 29; 30 itself is rejected.
             If Value < 0 OrElse Value >= 30 Then
                 Throw New ArgumentException( _
                   "HeaderHeightPercent must be between 0 and 30")
@@ -748,10 +747,10 @@ Public Class ListViewPrintAdapter
                 End If
             End If
 
-            ' A column that would run past the margin width moves to a new page across and
+            ' A column that would run past the right margin moves to a new page across and
             ' restarts at the left margin.
             If ((Me._ColumnBounds.RightExtents + ColumnBound.Width) _
-              > e.MarginBounds.Width) Then
+              > e.MarginBounds.Right) Then
 
                 Me._ColumnBounds.NextPage()
                 ColumnBound.Left = e.MarginBounds.Left
@@ -871,9 +870,8 @@ Public Class ListViewPrintAdapter
         If Me._CurrentPageDown = 1 And Me._CurrentPageAcross = 1 Then
 
             Me._HeaderRectangle = e.MarginBounds
-            ' Only 0.7 of HeaderHeightPercent is used. Example: a margin height of 1000 and 10
-            ' percent give a header 70 high.
-            Me._HeaderRectangle.Height = e.MarginBounds.Height * (Me._HeaderHeightPercent * 0.007)
+            ' Example: a margin height of 1000 and 10 percent give a header 100 high.
+            Me._HeaderRectangle.Height = e.MarginBounds.Height * (Me._HeaderHeightPercent * 0.01)
 
 
             Me._FooterRectangle = e.MarginBounds
@@ -892,9 +890,10 @@ Public Class ListViewPrintAdapter
                 Me._PageContentRectangle.Y + CInt(Me._HeaderRectangle.Height + ( _
                 e.MarginBounds.Height * (Me._InterSectionSpacingPercent * 0.002)))
 
-            ' The content height is always 78.7 percent of the margin height, whatever the header
-            ' and footer percentages are.
-            Me._PageContentRectangle.Height = e.MarginBounds.Height * 0.787
+            ' The content ends the same spacing above the footer, whatever the header and footer
+            ' percentages are.
+            Me._PageContentRectangle.Height = Me._FooterRectangle.Y - Me._PageContentRectangle.Y - _
+                e.MarginBounds.Height * (Me._InterSectionSpacingPercent * 0.002)
             ' Row height is one line of PrintFont plus 3.3. Each printed row adds twice CellGutter
             ' to this.
             Me._Rowheight = e.Graphics.MeasureString("a", _PrintFont).Height + 3.3
@@ -908,9 +907,9 @@ Public Class ListViewPrintAdapter
 
             Me.DetectColumnBounds(e)
 
-            ' PagesAcross is raised to the number of column pages so every column prints. It is
-            ' never lowered here.
-            If Me._ColumnBounds.TotalPages > Me.PagesAcross Then
+            ' PagesAcross is set to the number of column pages, so every column prints and no
+            ' blank page across is left from an earlier, wider job.
+            If Me._ColumnBounds.TotalPages <> Me.PagesAcross Then
                 PagesAcross = Me._ColumnBounds.TotalPages
             End If
 
@@ -923,11 +922,11 @@ Public Class ListViewPrintAdapter
         PrintingHeader(e)
         PrintingGridHeaderLine(e)
 
-        ' Rows are numbered from 1, so row n is Items(n - 1). The range is inclusive: starting at
-        ' row 1 with 30 rows per page and 100 items, rows 1 to 31 print and the next band starts
-        ' at 32.
+        ' Rows are numbered from 1, so row n is Items(n - 1). The range is inclusive and the first
+        ' row slot holds the column headings: starting at row 1 with 30 row slots per page and 100
+        ' items, rows 1 to 29 print and the next band starts at 30.
         For CurrentPrintGridLineNo = Me._CurrentPrintGridLine To _
-          Min(Me._CurrentPrintGridLine + RowsPerPage(Me._PrintFont, e.Graphics), _
+          Min(Me._CurrentPrintGridLine + RowsPerPage(Me._PrintFont, e.Graphics) - 2, _
           Me._DataGrid.Items.Count)
 
             Me.PrintingGridLine(e, CurrentPrintGridLineNo)
@@ -1021,10 +1020,10 @@ Public Class ListViewPrintAdapter
 
     ''' <summary>
     ''' Draws the logo as a watermark over the content area, then washes the page with translucent
-    ''' white. Logo must be set whenever PrintBackGround is True.
+    ''' white. Without a logo nothing is drawn, as in PrintingLogo.
     ''' </summary>
     Private Sub PrintingBackGround(ByVal e As PrintPageEventArgs)
-        If mPrintBackGround <> True Then
+        If mPrintBackGround <> True OrElse mpLogo Is Nothing Then
             Exit Sub
         Else
             Dim img1 As Image = Me.mpLogo.Clone
@@ -1032,6 +1031,8 @@ Public Class ListViewPrintAdapter
             ' The watermark is stretched to the content rectangle's size and starts 100 below the
             ' header top.
             e.Graphics.DrawImage(img2, _PageContentRectangle.X, _HeaderRectangle.Y + 100, _PageContentRectangle.Width, _PageContentRectangle.Height)
+            img1.Dispose()
+            img2.Dispose()
 
             Dim rect As New Rectangle(220, 30, 100, 50)
             Dim pen As New Pen(Color.FromArgb(255, 0, 255, 0), 10.0F)
@@ -1044,11 +1045,18 @@ Public Class ListViewPrintAdapter
             rect.X -= 20
             rect.Height += 50
 
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(0, 10, 0, 255)), rect)
+            Using ClearBrush As New SolidBrush(Color.FromArgb(0, 10, 0, 255))
+                e.Graphics.FillRectangle(ClearBrush, rect)
+            End Using
             rect.Y += 60
             ' An alpha of 199 out of 255 leaves the watermark faint underneath. This fill starts
             ' 60 below the page top.
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(199, 255, 255, 255)), rect)
+            Using FadeBrush As New SolidBrush(Color.FromArgb(199, 255, 255, 255))
+                e.Graphics.FillRectangle(FadeBrush, rect)
+            End Using
+            pen.Dispose()
+            pen2.Dispose()
+            pen3.Dispose()
         End If
     End Sub
 
@@ -1076,12 +1084,14 @@ Public Class ListViewPrintAdapter
         ' drawn.
         If Not mHeaderPrint Then Exit Sub
         If (Me._HeaderRectangle.Height > 0) Then
+            Dim HeaderFill As Brush = Me.HeaderBrush
+            Dim HeaderLine As Pen = Me.HeaderPen
 
             e.Graphics.FillRectangle( _
-              Me.HeaderBrush, Me._HeaderRectangle)
+              HeaderFill, Me._HeaderRectangle)
 
             e.Graphics.DrawRectangle( _
-              Me.HeaderPen, Me._HeaderRectangle)
+              HeaderLine, Me._HeaderRectangle)
 
             ' The left and right texts use PrintFont, and only the centred HeaderText uses
             ' HeaderFont. No bounding rectangle is requested, so the brush argument goes unused
@@ -1090,20 +1100,22 @@ Public Class ListViewPrintAdapter
               CellTextHorizontalAlignment.LeftAlign, _
               CellTextVerticalAlignment.MiddleAlign, _
               Me._HeaderRectangle, _
-              False, e.Graphics, Me._PrintFont, HeaderBrush)
+              False, e.Graphics, Me._PrintFont, HeaderFill)
 
 
             Me.DrawCellString(Me._HeaderText, _
               CellTextHorizontalAlignment.CentreAlign, _
               CellTextVerticalAlignment.MiddleAlign, _
               Me._HeaderRectangle, _
-              False, e.Graphics, _HeaderFont, HeaderBrush)
+              False, e.Graphics, _HeaderFont, HeaderFill)
 
             Me.DrawCellString(mHeaderTextRight, _
               CellTextHorizontalAlignment.RightAlign, _
               CellTextVerticalAlignment.MiddleAlign, _
               Me._HeaderRectangle, _
-              False, e.Graphics, Me._PrintFont, HeaderBrush)
+              False, e.Graphics, Me._PrintFont, HeaderFill)
+            HeaderFill.Dispose()
+            HeaderLine.Dispose()
 
 
         End If
@@ -1147,11 +1159,15 @@ Public Class ListViewPrintAdapter
         If mFooterPrint Then
             If (Me._FooterRectangle.Height > 0) Then
 
+                Dim FooterFill As Brush = Me.FooterBrush
+                Dim FooterLine As Pen = Me.FooterPen
                 e.Graphics.FillRectangle( _
-                  Me.FooterBrush, Me._FooterRectangle)
+                  FooterFill, Me._FooterRectangle)
 
                 e.Graphics.DrawRectangle( _
-                  Me.FooterPen, Me._FooterRectangle)
+                  FooterLine, Me._FooterRectangle)
+                FooterFill.Dispose()
+                FooterLine.Dispose()
 
                 ' The user name is appended only while FooterText is exactly "Printed By ".
                 ' Appending changes the stored text, so the name is added once per control, not
@@ -1330,24 +1346,26 @@ Public Class ListViewPrintAdapter
                                 End If
                             End If
 
+                            Dim TotalsBrush As New SolidBrush(mColumnHeaderColor)
                             Me.DrawCellString(CellText, _
                                 ColumnAlignment, _
                                 CellTextVerticalAlignment.MiddleAlign, _
                                 CurrentRectangle, _
-                                True, e.Graphics, _PrintFont, New SolidBrush(mColumnHeaderColor))
+                                True, e.Graphics, _PrintFont, TotalsBrush)
+                            TotalsBrush.Dispose()
                         Else
 
                             If Grouping Then
-                                ' IsIndexGroup takes the zero-based item index. Item 0 is always
-                                ' in the group index, so the first item always prints in group
-                                ' style when Grouping is on.
+                                ' IsIndexGroup takes the zero-based item index.
                                 If IsIndexGroup(RowNumber - 1) Then
 
+                                    Dim GroupBrush As New SolidBrush(mGroupColor)
                                     Me.DrawCellString(CellText, _
                                     ColumnAlignment, _
                                     CellTextVerticalAlignment.MiddleAlign, _
                                     CurrentRectangle, _
-                                    True, e.Graphics, Me.mGroupFont, New SolidBrush(mGroupColor))
+                                    True, e.Graphics, Me.mGroupFont, GroupBrush)
+                                    GroupBrush.Dispose()
                                 Else
                                     Me.DrawCellString(CellText, _
                                     ColumnAlignment, _
@@ -1417,6 +1435,7 @@ Public Class ListViewPrintAdapter
         PrintColumnBottom = Me.RoundTo(PrintColumnBottom, 2)
         Me._ColumnHeaderHeight = PrintColumnBottom - PrintCellTop
 
+        Dim ColumnFill As Brush = Me.ColumnHeaderBrush
         For Counter As Integer = MColStart To MColEnd Step MStep
             ' Headings follow the same page-across assignment as the data cells, so each sheet
             ' shows the headings of its own columns.
@@ -1434,11 +1453,12 @@ Public Class ListViewPrintAdapter
                       CellTextHorizontalAlignment.CentreAlign, _
                       CellTextVerticalAlignment.BottomAlign, _
                       currentColumnBounds, _
-                      True, e.Graphics, Me._PrintFont, Me.ColumnHeaderBrush)
+                      True, e.Graphics, Me._PrintFont, ColumnFill)
 
                 End If
             End If
         Next
+        ColumnFill.Dispose()
 
 
     End Sub
@@ -1490,9 +1510,10 @@ Public Class ListViewPrintAdapter
             ' counts only pages down.
             Dim RowsPerPage As Integer
 
-            ' Assigning the Double quotient to an Integer rounds it to the nearest whole number.
-            RowsPerPage = Me._PageContentRectangle.Height / _
-              (Me._CellGutter * 2 + Me._Rowheight) + 1
+            ' The rows printed on one page: the whole row slots that fit, less the one for the
+            ' column headings, as in PrintPage.
+            RowsPerPage = System.Math.Floor(Me._PageContentRectangle.Height / _
+              (Me._CellGutter * 2 + Me._Rowheight)) - 1
 
             Dim Pages As Integer = (Me._DataGrid.Items.Count / RowsPerPage)
 
@@ -1513,10 +1534,10 @@ Public Class ListViewPrintAdapter
     Private Function RowsPerPage( _
       ByVal GridLineFont As System.Drawing.Font, ByVal e As System.Drawing.Graphics) As Integer
 
-        ' Same figure PagesCount uses. Example: content height 787, row height 20 and gutter 2
-        ' give 787 / 24 + 1 = 33.8, which rounds to 34.
-        Return Me._PageContentRectangle.Height / _
-          (Me._CellGutter * 2 + Me._Rowheight) + 1
+        ' The whole row slots that fit, the column headings' slot included. Example: content
+        ' height 787, row height 20 and gutter 2 give 787 / 24 = 32.8, which gives 32.
+        Return System.Math.Floor(Me._PageContentRectangle.Height / _
+          (Me._CellGutter * 2 + Me._Rowheight))
 
     End Function
 
@@ -1564,7 +1585,9 @@ Public Class ListViewPrintAdapter
             ' FillColour is used only here, as the cell background. The text itself is always
             ' drawn in black.
             Target.FillRectangle(FillColour, BoundingRect)
-            Target.DrawRectangle(GridPen, BoundingRect)
+            Using CellPen As Pen = GridPen
+                Target.DrawRectangle(CellPen, BoundingRect)
+            End Using
         End If
 
         ' justify the string
@@ -1621,10 +1644,10 @@ Public Class ListViewPrintAdapter
         ' A remainder of exactly half rounds down. Example with a multiple of 4: 13 becomes 12 and
         ' 15 becomes 16.
         If (Input Mod NearestMultiple > NearestMultiple / 2) Then
-            Return (CType(Input, Long) \ NearestMultiple) * NearestMultiple + _
+            Return (CType(Fix(Input), Long) \ NearestMultiple) * NearestMultiple + _
               NearestMultiple
         Else
-            Return (CType(Input, Long) \ NearestMultiple) * NearestMultiple
+            Return (CType(Fix(Input), Long) \ NearestMultiple) * NearestMultiple
         End If
     End Function
 
@@ -1726,9 +1749,9 @@ Public Class ListViewPrintAdapter
     Private Sub BuildGroupIndex()
         Dim Counter As Integer = 0
         ' Resets the index to a single entry on each job, dropping entries from an earlier run.
-        ' Entry 0 is always item 0.
+        ' Entry 0 holds -1, which matches no item.
         ReDim Preserve GroupIndexAr(0)
-        GroupIndexAr(0) = 0
+        GroupIndexAr(0) = -1
         For Each Item As ListViewItem In Me._DataGrid.Items
             ' Items whose ImageIndex is 0 or 1 are group rows. Their zero-based Index is stored.
             If Item.ImageIndex <> 0 And Item.ImageIndex <> 1 Then Continue For

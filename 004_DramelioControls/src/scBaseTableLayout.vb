@@ -406,6 +406,7 @@ Public Class scBaseTableLayout
             End If
 
             While Not reached
+                If stepx = 0 Then stepx = -1
 
                 If usePadding Then
                     Me.Top -= stepx
@@ -457,6 +458,7 @@ Public Class scBaseTableLayout
             End If
 
             While Not usePadding
+                If stepx = 0 Then stepx = 1
 
                 If dfr Then
                     Me.Top = Me.Top - stepx
@@ -501,7 +503,7 @@ Public Class scBaseTableLayout
 
 
             Dim nwTp As Integer = Me.Top - distance
-            If nwTp < MaxTop Then nwTp = 0
+            If nwTp < MaxTop Then nwTp = MaxTop
             If m_EnableSmoothScroll Then
                 ScrollBottom(nwTp)
             Else
@@ -860,6 +862,7 @@ Public Class scBaseTableLayout
 
 
             e.Graphics.FillRectangle(lgnBrush, e.ClipRectangle)
+            lgnBrush.Dispose()
 
         Else
 
@@ -869,6 +872,7 @@ Public Class scBaseTableLayout
 
 
             e.Graphics.FillRectangle(lgnBrush, e.ClipRectangle)
+            lgnBrush.Dispose()
         End If
 
 

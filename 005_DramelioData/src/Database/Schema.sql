@@ -1739,6 +1739,13 @@ GO
 INSERT INTO UDF (ObjectCode, AttributeType, Title, SortOrder) VALUES ('LineItem', 1, 'ForceModifiers', 0)
 GO
 
+-- The button look that the category and item editors' preview saves (ObjectPreview: Back Color,
+-- Fore Color, Image, Hide Text).
+INSERT INTO UDF (ObjectCode, AttributeType, Title, SortOrder) VALUES ('Category', 0, 'BackColor', 0), ('Category', 0, 'ForeColor', 0),
+    ('Category', 0, 'Image', 0), ('Category', 1, 'HideButtonText', 0), ('LineItem', 0, 'BackColor', 0), ('LineItem', 0, 'ForeColor', 0),
+    ('LineItem', 0, 'Image', 0), ('LineItem', 1, 'HideButtonText', 0)
+GO
+
 -- The stored reports the admin screens ask for by GroupType (CustomReportGroupType) and Type: the
 -- daily summary's tickets and sales of the open business day by status (admn 100) and by table type
 -- (admn 101), item status (Balance 9; CustomField1/2 filter it), the stock count list

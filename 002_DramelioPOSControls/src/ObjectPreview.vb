@@ -271,7 +271,7 @@ Public Class ObjectPreview
             Dim udf As UserDefinedFields.UDFItem
             Try
                 udf = m_CurrentObject.Attributes.Item("BackColor")
-                If Not udf Is Nothing AndAlso Not udf.Value Is Nothing Then
+                If Not udf Is Nothing AndAlso udf.Value <> "" Then
                     ' Val parses the stored text as a Double, which is then narrowed to the
                     ' Integer ARGB. Example: "-16777216" is opaque black, the ToArgb value of
                     ' Color.Black.
@@ -283,7 +283,7 @@ Public Class ObjectPreview
             End Try
             Try
                 udf = m_CurrentObject.Attributes.Item("ForeColor")
-                If Not udf Is Nothing AndAlso Not udf.Value Is Nothing Then
+                If Not udf Is Nothing AndAlso udf.Value <> "" Then
                     PreviewControl.ForeColor = Color.FromArgb(Val(udf.Value))
                     btnForeColor.BackColor = PreviewControl.ForeColor
                 End If
@@ -292,7 +292,7 @@ Public Class ObjectPreview
             End Try
             Try
                 udf = m_CurrentObject.Attributes.Item("BackColorMed")
-                If Not udf Is Nothing AndAlso Not udf.Value Is Nothing Then
+                If Not udf Is Nothing AndAlso udf.Value <> "" Then
 
                 Else
                     Me.GetPrevCtl.FadeApperance.BackColorMedium = btnBackColor.BackColor
@@ -357,9 +357,9 @@ Public Class ObjectPreview
                     End If
                     Dim udf As UserDefinedFields.UDFItem
                     udf = m_CurrentObject.Attributes.Item("BackColor")
-                    If Not udf Is Nothing AndAlso Not udf.Value Is Nothing Then btnBackColor.BackColor = Color.FromArgb(udf.Value)
+                    If Not udf Is Nothing AndAlso udf.Value <> "" Then btnBackColor.BackColor = Color.FromArgb(udf.Value)
                     udf = m_CurrentObject.Attributes.Item("ForeColor")
-                    If Not udf Is Nothing AndAlso Not udf.Value Is Nothing Then btnForeColor.BackColor = Color.FromArgb(udf.Value)
+                    If Not udf Is Nothing AndAlso udf.Value <> "" Then btnForeColor.BackColor = Color.FromArgb(udf.Value)
                     ' Return still runs the Finally and clears busyLoading, but it skips the
                     ' Refresh at the end of the method.
                     Return
@@ -367,7 +367,7 @@ Public Class ObjectPreview
                 End If
                 Dim udf1 As UserDefinedFields.UDFItem
                 udf1 = m_CurrentObject.Attributes.Item("BackColor")
-                If Not udf1 Is Nothing AndAlso Not udf1.Value Is Nothing Then
+                If Not udf1 Is Nothing AndAlso udf1.Value <> "" Then
                     If TypeOf Me.PreviewControl Is Dramelio.Controls.gRadioButton Then
                         Dim o As Dramelio.Controls.gRadioButton = Me.PreviewControl
                         ApplyUDFStyle(udf1, o)
@@ -402,7 +402,7 @@ Public Class ObjectPreview
         Dim ih As Integer, iw As Integer
         Dim fileImg As Image = Nothing
         For Each udf As UserDefinedFields.UDFItem In value.Attributes
-            If udf.Value Is Nothing Then Continue For
+            If udf.Value = "" Then Continue For
             Select Case udf.Title
                 Case "BackColor"
                     If Not udf.Value Is Nothing Then btn.BackColor = Color.FromArgb(Val(udf.Value))
@@ -509,7 +509,7 @@ Public Class ObjectPreview
             Dim c As Color
             Dim argb As Integer
             For Each udf As UserDefinedFields.UDFItem In value.Attributes
-                If udf.Value Is Nothing Then Continue For
+                If udf.Value = "" Then Continue For
                 Select Case udf.Title
                     Case "BackColor"
                         c = Color.FromArgb(Val(udf.Value))
@@ -616,7 +616,7 @@ checkColors:
             Dim c As Color
             Dim argb As Integer
             For Each udf As UserDefinedFields.UDFItem In value.Attributes
-                If udf.Value Is Nothing Then Continue For
+                If udf.Value = "" Then Continue For
                 Select Case udf.Title
                     Case "BackColor"
                         c = Color.FromArgb(Val(udf.Value))
@@ -704,7 +704,7 @@ checkColors:
         Dim ih As Integer, iw As Integer
         Dim argb As Integer
         For Each udf As UserDefinedFields.UDFItem In value.Attributes
-            If udf.Value Is Nothing Then Continue For
+            If udf.Value = "" Then Continue For
             Select Case udf.Title
                 Case "BackColor"
                     argb = CInt(Val(udf.Value))

@@ -53,6 +53,20 @@ Public Class AdminEditorTests
                     ie.PreformSaveClose(False)
                 End Using
                 Assert.Equal(ids(1), CInt(Scalar("Select CategoryID from LineItems Where Name=@p0", item)))
+
+                ' A colour picked in the preview is a category field (seeded with the schema); one
+                ' cleared by Restore Defaults leaves the category button its own look.
+                Dim cat As New Category(ids(1))
+                cat.Attributes.Add("BackColor", Drawing.Color.Red.ToArgb)
+                cat.Attributes.Add("ForeColor", Drawing.Color.Yellow.ToArgb)
+                cat.Save()
+                cat.Attributes.Add("ForeColor", Nothing)
+                cat.Save()
+                Dim cats As New CategoriesCollection
+                cats.Load()
+                Dim btn As New CategoryButton(ids(1), 0, 0, Nothing) With {.ForeColor = Drawing.Color.White}
+                ObjectPreview.ApplyUDFStyle(cats.Cast(Of Category).Single(Function(c) c.CategoryID = ids(1)), btn)
+                Assert.Equal(Drawing.Color.White, btn.ForeColor)
             End Sub)
     End Sub
 

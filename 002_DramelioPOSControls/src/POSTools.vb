@@ -442,7 +442,7 @@ Public Class POSTools
                 ShowCase(Job.ID, tblBtn.TableName, tblBtn)
             Else
                 ' Cancelled: the click that suspended the layout's background work resumes it.
-                If Not tblBtn.ParentLYT Is Nothing Then tblBtn.ParentLYT.SuspendBKProcess = False
+                tblBtn.ResumeBKProcess()
                 Exit Sub
             End If
             End Using
@@ -467,8 +467,8 @@ Public Class POSTools
                 Else
                     Throw New Exception("Invalid Guest Count, please try again")
                 End If
-            ElseIf Not tblBtn.ParentLYT Is Nothing Then
-                tblBtn.ParentLYT.SuspendBKProcess = False
+            Else
+                tblBtn.ResumeBKProcess()
             End If
             End Using
 

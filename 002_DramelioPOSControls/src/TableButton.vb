@@ -609,7 +609,7 @@ Multi_Case:
         RaiseEvent ButtonClicked(Me, New System.EventArgs)
     End Sub
 
-    Private Sub ResumeBKProcess()
+    Friend Sub ResumeBKProcess()
         If Not ParentLYT Is Nothing Then
             ParentLYT.SuspendBKProcess = False
         End If

@@ -57,7 +57,7 @@ Public Class ComboBoxWeltevel
         Next
     End Sub
 
-    Private Shared Function EscapeLikeValue(ByVal value As String) As String
+    Public Shared Function EscapeLikeValue(ByVal value As String) As String
         Dim sb As New System.Text.StringBuilder()
         For Each c As Char In value
             If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then

@@ -103,7 +103,7 @@ Public Class AddressBook
             End If
             ' Quotes are doubled and *, %, [ and ] are bracketed, so the text stays literal in the
             ' Select expression. For example, O'Brien becomes '%O''Brien%' and 5*2 becomes '%5[*]2%'.
-            Dim strText As String = System.Text.RegularExpressions.Regex.Replace(txtSearch.Text.Trim.Replace("'", "''"), "[*%\[\]]", "[$0]")
+            Dim strText As String = Dramelio.Controls.ComboBoxWeltevel.EscapeLikeValue(txtSearch.Text.Trim.Replace("'", "''"))
             Dim strfilter As String = SearchCriteria & " Like '%" & strText & "%'"
             If SearchCriteria2 <> "" Then strfilter &= " or " & SearchCriteria2 & " Like '%" & strText & "%'"
             ' Columns.Contains needs the bare name, so "[Full Name]" is checked as "Full Name".

@@ -216,21 +216,7 @@ Public Class ReceivedBillBlock
 
                 ' Each expense line gets its share of the new price in proportion to its old
                 ' amount. For example, lines of 40 and 60 with price 120 become 48 and 72.
-                Dim OldTotal As Decimal = 0
-                Dim Assigned As Decimal = 0
-                For i As Integer = 0 To TmpClass.Expenses.Count - 1
-                    OldTotal += CDec(TmpClass.Expenses(i).Amount)
-                Next
-                For i As Integer = 0 To TmpClass.Expenses.Count - 1
-                    If i = TmpClass.Expenses.Count - 1 Then
-                        TmpClass.Expenses(i).Amount = CDec(EditForm.Price) - Assigned
-                    ElseIf OldTotal <> 0 Then
-                        TmpClass.Expenses(i).Amount = Math.Round(CDec(TmpClass.Expenses(i).Amount) * CDec(EditForm.Price) / OldTotal, 2)
-                    Else
-                        TmpClass.Expenses(i).Amount = 0
-                    End If
-                    Assigned += CDec(TmpClass.Expenses(i).Amount)
-                Next
+                TmpClass.Expenses.SpreadTotal(CDec(EditForm.Price))
                 TmpClass.Value = EditForm.Price
 
                 TmpClass.Save()

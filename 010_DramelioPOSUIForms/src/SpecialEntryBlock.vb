@@ -233,20 +233,7 @@ Public Class SpecialEntryBlock
                     ' Each expense line gets its share of the Amount in proportion to its old amount,
                     ' and the check Value the whole Amount. Lines of 40 and 60 and an Amount of 120
                     ' become 48 and 72.
-                    Dim oldTotal As Decimal = 0, assigned As Decimal = 0
-                    For i = 0 To editCheck.Expenses.Count - 1
-                        oldTotal += editCheck.Expenses(i).Amount
-                    Next
-                    For i = 0 To editCheck.Expenses.Count - 1
-                        If i = editCheck.Expenses.Count - 1 Then
-                            editCheck.Expenses(i).Amount = Me.Amount - assigned
-                        ElseIf oldTotal <> 0 Then
-                            editCheck.Expenses(i).Amount = Math.Round(editCheck.Expenses(i).Amount * Me.Amount / oldTotal, 2)
-                        Else
-                            editCheck.Expenses(i).Amount = 0
-                        End If
-                        assigned += editCheck.Expenses(i).Amount
-                    Next
+                    editCheck.Expenses.SpreadTotal(Me.Amount)
                     editCheck.FromAccount = PayFromAccountId
                     editCheck.Value = Me.Amount
 

@@ -310,6 +310,23 @@ namespace Dramelio.Financial.Checks
             return item;
         }
 
+        /// <summary>
+        /// Gives each line its share of Total in proportion to its old amount, rounded to cents, the
+        /// last line taking what rounding leaves: lines of 40 and 60 and a Total of 120 become 48
+        /// and 72. With an old total of zero, every line but the last gets 0.
+        /// </summary>
+        public virtual void SpreadTotal(decimal Total)
+        {
+            decimal oldTotal = 0, assigned = 0;
+            foreach (CheckExpense item in this) oldTotal += item.Amount;
+            for (int i = 0; i < Count; i++)
+            {
+                if (i == Count - 1) this[i].Amount = Total - assigned;
+                else this[i].Amount = oldTotal != 0 ? Math.Round(this[i].Amount * Total / oldTotal, 2) : 0;
+                assigned += this[i].Amount;
+            }
+        }
+
         internal void Load(int CheckID)
         {
             using (IDataReader reader = DbTools.ExecuteReader("Select * from CheckExpenses Where CheckID=" + CheckID, null, DataCon.ConnectionString))

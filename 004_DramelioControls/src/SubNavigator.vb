@@ -76,9 +76,11 @@ Public Class SubNavigator
         End Get
         Set(ByVal value As Boolean)
             mCollapse = value
+            headerPanel.Height = 25
             If value Then
                 LblCol.Visible = True
                 lblElp.Visible = False
+                If mHeight = 0 Then mHeight = Me.Height
                 ' Openning is raised before the resize so a parent can fold the sibling panels
                 ' first.
                 RaiseEvent State(EventState.Openning, Me)
@@ -141,10 +143,11 @@ Public Class SubNavigator
             Return mParent
         End Get
         Set(ByVal value As MainNavigator)
+            If mParent IsNot Nothing Then RemoveHandler Me.State, AddressOf mParent.ChildCollapse
             mParent = value
             If value Is Nothing Then Exit Property
-            ' Each assignment other than Nothing adds one more ChildCollapse subscription. Setting
-            ' Nothing only clears the field.
+            ' Each assignment moves the ChildCollapse subscription to the new parent. Setting
+            ' Nothing only removes it and clears the field.
             AddHandler Me.State, AddressOf value.ChildCollapse
         End Set
     End Property

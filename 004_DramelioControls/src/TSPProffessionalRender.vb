@@ -247,12 +247,17 @@ Public Class TSPProffessionalRender
                 ' The item is resized during its own paint. bounds was taken before this, so the
                 ' shape below uses the size from before the resize.
                 item.AutoSize = False
-                ' Only a ToolStripMenuItem converts for GetHeight. Any other item throws here,
-                ' after AutoSize is already off, and the catch uses a 20 pixel inset instead.
-                item.Height = GetHeight(item, e)
                 item.Width = e.ToolStrip.Width - 1
-                ' Example: a 50 pixel high item puts the slant point at 40.
-                m_Height = bounds.Height - bounds.Height * 20 / 100
+                ' Only a ToolStripMenuItem is measured by GetHeight. Any other item keeps its
+                ' height and uses a 20 pixel inset instead.
+                Dim menuItem As ToolStripMenuItem = TryCast(item, ToolStripMenuItem)
+                If menuItem Is Nothing Then
+                    m_Height = bounds.Height - 20
+                Else
+                    item.Height = GetHeight(menuItem, e)
+                    ' Example: a 50 pixel high item puts the slant point at 40.
+                    m_Height = bounds.Height - bounds.Height * 20 / 100
+                End If
             Catch ex As Exception
                 m_Height = bounds.Height - 20
             End Try

@@ -21,8 +21,12 @@ Public Class TabSelector
         ScrollPanel1.ClearControls()
     End Sub
     Public Sub AddChildControl(ByVal ctl As Control)
-        ' Transparent lets the content panel's own drawing show behind the child.
-        ctl.BackColor = Color.Transparent
+        ' Transparent lets the content panel's own drawing show behind the child; controls that
+        ' do not support it keep their own background.
+        Try
+            ctl.BackColor = Color.Transparent
+        Catch ex As ArgumentException
+        End Try
         pnlControls.Controls.Add(ctl)
         pnlControls.Padding = New Padding(4)
     End Sub

@@ -37,9 +37,7 @@ Public Class TableLayoutContainer
             End If
 
         Catch ex As Exception
-
-        Finally
-            Me.ResumeLayout()
+            Throw
         End Try
     End Sub
 

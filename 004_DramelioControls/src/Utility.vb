@@ -107,7 +107,7 @@ Friend Module GeneralFunctions
                 Case ","
                     Return Keys.Oemcomma
                 Case "/"
-                    Return Keys.Divide
+                    Return Keys.OemQuestion
                 Case "\"
                     Return Keys.OemBackslash
                 Case "."
@@ -120,6 +120,8 @@ Friend Module GeneralFunctions
                 ' no separate member for '='.
                 Case "="
                     Return Keys.Oemplus
+                Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
+                    Return CType([Enum].Parse(GetType(Keys), "D" & mValue, True), Keys)
                 Case Else
                     ' An empty string after Trim reaches this line and makes Enum.Parse throw
                     ' ArgumentException. The Catch below turns that into Keys.None.

@@ -181,6 +181,7 @@ Imports System.Data.OleDb
         End Set
     End Property
     Dim lblCaption As New Label
+    Dim lblCaptionFont As New Font("Tahoma", 16)
     Public Sub DrawBackCaption()
         If Not mDrawCaption Then
             lblCaption.Visible = False
@@ -195,7 +196,7 @@ Imports System.Data.OleDb
             lblCaption.Top = Height - lblCaption.Height
             lblCaption.Visible = True
             lblCaption.BackColor = Color.Transparent
-            lblCaption.Font = New Font("Tahoma", 16)
+            lblCaption.Font = lblCaptionFont
 
             ' An alpha of 70 out of 255 keeps the caption faint behind the rows.
             lblCaption.ForeColor = Color.FromArgb(100 - 30, 200, 220, 119)
@@ -283,7 +284,7 @@ Imports System.Data.OleDb
     ''' Clears only the direct children of the container, and exits when there is no container.
     ''' </summary>
     Public Sub ResetFields()
-        Dim Cnt As ContainerControl = CType(Me.Container, ContainerControl)
+        Dim Cnt As ContainerControl = Me.FindForm()
         If Cnt Is Nothing Then Exit Sub
         For Each C As Control In Cnt.Controls
             If TypeOf (C) Is TextBox Or TypeOf (C) Is ComboBox Or TypeOf (C) Is NumericTextBoxWeltevel Then
@@ -438,13 +439,6 @@ Imports System.Data.OleDb
                             If MsgBox(mArDeleteQuestion, MsgBoxStyle.YesNo + MsgBoxStyle.Information) <> MsgBoxResult.Yes Then Exit Sub
                         End If
                     End If
-                    If TypeOf (Lx.Tag) Is DataItem Then
-                        Dim mDx As WeltevelListView.DataItem = CType(Lx.Tag, DataItem)
-                        If Not mDx.Drow Is Nothing Then
-                            Dim mDx1 As WeltevelListView.DataItem = CType(Lx.Tag, DataItem)
-                            mDx1.Drow.Delete()
-                        End If
-                    End If
                     ' SelectedItems changes as items are removed, so the selection is copied first
                     ' and the copy is walked. One confirmation covers the whole selection, and the
                     ' Exit Sub below keeps the outer loop from asking again.
@@ -457,7 +451,7 @@ Imports System.Data.OleDb
                         ' item, that item and every later one stay in the list.
                         RaiseEventItemDeleting(Me, lx2, CancelDeleting)
                         If Not CancelDeleting Then Items.Remove(lx2)
-                        If TypeOf lx2.Tag Is DataItem Then
+                        If Not CancelDeleting AndAlso TypeOf lx2.Tag Is DataItem Then
                             Dim mDx As WeltevelListView.DataItem = CType(lx2.Tag, DataItem)
                             If Not mDx.Drow Is Nothing Then
                                 Dim mDx1 As WeltevelListView.DataItem = CType(lx2.Tag, DataItem)
@@ -864,7 +858,7 @@ Imports System.Data.OleDb
             i += 1
             For Each Dc As DataColumn In Dt.Columns
 
-                If Dc.Caption.ToUpper = "ID" Then
+                If Dc.ReadOnly OrElse Dc.Unique OrElse Dc.AutoIncrement OrElse Dc.Caption.ToUpper = "ID" Then
                     Continue For
                 End If
                 t += 1
@@ -962,7 +956,7 @@ Imports System.Data.OleDb
 
                             Dr(c1.Text) = Val(Lx.SubItems(c1.Index).Text)
                         ElseIf Dr.Table.Columns(c1.Text).DataType = Type.GetType("System.Boolean") Then
-                            Dr(c1.Text) = Val(Lx.SubItems(c1.Index).Text)
+                            Dr(c1.Text) = CellToBoolean(Lx.SubItems(c1.Index).Text)
                         End If
                     Next c1
                     ' A fresh DataItem replaces the tag, which leaves NewItem at False from here
@@ -987,7 +981,7 @@ Imports System.Data.OleDb
 
                                 Dr(c1.Text) = Val(Lx.SubItems(c1.Index).Text)
                             ElseIf Dr.Table.Columns(c1.Text).DataType = Type.GetType("System.Boolean") Then
-                                Dr(c1.Text) = Val(Lx.SubItems(c1.Index).Text)
+                                Dr(c1.Text) = CellToBoolean(Lx.SubItems(c1.Index).Text)
                             End If
                         Next c1
                         Dim mDFx As DataItem
@@ -999,6 +993,11 @@ Imports System.Data.OleDb
             End If
         Next Lx
         Return ExistDataTable
+    End Function
+    Private Function CellToBoolean(ByVal s As String) As Boolean
+        Dim b As Boolean
+        If Boolean.TryParse(s.Trim, b) Then Return b
+        Return Val(s) <> 0
     End Function
     ''' <summary>
     ''' Runs only when no row is selected or the only selected row is the last one.
@@ -1292,6 +1291,7 @@ Imports System.Data.OleDb
             If btnHowver.Visible = False Then Exit Property
             If value > 100 Then value = 100
             If value < 0 Then value = 0
+            If value > 1 Then value = value / 100
             Fx.Opacity = value
         End Set
     End Property
@@ -1592,13 +1592,13 @@ Imports System.Data.OleDb
 
             ' Only the last five characters are searched for the dot. For example, "Sales.xlsx"
             ' becomes "Sales", and a path shorter than five characters makes InStr throw.
-            Dim XI As Integer = InStr(ExistPath.Length - 4, ExistPath, ".")
+            Dim XI As Integer = InStr(DestPath.Length - 4, DestPath, ".")
             If XI <> 0 Then
-                ExistPath = ExistPath.Substring(0, XI - 1)
+                DestPath = DestPath.Substring(0, XI - 1)
             End If
             ' The output is the DataTable's XML with inline schema, saved under the .xls
             ' extension.
-            Dt.WriteXml(ExistPath & ".xls", True)
+            Dt.WriteXml(DestPath & ".xls", True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try

@@ -54,9 +54,9 @@ Friend Class WeltevelSorter
             Return CType(C, Integer)
         ElseIf Tp = Type.stDate Then
             If Asc = True Then
-                C = CDate(CType(x, Windows.Forms.ListViewItem).SubItems(col).Text).CompareTo(CDate(CType(y, Windows.Forms.ListViewItem).SubItems(col).Text))
+                C = DateOf(x).CompareTo(DateOf(y))
             Else
-                C = CDate(CType(x, Windows.Forms.ListViewItem).SubItems(col).Text).CompareTo(CDate(CType(y, Windows.Forms.ListViewItem).SubItems(col).Text))
+                C = DateOf(x).CompareTo(DateOf(y))
                 If C <> 0 Then C *= -1
             End If
             Return CType(C, Integer)
@@ -64,5 +64,13 @@ Friend Class WeltevelSorter
             ' Nothing converts to 0 for Integer, so every pair counts as equal.
             Return Nothing
         End If
+    End Function
+    ''' <summary>
+    ''' Reads sub-item col as a date; a missing, blank or invalid cell counts as Date.MinValue.
+    ''' </summary>
+    Private Function DateOf(ByVal o As Object) As Date
+        Dim it As Windows.Forms.ListViewItem = CType(o, Windows.Forms.ListViewItem)
+        If col < it.SubItems.Count AndAlso IsDate(it.SubItems(col).Text) Then Return CDate(it.SubItems(col).Text)
+        Return Date.MinValue
     End Function
 End Class

@@ -4,7 +4,7 @@ Imports Dramelio.Controls.WeltevelTabPages.WeltevelNavigatorAlignment
 <System.Drawing.ToolboxBitmap(GetType(WeltevelTabPages), "WeltevelTabPages")> _
 Partial Public Class WeltevelTabPages
     Public mPages As New PageItems
-    Public Event PageCloseing(sender As Object, e As WeltevelPage, Cancel As Boolean)
+    Public Event PageCloseing(sender As Object, e As WeltevelPage, ByRef Cancel As Boolean)
     Public Event PageClosed(sender As Object, e As EventArgs)
     Public Event OpenPagesCountChanged(ByVal Sender As Object, ByVal e As EventArgs)
     Public Event ActivatePageChanged(sender As Object, E As EventArgs)
@@ -295,8 +295,8 @@ Partial Public Class WeltevelTabPages
             GlobalFunctions.FBrowse.GALL = Me
             GlobalFunctions.FBrowse.LoadList()
             GlobalFunctions.FBrowse.Show()
-            GlobalFunctions.FBrowse.Left = PointToScreen(Location).X
-            GlobalFunctions.FBrowse.Top = PointToScreen(Location).Y
+            GlobalFunctions.FBrowse.Left = PointToScreen(Point.Empty).X
+            GlobalFunctions.FBrowse.Top = PointToScreen(Point.Empty).Y
         End If
     End Sub
     ''' <summary>
@@ -358,7 +358,7 @@ Partial Public Class WeltevelTabPages
     ''' The click handlers below rely on this.
     ''' </summary>
     Private Sub TabsMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TabsMenu.Opening
-        If ActivePage Is Nothing Then
+        If ActivePage Is Nothing OrElse Not Controls.Contains(ActivePage) Then
             SaveToolStripMenuItem.Visible = False
             SaveAndCloseToolStripMenuItem.Visible = False
             PrintToolStripMenuItem.Visible = False
@@ -454,12 +454,12 @@ Partial Public Class WeltevelTabPages
         Dim Layer = e.ClipRectangle
         LW = Layer.Width - LW
         If Navigator.Dock = DockStyle.Top Then
-            e.Graphics.DrawLine(Pens.DimGray, LX, [Navigator].Height - 3, e.ClipRectangle.Width, [Navigator].Height - 3)
-            e.Graphics.DrawLine(Pens.White, 0, [Navigator].Height - 2, e.ClipRectangle.Width, [Navigator].Height - 2)
+            e.Graphics.DrawLine(Pens.DimGray, LX, [Navigator].Height - 3, [Navigator].Width, [Navigator].Height - 3)
+            e.Graphics.DrawLine(Pens.White, 0, [Navigator].Height - 2, [Navigator].Width, [Navigator].Height - 2)
         Else
             If Navigator.Dock = DockStyle.Bottom Then
-                e.Graphics.DrawLine(Pens.DimGray, LX, 1, e.ClipRectangle.Width, 1)
-                e.Graphics.DrawLine(Pens.White, 0, 00, e.ClipRectangle.Width, 0)
+                e.Graphics.DrawLine(Pens.DimGray, LX, 1, [Navigator].Width, 1)
+                e.Graphics.DrawLine(Pens.White, 0, 00, [Navigator].Width, 0)
             End If
         End If
 

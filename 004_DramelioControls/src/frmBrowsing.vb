@@ -134,6 +134,10 @@ Public Class frmBrowsing
 
     Private Sub TmrIncSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmrIncSize.Tick
         If TmrMoveFront.Enabled = True Then Exit Sub
+        If Cx Is Nothing Then
+            TmrIncSize.Enabled = False
+            Exit Sub
+        End If
         Act = Cx
         ' Visible panels grow until the one behind C reaches C's recorded size, making it the
         ' active page.

@@ -67,7 +67,7 @@ Public Class POSFinaSettings 'physcially repersent the location where the settin
 #Region "oldcode"
     Public Function GetTotals(ByVal job As Tables.IPOSOrder, ByVal AddItems As Dramelio.Financial.FinancialSettingCollection) As Generic.List(Of Templates.ItemObject) Implements IPOSFinancialSetting.GetTotals
         Dim arr As New Generic.List(Of Templates.ItemObject)
-        Dim net As Decimal = 0.0
+        Dim net As Decimal = job.SubTotal
         For i As Integer = 0 To Me.Count - 1
             With Me.Item(i)
                 ' -1 marks a value type outside the three handled cases; such settings produce no
@@ -115,8 +115,8 @@ Public Class POSFinaSettings 'physcially repersent the location where the settin
         Next
         ''---Calculate Custom Financial Items 
         If Count = 0 Then
-            ' With no settings loaded, net starts from the order subtotal; otherwise it is only
-            ' the sum of the computed charges.
+            ' With no settings loaded, net is the order subtotal; otherwise it is the order
+            ' subtotal plus the computed charges.
             net = job.SubTotal
         End If
 

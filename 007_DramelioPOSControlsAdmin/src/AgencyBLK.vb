@@ -91,10 +91,9 @@ Public Class AgencyBLK
     Private Sub AgencyBLK_SaveNew(ByVal sender As Object, ByRef Cancel As Boolean) Handles MyBase.SaveNew
         Try
             SaveMe()
-            ' The next agency starts from the parameterless constructor, so the previous type does
-            ' not carry over.
+            ' The next agency starts with the same type as the one just saved.
             Me.ParentForm.Dispose()
-            Dim ag As New AgencyBLK
+            Dim ag As New AgencyBLK(Me.type)
             ag.ShowControlInForm("New Agency ", True)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)

@@ -35,7 +35,21 @@ Public Class BillExpensesBlock
         ' Nothing is stored, but the rows already shown are left untouched.
         If Value Is Nothing Then Return
 
+        Dim oldControls(tblExpenses.Controls.Count - 1) As Control
+        tblExpenses.Controls.CopyTo(oldControls, 0)
         tblExpenses.Controls.Clear()
+        For Each oldCtrl As Control In oldControls
+            If TypeOf oldCtrl.Tag Is BillExpense Then
+                RemoveHandler oldCtrl.Click, AddressOf lbl_Click
+                Dim oldLbl As Label = TryCast(oldCtrl, Label)
+                If oldLbl IsNot Nothing AndAlso oldLbl.Image IsNot Nothing Then
+                    Dim oldImg As Drawing.Image = oldLbl.Image
+                    oldLbl.Image = Nothing
+                    oldImg.Dispose()
+                End If
+                oldCtrl.Dispose()
+            End If
+        Next
         tblExpenses.RowStyles.Clear()
         Dim ctrlCount As Integer = 0
         For Each Expense As BillExpense In Value

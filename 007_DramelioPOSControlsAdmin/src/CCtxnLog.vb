@@ -27,9 +27,16 @@ Public Class CCtxnLog
 
         ' This call is required by the designer.
         InitializeComponent()
-        ' The buttons keep their designer state (enabled) until the first UserLoggedIn event
-        ' arrives.
+        ' The buttons reflect the current user's rights now and again on every UserLoggedIn
+        ' event; with no user logged in they stay disabled.
         AddHandler Dramelio.Common.Services.UserLoggedIn, AddressOf EmployeeChanged
+        If Common.Services.CurrentUser IsNot Nothing Then
+            EmployeeChanged(0)
+        Else
+            btnVoid.Enabled = False
+            btnSettle.Enabled = False
+            btnSettleBatch.Enabled = False
+        End If
         ' Add any initialization after the InitializeComponent() call.
 
 

@@ -83,6 +83,21 @@ Public Class EmployeeRole
         ChkEmpViewOtherChecks.Checked = False
         chkEditOtherEmployeeChecks.Checked = False
         chkCCVoidTxn.Checked = False
+        ChkServiceCharge.Checked = False
+        OPViewArchivedReports.Checked = False
+        OPViewTodayReports.Checked = False
+        OPCloseDays.Checked = False
+        OPChangeSettings.Checked = False
+        OPChangePref.Checked = False
+        OPEditExpenses.Checked = False
+        EMPAdjustBalance.Checked = False
+        EMPChangeEmployeeSettings.Checked = False
+        EMPViewReports.Checked = False
+        INVAdjInvItems.Checked = False
+        INVRecieveItems.Checked = False
+        VENChangeSettings.Checked = False
+        chkCCChargeManualy.Checked = False
+        VENShowVendorsCenter.Checked = False
         For Each att As RoleAttribute In m_Role.Attributes
             ' Only StaticGrant attributes drive the boxes. Attributes of any other check type are
             ' skipped here.
@@ -264,8 +279,14 @@ Public Class EmployeeRole
     End Sub
 
     Private Sub EmployeeRole_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles Me.SaveClose
-        ' Cancel is left unchanged, so closing goes ahead even if saving failed.
-        Save()
+        ' If saving throws, the message is shown and Cancel is set, so the editor stays open.
+        Try
+            SaveRole()
+            Role.Save()
+        Catch ex As Exception
+            GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
+        End Try
     End Sub
 
     ''' <summary>

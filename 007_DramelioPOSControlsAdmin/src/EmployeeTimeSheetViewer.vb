@@ -171,6 +171,7 @@ Public Class EmployeeTimeSheetViewer
                 dc.Commit()
             Catch ex As Exception
                 Forms.GAMsgBox.ShowMsgbox(ex)
+                Exit Sub
 
             Finally
                 dc.Close()

@@ -39,15 +39,20 @@ Public Class InvoiceExpensesBlk
         If Value Is Nothing Then
             Exit Sub
         End If
+        Dim oldControls(tblExpenses.Controls.Count - 1) As Control
+        tblExpenses.Controls.CopyTo(oldControls, 0)
         tblExpenses.Controls.Clear()
+        For Each old As Control In oldControls
+            ' Title labels (no Tag) own the font created for them.
+            Dim oldFont As Font = If(old.Tag Is Nothing, old.Font, Nothing)
+            old.Dispose()
+            If oldFont IsNot Nothing Then oldFont.Dispose()
+        Next
         tblExpenses.RowStyles.Clear()
         ActWidth = 0
         Dim cnt As Integer = 0
         Dim i As Integer = 0
         For Each val As CaseExpense In Value
-            ' This counts hidden lines too, so the striping follows position in the collection and
-            ' two shown rows can share a colour.
-            cnt += 1
             Select Case val.ItemType
                 Case CaseExpenseItemType.SubTotal
                     If Not ShowSubTotal Then
@@ -64,6 +69,8 @@ Public Class InvoiceExpensesBlk
                 ' All other kinds are always shown.
                 Case Else
             End Select
+            ' Only shown lines are counted, so the striping alternates over visible rows.
+            cnt += 1
             Dim lbl1 As gLabel = New gLabel
             Dim lblValue As gLabel = New gLabel
             lbl1.AutoSize = False
@@ -158,8 +165,9 @@ Public Class InvoiceExpensesBlk
     End Property
     Public Sub New()
         InitializeComponent()
-        ' DefaultValue only affects designer serialization, so ShowSubTotal and ShowNetTotal start
-        ' False.
+        ' DefaultValue only affects designer serialization, so ShowSubTotal and ShowSalesTax are set
+        ' here and ShowNetTotal starts False.
+        ShowSubTotal = True
         ShowSalesTax = True
     End Sub
 

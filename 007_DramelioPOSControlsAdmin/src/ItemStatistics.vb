@@ -40,7 +40,11 @@ Public Class ItemStatistics
 #If NETCF Then
             LoadData() 
 #Else
-            Threading.ThreadPool.QueueUserWorkItem(AddressOf LoadData)
+            If lblBalance.IsHandleCreated Then
+                Threading.ThreadPool.QueueUserWorkItem(AddressOf LoadData)
+            Else
+                LoadData()
+            End If
 #End If
         End Set
     End Property
@@ -56,18 +60,25 @@ Public Class ItemStatistics
 
         'Runs in a seperate thread
         If Common.Services.ConnectionString = "" Then Exit Sub
+        If Not ShowItemBalance Then Exit Sub
 
         'Show Qty On Hand
+        m_BalanceText = "On Hand Qty: " & LineItem.GetItemBalance(ItemID)
+        ShowBalance()
+
+    End Sub
+
+    Private m_BalanceText As String
+
+    Private Sub ShowBalance()
         If lblBalance.InvokeRequired Then
-            ' From a worker thread this re-posts LoadData to the label's UI thread, so the balance
-            ' query itself runs there.
-            Dim d As New BaseControl.CommonDelegate(AddressOf LoadData)
+            ' From a worker thread this re-posts only the label update to the label's UI thread.
+            Dim d As New BaseControl.CommonDelegate(AddressOf ShowBalance)
             lblBalance.BeginInvoke(d)
         Else
-            lblBalance.Text = "On Hand Qty: " & LineItem.GetItemBalance(ItemID)
+            lblBalance.Text = m_BalanceText
             lblBalance.Visible = True
         End If
-
     End Sub
 
 

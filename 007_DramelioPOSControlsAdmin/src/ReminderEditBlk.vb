@@ -138,12 +138,18 @@ Public Class ReminderEditBlk
     End Sub
 
     Private Sub btnRemoveEmp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveEmp.Click
+        Dim lstIndices As New System.Collections.Generic.List(Of Integer)
         For Each objRow As Windows.Forms.DataGridViewRow In gvEmployees.SelectedRows
             Dim m_ReminderEmp As ReminderEmployee = CType(objRow.DataBoundItem, ReminderEmployee)
             ' The grid row index must match the order of the Employees list.
-            Reminder.Employees.RemoveAt(objRow.Index)
-            EmployeesBindingSource.ResetBindings(False)
+            lstIndices.Add(objRow.Index)
         Next
+        lstIndices.Sort()
+        lstIndices.Reverse()
+        For Each intIndex As Integer In lstIndices
+            Reminder.Employees.RemoveAt(intIndex)
+        Next
+        EmployeesBindingSource.ResetBindings(False)
     End Sub
 
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -153,7 +153,7 @@ Public Class ReportEditor
     Private Sub PreviewReport()
 
         Try
-            AsyncPreview()
+            Me.Invoke(New MethodInvoker(AddressOf AsyncPreview))
             Dim t As New DataTable
 
         Catch ex As Exception

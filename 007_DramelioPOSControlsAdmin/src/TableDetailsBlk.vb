@@ -94,6 +94,9 @@ Public Class TableDetailsBlk
             s &= " And LogActions.CaseID = @CaseID"
             Dim w As String = ""
             ' Old log entries are removed so a new check never shows the previous one's log.
+            For i = gvLog.Controls.Count - 1 To 0 Step -1
+                If TypeOf gvLog.Controls(i) Is TbDetailLogItem Then gvLog.Controls(i).Dispose()
+            Next
             gvLog.Controls.Clear()
             If w <> "" Then
                 w = " where " & w
@@ -196,8 +199,7 @@ Public Class TableDetailsBlk
             ' The company ID is prefixed to the typed number. With company 12 and input "345", the
             ' lookup ID is 12345.
             ts = Common.Services.CurrentCompanyID & ts
-            ' A value outside the Integer range throws here. The catch below leaves the colour
-            ' unchanged.
+            ' A value outside the Integer range throws here. The catch below marks the box pink.
             Dim caseID As Integer = Val(ts)
             If caseID > 0 Then
                 Dim c As POS.Tables.POSOrder = POS.Tables.POSOrderDataSource.Load(caseID, Nothing)
@@ -211,9 +213,10 @@ Public Class TableDetailsBlk
                 End If
             End If
         Catch ex As Exception
-            ' Only errors whose message contains "no case" mark the box pink; any other error is
-            ' ignored.
-            If ex.Message.ToLower.IndexOf("no case") > -1 Then txtSearch.BackColor = Drawing.Color.Pink
+            ' Any error marks the box pink; errors other than "no case" or an out-of-range number
+            ' are also shown to the user.
+            txtSearch.BackColor = Drawing.Color.Pink
+            If ex.Message.ToLower.IndexOf("no case") = -1 AndAlso TypeOf ex IsNot OverflowException Then UI.Forms.GAMsgBox.ShowMsgbox(ex)
         End Try
     End Sub
 

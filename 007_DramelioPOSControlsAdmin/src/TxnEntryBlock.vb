@@ -9,9 +9,12 @@ Public Class TxnEntryBlock
         End Get
         Set(ByVal value As JournalEntry)
             m_Entry = value
-            ' A Nothing entry clears the field but leaves the grid bound to the previous
+            ' A Nothing entry clears the field and unbinds the grid from the previous
             ' transactions.
-            If value Is Nothing Then Return
+            If value Is Nothing Then
+                TxnsBindingSource.DataSource = Nothing
+                Return
+            End If
 
             Dim Txncol As Dramelio.Financial.Txns.TxnCollection = CType(value, Dramelio.Financial.Txns.IJournalEntry).Transactions
             TxnsBindingSource.DataSource = Txncol

@@ -20,6 +20,9 @@ Public Class VendorBillItemsBlk
         ' pixels and auto-sizing.
         gvItems.RowTemplate.Height = 30
         gvItems.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
+        For Each row As DataGridViewRow In gvItems.Rows
+            row.Height = 30
+        Next
     End Sub
     <System.ComponentModel.Browsable(False)> _
     Public Property CrBill() As Inventory.Bill
@@ -55,6 +58,7 @@ Public Class VendorBillItemsBlk
 #Region " User interface stuff"
 
     Private Sub lblVendorName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblVendorName.Click
+        If CrBill Is Nothing Then Return
         Dim dlgSelector As New SelectorBLK
         dlgSelector.AdminMode = True
         dlgSelector.Type = UI.SelectionListType.Vendors
@@ -66,6 +70,7 @@ Public Class VendorBillItemsBlk
     End Sub
 
     Private Sub lblWareHouse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblWareHouse.Click
+        If CrBill Is Nothing Then Return
         Dim dlgSelector As New SelectorBLK
         dlgSelector.AdminMode = True
         dlgSelector.Type = UI.SelectionListType.WareHouse
@@ -95,7 +100,7 @@ Public Class VendorBillItemsBlk
     End Sub
 
     Private Sub gvItems_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles gvItems.DataError
-        Stop
+        UI.Forms.GAMsgBox.ShowMsgbox(e.Exception)
     End Sub
 
     Private Sub gvItems_RowErrorTextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles gvItems.RowErrorTextChanged

@@ -46,6 +46,7 @@ Public Class VendorCenterBlk
 
     Private Sub gvVendors_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvVendors.CellClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             Dim vendor As dramelio.Inventory.Vendor = gvVendors.Rows(e.RowIndex).DataBoundItem
             TableLayoutPanel1.ColumnStyles(0).Width = 20
             If vendor IsNot Nothing Then

@@ -44,7 +44,7 @@ Public Class VendorDetailSummary
     Private flag2 As Boolean = False
     Private Sub LoadBills()
         If flag1 Then Exit Sub
-        BillsBindingSource.DataSource = Vendor.GetBills(Today.AddDays(90), Today)
+        BillsBindingSource.DataSource = Vendor.GetBills(Today.AddDays(-90), Today)
         flag1 = True
     End Sub
 

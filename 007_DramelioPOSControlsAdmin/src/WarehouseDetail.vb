@@ -86,14 +86,15 @@ Public Class WarehouseDetail
     End Sub
 
     Private Sub gvItems_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvItems.CellClick
-        If e.RowIndex >= 0 AndAlso gvItems.Columns(e.ColumnIndex).DataPropertyName.ToLower() = "adjustment" Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso gvItems.Columns(e.ColumnIndex).DataPropertyName.ToLower() = "adjustment" Then
             Dim rowItem As Dramelio.Reports.ItemAnalysisItem = gvItems.Rows(e.RowIndex).DataBoundItem
-            Dim dlg As New frmNumEntry
-            dlg.Text = "Adjustment"
-            ' A cancelled dialog leaves the adjustment unchanged.
-            If dlg.ShowDialog() = MsgBoxResult.Ok Then
-                rowItem.Adjustment = Convert.ToInt32(dlg.KeyPad1.Value)
-            End If
+            Using dlg As New frmNumEntry
+                dlg.Text = "Adjustment"
+                ' A cancelled dialog leaves the adjustment unchanged.
+                If dlg.ShowDialog() = MsgBoxResult.Ok Then
+                    rowItem.Adjustment = Convert.ToInt32(dlg.KeyPad1.Value)
+                End If
+            End Using
         End If
     End Sub
 End Class

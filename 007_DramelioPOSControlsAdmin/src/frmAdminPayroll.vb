@@ -175,6 +175,7 @@ Public Class frmAdminPayroll
                 ' it was.
                 If AdjForm.KeyPad1.Value > item.TotalAmount Then
                     GAMsgBox.ShowMsgbox("Payment Amount Cannot be More then the total amount", MsgBoxStyle.Critical)
+                    AdjForm.Dispose()
                     Exit Sub
                 End If
                 item.PaymentAmount = AdjForm.KeyPad1.Value

@@ -75,7 +75,7 @@ Public Class AHBaseControl
             ' A failure here is ignored, leaving the previous table types in place.
             Me.CurrentTableTypes = Dramelio.POS.Reporting.POSReporter.GetReportTableTypes()
         Catch ex As Exception
-
+            If Me.CurrentTableTypes Is Nothing Then Me.CurrentTableTypes = New Dramelio.TableType() {}
         End Try
 
 ' Restarts after each removal so the indices are recomputed. Every column from index 2 on is

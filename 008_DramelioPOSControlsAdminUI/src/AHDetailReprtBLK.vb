@@ -109,6 +109,7 @@ Public Class AHDetailReprtBLK
 
     Private Sub gvExpenses_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvExpenses.CellClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             Dim selItem As Templates.ItemObject = DirectCast(gvExpenses.Rows(e.RowIndex).DataBoundItem, Templates.ItemObject)
             ' A theType of zero marks a general expense keyed by theValue3; any other theType is
             ' passed on as the key of an expense check.
@@ -127,14 +128,16 @@ Public Class AHDetailReprtBLK
     Private Sub gvDrawers_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles gvDrawers.DataBindingComplete
         If gvExpenses.Printable AndAlso gvDrawers.PrintingColumns.Count >= 3 Then
             ' Both printed columns lose 15 units, and the third one is right-aligned.
+            gvDrawers.ResetPrintingColumns()
             gvDrawers.PrintingColumns(1) = New GADataGridPrinterColumn(gvDrawers.PrintingColumns(1).width - 15, gvDrawers.PrintingColumns(1).Header, gvDrawers.PrintingColumns(1).align)
             gvDrawers.PrintingColumns(2) = New GADataGridPrinterColumn(gvDrawers.PrintingColumns(2).width - 15, gvDrawers.PrintingColumns(2).Header, Templates.HorizontalPrintAlignment.Right)
 
         End If
     End Sub
 
-    Private Sub gvExpenses_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles gvDrawers.DataBindingComplete
+    Private Sub gvExpenses_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles gvExpenses.DataBindingComplete
         If gvExpenses.Printable AndAlso gvExpenses.PrintingColumns.Count >= 3 Then
+            gvExpenses.ResetPrintingColumns()
             gvExpenses.PrintingColumns(1) = New GADataGridPrinterColumn(gvExpenses.PrintingColumns(1).width + 15, gvExpenses.PrintingColumns(1).Header, gvExpenses.PrintingColumns(1).align)
             gvExpenses.PrintingColumns(2) = New GADataGridPrinterColumn(gvExpenses.PrintingColumns(2).width - 15, gvExpenses.PrintingColumns(2).Header, gvExpenses.PrintingColumns(2).align)
         End If

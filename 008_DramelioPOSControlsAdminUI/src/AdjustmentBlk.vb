@@ -137,7 +137,7 @@ Public Class AdjustmentBlk
     Private Sub gvTxns_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvTxns.CellClick
         ' Only the Adjustment and N. Total columns open the keypad.
         If e.ColumnIndex < 2 Then Exit Sub
-        If e.RowIndex > gvTxns.Rows.Count - 1 Then Exit Sub
+        If e.RowIndex < 0 OrElse e.RowIndex > gvTxns.Rows.Count - 1 Then Exit Sub
         AdjForm = New POS.UI.Forms.frmNumEntry
 
         AdjForm.Text = "How much do you have?"

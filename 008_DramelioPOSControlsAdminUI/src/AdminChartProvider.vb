@@ -39,15 +39,14 @@ Public Class AdminChartProvider
             'create the curve
             Dim myCurve As ZedGraph.LineItem
             Dim i As Integer = 0
-            Dim xMax As Integer = 0
-            Dim xMin As Integer = 0
+            Dim xMax As Double = 0
+            Dim xMin As Double = 0
             For Each It As ItemObject In ItList
                 i += 1 ' <= number of points
                 Dim xvalue As Double = CDbl(It.GetValue(XIndex))
                 If xMax < xvalue Then xMax = xvalue
-                ' A zero xMin counts as unset, so it is replaced by the next value even when an
-                ' item's x really is 0.
-                If xMin > xvalue Or xMin = 0 Then xMin = xvalue 'x increasing only
+                ' xMin is taken from the first item, then lowered by any smaller value.
+                If i = 1 Or xMin > xvalue Then xMin = xvalue 'x increasing only
                 ' Val gives 0 for non-numeric y text, while CDbl above throws; the empty Catch
                 ' then ends drawing with the pane as built so far.
                 Dim yvalue As Double = Val(It.GetValue(YIndex))
@@ -62,8 +61,7 @@ Public Class AdminChartProvider
             '  then set the background color of the chart to gainsboro
             CP.Chart.Fill = New ZedGraph.Fill(Color.White, Brushes.Gainsboro, 45)
             CP.XAxis.Type = chrtType
-            ' Pads the range by 0.1 percent and stores it back in an Integer, so small values
-            ' round away: 2000 gives 2002, but 500 gives 500.5, which rounds to 500.
+            ' Pads the range by 0.1 percent: 2000 gives 2002, and 500 gives 500.5.
             xMax = xMax + (xMax * 0.1) / 100
             CP.XAxis.Scale.Max = xMax
             If xMin > 0 Then xMin = xMin - (xMin * 0.1) / 100

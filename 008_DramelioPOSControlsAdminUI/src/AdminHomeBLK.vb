@@ -58,6 +58,7 @@ Public Class AdminHomeBLK
     Private Sub EmployeesChanged(ByVal UserID As Integer)
         ' Hidden first so a user without that right never keeps the button from an earlier login.
         btnCloseDay.Visible = False
+        FlatTabControl1.Visible = False
         For Each ra As RoleAttribute In Services.CurrentUser.RolesAttributes
             ' The button is shown only when the current user holds a valid final-archives right on
             ' Archives.
@@ -123,11 +124,12 @@ Public Class AdminHomeBLK
         basePOSPreferences.ResetTimer()
         Try
             suspendloading = True
-            Dim adj As New AdjustmentBlk
-            If adj.ShowDialog() = DialogResult.OK Then
-                ShowReport()
-                AhDetailReprtBLK1.RefreshMe()
-            End If
+            Using adj As New AdjustmentBlk
+                If adj.ShowDialog() = DialogResult.OK Then
+                    ShowReport()
+                    AhDetailReprtBLK1.RefreshMe()
+                End If
+            End Using
         Catch ex As Exception
             ShowMsgbox(ex)
         Finally

@@ -115,7 +115,7 @@ Public Class BaseCompanyInfo
             Return rtv
         End Get
         Set(ByVal value As Color)
-            If Val(value) > 0 Then
+            If Not value.IsEmpty Then
                 thisMachineSettings.HomeStartColor = value.ToArgb
             End If
         End Set
@@ -133,7 +133,7 @@ Public Class BaseCompanyInfo
             Return rtv
         End Get
         Set(ByVal value As Color)
-            If Val(value) > 0 Then
+            If Not value.IsEmpty Then
                 thisMachineSettings.HomeEndColorColor = value.ToArgb
             End If
         End Set
@@ -608,18 +608,6 @@ Public Class BaseCompanyInfo
     End Property
     <Category("Reports Settings"), DisplayName("Show Custom 1 Tables")> Public Property ShowCustom1Tables() As Boolean
         Get
-            If ReportTables.Contains(TableType.DriveThru) Then
-                Return True
-            Else
-                Return False
-            End If
-        End Get
-        Set(ByVal value As Boolean)
-            ChangeValue(TableType.DriveThru, value)
-        End Set
-    End Property
-    <Category("Reports Settings"), DisplayName("Show Custom 2 Tables")> Public Property ShowCustom2Tables() As Boolean
-        Get
             If ReportTables.Contains(TableType.Custom1Table) Then
                 Return True
             Else
@@ -628,6 +616,18 @@ Public Class BaseCompanyInfo
         End Get
         Set(ByVal value As Boolean)
             ChangeValue(TableType.Custom1Table, value)
+        End Set
+    End Property
+    <Category("Reports Settings"), DisplayName("Show Custom 2 Tables")> Public Property ShowCustom2Tables() As Boolean
+        Get
+            If ReportTables.Contains(TableType.Custom2Table) Then
+                Return True
+            Else
+                Return False
+            End If
+        End Get
+        Set(ByVal value As Boolean)
+            ChangeValue(TableType.Custom2Table, value)
         End Set
     End Property
     ''' <summary>

@@ -121,6 +121,7 @@ Imports Dramelio.POS.Controls.Reports
     End Sub
     Private Sub BaseDashBoardBlock_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ParentChanged
         If Not Me.ParentForm Is Nothing Then
+            RemoveHandler Me.ParentForm.Activated, AddressOf Parent_Changed
             AddHandler Me.ParentForm.Activated, AddressOf Parent_Changed
         End If
     End Sub
@@ -365,7 +366,9 @@ Imports Dramelio.POS.Controls.Reports
             m_pnl.Size = New System.Drawing.Size(484, 271)
             m_pnl.TabIndex = 1
 
-            For Each ctl In Me.Controls
+            Dim ctls(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(ctls, 0)
+            For Each ctl In ctls
                 If Not ctl Is TableLayoutPanel1 AndAlso _
                 Not ctl Is lblModifiy AndAlso _
                    Not ctl Is lblMaxReturn AndAlso _
@@ -383,6 +386,7 @@ Imports Dramelio.POS.Controls.Reports
         End Get
         Set(ByVal value As String)
             m_Text = value
+            lblTitle.Text = value
         End Set
     End Property
     <System.ComponentModel.DefaultValue(False)> Public Property Zoomed() As Boolean
@@ -404,7 +408,9 @@ Imports Dramelio.POS.Controls.Reports
                 pcZoom.Visible = True
                 img = New Bitmap(My.Resources.Zoom_In, 18, 18)
             End If
+            Dim oldImg As Image = pcZoom.Image
             pcZoom.Image = img
+            If Not oldImg Is Nothing Then oldImg.Dispose()
             ChangeZoom()
         End Set
     End Property
@@ -526,7 +532,7 @@ Imports Dramelio.POS.Controls.Reports
         IntervaluType = DashBorderPeriodType.CurrentDay
     End Sub
     Protected Sub DesignSetConString()
-        If Dramelio.Common.Services.ConnectionString = "" Then
+        If Me.DesignMode AndAlso Dramelio.Common.Services.ConnectionString = "" Then
             Dramelio.Common.Services.ConnectionString = "Data Source=10.10.10.10;Initial Catalog=pos;Integrated Security=false;User Id=sa;password=<password>;"
             Dramelio.Common.Services.CurrentCompanyID = 1001
         End If
@@ -538,15 +544,17 @@ Imports Dramelio.POS.Controls.Reports
     End Sub
 
     Private Sub lblMaxReturn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMaxReturn.SelectedIndexChanged
+        Dim newMax As Integer
         Try
             ' Skips the constructor's SelectedIndex = 0.
             If Not INitd Then Exit Sub
-            ' Val reads the leading number, so "Unlimited" becomes 0. Any exception is swallowed
-            ' and MaxReturn is left as it was.
-            MaxReturn = CInt(Val(lblMaxReturn.SelectedItem))
+            ' Val reads the leading number, so "Unlimited" becomes 0. A conversion exception is
+            ' swallowed and MaxReturn is left as it was.
+            newMax = CInt(Val(lblMaxReturn.SelectedItem))
         Catch ex As Exception
             Exit Sub
         End Try
+        MaxReturn = newMax
     End Sub
 
     Private Sub lblTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTitle.Click

@@ -271,6 +271,7 @@ Public Class BaseGridEditor
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        If m_EditControl Is Nothing Then Exit Sub
         EditControl.ObjectItemID = -1
     End Sub
 

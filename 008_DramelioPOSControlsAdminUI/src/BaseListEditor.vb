@@ -139,11 +139,13 @@ Public Class BaseListEditor
     Private Sub SelectorV31_ItemAdding(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectorV31.ItemAdding
         ' An ItemID of -1 puts the edit control on a new, unsaved entry. Cancel uses the same
         ' value.
+        If EditControl Is Nothing Then Exit Sub
         EditControl.ObjectItemID = -1
         AfterItemClicked()
     End Sub
 
     Private Sub SelectorV31_ItemClick(ByVal sender As Object, ByVal ItemID As Integer) Handles SelectorV31.ItemClick
+        If EditControl Is Nothing Then Exit Sub
         EditControl.ObjectItemID = ItemID
         AfterItemClicked()
 
@@ -186,6 +188,7 @@ Public Class BaseListEditor
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        If EditControl Is Nothing Then Exit Sub
         EditControl.ObjectItemID = -1
     End Sub
 

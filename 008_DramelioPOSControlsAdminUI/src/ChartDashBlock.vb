@@ -125,17 +125,11 @@ Public Class ChartDashBlock
         End Select
         If rb IsNot Nothing Then
             ' Each flag matches only with a trailing comma, so ExtendedProperites must list it as
-            ' "NoZoom," and not end with a bare "NoZoom". Options are only hidden here; the Else
-            ' branch is what shows them again.
-            If rb.ExtendedProperites.IndexOf("NoMaxReturn,") > -1 Then
-                Me.lblMaxReturn.Visible = False
-            End If
-            If rb.ExtendedProperites.IndexOf("NoInterval,") > -1 Then
-                Me.lblModifiy.Visible = False
-            End If
-            If rb.ExtendedProperites.IndexOf("NoZoom,") > -1 Then
-                Me.pnlZoom.Visible = False
-            End If
+            ' "NoZoom," and not end with a bare "NoZoom". Each option is shown or hidden here to
+            ' match the report.
+            Me.lblMaxReturn.Visible = (rb.ExtendedProperites.IndexOf("NoMaxReturn,") = -1)
+            Me.lblModifiy.Visible = (rb.ExtendedProperites.IndexOf("NoInterval,") = -1)
+            Me.pnlZoom.Visible = (rb.ExtendedProperites.IndexOf("NoZoom,") = -1)
             ' The title changes only when the report supplies one; the item templates keep
             ' whatever title is already shown.
             If rb.ReportTitle IsNot Nothing Then

@@ -152,7 +152,7 @@ Partial Class GiftCardEditor
         Me.txtName.Name = "txtName"
         Me.txtName.NotFocussedColor = System.Drawing.Color.Maroon
         Me.txtName.NotFocussedForeColor = System.Drawing.Color.White
-        Me.txtName.Numeric = True
+        Me.txtName.Numeric = False
         Me.txtName.Padding = New System.Windows.Forms.Padding(0)
         Me.txtName.SelectionStart = 0
         Me.txtName.Size = New System.Drawing.Size(315, 33)

@@ -199,7 +199,7 @@ Partial Class GiftCardHome
         Me.GridDashBlock1.Size = New System.Drawing.Size(616, 273)
         Me.GridDashBlock1.TabIndex = 9
         Me.GridDashBlock1.TemplateType = BaseDashBoardBlock.DashBordTemplate.GiftCardUsageGrid
-        Me.GridDashBlock1.TitleText = "Best Selling Items"
+        Me.GridDashBlock1.TitleText = "Gift Card Usage"
         '
         'ChartDashBlock1
         '

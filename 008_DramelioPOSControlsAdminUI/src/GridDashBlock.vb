@@ -125,29 +125,20 @@ Public Class GridDashBlock
                 ' The flags are matched with a trailing comma, so each must be followed by "," in
                 ' ExtendedProperites. For example, "NoZoom" with no comma at the end does not
                 ' match.
-                If report.ExtendedProperites.IndexOf("HideColumns,") > -1 Then
-                    Grid.ColumnHeadersVisible = False
-                End If
-                If report.ExtendedProperites.IndexOf("NoMaxReturn,") > -1 Then
-                    Me.lblMaxReturn.Visible = False
-                End If
+                Grid.ColumnHeadersVisible = report.ExtendedProperites.IndexOf("HideColumns,") = -1
+                Me.lblMaxReturn.Visible = report.ExtendedProperites.IndexOf("NoMaxReturn,") = -1
 
-                If report.ExtendedProperites.IndexOf("NoInterval,") > -1 Then
-                    Me.lblModifiy.Visible = False
-                End If
+                Me.lblModifiy.Visible = report.ExtendedProperites.IndexOf("NoInterval,") = -1
 
 
-                If report.ExtendedProperites.IndexOf("NoZoom,") > -1 Then
-                    Me.pnlZoom.Visible = False
-                End If
+                Me.pnlZoom.Visible = report.ExtendedProperites.IndexOf("NoZoom,") = -1
                 If Not report.ReportTitle Is Nothing Then
                     ' The title is prefixed with a space.
                     Me.lblTitle.Text = " " & report.ReportTitle
                 End If
             Else
-                ' The header, max-return label, interval label and zoom panel are shown again only
-                ' here. Switching from one flagged custom report to another keeps whatever the
-                ' earlier one hid.
+                ' The header, max-return label, interval label and zoom panel are all shown for
+                ' reports without extended properties.
                 Grid.ColumnHeadersVisible = True
                 Me.lblMaxReturn.Visible = True
                 Me.lblModifiy.Visible = True

@@ -26,6 +26,7 @@ Public Class GuestCommentBLK
             SaveME()
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
     End Sub
 

@@ -11,8 +11,8 @@ Public Class InventoryNavigatorCenter
     ''' unique Tag and listing it in Handles.
     ''' </summary>
     Private Sub btnEmpList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmpList.Click, PosButton5.Click, BtnAdj.Click, btnv.Click, btnEmpRole.Click, btnEmpGlobalcom.Click, PosButton1.Click, btnTimeSheet.Click
-        RaiseChangeNavSel(sender, e)
         Try
+            RaiseChangeNavSel(sender, e)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -295,6 +295,7 @@ Public Class MultiReportCenter
         Try
             Me.SuspendLayout()
             flowLst.SuspendLayout()
+            crView.Reports.Clear()
             For Each c As Control In flowLst.Controls
                 If TypeOf c Is MultiGridDashBlock Then
                     Dim rd As MultiGridDashBlock = CType(c, MultiGridDashBlock)
@@ -303,7 +304,7 @@ Public Class MultiReportCenter
                 End If
             Next
         Catch ex As Exception
-            Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)
+            Throw
         Finally
             flowLst.ResumeLayout()
             Me.ResumeLayout()
@@ -355,6 +356,11 @@ Public Class MultiReportCenter
             ' ControlAdded, and each one re-tiles the grid.
             rptOptions.Visible = False
             flowLst.Visible = False
+            For i As Integer = flowLst.Controls.Count - 1 To 0 Step -1
+                ' Unhooks the block from the shared options, as its Close button does.
+                CType(flowLst.Controls(i), MultiGridDashBlock).Options = Nothing
+                flowLst.Controls(i).Dispose()
+            Next
             flowLst.Controls.Clear()
             Dim v As ReportView = sender.tag
             If Not v Is Nothing Then

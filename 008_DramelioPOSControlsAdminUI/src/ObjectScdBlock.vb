@@ -46,6 +46,9 @@ Public Class ObjectScdBlock
             daysList.SelectItem(CurrentObject.WkDayList(i))
         Next
         ' A MinValue field leaves its picker at the current value.
+        If Not CurrentObject.StartTime = Date.MinValue Then
+            txtStartTime.Value = CurrentObject.StartTime
+        End If
         If Not CurrentObject.EndTime = Date.MinValue Then
             txtEndTime.Value = CurrentObject.EndTime
         End If

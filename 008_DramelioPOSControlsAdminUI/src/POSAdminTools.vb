@@ -36,6 +36,7 @@ Public Class POSAdminTools
                 Case CommonHeaderButtonType.PriceManager
                     Dim frm As New PriceManager
                     frm.ShowDialog()
+                    frm.Dispose()
 
                 Case CommonHeaderButtonType.Preferences
                     Dim frm As New CompanyInfoBLK
@@ -45,10 +46,12 @@ Public Class POSAdminTools
                 Case CommonHeaderButtonType.GiftCardMgr
                     Dim frm As New GiftCardHome
                     frm.ShowDialog()
+                    frm.Dispose()
 
                 Case CommonHeaderButtonType.Addressbook
                     Dim frm As New AddressBook
                     frm.ShowDialog()
+                    frm.Dispose()
 
             End Select
         Catch ex As Exception

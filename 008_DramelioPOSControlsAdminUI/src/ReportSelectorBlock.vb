@@ -106,6 +106,7 @@ Public Class ReportSelectorBlock
     Private Sub ReportSelectorBlock_VisibleChanged(sender As Object, e As System.EventArgs) Handles MyBase.VisibleChanged
         If Me.Visible Then
             Me.m_Report = Nothing
+            Me.LV.SelectedNode = Nothing
         End If
     End Sub
 

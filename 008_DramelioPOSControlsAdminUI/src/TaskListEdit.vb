@@ -102,5 +102,7 @@ Public Class TaskListEdit
         f.Controls.Add(Me)
         Me.Dock = DockStyle.Fill
         f.ShowDialog()
+        f.Controls.Remove(Me)
+        f.Dispose()
     End Sub
 End Class

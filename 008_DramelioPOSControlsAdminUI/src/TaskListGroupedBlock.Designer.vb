@@ -89,7 +89,7 @@ Partial Class TaskListGroupedBlock
         'rdAll
         '
         Me.rdAll.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.rdIncomplete.Checked = True
+        Me.rdAll.Checked = True
         Me.rdAll.FadeApperance.BackColor = System.Drawing.Color.WhiteSmoke
         Me.rdAll.FadeApperance.BackColorDark = System.Drawing.Color.WhiteSmoke
         Me.rdAll.FadeApperance.BackColorMedium = System.Drawing.Color.LightGray

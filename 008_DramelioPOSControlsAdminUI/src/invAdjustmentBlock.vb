@@ -83,6 +83,7 @@ Partial Public Class invAdjustmentBlock
     End Sub
 
     Public Sub ResetAll()
+        If gvAdj.DataSource Is Nothing Then Exit Sub
         POSPreferences.ShowProgress(gvAdj.DataSource.Rows.count)
         Try
             For Each drv As DataRow In gvAdj.DataSource.Rows

@@ -9,6 +9,8 @@ Public Class invBills
     ''' </summary>
     Private stDate As Date = Today.AddMonths(-3)
     Private EdDate As Date = Today
+    Private ReadOnly loadLock As New Object
+    Private ReadOnly dateLock As New Object
 
 Public Sub New()
 
@@ -33,19 +35,31 @@ End Sub
 
     Private Sub LoadBills()
         Try
-            ' If GetBills throws, nothing is bound and the error is dropped.
-            BaseControl.SetDataSource(gvBills, Bills.GetBills(stDate, EdDate), BillsBindingSource)
+            ' If GetBills throws, nothing is bound and the error is shown.
+            SyncLock loadLock
+                Dim fromDate, toDate As Date
+                SyncLock dateLock
+                    fromDate = stDate
+                    toDate = EdDate
+                End SyncLock
+                BaseControl.SetDataSource(gvBills, Bills.GetBills(fromDate, toDate), BillsBindingSource)
+            End SyncLock
         Catch ex As Exception
-
+            gvBills.BeginInvoke(New System.Windows.Forms.MethodInvoker(Sub()
+                                                                           gvBills.IsLoadingMode = False
+                                                                           GAMsgBox.ShowMsgbox(ex)
+                                                                       End Sub))
         End Try
     End Sub
 
     Private Sub ReporterOptionsV21_ParametersChanged(ByVal sender As Object, ByVal e As ReportParameters) Handles ReporterOptionsV21.ParametersChanged
-        stDate = e.StartDate
-        EdDate = e.EndDate
+        SyncLock dateLock
+            stDate = e.StartDate
+            EdDate = e.EndDate
+        End SyncLock
 
-        ' This loads on the UI thread, while RefreshReports runs the same load on a new thread.
-        LoadBills()
+        ' This loads on a new thread, one load at a time, like RefreshReports.
+        RefreshReports()
     End Sub
 
     Private Sub btnAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNew.Click

@@ -7,8 +7,11 @@ Imports Dramelio.Reports
 Imports Dramelio.POS.Controls
 
 Public Class invItemsStatus
+    Private ReadOnly m_LoadLock As New Object()
+
     Private Sub LoadInventory()
         Try
+            SyncLock m_LoadLock
             ' Without a connection string nothing loads, but the Finally block still hides the
             ' progress display.
             If Services.ConnectionString = "" Then
@@ -20,6 +23,7 @@ Public Class invItemsStatus
                 ' out of the search.
                 BaseControl.SetDataSource(Me.gvItemsBalance, Report.Search(Nothing, Nothing, CStr(IIf(CurrentCategoryID > 0, CurrentCategoryID, Nothing)), CStr(IIf(CurrentWarehouseID > 0, CurrentWarehouseID, Nothing)), Nothing, Nothing), Nothing)
             End If
+            End SyncLock
         Catch ex As Exception
             LogItems.Add(ex.Message & " " & ex.StackTrace, ActionType.Error)
         Finally

@@ -9,6 +9,7 @@ Imports Dramelio.POS.Controls
 Public Class invWareHousesBlock
     Private Sub gvWarehouses_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvWarehouses.CellClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             Select Case e.ColumnIndex
                 ' Only the last column, the info cell, opens the editor.
                 Case Me.gvWarehouses.ColumnCount - 1
@@ -47,7 +48,7 @@ Public Class invWareHousesBlock
         Try
             BaseControl.SetDataSource(gvWarehouses, Warehouses.GetWarehouses(), WareHousesBindingSource)
         Catch ex As Exception
-
+            GAMsgBox.ShowMsgbox(ex)
         End Try
     End Sub
 

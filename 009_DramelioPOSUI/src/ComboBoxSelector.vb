@@ -163,11 +163,6 @@ Public Class ComboBoxSelector
                     gbs.DataSource = cc
 
                 Case SelectionListType.AdjustmentAccounts
-                    If m_ShowAllItem Then
-                        Dim acc As New Account
-                        acc.Name = AllItemTitle
-                        gbs.Insert(0, acc)
-                    End If
                     gbs.DataSource = GetType(Dramelio.Financial.Accounts.Account)
                     Me.DisplayMember = "Name"
                     Me.ValueMember = "AccountID"

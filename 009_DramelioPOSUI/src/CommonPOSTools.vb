@@ -109,6 +109,9 @@ Public Class CommonPOSTools
 
         For i As Integer = 0 To items.Length - 1
             CntxMenu.MenuItems.Add(items(i))
+            If ClickEvent IsNot Nothing Then
+                AddHandler CntxMenu.MenuItems(CntxMenu.MenuItems.Count - 1).Click, AddressOf ClickEvent.Invoke
+            End If
         Next
 
     End Sub

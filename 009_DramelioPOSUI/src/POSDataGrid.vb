@@ -818,7 +818,7 @@ Partial Public Class POSDataGrid
     End Sub
 
     Private Sub btnMoveUp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUp.MouseLeave
-        suspendHidingDown = True
+        suspendHidingUp = False
     End Sub
 
 
@@ -915,7 +915,7 @@ Partial Public Class POSDataGrid
                             tot = tot + ColumnLineWidth
                             ' A station with no line width (0) has no width to overflow.
                             If Me.printingStation.LineWidth > 0 AndAlso tot > Me.printingStation.LineWidth Then
-                                StrWidth = Decimal.Multiply(tot - printingStation.LineWidth, SpaceWidth)
+                                StrWidth = Decimal.Multiply(Math.Max(0, printingStation.LineWidth - (tot - ColumnLineWidth)), SpaceWidth)
 
                             End If
                         Else
@@ -951,9 +951,12 @@ Partial Public Class POSDataGrid
                 For j As Integer = 0 To Me.m_PrintingColumns.Count - 1
                     Dim tmpCln As GADataGridPrinterColumn = Me.m_PrintingColumns(j)
                     ' Cached entries keep their measured width and alignment. The line width is
-                    ' dropped to Nothing, and the header is taken again from the column at the
-                    ' same position.
-                    Me.m_PrintingColumns(j) = New GADataGridPrinterColumn(tmpCln.width, Nothing, Me.Columns(j).HeaderText, tmpCln.align)
+                    ' dropped to Nothing, and the header is taken again from the visible column
+                    ' at the same position.
+                    Dim ci As Integer = VisibleColumnIndex(j)
+                    Dim hdr As String = tmpCln.Header
+                    If ci >= 0 Then hdr = Me.Columns(ci).HeaderText
+                    Me.m_PrintingColumns(j) = New GADataGridPrinterColumn(tmpCln.width, Nothing, hdr, tmpCln.align)
                 Next
 
             End If
@@ -1014,9 +1017,10 @@ Partial Public Class POSDataGrid
                 Dim Col As GADataGridPrinterColumn = PrintingColumns(iC)
                 If Col.Header.ToLower.Trim <> "rowtemplate" Then
                     Dim tmpO As Object = Nothing
-                    ' Cell values are read by position; a row with fewer cells prints an empty
-                    ' field.
-                    If row.Cells.Count - 1 >= iC Then tmpO = row.Cells(iC).Value
+                    ' Cell values are read from the visible column at the entry's position; a row
+                    ' with fewer cells prints an empty field.
+                    Dim ci As Integer = VisibleColumnIndex(iC)
+                    If ci >= 0 AndAlso row.Cells.Count - 1 >= ci Then tmpO = row.Cells(ci).Value
                     If tmpO Is Nothing Then tmpO = ""
                     tmp &= PrinterFunctions.FormatString2(tmpO.ToString, Col.width, HorizontalPrintAlignment.Center, strFnt)
                     tmp &= " "
@@ -1049,6 +1053,16 @@ Partial Public Class POSDataGrid
     Sub ResetPrintingColumns()
         m_PrintingColumns = Nothing
     End Sub
+
+    Private Function VisibleColumnIndex(ByVal n As Integer) As Integer
+        For i As Integer = 0 To Columns.Count - 1
+            If Columns(i).Visible Then
+                If n = 0 Then Return i
+                n -= 1
+            End If
+        Next
+        Return -1
+    End Function
 
     Private Sub POSDataGrid_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         If m_IsLoadingMode AndAlso Me.m_LoadingLbl IsNot Nothing AndAlso Me.m_LoadingPIC IsNot Nothing Then

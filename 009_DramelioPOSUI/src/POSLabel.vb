@@ -62,7 +62,7 @@ Public Class POSLabel
         Me.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
     End Sub
     Private m_IsMarked As Boolean
-    <DefaultValue(GetType(Boolean), "True")> _
+    <DefaultValue(GetType(Boolean), "False")> _
     Public Property IsMarked() As Boolean Implements IPOSControl.IsMarked
         Get
             Return Me.m_IsMarked

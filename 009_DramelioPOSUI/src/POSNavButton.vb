@@ -58,7 +58,7 @@ Public Partial Class POSNavButton
     Public Event FormNeeded(ByRef frm As Form, ByVal ControlName As String)
     Public Sub ShowPanel()
         If Not Me.m_Panel Is Nothing Then
-            Me.m_Panel.Visible = False
+            Me.m_Panel.Visible = True
             ' DockStyle.None leaves the panel's own Dock setting untouched.
             If Not Me.m_DockPanel = DockStyle.None Then
                 Me.m_Panel.Dock = Me.m_DockPanel
@@ -66,7 +66,7 @@ Public Partial Class POSNavButton
         End If
         ' The form is created only on first use. If the handler returns Nothing, the event is
         ' raised again on the next call.
-        If Me.m_ButtonForm Is Nothing Then
+        If Me.m_ButtonForm Is Nothing OrElse Me.m_ButtonForm.IsDisposed Then
             Dim frm As New Form
             RaiseEvent FormNeeded(frm, Me.Name)
             Me.m_ButtonForm = frm

@@ -640,8 +640,10 @@ Public Class POSRptDataGrid
         End If
         If Columns(e.ColumnIndex).Name = "AutoTotalCln" Then
             e.Value = GetTotalValue(e.ColumnIndex, e.RowIndex)
-            Columns(e.ColumnIndex).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
-            InvalidateColumn(e.ColumnIndex)
+            If Columns(e.ColumnIndex).AutoSizeMode <> DataGridViewAutoSizeColumnMode.AllCells Then
+                Columns(e.ColumnIndex).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
+                InvalidateColumn(e.ColumnIndex)
+            End If
         End If
 
     End Sub
@@ -803,7 +805,7 @@ Public Class POSRptDataGrid
 
     End Sub
     Private Sub btnMoveUp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUp.MouseLeave
-        suspendHidingDown = True
+        suspendHidingUp = False
 
     End Sub
     Private Sub btnMoveDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDo.Click
@@ -950,7 +952,9 @@ Public Class POSRptDataGrid
         tSubHeaderTemplate = tSubHeaderTemplate.PadLeft(PrintingStat.LineWidth, "N"c)
         Dim tFont = New Font("arial", 8)
         Try
-            tFont = New Font(PrintingStat.FontName, PrintingStat.FontSize)
+            Dim stationFont As New Font(PrintingStat.FontName, PrintingStat.FontSize)
+            tFont.Dispose()
+            tFont = stationFont
         Catch ex As Exception
 
         End Try
@@ -988,6 +992,10 @@ Public Class POSRptDataGrid
 
         End If
         tContent = tContent & ControlChars.NewLine
+        Dim visibleIdx As New List(Of Integer)
+        For k As Integer = 0 To Columns.Count - 1
+            If Columns(k).Visible Then visibleIdx.Add(k)
+        Next
         For Each r As DataGridViewRow In rows
             rowcontent = ""
             For i As Integer = 0 To PrintingColumns.Count - 1
@@ -995,10 +1003,10 @@ Public Class POSRptDataGrid
                 If Not c.Header.ToLower.Trim = "rowtemplate" Then
                     Dim celVal As Object = Nothing
 
-                    ' Cells are read by print-entry position, so entry i reads grid cell i. The
+                    ' Entry i reads the cell of the i-th visible grid column. The
                     ' count check leaves a blank for short rows.
-                    If r.Cells.Count - 1 >= i Then
-                        celVal = r.Cells(i).Value
+                    If i < visibleIdx.Count AndAlso r.Cells.Count - 1 >= visibleIdx(i) Then
+                        celVal = r.Cells(visibleIdx(i)).Value
                     End If
                     If celVal Is Nothing Then celVal = ""
                     rowcontent &= printerFunctions.FormatString2(celVal.ToString, c.width, HorizontalPrintAlignment.PrintToLeft, tFont)
@@ -1022,6 +1030,7 @@ Public Class POSRptDataGrid
         Next
         tContent = tContent & printerFunctions.FillString2("*", sectionLen, 30, tFont)
         tContent = tContent & ControlChars.NewLine
+        tFont.Dispose()
 
         Return tContent
 

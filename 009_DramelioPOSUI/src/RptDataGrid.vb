@@ -97,9 +97,10 @@ Public Class RptDataGrid
     Public ReadOnly Property PageCount() As Integer
         Get
             Try
-                ' Integer / Integer gives a Double, which is rounded to even. 250 items at 100 per
-                ' page gives 2, 350 gives 4. A zero page size overflows and returns -1.
-                Return DsItemsCount / PageSize
+                ' The page navigator reads this as the last page's index, so a partial last page
+                ' counts: 250 items at 100 per page give 2 (pages 0 to 2), 200 give 1. A zero page
+                ' size divides by zero and returns -1.
+                Return (DsItemsCount - 1) \ PageSize
             Catch ex As Exception
                 Return -1
             End Try
@@ -147,11 +148,13 @@ Public Class RptDataGrid
         End Get
     End Property
     Private thnav As Thread
+    Private ReadOnly m_PageLock As New Object
     Private Sub SetPageDs()
         SetPageDs(PageIndex)
     End Sub
     Private Sub SetPageDs(ByVal value As Integer)
         Try
+            SyncLock m_PageLock
             ' If either source is missing, the loading flag is cleared and nothing is copied.
             If m_RptDataSource Is Nothing Or WrkDataSource Is Nothing Then
                 IsLoadingMode = False
@@ -169,7 +172,7 @@ Public Class RptDataGrid
                 ' Stops at the last item. With 250 items, page 2 copies items 200 to 249.
                 If (DsItemsCount - 1) >= x Then
                     If Type = DsType.DatTable Then
-                        WrkDataSource.Rows.Add(m_RptDataSource.rows(x))
+                        WrkDataSource.ImportRow(m_RptDataSource.rows(x))
                     Else
                         WrkDataSource.Add(m_RptDataSource(x))
                     End If
@@ -179,8 +182,11 @@ Public Class RptDataGrid
             Next
 
             SetDataSource(Me, WrkDataSource, Nothing)
+            End SyncLock
             RaiseEvent RptPageIndexChanged(Me, RptDataSource)
         Catch ex As Exception
+            IsLoadingMode = False
+            System.Diagnostics.Trace.TraceError(ex.ToString())
         Finally
 
         End Try

@@ -211,7 +211,7 @@ Partial Public Class BaseControl
                 AddHandler Ctl.GotFocus, AddressOf RaiseControlGotFocus
                 AddHandler Ctl.LostFocus, AddressOf RaiseControlLostFocus
                 AddHandler Ctl.MouseEnter, AddressOf RaiseControlMouseMove
-                For Each Ctlx As Control In cont.Controls
+                For Each Ctlx As Control In Ctl.Controls
                     SetEventHandlers(Ctlx)
                 Next
             Next

@@ -97,7 +97,10 @@ Public  Class GAMsgBox
     Private Function MyShowDialogBoxForOwner() As MsgBoxResult
         ' Returning Nothing gives MsgBoxResult 0, which matches no button, while the box is
         ' already showing.
-        If Me.Visible Then
+        If Me.InvokeRequired Then
+            Dim d As New BaseShowDelg(AddressOf MyShowDialogBoxForOwner)
+            Return Me.Invoke(d)
+        ElseIf Me.Visible Then
             Return Nothing
         Else
 
@@ -126,10 +129,9 @@ Public  Class GAMsgBox
                 this.currentSeconds = 0
                 If style = MsgBoxStyle.Critical Then Beep()
                 If (style = MsgBoxStyle.Critical) Then
-                    ' Only Critical changes the tick interval. With the default of 20 seconds it
-                    ' becomes 20000 ms per tick, and the tick handler hides the box once the tick
-                    ' count passes MaxSeconds.
-                    this.tmr.Interval = SecondsCount * 1000
+                    ' Only Critical changes the tick interval. Each tick lasts one second, and the
+                    ' tick handler hides the box once the tick count passes MaxSeconds.
+                    this.tmr.Interval = 1000
                 End If
             End SyncLock
             Return this.ShowDialog()
@@ -193,6 +195,7 @@ Public  Class GAMsgBox
                     btnOK.InvokeEx(Sub(b) b.Text = " OK")
                     btnCancel.InvokeEx(Sub(b) b.Visible = True)
                     btnCancel.InvokeEx(Sub(b) b.DialogResult = Windows.Forms.DialogResult.Cancel)
+                    btnCancel.InvokeEx(Sub(b) b.Text = " Cancel")
                     MsgIcon.Image = My.Resources.Resources.Symbol_Warning_2_48
                 Case MsgBoxStyle.YesNo
                     btnOK.InvokeEx(Sub(b) b.Visible = True)

@@ -86,11 +86,14 @@ Partial Public Class POSBaseControl
 
         ' Only one shown control is tracked; showing another replaces this reference.
         m_CrModaledControl = Ctl
+        Ctl.DialogResult = DialogResult.None
 
+        RemoveHandler Ctl.DialogResultChanged, AddressOf ModeledControl_DialogResultChanged
         AddHandler Ctl.DialogResultChanged, AddressOf ModeledControl_DialogResultChanged
         ' Putting it on top of the z-order lets it cover the disabled siblings.
         Ctl.BringToFront()
         Ctl.Visible = True
+        Ctl.Enabled = True
 
         Return DialogResult.None
     End Function
@@ -154,9 +157,7 @@ Partial Public Class POSBaseControl
                 AddHandler DirectCast(ctl, DateTimePicker).ValueChanged, AddressOf Value_Changed
             End If
 
-            For Each cc As Control In ctl.Controls
-                SetEvents(cc)
-            Next
+            SetEvents(ctl)
 
         Next
     End Sub
@@ -175,9 +176,7 @@ Partial Public Class POSBaseControl
                 AddHandler DirectCast(c, DateTimePicker).ValueChanged, AddressOf Value_Changed
             End If
 
-            For Each cc As Control In ctl.Controls
-                SetEvents(cc)
-            Next
+            SetEvents(c)
 
         Next
     End Sub

@@ -207,5 +207,6 @@ Public Class POSForms
         ElseIf GAApplicationSettings.IsRes800By600 Then
             Return New Size(800, 600)
         End If
+        Return GetPreferedFormSize()
     End Function
 End Class

@@ -38,7 +38,11 @@ Public Class frmBase
             Dim t As frmBaseMDI = Me.MdiParent
 
             If Me.MdiParent.ActiveMdiChild IsNot Nothing AndAlso Me.MdiParent.ActiveMdiChild IsNot Me Then
-                Me.MdiParent.ActiveMdiChild.Hide()
+                Dim activeChild As Form = Me.MdiParent.ActiveMdiChild
+                activeChild.Hide()
+                If TypeOf activeChild Is frmBase AndAlso CType(activeChild, frmBase).SuspendLoggOff Then
+                    CommonPOSTools.RaiseLoggOffTimerChanged(CType(activeChild, frmBase), True)
+                End If
             End If
 
             If t.CurrentForm IsNot Me AndAlso t.CurrentForm IsNot Nothing AndAlso Not t.CurrentForm.IsDisposed Then
@@ -69,7 +73,9 @@ Public Class frmBase
 
             ' CurrentForm must be read before it is reassigned. PreviousForm changes even for
             ' excluded forms, but only listed forms become CurrentForm.
-            t.PreviousForm = t.CurrentForm
+            If t.CurrentForm IsNot Me Then
+                t.PreviousForm = t.CurrentForm
+            End If
             If Not Me.ExcludeFromList Then
                 t.CurrentForm = Me
             End If
@@ -114,9 +120,10 @@ Public Class frmBase
     End Sub
 
     Protected Overrides Sub OnSizeChanged(ByVal e As System.EventArgs)
-        ' At the preferred size, an MDI child raises no SizeChanged, and prevSize keeps its old
-        ' value.
+        ' At the preferred size, an MDI child raises no SizeChanged, but prevSize still records
+        ' the size.
         If IsMdiChild AndAlso Me.Size = POSForms.GetPreferedFormSize() Then
+            prevSize = Size
             Return
         End If
 

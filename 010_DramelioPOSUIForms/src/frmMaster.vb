@@ -256,16 +256,16 @@ Public Class frmMaster
         End If
     End Sub
     Public Sub FadeIn()
-        Me.Opacity = 80
-        While (Me.Opacity = 100)
-            Me.Opacity += 1
+        Me.Opacity = 0.8
+        While (Me.Opacity < 1)
+            Me.Opacity += 0.01
             Me.Refresh()
         End While
     End Sub
 
     Public Sub FadeOut()
-        While (Me.Opacity = 0)
-            Me.Opacity -= 1
+        While (Me.Opacity > 0)
+            Me.Opacity -= 0.01
             Me.Refresh()
         End While
     End Sub

@@ -56,7 +56,7 @@ Public Class frmMasterChild
             Dim ActiveF As Form
             Try
                 If MainForm Is Nothing Then
-                    If modal Then Return Me.ShowDialog() Else Me.Show()
+                    If modal AndAlso Not Me.IsMdiChild Then Return Me.ShowDialog() Else Me.Show()
                 Else
                     If TypeOf MainForm.ActiveControl Is Form Then
                         ActiveF = CType(MainForm.ActiveControl, Form)

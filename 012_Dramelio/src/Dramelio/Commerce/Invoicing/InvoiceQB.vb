@@ -57,13 +57,17 @@ Public Class InvoiceQB
             ' The first result whose RefNumber equals Code exactly is kept, and its TxnID is
             ' copied to the invoice.
             For i = 0 To InvList.Count - 1
-                retInv = InvList.GetAt(i)
-                If retInv.RefNumber.GetValue = Me.Code Then
+                If InvList.GetAt(i).RefNumber.GetValue = Me.Code Then
+                    retInv = InvList.GetAt(i)
                     InList.Add(retInv)
                     Me.TxnID = retInv.TxnID.GetValue
                     Exit For
                 End If
             Next
+            If retInv Is Nothing Then
+                Me.Log = " No invoice is found"
+                Return False
+            End If
             sm.ClearErrorRecovery()
             Request.ClearRequests()
 
@@ -432,7 +436,7 @@ Public Class InvoiceQB
 
     ''' <summary>
     ''' Finds the invoice whose RefNumber equals InvCode with TxnDate from FromDate-3 days to
-    ''' TODate+3 days, at most 10 results. It deletes every other result it gets. When DoRequest is
+    ''' TODate+3 days, at most 10 results. It deletes other results with that RefNumber. When DoRequest is
     ''' False, it only appends the query to requestMsgSet without clearing it and returns Nothing,
     ''' leaving the caller to send it.
     ''' </summary>
@@ -484,22 +488,22 @@ Public Class InvoiceQB
             Dim InvList As IInvoiceRetList = invResponse.Detail
             Dim InList As New ArrayList
             For i = 0 To InvList.Count - 1
-                ' Only index 0 is checked, and it counts only when its RefNumber equals InvCode
-                ' exactly. If index 0 is a longer reference that starts with InvCode, the result
-                ' is Nothing and the caller creates a new invoice.
-                If i = 0 AndAlso InvList.GetAt(i).RefNumber.GetValue = InvCode Then
+                ' The first result whose RefNumber equals InvCode exactly counts. If none does,
+                ' the result is Nothing and the caller creates a new invoice.
+                If InvList.GetAt(i).RefNumber.GetValue = InvCode Then
                     retInv = InvList.GetAt(i)
                     InList.Add(retInv)
                     Exit For
                 End If
             Next
-            ' Every invoice returned after index 0 is deleted in QuickBooks, and the RefNumber of
-            ' those entries is not compared with InvCode. Because the filter is a prefix match,
-            ' those entries can include invoices whose reference only starts with InvCode. Each
+            ' Every other returned invoice whose RefNumber equals InvCode exactly is deleted in
+            ' QuickBooks. Invoices whose reference only starts with InvCode are left alone. Each
             ' delete clears requestMsgSet, so it no longer holds the query after this loop.
             If InvList.Count > 1 Then
-                For i = 1 To InvList.Count - 1
-                    sQBDeleteInvoice(sInv, requestMsgSet, Sm, InvList.GetAt(i).TxnID.GetValue)
+                For i = 0 To InvList.Count - 1
+                    If InvList.GetAt(i).RefNumber.GetValue = InvCode AndAlso InvList.GetAt(i).TxnID.GetValue <> retInv.TxnID.GetValue Then
+                        sQBDeleteInvoice(sInv, requestMsgSet, Sm, InvList.GetAt(i).TxnID.GetValue)
+                    End If
                 Next
             End If
             ' Nothing here sends the caller down the create path.
@@ -509,8 +513,8 @@ Public Class InvoiceQB
     End Function
 
     ''' <summary>
-    ''' Instance form of sQBInvExist, logging to this invoice. It has the same exact-match rule on
-    ''' index 0 and deletes the other results.
+    ''' Instance form of sQBInvExist, logging to this invoice. It has the same exact-match rule
+    ''' and deletes the other results with that RefNumber.
     ''' </summary>
     Public Function QBInvExist(ByVal requestMsgSet As IMsgSetRequest, ByVal Sm As QBSessionManager, ByVal InvCode As String, ByVal FromDate As DateTime, ByVal TODate As DateTime, Optional ByVal DoRequest As Boolean = True) As IInvoiceRet
         If DoRequest = True Then
@@ -555,15 +559,17 @@ Public Class InvoiceQB
             Dim InvList As IInvoiceRetList = invResponse.Detail
             Dim InList As New ArrayList
             For i = 0 To InvList.Count - 1
-                If i = 0 AndAlso InvList.GetAt(i).RefNumber.GetValue = InvCode Then
+                If InvList.GetAt(i).RefNumber.GetValue = InvCode Then
                     retInv = InvList.GetAt(i)
                     InList.Add(retInv)
                     Exit For
                 End If
             Next
             If InvList.Count > 1 Then
-                For i = 1 To InvList.Count - 1
-                    QBDeleteInvoice(requestMsgSet, Sm, InvList.GetAt(i).TxnID.GetValue)
+                For i = 0 To InvList.Count - 1
+                    If InvList.GetAt(i).RefNumber.GetValue = InvCode AndAlso InvList.GetAt(i).TxnID.GetValue <> retInv.TxnID.GetValue Then
+                        QBDeleteInvoice(requestMsgSet, Sm, InvList.GetAt(i).TxnID.GetValue)
+                    End If
                 Next
             End If
             If Not retInv Is Nothing Then Return retInv
@@ -681,11 +687,6 @@ Public Class InvoiceQB
     Private Shared Function sQBCreateNewInvoice(ByVal requestMsgSet As IMsgSetRequest, ByVal Sm As QBSessionManager, ByVal Inv As Dramelio.Invoices.Invoice) As Boolean
 
         Try
-            Try
-                Sm.ClearErrorRecovery()
-            Catch ex As Exception
-            End Try
-
             requestMsgSet.ClearRequests()
 
             ' Stored recovery info is checked before the add. Its status codes are only logged;
@@ -746,6 +747,10 @@ Public Class InvoiceQB
 
                 End If
             End If
+            Try
+                Sm.ClearErrorRecovery()
+            Catch ex As Exception
+            End Try
             '<QBFC Note> addAppend a new invoice
             Dim invAdd As IInvoiceAdd = requestMsgSet.AppendInvoiceAddRq
 

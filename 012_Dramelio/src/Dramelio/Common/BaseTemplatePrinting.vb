@@ -23,7 +23,9 @@ Namespace Dramelio.Common
 
             ' The file is always written as HTML, whatever format Export defaults to, and then
             ' that same file is printed.
-            Export(FilePath, Templates.TemplateExportType.Html)
+            If Export(FilePath, Templates.TemplateExportType.Html) Is Nothing Then
+                Return
+            End If
 
             Dim printer As New Dramelio.Templates.HTMLPrinter
 

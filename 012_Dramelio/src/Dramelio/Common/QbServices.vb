@@ -90,6 +90,8 @@ Namespace Dramelio.Common
         ''' connection closed before returning, including one passed in by the caller.
         ''' </summary>
         Public Shared Function getCustomerMessage(Optional ByVal SM As QBSessionManager = Nothing) As ICustomerMsgRetList
+            Dim ownsSession As Boolean = SM Is Nothing
+            Try
             If SM Is Nothing Then
                 OpenQBSession(SM)
             End If
@@ -109,15 +111,20 @@ Namespace Dramelio.Common
 
             SM.EndSession()
             SM.CloseConnection()
+            ownsSession = False
 
             Return CustomerMsg
-
+            Finally
+                CloseOwnedSession(SM, ownsSession)
+            End Try
         End Function
         ''' <summary>
-        ''' Unlike the other queries, this leaves the session and connection open, including one it
-        ''' opened itself.
+        ''' Unlike the other queries, this leaves a session passed in by the caller open; one it
+        ''' opened itself is closed before returning.
         ''' </summary>
         Public Shared Function getQBTerms(Optional ByVal SM As QBSessionManager = Nothing) As IORTermsRetList
+            Dim ownsSession As Boolean = SM Is Nothing
+            Try
             If SM Is Nothing Then
                 OpenQBSession(SM)
             End If
@@ -134,7 +141,23 @@ Namespace Dramelio.Common
             Dim TermsRet As IORTermsRetList = response.Detail
 
             Return TermsRet
+            Finally
+                CloseOwnedSession(SM, ownsSession)
+            End Try
         End Function
+
+        Private Shared Sub CloseOwnedSession(ByVal SM As QBSessionManager, ByVal ownsSession As Boolean)
+            If ownsSession AndAlso SM IsNot Nothing Then
+                Try
+                    SM.EndSession()
+                Catch ex As Exception
+                End Try
+                Try
+                    SM.CloseConnection()
+                Catch ex As Exception
+                End Try
+            End If
+        End Sub
 
         ' We now create a function that will recieve data from QuickBooks
         Public Shared Function getQBItems() As IORItemRetList
@@ -187,6 +210,8 @@ Namespace Dramelio.Common
         Public Shared Function getQBCustomers(Optional ByVal SMang As QBSessionManager = Nothing) As ICustomerRetList
 
             Dim bIsQBOpen As Boolean
+            Dim ownsSession As Boolean = SMang Is Nothing
+            Try
             If SMang Is Nothing Then
                 OpenQBSession(SMang)
             End If
@@ -217,8 +242,12 @@ Namespace Dramelio.Common
             SMang.EndSession()
             bIsQBOpen = False
             SMang.CloseConnection()
+            ownsSession = False
 
             Return CustomerRet
+            Finally
+                CloseOwnedSession(SMang, ownsSession)
+            End Try
         End Function
         ''' <summary>
         ''' Picks the highest request version the host supports, capped at 7.0 because the library

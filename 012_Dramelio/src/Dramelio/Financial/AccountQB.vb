@@ -45,10 +45,12 @@ Public Class AccountQB
                 ' Operating gives "Operating:Expenses:Rent".
                 BasisAccountFullName = CType(ParentAccount, Interfaces.IBaseAccount).Account.Name & ":" & BasisAccountFullName
                 ParentAccount.SyncQB(SM)
+                If Not String.IsNullOrEmpty(ParentAccount.SyncLog) Then Throw New Exception(ParentAccount.SyncLog)
                 ' The ParentID chain must end at 0, or this loop does not end.
                 While ParentAccount.ParentID <> 0
                     ParentAccount = New AccountQB(ParentAccount.ParentID)
                     ParentAccount.SyncQB(SM)
+                    If Not String.IsNullOrEmpty(ParentAccount.SyncLog) Then Throw New Exception(ParentAccount.SyncLog)
                     BasisAccountFullName = CType(ParentAccount, Interfaces.IBaseAccount).Account.Name & ":" & BasisAccountFullName
                 End While
             End If
@@ -59,7 +61,11 @@ Public Class AccountQB
 
                 ' Every account added here is an active income account with a zero opening balance
                 ' dated today.
-                QBAddAccount(requestMsgSet, SM, CType(Me, Interfaces.IBaseAccount).Account.Name, BasisAccountFullName, "", 0, Today(), ENAccountType.atIncome)
+                Dim ParentFullName As String = ""
+                If Me.ParentID > 0 Then
+                    ParentFullName = BasisAccountFullName.Substring(0, BasisAccountFullName.LastIndexOf(":"))
+                End If
+                QBAddAccount(requestMsgSet, SM, CType(Me, Interfaces.IBaseAccount).Account.Name, ParentFullName, "", 0, Today(), ENAccountType.atIncome)
             End If
 
         Catch ex As Exception
@@ -117,15 +123,16 @@ Public Class AccountQB
                     AccountQuery.ORAccountListQuery.AccountListFilter.AccountTypeList.Add(ENAccountType.atAccountsPayable)
 
             End Select
-            AccountQuery.IncludeRetElementList.Add(AccountFullName)
+            AccountQuery.IncludeRetElementList.Add("FullName")
 
             ' Do the request and get the response message set object
             Dim responseMsgSet As IMsgSetResponse = SM.DoRequests(requestMsgSet)
             ' Step E: Interrogate the response message set object for oResponse:
-            If responseMsgSet.ResponseList Is Nothing OrElse responseMsgSet.ResponseList.GetAt(0).StatusCode <> 0 Then
-                ' Any non-zero status on the first response counts as "does not exist", not only a
-                ' not-found result.
+            If responseMsgSet.ResponseList Is Nothing OrElse responseMsgSet.ResponseList.GetAt(0).StatusCode = 1 Then
+                ' Status 1 on the first response is the not-found result and counts as "does not exist".
                 Return False
+            ElseIf responseMsgSet.ResponseList.GetAt(0).StatusCode <> 0 Then
+                Throw New Exception(responseMsgSet.ResponseList.GetAt(0).StatusMessage)
             ElseIf responseMsgSet.ResponseList Is Nothing = False Then
                 Return True
             End If
@@ -154,7 +161,7 @@ Public Class AccountQB
             ' bstrFullName of the Parent (Optional)
             If Not ParentAccount Is Nothing AndAlso ParentAccount <> "" Then
                 AccountAdd.ParentRef.FullName.SetValue(ParentAccount)
-                Dim ParentFirstLetter As String = ParentAccount.Substring(0, 2)
+                Dim ParentFirstLetter As String = ParentAccount.Substring(0, Math.Min(2, ParentAccount.Length))
             End If
 
 
@@ -163,8 +170,8 @@ Public Class AccountQB
 
             ' The account number is the first two characters of the name followed by AccountID.
             ' For example, "Rent" with ID 42 gives "Re42". A name shorter than two characters
-            ' makes Substring throw.
-            Dim AccountNumber As String = AccountName.Substring(0, 2) & Me.AccountID
+            ' uses all of its characters.
+            Dim AccountNumber As String = AccountName.Substring(0, Math.Min(2, AccountName.Length)) & Me.AccountID
             ' bstrAccountNumber (Optional)
             AccountAdd.AccountNumber.SetValue(AccountNumber)
 
@@ -177,14 +184,14 @@ Public Class AccountQB
             ' dtOpenBalanceDate (Optional)
             AccountAdd.OpenBalanceDate.SetValue(OpenBalanceDate)
 
-            AccountAdd.IncludeRetElementList.Add(AccountName)
+            AccountAdd.IncludeRetElementList.Add("FullName")
 
             ' Do the request and get the response message set object
             Dim responseMsgSet As IMsgSetResponse = sm.DoRequests(requestMsgSet)
 
             ' Step E: Interrogate the response message set object for oResponse:
             If responseMsgSet.ResponseList Is Nothing OrElse responseMsgSet.ResponseList.GetAt(0).StatusCode <> 0 Then
-
+                Throw New Exception("QuickBooks did not add account " & AccountName)
             ElseIf responseMsgSet.ResponseList Is Nothing = False Then
 
             End If

@@ -32,13 +32,13 @@ Public Class PaymentCollectionSync
         Try
             For Each item As Dramelio.Payments.CasePayment In Pmt
                 ' Catching per payment lets the loop go on past a failure. A payment that throws
-                ' adds nothing to the collection log.
+                ' adds its error message to the collection log.
                 Try
                     Dim pay As New PaymentSync(item.CasePaymentID)
                     pay.SyncQB(SM)
                     Pmt.SyncLog = Pmt.SyncLog & pay.SyncLog
                 Catch ex As Exception
-
+                    Pmt.SyncLog = Pmt.SyncLog & "Payment " & item.CasePaymentID & " failed to sync: " & ex.Message & vbCrLf
                 End Try
             Next
         Catch ex As Exception

@@ -115,9 +115,11 @@ Namespace QBFC7Lib
     Public Interface IBillPaymentCheckRet
         Inherits IQBBase
         ReadOnly Property TxnID As IQBIDType
+        ReadOnly Property RefNumber As IQBStringType
     End Interface
     Public Interface IBillPaymentCheckRetList
         Inherits IQBBase
+        ReadOnly Property Count As Integer
         Function GetAt(index As Integer) As IBillPaymentCheckRet
     End Interface
     Public Interface IBillQuery

@@ -231,9 +231,8 @@ Namespace Dramelio.QuickBooks
                 MsgSetResponse = QBManger.DoRequests(MsgSetRequest)
                 If Not MsgSetResponse.ResponseList Is Nothing Then
                     If MsgSetResponse.ResponseList.GetAt(0).StatusCode = 0 Then
-                        ' This overwrites SyncLog, while the failure and exception paths append to
-                        ' it.
-                        SyncLog = CrCheck.CheckID & " Synced"
+                        ' This appends to SyncLog, as the exception path does.
+                        SyncLog = SyncLog & CrCheck.CheckID & " Synced"
                         m_SyncedItems += 1
                         Dim resultCheck As ICheckRet
                         resultCheck = CType(MsgSetResponse.ResponseList.GetAt(0).Detail, ICheckRet)
@@ -249,9 +248,9 @@ Namespace Dramelio.QuickBooks
 
                 End If
             Catch ex As Exception
-                ' Exceptions are only logged. They change neither the synced nor the failed count,
-                ' and the check stays unsynced.
+                ' Exceptions are logged and counted as failures, and the check stays unsynced.
                 SyncLog = SyncLog & ex.Message & " " & ex.StackTrace
+                m_FailedItems += 1
             End Try
             Return Nothing
         End Function
@@ -261,8 +260,8 @@ Namespace Dramelio.QuickBooks
             ClearErrorRecovery()
             Dim TxnQuery As IBillPaymentCheckQuery
             TxnQuery = MsgSetRequest.AppendBillPaymentCheckQueryRq
-            ' StartsWith matching means check 12 also matches ref numbers 120 and 1234. Only the
-            ' first result is returned.
+            ' StartsWith matching means check 12 also matches ref numbers 120 and 1234. Only a
+            ' result whose ref number equals the check id is returned.
             TxnQuery.ORTxnQuery.TxnFilter.ORRefNumberFilter.RefNumberFilter.MatchCriterion.SetValue(ENMatchCriterion.mcStartsWith)
             TxnQuery.ORTxnQuery.TxnFilter.ORRefNumberFilter.RefNumberFilter.RefNumber.SetValue(CStr(chk.CheckID))
 
@@ -273,7 +272,9 @@ Namespace Dramelio.QuickBooks
                 If MsgSetResponse.ResponseList.GetAt(0).StatusCode = 0 Then
                     Dim RetList As IBillPaymentCheckRetList
                     RetList = CType(MsgSetResponse.ResponseList.GetAt(0).Detail, IBillPaymentCheckRetList)
-                    Return RetList.GetAt(0)
+                    For i As Integer = 0 To RetList.Count - 1
+                        If Not RetList.GetAt(i).RefNumber Is Nothing AndAlso RetList.GetAt(i).RefNumber.GetValue = CStr(chk.CheckID) Then Return RetList.GetAt(i)
+                    Next
 
                 End If
             End If
@@ -313,7 +314,7 @@ Namespace Dramelio.QuickBooks
                 billAdd.Memo.SetValue(Chk.Memo)
                 Bills = Inventory.Bills.GetBillsByCheck(CrCheck.CheckID)
 
-                ' The Catch below appends this message to SyncLog without counting a failure.
+                ' The Catch below appends this message to SyncLog and counts a failure.
                 If Bills.Count = 0 Then Throw New Exception("Theere is no bills to apply this payment for ")
                 Dim _UnsyncedTotal As Decimal = 0
                 ' Only bills that already have a QuickBooks TxnID can be referenced. The share of
@@ -339,9 +340,9 @@ Namespace Dramelio.QuickBooks
 
                     End If
                 Next
-                ' With nothing to apply, no request is sent. Neither counter changes and the check
-                ' stays unsynced for a later run.
-                If txnvalue <= 0 Then Return Nothing
+                ' With nothing to apply, or with bills not yet in QuickBooks, no request is sent.
+                ' Neither counter changes and the check stays unsynced for a later run.
+                If txnvalue <= 0 OrElse _UnsyncedTotal > 0 Then Return Nothing
                 Dim MsgSetResponse As IMsgSetResponse
                 MsgSetResponse = QBManger.DoRequests(MsgSetRequest)
                 If Not MsgSetResponse.ResponseList Is Nothing Then
@@ -363,6 +364,7 @@ Namespace Dramelio.QuickBooks
                 End If
             Catch ex As Exception
                 SyncLog = SyncLog & ex.Message & ex.StackTrace
+                m_FailedItems += 1
             End Try
             Return Nothing
         End Function
@@ -371,7 +373,7 @@ Namespace Dramelio.QuickBooks
             Dim MsgSetRequest As IMsgSetRequest
             Dim billPmtAdd As IBillPaymentCheckAdd
 
-            MsgSetRequest = CType(QBManger.DoRequests(CType(QBManger, IMsgSetRequest)), IMsgSetRequest)
+            MsgSetRequest = QbServices.getLatestMsgSetRequest(QBManger)
             billPmtAdd = MsgSetRequest.AppendBillPaymentCheckAddRq
             billPmtAdd.ORCheckPrint.RefNumber.SetValue(CStr(CHk.CheckID))
 

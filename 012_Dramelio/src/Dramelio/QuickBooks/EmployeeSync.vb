@@ -175,7 +175,10 @@ Namespace Dramelio.QuickBooks
         End Function
         Public Function AddDBObject(ByVal QbObject As IEmployeeRetList) As Object
             If QbObject Is Nothing Then Return Nothing
-            Return UpdateDB(QbObject, Nothing)
+            For Index As Integer = 0 To QbObject.Count - 1
+                UpdateDB(QbObject.GetAt(Index), Nothing)
+            Next
+            Return Nothing
         End Function
         Public Sub SyncMSAccounting() Implements IQBSync.SyncMSAccounting, IQBSyncObject.SyncMSAcc
 

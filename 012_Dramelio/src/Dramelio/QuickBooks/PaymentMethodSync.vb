@@ -82,10 +82,10 @@ Namespace Dramelio.QuickBooks
                 End If
 
                 Try
-                    ' An entry without a kind ends the whole search with Nothing, even if later
-                    ' entries would match.
+                    ' An entry without a kind is skipped, and the search goes on with later
+                    ' entries.
                     If qbPMT.PaymentMethodType Is Nothing = True Then
-                        Return Nothing
+                        Continue For
                     End If
                     QBPMType = qbPMT.PaymentMethodType.GetValue
                 Catch ex As Exception
@@ -183,8 +183,12 @@ Namespace Dramelio.QuickBooks
                     SyncObject.Name = QbObject.Name.GetValue
                 End If
                 ' This is late bound through CObj, so the member is resolved only at run time. If
-                ' it throws, the record goes unsaved.
-                SyncObject.Comment = CObj(QbObject).AccountNumber.GetValue()
+                ' it throws, Comment is left as it was.
+                Try
+                    SyncObject.Comment = CObj(QbObject).AccountNumber.GetValue()
+                Catch exComment As Exception
+
+                End Try
                 SyncObject.Status = QbObject.IsActive.GetValue
 
                 ' This mapping is not the reverse of AddQBObject. For example, an AisleBuyer
@@ -351,6 +355,9 @@ Namespace Dramelio.QuickBooks
             CrPMTMethod = PMT
             Dim qbPMT As IPaymentMethodRet = QBCheckExist(SM)
             Dim qbExists As Boolean = IIf(qbPMT Is Nothing, False, True)
+            If Not qbExists Then
+                AddQBObject(PMT)
+            End If
             PMT.Save()
         End Sub
 

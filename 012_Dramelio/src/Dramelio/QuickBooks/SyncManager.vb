@@ -55,6 +55,9 @@ Namespace Dramelio.QuickBooks
                     item.SyncType = Me.SyncType
                     item.SyncLog = ""
 
+                    RemoveHandler item.SyncStart, AddressOf RaiseSyncStart
+                    RemoveHandler item.SyncFinished, AddressOf RaiseSyncFinished
+                    RemoveHandler item.SyncingItem, AddressOf RaiseSyncingItem
                     AddHandler item.SyncStart, AddressOf RaiseSyncStart
                     AddHandler item.SyncFinished, AddressOf RaiseSyncFinished
                     AddHandler item.SyncingItem, AddressOf RaiseSyncingItem
@@ -74,6 +77,15 @@ Namespace Dramelio.QuickBooks
                 m_Log &= ex.Message & " " & ex.StackTrace
 
                 Throw
+            Finally
+                Try
+                    sessionManager.EndSession()
+                Catch
+                End Try
+                Try
+                    sessionManager.CloseConnection()
+                Catch
+                End Try
             End Try
 
         End Sub

@@ -764,6 +764,7 @@ Namespace QBFC7Lib
         ReadOnly Property EntityTypeFilter As IQBENEntityTypeFilterType
         ReadOnly Property ListIDList As IBSTRList
         ReadOnly Property FullNameList As IBSTRList
+        ReadOnly Property FullNameWithChildren As IQBStringType
         ReadOnly Property ListIDWithChildren As IQBIDType
     End Interface
     Public Interface IORTransactionItemFilter

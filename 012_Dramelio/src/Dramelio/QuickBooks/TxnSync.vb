@@ -198,14 +198,27 @@ Public Class TxnSync
                 Select Case objType
                     Case QBTxnSearchObjectType.EntityTypeFilter
                         'Filter by the Customer Range filter
-                        TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.EntityTypeFilter.SetValue(ENEntityTypeFilter.etfCustomer)
+                        Dim isNameCrit As Boolean = (CritType = QBTxnSearchCritriaType.FullNameList OrElse CritType = QBTxnSearchCritriaType.FullNameWithChildren)
+                        If (isNameCrit AndAlso SearchAccounts.Count = 0) OrElse (Not isNameCrit AndAlso ListIDs.Count = 0) Then
+                            TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.EntityTypeFilter.SetValue(ENEntityTypeFilter.etfCustomer)
+                        End If
                         Select Case CritType
                             Case QBTxnSearchCritriaType.ListIDList
-                                TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.ListIDList.Add("200000-1011023419")
+                                For i As Integer = 0 To ListIDs.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.ListIDList.Add(CType(ListIDs(i), String))
+                                Next
                             Case QBTxnSearchCritriaType.FullNameList
-                                TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.FullNameList.Add("ab")
+                                For i As Integer = 0 To SearchAccounts.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.FullNameList.Add(CType(SearchAccounts(i), String))
+                                Next
                             Case QBTxnSearchCritriaType.ListIDWithChildren
-                                TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.ListIDWithChildren.SetValue("200000-1011023419")
+                                For i As Integer = 0 To ListIDs.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.ListIDWithChildren.SetValue(CType(ListIDs(i), String))
+                                Next
+                            Case QBTxnSearchCritriaType.FullNameWithChildren
+                                For i As Integer = 0 To SearchAccounts.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionEntityFilter.ORTransactionEntityFilter.FullNameWithChildren.SetValue(CType(SearchAccounts(i), String))
+                                Next
                         End Select
                     Case QBTxnSearchObjectType.AccountTypeFilter
 
@@ -236,8 +249,11 @@ Public Class TxnSync
                                 Next
                         End Select
                     Case QBTxnSearchObjectType.ItemTypeFilter
-                        ' Item searches always exclude fixed-asset items, whatever CritType is.
-                        TxnQuery.ORTransactionQuery.TransactionFilter.TransactionItemFilter.ORTransactionItemFilter.ItemTypeFilter.SetValue(ENItemTypeFilter.itfAllExceptFixedAsset)
+                        ' Item searches exclude fixed-asset items when the list chosen by CritType is empty.
+                        Dim isNameCrit As Boolean = (CritType = QBTxnSearchCritriaType.FullNameList OrElse CritType = QBTxnSearchCritriaType.FullNameWithChildren)
+                        If (isNameCrit AndAlso SearchAccounts.Count = 0) OrElse (Not isNameCrit AndAlso ListIDs.Count = 0) Then
+                            TxnQuery.ORTransactionQuery.TransactionFilter.TransactionItemFilter.ORTransactionItemFilter.ItemTypeFilter.SetValue(ENItemTypeFilter.itfAllExceptFixedAsset)
+                        End If
                         Select Case CritType
                             Case QBTxnSearchCritriaType.FullNameList
                                 ' SearchAccounts also supplies the item names here, so one list
@@ -261,14 +277,22 @@ Public Class TxnSync
                     Case QBTxnSearchObjectType.ClassRef
                         Select Case CritType
                             Case QBTxnSearchCritriaType.FullNameList
-                                TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.FullNameList.Add("ab")
+                                For i As Integer = 0 To SearchAccounts.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.FullNameList.Add(CType(SearchAccounts(i), String))
+                                Next
                             Case QBTxnSearchCritriaType.FullNameWithChildren
-                                TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.FullNameWithChildren.SetValue("ab")
+                                For i As Integer = 0 To SearchAccounts.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.FullNameWithChildren.SetValue(CType(SearchAccounts(i), String))
+                                Next
                             Case QBTxnSearchCritriaType.ListIDList
-                                TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.ListIDList.Add("200000-1011023419")
+                                For i As Integer = 0 To ListIDs.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.ListIDList.Add(CType(ListIDs(i), String))
+                                Next
 
                             Case QBTxnSearchCritriaType.ListIDWithChildren
-                                TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.ListIDWithChildren.SetValue("200000-1011023419")
+                                For i As Integer = 0 To ListIDs.Count - 1
+                                    TxnQuery.ORTransactionQuery.TransactionFilter.TransactionClassFilter.ORTransactionClassFilter.ListIDWithChildren.SetValue(CType(ListIDs(i), String))
+                                Next
 
                         End Select
                 End Select

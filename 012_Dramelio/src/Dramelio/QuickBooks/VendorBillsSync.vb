@@ -161,6 +161,7 @@ Namespace Dramelio.QuickBooks
 			Me.QBManger = SM
 			For Each DbBill As Inventory.Bill In Me
 				Dim QbBill As QBFC7Lib.IBillRet = Me.QBCheckExist(SM, DbBill)
+				Dim SyncedBefore As Integer = Me.m_SyncedItems
 				If QbBill Is Nothing Then
 					' code for insert
 					Me.AddQBBill(DbBill)
@@ -170,14 +171,18 @@ Namespace Dramelio.QuickBooks
 				End If
 
 				' The commit saves the sync mark written by AddQBBill. It runs only on an open
-				' connection, a failed commit is ignored, and the handler is closed after every
-				' bill.
+				' connection, a failed commit is logged and counted as failed, and the handler is
+				' closed after every bill.
 				Try
 					If APIBridge.GetDBHandler(DbBill) IsNot Nothing AndAlso APIBridge.GetDBHandler(DbBill).Connection.State = ConnectionState.Open Then
 						APIBridge.GetDBHandler(DbBill).Commit()
 					End If
 				Catch ex As Exception
-
+					Me.SyncLog &= ex.Message
+					If Me.m_SyncedItems > SyncedBefore Then
+						Me.m_SyncedItems -= 1
+						Me.m_FailedItems += 1
+					End If
 				Finally
 					If APIBridge.GetDBHandler(DbBill) IsNot Nothing Then APIBridge.GetDBHandler(DbBill).close()
 				End Try
@@ -297,7 +302,8 @@ Namespace Dramelio.QuickBooks
 					End If
 				End If
 			Catch ex As Exception
-				' Exceptions are logged here but do not increase FailedItems.
+				' Exceptions are logged here and increase FailedItems.
+				Me.m_FailedItems += 1
 				Me.SyncLog &= ex.Message
 			End Try
 

@@ -78,8 +78,8 @@ Namespace Dramelio.QuickBooks
 		''' <param name="QbObject">QB object with information</param>
 		''' <param name="SyncObject">Synchronized object to be merge from QBs</param>
 		Public Sub UpdateDB(ByVal QbObject As QBFC7Lib.IEmployeeRet, ByVal SyncObject As Inventory.Vendor)
-			' Empty QuickBooks fields keep the existing values. BirthDate and Gender are always
-			' overwritten.
+			' Empty QuickBooks fields keep the existing values. BirthDate and Gender are
+			' overwritten whenever present.
 			If QbObject Is Nothing Then
 				Return
 			End If
@@ -90,28 +90,28 @@ Namespace Dramelio.QuickBooks
 					SyncObject = New Inventory.Vendor
 				End If
 				SyncObject.Name = QbObject.Name.GetValue()
-				If Not QbObject.FirstName.GetValue() Is Nothing Then
+				If Not QbObject.FirstName Is Nothing Then
 					SyncObject.Info.FirstName = QbObject.FirstName.GetValue()
 				End If
-				If Not QbObject.MiddleName.GetValue() Is Nothing Then
+				If Not QbObject.MiddleName Is Nothing Then
 					SyncObject.Info.MiddleName = QbObject.MiddleName.GetValue()
 				End If
-				If Not QbObject.LastName.GetValue() Is Nothing Then
+				If Not QbObject.LastName Is Nothing Then
 					SyncObject.Info.LastName = QbObject.LastName.GetValue()
 				End If
-				If Not QbObject.Phone.GetValue() Is Nothing Then
+				If Not QbObject.Phone Is Nothing Then
 					SyncObject.Info.Phone = QbObject.Phone.GetValue()
 				End If
-				If Not QbObject.Fax.GetValue() Is Nothing Then
+				If Not QbObject.Fax Is Nothing Then
 					SyncObject.Info.Fax = QbObject.Fax.GetValue()
 				End If
-				SyncObject.Info.BirthDate = QbObject.BirthDate.GetValue()
-				SyncObject.Info.Gender = QbObject.Gender.GetValue()
-				If Not QbObject.Notes.GetValue() Is Nothing Then
+				If Not QbObject.BirthDate Is Nothing Then SyncObject.Info.BirthDate = QbObject.BirthDate.GetValue()
+				If Not QbObject.Gender Is Nothing Then SyncObject.Info.Gender = QbObject.Gender.GetValue()
+				If Not QbObject.Notes Is Nothing Then
 					SyncObject.Info.Notes = QbObject.Notes.GetValue()
 				End If
 				SyncObject.Status = IIf(CObj(QbObject).Active.GetValue, ObjectStatus.Active, ObjectStatus.Inactive)
-				If Not QbObject.Email.GetValue() Is Nothing Then
+				If Not QbObject.Email Is Nothing Then
 					SyncObject.Info.Email = QbObject.Email.GetValue()
 				End If
 				SyncObject.Save()
@@ -165,15 +165,18 @@ Namespace Dramelio.QuickBooks
 				Dim MessageSetResponse As QBFC7Lib.IMsgSetResponse = QBManger.DoRequests(MessageSetRequest)
 				If Not MessageSetResponse.ResponseList Is Nothing Then
 					If MessageSetResponse.ResponseList.Count > 0 AndAlso MessageSetResponse.ResponseList.GetAt(0).StatusCode = 0 Then
+						m_SyncedItems += 1
 						Return True
 					End If
 					If Not MessageSetResponse.ResponseList Is Nothing Then
 						' A rejected add is logged and reported as False.
+						m_FailedItems += 1
 						Me.SyncLog &= MessageSetResponse.ResponseList.GetAt(0).StatusMessage
 						Return False
 					End If
 				End If
 			Catch ex As Exception
+				m_FailedItems += 1
 				Me.SyncLog &= ex.Message & " " & ex.StackTrace
 			End Try
 
@@ -185,7 +188,9 @@ Namespace Dramelio.QuickBooks
 		''' <param name="QbObject">Object from Quickbooks to be added</param>
 		Public Sub AddDBObject(ByVal QbObject As QBFC7Lib.IEmployeeRetList)
 			If QbObject Is Nothing Then Return
-			UpdateDB(QbObject, Nothing)
+			For i As Integer = 0 To QbObject.Count - 1
+				UpdateDB(QbObject.GetAt(i), Nothing)
+			Next
 		End Sub
 
 		Public Sub SyncDBObject(ByVal SM As QBFC7Lib.QBSessionManager, ByVal Vend As Inventory.Vendor)

@@ -156,6 +156,7 @@ Public Class PaymentSync
 
             ' Without a target account, no request is sent and nothing is logged.
             If ToAccountName Is Nothing Or ToAccountName = "" Then
+                m_SyncedItems += 1
                 Return Nothing
             End If
             Dim MsgSet As QBFC7Lib.IMsgSetRequest = QbServices.getLatestMsgSetRequest(QBManger)
@@ -179,17 +180,19 @@ Public Class PaymentSync
                 ' Only one request is in the set, so GetAt(0) is its response. Status 0 is success
                 ' and needs no action.
                 If (Response.ResponseList.GetAt(0).StatusCode = 0) Then
-
+                    m_SyncedItems += 1
                 Else
 
                     ' A failed entry only adds to the log, so the payment already recorded stays
                     ' in place.
                     Me.SyncLog &= Response.ResponseList.GetAt(0).StatusMessage
+                    m_FailedItems += 1
                 End If
 
             End If
         Catch ex As Exception
             Me.SyncLog &= ex.Message & " " & ex.StackTrace
+            m_FailedItems += 1
 
 
         End Try
@@ -270,6 +273,7 @@ Public Class PaymentSync
                     ' Any other failure is logged and returns early, so no adjustment entry is
                     ' posted.
                     Me.SyncLog &= Response.ResponseList.GetAt(0).StatusMessage
+                    m_FailedItems += 1
                     Return Nothing
                 End If
 
@@ -290,13 +294,16 @@ Public Class PaymentSync
                 End If
             End Try
             ' The account name becomes a sub-account path under the adjustment cash account. If no
-            ' row was read, the result is that account's name followed by a colon.
-            ToAccountName = CType(Accountant.accAdjCash, IBaseAccount).Account.Name & ":" & ToAccountName
+            ' row was read, the name stays empty.
+            If Not ToAccountName Is Nothing AndAlso ToAccountName <> "" Then
+                ToAccountName = CType(Accountant.accAdjCash, IBaseAccount).Account.Name & ":" & ToAccountName
+            End If
             Dim UndepositedAccName As String = CType(Accountant.accUndepositedFundAcc, IBaseAccount).Account.Name
             ' Money moves out of undeposited funds into the adjustment sub-account.
             CreateEntry(UndepositedAccName, ToAccountName, PaymentAmount, Microsoft.VisualBasic.Today)
         Catch ex As Exception
             Me.SyncLog &= ex.Message & " " & ex.StackTrace
+            m_FailedItems += 1
 
         End Try
         Return Nothing
@@ -383,7 +390,10 @@ Public Class PaymentSync
     ''' </summary>
     Public Sub SyncQB(ByVal SM As QBFC7Lib.QBSessionManager)
         QBManger = SM
+        RaiseEvent SyncStart(Me, 1)
+        RaiseEvent SyncingItem(Me, 0, 1, "Syncing Payment")
         AddQBObject()
+        RaiseEvent SyncFinished(Me)
     End Sub
     Public Sub SyncSAP()
 

@@ -79,8 +79,9 @@ Partial Friend Class MyApplication
                 ' the check still fails and the user answers Yes. Answering No continues startup
                 ' with setup incomplete.
                 Do
-                    Dim m As New frmSetupWizard
-                    m.ShowDialog()
+                    Using m As New frmSetupWizard
+                        m.ShowDialog()
+                    End Using
                     ShowProg("Setting up your enviroment")
                 Loop While SetupChecker.IsAllGood = False AndAlso GAMsgBox.ShowMsgbox("You didnot setup everything for the System to work probably , do you want to try again ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes
             End If

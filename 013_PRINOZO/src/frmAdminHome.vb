@@ -59,6 +59,15 @@ Public Class frmAdminHome
         End If
     End Sub
 
+    ''' <summary>
+    ''' Closes the child window that holds ctl, which also disposes that window and ctl.
+    ''' </summary>
+    Private Sub CloseChildOf(ByVal ctl As Control)
+        If ctl Is Nothing Then Exit Sub
+        Dim frm As Form = ctl.FindForm()
+        If frm IsNot Nothing AndAlso frm IsNot Me Then frm.Close()
+    End Sub
+
 #End Region
 
 #Region "Reports Section"
@@ -127,8 +136,9 @@ Public Class frmAdminHome
                     ActivateTabByCtl(Me.Ums)
                 Case GlobalNavigator.NavSelType.MenuItemsEditor
                     ' Clearing the field makes the MenuItems getter build a new editor on every
-                    ' selection. The old editor's window is not reused, so ActivateTabByCtl hides
-                    ' it and opens a new child window.
+                    ' selection. The old editor's window is closed, and ActivateTabByCtl opens a
+                    ' new child window.
+                    CloseChildOf(m_MenuItemsEditor)
                     m_MenuItemsEditor = Nothing
                     If Not m_MenuItemsEditor Is Nothing Then
                         Me.MenuItems.RefreshReports()
@@ -206,6 +216,7 @@ Public Class frmAdminHome
                 Case GlobalNavigator.NavSelType.AccountingSplitDay
                     ' As with menu items, clearing the field gives a new BussnessDayHandler, and a
                     ' new child window, each time this item is selected.
+                    CloseChildOf(m_SplitDay)
                     m_SplitDay = Nothing
                     ActivateTabByCtl(Me.SplitDay)
 
@@ -219,7 +230,7 @@ Public Class frmAdminHome
                     ' On first use the panel is created here. Later selections call RefreshReport
                     ' on the existing instance. The MultReportCent getter below also replaces an
                     ' instance that has been disposed.
-                    If m_multReportCent Is Nothing Then
+                    If m_multReportCent Is Nothing OrElse m_multReportCent.IsDisposed Then
                         m_multReportCent = New MultiReportCenter
                         AddControl(m_multReportCent)
                     Else

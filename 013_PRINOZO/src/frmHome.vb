@@ -45,6 +45,9 @@ Public Class frmHome
     Private Sub frmHome_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         AutoCloseControl.TimerEnabled = True
     End Sub
+    Private Sub frmHome_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler basePOSPreferences.LogOffTimeOut, AddressOf LogOFfEvent
+    End Sub
     Private Sub frmHome_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         AutoCloseControl.TimerEnabled = False
     End Sub
@@ -65,9 +68,9 @@ Public Class frmHome
     Private Sub LoggOffBLK1_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoCloseControl.VisibleChanged
         ' Pins the bar to the bottom-right corner at a third of the form width. For a 944-pixel
         ' form that is Round(314.67) = 315 wide, with Left = 629.
+        AutoCloseControl.Height = 8
         AutoCloseControl.Top = Me.Height - AutoCloseControl.Height
         AutoCloseControl.Width = CInt(Math.Round(Me.Width / 3))
-        AutoCloseControl.Height = 8
         AutoCloseControl.Left = Me.Width - AutoCloseControl.Width
     End Sub
     Private Sub LogOFfEvent()

@@ -31,13 +31,13 @@ Public Class frmLogin
     End Sub
     Private Sub frmLogin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            lblTitle.Text = Dramelio.POS.UI.basePOSPreferences.CompanyInfo.FullName
             Lctl.kpLogin.Text = ""
             Lctl.Focus()
             Lctl.kpLogin.Focus()
             ' Filled here as well because the timer's first tick comes only after 60000 ms;
             ' otherwise the designer text shows for the first minute.
             lblNow.Text = "Version: " + My.Application.Info.Version.ToString + vbCrLf + Now.ToShortDateString + " " + Now.ToShortTimeString
+            lblTitle.Text = Dramelio.POS.UI.basePOSPreferences.CompanyInfo.FullName
         Catch ex As Exception
 
         End Try
@@ -45,6 +45,6 @@ Public Class frmLogin
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Lctl.Login("9")
+        Lctl.Login(Lctl.kpLogin.Text)
     End Sub
 End Class

@@ -59,8 +59,8 @@ Public Class TextBoxFadeRoundedRenderer
 
         Dim leftArcX As Integer = RoundSize
         Dim rightArcX As Integer = RoundSize
-        Dim height As Integer = e.ClipRectangle.Height
-        Dim width As Integer = e.ClipRectangle.Width
+        Dim height As Integer = currentControl.ClientSize.Height
+        Dim width As Integer = currentControl.ClientSize.Width
 
         ' This is the X of the right-hand arcs. With a width of 100 and RoundSize 5 it is 100 - (5
         ' + 5) = 90. With a height of 30, bottomArcY is 20. The four corner arcs sit at (5,5),
@@ -104,9 +104,9 @@ Public Class TextBoxFadeRoundedRenderer
 
             path.CloseAllFigures()
             Dim xr As Rectangle
-            xr = e.ClipRectangle
-            ' The brush bounds extend one pixel past the clip on every side, so the edge pixels of
-            ' the path still fall inside the gradient.
+            xr = currentControl.ClientRectangle
+            ' The brush bounds extend one pixel past the client area on every side, so the edge
+            ' pixels of the path still fall inside the gradient.
             Dim Rec As New Rectangle(xr.X - 1, xr.Y - 1, xr.Width + 2, xr.Height + 2)
             Dim Gbrush As New LinearGradientBrush(Rec, Color.White, Color.White, parms.GradiantType)
             Dim cb As New ColorBlend()
@@ -185,11 +185,11 @@ Public Class TextBoxFadeRoundedRenderer
         If anyTop() Then
             y = currentControl.Padding.Top + crGCtl.Parameters.BorderWidth
         ElseIf anyMiddle() Then
-            y = CType(e.ClipRectangle.Height / 2 - (crGCtl.Image.Height / 2), Single)
+            y = CType(currentControl.ClientRectangle.Height / 2 - (crGCtl.Image.Height / 2), Single)
             ' For middle alignment, the image is moved by the measured text size so it sits beside
             ' the text on the side TextImageRelation names.
-            If crGCtl.TextImageRelation = TextImageRelation.ImageAboveText Then y = y - e.Graphics.MeasureString(currentControl.Text, currentControl.Font, e.ClipRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Height
-            If crGCtl.TextImageRelation = TextImageRelation.TextAboveImage Then y = y + e.Graphics.MeasureString(currentControl.Text, currentControl.Font, e.ClipRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Height
+            If crGCtl.TextImageRelation = TextImageRelation.ImageAboveText Then y = y - e.Graphics.MeasureString(currentControl.Text, currentControl.Font, currentControl.ClientRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Height
+            If crGCtl.TextImageRelation = TextImageRelation.TextAboveImage Then y = y + e.Graphics.MeasureString(currentControl.Text, currentControl.Font, currentControl.ClientRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Height
         ElseIf anyBottom() Then
             y = CType(currentControl.Size.Height - (crGCtl.Image.Height + currentControl.Padding.Bottom) - crGCtl.Parameters.BorderWidth, Single)
         End If
@@ -198,18 +198,18 @@ Public Class TextBoxFadeRoundedRenderer
             X = currentControl.Padding.Left + crGCtl.Parameters.BorderWidth
         ElseIf anyCenter() Then
             X = CType(currentControl.Size.Width / 2 - (crGCtl.Image.Width / 2), Single)
-            If crGCtl.TextImageRelation = TextImageRelation.ImageBeforeText Then X = X - e.Graphics.MeasureString(currentControl.Text, currentControl.Font, e.ClipRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Width
-            If crGCtl.TextImageRelation = TextImageRelation.TextBeforeImage Then X = X + e.Graphics.MeasureString(currentControl.Text, currentControl.Font, e.ClipRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Width
+            If crGCtl.TextImageRelation = TextImageRelation.ImageBeforeText Then X = X - e.Graphics.MeasureString(currentControl.Text, currentControl.Font, currentControl.ClientRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Width
+            If crGCtl.TextImageRelation = TextImageRelation.TextBeforeImage Then X = X + e.Graphics.MeasureString(currentControl.Text, currentControl.Font, currentControl.ClientRectangle.Size, Painter.StringFormatForAlignment(crGCtl.TextAlign)).Width
         ElseIf anyRight() Then
             X = CType(currentControl.Size.Width - (crGCtl.Image.Width + currentControl.Padding.Right) - crGCtl.Parameters.BorderWidth, Single)
         End If
 
-        ' Clamped inside the clip. For example, with a clip width of 100 and a 16-pixel image, X
-        ' is at most 84.
+        ' Clamped inside the client area. For example, with a client width of 100 and a 16-pixel
+        ' image, X is at most 84.
         If X < 0 Then X = 0
-        If X > e.ClipRectangle.Width - crGCtl.Image.Width Then X = e.ClipRectangle.Width - crGCtl.Image.Width
+        If X > currentControl.ClientRectangle.Width - crGCtl.Image.Width Then X = currentControl.ClientRectangle.Width - crGCtl.Image.Width
         If y < 0 Then y = 0
-        If y > e.ClipRectangle.Height - crGCtl.Image.Height Then y = e.ClipRectangle.Height - crGCtl.Image.Height
+        If y > currentControl.ClientRectangle.Height - crGCtl.Image.Height Then y = currentControl.ClientRectangle.Height - crGCtl.Image.Height
 
         If Painter.IsClrExist(crGCtl.Parameters.ImageBackColor) Then
             ' The plate starts one pixel up and left of the image and is 4 pixels larger than it.
@@ -217,8 +217,8 @@ Public Class TextBoxFadeRoundedRenderer
             Using imBr As New SolidBrush(crGCtl.Parameters.ImageBackColor), imPn As New Pen(crGCtl.Parameters.CrTheme.BorderColor)
                 e.Graphics.FillRectangle(imBr, bg)
 
-                e.Graphics.DrawLine(imPn, bg.Left, bg.Height, bg.Width, bg.Height)
-                e.Graphics.DrawLine(imPn, bg.Width, bg.Top, bg.Width, bg.Height)
+                e.Graphics.DrawLine(imPn, bg.Left, bg.Bottom, bg.Right, bg.Bottom)
+                e.Graphics.DrawLine(imPn, bg.Right, bg.Top, bg.Right, bg.Bottom)
             End Using
         End If
         Dim iaEnabled As New ImageAttributes()
@@ -331,7 +331,7 @@ Public Class TextBoxFadeRoundedRenderer
             Dim adx As Single = 0
             Dim ady As Single = rec.Height - crGCtl.Parameters.BorderWidth * 2
             If crGCtl.Parameters.CrTheme.DrawTopBorder Then by += crGCtl.Parameters.BorderWidth
-            If crGCtl.Parameters.CrTheme.DrawTopBorder Then adx += crGCtl.Parameters.BorderWidth
+            If crGCtl.Parameters.CrTheme.DrawLeftBorder Then adx += crGCtl.Parameters.BorderWidth
             rec = New Rectangle(rec.X + bx + adjustment + adx, by, (rec.Width - crGCtl.Parameters.BorderWidth - Me.BufferY), ady)
 
             ' This insets the text by RoundSize on every side so it stays inside the rounded

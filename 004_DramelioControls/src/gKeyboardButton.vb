@@ -182,12 +182,12 @@ Public Class gKeyboardButton
                 curText = Me.Tag.ToString.Trim.ToLower
                 OriginalCase = Me.Tag.ToString
             End If
-            ' Enter and cancel words match only as written. Only the function-word list is also
+            ' Cancel words match only as written. The function-word and enter-word lists are also
             ' tried on the trimmed lowercase form.
             If FunctionKeyWords.Contains(OriginalCase) Then Return True
             If EnterKeywords.Contains(OriginalCase) Then Return True
             If CancelKeywords.Contains(OriginalCase) Then Return True
-            If FunctionKeyWords.Contains(curText) Then Return True
+            If FunctionKeyWords.Contains(curText) OrElse EnterKeywords.Contains(curText) Then Return True
             Return False
         End Get
     End Property

@@ -1197,7 +1197,7 @@ Public Class ListViewPrintAdapter
                 ' prefix is the right-to-left label instead of "Page ".
                 If m_PrintPageNumber Then
                     Me.DrawCellString((IIf(DataGrid.RightToLeftLayout = True, "   ÕÝÍÉ   ", "Page ")).ToString + ((((_CurrentPageDown - 1) _
-                                       * PagesAcross) + _CurrentPageAcross).ToString + " / " + PagesCount.ToString), _
+                                       * PagesAcross) + _CurrentPageAcross).ToString + " / " + (PagesCount * PagesAcross).ToString), _
                                   CellTextHorizontalAlignment.RightAlign, _
                                   CellTextVerticalAlignment.MiddleAlign, _
                                   Me._FooterRectangle, _
@@ -1287,7 +1287,7 @@ Public Class ListViewPrintAdapter
 
                         ' Each printed cell adds its value into the matching totals cell, except
                         ' in the label column.
-                        If ShowTotals AndAlso RowNumber < DataGrid.Items.Count - 1 _
+                        If ShowTotals AndAlso RowNumber < DataGrid.Items.Count _
                             And ColIndex <> ShowTotalsID Then
                             DrTot.SubItems(ColIndex).Text = Microsoft.VisualBasic.Val(DrTot.SubItems(ColIndex).Text) + Microsoft.VisualBasic.Val(currentRow(ColIndex))
                         End If

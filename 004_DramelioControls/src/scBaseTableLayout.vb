@@ -264,6 +264,7 @@ Public Class scBaseTableLayout
                 If UseFixedColumnWidth Then
                     ' For example, FixedColumnWidth 100 with 8 columns gives 100 + 48 = 148.
                     distance = FixedColumnWidth + (ColumnCount * 6)
+                    distance = CInt(Math.Ceiling(CDec(ExactParentSize.Width / VisiblieColumnCount)))
 
                 Else
                     distance = Me.Controls(0).Width
@@ -1120,7 +1121,7 @@ Public Class scBaseTableLayout
                         Width = ud
                     End If
                 Else
-                    Dim nwWi As Integer = CInt(crclnWid * ColumnCount)
+                    Dim nwWi As Integer = CInt(ExactParentSize.Width / VisiblieColumnCount * ColumnCount)
                     If Width <> nwWi Then
                         Width = nwWi
                     End If

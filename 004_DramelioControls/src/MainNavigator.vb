@@ -44,7 +44,6 @@ Public Class MainNavigator
     Private Sub MainNavigator_ControlAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded
         If TypeOf (e.Control) Is SubNavigator Then
             CType(e.Control, SubNavigator).Parent = Me
-            AddHandler CType(e.Control, SubNavigator).State, AddressOf ChildCollapse
         End If
     End Sub
     ''# Call back function for collapsing all child Subnavigators

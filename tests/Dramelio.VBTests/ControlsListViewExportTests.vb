@@ -30,4 +30,20 @@ Public Class ControlsListViewExportTests
                 End Try
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SaveTableWritesBackTheCellsItRead()
+        OnUiThread(Sub()
+                Dim dt As New DataTable
+                dt.Columns.Add("Code", GetType(Integer)).Unique = True
+                dt.Columns.Add("Item", GetType(String))
+                dt.Columns.Add("Active", GetType(Boolean))
+                dt.Rows.Add(7, "Tea", True)
+                Dim lv As New WeltevelListView
+                lv.ReadDataTable(dt, WeltevelListView.DataReadingMode.ClearThenAdd)
+                lv.SaveTable()
+                Assert.Equal("Tea", dt.Rows(0)("Item"))
+                Assert.True(CBool(dt.Rows(0)("Active")))
+            End Sub)
+    End Sub
 End Class

@@ -103,12 +103,12 @@ namespace Dramelio.Financial
 
         /// <summary>
         /// One line per setting, then the extra items, then "Net Total". Tax and subtotal settings
-        /// print zero and add nothing; with no settings the net starts from the case subtotal.
+        /// print zero and add nothing; the net starts from the case subtotal.
         /// </summary>
         public virtual List<ItemObject> GetTotals(IJobCase job, FinancialSettingCollection AddItems)
         {
             List<ItemObject> arr = new List<ItemObject>();
-            decimal net = 0;
+            decimal net = job.SubTotal;
             foreach (FinancialSettingItem item in this)
             {
                 decimal res = item.GetAmount(job);

@@ -887,10 +887,11 @@ Public Class POSRptDataGrid
                                 newWidth = Math.Ceiling(colWidthfont / oneLetter)
                                 tLen += newWidth
                                 ' Once the running character total passes the station line width,
-                                ' the column's measured width becomes only the overflow times one
-                                ' space. With LineWidth 32 and tLen 40, that is 8 spaces wide.
-                                If tLen > printingStation.LineWidth Then
-                                    colWidthfont = CDec(tLen - printingStation.LineWidth) * oneLetter
+                                ' the column's measured width becomes the space left on the line.
+                                ' With LineWidth 32, tLen 40 and this column 12, that is 4 spaces
+                                ' wide. A station with no line width (0) has no width to overflow.
+                                If printingStation.LineWidth > 0 AndAlso tLen > printingStation.LineWidth Then
+                                    colWidthfont = CDec(Math.Max(0, printingStation.LineWidth - (tLen - newWidth))) * oneLetter
                                 End If
                             Else
 
@@ -924,11 +925,17 @@ Public Class POSRptDataGrid
 
             Else
                 ' Cached path: widths and alignments are kept, the character count is reset to 0,
-                ' and entry i takes its header from grid column i. That lines up only while no
-                ' column before it is hidden. Each read of this property rebuilds these entries.
+                ' and entry i takes its header from the i-th visible grid column. Each read of this
+                ' property rebuilds these entries.
+                Dim visibleIdx As New List(Of Integer)
+                For k As Integer = 0 To Columns.Count - 1
+                    If Columns(k).Visible Then visibleIdx.Add(k)
+                Next
                 For i As Integer = 0 To m_PrintingColumns.Count - 1
                     Dim c As GADataGridPrinterColumn = m_PrintingColumns(i)
-                    m_PrintingColumns(i) = New GADataGridPrinterColumn(c.width, 0, Columns(i).HeaderText, c.align)
+                    Dim hdr As String = c.Header
+                    If i < visibleIdx.Count Then hdr = Columns(visibleIdx(i)).HeaderText
+                    m_PrintingColumns(i) = New GADataGridPrinterColumn(c.width, 0, hdr, c.align)
                 Next
             End If
             Return m_PrintingColumns

@@ -644,8 +644,10 @@ Partial Public Class POSDataGrid
         If Columns.Item(e.ColumnIndex) Is DeleteItemColumn Then e.Value = GetRemoveColumnImg()
         If Columns.Item(e.ColumnIndex).Name = "AutoTotalCln" Then
             e.Value = GetTotalValue(e.ColumnIndex, e.RowIndex)
-            Columns.Item(e.ColumnIndex).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
-            Me.InvalidateColumn(e.ColumnIndex)
+            If Columns.Item(e.ColumnIndex).AutoSizeMode <> DataGridViewAutoSizeColumnMode.AllCells Then
+                Columns.Item(e.ColumnIndex).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
+                Me.InvalidateColumn(e.ColumnIndex)
+            End If
         End If
     End Sub
 

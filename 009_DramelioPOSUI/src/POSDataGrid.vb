@@ -982,7 +982,9 @@ Partial Public Class POSDataGrid
         ' Arial 8 is used if constructing the station font throws.
         Dim strFnt As New Font("arial", 8)
         Try
-            strFnt = New Font(PrintingStat.FontName, PrintingStat.FontSize)
+            Dim stationFont As New Font(PrintingStat.FontName, PrintingStat.FontSize)
+            strFnt.Dispose()
+            strFnt = stationFont
         Catch ex As Exception
 
         End Try
@@ -1048,6 +1050,7 @@ Partial Public Class POSDataGrid
         ' A line of "*" closes the block.
         StrReturn &= PrinterFunctions.FillString2("*", StrWidth, 30, strFnt)
         StrReturn &= vbCrLf
+        strFnt.Dispose()
         Return StrReturn
     End Function
 

@@ -183,6 +183,22 @@ Public Class AdminReportTests
     End Sub
 
     <Fact>
+    Public Sub AGridsReceiptTextPrintsTheVisibleColumnsValuesPastAHiddenOne()
+        OnUiThread(Sub()
+                Dim rows As New DataTable
+                rows.Columns.Add("ID") : rows.Columns.Add("Name") : rows.Columns.Add("Total", GetType(Decimal))
+                rows.Rows.Add("7", "Sales", 35.25D)
+                Dim grid As New Dramelio.POS.UI.POSDataGrid With {.AutoGenerateColumns = True, .DataSource = rows, .Printable = True}
+                Using f As Form = ShowOnForm(grid)
+                    ' As admin panels hide their id column.
+                    grid.Columns(0).Visible = False
+                    Dim text As String = grid.GetPrinterString(New Station With {.LineWidth = 0})
+                    Assert.Contains(text.Split({vbCrLf, vbLf}, StringSplitOptions.None), Function(l) l.Contains("Sales") AndAlso l.Contains("35.25"))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReviewReportsListsTheClosedDaysWhenItOpens()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

@@ -102,6 +102,33 @@ Public Class AdminEmployeeTests
                 Assert.False(saved.IsAuthorized(ActionType.delete, "CaseItem"))
             End Sub)
     End Sub
+    <Fact>
+    Public Sub ARoleLoadedAfterAnotherShowsNoneOfTheOtherRolesTicks()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim blk As New EmployeeRole
+                Using f As Form = ShowOnForm(blk)
+                    blk.Role = New Role()
+                    AdminAccountingTests.Part(Of CheckBox)(blk, "OPCloseDays").Checked = True
+                    blk.Role = New Role()
+                    Assert.False(AdminAccountingTests.Part(Of CheckBox)(blk, "OPCloseDays").Checked)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeWithoutTheCardRightFindsVoidAndSettleOffInTheCardLog()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim code As String = CStr(New Random().Next(10000, 99999))
+                Call New Employee With {.Name = "cv" & code, .Code = code}.Save()
+                Employee.AuthnicateUser(code)
+                Using f As Form = ShowOnForm(New CCtxnLog)
+                    Assert.False(AdminAccountingTests.Part(Of Control)(f, "btnVoid").Enabled)
+                    Assert.False(AdminAccountingTests.Part(Of Control)(f, "btnSettle").Enabled)
+                End Using
+            End Sub)
+    End Sub
     ''' <summary>
     ''' The item IDs a picker lists, once loaded.
     ''' </summary>

@@ -50,6 +50,7 @@ Public Class CaseExpenseTypeBLK
             Me.ParentForm.Dispose()
         Catch ex As Exception
             Forms.GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
     End Sub
     Private Sub SaveME()

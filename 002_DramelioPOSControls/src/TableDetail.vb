@@ -130,6 +130,7 @@ Public Class TableDetail
             Me.ParentForm.Dispose()
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
 
     End Sub

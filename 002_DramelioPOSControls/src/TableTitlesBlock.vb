@@ -40,6 +40,7 @@ Public Class TableTitlesBlock
             Next
         Catch ex As System.Exception
             UI.Forms.GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
     End Sub
 

@@ -86,6 +86,7 @@ Public Class AgencyBLK
             Me.ParentForm.Dispose()
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
     End Sub
     Private Sub AgencyBLK_SaveNew(ByVal sender As Object, ByRef Cancel As Boolean) Handles MyBase.SaveNew

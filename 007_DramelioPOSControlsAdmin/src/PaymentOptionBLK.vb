@@ -64,6 +64,7 @@ Public Class PaymentOptionBLK
             Me.ParentForm.Dispose()
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
 
     End Sub

@@ -72,8 +72,8 @@ Public Class PayrollBlk
       ParentForm.Dispose()
     Catch ex As Exception
       GAMsgBox.ShowMsgbox(ex)
-      ' After a failed save the form stays open and reports Cancel.
-      ParentForm.DialogResult = DialogResult.Cancel
+      ' After a failed save the form stays open.
+      Cancel = True
     End Try
   End Sub
 

@@ -97,6 +97,7 @@ Public Class PayrollItemBlk : Inherits Dramelio.POS.UI.Forms.POSBaseControl
             Me.ParentForm.Dispose()
         Catch ex As Exception
             UI.Forms.GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
     End Sub
     Private Sub PayrollItemBlk_SaveNew(ByVal sender As Object, ByRef Cancel As Boolean) Handles MyBase.SaveNew

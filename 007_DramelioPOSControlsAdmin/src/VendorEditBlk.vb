@@ -105,6 +105,7 @@ Public Class VendorEditBlk
             End If
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
+            Cancel = True
         End Try
 
     End Sub

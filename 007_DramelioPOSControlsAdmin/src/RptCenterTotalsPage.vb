@@ -19,6 +19,7 @@ Public Class RptCenterTotalsPage
 
     Private Sub gvExpenses_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvExpenses.CellClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             Dim theItem As Dramelio.Templates.ItemObject = DirectCast(gvExpenses.Rows(e.RowIndex).DataBoundItem,  _
             Dramelio.Templates.ItemObject)
             ReportTip.ToolTipTitle = theItem.theName
@@ -42,6 +43,7 @@ Public Class RptCenterTotalsPage
 
     Private Sub gvExpenses_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvExpenses.CellDoubleClick
         Try
+            If e.RowIndex < 0 Then Exit Sub
             Dim theItem As Dramelio.Templates.ItemObject = DirectCast(gvExpenses.Rows(e.RowIndex).DataBoundItem,  _
             Dramelio.Templates.ItemObject)
             ' Val turns non-numeric text into 0, so such rows open the check editor for theType.

@@ -239,4 +239,27 @@ Public Class AdminReportTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AViewSavedAfterOneOfItsBlocksIsClosedKeepsOnlyTheOtherReport()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim v As New Dramelio.Reports.ReportView With {.Name = Unique("view")}
+                For Each r In Dramelio.Reports.ReportCollection.GetGridReports().Take(2)
+                    v.Reports.Add(r)
+                Next
+                v.Save()
+                Dim mrc As New Dramelio.POS.Controls.Admin.UI.MultiReportCenter
+                Using f As Form = ShowOnForm(mrc)
+                    Dim bar = FindAll(Of ToolStrip)(mrc).Single
+                    Dim views = DirectCast(bar.Items("btnSavedList"), ToolStripDropDownButton)
+                    views.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = v.Name).PerformClick()
+                    Dim blocks = FindAll(Of Dramelio.POS.Controls.Admin.UI.MultiGridDashBlock)(mrc)
+                    Assert.Equal(2, blocks.Count)
+                    Raise(blocks(1).btnClose, "OnClick", EventArgs.Empty)
+                    bar.Items("btnSaveView").PerformClick()
+                End Using
+                Assert.Single(New Dramelio.Reports.ReportView(v.ReportViewID).Reports)
+            End Sub)
+    End Sub
 End Class

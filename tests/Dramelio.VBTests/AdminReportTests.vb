@@ -262,4 +262,23 @@ Public Class AdminReportTests
                 Assert.Single(New Dramelio.Reports.ReportView(v.ReportViewID).Reports)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheReportPickedLastTimeCanBePickedAgain()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim sel As New Dramelio.POS.Controls.Admin.UI.ReportSelectorBlock With {.IsChart = False}
+                Using f As Form = ShowOnForm(sel)
+                    Dim tree = AdminAccountingTests.Part(Of TreeView)(sel, "LV")
+                    Dim node = tree.Nodes(0).Nodes(0)
+                    ' Shown again for the next block, the selector takes the same report once more.
+                    For i = 1 To 2
+                        f.Show()
+                        tree.SelectedNode = node
+                        Assert.False(f.Visible)
+                        Assert.Same(node.Tag, sel.Report)
+                    Next
+                End Using
+            End Sub)
+    End Sub
 End Class

@@ -218,11 +218,11 @@ Public Class SelectorV3
     End Sub
 
     Private Sub RemoveAdminControl()
-        For Each ctl As Control In Me.Panel1.Controls
+        For Each ctl As Control In Me.Panel1.iControls
             ' The Add New button is found by its -1 tag, and only the first such control is
             ' removed.
-            If ctl.Tag = -1 Then
-                Me.Controls.Remove(ctl)
+            If ctl.Tag = -1 AndAlso ctl IsNot m_AllButton Then
+                Me.Panel1.iControls.Remove(ctl)
                 Exit For
             End If
         Next

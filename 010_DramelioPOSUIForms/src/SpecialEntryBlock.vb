@@ -88,16 +88,9 @@ Public Class SpecialEntryBlock
                     txtQty.Visible = False
                     lblQty.Visible = False
 
-                    ' Selects the drawer account when the list holds it. Only items whose runtime
-                    ' type is exactly Account are compared.
-                    For i = 0 To cboayType.Items.Count - 1
-                        If (cboayType.Items(i).GetType Is GetType(DrameLio.Financial.Accounts.Account)) Then
-                            If (CType(cboayType.Items(i), DrameLio.Financial.Accounts.Account)).AccountID = DrameLio.Common.thisMachineSettings.DrawerAccountID Then
-                                cboayType.SelectedIndex = i
-                                Exit For
-                            End If
-                        End If
-                    Next
+                    ' Selects the drawer account when the list holds it; Load selects it again once
+                    ' the list is filled.
+                    SelectDrawerAccount()
 
                     btnSave.Visible = True
                     btnCancel.Visible = True
@@ -117,6 +110,19 @@ Public Class SpecialEntryBlock
         End Set
     End Property
 #End Region
+    ''' <summary>
+    ''' Only items whose runtime type is exactly Account are compared.
+    ''' </summary>
+    Private Sub SelectDrawerAccount()
+        For i = 0 To cboayType.Items.Count - 1
+            If (cboayType.Items(i).GetType Is GetType(DrameLio.Financial.Accounts.Account)) Then
+                If (CType(cboayType.Items(i), DrameLio.Financial.Accounts.Account)).AccountID = DrameLio.Common.thisMachineSettings.DrawerAccountID Then
+                    cboayType.SelectedIndex = i
+                    Exit For
+                End If
+            End If
+        Next
+    End Sub
     Private Sub initAccountsList(Optional ByVal prevAccountID As Integer = 0)
         Dim accounts As AccountCollection = DrameLio.Financial.Accounts.AccountCollection.GetExpensesPayAccounts()
         Dim accountList(accounts.Count - 1) As Account
@@ -241,7 +247,7 @@ Public Class SpecialEntryBlock
                 Case SpecialEntryMode.EmployeeExpense
                     ' Convert.ToDecimal throws on empty or non-numeric text, and the Catch below
                     ' reports it. empAddPmt must hold an Employee here.
-                    CType(empAddPmt, DrameLio.Model.Employees.Employee).MakePayment(PayFromAccountId, Convert.ToDecimal(txtPrice.Text), itemDesc, Me.CheckNum)
+                    CType(empAddPmt, DrameLio.Model.Employees.Employee).MakePayment(PayFromAccountId, Convert.ToDecimal(txtPrice.Text), itemDesc, txtCheckNum.Text)
                 Case SpecialEntryMode.GeneralExpense, SpecialEntryMode.Expense
                     ' Edit rewrites only the first credit line and the first debit line. It
                     ' expects at least one of each.
@@ -260,7 +266,7 @@ Public Class SpecialEntryBlock
                         Dim je As New JournalEntry(Today)
                         je.AddCreditTxn(PayFromAccountId, Me.Amount, Dramelio.GADocumentType.JournalEntry)
                         je.AddDebitTxn(Me.PayToAccount, Me.Amount, Dramelio.GADocumentType.JournalEntry)
-                        je.Memo = itemDesc & " Check #:" & Me.CheckNum & " " & txtComment.Text
+                        je.Memo = itemDesc & " Check #:" & txtCheckNum.Text & " " & txtComment.Text
                         je.Save()
                     End If
 
@@ -425,8 +431,10 @@ Public Class SpecialEntryBlock
     End Sub
 
     Private Sub SpecialEntryBlock_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        ' Reselects the account already held in AccountID, or the first one when none matches.
+        ' Reselects the account already held in AccountID, or the first one when none matches;
+        ' the expense modes, set before the list was filled, take the drawer account.
         initAccountsList(AccountID)
+        If isAssigned AndAlso (Mode = SpecialEntryMode.GeneralExpense OrElse Mode = SpecialEntryMode.EmployeeExpense) Then SelectDrawerAccount()
         txtComment.Focus()
     End Sub
 

@@ -32,13 +32,13 @@ Public Class frmLogin2
         ' The timer runs every 60000 ms, so this refresh on activation keeps the clock from
         ' being up to a minute stale. Keep it matching tmr_Tick.
         Me.lblNow.Text = "Version: " & My.Application.Info.Version.ToString & vbNewLine & Now.ToShortDateString & " " & Now.ToShortTimeString
-        ' Any failure here is ignored, and a failed company name read also skips clearing and
-        ' focusing the keypad.
+        ' Any failure here is ignored; the company name is read last, so a failed read leaves the
+        ' keypad cleared and focused.
         Try
-            Me.lblTitle.Text = Dramelio.POS.UI.basePOSPreferences.CompanyInfo.FullName
             kpLogin.Text = ""
             Lctl.Focus()
             kpLogin.Focus()
+            Me.lblTitle.Text = Dramelio.POS.UI.basePOSPreferences.CompanyInfo.FullName
         Catch ex As Exception
 
         End Try

@@ -30,6 +30,11 @@ Public Class InboxButton
         RefreshCount()
     End Sub
 
+    Private Sub InboxButton_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        RemoveHandler ResetRequested, AddressOf RefreshCount
+        RemoveHandler Services.UserLoggedIn, AddressOf EmployeeChanged
+    End Sub
+
     Public Sub RefreshCount()
         Try
             If Not Services.IsEmployeeLoggedIn(False) Then

@@ -912,6 +912,9 @@ Imports Dramelio.POS.UI.Forms
     End If
 
   End Sub
+  Private Sub TableLayout_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    RemoveHandler CacheStorage.CacheItemReset, AddressOf CacheReset
+  End Sub
 #Region "Timer Process"
   Private Sub TableLayout_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 

@@ -28,6 +28,9 @@ Public Class PosUiDialogTests
         OnUiThread(Sub()
                 OnceShown(Sub() Press(GAMsgBox.this, "No"))
                 Assert.Equal(MsgBoxResult.No, GAMsgBox.ShowMsgbox("Save the check?", MsgBoxStyle.YesNo))
+                ' The box after a Yes/No one names its second button Cancel again.
+                OnceShown(Sub() Press(GAMsgBox.this, "Cancel"))
+                Assert.Equal(MsgBoxResult.Cancel, GAMsgBox.ShowMsgbox("Void the check?", MsgBoxStyle.OkCancel))
                 OnceShown(Sub() Press(GAMsgBox.this, "Retry"))
                 Assert.Equal(MsgBoxResult.Retry, GAMsgBox.ShowMsgbox("No connection", MsgBoxStyle.RetryCancel))
             End Sub)

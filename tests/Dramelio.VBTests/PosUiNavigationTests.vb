@@ -32,6 +32,28 @@ Public Class PosUiNavigationTests
                 End Try
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AScreenThatStopsTheLogOffClockStartsItAgainWhenAnotherScreenTakesItsPlace()
+        OnUiThread(Sub()
+                Dim main As New frmBaseMDI With {.IsMdiContainer = True}
+                Dim payOut As New frmBase With {.SuspendLoggOff = True}, home As New frmBase
+                Dim clock As New List(Of Boolean)
+                Dim changed As Dramelio.POS.UI.CommonPOSTools.LoggOfTimerChangedEventHandler = Sub(s, enabled) clock.Add(enabled)
+                POSForms.m_GlobalMDIParent = main
+                main.Show()
+                AddHandler Dramelio.POS.UI.CommonPOSTools.LoggOfTimerChanged, changed
+                Try
+                    POSForms.ShowForm(payOut)
+                    POSForms.ShowForm(home)
+                    Assert.Equal({False, True}, clock)
+                Finally
+                    RemoveHandler Dramelio.POS.UI.CommonPOSTools.LoggOfTimerChanged, changed
+                    main.Dispose()
+                    POSForms.m_GlobalMDIParent = Nothing
+                End Try
+            End Sub)
+    End Sub
 End Class
 
 ''' <summary>

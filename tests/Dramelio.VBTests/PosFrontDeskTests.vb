@@ -157,6 +157,7 @@ Public Class PosFrontDeskTests
                               Dim from = Named(Of ComboBox)(entry, "cboayType")
                               from.SelectedIndex = from.Items.Cast(Of Dramelio.Financial.Accounts.Account).ToList().FindIndex(Function(a) a.AccountID = drawer)
                               Named(Of Control)(entry, "txtPrice").Text = amount
+                              Named(Of Control)(entry, "txtCheckNum").Text = "9" & amount
                               ' Enter on the form's keyboard saves.
                               Release(KeyOf(Of gKeyboardButton)(Named(Of Control)(entry, "KB"), "Enter"))
                           End Sub
@@ -173,6 +174,8 @@ Public Class PosFrontDeskTests
                     pay(payee.Amount)
                 Next
                 Assert.Equal(19.5D, paid(drawer))
+                ' The employee's check has the number typed for it, not the vendor's before it.
+                Assert.Equal("94", Dramelio.Data.Tools.DbTools.ExecuteScaller("Select CheckNum from Checks where FromAccount=@p0 and Type=@p1", {New System.Data.SqlClient.SqlParameter("p0", drawer), New System.Data.SqlClient.SqlParameter("p1", CInt(Dramelio.CheckType.EmployeeCheck))}, Dramelio.Data.DataCon.ConnectionString))
                 Assert.Empty(Messages)
                 ' The shared entry form is closed, so later tests' screens don't find it in the main window.
                 BasePOSTools.m_SpecialEntry.FindForm().Dispose()

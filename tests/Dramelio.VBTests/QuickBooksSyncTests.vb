@@ -186,6 +186,36 @@ Public Class QuickBooksSyncTests
         Assert.Equal({0}, ItemsNamed(burger.Name))
     End Sub
 
+    <Fact>
+    Public Sub ResendingABillKeepsTheOtherBillOfItsCaseInQuickBooks()
+        ' A case billed twice: its bills' codes are N and N-A, so the search for N also finds N-A.
+        Dim first = NewBill(NewClient(ClientType.WalkIn))
+        Dim order = first.ParentCase
+        order.Items.Add(order.Items(0).LineItemID, 0, 1, False, 0)
+        order.Save()
+        Dim second = order.BillCase()
+        SyncAll()
+        Dim sent = CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & second.ID))
+        ' Both bills are sent again, as the sync marks a bill it resends.
+        DbTools.ExecuteNonQuery("Update Bills Set Exported=0 Where CaseID=" & order.ID, DataCon.ConnectionString)
+        SyncAll()
+        Assert.True(Exported(second))
+        Assert.Equal(sent, CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & second.ID)))
+    End Sub
+
+    <Fact>
+    Public Sub TheTillsPaymentOptionsGoToQuickBooks()
+        Dim sm As QBFC7Lib.QBSessionManager = Nothing
+        QbServices.OpenQBSession(sm)
+        Dim sync As New PaymentMethodSync
+        sync.SyncQB(sm)
+        ' QuickBooks' payment methods, read late-bound as QbItemCount reads its items.
+        Dim methods As Object = GetType(PaymentMethodSync).GetMethod("GetQbObjects").Invoke(sync, {sm})
+        sm.EndSession()
+        Assert.NotNull(methods)
+        Assert.Contains("Cash", Enumerable.Range(0, methods.Count).Select(Function(i) CStr(methods.GetAt(i).Name.GetValue())))
+    End Sub
+
     Private Shared Function SourceDir(<Runtime.CompilerServices.CallerFilePath> Optional ByVal file As String = "") As String
         Return IO.Path.GetDirectoryName(file)
     End Function

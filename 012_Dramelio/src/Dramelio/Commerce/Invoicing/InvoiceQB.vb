@@ -919,11 +919,6 @@ Public Class InvoiceQB
     Private Function QBCreateNewInvoice(ByVal requestMsgSet As IMsgSetRequest, ByVal Sm As QBSessionManager, ByVal Inv As Dramelio.Invoices.Invoice) As Boolean
 
         Try
-            Try
-                Sm.ClearErrorRecovery()
-            Catch ex As Exception
-            End Try
-
             requestMsgSet.ClearRequests()
 
             If Sm.IsErrorRecoveryInfo() Then
@@ -979,6 +974,10 @@ Public Class InvoiceQB
 
                 End If
             End If
+            Try
+                Sm.ClearErrorRecovery()
+            Catch ex As Exception
+            End Try
             '<QBFC Note> addAppend a new invoice
             Dim invAdd As IInvoiceAdd = requestMsgSet.AppendInvoiceAddRq
 

@@ -242,7 +242,7 @@ Namespace Dramelio.QuickBooks
                         CrCheck.MarkSync(APIBridge.GetDBHandler(CrCheck), True)
 
                     Else
-                        SyncLog = CrCheck.CheckID & MsgSetResponse.ResponseList.GetAt(0).StatusMessage
+                        SyncLog = SyncLog & CrCheck.CheckID & MsgSetResponse.ResponseList.GetAt(0).StatusMessage
                         m_FailedItems += 1
                     End If
 

@@ -110,7 +110,7 @@ Namespace Dramelio.QuickBooks
 				If Not QbObject.Notes Is Nothing Then
 					SyncObject.Info.Notes = QbObject.Notes.GetValue()
 				End If
-				SyncObject.Status = IIf(CObj(QbObject).Active.GetValue, ObjectStatus.Active, ObjectStatus.Inactive)
+				SyncObject.Status = IIf(QbObject.IsActive.GetValue, ObjectStatus.Active, ObjectStatus.Inactive)
 				If Not QbObject.Email Is Nothing Then
 					SyncObject.Info.Email = QbObject.Email.GetValue()
 				End If

@@ -62,9 +62,9 @@ Namespace Dramelio.QuickBooks
             Return Nothing
         End Function
         ''' <summary>
-        ''' Copies a QuickBooks employee into a database employee and saves it. Null string fields
-        ''' leave the existing database values in place. BirthDate, Gender and IsActive are always
-        ''' overwritten. Exceptions are appended to SyncLog, and the result is always Nothing.
+        ''' Copies a QuickBooks employee into a database employee and saves it. Absent fields
+        ''' leave the existing database values in place; IsActive is always overwritten.
+        ''' Exceptions are appended to SyncLog, and the result is always Nothing.
         ''' </summary>
         Public Function UpdateDB(ByVal QbObject As IEmployeeRet, ByVal Emp As Employee) As Object
             If QbObject Is Nothing Then Return Nothing
@@ -72,22 +72,22 @@ Namespace Dramelio.QuickBooks
                 ' Without a target employee, a new one is created and saved as a new record.
                 If Emp Is Nothing Then Emp = New Employee
                 Emp.Name = QbObject.Name.GetValue
-                If Not QbObject.FirstName.GetValue Is Nothing Then _
+                If Not QbObject.FirstName Is Nothing Then _
     Emp.Info.FirstName = QbObject.FirstName.GetValue
-                If Not QbObject.MiddleName.GetValue Is Nothing Then _
+                If Not QbObject.MiddleName Is Nothing Then _
         Emp.Info.MiddleName = QbObject.MiddleName.GetValue
-                If Not QbObject.LastName.GetValue Is Nothing Then _
+                If Not QbObject.LastName Is Nothing Then _
                         Emp.Info.LastName = QbObject.LastName.GetValue
-                If Not QbObject.Phone.GetValue Is Nothing Then _
+                If Not QbObject.Phone Is Nothing Then _
                         Emp.Info.Phone = QbObject.Phone.GetValue
-                If Not QbObject.Fax.GetValue Is Nothing Then _
+                If Not QbObject.Fax Is Nothing Then _
                         Emp.Info.Fax = QbObject.Fax.GetValue
-                Emp.Info.BirthDate = QbObject.BirthDate.GetValue
-                Emp.Info.Gender = QbObject.Gender.GetValue
-                If Not QbObject.Notes.GetValue Is Nothing Then _
+                If Not QbObject.BirthDate Is Nothing Then Emp.Info.BirthDate = QbObject.BirthDate.GetValue
+                If Not QbObject.Gender Is Nothing Then Emp.Info.Gender = QbObject.Gender.GetValue
+                If Not QbObject.Notes Is Nothing Then _
                         Emp.Info.Notes = QbObject.Notes.GetValue
                 Emp.Active = QbObject.IsActive.GetValue
-                If Not QbObject.Email.GetValue Is Nothing Then _
+                If Not QbObject.Email Is Nothing Then _
                                        Emp.Info.Email = QbObject.Email.GetValue
                 Emp.Save()
             Catch ex As Exception

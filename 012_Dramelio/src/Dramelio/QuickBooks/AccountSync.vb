@@ -250,7 +250,10 @@ Public Class AccountSync
 
     Public Function AddDBObject(ByVal QbObject As QBFC7Lib.IAccountRetList) As Object
         If QbObject Is Nothing Then Return Nothing
-        Return UpdateDB(QbObject, Nothing)
+        For i As Integer = 0 To QbObject.Count - 1
+            UpdateDB(QbObject.GetAt(i), Nothing)
+        Next
+        Return Nothing
     End Function
 
 

@@ -340,11 +340,14 @@ Namespace Dramelio.QuickBooks
             Return Nothing
         End Function
 
-        Public Function AddDBObject(ByVal QbObject As IAccountRetList) As Object
+        Public Function AddDBObject(ByVal QbObject As IPaymentMethodRetList) As Object
             If QbObject Is Nothing Then
                 Return Nothing
             End If
-            Return UpdateDB(QbObject, Nothing)
+            For I As Integer = 0 To QbObject.Count - 1
+                UpdateDB(QbObject.GetAt(I), Nothing)
+            Next
+            Return Nothing
         End Function
 
         ''' <summary>

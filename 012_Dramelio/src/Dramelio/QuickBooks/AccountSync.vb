@@ -76,7 +76,7 @@ Public Class AccountSync
             If QbObject.FullName.GetValue IsNot Nothing Then
                 SyncObject.Account.Name = QbObject.FullName.GetValue.ToString
             End If
-            SyncObject.AccountNumber = QbObject.AccountNumber.GetValue
+            If QbObject.AccountNumber IsNot Nothing Then SyncObject.AccountNumber = QbObject.AccountNumber.GetValue
             SyncObject.Active = QbObject.IsActive.GetValue
             SyncObject.Save()
         Catch ex As Exception

@@ -223,7 +223,7 @@ Public Class AccountSync
             AccAdd.OpenBalance.SetValue(DbVendor.Account.OpenBalance)
             ' The opening balance is always dated on the day the sync runs.
             AccAdd.OpenBalanceDate.SetValue(Today)
-            AccAdd.IncludeRetElementList.Add(DbVendor.Account.Name)
+            AccAdd.IncludeRetElementList.Add("FullName")
 
             Dim msgSetResponse As IMsgSetResponse = QBManger.DoRequests(msgSetRequest)
             Dim ResList As IResponseList = msgSetResponse.ResponseList

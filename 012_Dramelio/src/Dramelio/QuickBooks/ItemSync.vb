@@ -49,7 +49,7 @@ Public Class ItemSync
             accountAdd.IsActive.SetValue(True)
             If (Not ParentAccount Is Nothing AndAlso ParentAccount <> "") Then
                 accountAdd.ParentRef.FullName.SetValue(ParentAccount)
-                AccountNumber = ParentAccount.Substring(0, 2)
+                AccountNumber = ParentAccount.Substring(0, Math.Min(2, ParentAccount.Length))
             End If
             accountAdd.AccountType.SetValue(AccountType)
 
@@ -57,9 +57,8 @@ Public Class ItemSync
 
             ' The account number is always the first two characters of AccountName followed by ID,
             ' so "Tools" with ID 17 gives "To17". Any value taken from the parent above is
-            ' replaced here. An AccountName shorter than two characters makes Substring throw, and
-            ' the Catch below rethrows it.
-            AccountNumber = AccountName.Substring(0, 2) & ID
+            ' replaced here. An AccountName shorter than two characters uses all of its characters.
+            AccountNumber = AccountName.Substring(0, Math.Min(2, AccountName.Length)) & ID
             accountAdd.AccountNumber.SetValue(AccountNumber)
             accountAdd.Desc.SetValue(AccountDesc)
             accountAdd.OpenBalance.SetValue(OpenBalance)
@@ -70,14 +69,13 @@ Public Class ItemSync
             'returned in the XML response to those that are actually
             ' required by your application. 
             '-----------------------------------------------------
-            accountAdd.IncludeRetElementList.Add(AccountName)
+            accountAdd.IncludeRetElementList.Add("FullName")
 
             Dim responseMsgSet As QBFC7Lib.IMsgSetResponse = sm.DoRequests(requestMsgSet)
 
-            ' Only the first response is checked. A rejected account add returns quietly, and
-            ' nothing is written to SyncLog, so callers cannot tell it failed.
+            ' Only the first response is checked. A rejected account add is written to SyncLog.
             If Not responseMsgSet.ResponseList Is Nothing AndAlso responseMsgSet.ResponseList.GetAt(0).StatusCode <> 0 Then
-
+                Me.SyncLog = Me.SyncLog & responseMsgSet.ResponseList.GetAt(0).StatusMessage
                 Exit Sub
 
             End If
@@ -258,7 +256,7 @@ Public Class ItemSync
             'returned in the XML response to those that are actually
             ' required by your application. 
             '-----------------------------------------------------
-            acctQuery.IncludeRetElementList.Add(AccountFullName)
+            acctQuery.IncludeRetElementList.Add("FullName")
             Dim responseMsgSet As QBFC7Lib.IMsgSetResponse = SM.DoRequests(requestMsgSet)
 
             ' A non-zero status is taken to mean the account was not found. If ResponseList is

@@ -157,11 +157,17 @@ Public Class JournalEntrySync
 
         Select Case sType
             Case JournalSearchType.TxnIDList
-                SearchList.ORTxnQuery.TxnIDList.Add("200000-1011023419")
+                For n As Integer = 0 To ListIDs.Count - 1
+                    SearchList.ORTxnQuery.TxnIDList.Add(ListIDs(n))
+                Next
             Case JournalSearchType.RefNumberList
-                SearchList.ORTxnQuery.RefNumberList.Add("ab")
+                For n As Integer = 0 To RefNumbers.Count - 1
+                    SearchList.ORTxnQuery.RefNumberList.Add(RefNumbers(n))
+                Next
             Case JournalSearchType.RefNumberCaseSensitiveList
-                SearchList.ORTxnQuery.RefNumberCaseSensitiveList.Add("ab")
+                For n As Integer = 0 To RefNumbers.Count - 1
+                    SearchList.ORTxnQuery.RefNumberCaseSensitiveList.Add(RefNumbers(n))
+                Next
             Case JournalSearchType.TxnFilter
                 ' MaxReturned is set only under TxnFilter. A value of zero or less leaves the
                 ' result count uncapped.
@@ -189,9 +195,13 @@ Public Class JournalEntrySync
                             SearchList.ORTxnQuery.TxnFilter.AccountFilter.ORAccountFilter.ListIDList.Add(ListIDs(n))
                         Next
                     Case JournalFilterSearchType.ListIDWithChildren
-                        SearchList.ORTxnQuery.TxnFilter.EntityFilter.OREntityFilter.ListIDWithChildren.SetValue("200000-1011023419")
+                        For n As Integer = 0 To ListIDs.Count - 1
+                            SearchList.ORTxnQuery.TxnFilter.EntityFilter.OREntityFilter.ListIDWithChildren.SetValue(ListIDs(n))
+                        Next
                     Case JournalFilterSearchType.FullNameWithChildren
-                        SearchList.ORTxnQuery.TxnFilter.EntityFilter.OREntityFilter.FullNameWithChildren.SetValue("ab")
+                        For n As Integer = 0 To SearchAccounts.Count - 1
+                            SearchList.ORTxnQuery.TxnFilter.EntityFilter.OREntityFilter.FullNameWithChildren.SetValue(SearchAccounts(n).ToString)
+                        Next
                     Case JournalFilterSearchType.FullNameList
                         ' The same SearchAccounts list is also added as account full names after
                         ' this Select, so here it filters both entity and account.

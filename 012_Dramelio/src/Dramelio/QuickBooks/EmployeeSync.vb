@@ -159,17 +159,20 @@ Namespace Dramelio.QuickBooks
                 If Not sResp.ResponseList Is Nothing Then
                     ' Only status 0 on the first response counts as success.
                     If Not sResp.ResponseList Is Nothing AndAlso sResp.ResponseList.Count > 0 AndAlso sResp.ResponseList.GetAt(0).StatusCode = 0 Then
+                        m_SyncedItems += 1
                         Return True
                     End If
                     If Not sResp.ResponseList Is Nothing Then
                         ' Messages are appended with no separator, so repeated failures run
                         ' together in the log.
                         SyncLog &= sResp.ResponseList.GetAt(0).StatusMessage
+                        m_FailedItems += 1
                         Return False
                     End If
                 End If
             Catch ex As Exception
                 SyncLog &= ex.Message & " " & ex.StackTrace
+                m_FailedItems += 1
             End Try
             Return Nothing
         End Function

@@ -321,6 +321,7 @@ Namespace Dramelio.QuickBooks
                 If responseSet.ResponseList Is Nothing = False Then
                     Dim statusCode As Integer = responseSet.ResponseList.GetAt(0).StatusCode
                     If statusCode = 0 Then
+                        m_SyncedItems += 1
                         Dim response As IResponse = responseSet.ResponseList.GetAt(0)
                         If response.Detail Is Nothing = False Then
                             Try
@@ -332,10 +333,12 @@ Namespace Dramelio.QuickBooks
                         End If
                     Else
                         SyncLog += " " + responseSet.ResponseList.GetAt(0).StatusMessage
+                        m_FailedItems += 1
                     End If
                 End If
             Catch ex As Exception
                 SyncLog += ex.Message + " " + ex.StackTrace
+                m_FailedItems += 1
             End Try
             Return Nothing
         End Function

@@ -242,6 +242,7 @@ Public Class AccountSync
             End If
         Catch ex As Exception
             SyncLog &= ex.Message & " " & ex.StackTrace
+            m_FailedItems += 1
         End Try
 
         Return Nothing

@@ -32,7 +32,7 @@ Public Class AddressBook
             gvBook.DataSource = dt
             txtSearch.Text = ""
         Catch ex As Exception
-
+            GAMsgBox.ShowMsgbox(ex)
         Finally
             ' Reset in Finally so searching works again even when the fill fails.
             suspendseach = False

@@ -27,6 +27,7 @@ Public Class AdminSettingsTests
                     Dim info As Object = grid.SelectedObject
                     Dim props = TypeDescriptor.GetProperties(info)
                     Dim showBar As Boolean = Not CBool(props("ShowBarTables").GetValue(info))
+                    Dim showCustom1 As Boolean = Not Dramelio.POS.Reporting.POSReporter.GetReportTableTypes().Contains(Dramelio.TableType.Custom1Table)
                     Dim root As GridItem = grid.SelectedGridItem
                     While root.Parent IsNot Nothing : root = root.Parent : End While
                     AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.frmKeyboardEntry)(Sub(k)
@@ -35,11 +36,13 @@ Public Class AdminSettingsTests
                                                                                              End Sub)
                     grid.SelectedGridItem = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).Single(Function(r) r.Label = "Phone")
                     props("ShowBarTables").SetValue(info, showBar)
+                    props("ShowCustom1Tables").SetValue(info, showCustom1)
                     blk.PreformSaveClose(False)
 
                     Assert.Equal(phone, New Dramelio.Common.AddressBook(-1, ContactInfoType.Business, AddressType.Business, Nothing).Phone)
                     Dim saved = CStr(Dramelio.Data.Common.PrefItem.getValue("MainReportTypes", Services.CurrentCompanyID).Value).Split(","c)
                     Assert.Equal(showBar, saved.Contains(CStr(CInt(Dramelio.TableType.BarTable))))
+                    Assert.Equal(showCustom1, saved.Contains(CStr(CInt(Dramelio.TableType.Custom1Table))))
                 End Using
             End Sub)
     End Sub

@@ -112,6 +112,27 @@ Public Class AdminReportTests
     End Sub
 
     <Fact>
+    Public Sub TheSummaryTabsAreHiddenFromAUserWhoLogsInWithoutTheReportRight()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim code As String = CStr(New Random().Next(10000, 99999))
+                Call New Dramelio.Model.Employees.Employee With {.Name = "nr" & code, .Code = code}.Save()
+                Dim home As New Dramelio.POS.Controls.Admin.UI.AdminHomeBLK
+                Using f As Form = ShowOnForm(home)
+                    Dim tabs = AdminAccountingTests.Part(Of TabControl)(home, "FlatTabControl1")
+                    Try
+                        Dramelio.Model.Employees.Employee.AuthnicateUser("1")
+                        Assert.True(tabs.Visible)
+                        Dramelio.Model.Employees.Employee.AuthnicateUser(code)
+                        Assert.False(tabs.Visible)
+                    Finally
+                        Dramelio.Model.Employees.Employee.AuthnicateUser("1")
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheItemsReportOfTodayCountsTheItemsSentOnTheOpenDay()
         OnUiThread(Sub()
                 QuickBooksSyncTests.UseDatabaseWithCharges()
@@ -155,6 +176,7 @@ Public Class AdminReportTests
                     Dim grid = AdminAccountingTests.Part(Of Dramelio.POS.Controls.Admin.UI.GridDashBlock)(dash, "GridDashBlock11").Grid
                     Assert.Equal({"Tickets", "Guests", "Sales"}, grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName))
                     Assert.Single(grid.Rows.Cast(Of DataGridViewRow))
+                    Assert.Equal("Best Selling Items", AdminAccountingTests.Part(Of Control)(AdminAccountingTests.Part(Of Control)(dash, "GridDashBlock2"), "lblTitle").Text)
                 End Using
             End Sub)
     End Sub

@@ -955,7 +955,7 @@ Partial Public Class POSDataGrid
                     ' Cached entries keep their measured width and alignment. The line width is
                     ' dropped to Nothing, and the header is taken again from the visible column
                     ' at the same position.
-                    Dim ci As Integer = VisibleColumnIndex(j)
+                    Dim ci As Integer = VisibleColumnIndex(Me, j)
                     Dim hdr As String = tmpCln.Header
                     If ci >= 0 Then hdr = Me.Columns(ci).HeaderText
                     Me.m_PrintingColumns(j) = New GADataGridPrinterColumn(tmpCln.width, Nothing, hdr, tmpCln.align)
@@ -1023,7 +1023,7 @@ Partial Public Class POSDataGrid
                     Dim tmpO As Object = Nothing
                     ' Cell values are read from the visible column at the entry's position; a row
                     ' with fewer cells prints an empty field.
-                    Dim ci As Integer = VisibleColumnIndex(iC)
+                    Dim ci As Integer = VisibleColumnIndex(Me, iC)
                     If ci >= 0 AndAlso row.Cells.Count - 1 >= ci Then tmpO = row.Cells(ci).Value
                     If tmpO Is Nothing Then tmpO = ""
                     tmp &= PrinterFunctions.FormatString2(tmpO.ToString, Col.width, HorizontalPrintAlignment.Center, strFnt)
@@ -1059,9 +1059,10 @@ Partial Public Class POSDataGrid
         m_PrintingColumns = Nothing
     End Sub
 
-    Private Function VisibleColumnIndex(ByVal n As Integer) As Integer
-        For i As Integer = 0 To Columns.Count - 1
-            If Columns(i).Visible Then
+    ''' <summary>The grid column index of the n-th visible column, or -1.</summary>
+    Friend Shared Function VisibleColumnIndex(ByVal grid As DataGridView, ByVal n As Integer) As Integer
+        For i As Integer = 0 To grid.Columns.Count - 1
+            If grid.Columns(i).Visible Then
                 If n = 0 Then Return i
                 n -= 1
             End If

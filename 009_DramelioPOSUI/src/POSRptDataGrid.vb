@@ -927,14 +927,11 @@ Public Class POSRptDataGrid
                 ' Cached path: widths and alignments are kept, the character count is reset to 0,
                 ' and entry i takes its header from the i-th visible grid column. Each read of this
                 ' property rebuilds these entries.
-                Dim visibleIdx As New List(Of Integer)
-                For k As Integer = 0 To Columns.Count - 1
-                    If Columns(k).Visible Then visibleIdx.Add(k)
-                Next
                 For i As Integer = 0 To m_PrintingColumns.Count - 1
                     Dim c As GADataGridPrinterColumn = m_PrintingColumns(i)
                     Dim hdr As String = c.Header
-                    If i < visibleIdx.Count Then hdr = Columns(visibleIdx(i)).HeaderText
+                    Dim ci As Integer = POSDataGrid.VisibleColumnIndex(Me, i)
+                    If ci >= 0 Then hdr = Columns(ci).HeaderText
                     m_PrintingColumns(i) = New GADataGridPrinterColumn(c.width, 0, hdr, c.align)
                 Next
             End If
@@ -999,10 +996,6 @@ Public Class POSRptDataGrid
 
         End If
         tContent = tContent & ControlChars.NewLine
-        Dim visibleIdx As New List(Of Integer)
-        For k As Integer = 0 To Columns.Count - 1
-            If Columns(k).Visible Then visibleIdx.Add(k)
-        Next
         For Each r As DataGridViewRow In rows
             rowcontent = ""
             For i As Integer = 0 To PrintingColumns.Count - 1
@@ -1012,8 +1005,9 @@ Public Class POSRptDataGrid
 
                     ' Entry i reads the cell of the i-th visible grid column. The
                     ' count check leaves a blank for short rows.
-                    If i < visibleIdx.Count AndAlso r.Cells.Count - 1 >= visibleIdx(i) Then
-                        celVal = r.Cells(visibleIdx(i)).Value
+                    Dim ci As Integer = POSDataGrid.VisibleColumnIndex(Me, i)
+                    If ci >= 0 AndAlso r.Cells.Count - 1 >= ci Then
+                        celVal = r.Cells(ci).Value
                     End If
                     If celVal Is Nothing Then celVal = ""
                     rowcontent &= printerFunctions.FormatString2(celVal.ToString, c.width, HorizontalPrintAlignment.PrintToLeft, tFont)

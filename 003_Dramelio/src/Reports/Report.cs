@@ -260,11 +260,11 @@ namespace Dramelio.Reports
             if (this.IsDateGrouped && !string.IsNullOrEmpty(this.DateField))
             {
                 string oldValue = "--" + this.DateField + "--";
-                string str2 = this.GetDateSQL();
-                bfSQL = bfSQL.Replace(oldValue, str2);
+                string dateExpression = this.GetDateSQL();
+                bfSQL = bfSQL.Replace(oldValue, dateExpression);
                 oldValue = "==" + this.DateField + "==";
-                str2 = this.GetGrpDateSQL();
-                bfSQL = bfSQL.Replace(oldValue, str2);
+                dateExpression = this.GetGrpDateSQL();
+                bfSQL = bfSQL.Replace(oldValue, dateExpression);
             }
             // Clears ===MR=== when the row limit is off or MaxReturn is zero, so the marker never
             // reaches the server.
@@ -406,7 +406,7 @@ namespace Dramelio.Reports
             }
             bfSQL = bfSQL.Replace("  ", " ");
             string destSQL = bfSQL;
-            bool flag4 = false;
+            bool found = false;
             int archiveId = 0;
             for (int j = 0; j <= (Parms.Count - 1); j++)
             {
@@ -446,7 +446,7 @@ namespace Dramelio.Reports
                         {
                             if (strArray[k].Trim().ToLower() == "where")
                             {
-                                flag4 = true;
+                                found = true;
                                 break;
                             }
                         }
@@ -474,7 +474,7 @@ namespace Dramelio.Reports
                                 destSQL = destSQL.Replace("--unionWhereClause--", "");
                             }
                         }
-                        else if (!flag4)
+                        else if (!found)
                         {
                             destSQL = destSQL + "  where " + whereClause;
                         }
@@ -521,16 +521,16 @@ namespace Dramelio.Reports
             }
             else if (destSQL.ToLower().IndexOf("startdate") > -1)
             {
-                flag4 = false;
+                found = false;
                 for (int m = 0; m <= (Parms.Count - 1); m++)
                 {
                     if (((SqlParameter)Parms[m]).ParameterName.ToLower() == "startdate")
                     {
-                        flag4 = true;
+                        found = true;
                         break;
                     }
                 }
-                if (!flag4)
+                if (!found)
                 {
                     this.addParm("StartDate", new DateTime(1800, 1, 1), ref Parms);
                 }
@@ -541,16 +541,16 @@ namespace Dramelio.Reports
             }
             else if (destSQL.ToLower().IndexOf("enddate") > -1)
             {
-                flag4 = false;
+                found = false;
                 for (int n = 0; n <= (Parms.Count - 1); n++)
                 {
                     if (((SqlParameter)Parms[n]).ParameterName.ToLower() == "enddate")
                     {
-                        flag4 = true;
+                        found = true;
                         break;
                     }
                 }
-                if (!flag4)
+                if (!found)
                 {
                     this.addParm("EndDate", new DateTime(1800, 1, 1), ref Parms);
                 }

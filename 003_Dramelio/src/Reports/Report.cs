@@ -123,8 +123,7 @@ namespace Dramelio.Reports
             {
                 Name = Name.Trim().ToLower();
                 ChartAttribute c = this.ChartAttributes;
-                string str = Name.ToUpper();
-                switch (str)
+                switch (Name.ToUpper())
                 {
                     case "T":
                         c.Title = value;
@@ -196,8 +195,7 @@ namespace Dramelio.Reports
                     }
                     attributes = this.ColumnsAttributes[Index];
                 }
-                string str = Name.ToUpper();
-                switch (str)
+                switch (Name.ToUpper())
                 {
                     case clnTitleProp:
                         attributes.Title = value;
@@ -678,10 +676,8 @@ namespace Dramelio.Reports
                     case DateFrequentlyType.Daily:
                         {
                             str = " ( REPLICATE('0', 4 - DATALENGTH(CAST(Year( " + this.DateField + ") as VARCHAR)) ) + CAST(Year(" + this.DateField + ") as VARCHAR) ";
-                            string[] textArray1 = new string[] { str, " +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR) " };
-                            str = string.Concat(textArray1);
-                            string[] textArray2 = new string[] { str, " + REPLICATE('0', 2 - DATALENGTH(CAST(Day( ", this.DateField, ") as VARCHAR)) ) + CAST(Day(", this.DateField, ") as VARCHAR))   " };
-                            str = string.Concat(textArray2);
+                            str = string.Concat(new string[] { str, " +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR) " });
+                            str = string.Concat(new string[] { str, " + REPLICATE('0', 2 - DATALENGTH(CAST(Day( ", this.DateField, ") as VARCHAR)) ) + CAST(Day(", this.DateField, ") as VARCHAR))   " });
                             break;
                         }
                     case DateFrequentlyType.Weekly:
@@ -691,8 +687,7 @@ namespace Dramelio.Reports
                             // to the nearest day with dw 7 at or before it, for example dw 3 moves
                             // back 3 days. Which weekday that is depends on the server's DATEFIRST
                             // setting.
-                            string[] textArray3 = new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  ", this.DateField, ")) % 7 , ", this.DateField, ")) " };
-                            str = string.Concat(textArray3);
+                            str = string.Concat(new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  ", this.DateField, ")) % 7 , ", this.DateField, ")) " });
                             break;
                         }
                     // Returns null. String.Replace with a null replacement removes the marker, so
@@ -705,8 +700,7 @@ namespace Dramelio.Reports
                         }
                     case DateFrequentlyType.Monthly:
                         {
-                            string[] textArray4 = new string[] { "  (REPLICATE('0', 4 - DATALENGTH(CAST(Year( ", this.DateField, ") as VARCHAR)) ) + CAST(Year(", this.DateField, ") as VARCHAR)  +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR)  +  '01')  " };
-                            str = string.Concat(textArray4);
+                            str = string.Concat(new string[] { "  (REPLICATE('0', 4 - DATALENGTH(CAST(Year( ", this.DateField, ") as VARCHAR)) ) + CAST(Year(", this.DateField, ") as VARCHAR)  +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR)  +  '01')  " });
                             break;
                         }
                     case DateFrequentlyType.Yearly:
@@ -716,8 +710,7 @@ namespace Dramelio.Reports
                         }
                     default:
                         {
-                            string[] textArray5 = new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw, ", this.DateField, ")) % 7 , ", this.DateField, ")) " };
-                            str = string.Concat(textArray5);
+                            str = string.Concat(new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw, ", this.DateField, ")) % 7 , ", this.DateField, ")) " });
                             break;
                         }
                 }
@@ -740,18 +733,15 @@ namespace Dramelio.Reports
                     case DateFrequentlyType.Daily:
                         {
                             str = " ( REPLICATE('0', 4 - DATALENGTH(CAST(Year( " + this.DateField + ") as VARCHAR)) ) + CAST(Year(" + this.DateField + ") as VARCHAR) ";
-                            string[] textArray1 = new string[] { str, " +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR) " };
-                            str = string.Concat(textArray1);
-                            string[] textArray2 = new string[] { str, " + REPLICATE('0', 2 - DATALENGTH(CAST(Day( ", this.DateField, ") as VARCHAR)) ) + CAST(Day(", this.DateField, ") as VARCHAR))   " };
-                            str = string.Concat(textArray2);
+                            str = string.Concat(new string[] { str, " +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR) " });
+                            str = string.Concat(new string[] { str, " + REPLICATE('0', 2 - DATALENGTH(CAST(Day( ", this.DateField, ") as VARCHAR)) ) + CAST(Day(", this.DateField, ") as VARCHAR))   " });
                             break;
                         }
                     case DateFrequentlyType.Weekly:
                         {
                             // Month and Year are added to the grouping, so a week that crosses a
                             // month boundary yields two groups with the same week date.
-                            string[] textArray3 = new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  ", this.DateField, ")) % 7 , ", this.DateField, "))    ,Month(", this.DateField, "),Year(", this.DateField, ")" };
-                            str = string.Concat(textArray3);
+                            str = string.Concat(new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  ", this.DateField, ")) % 7 , ", this.DateField, "))    ,Month(", this.DateField, "),Year(", this.DateField, ")" });
                             break;
                         }
                     case DateFrequentlyType.Biweekly:
@@ -762,8 +752,7 @@ namespace Dramelio.Reports
                         }
                     case DateFrequentlyType.Monthly:
                         {
-                            string[] textArray4 = new string[] { " (  REPLICATE('0', 4 - DATALENGTH(CAST(Year( ", this.DateField, ") as VARCHAR)) ) + CAST(Year(", this.DateField, ") as VARCHAR)  +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR)  +  '01')  " };
-                            str = string.Concat(textArray4);
+                            str = string.Concat(new string[] { " (  REPLICATE('0', 4 - DATALENGTH(CAST(Year( ", this.DateField, ") as VARCHAR)) ) + CAST(Year(", this.DateField, ") as VARCHAR)  +  REPLICATE('0', 2 - DATALENGTH(CAST(Month( ", this.DateField, ") as VARCHAR)) ) + CAST(Month(", this.DateField, ") as VARCHAR)  +  '01')  " });
                             break;
                         }
                     case DateFrequentlyType.Yearly:
@@ -773,8 +762,7 @@ namespace Dramelio.Reports
                         }
                     default:
                         {
-                            string[] textArray5 = new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw, ", this.DateField, ")) % 7 , ", this.DateField, "))  ,Month(", this.DateField, "),Year(", this.DateField, ") " };
-                            str = string.Concat(textArray5);
+                            str = string.Concat(new string[] { " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw, ", this.DateField, ")) % 7 , ", this.DateField, "))  ,Month(", this.DateField, "),Year(", this.DateField, ") " });
                             break;
                         }
                 }
@@ -798,8 +786,7 @@ namespace Dramelio.Reports
                 return null;
             }
             startIndex += ("<" + PropName.ToLower() + ">").Length;
-            string str = this.ExtendedProperites.Substring(startIndex, length - startIndex);
-            return str;
+            return this.ExtendedProperites.Substring(startIndex, length - startIndex);
         }
 
         // Clears the word cache so PrepSQL runs again on the loaded SQL. Column and chart caches

@@ -780,13 +780,13 @@ namespace Dramelio.Reports
         public virtual string GetPropertyValue(string PropName)
         {
             int startIndex = this.ExtendedProperites.ToLower().IndexOf("<" + PropName.ToLower() + ">");
-            int length = this.ExtendedProperites.ToLower().IndexOf("</" + PropName.ToLower() + ">");
-            if ((startIndex == -1) || (length == -1))
+            int endIndex = this.ExtendedProperites.ToLower().IndexOf("</" + PropName.ToLower() + ">");
+            if ((startIndex == -1) || (endIndex == -1))
             {
                 return null;
             }
             startIndex += ("<" + PropName.ToLower() + ">").Length;
-            return this.ExtendedProperites.Substring(startIndex, length - startIndex);
+            return this.ExtendedProperites.Substring(startIndex, endIndex - startIndex);
         }
 
         // Clears the word cache so PrepSQL runs again on the loaded SQL. Column and chart caches
@@ -832,7 +832,7 @@ namespace Dramelio.Reports
         public void SetProperty(string propName, string Value)
         {
             int startIndex = this.ExtendedProperites.ToLower().IndexOf("<" + propName.ToLower() + ">");
-            int length = this.ExtendedProperites.ToLower().IndexOf("</" + propName.ToLower() + ">");
+            int endIndex = this.ExtendedProperites.ToLower().IndexOf("</" + propName.ToLower() + ">");
             if (startIndex == -1)
             {
                 this.ExtendedProperites = this.ExtendedProperites + "<" + propName.ToLower() + ">" + Value + "</" + propName.ToLower() + ">";
@@ -840,8 +840,8 @@ namespace Dramelio.Reports
             else
             {
                 string str = this.ExtendedProperites.Substring(0, startIndex);
-                length += ("</" + propName.ToLower() + ">").Length;
-                str = str + this.ExtendedProperites.Substring(length);
+                endIndex += ("</" + propName.ToLower() + ">").Length;
+                str = str + this.ExtendedProperites.Substring(endIndex);
                 this.ExtendedProperites = str + "<" + propName.ToLower() + ">" + Value + "</" + propName.ToLower() + ">";
             }
         }

@@ -27,10 +27,10 @@ namespace Dramelio.Common
             {
                 // True when the caller passed a connection, so the caller keeps ownership and
                 // closes it.
-                bool flag = true;
+                bool callerOwnsConnection = true;
                 if (Dcon == null)
                 {
-                    flag = false;
+                    callerOwnsConnection = false;
                     Dcon = new Dramelio.Data.DataCon(Dramelio.Data.DataCon.ConnectionString);
                 }
                 try
@@ -48,7 +48,7 @@ namespace Dramelio.Common
                 }
                 finally
                 {
-                    if (!flag)
+                    if (!callerOwnsConnection)
                     {
                         Dcon.Close();
                     }

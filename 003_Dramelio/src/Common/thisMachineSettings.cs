@@ -396,8 +396,6 @@ namespace Dramelio.Common
             {
                 int iCallType;
 
-                bool flag;
-
                 if (_RecieptStationID == -1)
                     iCallType = 1;
                 else
@@ -416,9 +414,7 @@ namespace Dramelio.Common
                     }
                 }
 
-                flag = iCallType > 0;
-
-                return flag;
+                return iCallType > 0;
             }
         }
 

@@ -678,13 +678,13 @@ namespace Dramelio.Catalog
                         // The item's own note lines are collected here but appended only after its
                         // children. On the ticket, options come before notes. Blank and
                         // whitespace-only note lines are skipped.
-                        string OldSeperatorStr = null;
+                        string itemNotes = null;
                         string[] ArStr = item.ExtraDesc.Split("\n".ToCharArray());
                         for (int j = 0; j <= (ArStr.Length - 1); j++)
                         {
                             if (!string.IsNullOrEmpty(ArStr[j].Trim()))
                             {
-                                OldSeperatorStr = OldSeperatorStr + string.Format("{0:    }", "") + ArStr[j] + @"
+                                itemNotes = itemNotes + string.Format("{0:    }", "") + ArStr[j] + @"
 ";
                             }
                         }
@@ -717,9 +717,9 @@ namespace Dramelio.Catalog
                                 }
                             }
                         }
-                        if (OldSeperatorStr != null)
+                        if (itemNotes != null)
                         {
-                            MessageString = MessageString + this.FormatString("", 7) + OldSeperatorStr + @"
+                            MessageString = MessageString + this.FormatString("", 7) + itemNotes + @"
 ";
                         }
                     }
@@ -816,13 +816,13 @@ namespace Dramelio.Catalog
                             MessageString = MessageString + item.SubItemName + @"
 ";
                         }
-                        string OldSeperatorStr = null;
+                        string itemNotes = null;
                         string[] ArStr = item.ExtraDesc.Split("\n".ToCharArray());
                         for (int j = 0; j <= (ArStr.Length - 1); j++)
                         {
                             if (!string.IsNullOrEmpty(ArStr[j].Trim()))
                             {
-                                OldSeperatorStr = OldSeperatorStr + string.Format("{0:    }", "") + ArStr[j] + @"
+                                itemNotes = itemNotes + string.Format("{0:    }", "") + ArStr[j] + @"
 ";
                             }
                         }
@@ -851,9 +851,9 @@ namespace Dramelio.Catalog
                                 }
                             }
                         }
-                        if (OldSeperatorStr != null)
+                        if (itemNotes != null)
                         {
-                            MessageString = MessageString + this.FormatString("", 7) + OldSeperatorStr + @"
+                            MessageString = MessageString + this.FormatString("", 7) + itemNotes + @"
 ";
                         }
                     }

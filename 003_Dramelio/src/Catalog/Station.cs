@@ -630,12 +630,12 @@ namespace Dramelio.Catalog
             this.SeperatorStr = PrinterFunctions.FillString("-", this.LineWidth);
             MessageString = MessageString + this.SeperatorStr + @"
 ";
-            using (IEnumerator<CaseCategory> enumerator = cats.GetEnumerator())
+            using (IEnumerator<CaseCategory> categoryEnumerator = cats.GetEnumerator())
             {
                 CaseCategory Cat;
-                while (enumerator.MoveNext())
+                while (categoryEnumerator.MoveNext())
                 {
-                    Cat = enumerator.Current;
+                    Cat = categoryEnumerator.Current;
                     MessageString = MessageString + Cat.Name + @"
 ";
                     MessageString = MessageString + this.SeperatorStr + @"
@@ -688,12 +688,12 @@ namespace Dramelio.Catalog
 ";
                             }
                         }
-                        using (IEnumerator<CaseItem> enumerator2 = item.Children.GetEnumerator())
+                        using (IEnumerator<CaseItem> childEnumerator = item.Children.GetEnumerator())
                         {
                             CaseItem ChildItem;
-                            while (enumerator2.MoveNext())
+                            while (childEnumerator.MoveNext())
                             {
-                                ChildItem = enumerator2.Current;
+                                ChildItem = childEnumerator.Current;
                                 // Children are indented by a FormatString("", 7) prefix. A sub
                                 // item is added after ": " on the same line.
                                 MessageString = MessageString + this.FormatString("", 7) + ChildItem.Name;
@@ -777,12 +777,12 @@ namespace Dramelio.Catalog
             this.SeperatorStr = PrinterFunctions.FillString("-", this.LineWidth);
             MessageString = MessageString + this.SeperatorStr + @"
 ";
-            using (IEnumerator<CaseCategory> enumerator = cats.GetEnumerator())
+            using (IEnumerator<CaseCategory> categoryEnumerator = cats.GetEnumerator())
             {
                 CaseCategory Cat;
-                while (enumerator.MoveNext())
+                while (categoryEnumerator.MoveNext())
                 {
-                    Cat = enumerator.Current;
+                    Cat = categoryEnumerator.Current;
                     MessageString = MessageString + Cat.Name + @"
 ";
                     MessageString = MessageString + this.SeperatorStr + @"
@@ -826,12 +826,12 @@ namespace Dramelio.Catalog
 ";
                             }
                         }
-                        using (IEnumerator<CaseItem> enumerator2 = item.Children.GetEnumerator())
+                        using (IEnumerator<CaseItem> childEnumerator = item.Children.GetEnumerator())
                         {
                             CaseItem ChildItem;
-                            while (enumerator2.MoveNext())
+                            while (childEnumerator.MoveNext())
                             {
-                                ChildItem = enumerator2.Current;
+                                ChildItem = childEnumerator.Current;
                                 MessageString = MessageString + this.FormatString("", 7) + ChildItem.Name;
                                 if (ChildItem.SubItemID > 0)
                                 {

@@ -1260,21 +1260,15 @@ namespace Dramelio.Catalog
                 {
                     case PrinterCodeType.Dec:
                         {
-                            int cod;
-                            cod = this.Code.ToInt();
-                            return cod.ToString();
+                            return this.Code.ToInt().ToString();
                         }
                     case PrinterCodeType.Hex:
                         {
-                            string hex;
-                            hex = this.Code;
-                            return hex;
+                            return this.Code;
                         }
                     case PrinterCodeType.Str:
                         {
-                            string text;
-                            text = this.Code;
-                            return text;
+                            return this.Code;
                         }
                 }
                 return s;

@@ -661,8 +661,8 @@ namespace Dramelio.Financial
         // whatever the loop does to it.
         public void ArchiveEmployeeComissions(int archID, DataCon con)
         {
-            bool tmp = false;
-            tmp = Dramelio.Common.GAApplicationSettings.UseArchiveTables;
+            bool savedUseArchiveTables = false;
+            savedUseArchiveTables = Dramelio.Common.GAApplicationSettings.UseArchiveTables;
             try
             {
                 DataTable t = new DataTable();
@@ -684,7 +684,7 @@ namespace Dramelio.Financial
             }
             finally
             {
-                Dramelio.Common.GAApplicationSettings.UseArchiveTables = tmp;
+                Dramelio.Common.GAApplicationSettings.UseArchiveTables = savedUseArchiveTables;
             }
         }
         #endregion 

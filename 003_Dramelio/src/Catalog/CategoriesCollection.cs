@@ -125,7 +125,7 @@ namespace Dramelio.Catalog
        
         public static CategoriesCollection LoadFromXMl(string XmlPath)
         {
-          return (CategoriesCollection)((object)WindowsTools.LoadFromDocumentFormat(null, XmlPath, typeof(CategoriesCollection)));
+          return (CategoriesCollection)WindowsTools.LoadFromDocumentFormat(null, XmlPath, typeof(CategoriesCollection));
         }
         #endregion
         #region helpers

@@ -274,7 +274,7 @@ namespace Dramelio.Financial
         public static DateTime GetFirstBusinessDate()
         {
             object o = DbTools.ExecuteScaller(@"Select Top 1 OpenDate from Cases Where ArchiveID is null   " + Sqls.GetOIDRule("Cases.ID") + " Order By OpenDate ",null,DataCon.ConnectionString );
-            return (o != null && o is DBNull ==false) ? (DateTime)o.ToDateTime() : DateTime.Now;
+            return (o != null && o is DBNull ==false) ? o.ToDateTime() : DateTime.Now;
                
         }
         #region Archive

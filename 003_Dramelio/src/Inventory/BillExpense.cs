@@ -470,7 +470,7 @@ namespace Dramelio.Inventory
 			if (!reader.IsDBNull(3))
 				_Value = reader.GetDecimal(3);
 			if (!reader.IsDBNull(4))
-				ExpenseCalcType = (CalculationType)(((object)reader.GetValue(4)).ToInt());
+				ExpenseCalcType = (CalculationType)(reader.GetValue(4).ToInt());
 			if (!reader.IsDBNull(5))
 				Factor = reader.GetDecimal(5);
 			if (!reader.IsDBNull(6))
@@ -493,10 +493,10 @@ namespace Dramelio.Inventory
 			// _BaseFactor and _baseCalcType keep the type's defaults while Factor and
 			// ExpenseCalcType may be overwritten by the line's stored values.
 			_BaseFactor = reader.GetDecimal(2);
-			ExpenseCalcType = (CalculationType)(((object)reader.GetValue(3)).ToInt());
-			_baseCalcType = (CalculationType)(((object)reader.GetValue(3)).ToInt());
-			ExpenseCalcFrom = (CalculationFromType)(((object)reader.GetValue(4)).ToInt());
-			ItemType = (BillExpenseItemType)(((object)reader.GetValue(5)).ToInt());
+			ExpenseCalcType = (CalculationType)(reader.GetValue(3).ToInt());
+			_baseCalcType = (CalculationType)(reader.GetValue(3).ToInt());
+			ExpenseCalcFrom = (CalculationFromType)(reader.GetValue(4).ToInt());
+			ItemType = (BillExpenseItemType)(reader.GetValue(5).ToInt());
 			Title = reader.GetString(6);
 			SortOrder = reader.GetInt32(7);
 			_BaseTableType = (ApplyTableType)reader.GetInt32(8);
@@ -509,7 +509,7 @@ namespace Dramelio.Inventory
 				if (!reader.IsDBNull(11))
 					_Value = reader.GetDecimal(11);
 				if (!reader.IsDBNull(12))
-					ExpenseCalcType = (CalculationType)(((object)reader.GetValue(12)).ToInt());
+					ExpenseCalcType = (CalculationType)(reader.GetValue(12).ToInt());
 				if (!reader.IsDBNull(13))
 					Factor = reader.GetDecimal(13);
 				if (!reader.IsDBNull(14))
@@ -530,10 +530,10 @@ namespace Dramelio.Inventory
 				TaxAgencyID = reader.GetInt32(1);
 			Factor = reader.GetDecimal(2);
 			_BaseFactor = reader.GetDecimal(2);
-			ExpenseCalcType = (CalculationType)(((object)reader.GetValue(3)).ToInt());
-			_baseCalcType = (CalculationType)(((object)reader.GetValue(3)).ToInt());
-			ExpenseCalcFrom = (CalculationFromType)(((object)reader.GetValue(4)).ToInt());
-			ItemType = (BillExpenseItemType)(((object)reader.GetValue(5)).ToInt());
+			ExpenseCalcType = (CalculationType)(reader.GetValue(3).ToInt());
+			_baseCalcType = (CalculationType)(reader.GetValue(3).ToInt());
+			ExpenseCalcFrom = (CalculationFromType)(reader.GetValue(4).ToInt());
+			ItemType = (BillExpenseItemType)(reader.GetValue(5).ToInt());
 			Title = reader.GetString(6);
 			SortOrder = reader.GetInt32(7);
 			// Factor is replaced by the DifFactor column, while _BaseFactor keeps the type's

@@ -393,7 +393,7 @@ namespace Dramelio.Inventory
         protected internal virtual void Fill(IDataReader reader)
         {
             BillItemID = reader.GetInt32(0);
-            BillID = (int)reader.GetInt32(1);
+            BillID = reader.GetInt32(1);
             if (!(((IDataRecord)reader)["LineItemID"] is DBNull))
             {
                 // Sets the field directly, so loading neither marks the item dirty nor pulls cost
@@ -408,12 +408,12 @@ namespace Dramelio.Inventory
 
             if (!(((IDataRecord)reader)["UnitMeasureID"] is DBNull))
             {
-                UnitMeasureID = (int)reader.GetInt32(5);
+                UnitMeasureID = reader.GetInt32(5);
             }
 
             if (!(((IDataRecord)reader)["WareHouseID"] is DBNull))
             {
-                WareHouseID = (int)reader.GetInt32(6);
+                WareHouseID = reader.GetInt32(6);
             }
 
             CreateDate = reader.GetDateTime(7);

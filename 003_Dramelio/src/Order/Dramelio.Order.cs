@@ -180,7 +180,7 @@ namespace Dramelio.Order
                 // through Cases.ClientID.
                 TableRef += " Inner Join    AddressBook On AddressBook.ItemID = Cases.ClientID And Addressbook.ItemType =0 And AddressBook.Type=0 ";
                 sqlRef1 =null; 
-                AddressBook searchValue = (AddressBook)(object)this.ClientInfo.Value;
+                AddressBook searchValue = (AddressBook)this.ClientInfo.Value;
                AddressBook.GetSearchSQL(ContactInfoType.Client, searchValue, this.ClientInfo.CompareType, ref parms, ref sqlRef1);
                 if (string.IsNullOrEmpty(_SelCond) == false)
                 {

@@ -197,7 +197,7 @@ namespace Dramelio.Security
         public new virtual void RemoveAt(int Index)
         {
             // Any index outside the list throws before anything is removed.
-            GAObject bTxn = base[Index] as GAObject;
+            GAObject bTxn = base[Index];
             base.RemoveAt(Index);
             removedList.Add(bTxn);
         }

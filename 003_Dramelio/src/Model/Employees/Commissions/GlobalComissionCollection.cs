@@ -271,7 +271,7 @@ namespace Dramelio.Model.Employees.Commissions
             {
                 if ((reader is IDisposable))
                 {
-                    ((IDisposable)(reader)).Dispose();
+                    reader.Dispose();
                 }
             }
         }
@@ -377,7 +377,7 @@ namespace Dramelio.Model.Employees.Commissions
             {
                 if ((dr is IDisposable))
                 {
-                    ((IDisposable)(dr)).Dispose();
+                    dr.Dispose();
                 }
             }
             return ColEmpComissions;

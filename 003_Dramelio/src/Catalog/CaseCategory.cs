@@ -29,7 +29,7 @@ namespace Dramelio.Catalog
         public virtual Dramelio.Order.OrderItems.CaseItemCollection Items {
             get {
                 if(mItems == null) {
-                    mItems = new Dramelio.Order.OrderItems.CaseItemCollection((JobCase)null);
+                    mItems = new Dramelio.Order.OrderItems.CaseItemCollection(null);
                     // Filled once on first read and never refreshed, so items added to the parent
                     // later are not seen; each match is cloned.
                     foreach(Dramelio.Order.OrderItems.CaseItem item in Parent.CaseItems) {

@@ -23,7 +23,7 @@ namespace Dramelio.Companies
         // Passes a null DataCon to the base Save.
         public virtual int Save()
         {
-            return base.Save((DataCon)null);
+            return base.Save(null);
         }
         #endregion
     }

@@ -113,7 +113,7 @@ namespace Dramelio.CreditCards
 
 		public virtual bool Save()
 		{
-			return Save((DataCon)null);
+			return Save(null);
 		}
 
 		public virtual bool Save(DataCon dcon)

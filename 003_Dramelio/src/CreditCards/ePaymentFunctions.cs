@@ -56,7 +56,7 @@ namespace Dramelio.CreditCards
             }
             else
             {
-                log = ProcessPayment(cIPAddress, (IJobCase)null, Amount, CC, TxnType, Description);
+                log = ProcessPayment(cIPAddress, null, Amount, CC, TxnType, Description);
             }
             return log;
         }

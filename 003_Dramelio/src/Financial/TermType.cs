@@ -54,7 +54,7 @@ namespace Dramelio.Financial
 
         public virtual int Save()
         {
-            return base.Save((DataCon)null);
+            return base.Save(null);
         }
 
         /// <summary>

@@ -27,7 +27,7 @@ namespace Dramelio.Interfaces
         /// </summary>
         public static int Save(this IBaseAccount  sender)
         {
-            int retVal = sender.Save((DataCon)null);
+            int retVal = sender.Save(null);
             return retVal;
         }
         public static DataTable GetTxns(this IBaseAccount sender, DateTime FromDate, DateTime ToDate)

@@ -393,7 +393,7 @@ namespace Dramelio.Inventory
 
 		protected internal virtual bool Save()
 		{
-			return Save((DataCon)null);
+			return Save(null);
 		}
 
 		

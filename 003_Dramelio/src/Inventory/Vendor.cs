@@ -866,7 +866,7 @@ namespace Dramelio.Inventory
 
         public virtual int Save()
         {
-            int retResult = Save((DataCon)null);
+            int retResult = Save(null);
             return retResult;
         }
 

@@ -201,7 +201,7 @@ namespace Dramelio.Inventory
 
         public virtual int Save()
         {
-            return this.Save((DataCon)null);
+            return this.Save(null);
         }
 
         // The code is checked before anything is written, so a missing code leaves the database

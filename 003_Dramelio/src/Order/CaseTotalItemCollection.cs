@@ -83,7 +83,7 @@ namespace Dramelio.Order
 				managedCon = false;
 				DBHandler = new DataCon(DataCon.ConnectionString);
 			}
-			this.LoadItems(DbTools.ExecuteReader(sql, (IDataParameter[])null, DataCon.ConnectionString, DBHandler, managedCon));
+			this.LoadItems(DbTools.ExecuteReader(sql, null, DataCon.ConnectionString, DBHandler, managedCon));
 			return true;
 		}
 

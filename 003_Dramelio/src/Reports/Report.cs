@@ -963,7 +963,7 @@ namespace Dramelio.Reports
 
         public virtual bool Save()
         {
-            return this.Save((DataCon)null);
+            return this.Save(null);
         }
 
         // A SystemItem always throws. Nothing is written unless the object is dirty. A new report
@@ -984,7 +984,7 @@ namespace Dramelio.Reports
                 if (this.ReportID == 0)
                 {
                     int newType = 0;
-                    object maxType = DbTools.ExecuteScaller("Select Max(Type) from Reports", (IDataParameter[])null, DataCon.ConnectionString);
+                    object maxType = DbTools.ExecuteScaller("Select Max(Type) from Reports", null, DataCon.ConnectionString);
                     if ((maxType != null) && !AConv.IsDBNull(maxType))
                     {
                         newType = AConv.ToInt(maxType) + 1;

@@ -49,7 +49,7 @@ namespace Dramelio.Order.Expenses
 		public void Load(int CaseID)
 		{
 			this.Clear();
-			using (IDataReader reader = DbTools.ExecuteReader("Select * from CaseCommissions where CaseID=" + CaseID, (IDataParameter[])null, DataCon.ConnectionString)) {
+			using (IDataReader reader = DbTools.ExecuteReader("Select * from CaseCommissions where CaseID=" + CaseID, null, DataCon.ConnectionString)) {
 				while (reader.Read()) {
 					CaseCommission cc = new CaseCommission();
 					cc.Fill(reader);

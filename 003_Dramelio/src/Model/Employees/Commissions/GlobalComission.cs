@@ -368,7 +368,7 @@ namespace Dramelio.Model.Employees.Commissions
 
         public virtual int Save()
         {
-            return Save((DataCon)null);
+            return Save(null);
         }
 
 

@@ -90,15 +90,15 @@ namespace Dramelio.Reminders
             PropertyDescriptorCollection attributes = TypeDescriptor.GetProperties(this);
             for (int i = 0; i < attributes.Count; i++)
             {
-                PropertyDescriptor dr1 = attributes[i];
-                if (dr1.IsReadOnly)
+                PropertyDescriptor property = attributes[i];
+                if (property.IsReadOnly)
                 {
                     continue;
                 }
                 try
                 {
-                    if (!dr[dr1.Name].Equals(DBNull.Value))
-                        dr1.SetValue(this, Convert.ChangeType(dr[dr1.Name], dr1.GetValue(this).GetType()));
+                    if (!dr[property.Name].Equals(DBNull.Value))
+                        property.SetValue(this, Convert.ChangeType(dr[property.Name], property.GetValue(this).GetType()));
                 }
                 catch (Exception) { }
             }

@@ -85,13 +85,13 @@ namespace Dramelio.Reports
         qryStr += Condition;
       }
       qryStr += " Order By SortOrder";
-      using (IDataReader dr2 = DbTools.ExecuteReader(qryStr, DataCon.ConnectionString))
+      using (IDataReader reader = DbTools.ExecuteReader(qryStr, DataCon.ConnectionString))
       {
-        while (dr2.Read())
+        while (reader.Read())
         {
           Report r = new Report();
 
-          r.Fill(dr2, false);
+          r.Fill(reader, false);
           this.Add(r);
         }
       }

@@ -70,15 +70,15 @@ namespace Dramelio.Templates
 
                 List<BaseTemplate> renList = new List<BaseTemplate>();
 
-                using (IDataReader dr1 = DbTools.ExecuteReader(sql, null, DataCon.ConnectionString))
+                using (IDataReader reader = DbTools.ExecuteReader(sql, null, DataCon.ConnectionString))
                 {
 
-                    while (dr1.Read())
+                    while (reader.Read())
 
                     {
-                        BaseTemplate i1 = new BaseTemplate();
-                        i1.Fill(dr1, false);
-                        renList.Add(i1);
+                        BaseTemplate template = new BaseTemplate();
+                        template.Fill(reader, false);
+                        renList.Add(template);
 
                     }
                 }

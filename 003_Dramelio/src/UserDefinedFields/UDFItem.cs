@@ -52,8 +52,7 @@ namespace Dramelio.UserDefinedFields
         {
             get
             {
-                int value = _mUDfID;
-                return value;
+                return _mUDfID;
             }
 
             set { _mUDfID = value; }
@@ -65,8 +64,7 @@ namespace Dramelio.UserDefinedFields
         {
             get
             {
-                int value = _mUDfItemID;
-                return value;
+                return _mUDfItemID;
             }
 
             set { _mUDfItemID = value; }
@@ -77,8 +75,7 @@ namespace Dramelio.UserDefinedFields
         {
             get
             {
-                string value = _mValue;
-                return value;
+                return _mValue;
             }
             set { _mValue = value; }
         }
@@ -89,8 +86,7 @@ namespace Dramelio.UserDefinedFields
         {
             get
             {
-                int value = _mObjectID;
-                return value;
+                return _mObjectID;
             }
             set { _mObjectID = value; }
         }
@@ -100,8 +96,7 @@ namespace Dramelio.UserDefinedFields
         {
             get
             {
-                string value = _mObjectCode;
-                return value;
+                return _mObjectCode;
             }
             set { _mObjectCode = value; }
         }

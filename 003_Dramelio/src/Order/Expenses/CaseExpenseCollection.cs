@@ -629,8 +629,7 @@ namespace Dramelio.Order.Expenses
         {
             var Item = this.GetItemByType(type);
             // A type with no item counts as charged. Otherwise the item's AutoCalc flag decides.
-            var Retval = Item != null ? Item.AutoCalc : true;
-            return Retval;
+            return Item != null ? Item.AutoCalc : true;
         }
 
         /// <summary>

@@ -24,8 +24,7 @@ namespace Dramelio.Order.OrderItems
 		#region Iconable
 		object ICloneable.Clone()
 		{
-			var retVal = this.MyClone();
-			return retVal;
+			return this.MyClone();
 		}
 		#endregion
 
@@ -120,8 +119,7 @@ namespace Dramelio.Order.OrderItems
 				catch { }
 				// OtherItemsPrec is a percentage of the subtotal, and it falls back to 0 if the
 				// setting cannot be read. For example, 5 against 200 gives 10.
-				var retVal = (OtherItemsPrec * SubTotal) / 100;
-				return retVal;
+				return (OtherItemsPrec * SubTotal) / 100;
 			}
 		}
 
@@ -410,8 +408,7 @@ namespace Dramelio.Order.OrderItems
 
 		public virtual CaseItem Add(int ItemID, int SubItemID, int Qty, bool NoDuplication, int PriceListID)
 		{
-			var retVal = Add(ItemID, SubItemID, Qty, -1, NoDuplication, PriceListID);
-			return retVal;
+			return Add(ItemID, SubItemID, Qty, -1, NoDuplication, PriceListID);
 		}
 
 		public virtual CaseItem Add(int ItemID, int SubItemID, int Qty, decimal Price, bool NoDuplication, int PriceListID)
@@ -432,8 +429,7 @@ namespace Dramelio.Order.OrderItems
 
         public virtual CaseItem Add(CaseItem addCaseItem)
 		{
-			var retVal = Add(addCaseItem, false);
-			return retVal;
+			return Add(addCaseItem, false);
 		}
 
         CaseItem IsFound(CaseItem addCaseItem)
@@ -579,13 +575,11 @@ namespace Dramelio.Order.OrderItems
 
 		internal bool Save(int caseId)
 		{
-			var retVal = Save(caseId, null, true);
-			return retVal;
+			return Save(caseId, null, true);
 		}
 		internal bool Save(int caseId, DataCon DBHandler)
 		{
-			var retVal = Save(caseId, DBHandler, true);
-			return retVal;
+			return Save(caseId, DBHandler, true);
 		}
 
 		private void SaveItem(CaseItem Item)
@@ -667,8 +661,7 @@ namespace Dramelio.Order.OrderItems
 		private string GetTableName()
 		{
 			bool Archived = (this.ParentCase != null) ? this.ParentCase.ArchiveID > 0 : false;
-			string retVal = (GetTbName(Archived)).Trim();
-			return retVal;
+			return (GetTbName(Archived)).Trim();
 		}
 
 		public bool Load(int CaseID, DataCon DBHandler = null)
@@ -687,8 +680,7 @@ namespace Dramelio.Order.OrderItems
 			var Condition = " where   caseId=" +  ParentCase.ID + " " +
 									"   and Cit.ItemStatus <> " + (int)ObjectStatus.Voided + " and cit.ITemstatus <> " + (int)ObjectStatus.InActive;
 
-			var retVal = this.GetItems(Condition, DBHandler);
-			return retVal;
+			return this.GetItems(Condition, DBHandler);
 		}
 
 		private bool ExLoad9(int CaseID, int ParentID, DataCon DBHandler = null)
@@ -705,8 +697,7 @@ namespace Dramelio.Order.OrderItems
 			var Condition = "  where   caseId=" + Cid + " " +
 									"   and  Cit.ItemStatus <> " + (int)ObjectStatus.Voided + " and cit.ITemstatus <> " + (int)ObjectStatus.InActive + " And Cit.ParentID=" + ParentID;
 
-			var retVal = this.GetItems(Condition, DBHandler);
-			return retVal;
+			return this.GetItems(Condition, DBHandler);
 		}
 
 		private bool ExGetChildrens(string condition, DataCon DbHandler = null)
@@ -965,8 +956,7 @@ namespace Dramelio.Order.OrderItems
 
 		public object MyClone()
 		{
-			var retVal = this.MemberwiseClone();
-			return retVal;
+			return this.MemberwiseClone();
 		}
 
 		public CaseItemCollection Clone(IJobCase NewCase)

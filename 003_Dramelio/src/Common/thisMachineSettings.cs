@@ -423,10 +423,7 @@ namespace Dramelio.Common
             get
             {
                 thisMachineSettings._ComputerCode = GetRegSet("ComputerCode", "");
-                // This local shadows the static field of the same name; both hold the value just
-                // read.
-                string _ComputerCode = thisMachineSettings._ComputerCode;
-                return _ComputerCode;
+                return thisMachineSettings._ComputerCode;
             }
             set
             {

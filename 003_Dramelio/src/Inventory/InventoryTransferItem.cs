@@ -146,12 +146,12 @@ namespace Dramelio.Inventory
                 // BaseUnitCount 12 becomes 2. A nonzero unit ID stops any later rescaling.
                 if(_UnitMeasureID==0 && LineItemID>0)
                 {
-                UnitMeasure obj = LineItem.GetPreferedUnitMeasre(this.LineItemID);
-                _UnitMeasureID = obj.MeasureID;
+                UnitMeasure preferredUnit = LineItem.GetPreferedUnitMeasre(this.LineItemID);
+                _UnitMeasureID = preferredUnit.MeasureID;
                 // A count of 0 or less is treated as 1 so the division cannot fail.
-                if(obj.BaseUnitCount<=0)
-                    obj.BaseUnitCount=1;
-                Qty = Qty / obj.BaseUnitCount;
+                if(preferredUnit.BaseUnitCount<=0)
+                    preferredUnit.BaseUnitCount=1;
+                Qty = Qty / preferredUnit.BaseUnitCount;
                 }
                 return _UnitMeasureID; 
             }

@@ -108,12 +108,12 @@ namespace Dramelio.Inventory
                 {
                     // GetString throws on a NULL name, so every balance row is expected to carry a
                     // Name.
-                    ItemAnalysisItem obj = new ItemAnalysisItem(r.GetString(0));
+                    ItemAnalysisItem item = new ItemAnalysisItem(r.GetString(0));
                     if (!r.IsDBNull(1))
-                        obj.OnHandQty = (decimal)r.GetInt32(1);
+                        item.OnHandQty = (decimal)r.GetInt32(1);
                     if (!r.IsDBNull(2))
-                        obj.ReorderQty = r.GetInt32(2).ToString();
-                    l1.Add(obj);
+                        item.ReorderQty = r.GetInt32(2).ToString();
+                    l1.Add(item);
 
                 }
             }
@@ -136,20 +136,20 @@ namespace Dramelio.Inventory
             {
                 while (r.Read())
                 {
-                    ItemAnalysisItem obj = new ItemAnalysisItem(r.GetString(0));
+                    ItemAnalysisItem item = new ItemAnalysisItem(r.GetString(0));
                     if (!r.IsDBNull(1))
                     {
                         // The sum is cast to int, which matches GetInt32 here.
                         int qty = r.GetInt32(1);
-                        obj.ImportedQty = qty.ToString();
+                        item.ImportedQty = qty.ToString();
                     }
                     if (!r.IsDBNull(2))
                     {
                         int qty = r.GetInt32(2);
                         // The unit measure id is stored as text even though it is read as an int.
-                        obj.UnitMeasureID = qty.ToString();
+                        item.UnitMeasureID = qty.ToString();
                     }
-                    l1.Add(obj);
+                    l1.Add(item);
 
                 }
             }
@@ -173,10 +173,10 @@ namespace Dramelio.Inventory
             {
                 while (r.Read())
                 {
-                    ItemAnalysisItem obj = new ItemAnalysisItem(r.GetString(0));
+                    ItemAnalysisItem item = new ItemAnalysisItem(r.GetString(0));
                     if (!r.IsDBNull(1))
-                        obj.SalesQty = r.GetInt32(1);
-                    l1.Add(obj);
+                        item.SalesQty = r.GetInt32(1);
+                    l1.Add(item);
 
                 }
             }

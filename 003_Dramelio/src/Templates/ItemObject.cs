@@ -280,11 +280,11 @@ namespace Dramelio.Templates
         public int GetInt(int index)
         {
 
-            object obj = GetValue(index);
+            object value = GetValue(index);
             // A null value gives 0 or an empty string instead of throwing, although a non-null
             // value that cannot be converted still throws.
-            if (obj != null)
-                return AConv.ToInt(obj);
+            if (value != null)
+                return AConv.ToInt(value);
             else
                 return 0;
 
@@ -293,9 +293,9 @@ namespace Dramelio.Templates
         public decimal GetDecimal(int index)
         {
 
-            object obj = GetValue(index);
-            if (obj != null)
-                return Convert.ToDecimal(obj);
+            object value = GetValue(index);
+            if (value != null)
+                return Convert.ToDecimal(value);
             else
                 return 0;
 
@@ -304,9 +304,9 @@ namespace Dramelio.Templates
         public string GetString(int index)
         {
 
-            object obj = GetValue(index);
-            if (obj != null)
-                return Convert.ToString(obj);
+            object value = GetValue(index);
+            if (value != null)
+                return Convert.ToString(value);
             else
                 return "";
 

@@ -77,8 +77,8 @@ namespace Dramelio.Model.Employees
                 // cases re-runs the query on every read.
                 if (_LastJobDate == DateTime.MinValue)
                 {
-                    object obj = GetObjValue(analItemType.LastJobDate);
-                    _LastJobDate = obj == null ? DateTime.MinValue : obj.ToDateTime();
+                    object value = GetObjValue(analItemType.LastJobDate);
+                    _LastJobDate = value == null ? DateTime.MinValue : value.ToDateTime();
                 }
                 return _LastJobDate;
             }
@@ -89,8 +89,8 @@ namespace Dramelio.Model.Employees
             {
                 if (_GuestCount == -1)
                 {
-                    object obj = GetObjValue(analItemType.GuestCount);
-                    _GuestCount = obj == null ? 0 : obj.ToInt();
+                    object value = GetObjValue(analItemType.GuestCount);
+                    _GuestCount = value == null ? 0 : value.ToInt();
                 }
                 return _GuestCount;
             }
@@ -103,8 +103,8 @@ namespace Dramelio.Model.Employees
                 {
                     // The total comes from the CasesUdfs 'GuestCount' values, while GuestCount
                     // sums Cases.GuestCount, so the two figures come from different tables.
-                    object obj = GetObjValue(analItemType.GuestCountSum);
-                    _AllGuestCount = obj == null ? 0 : obj.ToInt();
+                    object value = GetObjValue(analItemType.GuestCountSum);
+                    _AllGuestCount = value == null ? 0 : value.ToInt();
                     try
                     {
                         // Example: 30 of 120 guests gives 30 / 120 * 100 = 25.00. A zero total
@@ -129,8 +129,8 @@ namespace Dramelio.Model.Employees
             {
                 if (_Qty == -1)
                 {
-                    object obj = GetObjValue(analItemType.HisOrderCount);
-                    _Qty = obj == null ? 0 : obj.ToInt();
+                    object value = GetObjValue(analItemType.HisOrderCount);
+                    _Qty = value == null ? 0 : value.ToInt();
                 }
                 return _Qty;
             }
@@ -141,8 +141,8 @@ namespace Dramelio.Model.Employees
             {
                 if (_QtyPrecentage == -1)
                 {
-                    object obj = GetObjValue(analItemType.OrderCountSum);
-                    _AllQty = obj == null ? 0 : obj.ToInt();
+                    object value = GetObjValue(analItemType.OrderCountSum);
+                    _AllQty = value == null ? 0 : value.ToInt();
                     try
                     {
                         // Both counts cover only priced, sold items; the per-employee count is
@@ -165,8 +165,8 @@ namespace Dramelio.Model.Employees
             {
                 if (_OrderValues == -1)
                 {
-                    object obj = GetObjValue(analItemType.HisOrderValue);
-                    _OrderValues = obj == null ? 0 : obj.ToDecimal();
+                    object value = GetObjValue(analItemType.HisOrderValue);
+                    _OrderValues = value == null ? 0 : value.ToDecimal();
                 }
                 return _OrderValues;
             }
@@ -177,8 +177,8 @@ namespace Dramelio.Model.Employees
             {
                 if (_OrdersValuePrecentage == -1)
                 {
-                    object obj = GetObjValue(analItemType.OrdersValueSum);
-                    _allOrdersValue = obj == null ? 0 : obj.ToDecimal();
+                    object value = GetObjValue(analItemType.OrdersValueSum);
+                    _allOrdersValue = value == null ? 0 : value.ToDecimal();
                     try
                     {
                         // Unlike the count share, neither value filters on price or status, so

@@ -184,10 +184,10 @@ namespace Dramelio.Model.Employees
         /// </summary>
         public static Employee  GetSysUser()
         {
-            object obj = DbTools.ExecuteScaller("Select ID from Employees where EmployeeType="+(int)EmployeeType.SystemUser, null, DataCon.ConnectionString);
+            object sysUserId = DbTools.ExecuteScaller("Select ID from Employees where EmployeeType="+(int)EmployeeType.SystemUser, null, DataCon.ConnectionString);
             Employee Emp = new Employee();
             // A missing, DBNull or zero ID is treated as "no system user yet".
-            if (obj == null || AConv.IsDBNull(obj) || AConv.ToInt( AConv.ToInt(obj))== 0)//NEw
+            if (sysUserId == null || AConv.IsDBNull(sysUserId) || AConv.ToInt( AConv.ToInt(sysUserId))== 0)//NEw
             {
                 DataCon con = new DataCon(DataCon.ConnectionString);
                 try
@@ -227,7 +227,7 @@ namespace Dramelio.Model.Employees
             }
             else//Existing
             {
-                Emp = new Employee(AConv.ToInt(obj), true);
+                Emp = new Employee(AConv.ToInt(sysUserId), true);
             }
             // Marked inactive in memory whether the user was found or just created.
             Emp.Active = false;
@@ -298,7 +298,7 @@ namespace Dramelio.Model.Employees
         /// </summary>
         public static string GetUserName(int ID)
         {
-            object obj = null;
+            object name = null;
             try
             {
 
@@ -317,12 +317,12 @@ namespace Dramelio.Model.Employees
             {
                 //Do Nothing
             }
-            obj=DbTools.ExecuteScaller("Select Name from Employees where ID=" + ID, null, DataCon.ConnectionString);
+            name=DbTools.ExecuteScaller("Select Name from Employees where ID=" + ID, null, DataCon.ConnectionString);
             // Only found names are cached, so unknown IDs query the database again every call.
-            if (obj != null && !AConv.IsDBNull(obj))
+            if (name != null && !AConv.IsDBNull(name))
             {
-                empNames.Add(ID, obj.ToString());
-                return obj.ToString();
+                empNames.Add(ID, name.ToString());
+                return name.ToString();
             }
 
             return null;
@@ -331,8 +331,8 @@ namespace Dramelio.Model.Employees
         {
             // A null name is sent as an empty string; 0 means not found.
             SqlParameter[] parms = new SqlParameter[] { new SqlParameter("@Name", (object)Name ?? string.Empty) };
-            object obj = DbTools.ExecuteScaller("Select ID from Employees where Name=@Name", parms, DataCon.ConnectionString);
-            return (obj == null || AConv.IsDBNull(obj)) ? 0 : obj.ToInt();
+            object id = DbTools.ExecuteScaller("Select ID from Employees where Name=@Name", parms, DataCon.ConnectionString);
+            return (id == null || AConv.IsDBNull(id)) ? 0 : id.ToInt();
 
         }
         void LoadSynced()

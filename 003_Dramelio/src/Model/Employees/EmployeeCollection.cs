@@ -187,7 +187,7 @@ namespace Dramelio.Model.Employees
             object sysUserId = DbTools.ExecuteScaller("Select ID from Employees where EmployeeType="+(int)EmployeeType.SystemUser, null, DataCon.ConnectionString);
             Employee Emp = new Employee();
             // A missing, DBNull or zero ID is treated as "no system user yet".
-            if (sysUserId == null || AConv.IsDBNull(sysUserId) || AConv.ToInt( AConv.ToInt(sysUserId))== 0)//NEw
+            if (sysUserId == null || AConv.IsDBNull(sysUserId) || AConv.ToInt(sysUserId)== 0)//NEw
             {
                 DataCon con = new DataCon(DataCon.ConnectionString);
                 try

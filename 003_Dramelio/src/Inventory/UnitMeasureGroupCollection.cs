@@ -29,18 +29,18 @@ namespace Dramelio.Inventory
         /// </summary>
         public static UnitMeasureGroup GetItemUnitMeaserGroup(int LineItemID)
         {
-            object obj = null;
-            obj = DbTools.ExecuteScaller("select UnitMeasureGroupID from relUnitMeasureGroup where LineItemID = "+ LineItemID, null, DataCon.ConnectionString);
+            object groupID = null;
+            groupID = DbTools.ExecuteScaller("select UnitMeasureGroupID from relUnitMeasureGroup where LineItemID = "+ LineItemID, null, DataCon.ConnectionString);
             // A NULL or DBNull result converts to an empty string here, which triggers the
             // category lookup.
-            if (string.IsNullOrEmpty(obj.ToString()))
+            if (string.IsNullOrEmpty(groupID.ToString()))
             {
-                obj = DbTools.ExecuteScaller("select UnitMeasureGroupID from relUnitMeasureGroup where CategoryID in (select CategoryID from LineItems where ID = "+ LineItemID+" ) ", null, DataCon.ConnectionString);
+                groupID = DbTools.ExecuteScaller("select UnitMeasureGroupID from relUnitMeasureGroup where CategoryID in (select CategoryID from LineItems where ID = "+ LineItemID+" ) ", null, DataCon.ConnectionString);
             }
-            if (!string.IsNullOrEmpty(obj.ToString()))
+            if (!string.IsNullOrEmpty(groupID.ToString()))
             {
                 UnitMeasureGroup m = new UnitMeasureGroup();
-                m.Load(" UnitMeasureGroupID=" + obj.ToString());
+                m.Load(" UnitMeasureGroupID=" + groupID.ToString());
                 // Each unit in the group gets the item's last price before the group is returned.
                 foreach (UnitMeasure u in m.UnitMeasures)
                     u.GetLastItemPrice(LineItemID);

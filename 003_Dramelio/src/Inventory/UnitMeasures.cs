@@ -49,11 +49,11 @@ namespace Dramelio.Inventory
         public static UnitMeasure GetDefaultMeauser() 
         {
             string SQl = "Select dbo.getdefaultunitmeasureID()";
-            object obj = DbTools.ExecuteScaller(SQl, null, Services.ConnectionString);
+            object measureID = DbTools.ExecuteScaller(SQl, null, Services.ConnectionString);
 
-            if (AConv.IsDBNull(obj) == false)
+            if (AConv.IsDBNull(measureID) == false)
             {
-                UnitMeasure UM = new UnitMeasure(AConv.ToInt(obj));
+                UnitMeasure UM = new UnitMeasure(AConv.ToInt(measureID));
                 return UM;
             }
             return null;
@@ -65,11 +65,11 @@ namespace Dramelio.Inventory
         public static int GetDefaultMeauserID()
         {
             string SQl = "Select dbo.getdefaultunitmeasureID()";
-            object obj = DbTools.ExecuteScaller(SQl, null, Services.ConnectionString);
+            object measureID = DbTools.ExecuteScaller(SQl, null, Services.ConnectionString);
 
-            if (AConv.IsDBNull(obj) == true)
-                obj = 0;
-            return ConversionExtension.ToInt(obj);
+            if (AConv.IsDBNull(measureID) == true)
+                measureID = 0;
+            return ConversionExtension.ToInt(measureID);
             
             
         }

@@ -414,12 +414,12 @@ namespace Dramelio.Inventory
         {
             // Only the first value is kept, so with the descending order this is the newest bill
             // date.
-            object obj = DbTools.ExecuteScaller
+            object lastBillDate = DbTools.ExecuteScaller
                 ("Select BillDate From VendorBills Where VendorID=" + VendorID + " Order By BillDate Desc");
 
-            if (!AConv.IsDBNull(obj))
+            if (!AConv.IsDBNull(lastBillDate))
             {
-                _LastBillDate=obj.ToDateTime();
+                _LastBillDate=lastBillDate.ToDateTime();
             }
             IDataReader reader = null;
             // A payment (MakePayment's check) is posted as a debit to the vendor's account.

@@ -19,8 +19,8 @@ namespace Dramelio.Financial.Payrolls
         /// </summary>
         public static void SetEmployee(Int32 EmployeeID, Int32 PayrollID)
         {
-            Object obj = DbTools.ExecuteScaller("Select EmployeeID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
-            if (AConv.IsDBNull(obj) || obj == null)
+            Object existingEmployeeID = DbTools.ExecuteScaller("Select EmployeeID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
+            if (AConv.IsDBNull(existingEmployeeID) || existingEmployeeID == null)
             {
                 DbTools.ExecuteNonQuery("Insert Into PayRollEmployees (EmployeeID , PayRollID ) Values(" + EmployeeID + "," + PayrollID + ")", DataCon.ConnectionString);
             }
@@ -34,12 +34,12 @@ namespace Dramelio.Financial.Payrolls
         public static Int32 GetEmployeePayroll(Int32 EmployeeID)
         {
             // Returns 0 if the employee has no payroll row, or if the value is DBNull.
-            Object obj = DbTools.ExecuteScaller("Select PayrollID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
-            if (obj == null || AConv.IsDBNull(obj))
+            Object payrollID = DbTools.ExecuteScaller("Select PayrollID from Payrollemployees where EmployeeID=" + EmployeeID, null, DataCon.ConnectionString);
+            if (payrollID == null || AConv.IsDBNull(payrollID))
             {
                 return 0;
             }
-            Int32 ID = Convert.ToInt32(obj);
+            Int32 ID = Convert.ToInt32(payrollID);
             return ID;
         }
 

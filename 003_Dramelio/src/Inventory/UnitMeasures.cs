@@ -53,8 +53,7 @@ namespace Dramelio.Inventory
 
             if (AConv.IsDBNull(measureID) == false)
             {
-                UnitMeasure UM = new UnitMeasure(AConv.ToInt(measureID));
-                return UM;
+                return new UnitMeasure(AConv.ToInt(measureID));
             }
             return null;
         }

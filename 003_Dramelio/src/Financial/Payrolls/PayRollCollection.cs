@@ -39,8 +39,7 @@ namespace Dramelio.Financial.Payrolls
             {
                 return 0;
             }
-            Int32 ID = Convert.ToInt32(payrollID);
-            return ID;
+            return Convert.ToInt32(payrollID);
         }
 
 

@@ -89,10 +89,10 @@ namespace Dramelio.Catalog
                 {
                     return this._CutCodeList;
                 }
-                string[] strArray = this.CutCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.CutCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._CutCodeList.Add(new CodeItem(strArray[index]));
+                    this._CutCodeList.Add(new CodeItem(codes[index]));
                 }
                 return this._CutCodeList;
             }
@@ -113,10 +113,10 @@ namespace Dramelio.Catalog
                 {
                     return this._OpenDrawerCodeList;
                 }
-                string[] strArray = this.OpenDrawerCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.OpenDrawerCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._OpenDrawerCodeList.Add(new CodeItem(strArray[index]));
+                    this._OpenDrawerCodeList.Add(new CodeItem(codes[index]));
                 }
                 return this._OpenDrawerCodeList;
             }
@@ -137,10 +137,10 @@ namespace Dramelio.Catalog
                 {
                     return this._CommentCodeList;
                 }
-                string[] strArray = this.CommentFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.CommentFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._CommentCodeList.Add(new CodeItem(strArray[index]));
+                    this._CommentCodeList.Add(new CodeItem(codes[index]));
                 }
                 return this._CommentCodeList;
             }
@@ -161,10 +161,10 @@ namespace Dramelio.Catalog
                 {
                     return this._HeaderFontCodeList;
                 }
-                string[] strArray = this.HeaderFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.HeaderFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._HeaderFontCodeList.Add(new CodeItem(strArray[index]));
+                    this._HeaderFontCodeList.Add(new CodeItem(codes[index]));
                 }
                 return this._HeaderFontCodeList;
             }
@@ -185,10 +185,10 @@ namespace Dramelio.Catalog
                 {
                     return this._ResetFontCodeList;
                 }
-                string[] strArray = this.ResetFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.ResetFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._ResetFontCodeList.Add(new CodeItem(strArray[index]));
+                    this._ResetFontCodeList.Add(new CodeItem(codes[index]));
                 }
                 return this._ResetFontCodeList;
             }
@@ -209,10 +209,10 @@ namespace Dramelio.Catalog
                 {
                     return this._TicketFontCodes;
                 }
-                string[] strArray = this.TicketFontCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.TicketFontCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._TicketFontCodes.Add(new CodeItem(strArray[index]));
+                    this._TicketFontCodes.Add(new CodeItem(codes[index]));
                 }
                 return this._TicketFontCodes;
             }
@@ -233,10 +233,10 @@ namespace Dramelio.Catalog
                 {
                     return this._CCCodesList;
                 }
-                string[] strArray = this.CCCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.CCCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._CCCodesList.Add(new CodeItem(strArray[index]));
+                    this._CCCodesList.Add(new CodeItem(codes[index]));
                 }
                 return this._CCCodesList;
             }
@@ -257,10 +257,10 @@ namespace Dramelio.Catalog
                 {
                     return this._CCHeaderCodeList;
                 }
-                string[] strArray = this.CCHeaderCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (index = 0; index <= (strArray.Length - 1); index++)
+                string[] codes = this.CCHeaderCodesStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (index = 0; index <= (codes.Length - 1); index++)
                 {
-                    this._CCHeaderCodeList.Add(new CodeItem(strArray[index]));
+                    this._CCHeaderCodeList.Add(new CodeItem(codes[index]));
                 }
                 return this._CCHeaderCodeList;
             }
@@ -280,10 +280,10 @@ namespace Dramelio.Catalog
                 {
                     return this._ItemsFontCodeList;
                 }
-                string[] strArray = this.ItemsFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
-                for (int i = 0; i <= (strArray.Length - 1); i++)
+                string[] codes = this.ItemsFontCodesListStr.Split("|".ToCharArray(), StringSplitOptions.RemoveEmptyEntries);
+                for (int i = 0; i <= (codes.Length - 1); i++)
                 {
-                    this._ItemsFontCodeList.Add(new CodeItem(strArray[i]));
+                    this._ItemsFontCodeList.Add(new CodeItem(codes[i]));
                 }
                 return this._ItemsFontCodeList;
             }

@@ -99,13 +99,13 @@ namespace Dramelio.Common
                 }
                 // Empty entries are dropped, so "6,0," yields two days, which matches the trailing
                 // comma the setter writes.
-                string[] strArray = s.Split(new char[] { Convert.ToChar(",") }, StringSplitOptions.RemoveEmptyEntries);
+                string[] dayNumbers = s.Split(new char[] { Convert.ToChar(",") }, StringSplitOptions.RemoveEmptyEntries);
                 _WeekVacationDays = new DayOfWeek[0];
-                for (i = 0; (i <= (strArray.Length - 1)); i++)
+                for (i = 0; (i <= (dayNumbers.Length - 1)); i++)
                 {
                     // The array grows by one slot per entry, so "6,0" produces [Saturday, Sunday].
                     Array.Resize<DayOfWeek>(ref _WeekVacationDays, (_WeekVacationDays.Length + 1));
-                    _WeekVacationDays[_WeekVacationDays.Length - 1] = (DayOfWeek)AConv.ToInt(strArray[i]);
+                    _WeekVacationDays[_WeekVacationDays.Length - 1] = (DayOfWeek)AConv.ToInt(dayNumbers[i]);
                 }
                 initFlag = true;
             }

@@ -437,12 +437,12 @@ namespace Dramelio.Reports
                     // and only for statements of more than 8 words. The result decides between
                     // appending "where" and "and".
                     char[] separator = new char[1] { Convert.ToChar(" ") };
-                    string[] strArray = destSQL.ToLower().Split(separator);
-                    if (strArray.Length > 8)
+                    string[] words = destSQL.ToLower().Split(separator);
+                    if (words.Length > 8)
                     {
-                        for (int k = Math.Max(0, strArray.Length - 20); k <= (strArray.Length - 1); k++)
+                        for (int k = Math.Max(0, words.Length - 20); k <= (words.Length - 1); k++)
                         {
-                            if (strArray[k].Trim().ToLower() == "where")
+                            if (words[k].Trim().ToLower() == "where")
                             {
                                 found = true;
                                 break;
@@ -884,10 +884,10 @@ namespace Dramelio.Reports
                 {
                     string tagBody = s.Substring(startIndex + Fstr.Length, tagEnd - (startIndex + Fstr.Length)).Trim();
                     char[] separator = new char[] { '|' };
-                    string[] strArray = tagBody.Split(separator, StringSplitOptions.RemoveEmptyEntries);
-                    for (int i = 0; i <= (strArray.Length - 1); i++)
+                    string[] entries = tagBody.Split(separator, StringSplitOptions.RemoveEmptyEntries);
+                    for (int i = 0; i <= (entries.Length - 1); i++)
                     {
-                        s = strArray[i];
+                        s = entries[i];
                         string name = null;
                         string value = null;
                         int index = 0;

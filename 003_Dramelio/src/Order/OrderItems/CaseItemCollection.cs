@@ -416,14 +416,13 @@ namespace Dramelio.Order.OrderItems
 			if ((ParentCase != null) && (ParentCase.Status != CaseStatus.Opened))
 				throw new Exception("The " + GAApplicationSettings.PrintCaseTitle + " Status is " + (int)ParentCase.Status + " you cannot add items to it ");
 			var Item = new CaseItem(this.ParentCase) { LineItemID = ItemID, Qty = Qty, SubItemID = SubItemID };
-			var retVal = Item;
 			// A price of -1 means "look it up from the price list". Any other value, including 0,
 			// is taken as the explicit extended price.
 			if (Price == -1)
-				retVal.GetItemPrice(PriceListID);
+				Item.GetItemPrice(PriceListID);
 			else
-				retVal.ExtendedPrice = Price;
-			Add(retVal, NoDuplication);
+				Item.ExtendedPrice = Price;
+			Add(Item, NoDuplication);
 			return Item;
 		}
 
@@ -745,8 +744,8 @@ namespace Dramelio.Order.OrderItems
 					base[i]._Children = new CaseItemCollection(ParentCase);
 			}
 
-			using (var retVal = reader)
-				while (retVal.Read())
+			using (reader)
+				while (reader.Read())
 				{
 
 					// Column 0 is ParentID, so rows without a parent are skipped here.

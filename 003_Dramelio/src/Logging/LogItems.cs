@@ -179,20 +179,17 @@ namespace Dramelio.Logging
             
             if (Count == 0)
                 return false;
-            bool res;
             lock (this)
             {
                 for (int i = 0; i <= Count - 1; i++)
                 {
                     if (this[i].ISSaved == false)
                     {
-                        res = true;
-                        return res;
+                        return true;
                     }
                 }
             }
-            res = false;
-            return res;
+            return false;
         }
 
 

@@ -167,9 +167,9 @@ namespace Dramelio.Pricing
         public virtual void load(int priceLID, DataCon dcon = null)
         {
 
-            string z = "Select name , PriceListId , Status , AssignedTo , Priority , AutoSelect From PriceLists where PriceListID = " + priceLID;
+            string sql = "Select name , PriceListId , Status , AssignedTo , Priority , AutoSelect From PriceLists where PriceListID = " + priceLID;
 
-           using( IDataReader reader = DbTools.ExecuteReader( z, Services.ConnectionString))
+           using( IDataReader reader = DbTools.ExecuteReader( sql, Services.ConnectionString))
                 while (reader.Read())
                     this.Fill(reader,false);
 

@@ -542,8 +542,8 @@ namespace Dramelio.Templates
             {
                 // The match is a case-insensitive substring test on the lowered attribute, so a
                 // name contained in another attribute's name can match that one first.
-                int z = attr[i].ToLower().IndexOf(TagName);
-                if (z != -1)
+                int index = attr[i].ToLower().IndexOf(TagName);
+                if (index != -1)
                 {
                     ret = attr[i].Replace(TagName, "").Replace("=", "");
                     return ret;

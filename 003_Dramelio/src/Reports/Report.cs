@@ -277,9 +277,7 @@ namespace Dramelio.Reports
         {
             if (tempSQL.IndexOf("--ArchiveConst--") > -1)
             {
-                string oldValue = "--ArchiveConst--";
-                string dArcConstraint = this.GetDArcConstraint(StartDate, endDate, Parms);
-                tempSQL = tempSQL.Replace(oldValue, dArcConstraint);
+                tempSQL = tempSQL.Replace("--ArchiveConst--", this.GetDArcConstraint(StartDate, endDate, Parms));
             }
             if (tempSQL.IndexOf("--!ArchiveConst--") > -1)
             {

@@ -624,7 +624,7 @@ namespace Dramelio.Order.OrderItems
 			// A caller-supplied handler means the caller owns the transaction. In that case this
 			// method neither commits, rolls back nor closes it, and only a handler it created
 			// itself is finished here.
-			var NewTransaction = DBHandler != null;
+			var callerOwnsTransaction = DBHandler != null;
 		
 			DBHandler = DBHandler ?? new DataCon(DataCon.ConnectionString);
 			if ((this.ParentCase != null && CheckLocking)) ParentCase.IsSaveable(ParentCase.ID, DBHandler);
@@ -639,12 +639,12 @@ namespace Dramelio.Order.OrderItems
 				{ 
 					this.SaveItem(item);
 				}
-				if (!NewTransaction) DBHandler.Commit();
+				if (!callerOwnsTransaction) DBHandler.Commit();
 				this.Loaded = false;
 			}
 			catch (Exception E)
 			{
-				if (!NewTransaction) DBHandler.RollBack();
+				if (!callerOwnsTransaction) DBHandler.RollBack();
 				// This assumes ParentCase is set. With no parent, this line would throw and hide
 				// the original exception.
 				this.ParentCase.LastError = E.Message + "\n" + E.StackTrace;
@@ -652,7 +652,7 @@ namespace Dramelio.Order.OrderItems
 			}
 			finally
 			{
-				if (!NewTransaction) DBHandler.Close();
+				if (!callerOwnsTransaction) DBHandler.Close();
 			}
             return true;
 		}

@@ -339,14 +339,14 @@ namespace Dramelio.Inventory
             {
                 return 0;
             }
-            bool IsLocal = false;
+            bool callerOwnsConnection = false;
             if (dcon == null)
             {
                 dcon = new DataCon(DataCon.ConnectionString);
             }
             else
             {
-                IsLocal = true;
+                callerOwnsConnection = true;
                
             }
 
@@ -378,7 +378,7 @@ namespace Dramelio.Inventory
             
 
                
-                    if (!IsLocal) dcon.Commit();
+                    if (!callerOwnsConnection) dcon.Commit();
 
                    
 
@@ -386,9 +386,9 @@ namespace Dramelio.Inventory
             }
             catch (Exception)
             {
-                // IsLocal is true for a caller's connection, so only a connection created here is
-                // rolled back, closed and disposed.
-                if (!IsLocal)
+                // callerOwnsConnection is true for a caller's connection, so only a connection
+                // created here is rolled back, closed and disposed.
+                if (!callerOwnsConnection)
                 {
                     dcon.RollBack();
                 }
@@ -397,7 +397,7 @@ namespace Dramelio.Inventory
             }
             finally
             {
-                if (!IsLocal)
+                if (!callerOwnsConnection)
                 {
                     dcon.Close();
                     dcon.Dispose();
@@ -661,14 +661,14 @@ namespace Dramelio.Inventory
 
         public virtual Check MakePayment(int FromAccountID, int BillID, decimal Amount, string Memo, DateTime PMTDate, string CheckNum, DataCon dcn)
         {
-            // IsLocal is true when the caller supplied the connection; commit, rollback, close and
-            // dispose run only for a connection created here, leaving a supplied one to the
-            // caller's transaction.
-            bool IsLocal=true;
+            // callerOwnsConnection is true when the caller supplied the connection; commit,
+            // rollback, close and dispose run only for a connection created here, leaving a
+            // supplied one to the caller's transaction.
+            bool callerOwnsConnection=true;
             if (dcn == null)
             {
                 dcn = new DataCon(DataCon.ConnectionString);
-                IsLocal = false;
+                callerOwnsConnection = false;
             }
             try
             {
@@ -804,7 +804,7 @@ namespace Dramelio.Inventory
 
                 }
                
-                if (IsLocal == false)
+                if (callerOwnsConnection == false)
                 {
                     dcn.Commit();
 
@@ -814,7 +814,7 @@ namespace Dramelio.Inventory
             }
             catch (Exception)
             {
-                if (IsLocal== false)
+                if (callerOwnsConnection== false)
                 {
                     dcn.RollBack();
                 }
@@ -822,11 +822,11 @@ namespace Dramelio.Inventory
             }
             finally
             {
-                if (IsLocal == false)
+                if (callerOwnsConnection == false)
                 {
                     dcn.Close();
                 }
-                if (IsLocal == false)
+                if (callerOwnsConnection == false)
                 {
                     dcn.Dispose();
                     this.DBContext = null;

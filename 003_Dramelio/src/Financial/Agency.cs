@@ -71,8 +71,8 @@ namespace Dramelio.Financial
         public virtual int Save( DataCon dcon )
         {
             bool inserting = AgencyID == 0;
-            bool ownCon = true;
-            if ( dcon == null ) { ownCon = false; dcon = new DataCon( DataCon.ConnectionString ); }
+            bool callerOwnsConnection = true;
+            if ( dcon == null ) { callerOwnsConnection = false; dcon = new DataCon( DataCon.ConnectionString ); }
             try
             {
                 if ( AgencyID == 0 )
@@ -87,7 +87,7 @@ namespace Dramelio.Financial
                 // ID.
                 base.Save( dcon );
 
-                if ( !ownCon ) dcon.Commit();
+                if ( !callerOwnsConnection ) dcon.Commit();
             }
             catch ( System.Exception ex )
             {
@@ -96,7 +96,7 @@ namespace Dramelio.Financial
             }
             finally
             {
-                if ( !ownCon )
+                if ( !callerOwnsConnection )
                     dcon.Close();
 
             }

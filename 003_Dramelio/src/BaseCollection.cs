@@ -31,20 +31,20 @@ namespace Dramelio
             return _internalCollection.GetEnumerator();
         }
 
-        public void Insert(int i, T employee)
+        public void Insert(int i, T item)
         {
-            _internalCollection.Insert(i, employee);
+            _internalCollection.Insert(i, item);
         }
 
-        public int IndexOf(T employee)
+        public int IndexOf(T item)
         {
-            int ii = _internalCollection.IndexOf(employee);
+            int ii = _internalCollection.IndexOf(item);
             return ii;
         }
 
-        public void AddRange(List<T> employees)
+        public void AddRange(List<T> items)
         {
-            _internalCollection.AddRange(employees);
+            _internalCollection.AddRange(items);
         }
 
     }

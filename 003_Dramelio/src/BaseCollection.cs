@@ -38,8 +38,7 @@ namespace Dramelio
 
         public int IndexOf(T item)
         {
-            int ii = _internalCollection.IndexOf(item);
-            return ii;
+            return _internalCollection.IndexOf(item);
         }
 
         public void AddRange(List<T> items)

@@ -369,17 +369,17 @@ namespace Dramelio.Model.Employees
                 return 0;
             }
             idCondition = " EmployeeID In (" + idCondition + ")";
-            string sql2 = null;
-            sql2 = Sqls.GetIt(SQPE.EmpsCount) + " Where ARchiveID iS Null and ClockIn Is Not Null and ClockOut Is Null ";
-            sql2 += " And " + idCondition;
-            object count = DbTools.ExecuteScaller(sql2, null, DataCon.ConnectionString);
+            string sql = null;
+            sql = Sqls.GetIt(SQPE.EmpsCount) + " Where ARchiveID iS Null and ClockIn Is Not Null and ClockOut Is Null ";
+            sql += " And " + idCondition;
+            object count = DbTools.ExecuteScaller(sql, null, DataCon.ConnectionString);
             return (count == null || AConv.IsDBNull(count)) ? 0 : count.ToInt();
 
         }
         public static int GetClockedInCount()
         {
-            string sql2 = Sqls.GetIt(SQPE.EmpsCount)+" Where ARchiveID iS Null and ClockIn Is Not Null and ClockOut Is Null " ;
-            object count = DbTools.ExecuteScaller(sql2, null, DataCon.ConnectionString);
+            string sql = Sqls.GetIt(SQPE.EmpsCount)+" Where ARchiveID iS Null and ClockIn Is Not Null and ClockOut Is Null " ;
+            object count = DbTools.ExecuteScaller(sql, null, DataCon.ConnectionString);
             return (count == null || AConv.IsDBNull(count)) ? 0 : count.ToInt();
 
         }
@@ -424,23 +424,23 @@ namespace Dramelio.Model.Employees
             if (!string.IsNullOrEmpty(idCondition))
             {
                 idCondition = " EmployeeID In (" + idCondition + ")";
-                string sql2 = null;
+                string sql = null;
                 SqlParameter[] Parm = new SqlParameter[] { };
                 // Order matters: a positive archive ID wins over a date, and MinValue with no
                 // archive means the currently open shift.
                 if (ARchiveID > 0)
                 {
-                    sql2 = Sqls.GetIt(SQPE.EmpsTimeSheet) + " where ArchiveID ="+ARchiveID+"  and ClockIn is Not Null   " ;
+                    sql = Sqls.GetIt(SQPE.EmpsTimeSheet) + " where ArchiveID ="+ARchiveID+"  and ClockIn is Not Null   " ;
                 }
                 else if (Dt == System.DateTime.MinValue)
                 {
 
-                    sql2 = Sqls.GetIt(SQPE.EmpsTimeSheet) + " where ArchiveID is null and ClockIn is Not Null and ClockOut Is Null ";
+                    sql = Sqls.GetIt(SQPE.EmpsTimeSheet) + " where ArchiveID is null and ClockIn is Not Null and ClockOut Is Null ";
                 }
                 else
                 {
-                    sql2 = Sqls.GetIt(SQPE.EmpsArchTimeSheet) + " where  ClockIn is Not Null ";
-                    sql2 += " And Arc.BusinessDate > @dt and Arc.BusinessDate < @dt2 ";
+                    sql = Sqls.GetIt(SQPE.EmpsArchTimeSheet) + " where  ClockIn is Not Null ";
+                    sql += " And Arc.BusinessDate > @dt and Arc.BusinessDate < @dt2 ";
                     // Dt becomes the day's midnight and Dt2 that day's 23:59:59. The query uses
                     // strict > and <, so business dates exactly at those bounds are left out.
                     Dt = new System.DateTime(Dt.Year, Dt.Month, Dt.Day, 0, 0, 0);
@@ -454,8 +454,8 @@ namespace Dramelio.Model.Employees
 
                 try
                 {
-                    sql2 = sql2 + " and " + idCondition;
-                    using (IDataReader rdr = DbTools.ExecuteReader(sql2, Parm, DataCon.ConnectionString, con))
+                    sql = sql + " and " + idCondition;
+                    using (IDataReader rdr = DbTools.ExecuteReader(sql, Parm, DataCon.ConnectionString, con))
                     {
                         while (rdr.Read())
                         {

@@ -160,9 +160,9 @@ namespace Dramelio.CreditCards
             IJobCase parentCase = CPMT.ParentCase;
             if (parentCase == null)
             {
-                JobCase case3 = new JobCase();
-                case3.ID = CPMT.CaseID;
-                parentCase = case3;
+                JobCase idOnlyCase = new JobCase();
+                idOnlyCase.ID = CPMT.CaseID;
+                parentCase = idOnlyCase;
             }
             if (parentCase.ArchiveID > 0)
             {
@@ -257,9 +257,9 @@ namespace Dramelio.CreditCards
             IJobCase parentCase = CPMT.ParentCase;
             if (parentCase == null)
             {
-                JobCase case3 = new JobCase();
-                case3.ID = CPMT.CaseID;
-                parentCase = case3;
+                JobCase idOnlyCase = new JobCase();
+                idOnlyCase.ID = CPMT.CaseID;
+                parentCase = idOnlyCase;
             }
             // Only cases with ArchiveID of zero or below may be changed; archived cases throw at
             // the end.
@@ -315,9 +315,9 @@ namespace Dramelio.CreditCards
             IJobCase parentCase = CPMT.ParentCase;
             if (parentCase == null)
             {
-                JobCase case3 = new JobCase();
-                case3.ID = CPMT.CaseID;
-                parentCase = case3;
+                JobCase idOnlyCase = new JobCase();
+                idOnlyCase.ID = CPMT.CaseID;
+                parentCase = idOnlyCase;
             }
             if (parentCase.ArchiveID > 0)
             {

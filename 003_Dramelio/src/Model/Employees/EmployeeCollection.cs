@@ -66,8 +66,7 @@ namespace Dramelio.Model.Employees
         {
             get
             {
-                Employee Us1 = _internalCollection[index];
-                return Us1;
+                return _internalCollection[index];
             }
         }
         internal static string baseSQL

@@ -398,14 +398,14 @@ namespace Dramelio.CreditCards
             }
             Services.CurrentUser.IsAuthorized(ActionType.CloseCreditCard, "JobCase");
             ePaymentLog log = null;
-            ePaymentLog log2 = ePaymentLog.GetTxnItem(CPMT.CasePaymentID, ePTransactionType.AUTH_ONLY);
-            if (log2 == null)
+            ePaymentLog authLog = ePaymentLog.GetTxnItem(CPMT.CasePaymentID, ePTransactionType.AUTH_ONLY);
+            if (authLog == null)
             {
                 throw new Exception("This Credit Card has no payments to this case");
             }
             // A credit is recorded as a negative amount, while ActualAmount keeps the positive
             // value.
-            log = log2.GetAdjustmentItem(Amount * -1M);
+            log = authLog.GetAdjustmentItem(Amount * -1M);
             log.Type = ePTransactionType.CREDIT;
             log.ActualAmount = Amount;
             log.JObcase = CPMT.ParentCase;
@@ -413,7 +413,7 @@ namespace Dramelio.CreditCards
             log.Requesting();
             if (log.ResponseCode == ResponseType.Approved)
             {
-                log2.ResponseCode = ResponseType.Waiting;
+                authLog.ResponseCode = ResponseType.Waiting;
                 DataCon dc = new DataCon(DataCon.ConnectionString);
                 try
                 {
@@ -422,7 +422,7 @@ namespace Dramelio.CreditCards
                         // The status change, reopening and payment update share one transaction. A
                         // failure is rolled back but not rethrown, so the approved credit log is
                         // still returned.
-                        log2.ChangeStatus(ePaymentStatus.Refunded, ResponseType.Waiting, dc);
+                        authLog.ChangeStatus(ePaymentStatus.Refunded, ResponseType.Waiting, dc);
                         CPMT.ParentCase.SetStatus(CaseStatus.Opened, "", dc);
                         CasePayment pMT = CPMT.ParentCase.AppliedPayments.GetPMT(PaymentOptionType.AnyCreditDebitPMT);
                         // The payment is saved after its amount is reduced, so the deduction is
@@ -531,9 +531,9 @@ namespace Dramelio.CreditCards
         /// </summary>
         public static ePaymentLogCollection GetUnsettledTxns(DataCon dc)
         {
-            string str = ePaymentLog.BaseSqL + "  where Status =" + AConv.ToInt(ePaymentStatus.Successed) + " and Type=" + AConv.ToInt(ePTransactionType.AUTH_ONLY) + " and CaseID In(Select ID from CurrentCases ) ";
+            string sql = ePaymentLog.BaseSqL + "  where Status =" + AConv.ToInt(ePaymentStatus.Successed) + " and Type=" + AConv.ToInt(ePTransactionType.AUTH_ONLY) + " and CaseID In(Select ID from CurrentCases ) ";
             ePaymentLogCollection c = new ePaymentLogCollection();
-            dc.CommandText = str;
+            dc.CommandText = sql;
             using (IDataReader reader = dc.ExecuteReader())
             {
                 while (reader.Read())

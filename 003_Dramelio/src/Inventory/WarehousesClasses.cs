@@ -101,7 +101,7 @@ namespace Dramelio.Inventory
         {
             SortBList<ItemAnalysisItem> l;
             string Sql = "select Name ,OnHandQty,ReOrderQty from WareHouseItemBalance where WareHouseID = " + WareHouseID;
-            List<ItemAnalysisItem> l1 = new List<ItemAnalysisItem>();
+            List<ItemAnalysisItem> items = new List<ItemAnalysisItem>();
             using (IDataReader r = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString))
             {
                 while (r.Read())
@@ -113,11 +113,11 @@ namespace Dramelio.Inventory
                         item.OnHandQty = (decimal)r.GetInt32(1);
                     if (!r.IsDBNull(2))
                         item.ReorderQty = r.GetInt32(2).ToString();
-                    l1.Add(item);
+                    items.Add(item);
 
                 }
             }
-            l = new SortBList<ItemAnalysisItem>(l1);
+            l = new SortBList<ItemAnalysisItem>(items);
             return l;
         }
 
@@ -131,7 +131,7 @@ namespace Dramelio.Inventory
             Sql+=" where(Status = 0)   And WareHouseID="+ WareHouseID;
             Sql+=" Group By VendorBillItems.UnitMeasureID , VendorBillItems.WareHouseID ,LineItemID";
             Sql+= ") vb Inner Join LineItems On vb.LineItemID = LineItems.ID";
-            List<ItemAnalysisItem> l1 = new List<ItemAnalysisItem>();
+            List<ItemAnalysisItem> items = new List<ItemAnalysisItem>();
             using (IDataReader r = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString))
             {
                 while (r.Read())
@@ -149,11 +149,11 @@ namespace Dramelio.Inventory
                         // The unit measure id is stored as text even though it is read as an int.
                         item.UnitMeasureID = qty.ToString();
                     }
-                    l1.Add(item);
+                    items.Add(item);
 
                 }
             }
-            l = new SortBList<ItemAnalysisItem>(l1);
+            l = new SortBList<ItemAnalysisItem>(items);
             return l;
         }
 
@@ -168,7 +168,7 @@ namespace Dramelio.Inventory
             Sql+="             where  (Itemstatus = 0)  And WareHouseID=" + WareHouseID;
             Sql+=" Group By   WareHouseID ,LineItemID";
             Sql+=" ) vb Inner Join LineItems On vb.LineItemID = LineItems.ID";
-            List<ItemAnalysisItem> l1 = new List<ItemAnalysisItem>();
+            List<ItemAnalysisItem> items = new List<ItemAnalysisItem>();
             using (IDataReader r = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString))
             {
                 while (r.Read())
@@ -176,11 +176,11 @@ namespace Dramelio.Inventory
                     ItemAnalysisItem item = new ItemAnalysisItem(r.GetString(0));
                     if (!r.IsDBNull(1))
                         item.SalesQty = r.GetInt32(1);
-                    l1.Add(item);
+                    items.Add(item);
 
                 }
             }
-            l = new SortBList<ItemAnalysisItem>(l1);
+            l = new SortBList<ItemAnalysisItem>(items);
             return l;
 
 

@@ -99,7 +99,6 @@ namespace Dramelio.Inventory
 
         public SortBList<ItemAnalysisItem> GetItemsBalance()
         {
-            SortBList<ItemAnalysisItem> l;
             string Sql = "select Name ,OnHandQty,ReOrderQty from WareHouseItemBalance where WareHouseID = " + WareHouseID;
             List<ItemAnalysisItem> items = new List<ItemAnalysisItem>();
             using (IDataReader r = DbTools.ExecuteReader(Sql, null, DataCon.ConnectionString))
@@ -117,13 +116,11 @@ namespace Dramelio.Inventory
 
                 }
             }
-            l = new SortBList<ItemAnalysisItem>(items);
-            return l;
+            return new SortBList<ItemAnalysisItem>(items);
         }
 
         public SortBList<ItemAnalysisItem> GetItemsImports()
         {
-            SortBList<ItemAnalysisItem> l;
             string Sql = "Select   LineItems.Name ,vb.Qty,vb.UnitMeasureId From (";
 
             // Adds up the quantities of the bill lines per item and unit: three lines of 5 give 15.
@@ -153,13 +150,11 @@ namespace Dramelio.Inventory
 
                 }
             }
-            l = new SortBList<ItemAnalysisItem>(items);
-            return l;
+            return new SortBList<ItemAnalysisItem>(items);
         }
 
         public SortBList<ItemAnalysisItem> GetItemsSales()
         {
-            SortBList<ItemAnalysisItem> l;
             string Sql = null;
             Sql = "Select   LineItems.Name ,vb.Qty From (";
             // As with imports, this adds up the quantities of the sale lines per item.
@@ -180,8 +175,7 @@ namespace Dramelio.Inventory
 
                 }
             }
-            l = new SortBList<ItemAnalysisItem>(items);
-            return l;
+            return new SortBList<ItemAnalysisItem>(items);
 
 
         }

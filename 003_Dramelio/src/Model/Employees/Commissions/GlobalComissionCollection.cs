@@ -39,9 +39,9 @@ namespace Dramelio.Model.Employees.Commissions
                 return this.Apply(ref isChanged, comCase, ArchiveID, con);
             }
 
-            catch (Exception exception1)
+            catch (Exception exception)
             {
-                throw exception1;
+                throw exception;
             }
 
             finally

@@ -48,7 +48,7 @@ namespace Dramelio.Order
 		public virtual bool Load(int CaseID, DataCon DBHandler = null)
 		{
 			if (CaseID != 0)
-				return Load(" where   CaseID=" +this.parentCase.ID+ " and  Cit.ItemStatus <> " + 3 + " and cit.ITemstatus <> " + 5, DBHandler);
+				return Load(" where   CaseID=" +this.parentCase.ID+ " and  Cit.ItemStatus <> " + (int)ObjectStatus.Voided + " and cit.ITemstatus <> " + (int)ObjectStatus.SystemItem, DBHandler);
 			else
 				return true;
 		}

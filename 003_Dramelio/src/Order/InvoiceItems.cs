@@ -97,7 +97,7 @@ namespace Dramelio.Order
                 ParentCase = JobCaseDataSource.Load(CaseID, DBHandler);
             }
             string sql = baseSelectSQL + "  where cit.ParentID IS NULL and caseID=" + l_CaseID + "  and BillCode='" + SqlQuote(BillCode)
-                + "' and  Cit.ItemStatus <> " + 3 + " and cit.ITemstatus <> " + 5;
+                + "' and  Cit.ItemStatus <> " + (int)ObjectStatus.Voided + " and cit.ITemstatus <> " + (int)ObjectStatus.SystemItem;
             if (DBHandler == null)
             {
                 // The flag goes false only when this method opens its own connection.
@@ -110,7 +110,7 @@ namespace Dramelio.Order
             }
             // Child lines are read only after the top-level lines are loaded.
             sql = baseSelectSQL + "  where cit.ParentID IS not NULL and caseID=" + l_CaseID + "  and BillCode='" + SqlQuote(BillCode)
-                + "' and  Cit.ItemStatus <> " + 3 + " and cit.ITemstatus <> " + 5;
+                + "' and  Cit.ItemStatus <> " + (int)ObjectStatus.Voided + " and cit.ITemstatus <> " + (int)ObjectStatus.SystemItem;
             using (IDataReader dr = DbTools.ExecuteReader(sql, null, DataCon.ConnectionString, DBHandler, WithoutTransaction))
             {
                 LoadChildrensItems(dr);
@@ -123,8 +123,8 @@ namespace Dramelio.Order
         public virtual bool Load(int CaseID, string BillCode, int ParentID, DataCon DBHandler = null)
         {
             bool _WithoutTransaction = true;
-            string sql = baseSelectSQL + "   where caseID=" + (ParentCase.ID != 0 ? ParentCase.ID : CaseID) + " and BillCode='" + SqlQuote(BillCode) + "' and Cit.ItemStatus <> " + 3
-                + " and cit.ITemstatus <> " + 5;
+            string sql = baseSelectSQL + "   where caseID=" + (ParentCase.ID != 0 ? ParentCase.ID : CaseID) + " and BillCode='" + SqlQuote(BillCode) + "' and Cit.ItemStatus <> " + (int)ObjectStatus.Voided
+                + " and cit.ITemstatus <> " + (int)ObjectStatus.SystemItem;
             sql = sql + " And Cit.ParentID =" + ParentID;
             if (DBHandler == null)
             {

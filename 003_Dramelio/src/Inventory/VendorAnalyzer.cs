@@ -64,11 +64,11 @@ namespace Dramelio.Inventory
                 case analItemType.HisOrderCount:
                     statment = "select Sum(qty) from caseItems   ";
                     // Only rows with a positive price and item status 0 are counted.
-                    statment += " where price >0 and ItemStatus = " + 0 +  " and CreatorID = " + VendorID;
+                    statment += " where price >0 and ItemStatus = " + (int)ItemStatus.Sold +  " and CreatorID = " + VendorID;
 					break;
 
 				case analItemType.AllOrderCount:
-                    statment = "select Sum(qty) from caseItems where price >0 and ItemStatus =  " + 0;
+                    statment = "select Sum(qty) from caseItems where price >0 and ItemStatus =  " + (int)ItemStatus.Sold;
 					break;
 
 				case analItemType.HisOrderValue:

@@ -63,11 +63,11 @@ namespace Dramelio.Inventory
                     break;
                 case analItemType.HisOrderCount:
                     Sql = "select Sum(qty) from caseItems   ";
-                    Sql += " where price >0 and ItemStatus = " + 0 + " and CreatorID = "
+                    Sql += " where price >0 and ItemStatus = " + (int)ItemStatus.Sold + " and CreatorID = "
                          +WareHouseID ;
                     break;
                 case analItemType.AllOrderCount:
-                    Sql = "select Sum(qty) from caseItems where price >0 and ItemStatus =  "+ 0 ;
+                    Sql = "select Sum(qty) from caseItems where price >0 and ItemStatus =  "+ (int)ItemStatus.Sold ;
                     break;
                 case analItemType.HisOrderValue:
                     Sql = "Select Sum(Price)  from CaseItems where CreatorID=" + WareHouseID;

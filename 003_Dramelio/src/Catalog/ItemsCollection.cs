@@ -779,7 +779,7 @@ namespace Dramelio.Catalog
         public static ItemsCollection GetItemsHaveSubItems() 
         {
             ItemsCollection its = new ItemsCollection();
-            String txt = Sqls.GetIt (SQPE.BaseItemsSQL) + "  where Active = " + 0 + " and  Exists (Select ID from SubItems Where lineItemID = Lineitems.ID ) ";
+            String txt = Sqls.GetIt (SQPE.BaseItemsSQL) + "  where Active = " + (int)ObjectStatus.Active + " and  Exists (Select ID from SubItems Where lineItemID = Lineitems.ID ) ";
             using (IDataReader d = DbTools.ExecuteReader( txt , null , DataCon.ConnectionString ))
             {
                 while (d.Read ())

@@ -574,7 +574,7 @@ namespace Dramelio.Inventory
         {
             Vendors vendors = new Vendors();
             // Status 0 is the filter used for active vendors.
-            vendors.Load(" Status=" + 0);
+            vendors.Load(" Status=" + (int)Common.ObjectStatus.Active);
             return vendors;
         }
 

@@ -134,7 +134,7 @@ namespace Dramelio.Payments
                 }
             }
             //and retrieve from the database
-            string cmd = "Select * from PaymentOptions where Status<>" + 1 + " and  Status<>" + 2 ;
+            string cmd = "Select * from PaymentOptions where Status<>" + (int)Common.ObjectStatus.InActive + " and  Status<>" + (int)Common.ObjectStatus.OnHold ;
             cmd += " and PaymentType=" + (int)PaymentType;
             using (IDataReader reader = DbTools.ExecuteReader(cmd, null, DataCon.ConnectionString))
             {
@@ -168,7 +168,7 @@ namespace Dramelio.Payments
             types = null;
             // This filter leaves out Status 1 and 4, which differs from the 1 and 2 used in
             // GetPaymentOption.
-            string sql = "Select Distinct PaymentType from PaymentOptions where Status<>" + 1 + " and  Status<>" + 4  ;
+            string sql = "Select Distinct PaymentType from PaymentOptions where Status<>" + (int)Common.ObjectStatus.InActive + " and  Status<>" + (int)Common.ObjectStatus.HiddenToUser  ;
             using (IDataReader reader = DbTools.ExecuteReader(sql, null, DataCon.ConnectionString))
             {
                 while (reader.Read())

@@ -437,7 +437,7 @@ namespace Dramelio.Common.Caching
                     cmText =
                         (cmText + (" Inner Join  " + "TableCaseExpenseTypes TCt" +
                                    " On Cet.CaseExpenseTypeID = TCT.CaseExpenseTypeID " +
-                                   " Where Status =" + 0 + "   Order by TableID, SortOrder"));
+                                   " Where Status =" + (int)ObjectStatus.Active + "   Order by TableID, SortOrder"));
                     using (
                         IDataReader dr = Dramelio.Data.Tools.DbTools.ExecuteReader(cmText, null,
                                                                                    Dramelio.Data.DataCon.ConnectionString)

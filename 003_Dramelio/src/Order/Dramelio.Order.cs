@@ -112,7 +112,7 @@ namespace Dramelio.Order
             string sql = "Select Cases.ID from Cases ";
             string TableRef = "";
 
-            string sqlRef1;
+            string clientCondition;
 
 
             if (this.CaseID.Value != null)
@@ -179,14 +179,14 @@ namespace Dramelio.Order
                 // The join keeps only address book rows with ItemType 0 and Type 0 that are linked
                 // through Cases.ClientID.
                 TableRef += " Inner Join    AddressBook On AddressBook.ItemID = Cases.ClientID And Addressbook.ItemType =0 And AddressBook.Type=0 ";
-                sqlRef1 =null; 
+                clientCondition =null; 
                 AddressBook searchValue = (AddressBook)this.ClientInfo.Value;
-               AddressBook.GetSearchSQL(ContactInfoType.Client, searchValue, this.ClientInfo.CompareType, ref parms, ref sqlRef1);
+               AddressBook.GetSearchSQL(ContactInfoType.Client, searchValue, this.ClientInfo.CompareType, ref parms, ref clientCondition);
                 if (string.IsNullOrEmpty(_SelCond) == false)
                 {
                     _SelCond += " and ";
                 }
-                _SelCond += sqlRef1;
+                _SelCond += clientCondition;
             }
 
 

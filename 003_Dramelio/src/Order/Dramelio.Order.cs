@@ -190,9 +190,7 @@ namespace Dramelio.Order
             }
 
 
-            string fullsql = sql + TableRef + (string.IsNullOrEmpty(_SelCond) ? "" : " Where " + _SelCond);
-
-            return fullsql;
+            return sql + TableRef + (string.IsNullOrEmpty(_SelCond) ? "" : " Where " + _SelCond);
         }
         public SqlParameter[] GetParms()
         {

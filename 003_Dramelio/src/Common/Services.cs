@@ -482,14 +482,12 @@ namespace Dramelio.Common
       {
         string InsertCmd = "", UpdateCmd = "";
 
-        System.Data.DataSet retVal = FillDataSet(Sql, BuildCommands, ref InsertCmd, ref UpdateCmd);
-        return retVal;
+        return FillDataSet(Sql, BuildCommands, ref InsertCmd, ref UpdateCmd);
       }
       public static System.Data.DataSet FillDataSet(string Sql, bool BuildCommands, ref string InsCmd)
       {
         string UpdateCmd = "";
-        System.Data.DataSet retVal = FillDataSet(Sql, BuildCommands, ref InsCmd, ref UpdateCmd);
-        return retVal;
+        return FillDataSet(Sql, BuildCommands, ref InsCmd, ref UpdateCmd);
       }
 
       public static System.Data.DataSet FillDataSet(string Sql, bool BuildCommands, ref string InsCmd, ref string UpdateCmd)

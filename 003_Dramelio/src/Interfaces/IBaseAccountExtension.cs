@@ -23,7 +23,7 @@ namespace Dramelio.Interfaces
             return retVal;
         }
         /// <summary>
-        /// Passes a null DataCon, cast so the call binds to the DataCon overload of Save.
+        /// Passes a null DataCon to the DataCon overload of Save.
         /// </summary>
         public static int Save(this IBaseAccount  sender)
         {

@@ -19,16 +19,14 @@ namespace Dramelio.Interfaces
     {
         public static int Save(this IBaseAccount sender, DataCon dcon)
         {
-            int retVal = sender.Save(dcon);
-            return retVal;
+            return sender.Save(dcon);
         }
         /// <summary>
         /// Passes a null DataCon to the DataCon overload of Save.
         /// </summary>
         public static int Save(this IBaseAccount  sender)
         {
-            int retVal = sender.Save(null);
-            return retVal;
+            return sender.Save(null);
         }
         public static DataTable GetTxns(this IBaseAccount sender, DateTime FromDate, DateTime ToDate)
         {

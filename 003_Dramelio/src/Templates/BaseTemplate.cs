@@ -423,8 +423,7 @@ namespace Dramelio.Templates
         /// <param name="BaseTemplateID"></param>
         public virtual bool Load(int BaseTemplateID)
         {
-            bool ret = Load(" TemplateID=" + BaseTemplateID);
-            return ret;
+            return Load(" TemplateID=" + BaseTemplateID);
         }
 
         /// <summary>
@@ -433,8 +432,7 @@ namespace Dramelio.Templates
         /// <returns></returns>
         public virtual  bool Save()
         {
-            bool ret = Save(null);
-            return ret;
+            return Save(null);
         }
 
         /// <summary>
@@ -447,8 +445,7 @@ namespace Dramelio.Templates
 
             // The template cache is reset after every save so later reads see the stored content.
             Dramelio.Common.Caching.CacheStorage.ResetItem(Dramelio.Common.Caching.CacheItemStatusType.Templates);
-            bool ret = true;
-            return ret;
+            return true;
         }
 
         /// <summary>
@@ -478,8 +475,7 @@ namespace Dramelio.Templates
             // space after its name gives a negative length.
             if (i != -1)
                 j = str.IndexOf(" ", i + 1);
-            string ret = str.Substring(i, j - i);
-            return ret;
+            return str.Substring(i, j - i);
         }
 
         /// <summary>

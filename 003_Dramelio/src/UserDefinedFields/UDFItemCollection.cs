@@ -162,8 +162,7 @@ namespace Dramelio.UserDefinedFields
       
         public UDFCollection GetAttributesList()
         {
-            UDFCollection ret = UDF.GetObjectAttributes(this.ObjectCode);
-            return ret;
+            return UDF.GetObjectAttributes(this.ObjectCode);
         }
 
         /// <summary>

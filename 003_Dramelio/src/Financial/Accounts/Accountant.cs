@@ -22,96 +22,84 @@ namespace Dramelio.Financial.Accounts
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.Income);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.Income);
             }
         }
         public static ISystemAccount accCostOfGoods
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.CostOfGoods);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.CostOfGoods);
             }
         }
         public static ISystemAccount accAdjustmentCC
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.AdjustmentCC);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.AdjustmentCC);
             }
         }
         public static ISystemAccount accAdjustmentCash
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.AdjustmentCash);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.AdjustmentCash);
             }
         }
         public static ISystemAccount accAdjCash
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.AdjustmentCashAccount);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.AdjustmentCashAccount);
             }
         }
         public static ISystemAccount accGeneralExpense
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.GeneralExpense);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.GeneralExpense);
             }
         }
         public static ISystemAccount accGiftCards
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.GiftCards);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.GiftCards);
             }
         }
         public static ISystemAccount accEmployeeExpense
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.EmployeeExpense);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.EmployeeExpense);
             }
         }
         public static ISystemAccount accVendorExpense
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.VendorExpense);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.VendorExpense);
             }
         }
         public static ISystemAccount accUndepositedFundAcc
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.UndepositedFundAccount);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.UndepositedFundAccount);
             }
         }
         public static ISystemAccount accInventoryAssets
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.InventoryAssets);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.InventoryAssets);
             }
         }
         public static ISystemAccount accPayrollLiablitlites
         {
             get
             {
-                ISystemAccount acc = GetDefaultSysAccount(DefaultAccountType.PayrollLiablitlites);
-                return acc;
+                return GetDefaultSysAccount(DefaultAccountType.PayrollLiablitlites);
             }
         }
         #endregion
@@ -233,9 +221,7 @@ namespace Dramelio.Financial.Accounts
         /// </summary>
         public static string GetAccountName(int AccountID)
         {
-            string ret = GetAccountName(AccountID, DocumentType.Invalid);
-
-            return ret;
+            return GetAccountName(AccountID, DocumentType.Invalid);
         }
         public static string GetAccountName(int AccountID, DocumentType actype)
         {
@@ -287,13 +273,11 @@ namespace Dramelio.Financial.Accounts
         /// </summary>
         public static ISystemAccount GetDefaultSysAccount(DefaultAccountType type)
         {
-            ISystemAccount ret = GetSysAccount(type, null).FirstOrDefault();
-            return ret;
+            return GetSysAccount(type, null).FirstOrDefault();
         }
         public static List<ISystemAccount> GetSysAccount(DefaultAccountType type)
         {
-            List<ISystemAccount> ret = GetSysAccount(type, null);
-            return ret;
+            return GetSysAccount(type, null);
         }
         public static ISystemAccount CreateNewSysAccount(DefaultAccountType type)
         {
@@ -321,8 +305,7 @@ namespace Dramelio.Financial.Accounts
         public static DefaultAccountType GetSysAccountType(int AccountID)
         {
             int Val = AConv.ToInt(DbTools.ExecuteScaller("select EnumValue from DefaultAccounts Where AccountID = " + AccountID, null, DataCon.ConnectionString));
-            DefaultAccountType ret = (DefaultAccountType)Val;
-            return ret;
+            return (DefaultAccountType)Val;
         }
         /// <summary>
         /// Returns the first matching row typed by its EnumValue, or null when the id is not a

@@ -417,14 +417,12 @@ namespace Dramelio.Financial.Payrolls
 
         public virtual new bool Load(int PayRollEmployeeID)
         {
-            bool ret = base.Load(" PayRollemployeeid=" + PayRollEmployeeID);
-            return ret;
+            return base.Load(" PayRollemployeeid=" + PayRollEmployeeID);
         }
         
         public virtual new bool Save()
         {
-            bool ret = Save(null);
-            return ret;
+            return Save(null);
         }
         public virtual new bool Save(DataCon dcon)
         {

@@ -174,14 +174,12 @@ namespace Dramelio.Financial.Payrolls
 
         protected internal virtual bool Save()
         {
-            bool ret = Save(null);
-            return ret;
+            return Save(null);
         }
         protected internal virtual bool Save(DataCon dcon)
         {
             // Succeeds only when exactly one row is reported as saved.
-            bool ret = 1 == base.Save(dcon);
-            return ret;
+            return 1 == base.Save(dcon);
         }
 
         

@@ -232,8 +232,7 @@ namespace Dramelio.Inventory
 
         Txn UpdateTxn(int accountID, decimal creditAmount, decimal debitAmount, int VariantID, GADocumentType type)
         {
-            Txn txn = this.UpdateTxn(accountID, creditAmount, debitAmount, this.TxnEntry, VariantID, type);
-            return txn;
+            return this.UpdateTxn(accountID, creditAmount, debitAmount, this.TxnEntry, VariantID, type);
         }
 
         Txn UpdateTxn(int accountID, decimal creditAmount, decimal debitAmount, JournalEntry jEntry, int VariantID, GADocumentType type)

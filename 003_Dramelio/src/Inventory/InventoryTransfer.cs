@@ -97,8 +97,7 @@ namespace Dramelio.Inventory
 
         public virtual bool Save()
         {
-            bool result = Save(null);
-            return result;
+            return Save(null);
         }
 
         public virtual void AddItem(int FromWareHouseID,int ToWareHouseID,int UnitMeasureID, int ItemID, decimal Qty) 

@@ -243,8 +243,7 @@ namespace Dramelio.Inventory
 
         public virtual bool Load(int BillItemID)
         {
-            bool val = base.Load("where BillItemID =" + BillItemID);
-            return val;
+            return base.Load("where BillItemID =" + BillItemID);
         }
 
         public virtual int Save()

@@ -866,8 +866,7 @@ namespace Dramelio.Inventory
 
         public virtual int Save()
         {
-            int retResult = Save(null);
-            return retResult;
+            return Save(null);
         }
 
         private static string TotalSQl = "(SELECT SUM(value) FROM BillsExpenses WHERE ItemType =" + (int)BillExpenseItemType.NetTotal + " )";

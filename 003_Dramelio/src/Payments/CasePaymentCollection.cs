@@ -300,15 +300,13 @@ namespace Dramelio.Payments
 		/// <param name="debitAmount"></param>
 		private Txn UpdateTxn(int accountID, decimal creditAmount, decimal debitAmount)
 		{ 
-		     Txn result = UpdateTxn (accountID , creditAmount , debitAmount , this.TxnEntry , 0 );
-			 return result;
+		     return UpdateTxn (accountID , creditAmount , debitAmount , this.TxnEntry , 0 );
 		}		
 		
 	    
 		private Txn UpdateTxn(int accountID, decimal creditAmount, decimal debitAmount ,int VariantID )
 		{ 
-		     Txn result = UpdateTxn (accountID , creditAmount , debitAmount , this.TxnEntry , VariantID );
-			 return result;
+		     return UpdateTxn (accountID , creditAmount , debitAmount , this.TxnEntry , VariantID );
 		}
 		
 

@@ -281,9 +281,7 @@ namespace Dramelio.Financial.Payrolls
 
         private Txn UpdateTxn(int accountID, decimal creditAmount, decimal debitAmount, int VariantID, GADocumentType type)
         {
-            Txn res = UpdateTxn(accountID, creditAmount, debitAmount, TxnEntry, VariantID, type);
-           
-            return res;
+            return UpdateTxn(accountID, creditAmount, debitAmount, TxnEntry, VariantID, type);
         }
 
         // Returns null when neither an account nor a variant is given. When a variant is given,

@@ -177,14 +177,12 @@ namespace Dramelio.Interfaces
         }
         public static decimal GetBalance(this IBaseAccount sender)
         {
-            decimal Balance = Accountant.GetAccountBalance(sender.Account.AccountID);
-            return Balance;
+            return Accountant.GetAccountBalance(sender.Account.AccountID);
         }
         public static decimal GetCredit(this IBaseAccount sender)
         {
             // The second argument is passed as 0 for both the credit and debit totals.
-            decimal Balance = Accountant.GetAccountCredit(sender.Account.AccountID, 0);
-            return Balance;
+            return Accountant.GetAccountCredit(sender.Account.AccountID, 0);
         }
         /// <summary>
         /// Without "this", GetDebit is a plain static method and cannot be called as
@@ -192,8 +190,7 @@ namespace Dramelio.Interfaces
         /// </summary>
         public static decimal GetDebit(IBaseAccount sender)
         {
-            decimal Credit = Accountant.GetAccountDebit(sender.Account.AccountID, 0);
-            return Credit;
+            return Accountant.GetAccountDebit(sender.Account.AccountID, 0);
         }
 
 

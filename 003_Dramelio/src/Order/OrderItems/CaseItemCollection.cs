@@ -682,7 +682,7 @@ namespace Dramelio.Order.OrderItems
 			return this.GetItems(Condition, DBHandler);
 		}
 
-		private bool ExLoad9(int CaseID, int ParentID, DataCon DBHandler = null)
+		private bool LoadByParentID(int CaseID, int ParentID, DataCon DBHandler = null)
 		{
 			if (CaseID == 0)
 			{

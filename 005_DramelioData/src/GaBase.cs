@@ -337,9 +337,9 @@ namespace Dramelio.Data
         }
         public virtual object Clone()
         {
-            var obj = (GaBase)this.MemberwiseClone();
-            obj.dirty = true;
-            return obj;
+            var copy = (GaBase)this.MemberwiseClone();
+            copy.dirty = true;
+            return copy;
         }
         #region "Disposable"
 
@@ -544,19 +544,19 @@ namespace Dramelio.Data
         }
         void  CheckDbTxnBusy( ref Exception  ex)
         {
-            var gAdataAccessException = "";
+            var message = "";
             if (IsBusyInDbTxn == false  )
-                gAdataAccessException = "Invalid call,while there is no db transaction in progress";
+                message = "Invalid call,while there is no db transaction in progress";
             if (this.DbTxnConnection == null )
-                gAdataAccessException = "Invalid call,while there is connection is null";
+                message = "Invalid call,while there is connection is null";
 
-            if (gAdataAccessException !="")
+            if (message !="")
             if (ex != null)
             {
-                gAdataAccessException = ex.Message  + gAdataAccessException;
-                ex = new GADataAccessException(gAdataAccessException   , ex);
+                message = ex.Message  + message;
+                ex = new GADataAccessException(message   , ex);
             }
-            else  ex = new GADataAccessException(gAdataAccessException);
+            else  ex = new GADataAccessException(message);
 
         }
 

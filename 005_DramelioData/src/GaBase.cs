@@ -49,8 +49,7 @@ namespace Dramelio.Data
  
             MemoryStream ms = new MemoryStream();
             xser.Serialize(ms, this);
-            string xml = System.Text.Encoding.UTF8.GetString (ms.ToArray());
-            return xml;
+            return System.Text.Encoding.UTF8.GetString (ms.ToArray());
         }
         public virtual Object FromXmlString(String xml)
         {
@@ -299,10 +298,9 @@ namespace Dramelio.Data
             }
             else foreach (DBField fi in gType.KeyFields)
                 {
-                    var prop = fi;
-                    var val = prop.GetValue(this);
+                    var val = fi.GetValue(this);
                     if (val == null) throw new Exception("Primary Key Value Cannot Be Null");
-                    if (val.ToString()  == "" || prop.GetValue (this ).ToString() == "0")  updateType = DataCon.ExceCom.Insert; 
+                    if (val.ToString()  == "" || fi.GetValue (this ).ToString() == "0")  updateType = DataCon.ExceCom.Insert; 
                     else updateType = DataCon.ExceCom.Update;
                     return;
                 }

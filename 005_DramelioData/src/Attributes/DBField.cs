@@ -66,11 +66,8 @@ namespace Dramelio.Data.Attributes
 
 		public object GetValue(GaBase instance)
 		{
-			Object retValue;
 			//value is	 a reforence type instance:GaBase
-			retValue = _thisPropertyInfo.GetValue(instance, new object[] { });
-
-			return retValue;
+			return _thisPropertyInfo.GetValue(instance, new object[] { });
 		}
 
 		public void SetValue(GaBase instance, object value)

@@ -79,17 +79,13 @@ public class WindowsTools
 
 		private static TextWriter CreateTextWriter(string path)
 		{
-		TextWriter writer = null;
 		// StreamWriter overwrites an existing file and writes UTF-8.
-		writer = new StreamWriter(path);
-		return writer;
+		return new StreamWriter(path);
 		}		
 		
 		private static TextReader CreateTextReader(string path)
 		{
-		TextReader reader = null;
-		reader = new StreamReader(path);	
-		return reader;
+		return new StreamReader(path);
 		}
 
 	  private static XmlSerializer CreateXmlSerializer(Type[] extraTypes, Type ObjectType)
@@ -124,9 +120,7 @@ public class WindowsTools
 
         private static FileStream CreateFileStream(string path)
 		{
-		FileStream fs = null;
-		fs = new FileStream(path, FileMode.OpenOrCreate);
-		return fs;
+		return new FileStream(path, FileMode.OpenOrCreate);
 		}
 
 

@@ -527,8 +527,7 @@ namespace Dramelio.Data.Search
             {
                 foreach(KeyValuePair<string,JoinClause > compItem in Joins )
                 {
-                    KeyValuePair<string, JoinClause> f = compItem;
-                    JoinClause joinObj = f.Value;
+                    JoinClause joinObj = compItem.Value;
                     if (parm.TableAlias == joinObj.TableAlias)
                         if (JoinClauseStr.IndexOf(joinObj.GetOnSQL()) == -1)
                             JoinClauseStr += joinObj.GetSQL();
@@ -540,8 +539,7 @@ namespace Dramelio.Data.Search
             {
                 foreach (KeyValuePair<string, JoinClause> compItem in Joins)
                 {
-                    KeyValuePair<string, JoinClause> f = compItem;
-                    JoinClause joinObj = f.Value;
+                    JoinClause joinObj = compItem.Value;
                     if (JoinClauseStr.IndexOf(joinObj.GetOnSQL()) == -1)
                         JoinClauseStr += joinObj.GetSQL();
                 }
@@ -577,8 +575,7 @@ namespace Dramelio.Data.Search
                 if (parm.ValueType == ParameterType.ToParameter  )
                     foreach ( IDataParameter parm1 in parm.GetParameter  ())
                     {
-                        IDataParameter dParam = parm1 ;
-                        parmList.Add(dParam );
+                        parmList.Add(parm1 );
                     }
             }
             foreach (KeyValuePair<string , Parameter > param in this.SearchParameters )
@@ -587,8 +584,7 @@ namespace Dramelio.Data.Search
                 if (parm.ValueType == ParameterType.ToParameter)
                     foreach (IDataParameter parm1 in parm.GetParameter ())
                     {
-                        IDataParameter dParam = parm1;
-                        parmList.Add(dParam );
+                        parmList.Add(parm1 );
                     }
             }
            
@@ -606,8 +602,7 @@ namespace Dramelio.Data.Search
 
         public IDataReader Search( DataCon DBConnection)
         {
-            IDataReader reader = DbTools.ExecuteReader(GetSQL(), GetSearchParameters(), DataCon.ConnectionString, DBConnection, false);
-            return reader;
+            return DbTools.ExecuteReader(GetSQL(), GetSearchParameters(), DataCon.ConnectionString, DBConnection, false);
         }
 
         public DataTable GetDataTable(DataCon DBConnection)

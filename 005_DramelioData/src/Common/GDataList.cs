@@ -31,9 +31,9 @@ namespace Dramelio.Data.Common
             {
                 // Collection<T> implements IList<T>, so this cast returns the live list. The
                 // ToList fallback would be a copy, and writes through it would not reach _list.
-                var test = _list as IList<T>;
-                if (test != null)
-                    return test;
+                var liveList = _list as IList<T>;
+                if (liveList != null)
+                    return liveList;
 
                 return _list.ToList();
             }

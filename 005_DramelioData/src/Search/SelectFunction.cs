@@ -59,7 +59,7 @@ namespace Dramelio.Data.Search
         /// <returns></returns>
         public string GetSQL()
         {
-            string temp = " "+FieldName +" ";
+            string clause = " "+FieldName +" ";
             switch (Type)
             {
                 case DbFunctionType.Sum:
@@ -68,26 +68,26 @@ namespace Dramelio.Data.Search
                 case DbFunctionType.Min:
                     // The enum member name becomes the function name, so Sum over Price gives "
                     // Sum(  Price  ) ".
-                    temp = " "+Type+"( " + temp + " ) ";
+                    clause = " "+Type+"( " + clause + " ) ";
                     break;
                 case DbFunctionType.ISDbNull:
                 case DbFunctionType.Cast:
                 case DbFunctionType.Convert:
                     {
-                        temp = " " + Type + " ( ";
+                        clause = " " + Type + " ( ";
                         // Only the values are written, in the dictionary's enumeration order; keys
                         // and the field name are not used. A null dictionary throws here.
                         foreach (var item in _functionParameters)
-                            temp += item.Value + ",";
+                            clause += item.Value + ",";
                         // Drops the trailing comma. With no parameters it drops the space after
                         // the bracket instead, giving " Cast ( ) ".
-                        temp = temp.Substring(0, temp.Length - 1) + " ) ";
+                        clause = clause.Substring(0, clause.Length - 1) + " ) ";
                     }
                     break;
                 // Any other type keeps the plain field name padded with spaces.
                 default: break;
             }
-            return temp;
+            return clause;
 
         }
 

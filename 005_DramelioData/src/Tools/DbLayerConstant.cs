@@ -55,14 +55,14 @@ namespace Dramelio.Data.Tools
     // A null input throws here because Length is read before any check.
     if( input.Length ==0) return;
     int foundIndex = 0;
-    int fs1 = 0;
-    int fs2=0;
+    int openCount = 0;
+    int closeCount=0;
     int startfrom=0;
            
     while(foundIndex != -1)
     {
         foundIndex = input.IndexOf("(",startfrom);
-        if (foundIndex != -1) fs1++;
+        if (foundIndex != -1) openCount++;
        
         // Resuming one past the match stops the same character being counted twice.
         startfrom = foundIndex + 1;
@@ -76,7 +76,7 @@ namespace Dramelio.Data.Tools
     while(foundIndex != -1)
     {
         foundIndex = input.IndexOf(")",startfrom);
-        if (foundIndex != -1) fs2++;
+        if (foundIndex != -1) closeCount++;
                
         // When nothing is found, startfrom becomes 0, but foundIndex is already -1 so the loop
         // ends.
@@ -85,7 +85,7 @@ namespace Dramelio.Data.Tools
                
     }
 
-           if (fs2 != fs1) throw  new Exception ("The Opened and closed parenttes in the passed sql statment does not match ");
+           if (closeCount != openCount) throw  new Exception ("The Opened and closed parenttes in the passed sql statment does not match ");
 }
 }
 }

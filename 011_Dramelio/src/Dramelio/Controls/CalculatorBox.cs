@@ -299,7 +299,7 @@ namespace Dramelio.Controls
 			else
 			{
 				// Any key but Backspace clears an error message to "0" first.
-				if ((string)txt.Text == "Error")
+				if (txt.Text == "Error")
 				{
 					txt.Text = "0";
 					e.Handled = true;
@@ -366,7 +366,7 @@ namespace Dramelio.Controls
 			// invalid.
 			try
 			{
-				Double a = Double.Parse(str);
+				Double.Parse(str);
 				return true;
 			}
 			catch

@@ -309,8 +309,8 @@ namespace Dramelio.Controls
 				// by it.
 				if (txt.Text == "0")
 				{
-					string s1 = "123456789";
-					if (s1.IndexOf(e.KeyChar.ToString()) >= 0)
+					string nonZeroDigits = "123456789";
+					if (nonZeroDigits.IndexOf(e.KeyChar.ToString()) >= 0)
 					{
 						txt.Text = e.KeyChar.ToString();
 						e.Handled = true;
@@ -319,33 +319,33 @@ namespace Dramelio.Controls
 				}
 				// Builds the text as it would read after this key, replacing any selection, so it
 				// can be checked before the key is let through.
-				string s2 = txt.Text;
+				string newText = txt.Text;
 				if (txt.SelectionLength > 0)
 				{
-					s2 = txt.Text.Remove(txt.SelectionStart, txt.SelectionLength);
+					newText = txt.Text.Remove(txt.SelectionStart, txt.SelectionLength);
 				}
 
-				s2 = s2.Insert(txt.SelectionStart, e.KeyChar.ToString());
+				newText = newText.Insert(txt.SelectionStart, e.KeyChar.ToString());
 				// A lone minus is checked as "-0" so a negative number can be started.
-				if (s2 == "-")
-					s2 = "-0";
+				if (newText == "-")
+					newText = "-0";
 				// A lone decimal separator becomes "0" plus the separator, with the caret after
 				// it.
-				if (s2 == System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+				if (newText == System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
 				{
-					s2 = "0" + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator;
-					txt.Text = s2;
+					newText = "0" + System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator;
+					txt.Text = newText;
 					e.Handled = true;
 					txt.SelectionStart = 2;
 				}
-				if (!IsValidDouble(s2))
+				if (!IsValidDouble(newText))
 				{
 					e.Handled = true;
 				}
 
 				// Operator keys open the pop-up with that operator, except a minus that starts a
 				// negative number.
-				if (s2 != "-0")
+				if (newText != "-0")
 				{
 					switch (e.KeyChar)
 					{
@@ -411,16 +411,16 @@ namespace Dramelio.Controls
 			get
 			{
 				// Text that does not parse, such as "Error", reads as 0.
-				Double a;
+				Double result;
 				if (IsValidDouble(txtCalculator.Text))
 				{
-					a = Double.Parse(txtCalculator.Text);
+					result = Double.Parse(txtCalculator.Text);
 				}
 				else
 				{
-					a = 0;
+					result = 0;
 				}
-				return a;
+				return result;
 			}
 			set
 			{

@@ -85,12 +85,12 @@ namespace Dramelio.Controls
                         changeService.OnComponentChanging(parent, members);
                         changeService.OnComponentChanged(parent, members, null, null);
                     }
-                    Dictionary<string, object> calendarProperties = new Dictionary<string, object>();
+                    Dictionary<string, object> switcherProperties = new Dictionary<string, object>();
                     // The switcher is left-aligned with the strip, 3 pixels below it. For example,
                     // with Left 10 and Bottom 40 it goes to (10, 43).
-                    calendarProperties[@"Location"] = new System.Drawing.Point(tabStrip.Left, tabStrip.Bottom + 3);
-                    calendarProperties[@"TabStrip"] = tabStrip;
-                    SetProperties(switcher, calendarProperties, host);
+                    switcherProperties[@"Location"] = new System.Drawing.Point(tabStrip.Left, tabStrip.Bottom + 3);
+                    switcherProperties[@"TabStrip"] = tabStrip;
+                    SetProperties(switcher, switcherProperties, host);
                 }
                 finally
                 {
@@ -102,10 +102,10 @@ namespace Dramelio.Controls
                 {
                     // The base components are returned in their original order, followed by the
                     // switcher last.
-                    IComponent[] cells = new IComponent[addedComponent.Length + 1];
-                    Array.Copy(addedComponent, cells, addedComponent.Length);
-                    cells[cells.Length - 1] = switcher;
-                    return cells;
+                    IComponent[] allComponents = new IComponent[addedComponent.Length + 1];
+                    Array.Copy(addedComponent, allComponents, addedComponent.Length);
+                    allComponents[allComponents.Length - 1] = switcher;
+                    return allComponents;
                 }
             }
             return addedComponent;

@@ -260,8 +260,7 @@ Public Class PosFrontDeskTests
                     End Sub)
                 Assert.Equal(MsgBoxResult.Ok, New frmSetupWizard().ShowDialog())
 
-                Dim found = New Dramelio.POS.SetupChecker()
-                Assert.True(found.SafeBoxesInstalled)
+                Assert.True(New Dramelio.POS.SetupChecker().SafeBoxesInstalled)
                 Assert.Equal(safeName, New Dramelio.Financial.Accounts.Account(Dramelio.Common.thisMachineSettings.SafeAccountID).Name)
                 Assert.Empty(Messages)
             End Sub)

@@ -30,11 +30,11 @@ namespace Dramelio.Data
             if (attribs.Length == 0) return;
             else 
             {
-                object a = Array.Find(attribs, x => x is DBField) ?? attribs[0];
-                if (typeof(DBField) == a.GetType())
+                object attrib = Array.Find(attribs, x => x is DBField) ?? attribs[0];
+                if (typeof(DBField) == attrib.GetType())
                 {
                     #region
-                    DBField fAttrib = (DBField)a;
+                    DBField fAttrib = (DBField)attrib;
                     Type rType = System.Type.GetType(propInfo.PropertyType.FullName);
                     rType = Nullable.GetUnderlyingType(propInfo.PropertyType) ?? rType;
                     if (propInfo.PropertyType.IsEnum)
@@ -81,10 +81,10 @@ namespace Dramelio.Data
             PropertyInfo propInfo = sender.gType.Proprites[propName.ToLower()];
             object[] attribs = propInfo.GetCustomAttributes(true);
             if (attribs.Length == 0) return null;
-            foreach (object a in attribs)
+            foreach (object attrib in attribs)
             {
-                if (a.GetType() == typeof(DBField))
-                    if (typeof(DBField) == a.GetType())
+                if (attrib.GetType() == typeof(DBField))
+                    if (typeof(DBField) == attrib.GetType())
                     {
                         if (propInfo.Name.Trim().ToLower() == propName.ToLower().Trim())
                             return propInfo.GetValue(sender, new object[] { });

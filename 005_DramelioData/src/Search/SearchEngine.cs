@@ -556,10 +556,10 @@ namespace Dramelio.Data.Search
             OperatorType lastEndOperator = OperatorType.None; 
             foreach ( KeyValuePair<string,Parameter>  parm in this._searchParameters  )
             {
-                Parameter f = parm.Value;
-                if (i > 0 && f.BeginOperator == OperatorType.None && lastEndOperator == OperatorType.None)
-                    f.BeginOperator = OperatorType.And;
-                WhereClauseStr += " " + DbLayerConstant.ParseOperator(f.BeginOperator) + f.GetSQL() + DbLayerConstant.ParseOperator(f.EndOperator);
+                Parameter condition = parm.Value;
+                if (i > 0 && condition.BeginOperator == OperatorType.None && lastEndOperator == OperatorType.None)
+                    condition.BeginOperator = OperatorType.And;
+                WhereClauseStr += " " + DbLayerConstant.ParseOperator(condition.BeginOperator) + condition.GetSQL() + DbLayerConstant.ParseOperator(condition.EndOperator);
                 lastEndOperator = parm.Value.EndOperator;
                 i++;
             }

@@ -87,24 +87,24 @@ namespace Dramelio.Data.Tools
         /// </summary>
         public static GClassType Get(GaBase input)
         {
-            GClassType me;
+            GClassType classType;
             var Key = input.GetType().FullName;
             // On a cache hit InitDataColumns does not run, so the column list it made is handed on.
             if (Cached.ContainsKey(Key))
             {
-                me = Cached[Key].Clone();
-                input.SelectSql = me._selectSql;
+                classType = Cached[Key].Clone();
+                input.SelectSql = classType._selectSql;
             }
             else
             {
-                me = new GClassType();
-                me.InitDataColumns(input);
-                me._selectSql = input.SelectSql;
+                classType = new GClassType();
+                classType.InitDataColumns(input);
+                classType._selectSql = input.SelectSql;
                 // A clone is cached so the instance returned to this caller is not itself the
                 // cached object.
-                Cached.Add(Key, me.Clone());
+                Cached.Add(Key, classType.Clone());
             }
-            return me;
+            return classType;
         }
 
         internal void Initialization(GaBase input)

@@ -108,8 +108,7 @@ namespace Dramelio.Data.Search
         {
             foreach(KeyValuePair<string,JoinClause> item in  Joins )
             {
-                JoinClause jc = item.Value ; 
-                foreach ( Parameter par in  jc.Parameters)
+                foreach ( Parameter par in  item.Value.Parameters)
                 {
 
                     if (par.FieldName.Trim().ToLower() == fieldName.Trim().ToLower())

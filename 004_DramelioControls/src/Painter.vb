@@ -225,7 +225,7 @@ Public Class Painter
 
     Friend Shared Sub DrawTextCompatiblity(ByVal drawTxt As String, ByVal fnt As Font, ByVal c As Color, ByVal textBounds As Rectangle, ByVal Ctl As Control, ByVal e As FadePaintEventArgs, ByVal colors As ColorData, ByVal UseMnemonic As Boolean, ByVal crLoc As Integer)
         Dim gr As Graphics = e.Graphics
-        Dim flag As Boolean = FadedApperance.PaintTextShadaw
+        Dim paintShadow As Boolean = FadedApperance.PaintTextShadaw
 
         Using Format As StringFormat = Painter.CreateStringFormat(Ctl, e.FadeApperance.TextAlign, False)
             Dim finalBrush As Brush
@@ -246,7 +246,7 @@ Public Class Painter
             ' Draws the disabled text embossed: first in the highlight colour offset by 1,1, then
             ' in the button shadow colour at the original position. The Return inside Using still
             ' disposes the brush and the format.
-            If ((flag AndAlso Not Ctl.Enabled)) Then
+            If ((paintShadow AndAlso Not Ctl.Enabled)) Then
 
                 textBounds.Offset(1, 1)
                 Using brush1 As New SolidBrush(colors.highlight)
@@ -297,11 +297,11 @@ Public Class Painter
         Dim gr As Graphics = e.Graphics
         Dim flags As TextFormatFlags = CreateTextFormatFlags(Ctl, e.FadeApperance.TextAlign, False, UseMnemonic)
 
-        Dim flag As Boolean = FadedApperance.PaintTextShadaw
+        Dim paintShadow As Boolean = FadedApperance.PaintTextShadaw
 
         ' Without visual styles, disabled text is embossed in two passes; with visual styles, it
         ' is a single pass in the button shadow colour.
-        If (flag AndAlso Not Ctl.Enabled) Then
+        If (paintShadow AndAlso Not Ctl.Enabled) Then
             If Application.RenderWithVisualStyles Then
                 TextRenderer.DrawText(gr, drawTxt, Ctl.Font, textBounds, colors.buttonShadow, flags)
             Else
@@ -892,30 +892,30 @@ Public Class Painter
             Dim Rec4 = New System.Drawing.Rectangle(leftCornerLoc, topCornerLoc, Rsize.Width, Rsize.Height)
 
 
-            Dim ðPath As New Drawing2D.GraphicsPath
+            Dim path As New Drawing2D.GraphicsPath
             Dim l As New System.Collections.ArrayList
             l.Add(Rec1)
             l.Add(Rec2)
             l.Add(Rec3)
             l.Add(Rec4)
-            ðPath.AddArc(Rec1, 180, Angle)
-            ðPath.AddArc(Rec2, 270, Angle)
+            path.AddArc(Rec1, 180, Angle)
+            path.AddArc(Rec2, 270, Angle)
 
             ' The arc on Rec2 ends at its 360-degree point, so Y is Rec2's vertical centre. With
             ' CornerSize 2 and RoundSize 10 this is 2 + 10 / 2 = 7.
-            Dim somepoint As PointF = ðPath.GetLastPoint
+            Dim somepoint As PointF = path.GetLastPoint
 
             ' With the 100x40 example this is X 2, Y 7, width 98 - 2 = 96 and height 28 - 2 = 26.
             Dim RecLined As New RectangleF(Fap.CornerSize, somepoint.Y, _
                                                 (Rec2.Right - Fap.CornerSize), _
                                                 topCornerLoc - Fap.CornerSize)
 
-            ðPath.AddRectangle(RecLined)
+            path.AddRectangle(RecLined)
 
-            ðPath.AddArc(Rec3, 90, Angle)
-            ðPath.AddArc(Rec4, 360, Angle)
+            path.AddArc(Rec3, 90, Angle)
+            path.AddArc(Rec4, 360, Angle)
 
-            ðPath.CloseAllFigures()
+            path.CloseAllFigures()
             ' CType from Single to Integer rounds to the nearest value in VB, so fractional edges
             ' may move by up to half a pixel.
             e.InnerRectangle = New Rectangle(CType(RecLined.X, Integer), CType(RecLined.Y, Integer) _
@@ -925,8 +925,8 @@ Public Class Painter
             ' Must be set before PaintPathGradients, which reads Rectangles(0) and Rectangles(3);
             ' the order of l above is the corner order GetBorderPath relies on.
             e.Rectangles = l
-            PaintPathGradients(e, ðPath)
-            ðPath.Dispose()
+            PaintPathGradients(e, path)
+            path.Dispose()
 
 
         Catch ex As Exception

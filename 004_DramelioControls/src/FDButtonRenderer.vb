@@ -171,7 +171,7 @@ Public Class FDButtonRenderer
             Next
         End If
         Dim txtGlow As Single = 0 : If Mstatus = MouseStatusType.Down Then txtGlow = 2
-        Dim ntrgn As Rectangle = m_Act, txtX As Single
+        Dim textBounds As Rectangle = m_Act, txtX As Single
 
         ' With rounded paints the rectangle stays m_Act unchanged.
         If Painter.UseRoundedPaints Then
@@ -179,16 +179,16 @@ Public Class FDButtonRenderer
         Else
             ' Example: m_Act (0,0,100,30), BorderWidth 2, BufferX 4, BufferY 4, not pressed
             ' gives the rectangle (4,3,94,26).
-            Dim Ybs As Single = ntrgn.Height - (crGCtl.Parameters.BorderWidth * 2)
-            Dim ij As Single = (ntrgn.Y + 1) + txtGlow + crGCtl.Parameters.BorderWidth
+            Dim textHeight As Single = textBounds.Height - (crGCtl.Parameters.BorderWidth * 2)
+            Dim textY As Single = (textBounds.Y + 1) + txtGlow + crGCtl.Parameters.BorderWidth
             txtX = BufferX
-            ntrgn = New Rectangle(ntrgn.X + txtX + txtGlow, ij, ntrgn.Width - crGCtl.Parameters.BorderWidth - BufferY, Ybs)
+            textBounds = New Rectangle(textBounds.X + txtX + txtGlow, textY, textBounds.Width - crGCtl.Parameters.BorderWidth - BufferY, textHeight)
         End If
 
         ' Removes the image's space before drawing, so the text does not overlap it.
-        ParseTextRec(e, ntrgn)
+        ParseTextRec(e, textBounds)
         Dim shddw As Boolean = FadedApperance.PaintTextShadaw
-        DrawTextCompatiblity(drawTxt, fnt, Clr, ntrgn, currentControl, e, Me.ColorData, crGCtl.Parameters.UseMnemonic, 0)
+        DrawTextCompatiblity(drawTxt, fnt, Clr, textBounds, currentControl, e, Me.ColorData, crGCtl.Parameters.UseMnemonic, 0)
     End Sub
     ''' <summary>Draws the text in Compatible mode</summary>
     ''' <param name="drawTxt">The text to be drawn.</param>
@@ -316,23 +316,23 @@ Public Class FDButtonRenderer
             Gr.DrawString(crGCtl.WaterMarkText, Fnt, bkCOlr, bkRec, Fmt)
             bkCOlr.Dispose()
         Else
-            Dim flag As TextFormatFlags = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
+            Dim flags As TextFormatFlags = Painter.CreateTextFormatFlags(currentControl, crGCtl.Parameters.WaterMarkTheme.TextAlign, False, crGCtl.Parameters.UseMnemonic)
             If Not currentControl.Enabled Then
                 If Application.RenderWithVisualStyles Then
                     ' A disabled watermark uses the raw ForeColor, without FontOpacity and
                     ' without a shadow.
-                    TextRenderer.DrawText(Gr, crGCtl.WaterMarkText, Fnt, bkRec, crGCtl.Parameters.WaterMarkTheme.ForeColor, flag)
+                    TextRenderer.DrawText(Gr, crGCtl.WaterMarkText, Fnt, bkRec, crGCtl.Parameters.WaterMarkTheme.ForeColor, flags)
                 Else
                     bkRec.Offset(1, 1)
                     bkRec.Offset(-1, -1)
-                    TextRenderer.DrawText(Gr, crGCtl.WaterMarkText, Fnt, bkRec, crGCtl.Parameters.WaterMarkTheme.ForeColor, flag)
+                    TextRenderer.DrawText(Gr, crGCtl.WaterMarkText, Fnt, bkRec, crGCtl.Parameters.WaterMarkTheme.ForeColor, flags)
                 End If
             Else
                 Dim rcf As RectangleF = New RectangleF(bkRec.X + tst, bkRec.Y + tst, bkRec.Width + tst, bkRec.Height + tst)
                 Using shBr As New SolidBrush(clrBack)
                     Gr.DrawString(crGCtl.WaterMarkText, Fnt, shBr, rcf, Fmt)
                 End Using
-                TextRenderer.DrawText(Gr, crGCtl.WaterMarkText, Fnt, bkRec, Clr, flag)
+                TextRenderer.DrawText(Gr, crGCtl.WaterMarkText, Fnt, bkRec, Clr, flags)
             End If
         End If
 

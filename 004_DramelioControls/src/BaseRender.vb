@@ -145,7 +145,7 @@ Public MustInherit Class BaseRender
     ''' rectangle with SystemBrushes.Control.
     ''' </summary>
     Friend Sub PaintTransparentBackground(e As PaintEventArgs, rectangle As Rectangle, transparentRegion As Region)
-        Dim graphics2 As Graphics = e.Graphics
+        Dim g As Graphics = e.Graphics
         Dim parent As Control = currentControl.Parent
 
         If Not (parent Is Nothing) Then
@@ -157,20 +157,20 @@ Public MustInherit Class BaseRender
                 ' The state is saved only when the clip will change. Finally restores it so the
                 ' clip does not carry into later drawing.
                 If Not (transparentRegion Is Nothing) Then
-                    graphicsState = graphics2.Save()
+                    graphicsState = g.Save()
                 End If
 
                 Try
 
                     If Not (transparentRegion Is Nothing) Then
-                        graphics2.Clip = transparentRegion
+                        g.Clip = transparentRegion
                     End If
 
-                    ButtonRenderer.DrawParentBackground(graphics2, rectangle, currentControl)
+                    ButtonRenderer.DrawParentBackground(g, rectangle, currentControl)
                 Finally
 
                     If Not (graphicsState Is Nothing) Then
-                        graphics2.Restore(graphicsState)
+                        g.Restore(graphicsState)
                     End If
                 End Try
             Else
@@ -179,12 +179,11 @@ Public MustInherit Class BaseRender
                 Dim rectangleOffset As New Rectangle(-currentControl.Left, -currentControl.Top, parent.Width, parent.Height)
                 ' Maps the rectangle into parent coordinates. Example: a control at (20, 10) and a
                 ' rectangle (0, 0, 50, 30) give (20, 10, 50, 30).
-                Dim rectangle2 As New Rectangle(rectangle.Left + currentControl.Left, rectangle.Top + currentControl.Top, rectangle.Width, rectangle.Height)
-                Dim graphics3 As Graphics = graphics2
-                ' graphics3 is the same object as e.Graphics, so this translation applies to the
-                ' caller's Graphics and is undone before this method returns.
-                graphics3.TranslateTransform(-currentControl.Left, -currentControl.Top)
-                Dim paintEventArgs As New PaintEventArgs(graphics3, rectangle2)
+                Dim parentRectangle As New Rectangle(rectangle.Left + currentControl.Left, rectangle.Top + currentControl.Top, rectangle.Width, rectangle.Height)
+                ' g is e.Graphics itself, so this translation applies to the caller's Graphics
+                ' and is undone before this method returns.
+                g.TranslateTransform(-currentControl.Left, -currentControl.Top)
+                Dim paintEventArgs As New PaintEventArgs(g, parentRectangle)
 
                 Try
 
@@ -206,7 +205,7 @@ Public MustInherit Class BaseRender
                         End If
                     End Try
                 Finally
-                    graphics3.TranslateTransform(currentControl.Left, currentControl.Top)
+                    g.TranslateTransform(currentControl.Left, currentControl.Top)
 
                     If Not (paintEventArgs Is Nothing) Then
                         DirectCast(paintEventArgs, IDisposable).Dispose()
@@ -214,7 +213,7 @@ Public MustInherit Class BaseRender
                 End Try
             End If
         Else
-            graphics2.FillRectangle(SystemBrushes.Control, rectangle)
+            g.FillRectangle(SystemBrushes.Control, rectangle)
         End If
     End Sub
 

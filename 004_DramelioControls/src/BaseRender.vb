@@ -208,7 +208,7 @@ Public MustInherit Class BaseRender
                     g.TranslateTransform(currentControl.Left, currentControl.Top)
 
                     If Not (paintEventArgs Is Nothing) Then
-                        DirectCast(paintEventArgs, IDisposable).Dispose()
+                        paintEventArgs.Dispose()
                     End If
                 End Try
             End If

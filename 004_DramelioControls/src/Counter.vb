@@ -187,7 +187,7 @@ Public Class Counter
         If m_Type = CounterType.Numbers Then
             Dim i As Integer = Min
             Do While i <= Max
-                list.Add(CInt(i))
+                list.Add(i)
                 Dim nextI As Integer = CInt(i + Increameant)
                 If nextI <= i Then Exit Do
                 i = nextI

@@ -658,9 +658,9 @@ Public Class ScrollTableLayoutBase
         RemoveHandler e.Control.MouseDown, AddressOf Me.tblCats_MouseClick
         RemoveHandler e.Control.MouseUp, AddressOf Me.tblCats_MouseUP
         RemoveHandler e.Control.MouseMove, AddressOf Me.tblCats_MouseMove
-        RemoveHandler CType(e.Control, Control).Paint, AddressOf Me.Btn_Paint
+        RemoveHandler e.Control.Paint, AddressOf Me.Btn_Paint
 
-        AddHandler CType(e.Control, Control).Paint, AddressOf Me.Btn_Paint
+        AddHandler e.Control.Paint, AddressOf Me.Btn_Paint
 
         ' The buttons forward their own mouse events, so a drag can start over a button as well as
         ' over the panel.

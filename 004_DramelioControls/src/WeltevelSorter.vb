@@ -41,7 +41,7 @@ Friend Class WeltevelSorter
                 C = String.Compare(CType(x, Windows.Forms.ListViewItem).SubItems(col).Text, CType(y, Windows.Forms.ListViewItem).SubItems(col).Text)
                 If C <> 0 Then C *= -1
             End If
-            Return CType(C, Integer)
+            Return C
         ElseIf Tp = Type.Numbers Then
             If Asc = True Then
                 ' Val reads only the leading number, so "12kg" counts as 12 and blank text as 0.
@@ -51,7 +51,7 @@ Friend Class WeltevelSorter
                 ' Negating flips the order for descending; equal rows stay at 0.
                 If C <> 0 Then C *= -1
             End If
-            Return CType(C, Integer)
+            Return C
         ElseIf Tp = Type.stDate Then
             If Asc = True Then
                 C = DateOf(x).CompareTo(DateOf(y))
@@ -59,7 +59,7 @@ Friend Class WeltevelSorter
                 C = DateOf(x).CompareTo(DateOf(y))
                 If C <> 0 Then C *= -1
             End If
-            Return CType(C, Integer)
+            Return C
         Else
             ' Nothing converts to 0 for Integer, so every pair counts as equal.
             Return Nothing

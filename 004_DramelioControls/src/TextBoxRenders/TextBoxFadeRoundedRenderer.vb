@@ -398,7 +398,7 @@ Public Class TextBoxFadeRoundedRenderer
                 TextRenderer.DrawText(g, drawTxt, Ctl.Font, textBounds, c, align)
             Finally
                 If alignStringFormat IsNot Nothing Then
-                    CType(alignStringFormat, IDisposable).Dispose()
+                    alignStringFormat.Dispose()
                 End If
             End Try 'finally
         End If 'if isControlenable
@@ -444,7 +444,7 @@ Public Class TextBoxFadeRoundedRenderer
             End If
         Finally
             If alignStringFormat IsNot Nothing Then
-                CType(alignStringFormat, IDisposable).Dispose()
+                alignStringFormat.Dispose()
             End If
         End Try
 

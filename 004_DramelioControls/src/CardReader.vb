@@ -179,11 +179,9 @@ Partial Public Class CardReader
     End Function
 
     Private Function GetLastChar() As Char
-        Dim oTemp As String
         ' On an empty buffer this falls through and returns the default Char, ChrW(0).
         If buffer.Length > 0 Then
-            oTemp = buffer(buffer.Length - 1)
-            Return CChar(oTemp)
+            Return buffer(buffer.Length - 1)
         End If
     End Function
 

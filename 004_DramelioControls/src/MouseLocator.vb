@@ -78,10 +78,8 @@ Imports System.Timers
         ' When called off the control's thread, PointToScreen is marshalled to that thread
         ' with Invoke.
         If Ctl.InvokeRequired Then
-            Dim rtn As Object
             Dim d As New GetControlPointDelegate(AddressOf GetControlPoint)
-            rtn = Ctl.Invoke(d, New Object() {Ctl})
-            Return rtn
+            Return Ctl.Invoke(d, New Object() {Ctl})
         Else
             Return mControl.PointToScreen(New Point(0, 0))
         End If

@@ -34,13 +34,13 @@ Public Class TSPProffessionalRender
 
     'Returns the currently pressed down button
     Private Function GetSelected(ByVal e As ToolStripRenderEventArgs) As ToolStripButton
-        Dim temp As ToolStripButton
-        For Each obj In e.ToolStrip.Items
-            If TypeOf (obj) Is ToolStripButton Then
-                temp = obj
-                If temp IsNot Nothing Then
-                    If temp.Checked = True Then
-                        Return temp
+        Dim button As ToolStripButton
+        For Each item In e.ToolStrip.Items
+            If TypeOf (item) Is ToolStripButton Then
+                button = item
+                If button IsNot Nothing Then
+                    If button.Checked = True Then
+                        Return button
                     End If
                 End If
             End If

@@ -1659,21 +1659,21 @@ Imports System.Data.OleDb
     Public Sub ReadFromExcelSheet(ByVal Path As String, ByVal WorkSheetName As String, Optional ByVal ClearBeforeReading As Boolean = True)
 
         Try
-            Dim conString5 As String = ""
+            Dim conString As String = ""
             ' This is a Jet 4.0 connection to an Excel 8.0 workbook. With HDR=No the first sheet
             ' row is data and columns are named F1, F2 and so on, which then become the header
             ' captions.
-            conString5 = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & ";Extended Properties=""Excel 8.0;HDR=No;IMEX=2"""
-            Dim ds1 As New DataSet
-            Dim aCoon As New OleDbConnection(conString5)
+            conString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & ";Extended Properties=""Excel 8.0;HDR=No;IMEX=2"""
+            Dim ds As New DataSet
+            Dim aCoon As New OleDbConnection(conString)
             ' Removing "]" keeps the sheet name from closing the bracketed identifier.
             Dim SafeSheetName As String = WorkSheetName.Replace("]", "")
-            Dim oleDbDataAdapter1 As New OleDbDataAdapter("select * from [" & SafeSheetName & "$]", aCoon)
+            Dim adapter As New OleDbDataAdapter("select * from [" & SafeSheetName & "$]", aCoon)
             Dim Dt As New DataTable
             ' The sheet name is used here only as the DataSet table name.
-            oleDbDataAdapter1.Fill(ds1, "[" & WorkSheetName & "$]")
+            adapter.Fill(ds, "[" & WorkSheetName & "$]")
             ' Only the first table is used, whatever name it was filled under.
-            Dt = ds1.Tables(0)
+            Dt = ds.Tables(0)
 
             ReadDataTable(Dt, IIf(ClearBeforeReading, DataReadingMode.ClearThenAdd, DataReadingMode.Add))
         Catch ex As Exception

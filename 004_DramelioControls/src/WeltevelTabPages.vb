@@ -95,38 +95,38 @@ Partial Public Class WeltevelTabPages
         If Img IsNot Nothing Then
             GP.Image = Img
         End If
-        Dim mii2 As New ToolStripExcelMenuItem
-        mii2.Text = GP.Text
-        mii2.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Dim navButton As New ToolStripExcelMenuItem
+        navButton.Text = GP.Text
+        navButton.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WeltevelTabPages))
         ' Pages without an image borrow the bitmap of the hidden designer button TSBx.
         If GP.Image Is Nothing Then
-            mii2.Image = CType( _
+            navButton.Image = CType( _
                 resources.GetObject("TSBx.Image"), System.Drawing.Image)
         Else
-            mii2.Image = GP.Image
+            navButton.Image = GP.Image
         End If
 
-        mii2.ImageTransparentColor = System.Drawing.Color.Magenta
+        navButton.ImageTransparentColor = System.Drawing.Color.Magenta
 
 
         ' The checked state of a navigator button marks the active page. ActivePage reads it, and
         ' MenuWindowsChildren_click keeps exactly one button checked.
-        mii2.CheckOnClick = True
-        AddHandler mii2.Click, AddressOf MenuWindowsChildren_click
+        navButton.CheckOnClick = True
+        AddHandler navButton.Click, AddressOf MenuWindowsChildren_click
         AddHandler Navigator.KeyDown, AddressOf WeltevelTabPages_KeyDown
         AddHandler GP.KeyDown, AddressOf WeltevelTabPages_KeyDown
 
         ' The button must be in Navigator, GP in Pages and GP in Controls before PerformClick. The
         ' click handler looks up the page whose NavBtn is the sender in Controls, and ActivePage
         ' searches Navigator.Items and Pages.
-        Navigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {mii2})
-        GP.NavBtn = mii2
-        mPages.Add(GP, mii2)
+        Navigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {navButton})
+        GP.NavBtn = navButton
+        mPages.Add(GP, navButton)
         Controls.Add(GP)
 
         RefreshList()
-        mii2.PerformClick()
+        navButton.PerformClick()
         GP.WeltevelMNU.Hide()
         GP.Refresh()
         Refresh()

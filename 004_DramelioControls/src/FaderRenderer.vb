@@ -431,17 +431,17 @@ Public Class FaderRenderer
         Else
             Dim txt As String = drawTxt
             Dim rf As New RectangleF(textBounds.X, textBounds.Y, textBounds.Width, textBounds.Height)
-            Dim text_brush1 As Brush
+            Dim text_brush As Brush
             ' SystemBrushes returns shared brushes that must not be disposed. Only the brush
             ' created here is disposed.
             If c.IsSystemColor Then
-                text_brush1 = SystemBrushes.FromSystemColor(c)
+                text_brush = SystemBrushes.FromSystemColor(c)
             Else
-                text_brush1 = New SolidBrush(c)
+                text_brush = New SolidBrush(c)
             End If
             DrawShadowText(e, drawTxt, rf, True, fnt, c, stringFormat)
-            g.DrawString(txt, Ctl.Font, text_brush1, rf, stringFormat)
-            If Not c.IsSystemColor Then text_brush1.Dispose()
+            g.DrawString(txt, Ctl.Font, text_brush, rf, stringFormat)
+            If Not c.IsSystemColor Then text_brush.Dispose()
         End If
 
 

@@ -43,13 +43,13 @@ Partial Public Class FormBase
                     Dim SourcePoint As New PointF(scrnx, scrny)
                     Me.Left = My.Computer.Screen.WorkingArea.Width
 
-                    Dim top As Double
+                    Dim leftStep As Double
                     ' Each pass moves half the remaining gap, floored: 1920 → 1390 → 1125 ... At a
                     ' gap of -1 the floor still moves one pixel.
                     Do Until Me.Left <= SourcePoint.X + 1
-                        top = SourcePoint.X - Me.Left
-                        top = CDbl(Decimal.Floor(CType(top * 50 / 100, Decimal)))
-                        Me.Left = Me.Left + top
+                        leftStep = SourcePoint.X - Me.Left
+                        leftStep = CDbl(Decimal.Floor(CType(leftStep * 50 / 100, Decimal)))
+                        Me.Left = Me.Left + leftStep
                     Loop
 
                 Case FormAnimType.SlideFromLeft
@@ -63,12 +63,12 @@ Partial Public Class FormBase
 
                 Case FormAnimType.FadeIn
                     Do Until Me.Opacity = 1
-                        Dim NOP As Double
-                        NOP = 1 - Me.Opacity
+                        Dim opacityStep As Double
+                        opacityStep = 1 - Me.Opacity
                         ' Each pass adds half the remaining amount, rounded up to the next hundredth,
                         ' so opacity rises in steps and reaches 1.
-                        NOP = CDbl(Decimal.Ceiling(CType(NOP * 50, Decimal))) / 100
-                        Me.Opacity = Me.Opacity + NOP
+                        opacityStep = CDbl(Decimal.Ceiling(CType(opacityStep * 50, Decimal))) / 100
+                        Me.Opacity = Me.Opacity + opacityStep
                         Me.Refresh()
                     Loop
 

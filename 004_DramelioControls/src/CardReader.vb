@@ -255,7 +255,7 @@ Partial Public Class CardReader
     End Sub
     Private Sub Vers1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
-        Dim aka As String = ChrW(e.KeyValue).ToString.Replace(vbBack, "")
+        Dim keyText As String = ChrW(e.KeyValue).ToString.Replace(vbBack, "")
 
         Dim val As Boolean
 
@@ -324,7 +324,7 @@ Partial Public Class CardReader
                 evArgs = New CardReaderEventArgs(cc)
                 RaiseEvent CardSwiped(cc, evArgs)
             Else
-                buffer += aka
+                buffer += keyText
             End If
         Catch ex As Exception
 

@@ -153,14 +153,14 @@ Public Class BarCodeReader
                     Case Keys.Return
                         If oStr IsNot Nothing Then oStr = oStr.Replace("¿", "/")
                         tempstr = ""
-                        Dim tempStr1 As String = oStr
+                        Dim swipedData As String = oStr
                         ' oStr is copied and cleared before the event is raised, so the next swipe
                         ' starts empty even when a handler throws.
                         oStr = ""
 
                         ResetFlags()
-                        Dim args As New CardReaderEventArgs(tempStr1)
-                        RaiseEvent CardSwiped(tempStr1, args)
+                        Dim args As New CardReaderEventArgs(swipedData)
+                        RaiseEvent CardSwiped(swipedData, args)
                     Case Else
                         oStr += Microsoft.VisualBasic.ChrW(kValue).ToString
                 End Select

@@ -647,8 +647,8 @@ Public Class ScrollPanelBase
         ResizeAllButtons()
     End Sub
 
-    Public Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
+    Public Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
         suspendLyt = False
         ResizeAllButtons()
     End Sub

@@ -349,9 +349,9 @@ Public Class ScrollPanelBaseHolder
     Public Sub MoveFirst()
         pnl.MoveFirst()
     End Sub
-    Public Overloads Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
-        pnl.ResumeLayout(Boo)
+    Public Overloads Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
+        pnl.ResumeLayout(performLayout)
     End Sub
 
     Private Sub ScrollPanelBlock_MouseWheel(sender As Object, e As MouseEventArgs) Handles MyBase.MouseWheel

@@ -193,10 +193,10 @@ Public Class ScrollTBlyt
         If innerTbl Is Nothing Then Return
         innerTbl.ResumeLayout()
     End Sub
-    Public Shadows Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
+    Public Shadows Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
         If innerTbl Is Nothing Then Return
-        innerTbl.ResumeLayout(Boo)
+        innerTbl.ResumeLayout(performLayout)
     End Sub
 #End Region
 #End Region

@@ -125,10 +125,10 @@ Public Class ScrollTBlytHolder
         If pnl Is Nothing Then Exit Sub
         pnl.ResumeLayout()
     End Sub
-    Public Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
+    Public Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
         If pnl Is Nothing Then Exit Sub
-        pnl.ResumeLayout(Boo)
+        pnl.ResumeLayout(performLayout)
     End Sub
 
     Private Sub ScrollTablelLaoutHolder_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.SizeChanged

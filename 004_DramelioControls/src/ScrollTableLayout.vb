@@ -192,9 +192,9 @@ Partial Public Class ScrollTableLayout
         innerTbl.ResumeLayout()
     End Sub
 
-    Public Shadows Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
-        innerTbl.ResumeLayout(Boo)
+    Public Shadows Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
+        innerTbl.ResumeLayout(performLayout)
     End Sub
 
     <DefaultValue(False)> Public Property ShowAlphabetBar() As Boolean

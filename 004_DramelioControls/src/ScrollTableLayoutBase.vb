@@ -591,9 +591,9 @@ Public Class ScrollTableLayoutBase
 
     End Sub
     Dim suspendLyt As Boolean
-    Public Overloads Sub ResumeLayout(ByVal Boo As Boolean)
+    Public Overloads Sub ResumeLayout(ByVal performLayout As Boolean)
         Me.suspendLyt = False
-        MyBase.ResumeLayout(Boo)
+        MyBase.ResumeLayout(performLayout)
         ResizeAllButtons()
     End Sub
 

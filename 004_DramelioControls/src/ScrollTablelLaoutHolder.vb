@@ -110,9 +110,9 @@ Public Class ScrollTablelLaoutHolder
         MyBase.ResumeLayout()
         pnl.ResumeLayout()
     End Sub
-    Public Overloads Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
-        pnl.ResumeLayout(Boo)
+    Public Overloads Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
+        pnl.ResumeLayout(performLayout)
     End Sub
 
 

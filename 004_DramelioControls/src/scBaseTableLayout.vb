@@ -838,9 +838,9 @@ Public Class scBaseTableLayout
     End Sub
 
 
-    Public Shadows Sub ResumeLayout(ByVal Boo As Boolean)
+    Public Shadows Sub ResumeLayout(ByVal performLayout As Boolean)
         suspendLyt = False
-        MyBase.ResumeLayout(Boo)
+        MyBase.ResumeLayout(performLayout)
         ResizeAllButtons()
 
     End Sub

@@ -366,9 +366,9 @@ Public Class CardReaderEventArgs
         End If
         If m_FirstName.IndexOf("=") > -1 Then
             ' A first name containing '=' is cut at the first double space.
-            Dim tmpstr As Integer = m_FirstName.IndexOf("  ")
-            If tmpstr > -1 Then
-                m_FirstName = m_FirstName.Substring(0, tmpstr)
+            Dim doubleSpaceIndex As Integer = m_FirstName.IndexOf("  ")
+            If doubleSpaceIndex > -1 Then
+                m_FirstName = m_FirstName.Substring(0, doubleSpaceIndex)
             End If
         End If
     End Sub

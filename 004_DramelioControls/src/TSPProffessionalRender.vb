@@ -276,9 +276,9 @@ Public Class TSPProffessionalRender
             Dim points As Point() = tmp
             Dim b As Point() = New Point(4) {}
             b(0) = points(0)
-            Dim val As Integer = 2
-            b(1) = New Point(points(1).X - val, points(1).Y + val)
-            b(2) = New Point(points(1).X + val, points(1).Y)
+            Dim bevel As Integer = 2
+            b(1) = New Point(points(1).X - bevel, points(1).Y + bevel)
+            b(2) = New Point(points(1).X + bevel, points(1).Y)
             b(3) = points(2)
             b(4) = points(3)
 

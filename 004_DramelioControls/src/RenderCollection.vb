@@ -15,8 +15,7 @@ Public Class RenderCollection
         ' Each call builds new instances, so no renderer is shared between two lists. NullRenderer
         ' comes first.
         Dim rt As New RenderCollection
-        Dim rtn As New NullRenderer
-        rt.Add(rtn)
+        rt.Add(New NullRenderer)
         rt.Add(New FaderRenderer)
         rt.Add(New FDButtonRenderer)
 
@@ -27,9 +26,8 @@ Public Class RenderCollection
     'Return a new collection of defaults Renders 
     Friend Shared Function GetDefaultSelectionControl() As RenderCollection
         Dim rt As New RenderCollection
-        Dim dfr As New Dramelio.Controls.SelectorRenders.selDefaultRenderer
 
-        rt.Add(dfr)
+        rt.Add(New Dramelio.Controls.SelectorRenders.selDefaultRenderer)
         rt.Add(New Dramelio.Controls.SelectorRenders.FDRoundRenderer)
         Return rt
 
@@ -37,8 +35,7 @@ Public Class RenderCollection
     'Return a new collection of defaults Renders 
     Friend Shared Function GetTextBox() As RenderCollection
         Dim rt As New RenderCollection
-        Dim rtn As New NullRenderer
-        rt.Add(rtn)
+        rt.Add(New NullRenderer)
 
         rt.Add(New Dramelio.Controls.TextBoxRenders.TextBoxFadeRenderer)
         rt.Add(New Dramelio.Controls.TextBoxRenders.TextBoxFadeRoundedRenderer)
@@ -56,8 +53,7 @@ Public Class RenderCollection
                 Return New NullRenderer
             ' NormalY maps to DefRenderer, which GetDefault does not list.
             Case ButtonRenderType.NormalY
-                Dim rtr As New DefRenderer
-                Return rtr
+                Return New DefRenderer
             Case ButtonRenderType.Fade, ButtonRenderType.OldStyle
                 Return New FaderRenderer
             Case ButtonRenderType.Rounded

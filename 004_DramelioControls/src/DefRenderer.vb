@@ -331,7 +331,6 @@ Public Class DefRenderer
                 End If
             End Try
         Else
-            Dim s1 As String = drawTxt
             Dim layoutRectangle As New RectangleF(textBounds.X, textBounds.Y, textBounds.Width, textBounds.Height)
             Dim foreBrush As Brush
             ' SystemBrushes returns shared brushes, so only brushes created here are disposed
@@ -342,7 +341,7 @@ Public Class DefRenderer
                 foreBrush = New SolidBrush(c)
             End If
 
-            g.DrawString(s1, Ctl.Font, foreBrush, layoutRectangle, stFormat)
+            g.DrawString(drawTxt, Ctl.Font, foreBrush, layoutRectangle, stFormat)
             If Not (c.IsSystemColor) Then
                 foreBrush.Dispose()
             End If

@@ -429,7 +429,6 @@ Public Class FaderRenderer
             End Try
 
         Else
-            Dim txt As String = drawTxt
             Dim rf As New RectangleF(textBounds.X, textBounds.Y, textBounds.Width, textBounds.Height)
             Dim text_brush As Brush
             ' SystemBrushes returns shared brushes that must not be disposed. Only the brush
@@ -440,7 +439,7 @@ Public Class FaderRenderer
                 text_brush = New SolidBrush(c)
             End If
             DrawShadowText(e, drawTxt, rf, True, fnt, c, stringFormat)
-            g.DrawString(txt, Ctl.Font, text_brush, rf, stringFormat)
+            g.DrawString(drawTxt, Ctl.Font, text_brush, rf, stringFormat)
             If Not c.IsSystemColor Then text_brush.Dispose()
         End If
 

@@ -119,18 +119,18 @@ Public Class TextBoxFadeRoundedRenderer
             ' ColorBlend needs exactly one position per colour, starting at 0 and ending at 1. For
             ' 4 colours the loop adds two interior steps of 1/3, giving 0, 0.333, 0.667, 1, so the
             ' bands are even.
-            Dim oarray As New List(Of Single)
+            Dim positions As New List(Of Single)
 
-            oarray.Add(0.0F)
+            positions.Add(0.0F)
             Dim n As Single = 0
             For z = 0 To colors.Length - 3
 
                 n = n + 1 / (colors.Length - 1)
-                oarray.Add(n)
+                positions.Add(n)
 
             Next
-            oarray.Add(1)
-            cb.Positions = oarray.ToArray()
+            positions.Add(1)
+            cb.Positions = positions.ToArray()
             ' GDI+ throws if the position count differs from the colour count, or if the first and
             ' last positions are not 0 and 1.
             Gbrush.InterpolationColors = cb

@@ -313,12 +313,12 @@ Public Class scBaseTableLayout
 
                 If interuptme Then Divisor = 30
 
-                Dim usePadding As Boolean
-                Dim dfr As Boolean
+                Dim reached As Boolean
+                Dim Left2Right As Boolean
 
                 If Me.Left > newLeft Then
 
-                    dfr = True
+                    Left2Right = True
                     stepx = CInt(((Me.Left - newLeft) * 10) / 100)
                     NewLeftVal = Me.Left - newLeft
 
@@ -335,13 +335,13 @@ Public Class scBaseTableLayout
                 ' of 100 moves 20, then 16, then 13 (CInt rounds 12.8), and so on.
                 stepx = CInt(NewLeftVal * Divisor / 100)
 
-                While Not usePadding
+                While Not reached
                     If interuptme Then
                         ' Returning here skips the final Refresh, but the Finally blocks still
                         ' reset the flags.
                         Return
                     End If
-                    If dfr Then
+                    If Left2Right Then
                         Me.Left -= stepx
                         NewLeftVal = Me.Left - newLeft
 
@@ -359,10 +359,10 @@ Public Class scBaseTableLayout
                     ' rounds to 0, so the step becomes 2.
                     If stepx = 0 Then stepx = CInt(NewLeftVal)
 
-                    If dfr Then
-                        usePadding = CBool(IIf(Me.Left <= newLeft, True, False))
+                    If Left2Right Then
+                        reached = CBool(IIf(Me.Left <= newLeft, True, False))
                     Else
-                        usePadding = CBool(IIf(Me.Left >= newLeft, True, False))
+                        reached = CBool(IIf(Me.Left >= newLeft, True, False))
                     End If
                 End While
                 Refresh()
@@ -393,23 +393,23 @@ Public Class scBaseTableLayout
 
             Dim ub As Integer = Me.Top
 
-            Dim usePadding As Boolean
+            Dim Bottom2Top As Boolean
             Dim reached As Boolean
 
             If Me.Top > newBottom Then
 
 
-                usePadding = False
+                Bottom2Top = False
                 stepx = CInt(((Me.Top + newBottom) * 10) / 100)
             Else
-                usePadding = True
+                Bottom2Top = True
                 stepx = CInt(((newBottom + Me.Top) * 10) / 100)
             End If
 
             While Not reached
                 If stepx = 0 Then stepx = -1
 
-                If usePadding Then
+                If Bottom2Top Then
                     Me.Top -= stepx
                 Else
                     Me.Top += stepx
@@ -417,7 +417,7 @@ Public Class scBaseTableLayout
 
                 stepx = CInt(stepx - ((newBottom * 1) / 100))
 
-                If usePadding Then
+                If Bottom2Top Then
                     reached = CBool(IIf(Me.Top >= newBottom, True, False))
                 Else
                     reached = CBool(IIf(Me.Top <= newBottom, True, False))
@@ -444,12 +444,12 @@ Public Class scBaseTableLayout
 
             Dim ub As Integer = Me.Top
 
-            Dim usePadding As Boolean
-            Dim dfr As Boolean
+            Dim reached As Boolean
+            Dim Top2Bottom As Boolean
 
             If Me.Top > newBottom Then
 
-                dfr = True
+                Top2Bottom = True
                 stepx = CInt(((Me.Top - newBottom) * 10) / 100)
 
 
@@ -458,10 +458,10 @@ Public Class scBaseTableLayout
 
             End If
 
-            While Not usePadding
+            While Not reached
                 If stepx = 0 Then stepx = 1
 
-                If dfr Then
+                If Top2Bottom Then
                     Me.Top = Me.Top - stepx
                 Else
                     Me.Top = Me.Top + stepx
@@ -469,10 +469,10 @@ Public Class scBaseTableLayout
 
                 stepx = CInt(stepx - ((newBottom * 1) / 100))
 
-                If dfr Then
-                    usePadding = CBool(IIf(Me.Top <= newBottom, True, False))
+                If Top2Bottom Then
+                    reached = CBool(IIf(Me.Top <= newBottom, True, False))
                 Else
-                    usePadding = CBool(IIf(Me.Top >= newBottom, True, False))
+                    reached = CBool(IIf(Me.Top >= newBottom, True, False))
                 End If
 
             End While

@@ -347,7 +347,7 @@ Public Class ScrollTBlyt
 
             ' Keys values 65 to 90 are Keys.A to Keys.Z, whose names are the single letters; for
             ' example 65 gives "A".
-            For carset As Integer = 65 To 90
+            For carset As Integer = Keys.A To Keys.Z
                 Dim crbtn As New gButton
                 Dim strKey As Keys = carset
                 crbtn.Text = strKey.ToString.Trim

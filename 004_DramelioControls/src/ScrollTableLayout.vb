@@ -352,7 +352,7 @@ Partial Public Class ScrollTableLayout
             Dim ctr As Integer = 0
             Dim count As Integer = 0
             ' Codes 65 to 90 are Keys.A to Keys.Z, so each ToString gives a single letter.
-            For i As Integer = 65 To 90
+            For i As Integer = Keys.A To Keys.Z
                 Dim btn As New gButton
                 btn.Text = CType(i, System.Windows.Forms.Keys).ToString.Trim
                 btn.Margin = New Padding(0)

@@ -184,7 +184,7 @@ Public Class BarCodeReader
         e.Handled = True
         e.SuppressKeyPress = True
         If myForm Is Nothing Then Return
-        Dim str As String = Microsoft.VisualBasic.ChrW(e.KeyValue).ToString.Replace(Chr(8), "").Replace(Chr(16), "")
+        Dim str As String = Microsoft.VisualBasic.ChrW(e.KeyValue).ToString.Replace(vbBack, "").Replace(Chr(16), "")
         Try
             ParseChar(e.KeyCode, e.KeyValue)
 
@@ -251,7 +251,7 @@ continuShit:
         First6 = False
     End Sub
     Private Sub Vers1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        Dim str As String = Microsoft.VisualBasic.ChrW(e.KeyValue).ToString.Replace(Chr(8), "")
+        Dim str As String = Microsoft.VisualBasic.ChrW(e.KeyValue).ToString.Replace(vbBack, "")
 
         Try
             Select Case e.KeyCode

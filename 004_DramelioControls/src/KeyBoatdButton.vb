@@ -111,7 +111,7 @@ Public Class KeyBoatdButton : Inherits GAButton
                 ElseIf Me.IsNumricKey Then
                     ' Digit keys map to their character code, which matches Keys.D0 to
                     ' Keys.D9; for example "7" gives 7 + 48 = 55 = Keys.D7.
-                    m_KeyCode = CInt(Val(Me.Text) + 48)
+                    m_KeyCode = CInt(Val(Me.Text) + Keys.D0)
                 Else
                     m_KeyCode = GeneralFunctions.GetKyesEnumValue(If(Me.Text = "" AndAlso Not Tag Is Nothing, Me.Tag.ToString.Trim, Me.Text))
                 End If

@@ -95,7 +95,7 @@ Public Class gKeyboardButton
                 ElseIf IsNumricKey Then
                     ' Digits map onto the top-row key codes: "7" gives 7 + 48 = 55, which is
                     ' Keys.D7.
-                    m_KeyCode = Val(Text) + 48
+                    m_KeyCode = Val(Text) + Keys.D0
                 Else
                     m_KeyCode = GeneralFunctions.GetKyesEnumValue(curText)
                 End If

@@ -352,7 +352,6 @@ Namespace SelectorRenders
                     g.DrawString(drawTxt, Ctl.Font, textBrush, textBounds, sf)
                 End Using
             Else
-                Dim drawText1 As String = drawTxt
                 Dim rect1 As New RectangleF(textBounds.X, textBounds.Y, textBounds.Width, textBounds.Height)
                 Dim foreBrush As Brush
                 ' SystemBrushes returns shared brushes that must not be disposed. Only a brush
@@ -364,7 +363,7 @@ Namespace SelectorRenders
                 End If
                 ' The shadow goes first so the main text is painted over it.
                 DrawShadowText(e, drawTxt, rect1, True, fnt, c, sf)
-                g.DrawString(drawText1, Ctl.Font, foreBrush, rect1, sf)
+                g.DrawString(drawTxt, Ctl.Font, foreBrush, rect1, sf)
 
                 If Not c.IsSystemColor Then
                     foreBrush.Dispose()

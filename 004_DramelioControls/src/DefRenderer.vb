@@ -319,15 +319,15 @@ Public Class DefRenderer
         End If
         If Not Ctl.Enabled Then
             textBounds.Offset(1, 1)
-            Dim brush2 As New SolidBrush(colors.highlight)
+            Dim textBrush As New SolidBrush(colors.highlight)
             Try
-                g.DrawString(drawTxt, Ctl.Font, brush2, CType(textBounds, RectangleF), stFormat)
+                g.DrawString(drawTxt, Ctl.Font, textBrush, CType(textBounds, RectangleF), stFormat)
                 textBounds.Offset(-1, -1)
-                brush2.Color = colors.buttonShadow
-                g.DrawString(drawTxt, Ctl.Font, brush2, CType(textBounds, RectangleF), stFormat)
+                textBrush.Color = colors.buttonShadow
+                g.DrawString(drawTxt, Ctl.Font, textBrush, CType(textBounds, RectangleF), stFormat)
             Finally
-                If (Not brush2 Is Nothing) Then
-                    brush2.Dispose()
+                If (Not textBrush Is Nothing) Then
+                    textBrush.Dispose()
                 End If
             End Try
         Else

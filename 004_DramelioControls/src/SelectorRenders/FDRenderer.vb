@@ -352,7 +352,7 @@ Namespace SelectorRenders
                     g.DrawString(drawTxt, Ctl.Font, textBrush, textBounds, sf)
                 End Using
             Else
-                Dim rect1 As New RectangleF(textBounds.X, textBounds.Y, textBounds.Width, textBounds.Height)
+                Dim layoutRectangle As New RectangleF(textBounds.X, textBounds.Y, textBounds.Width, textBounds.Height)
                 Dim foreBrush As Brush
                 ' SystemBrushes returns shared brushes that must not be disposed. Only a brush
                 ' created here is disposed below.
@@ -362,8 +362,8 @@ Namespace SelectorRenders
                     foreBrush = New SolidBrush(c)
                 End If
                 ' The shadow goes first so the main text is painted over it.
-                DrawShadowText(e, drawTxt, rect1, True, fnt, c, sf)
-                g.DrawString(drawTxt, Ctl.Font, foreBrush, rect1, sf)
+                DrawShadowText(e, drawTxt, layoutRectangle, True, fnt, c, sf)
+                g.DrawString(drawTxt, Ctl.Font, foreBrush, layoutRectangle, sf)
 
                 If Not c.IsSystemColor Then
                     foreBrush.Dispose()

@@ -454,8 +454,7 @@ Imports System.Data.OleDb
                         If Not CancelDeleting AndAlso TypeOf lx2.Tag Is DataItem Then
                             Dim mDx As WeltevelListView.DataItem = CType(lx2.Tag, DataItem)
                             If Not mDx.Drow Is Nothing Then
-                                Dim mDx1 As WeltevelListView.DataItem = CType(lx2.Tag, DataItem)
-                                mDx1.Drow.Delete()
+                                mDx.Drow.Delete()
                             End If
                         End If
                         If Not CancelDeleting Then RaiseEventItemDeleted(Me, lx2)
@@ -766,8 +765,7 @@ Imports System.Data.OleDb
                 If TypeOf (Lx.Tag) Is DataItem Then
                     Dim mDx As WeltevelListView.DataItem = CType(Lx.Tag, DataItem)
                     If Not mDx.Drow Is Nothing Then
-                        Dim mDx1 As WeltevelListView.DataItem = CType(Lx.Tag, DataItem)
-                        mDx1.Drow.Delete()
+                        mDx.Drow.Delete()
                     End If
                 End If
 

@@ -670,20 +670,20 @@ Public Class Painter
         Dim colorBack As Color = e.CTable.BackColor
         ' Uses the medium colour when it is set, otherwise the back colour. A set FillColor
         ' replaces either choice.
-        Dim color4 As Color = CType(IIf(IsClrExist(colorMedium), colorMedium, colorBack), Color)
+        Dim fillColor As Color = CType(IIf(IsClrExist(colorMedium), colorMedium, colorBack), Color)
 
         If IsClrExist(e.FadeApperance.FillColor) Then
-            color4 = e.FadeApperance.FillColor
+            fillColor = e.FadeApperance.FillColor
         End If
 
-        Dim rect1 As New CacheRectKey(color4, colorBack, colorMedium, colorDark, e.ClipRectangle)
+        Dim key As New CacheRectKey(fillColor, colorBack, colorMedium, colorDark, e.ClipRectangle)
         ' Painting goes to an offscreen bitmap the size of ActualRec, which is then copied to the
         ' screen at the ClipRectangle origin.
         Dim myImg As New Bitmap(e.ActualRec.Width, e.ActualRec.Height)
         Dim usePaints As Boolean = True
         Using g = Graphics.FromImage(myImg)
             If usePaints Then
-                Using fillBrush As New SolidBrush(color4)
+                Using fillBrush As New SolidBrush(fillColor)
                     g.FillRectangle(fillBrush, e.ClipRectangle)
                 End Using
 

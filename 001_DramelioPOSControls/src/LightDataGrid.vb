@@ -124,7 +124,7 @@ Public Class LightDataGrid
     Private Sub Generate()
         If Me.IsDisposed = True Then Return
         ' The buttons are built once; later calls only show the panel again.
-        If flag = True Then Return
+        If buttonsBuilt = True Then Return
         btnUp = New gButton
         btnDo = New gButton
         btnDo.RenderType = ButtonRenderType.UltraThin
@@ -158,11 +158,11 @@ Public Class LightDataGrid
 
         btnUp.Image = My.Resources.Arrow_Up
         btnDo.Image = My.Resources.Arrow_Down
-        flag = True
+        buttonsBuilt = True
 
 
     End Sub
-    Dim flag As Boolean = False
+    Dim buttonsBuilt As Boolean = False
     Friend WithEvents btnDo As gButton
     Private Sub btnDo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDo.Click
         MoveDown()

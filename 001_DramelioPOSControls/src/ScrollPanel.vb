@@ -29,8 +29,7 @@ Partial Public Class ScrollPanel
         Get
             ' Negative once the panel is taller than its parent. With parent height 300, panel
             ' height 800 and button height 50 this is -600. Reading it with no Parent throws.
-            Dim functionReturnValue As Integer = Parent.Height - Height - (GetButtonHeight() * 2)
-            Return functionReturnValue
+            Return Parent.Height - Height - (GetButtonHeight() * 2)
         End Get
     End Property
     ''' <summary>
@@ -43,8 +42,7 @@ Partial Public Class ScrollPanel
         Get
             ' Uses ButtonSize.Height directly, so a zero height gives no allowance, unlike
             ' MaxTop, which falls back to the first child.
-            Dim functionReturnValue As Integer = Parent.Height - Height - ButtonSize.Height * 2
-            Return functionReturnValue
+            Return Parent.Height - Height - ButtonSize.Height * 2
         End Get
     End Property
     Private movingDirection As TabAlignment
@@ -61,15 +59,12 @@ Partial Public Class ScrollPanel
             ' is not used), dragged left -680, otherwise -640. movingDirection starts as Top,
             ' so before any drag the half-width branch applies.
             If IsVertical Then
-                Dim functionReturnValue As Integer = Parent.Width - Width - (ButtonSize.Width * 2)
-                Return functionReturnValue
+                Return Parent.Width - Width - (ButtonSize.Width * 2)
             ElseIf movingDirection = TabAlignment.Left Then
-                Dim functionReturnValue As Integer = Parent.Width - Width - IIf(ButtonSize.Width > 0, ButtonSize.Width, 0)
-                Return functionReturnValue
+                Return Parent.Width - Width - IIf(ButtonSize.Width > 0, ButtonSize.Width, 0)
 
             Else
-                Dim functionReturnValue As Integer = Parent.Width - Width - IIf(ButtonSize.Width > 0, ButtonSize.Width / 2, 0)
-                Return functionReturnValue
+                Return Parent.Width - Width - IIf(ButtonSize.Width > 0, ButtonSize.Width / 2, 0)
             End If
         End Get
     End Property

@@ -25,7 +25,7 @@ Public Class SetupChecker
     ''' <summary>
     ''' Holds each count query's result in turn. Each value is overwritten by the next query.
     ''' </summary>
-    Dim obj As Object
+    Dim countResult As Object
 #End Region
 
 #Region "Constructors"
@@ -79,50 +79,50 @@ Public Class SetupChecker
 
 
     Private Sub Initilization()
-        obj = DbTools.ExecuteScaller("Select Count(ID) from Employees where ACtive =1", Nothing, Common.Services.GetConnectionString())
+        countResult = DbTools.ExecuteScaller("Select Count(ID) from Employees where ACtive =1", Nothing, Common.Services.GetConnectionString())
 
         ' A null, DBNull or zero count marks that part as missing.
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noEmps = True
-        obj = DbTools.ExecuteScaller("Select Count(RoleID) from SecuirtyRoles ", Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noRoles = True
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noEmps = True
+        countResult = DbTools.ExecuteScaller("Select Count(RoleID) from SecuirtyRoles ", Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noRoles = True
 
-        obj = DbTools.ExecuteScaller("Select Count(TableID) from Tables  ", Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noTables = True
+        countResult = DbTools.ExecuteScaller("Select Count(TableID) from Tables  ", Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noTables = True
 
-        obj = DbTools.ExecuteScaller("Select Count(VendorID) from Vendors  ", Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noVendors = True
+        countResult = DbTools.ExecuteScaller("Select Count(VendorID) from Vendors  ", Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noVendors = True
 
-        obj = DbTools.ExecuteScaller("Select Count(WareHouseID) from Warehouses  ", Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noWareHouses = True
+        countResult = DbTools.ExecuteScaller("Select Count(WareHouseID) from Warehouses  ", Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noWareHouses = True
 
 
-        obj = DbTools.ExecuteScaller("Select Count(CaseExpenseTypeID) from CasesExpenseTypes  ", Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noCharges = True
+        countResult = DbTools.ExecuteScaller("Select Count(CaseExpenseTypeID) from CasesExpenseTypes  ", Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noCharges = True
 
         ' Each default-account kind is counted by its EnumValue. The flag set below shows which
         ' kind each value stands for.
-        obj = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 1, Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noBankAccounts = True
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 1, Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noBankAccounts = True
 
-        obj = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 32, Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noDrawers = True
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 32, Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noDrawers = True
 
-        obj = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 33, Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noSafeBoxes = True
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 33, Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noSafeBoxes = True
 
-        obj = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 44, Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noCCMAchine = True
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 44, Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noCCMAchine = True
 
-        obj = DbTools.ExecuteScaller("Select Count(ID) from LineItems ", Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noItems = True
+        countResult = DbTools.ExecuteScaller("Select Count(ID) from LineItems ", Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noItems = True
 
-        obj = DbTools.ExecuteScaller("Select Count(ID) from Categories ", Nothing, Common.Services.GetConnectionString())
+        countResult = DbTools.ExecuteScaller("Select Count(ID) from Categories ", Nothing, Common.Services.GetConnectionString())
         ' Shares the noItems flag with line items, so either an empty item table or an empty
         ' category table marks items as missing.
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noItems = True
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noItems = True
 
-        obj = DbTools.ExecuteScaller("Select Count(StationID) from Stations  ", Nothing, Common.Services.GetConnectionString())
-        If obj Is Nothing Or IsDBNull(obj) Or obj = 0 Then noStations = True
+        countResult = DbTools.ExecuteScaller("Select Count(StationID) from Stations  ", Nothing, Common.Services.GetConnectionString())
+        If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noStations = True
 
 
     End Sub

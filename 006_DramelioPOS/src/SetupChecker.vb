@@ -101,16 +101,16 @@ Public Class SetupChecker
 
         ' Each default-account kind is counted by its EnumValue. The flag set below shows which
         ' kind each value stands for.
-        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 1, Nothing, Common.Services.GetConnectionString())
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & Dramelio.Financial.Accounts.DefaultAccountType.BankAccount, Nothing, Common.Services.GetConnectionString())
         If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noBankAccounts = True
 
-        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 32, Nothing, Common.Services.GetConnectionString())
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & Dramelio.Financial.Accounts.DefaultAccountType.DrawerAccount, Nothing, Common.Services.GetConnectionString())
         If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noDrawers = True
 
-        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 33, Nothing, Common.Services.GetConnectionString())
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & Dramelio.Financial.Accounts.DefaultAccountType.SafeBoxAccount, Nothing, Common.Services.GetConnectionString())
         If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noSafeBoxes = True
 
-        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & 44, Nothing, Common.Services.GetConnectionString())
+        countResult = DbTools.ExecuteScaller("Select Count(AccountID) from DefaultAccounts Where EnumValue=" & Dramelio.Financial.Accounts.DefaultAccountType.CCMachineAccount, Nothing, Common.Services.GetConnectionString())
         If countResult Is Nothing Or IsDBNull(countResult) Or countResult = 0 Then noCCMAchine = True
 
         countResult = DbTools.ExecuteScaller("Select Count(ID) from LineItems ", Nothing, Common.Services.GetConnectionString())

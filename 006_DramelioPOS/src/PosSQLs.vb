@@ -17,7 +17,7 @@ Public Class PosSQLs
                 ' payments just as a WHERE clause would.
                 s = "SELECT   Sum(CasePayments.Amount) Amount ,CasePayments.PaymentOptionID ,pmtopt.PaymentType FROM CurrentCases " & _
                     "INNER JOIN CasePayments ON CurrentCases.ID = CasePayments.CaseID " & _
-                    " INNER JOIN dbo.PaymentOptions PMTOPT ON dbo.CasePayments.PaymentOptionID = PMTOPT.PaymentOptionID and casepayments.Status=" & 0
+                    " INNER JOIN dbo.PaymentOptions PMTOPT ON dbo.CasePayments.PaymentOptionID = PMTOPT.PaymentOptionID and casepayments.Status=" & Dramelio.Common.ObjectStatus.Active
 
 
 

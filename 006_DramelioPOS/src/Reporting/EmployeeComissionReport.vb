@@ -104,10 +104,10 @@ Namespace Reporting
                 End If
                 qSql = qSql & " Cas.ArchiveID =" & ArchiveID
             End If
-            Dim foodTypeId = GetParmValue("EmployeeID")
+            Dim employeeId = GetParmValue("EmployeeID")
             ' The filter defaults to -1, so a missing key (Nothing) or a negative ID leaves all
             ' employees in.
-            If foodTypeId > 0 Then
+            If employeeId > 0 Then
                 If qSql <> "" Then
 
                     qSql = qSql + " and "

@@ -117,9 +117,7 @@ Namespace Reporting
             If qSql <> "" Then
                 qSql = " where " & qSql
             End If
-            Dim MSql = SQLL & qSql & OrderSQL
-
-            Return MSql
+            Return SQLL & qSql & OrderSQL
 
         End Function
 

@@ -797,7 +797,7 @@ Namespace Reporting
             Whe = Whe & " CasePayments.PAymentOptionID = " & PMTOptionID
 
             sSQl = "SELECT   Sum(CasePayments.Amount) Amount from CasePayments Inner join " & CaseTableName & " cas  ON Cas.ID = CasePayments.CaseID And CasePayments.Status =0  "
-            Dim Csjoin As String = " CasePayments.PaymentOptionID "
+            Dim GrpBy As String = " CasePayments.PaymentOptionID "
             If ArchiveID > 0 Then
                 sSQl = sSQl & " Inner Join Archives On Archives.ArchiveID = Cas.archiveID "
                 Whe = Whe & " And  Archives.ArchiveID = " & ArchiveID
@@ -808,11 +808,11 @@ Namespace Reporting
 
             If UserID > 0 Then
                 sSQl = sSQl & " INNER JOIN CasesUsers ON CAS.ID = CasesUsers.CaseID and  UserID = " & UserID
-                Csjoin = Csjoin & " , CasesUsers.UserID "
+                GrpBy = GrpBy & " , CasesUsers.UserID "
             End If
             ' The query is filtered to one payment option and at most one user, so the grouping
             ' yields at most one row.
-            Return sSQl & Whe & " GROUP BY " & Csjoin
+            Return sSQl & Whe & " GROUP BY " & GrpBy
         End Function
 #End Region
 #Region "Public"

@@ -615,12 +615,12 @@ Namespace Reporting
             Dim sSQl As String = "select sum(Credit) from Txns Inner Join TxnEntries On  TxnEntries.EntryID = Txns.EntryID "
             ' Only positive credits count, and only on vendor bills, refund checks or entries with
             ' a check.
-            Dim cthe As String = " where AccountID In " & strAcc & " and Credit>0 And (Txns.DocumentType = " & GADocumentType.VendorBill & "  or Txns.DocumentType=" & GADocumentType.RefundCheck & "  or CheckID Is Not Null) "
+            Dim whereSql As String = " where AccountID In " & strAcc & " and Credit>0 And (Txns.DocumentType = " & GADocumentType.VendorBill & "  or Txns.DocumentType=" & GADocumentType.RefundCheck & "  or CheckID Is Not Null) "
 
             If ArchiveID = 0 Then
-                cthe = cthe & " and TxnEntries.archiveid is null"
+                whereSql = whereSql & " and TxnEntries.archiveid is null"
             ElseIf ArchiveID > 0 Then
-                cthe = cthe & " and TxnEntries.archiveid=" & ArchiveID
+                whereSql = whereSql & " and TxnEntries.archiveid=" & ArchiveID
             End If
             parms = Nothing
             If StartDate > Date.MinValue AndAlso EndDate > Date.MinValue Then
@@ -629,7 +629,7 @@ Namespace Reporting
                 sSQl = sSQl & " Inner   Join Archives Arcs On Arcs.ArchiveID = TxnEntries.ArchiveID  And Arcs.BusinessDate Between @StartDate and @EndDate "
                 parms = {New SqlClient.SqlParameter("StartDate", StartDate), New SqlClient.SqlParameter("EndDate", EndDate)}
             End If
-            Return sSQl & cthe
+            Return sSQl & whereSql
         End Function
         Private Sub GetExpensesReport()
             AuthorizationCheck(TORVARA.ActionType.View, Me.GetType.Name, 0)
@@ -678,12 +678,12 @@ Namespace Reporting
                     If dr.IsDBNull(1) Then Val = 0 Else Val = dr.GetDecimal(1)
                     ' Row layout: title is the account name, theValue is the credit, theValue2 the
                     ' memo, theType the CheckID and theValue3 the EntryID.
-                    Dim Tmpi As New ItemObject(Nm, Val)
-                    If Not dr.IsDBNull(2) Then Tmpi.theValue2 = dr.GetString(2)
-                    If Not dr.IsDBNull(3) Then Tmpi.theType = dr.GetInt32(3)
-                    If Not dr.IsDBNull(4) Then Tmpi.theValue3 = dr.GetInt32(4)
+                    Dim entryItem As New ItemObject(Nm, Val)
+                    If Not dr.IsDBNull(2) Then entryItem.theValue2 = dr.GetString(2)
+                    If Not dr.IsDBNull(3) Then entryItem.theType = dr.GetInt32(3)
+                    If Not dr.IsDBNull(4) Then entryItem.theValue3 = dr.GetInt32(4)
 
-                    ReportList.Add(Tmpi)
+                    ReportList.Add(entryItem)
 
                 End While
 
@@ -978,8 +978,8 @@ Namespace Reporting
                     Dim Index As Integer = StartIndex
                     ' Columns before StartIndex are ignored, and column StartIndex becomes the
                     ' title. CStr raises InvalidCastException if that column is NULL.
-                    Dim tmpp As New ItemObject(CStr(dr.GetValue(Index)), Nothing)
-                    ReportList.Add(tmpp)
+                    Dim rowItem As New ItemObject(CStr(dr.GetValue(Index)), Nothing)
+                    ReportList.Add(rowItem)
                     Index = Index + 1
 
                     Dim Measureindex As Integer = 1
@@ -988,7 +988,7 @@ Namespace Reporting
                     ' NULL, 30.5) gives theValue 12 and theValue3 30.5, and leaves theValue2
                     ' unset. Columns past the ninth slot are dropped.
                     For i = Index To dr.FieldCount - 1
-                        If Not (dr.IsDBNull(i)) Then SetItemValue(tmpp, dr.GetValue(i), Measureindex)
+                        If Not (dr.IsDBNull(i)) Then SetItemValue(rowItem, dr.GetValue(i), Measureindex)
                         Measureindex = Measureindex + 1
                     Next
                 End While

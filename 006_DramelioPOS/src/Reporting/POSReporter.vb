@@ -329,17 +329,17 @@ Namespace Reporting
         ''' </summary>
         Public Sub GetCurrentCasesReoprt(ByVal rptTypes() As TableType)
             AuthorizationCheck(TORVARA.ActionType.View, Me.GetType.Name, 0)
-            Dim tmpp As Object = ArchiveID
+            Dim archiveValue As Object = ArchiveID
             Dim caseTypes As DbFieldCompareType
             Dim CaseStatVal As Integer
             Select Case Me.Type
                 Case ReportType.OpenCases
-                    tmpp = DataCon.GetNullValue(SqlDbType.Int)
+                    archiveValue = DataCon.GetNullValue(SqlDbType.Int)
                     caseTypes = DbFieldCompareType.isnull
                     CaseStatVal = CaseStatus.Opened
                 Case ReportType.ClosedCases
                     caseTypes = DbFieldCompareType.isnull
-                    tmpp = DataCon.GetNullValue(SqlDbType.Int)
+                    archiveValue = DataCon.GetNullValue(SqlDbType.Int)
                     CaseStatVal = CaseStatus.Closed
                 Case ReportType.ArchivedCases
                     caseTypes = DbFieldCompareType.Equal
@@ -508,18 +508,18 @@ Namespace Reporting
         ''' </summary>
         Public Sub GetEmployeesReport()
             AuthorizationCheck(TORVARA.ActionType.View, Me.GetType.Name, 0)
-            Dim tmpp As Object = ArchiveID
+            Dim archiveValue As Object = ArchiveID
 
             Dim caseTypes As DbFieldCompareType
             Dim CaseStatVal As Integer
             Select Case Me.Type
                 Case ReportType.OpenCases
-                    tmpp = DataCon.GetNullValue(SqlDbType.Int)
+                    archiveValue = DataCon.GetNullValue(SqlDbType.Int)
                     caseTypes = DbFieldCompareType.isnull
                     CaseStatVal = CaseStatus.Opened
                 Case ReportType.ClosedCases
                     caseTypes = DbFieldCompareType.isnull
-                    tmpp = DataCon.GetNullValue(SqlDbType.Int)
+                    archiveValue = DataCon.GetNullValue(SqlDbType.Int)
                     CaseStatVal = CaseStatus.Closed
                 Case ReportType.ArchivedCases
                     caseTypes = DbFieldCompareType.Equal
@@ -633,14 +633,14 @@ Namespace Reporting
         End Function
         Private Sub GetExpensesReport()
             AuthorizationCheck(TORVARA.ActionType.View, Me.GetType.Name, 0)
-            Dim tmpp As Object
+            Dim archiveValue As Object
             Dim caseTypes As DbFieldCompareType = DbFieldCompareType.Equal
-            tmpp = ArchiveID
+            archiveValue = ArchiveID
             Dim sSQl As String = "select AccountName ,Credit, Te.Memo ,Te.CheckID ,Te.EntryID from Txns Inner Join TxnEntries TE  On   TE.EntryID = Txns.EntryID "
             sSQl = sSQl & " Inner Join Accounts On Txns.AccountID = Accounts.AccountID Left Outer join Archives On Archives.ArchiveID = TE.ArchiveID "
             sSQl = sSQl & " where (Txns.DocumentType = " & GADocumentType.VendorBill & "  or Txns.DocumentType=" & GADocumentType.RefundCheck & "  or CheckID Is Not Null) And credit > 0  and "
             If ArchiveID = 0 Then
-                tmpp = DataCon.GetNullValue(SqlDbType.Int)
+                archiveValue = DataCon.GetNullValue(SqlDbType.Int)
                 caseTypes = DbFieldCompareType.isnull
                 ' A date range takes precedence over ArchiveID in both branches.
                 If StartDate <> Date.MinValue And EndDate <> Date.MinValue Then

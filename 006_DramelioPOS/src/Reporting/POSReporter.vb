@@ -407,7 +407,7 @@ Namespace Reporting
                 TotalCK = DsTotals.Rows(0)("NetTotal")
             End If
 
-            Dim ItGuestCount As New ItemObject("Guest Count", 0)
+            Dim totalsItem As New ItemObject("Guest Count", 0)
             If (Me.Type = ReportType.ClosedCases Or Me.Type = ReportType.ArchivedCases) Then
                 ' GetExpenseTotals adds its three expense rows here, so they come before N.Total.
                 ' The row order is: Quantity, six sales rows, three expense rows, N.Total, Cash,
@@ -419,20 +419,20 @@ Namespace Reporting
                 ' N.Total 1300.00. Safe box and bank expenses are listed as rows but not
                 ' subtracted.
                 TotalNet = TotalCK - TotalExp
-                ItGuestCount = New ItemObject("N.Total", Nothing)
+                totalsItem = New ItemObject("N.Total", Nothing)
                 Select Case rptTypes.Length - 1
                     Case 0
-                        ItGuestCount.theValue2 = TotalNet
+                        totalsItem.theValue2 = TotalNet
                     Case 1
-                        ItGuestCount.theValue3 = TotalNet
+                        totalsItem.theValue3 = TotalNet
                     Case 2
-                        ItGuestCount.theValue4 = TotalNet
+                        totalsItem.theValue4 = TotalNet
                     Case 3
-                        ItGuestCount.theValue5 = TotalNet
+                        totalsItem.theValue5 = TotalNet
                     Case 4
-                        ItGuestCount.theValue6 = TotalNet
+                        totalsItem.theValue6 = TotalNet
                 End Select
-                ReportList.Add(ItGuestCount)
+                ReportList.Add(totalsItem)
 
                 Dim TotalCC As Decimal = Decimal.Zero
                 Dim TotalCash As Decimal = Decimal.Zero
@@ -442,11 +442,11 @@ Namespace Reporting
                 val = DbTools.ExecuteScaller(GetCSPMTSQL(PMT.PaymentOptionID, 0), parMS, GetConnectionString())
                 If IsDBNull(val) Then val = Decimal.Zero
                 TotalCash = val
-                ItGuestCount = New ItemObject("Cash", Nothing)
+                totalsItem = New ItemObject("Cash", Nothing)
                 ' Payment totals are not split by type and go only into the totals column,
                 ' rptTypes.Length + 1.
-                SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
-                ReportList.Add(ItGuestCount)
+                SetItemValue(totalsItem, val, rptTypes.Length + 1)
+                ReportList.Add(totalsItem)
 
                 PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CreditCard)
                 Dim parmS2() As SqlClient.SqlParameter = Nothing
@@ -461,9 +461,9 @@ Namespace Reporting
                 val = DbTools.ExecuteScaller(GetCSPMTSQL(PMT.PaymentOptionID, 0), parmS2, GetConnectionString())
                 If IsDBNull(val) Then val = Decimal.Zero
                 TotalCC = val
-                ItGuestCount = New ItemObject("Credit Card", Nothing)
-                SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
-                ReportList.Add(ItGuestCount)
+                totalsItem = New ItemObject("Credit Card", Nothing)
+                SetItemValue(totalsItem, val, rptTypes.Length + 1)
+                ReportList.Add(totalsItem)
 
 
                 PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CashTips)
@@ -477,9 +477,9 @@ Namespace Reporting
                 val = DbTools.ExecuteScaller(GetCSPMTSQL(PMT.PaymentOptionID, 0), parmS2, GetConnectionString())
                 If IsDBNull(val) Then val = Decimal.Zero
                 TotalCashTips = val
-                ItGuestCount = New ItemObject("Cash Tips", Nothing)
-                SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
-                ReportList.Add(ItGuestCount)
+                totalsItem = New ItemObject("Cash Tips", Nothing)
+                SetItemValue(totalsItem, val, rptTypes.Length + 1)
+                ReportList.Add(totalsItem)
                 PMT = PaymentOptionCollection.GetPaymentOption(PaymentOptionType.CCTips)
 
                 If Not parMS Is Nothing Then
@@ -493,11 +493,11 @@ Namespace Reporting
                 If IsDBNull(val) Then val = Decimal.Zero
                 TotalCcTips = val
 
-                ItGuestCount = New ItemObject("CC. Tips", Nothing)
+                totalsItem = New ItemObject("CC. Tips", Nothing)
 
-                SetItemValue(ItGuestCount, val, rptTypes.Length + 1)
+                SetItemValue(totalsItem, val, rptTypes.Length + 1)
 
-                ReportList.Add(ItGuestCount)
+                ReportList.Add(totalsItem)
                 TotalNet = TotalCC
 
             End If

@@ -154,10 +154,10 @@ Public Class BasePOSTools
 
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                Dim Ezy = JEntry.GetDebitTxns()(0)
-                Ezy.Debit = frm.Price
-                Ezy = JEntry.GetCreditTxns()(0)
-                Ezy.Credit = frm.Price
+                Dim entryTxn = JEntry.GetDebitTxns()(0)
+                entryTxn.Debit = frm.Price
+                entryTxn = JEntry.GetCreditTxns()(0)
+                entryTxn.Credit = frm.Price
                 JEntry.Save()
             End If
 

@@ -377,10 +377,10 @@ Public Class BasePOSTools
         frm.Mode = SpecialEntryBlock.SpecialEntryMode.EditEntry
 
         ' A memo may end in a check suffix. For "Rent Check #: 1042", the comment shows "Rent ".
-        Dim tmpCmt As Integer = JEntry.Memo.IndexOf("Check #:")
+        Dim checkNumIndex As Integer = JEntry.Memo.IndexOf("Check #:")
 
-        If tmpCmt > -1 Then
-            frm.txtComment.Text = JEntry.Memo.Substring(0, tmpCmt)
+        If checkNumIndex > -1 Then
+            frm.txtComment.Text = JEntry.Memo.Substring(0, checkNumIndex)
         Else
             frm.txtComment.Text = JEntry.Memo
 

@@ -294,8 +294,8 @@ Public Class POSPrinter
                     Str &= FormatInt(expn.Title, ColumnSetup(1))
                     ' This width spans both price columns plus their separator, for example 5 + 6
                     ' + 1 = 12 on a 42-column station.
-                    Dim zt As Integer = ColumnSetup(2) + ColumnSetup(3) + 1
-                    Str &= FormatDecimal(expn.Value, zt, "$")
+                    Dim valueWidth As Integer = ColumnSetup(2) + ColumnSetup(3) + 1
+                    Str &= FormatDecimal(expn.Value, valueWidth, "$")
                     Str &= vbNewLine
                 End If
             Next

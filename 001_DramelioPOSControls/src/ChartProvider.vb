@@ -16,7 +16,7 @@ Public Class ChartProvider
             If Not retValue Is Nothing Then
                 m_re = retValue
             End If
-            Return CType(m_re, Dramelio.Data.SortBList(Of Reports.ItemAnalysisItem))
+            Return m_re
         End Get
         Set(ByVal value As Dramelio.Data.SortBList(Of Reports.ItemAnalysisItem))
             m_re = value

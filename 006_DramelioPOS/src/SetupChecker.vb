@@ -43,7 +43,7 @@ Public Class SetupChecker
             With New Order.Expenses.CaseExpenseType
                 .ExpenseCalcFrom = CalculationFromType.SubTotal
                 .Title = "Sub Total"
-                .TableTypes = -1
+                .TableTypes = Order.Expenses.ApplyTableType.All
                 .Factor = 100
                 .ExpenseCalcType = CalculationType.Precentage
                 .ItemType = Catalog.CaseExpenseItemType.SubTotal
@@ -52,7 +52,7 @@ Public Class SetupChecker
             With New Order.Expenses.CaseExpenseType
                 .Title = "Net Total"
                 .ExpenseCalcFrom = CalculationFromType.NetTotal
-                .TableTypes = -1
+                .TableTypes = Order.Expenses.ApplyTableType.All
                 .Factor = 100
                 .ExpenseCalcType = CalculationType.Precentage
                 .ItemType = Catalog.CaseExpenseItemType.NetTotal
@@ -62,7 +62,7 @@ Public Class SetupChecker
             With New Order.Expenses.CaseExpenseType
                 .Title = "Discount"
                 .ExpenseCalcFrom = CalculationFromType.NetTotal
-                .TableTypes = -1
+                .TableTypes = Order.Expenses.ApplyTableType.All
                 .Factor = 100
                 .ExpenseCalcType = CalculationType.Precentage
                 .ItemType = Catalog.CaseExpenseItemType.Discount

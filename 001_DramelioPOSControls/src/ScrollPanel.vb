@@ -428,11 +428,11 @@ Partial Public Class ScrollPanel
     ''' <summary>
     ''' Resumes Panel updating  and resizes buttons according to panel size
     ''' </summary>
-    ''' <param name="Boo"></param>
+    ''' <param name="performLayout"></param>
     ''' <remarks>Use this overload to resize buttons after
     ''' anew button has been added to the panel</remarks>
-    Public Overloads Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
+    Public Overloads Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
         suspendLyt = False
         ResizeAllButtons()
     End Sub

@@ -199,9 +199,9 @@ Public Class ScrollPanelBlock
     Public Sub MoveFirst()
         pnl.MoveFirst()
     End Sub
-    Public Overloads Sub ResumeLayout(ByVal Boo As Boolean)
-        MyBase.ResumeLayout(Boo)
-        pnl.ResumeLayout(Boo)
+    Public Overloads Sub ResumeLayout(ByVal performLayout As Boolean)
+        MyBase.ResumeLayout(performLayout)
+        pnl.ResumeLayout(performLayout)
     End Sub
 
     Private Sub ScrollPanelBlock_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged

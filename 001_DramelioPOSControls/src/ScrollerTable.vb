@@ -317,7 +317,7 @@ Public Class ScrollerTable
                 ' implement IPOSControl. A failed cast is reported by GAMsgBox and ends this loop.
                 Try
                     Dim rwCntr As Integer = 0
-                    Dim tmpCntr As Integer = 0
+                    Dim columnCntr As Integer = 0
                     Dim AColCount As Integer = Me.ActualColumnCount()
 
                     Dim col As Control
@@ -338,13 +338,13 @@ Public Class ScrollerTable
                         ' fifth item goes to column 1, row 1 whether or not earlier items had
                         ' fixed cells.
                         If CellPos.Column = -1 Or CellPos.Row = -1 Then
-                            Me.tblCats.SetCellPosition(col, New TableLayoutPanelCellPosition(tmpCntr, rwCntr))
+                            Me.tblCats.SetCellPosition(col, New TableLayoutPanelCellPosition(columnCntr, rwCntr))
                         End If
 
-                        tmpCntr += 1
-                        If tmpCntr >= AColCount Then
+                        columnCntr += 1
+                        If columnCntr >= AColCount Then
                             rwCntr += 1
-                            tmpCntr = 0
+                            columnCntr = 0
 
                         End If
                     Next

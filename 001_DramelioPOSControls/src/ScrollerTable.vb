@@ -985,16 +985,16 @@ Public Class ScrollerTable
             Me.tblAlph.RowStyles.Clear()
             Me.tblAlph.Controls.Clear()
 
-            Dim TotalRows As Integer = 26
+            Dim TotalColumns As Integer = 26
             ' Percent columns are relative shares, so 26 columns of 100/25 = 4 each still divide
             ' the width evenly.
-            Dim Perc As Single = CSng((100 / (TotalRows - 1)))
+            Dim Perc As Single = CSng((100 / (TotalColumns - 1)))
             Dim colcntr As Integer
-            For colcntr = 0 To TotalRows - 1
+            For colcntr = 0 To TotalColumns - 1
                 Me.tblAlph.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, Perc))
             Next
 
-            Me.tblAlph.ColumnCount = TotalRows
+            Me.tblAlph.ColumnCount = TotalColumns
             Me.tblAlph.RowCount = 1
             Dim rw As Integer
             For rw = 0 To Me.tblAlph.RowCount - 1
@@ -1024,7 +1024,7 @@ Public Class ScrollerTable
                 AddHandler newBut.Click, AddressOf AlphaButtnClicked
 
                 ' cntr reaches at most 25 in this loop, so every letter lands in row 0.
-                If cntr > TotalRows Then
+                If cntr > TotalColumns Then
                     rwcntr = 1
                     cntr = 0
                 End If

@@ -414,7 +414,7 @@ Partial Public Class GlobalNavigator
         Label1ee.Image = ImageList1.Images(4)
         ' Replaces the designer Tag "32" with DailySummary, so this button opens the daily
         ' summary.
-        Label1ee.Tag = 11
+        Label1ee.Tag = CInt(NavSelType.DailySummary)
 
         pnlMIn.BackColor = Color.FromArgb(89, 105, 122)
         SetImageKey()

@@ -338,10 +338,10 @@ HideNow:
         Me.MenuToolStripMenuItem.Visible = False
         Me.tableLayoutTSP.Visible = False
         Me.StationsToolStripMenuItem.Visible = False
-        Using Roles As IEnumerator(Of RoleAttribute) = Services.CurrentUser.RolesAttributes.GetEnumerator()
+        Using roleEnumerator As IEnumerator(Of RoleAttribute) = Services.CurrentUser.RolesAttributes.GetEnumerator()
             Dim att As RoleAttribute
-            While Roles.MoveNext()
-                att = Roles.Current
+            While roleEnumerator.MoveNext()
+                att = roleEnumerator.Current
                 ' An attribute counts only when its Action, its ObjectCode and Valid=True all
                 ' match. ObjectCode is compared with the type's simple Name, without its
                 ' namespace.

@@ -186,8 +186,7 @@ Public Class POSPrinter
             Next
             Str &= Footer & vbNewLine
             Str &= Stat.ResetFontCodeList.GetCodes
-            Dim cmd = Stat.CutCodeList.GetCodes
-            Str &= cmd
+            Str &= Stat.CutCodeList.GetCodes
             PrintCommand(0, Str, Stat.PrinterPath)
             Logging.LogItems.Add("Printing Report " & Header, ActionType.Print)
         Catch ex As Exception
@@ -380,8 +379,7 @@ Public Class POSPrinter
                 Str &= vbNewLine
             Next
             Str &= Stat.ResetFontCodeList.GetCodes
-            Dim cmd = Stat.CutCodeList.GetCodes
-            Str &= cmd
+            Str &= Stat.CutCodeList.GetCodes
             PrintCommand(0, Str, Stat.PrinterPath)
             Logging.LogItems.Add("Printing Check", ActionType.Print, job.ID)
 

@@ -101,10 +101,10 @@ Public Class PKeyBoradButton
         ' Unlike the gLabel overload, this one builds a new form on every call.
         Using frm As New frmKeyboardEntry
         frm.PosTextBox1.Text = LBOX.Text
-        frm.PosTextBox1.PasswordChar = CType(LBOX, Dramelio.Controls.gLabel).Parameters.PasswordChar
-        frm.PosTextBox1.Numeric = CType(LBOX, Dramelio.Controls.gLabel).Numeric
+        frm.PosTextBox1.PasswordChar = LBOX.Parameters.PasswordChar
+        frm.PosTextBox1.Numeric = LBOX.Numeric
         frm.PosLabel1.Text = Title
-        If CType(LBOX, Dramelio.Controls.gLabel).Numeric Then
+        If LBOX.Numeric Then
             Using frm2 As New frmNumEntry
             frm2.Text = Title
             frm2.KeyPad1.Text = LBOX.Text

@@ -73,8 +73,8 @@ Public Class SelectorV2
                 ' Tagged -1, the same tag as the Add New button. RemoveAdminControl skips it and
                 ' removes the first other control tagged -1.
                 m_AllButton.Tag = -1
-                m_AllButton.FadeApperance.ColorStyle = 3
-                m_AllButton.FadeApperance.ColorStyle = 0
+                m_AllButton.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.StyleWhite
+                m_AllButton.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.None
                 m_AllButton.FadeApperance.IsFaded = True
                 m_AllButton.FadeApperance.CheckedColors.BackColor = System.Drawing.Color.Aqua
                 m_AllButton.ForeColor = System.Drawing.Color.Maroon
@@ -167,7 +167,7 @@ Public Class SelectorV2
 
         If m_SelectionType = SelectionType.RadioBox Then
             Dim rdo As New POSRadioButton
-            rdo.FadeApperance.ColorStyle = 4
+            rdo.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.Style1
             rdo.Text = ItemName
             rdo.Tag = ItemID
             rdo.FadeApperance.IsFaded = True
@@ -178,7 +178,7 @@ Public Class SelectorV2
             AddButton(rdo)
         Else
             Dim rdo As New Dramelio.Controls.GACheckBox
-            rdo.FadeApperance.ColorStyle = 5
+            rdo.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.Style2
             rdo.Text = ItemName
             rdo.Tag = ItemID
 
@@ -255,7 +255,7 @@ Public Class SelectorV2
             Dim s As String = "Add New " & Type.ToString
             If m_SelectionType = SelectionType.RadioBox Then
                 Dim rdo As New POSRadioButton
-                rdo.FadeApperance.ColorStyle = 6
+                rdo.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.Style3
                 rdo.Text = s
                 rdo.Tag = -1
                 rdo.FadeApperance.TextAlign = ContentAlignment.MiddleCenter
@@ -279,7 +279,7 @@ Public Class SelectorV2
             Else
 
                 Dim rdo As New Dramelio.Controls.GACheckBox
-                rdo.FadeApperance.ColorStyle = 3
+                rdo.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.StyleWhite
                 rdo.Text = s
                 rdo.Tag = -1
 

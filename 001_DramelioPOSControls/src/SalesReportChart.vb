@@ -112,7 +112,7 @@ Public Class SalesReportChart
 
     End Sub
     Private Function GetGroupByDateSQL() As String
-        Dim hourSql As String = "OpenDate"
+        Dim dateColumn As String = "OpenDate"
         Select Case GroupType
             Case DateFrequentlyType.Daily
                 ' For each GroupType, these columns must cover every part of OpenDate that
@@ -126,12 +126,12 @@ Public Class SalesReportChart
                 ' date maps to the Saturday on or before it. A Wednesday (dw 4) moves back four
                 ' days, and a Saturday (dw 7) stays put. A different DATEFIRST shifts the week
                 ' start.
-                Return " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  " & hourSql & ")) % 7 , " & hourSql & "))   "
+                Return " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  " & dateColumn & ")) % 7 , " & dateColumn & "))   "
             Case DateFrequentlyType.Monthly
                 Return " Month(OpenDate)" _
                & "   ,Year(OpenDate)     "
             Case DateFrequentlyType.Yearly
-                Return "  Year(" & hourSql & ") "
+                Return "  Year(" & dateColumn & ") "
             Case Else
                 Return "Month(OpenDate) Mo" _
                           & " ,Year(OpenDate)  Yr"
@@ -140,7 +140,7 @@ Public Class SalesReportChart
 
 
     Private Function GetDateSQL() As String
-        Dim hourSql As String = "OpenDate"
+        Dim dateColumn As String = "OpenDate"
         Select Case GroupType
             Case DateFrequentlyType.Daily
                 ' Builds a yyyymmdd string, and RIGHT('0' + value, 2) pads single digits. So 7
@@ -149,20 +149,20 @@ Public Class SalesReportChart
                 & "+RIGHT(REPLICATE('0',1)+CONVERT(VARCHAR,Day(OpenDate)),2) Yr"
 
             Case DateFrequentlyType.Weekly
-                Return " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  " & hourSql & ")) % 7 , " & hourSql & ")) yr  "
+                Return " Dbo.DateOnly(DateAdd(day, ( -1 * datepart(dw,  " & dateColumn & ")) % 7 , " & dateColumn & ")) yr  "
             Case DateFrequentlyType.Monthly
                 ' Uses the same padding with a fixed '01' day, so March 2023 gives '20230301'.
                 Return " Cast(Year(OpenDate)as varchar)  +RIGHT(REPLICATE('0',1)+CONVERT(VARCHAR,Month(OpenDate)),2)  + " _
                & "'01' Yr  "
             Case DateFrequentlyType.Yearly
-                Return " Year(" & hourSql & ") yr "
+                Return " Year(" & dateColumn & ") yr "
             Case Else
                 Return "Cast(Year(OpenDate)as varchar)  +RIGHT(REPLICATE('0',1)+CONVERT(VARCHAR,Month(OpenDate)),2)  + " _
                                   & "'01' Yr  "
         End Select
     End Function
     Private Function GetCastDateSQL() As String
-        Dim hourSql As String = "OpenDate"
+        Dim dateColumn As String = "OpenDate"
         Select Case GroupType
             Case DateFrequentlyType.Daily, DateFrequentlyType.Weekly, DateFrequentlyType.Monthly
                 ' Daily and monthly keys are yyyymmdd strings and weekly keys are already dates,

@@ -472,14 +472,14 @@ Public Class SelectorV2
                     Dim its As New ReminderItemCollection
                     its.Load(Me.SelectionDate)
                     For i As Integer = 0 To its.Count - 1
-                        Dim f As Boolean = False
+                        Dim exist As Boolean = False
 
                         For j As Integer = 0 To Controls.Count - 1
-                            If Me.Controls(j).Tag = its(i).ReminderID Then f = True
+                            If Me.Controls(j).Tag = its(i).ReminderID Then exist = True
 
                         Next
 
-                        If Not f Then
+                        If Not exist Then
                             Dim re As New Reminder(its(i).ReminderID)
                             AddButton(its(i).ReminderID, re.ReminderName)
 

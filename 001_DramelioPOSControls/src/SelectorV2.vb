@@ -490,9 +490,9 @@ Public Class SelectorV2
                 Case SelectionListType.MeasureUnit
                     Caption = "Please Select Unit Measure " & IIf(AdminMode, " Or Add New ", "")
 
-                    Dim rel As UnitMeasures = UnitMeasures.GetActiveMeaserUnits
-                    For Each rl As UnitMeasure In rel
-                        AddButton(rl.MeasureID, rl.Name)
+                    Dim units As UnitMeasures = UnitMeasures.GetActiveMeaserUnits
+                    For Each unit As UnitMeasure In units
+                        AddButton(unit.MeasureID, unit.Name)
                     Next
 
                 Case SelectionListType.LineItems

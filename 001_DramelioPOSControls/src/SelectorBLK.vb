@@ -409,8 +409,8 @@ Partial Public Class SelectorBLK
                     Next
                 Case SelectionListType.ExpenseType
                     Me.Caption = "Please Select Expense Type " & CStr(IIf(AdminMode, " Or Add New ", ""))
-                    For Each vai As Interfaces.ISystemAccount In Accountant.GetSysAccounts(DefaultAccountType.Expences)
-                        AddButton(vai.AccountID, vai.Name)
+                    For Each acc As Interfaces.ISystemAccount In Accountant.GetSysAccounts(DefaultAccountType.Expences)
+                        AddButton(acc.AccountID, acc.Name)
                     Next
                 Case SelectionListType.Reminder
                     Me.Caption = "Please Select Reminder " & CStr(IIf(AdminMode, " Or Add New ", ""))

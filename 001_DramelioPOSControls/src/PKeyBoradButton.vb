@@ -43,7 +43,7 @@ Public Class PKeyBoradButton
 
     Private Sub TextKeyBoradButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
 
-        ' TBOX is used without a null check, so LabelBox must be set before the button is clicked.
+        ' LBOX is used without a null check, so LabelBox must be set before the button is clicked.
         Dim result As String = GetKeyboardValue(m_KeyboardFormTitle, Me.LabelBox)
         ' Both linked controls are updated when both are set. On cancel, neither is changed.
         If result <> KeyBoardNoValue Then
@@ -66,7 +66,7 @@ Public Class PKeyBoradButton
     ''' disposed.
     ''' </summary>
     Private Shared CachedForm As New frmKeyboardEntry
-    Public Shared Function GetKeyboardValue(ByVal Title As String, ByVal TBOX As Dramelio.Controls.gLabel) As String
+    Public Shared Function GetKeyboardValue(ByVal Title As String, ByVal LBOX As Dramelio.Controls.gLabel) As String
         Dim frmKey As frmKeyboardEntry
         If CachedForm Is Nothing OrElse CachedForm.IsDisposed Then
             CachedForm = New frmKeyboardEntry
@@ -74,17 +74,17 @@ Public Class PKeyBoradButton
         frmKey = CachedForm
         ' Text, title, password character and numeric flag are reset on every call, so nothing
         ' shown from a previous caller carries over.
-        frmKey.PosTextBox1.Text = TBOX.Text
+        frmKey.PosTextBox1.Text = LBOX.Text
         frmKey.PosLabel1.Text = Title
-        frmKey.PosTextBox1.PasswordChar = TBOX.Parameters.PasswordChar
-        frmKey.PosTextBox1.Numeric = TBOX.Numeric
+        frmKey.PosTextBox1.PasswordChar = LBOX.Parameters.PasswordChar
+        frmKey.PosTextBox1.Numeric = LBOX.Numeric
         ' Numeric labels use a separate number pad. The shared form is prepared but not shown on
         ' this path.
-        If TBOX.Numeric Then
+        If LBOX.Numeric Then
             Using frm As New frmNumEntry
             frm.Text = Title
-            frm.KeyPad1.Text = TBOX.Text
-            If TBOX.Text <> "" Then frm.KeyPad1.Value = TBOX.Text
+            frm.KeyPad1.Text = LBOX.Text
+            If LBOX.Text <> "" Then frm.KeyPad1.Value = LBOX.Text
             If frm.ShowDialog() = MsgBoxResult.Ok Then
                 Return frm.ResultValue
             End If

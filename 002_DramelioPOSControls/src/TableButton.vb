@@ -156,8 +156,8 @@ Public Class TableButton
             ' This reads the getter, so with a parent layout the check uses the layout's mode, not
             ' the value just assigned.
             If Mode = LayoutMode.ManageTables Then
-                Dim tmpb As ObjectStatus = GetTableStatus()
-                If tmpb = ObjectStatus.Inactive Then
+                Dim tableStatus As ObjectStatus = GetTableStatus()
+                If tableStatus = ObjectStatus.Inactive Then
                     ' Only an inactive table is recoloured here. An active table keeps its current
                     ' colours.
                     Me.BackColor = Drawing.Color.Maroon
@@ -421,23 +421,23 @@ Public Class TableButton
                             Dim mfr As New frmDelveryBase
 
                             If mfr.ShowDialog = MsgBoxResult.Ok Then
-                                Dim tmpc As IPOSOrder
+                                Dim newOrder As IPOSOrder
                                 ' A ClientID of 0 means no stored client was picked, so the order
                                 ' is built from the entered customer details.
                                 If mfr.ClientID = 0 Then
-                                    tmpc = Table.GetNewJob(1, Me.TableID, Common.thisMachineSettings.DeliveryPriceListID, Me.TableType, mfr.CandInfo, Nothing)
+                                    newOrder = Table.GetNewJob(1, Me.TableID, Common.thisMachineSettings.DeliveryPriceListID, Me.TableType, mfr.CandInfo, Nothing)
                                 Else
-                                    tmpc = Table.GetNewJob(1, Me.TableID, Common.thisMachineSettings.DeliveryPriceListID, Me.TableType, mfr.ClientID, Nothing, Nothing)
+                                    newOrder = Table.GetNewJob(1, Me.TableID, Common.thisMachineSettings.DeliveryPriceListID, Me.TableType, mfr.ClientID, Nothing, Nothing)
                                 End If
                                 ' The name and both address lines are copied onto the new order
                                 ' after it is created.
                                 If Not mfr.CandInfo Is Nothing Then
-                                    tmpc.CandiateInfo.FullName = mfr.CandInfo.FullName
-                                    tmpc.CandiateInfo.Addr1 = mfr.CandInfo.Addr1
-                                    tmpc.CandiateInfo.Addr2 = mfr.CandInfo.Addr2
+                                    newOrder.CandiateInfo.FullName = mfr.CandInfo.FullName
+                                    newOrder.CandiateInfo.Addr1 = mfr.CandInfo.Addr1
+                                    newOrder.CandiateInfo.Addr2 = mfr.CandInfo.Addr2
                                 End If
                                 mfr.Dispose()
-                                POSTools.ShowCase(tmpc.ID, Me.TableName, Me)
+                                POSTools.ShowCase(newOrder.ID, Me.TableName, Me)
                             Else
                                 mfr.Dispose()
                                 ResumeBKProcess()
@@ -505,8 +505,8 @@ Multi_Case:
                         ms = New TableDetail(Me.ColumnIndex, Me.RowIndex)
                     End If
                     ms.ShowControlInForm("", True)
-                    Dim tt As New Table(ms.Table.TableID)
-                    SetTableInfo(ParentLYT, tt, False)
+                    Dim editedTable As New Table(ms.Table.TableID)
+                    SetTableInfo(ParentLYT, editedTable, False)
                     ms.Dispose()
                     ResumeBKProcess()
                 Case LayoutMode.SelectTables
@@ -572,8 +572,8 @@ Multi_Case:
                         ms = New TableDetail(Me.ColumnIndex, Me.RowIndex)
                     End If
                     ms.ShowControlInForm("", True)
-                    Dim tt As New Table(ms.Table.TableID)
-                    SetTableInfo(ParentLYT, tt, False)
+                    Dim editedTable As New Table(ms.Table.TableID)
+                    SetTableInfo(ParentLYT, editedTable, False)
                     ms.Dispose()
                     ResumeBKProcess()
                 Case LayoutMode.SelectTables
@@ -626,14 +626,14 @@ Multi_Case:
 
         mnuMultiCases.Items.Clear()
         For j As Integer = 0 To Me.CaseIDs.Length - 1
-            Dim iTems As POSOrder = POSOrderDataSource.Load(CaseIDs(j), Nothing)
+            Dim loadedOrder As POSOrder = POSOrderDataSource.Load(CaseIDs(j), Nothing)
             Dim miTem As New ToolStripMenuItem
-            Dim txt As String = "Check #:" & iTems.DisplayID
-            txt &= vbCrLf & "Guest:" & iTems.PersonReference
-            txt &= vbCrLf & "Guest Count:" & iTems.GuestCount
-            txt &= vbCrLf & "Total :" & iTems.NetTotal
+            Dim txt As String = "Check #:" & loadedOrder.DisplayID
+            txt &= vbCrLf & "Guest:" & loadedOrder.PersonReference
+            txt &= vbCrLf & "Guest Count:" & loadedOrder.GuestCount
+            txt &= vbCrLf & "Total :" & loadedOrder.NetTotal
             miTem.Text = txt
-            miTem.Tag = iTems
+            miTem.Tag = loadedOrder
             mnuMultiCases.Items.Add(miTem)
             AddHandler miTem.Click, AddressOf MultiCase_ShowCase
             Dim sep As New ToolStripSeparator
@@ -653,8 +653,8 @@ Multi_Case:
     Private Sub MultiCase_ShowCase(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The Tag set in BuildMultiCasesMenu holds the loaded POSOrder. The sender is read late
         ' bound.
-        Dim iitem As POSOrder = CType(sender.tag, POSOrder)
-        POSTools.ShowCase(iitem.ID, iitem.TableName, Me)
+        Dim clickedOrder As POSOrder = CType(sender.tag, POSOrder)
+        POSTools.ShowCase(clickedOrder.ID, clickedOrder.TableName, Me)
 
     End Sub
 

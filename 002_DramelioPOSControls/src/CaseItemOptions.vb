@@ -105,10 +105,10 @@ Public Class CaseItemOptions
             If m_ItemID = 0 Then
                 Return
             End If
-            Dim it As Dramelio.Catalog.ItemsCollection = CaseItem.LineLineItem.Children
+            Dim childItems As Dramelio.Catalog.ItemsCollection = CaseItem.LineLineItem.Children
             Dim Arr As ArrayList = New ArrayList
-            For ch As Integer = 0 To it.Count - 1
-                Dim Li As Dramelio.Catalog.LineItem = it(ch)
+            For ch As Integer = 0 To childItems.Count - 1
+                Dim Li As Dramelio.Catalog.LineItem = childItems(ch)
 
                 ' Children with their own sub-items get a modifier selector in the right panel;
                 ' the rest become toggle buttons in the left grid.

@@ -152,16 +152,16 @@ Public Class NewtbItems
                         CType(gvItems.Rows(e.RowIndex).Cells(1), DataGridViewImageCell).Value = My.Resources.Item_Normal
 
                     End If
-                    Dim KTCi As CaseItem = gvItems.Rows(e.RowIndex).DataBoundItem
+                    Dim rowItem As CaseItem = gvItems.Rows(e.RowIndex).DataBoundItem
 
-                    TbItemsBtns.PosBalanceLbl(e.RowIndex, KTCi.LineItemID)
+                    TbItemsBtns.PosBalanceLbl(e.RowIndex, rowItem.LineItemID)
                 Case 2
                     ParentHolder.MenusSelector.Customize(ci)
 
                 Case Else
-                    Dim balance As CaseItem = gvItems.Rows(e.RowIndex).DataBoundItem
+                    Dim rowItem As CaseItem = gvItems.Rows(e.RowIndex).DataBoundItem
 
-                    TbItemsBtns.PosBalanceLbl(e.RowIndex, balance.LineItemID)
+                    TbItemsBtns.PosBalanceLbl(e.RowIndex, rowItem.LineItemID)
             End Select
         ElseIf Mode = POS.UI.ControlMode.Normal Then
             Select Case e.ColumnIndex

@@ -462,12 +462,12 @@ Public Class POSTabSelectorScroller
         ' Edit leaves m_CategoryEditor untouched and EditCrCategory leaves m_ItemEditor untouched,
         ' so each flag must match the editor last shown.
         If IsEditCategory Then
-            Dim isx As Boolean
+            Dim isNewCategory As Boolean
             ' A category ID of 0 is a new category. The ID is read before the save, and the
             ' category list is reloaded only when a new one was added, so its button appears.
-            If m_CategoryEditor.Category.CategoryID = 0 Then isx = True
+            If m_CategoryEditor.Category.CategoryID = 0 Then isNewCategory = True
             m_CategoryEditor.PreformSaveClose(result)
-            If isx Then catalog.LoadCategories()
+            If isNewCategory Then catalog.LoadCategories()
         Else
             m_ItemEditor.PreformSaveClose(result)
             If Not result Then catalog.crCatButton.PerformClick()

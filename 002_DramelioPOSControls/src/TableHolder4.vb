@@ -427,17 +427,17 @@ Public Class TableHolder4
             cc.CardBillingInfo.Nationality = e.Nationality
 
 
-            Dim ii As String = Nothing
+            Dim confirmText As String = Nothing
             If cc IsNot Nothing Then
-                ii = cc.CardBillingInfo.FullName & vbNewLine & cc.CCno & " " & cc.Type.ToString() & " " & cc.ExpDate.ToShortDateString()
+                confirmText = cc.CardBillingInfo.FullName & vbNewLine & cc.CCno & " " & cc.Type.ToString() & " " & cc.ExpDate.ToShortDateString()
 
             End If
 
-            ii &= vbNewLine & "Amount "
-            ii &= CurrentJob.NetTotal
+            confirmText &= vbNewLine & "Amount "
+            confirmText &= CurrentJob.NetTotal
             ' Payment runs only when staff confirm, and the whole NetTotal is passed as the
             ' amount.
-            If GAMsgBox.ShowMsgbox(ii, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            If GAMsgBox.ShowMsgbox(confirmText, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 KP_EnterClicked(CurrentJob.NetTotal, 0)
 
             End If

@@ -77,8 +77,8 @@ Public Class frmSelectCase
             SelectedJobID = CType(gvCases.Rows(e.RowIndex).DataBoundItem, POSOrder).ID
             DialogResult = Windows.Forms.DialogResult.OK
         Else
-            Dim thf As POSOrder = gvCases.Rows(e.RowIndex).DataBoundItem
-            POSTools.ShowCase(thf.ID, thf.TableName, Nothing)
+            Dim selectedOrder As POSOrder = gvCases.Rows(e.RowIndex).DataBoundItem
+            POSTools.ShowCase(selectedOrder.ID, selectedOrder.TableName, Nothing)
         End If
         Dispose()
     End Sub

@@ -254,18 +254,18 @@ Partial Public Class BaseTableLayout
     Public Event RefrehTableName(ByVal sender As ITableHolder, ByVal eJob As Tables.POSOrder) Implements ITableHolder.RefrehTableName
     Public Sub SendTempItems(ByVal clear As Boolean, ByVal SuspendClosing As Boolean) Implements ITableHolder.SendTempItems
         Dim st As New Dramelio.Catalog.Stations
-        Dim q As String = ""
+        Dim lineItemIDs As String = ""
         For i As Integer = 0 To TempCS.Count - 1
             If TempCS(i).Status = Dramelio.Common.ObjectStatus.Active Then
-                q &= TempCS(i).LineItemID.ToString
+                lineItemIDs &= TempCS(i).LineItemID.ToString
                 If i < TempCS.Count - 1 Then
-                    q &= ","
+                    lineItemIDs &= ","
                 End If
             End If
         Next
         ' With no active entries nothing is sent, and TempCS is kept even when clear is True.
         ' The window may still close if CloseWindowAfterSend is set.
-        If q = "" Then
+        If lineItemIDs = "" Then
             If UI.basePOSPreferences.CloseWindowAfterSend Then
                 GoBack()
             End If
@@ -274,12 +274,12 @@ Partial Public Class BaseTableLayout
         ' A comma follows each active entry unless that entry is the last in TempCS, so a held
         ' entry at the end leaves one trailing comma. For example, entries 5 (Active) and 7
         ' (Hold) give "5,", which is trimmed to "5".
-        If q.EndsWith(",") Then
-            q = q.Substring(0, q.Length - 1)
+        If lineItemIDs.EndsWith(",") Then
+            lineItemIDs = lineItemIDs.Substring(0, lineItemIDs.Length - 1)
         End If
         ' Stations are looked up only from the IDs of Active entries. The whole TempCS is then
         ' passed to SendToStations.
-        st = Dramelio.Catalog.Stations.GetItemsStations(q.Split(",".ToCharArray))
+        st = Dramelio.Catalog.Stations.GetItemsStations(lineItemIDs.Split(",".ToCharArray))
 
         st.ExtraPrintFields.Add("table", TableName)
         st.SendToStations(TempCS)

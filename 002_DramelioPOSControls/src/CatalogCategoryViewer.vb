@@ -229,16 +229,16 @@ Partial Public Class CatalogCategoryViewer
             ' This Return still runs the Finally, so Initi becomes True and no image loading is
             ' queued.
             If ConnectionString = "" Then Return
-            Dim ds As CategoriesCollection
-            ds = Me.CategoriesList
+            Dim categories As CategoriesCollection
+            categories = Me.CategoriesList
             ClearButtons()
             ' Add your items
 
-            Dim mL As New ArrayList
-            For i As Integer = 0 To ds.Count - 1
+            Dim buttons As New ArrayList
+            For i As Integer = 0 To categories.Count - 1
                 Dim btn As CategoryButton
                 Dim cat As Category
-                cat = ds(i)
+                cat = categories(i)
                 btn = New CategoryButton(cat.CategoryID, 0, 0, Nothing)
                 btn.CategoryName = cat.Name
                 btn.Mode = Me.Mode
@@ -265,10 +265,10 @@ Partial Public Class CatalogCategoryViewer
                 ' Runs after ApplyUDFStyle, so the control's back color always wins over any style
                 ' set there.
                 btn.BackColor = Me.BackColor
-                mL.Add(btn)
+                buttons.Add(btn)
             Next
 
-            Me.scBLK.Controls.AddRange(CType(mL.ToArray(GetType(Control)), Control()))
+            Me.scBLK.Controls.AddRange(CType(buttons.ToArray(GetType(Control)), Control()))
 
             ' tbl mode adds a button for category -1; it only forwards item and category clicks.
             If Mode = LayoutMode.tbl Then

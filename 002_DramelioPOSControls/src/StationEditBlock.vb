@@ -186,9 +186,9 @@ Public Class StationEditBlock
         For Each bound As Control In {txtName, txtLineWidth, txtFeedNo, cboType}
             bound.BindingContext = Me.BindingContext
         Next
-        Dim d As New ItemsCollection
-        d.Load(0)
-        ItemsBs.DataSource = d
+        Dim items As New ItemsCollection
+        items.Load(0)
+        ItemsBs.DataSource = items
         ' cboType holds the StationType names, and the setter matches them by ToString.
         UI.CommonPOSTools.GetEnumValues(GetType(StationType), cboType)
         Dim printdocu As Printing.PrintDocument
@@ -260,26 +260,26 @@ Public Class StationEditBlock
 
     Private Sub btnTestPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestPrint.Click
         Try
-            Dim Orderex1 As New POS.Tables.POSOrder
-            Orderex1.PersonName = "Test Guest Name"
-            Orderex1.GuestCount = 1
-            Orderex1.Employees.Add(Common.Services.CurrentUser.ID, False)
+            Dim testOrder As New POS.Tables.POSOrder
+            testOrder.PersonName = "Test Guest Name"
+            testOrder.GuestCount = 1
+            testOrder.Employees.Add(Common.Services.CurrentUser.ID, False)
             Dim Caseitem As Order.OrderItems.CaseItem
             Dim lineitm As LineItem = Catalog.ItemsCollection.GetDefaultItem(LineItemType.Item)
 
             ' Ten test lines priced 10, 20, ... 100 give a check total of 550.
             For i As Integer = 1 To 10
-                Caseitem = New Order.OrderItems.CaseItem(Orderex1)
+                Caseitem = New Order.OrderItems.CaseItem(testOrder)
                 Caseitem.LineItemID = lineitm.ID
                 Caseitem.DisplayName = "Test Item "
                 Caseitem.Qty = 1
                 Caseitem.ExtendedPrice = i * 10
-                Orderex1.Items.Add(Caseitem)
+                testOrder.Items.Add(Caseitem)
 
             Next
             Dim Customparam As New Dictionary(Of String, Object)
             Customparam.Add("Table ", "Test Table")
-            POSPrinter.PrintCheck(Orderex1, CurrentStation, Customparam, True)
+            POSPrinter.PrintCheck(testOrder, CurrentStation, Customparam, True)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -132,8 +132,8 @@ Public Class CaseExpenseTypeBLK
     End Sub
 
     Private Sub cboApplyTo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboApplyTo.SelectedIndexChanged
-        Dim a As ApplyTableType = System.Enum.Parse(GetType(ApplyTableType), cboApplyTo.SelectedItem)
-        If a = ApplyTableType.ApplyToSpecficGroups Then
+        Dim applyTo As ApplyTableType = System.Enum.Parse(GetType(ApplyTableType), cboApplyTo.SelectedItem)
+        If applyTo = ApplyTableType.ApplyToSpecficGroups Then
             Me.GVTABLES.Visible = False
         Else
             Me.GVTABLES.Visible = True

@@ -441,11 +441,11 @@ Public Class GASettings
                     disc.Save()
                     Me.ReLoad()
                 Else
-                    Dim cc As New Order.Expenses.CaseExpenseType(its.theValue3)
+                    Dim discount As New Order.Expenses.CaseExpenseType(its.theValue3)
                     ' Flips the base between Manually and SpecificamountAxis. Any other stored
                     ' base becomes Manually.
-                    cc.ExpenseCalcFrom = IIf(cc.ExpenseCalcFrom = dramelio.Inventory.CalculationFromType.Manually, Inventory.CalculationFromType.SpecificamountAxis, Inventory.CalculationFromType.Manually)
-                    cc.Save()
+                    discount.ExpenseCalcFrom = IIf(discount.ExpenseCalcFrom = dramelio.Inventory.CalculationFromType.Manually, Inventory.CalculationFromType.SpecificamountAxis, Inventory.CalculationFromType.Manually)
+                    discount.Save()
                     Me.ReLoad()
                 End If
             ElseIf c = -1 AndAlso CStr(its.theValue2) = "Add New Charge" Then

@@ -94,8 +94,8 @@ Public Class JobPMTAppliedList
             Call GFCard.Validate(val, CurrentJob.SubTotal, Nothing)
         End If
     End Sub
-    Private Sub AsyncAddPayment(ByVal sender As Object, ByVal exs As DoWorkEventArgs)
-        Dim args As AddPymentEventArgs = exs.Argument
+    Private Sub AsyncAddPayment(ByVal sender As Object, ByVal e As DoWorkEventArgs)
+        Dim args As AddPymentEventArgs = e.Argument
 
         ' Rejects any amount above the remaining balance; tips are not counted. With a net total
         ' of 100 and 60 already paid, the balance is 40, so 50 throws and 40 is accepted. The
@@ -162,8 +162,8 @@ Public Class JobPMTAppliedList
         Public CCard As CreditCard
         Public GFCard As GiftCard
         Public Tips As Decimal
-        Public Sub New(ByVal va As Decimal, ByVal ptype As PaymentOptionType, ByVal card As CreditCard, ByVal gcard As GiftCard, ByVal tip As Decimal)
-            Me.Value = va
+        Public Sub New(ByVal amount As Decimal, ByVal ptype As PaymentOptionType, ByVal card As CreditCard, ByVal gcard As GiftCard, ByVal tip As Decimal)
+            Me.Value = amount
             Me.PayType = ptype
             Me.CCard = card
             Me.GFCard = gcard

@@ -87,16 +87,16 @@ Public Class frmSelect
             Case SelectionListType.EmployeeRole
                 Caption = "Please Select Employee Role" & IIf(AdminMode, " Or Add New ", "")
 
-                Dim vnds As Security.Roles = Security.Roles.GetEmployeeRole(False)
+                Dim roles As Security.Roles = Security.Roles.GetEmployeeRole(False)
 
-                For Each vnd In vnds
-                    AddButton(vnd.RoleID, vnd.RoleName)
+                For Each role In roles
+                    AddButton(role.RoleID, role.RoleName)
                 Next
             Case SelectionListType.WareHouse
                 Caption = "Please Select Warehouse " & IIf(AdminMode, " Or Add New ", "")
 
-                For Each vnd In Inventory.Warehouses.GetWarehouses
-                    AddButton(vnd.WareHouseID, vnd.Name)
+                For Each warehouse In Inventory.Warehouses.GetWarehouses
+                    AddButton(warehouse.WareHouseID, warehouse.Name)
                 Next
             ' Merges three account kinds into one list, ordered drawers, then safe boxes, then
             ' bank accounts. The caption never gets the Add New suffix.

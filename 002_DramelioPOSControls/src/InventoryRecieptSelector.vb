@@ -198,8 +198,8 @@ Public Class InventoryRecieptSelector
         If e.ColumnIndex = Me.gvReciept.ColumnCount - 1 Then
             Try
                 ' MultiSelect is off, so one click removes at most one row.
-                For Each dc As Windows.Forms.DataGridViewRow In Me.gvReciept.SelectedRows
-                    Me.Reciepts.Remove(dc.DataBoundItem)
+                For Each row As Windows.Forms.DataGridViewRow In Me.gvReciept.SelectedRows
+                    Me.Reciepts.Remove(row.DataBoundItem)
                     Me.RecieptsBindingSource.ResetBindings(False)
                 Next
             Catch ex As Exception

@@ -128,20 +128,20 @@ Public Class TableItemsButtons
 
     Friend Sub SetColor()
 
-        Dim cc As Control
+        Dim ctl As Control
         Dim btn As Dramelio.Controls.GAButton
         tblsendButtons.BackColor = Color.Black
         ' This loop covers only direct children of tblsendButtons, so the two close buttons inside
         ' TableLayoutPanel1 keep their colors.
-        For Each cc In tblsendButtons.Controls
-            If TypeOf cc Is Button Then
-                cc.BackColor = Color.Black
-                btn = cc
+        For Each ctl In tblsendButtons.Controls
+            If TypeOf ctl Is Button Then
+                ctl.BackColor = Color.Black
+                btn = ctl
                 btn.FadeApperance.IsFaded = False
                 btn.FadeApperance.BorderWidth = 1
 
-                DirectCast(cc, Dramelio.Controls.GAButton).FadeApperance.BorderWidth = 1
-                DirectCast(cc, Dramelio.Controls.GAButton).FadeApperance.MouseHoverColors.BackColorDark = Color.SlateBlue
+                DirectCast(ctl, Dramelio.Controls.GAButton).FadeApperance.BorderWidth = 1
+                DirectCast(ctl, Dramelio.Controls.GAButton).FadeApperance.MouseHoverColors.BackColorDark = Color.SlateBlue
             End If
         Next
     End Sub

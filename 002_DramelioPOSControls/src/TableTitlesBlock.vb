@@ -31,8 +31,8 @@ Public Class TableTitlesBlock
     Private Sub TableTitlesBlock_SaveClose(ByVal sender As Object, ByRef Cancel As Boolean) Handles MyBase.SaveClose
         Try
 
-            For Each drv As DataGridViewRow In dgEnum.Rows
-                Dim itmo As Dramelio.Templates.ItemObject = DirectCast(drv.DataBoundItem, Dramelio.Templates.ItemObject)
+            For Each row As DataGridViewRow In dgEnum.Rows
+                Dim itmo As Dramelio.Templates.ItemObject = DirectCast(row.DataBoundItem, Dramelio.Templates.ItemObject)
                 ' A name that is not a TableType member throws here; rows before it are already
                 ' saved.
                 Dim tbType As TableType = CInt([Enum].Parse(GetType(TableType), itmo.theName))
@@ -53,9 +53,9 @@ Public Class TableTitlesBlock
     End Sub
 
     Private Sub dgEnum_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgEnum.DataBindingComplete
-        For Each drv As DataGridViewRow In dgEnum.Rows
-            Dim itmo As Dramelio.Templates.ItemObject = DirectCast(drv.DataBoundItem, Dramelio.Templates.ItemObject)
-            drv.Cells(1).Value = itmo.theValue
+        For Each row As DataGridViewRow In dgEnum.Rows
+            Dim itmo As Dramelio.Templates.ItemObject = DirectCast(row.DataBoundItem, Dramelio.Templates.ItemObject)
+            row.Cells(1).Value = itmo.theValue
         Next
     End Sub
     Dim tblTypes As DataTable

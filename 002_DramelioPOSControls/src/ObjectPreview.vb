@@ -484,22 +484,22 @@ Public Class ObjectPreview
             ' isreseting stops chkHideText_CheckedChanged from writing HideButtonText back while
             ' this method sets the check box.
             If Not objPrv Is Nothing Then objPrv.isreseting = True
-            Dim cc2 As New ArrayList, cc3 As New ArrayList
+            Dim itemColors As New ArrayList, backColors As New ArrayList
             If UseSimpleFading Then
-                cc2.Add(Color.FromArgb(105, 105, 105))
-                cc2.Add(Color.FromArgb(53, 52, 55))
-                cc3.Add(Color.FromArgb(245, 245, 245))
-                cc3.Add(Color.FromArgb(245, 245, 245))
+                itemColors.Add(Color.FromArgb(105, 105, 105))
+                itemColors.Add(Color.FromArgb(53, 52, 55))
+                backColors.Add(Color.FromArgb(245, 245, 245))
+                backColors.Add(Color.FromArgb(245, 245, 245))
             Else
-                cc2.Add(Color.Wheat)
-                cc2.Add(Color.WhiteSmoke)
-                cc2.Add(Color.Wheat)
-                cc2.Add(Color.Wheat)
-                cc2.Add(Color.Wheat)
-                cc3.Add(Color.FromArgb(245, 245, 245))
-                cc3.Add(Color.FromArgb(245, 245, 245))
-                cc3.Add(Color.FromArgb(232, 232, 232))
-                cc3.Add(Color.FromArgb(245, 245, 245))
+                itemColors.Add(Color.Wheat)
+                itemColors.Add(Color.WhiteSmoke)
+                itemColors.Add(Color.Wheat)
+                itemColors.Add(Color.Wheat)
+                itemColors.Add(Color.Wheat)
+                backColors.Add(Color.FromArgb(245, 245, 245))
+                backColors.Add(Color.FromArgb(245, 245, 245))
+                backColors.Add(Color.FromArgb(232, 232, 232))
+                backColors.Add(Color.FromArgb(245, 245, 245))
             End If
             btn.Parameters.BorderWidth = 1
             btn.Font = New Font("Verdana", 10, FontStyle.Bold)
@@ -515,26 +515,26 @@ Public Class ObjectPreview
                         c = Color.FromArgb(Val(udf.Value))
                         argb = Val(udf.Value)
                         If Not UseSimpleFading Then
-                            cc3(0) = c
+                            backColors(0) = c
                         End If
-                        cc3.Add(c)
+                        backColors.Add(c)
                         If Not UseSimpleFading Then
-                            cc2(0) = c
-                            cc2(1) = c
+                            itemColors(0) = c
+                            itemColors(1) = c
                         Else
-                            cc2(0) = c
-                            cc2(1) = c
+                            itemColors(0) = c
+                            itemColors(1) = c
                             ' Same RGB as the back colour, with alpha 100 out of 255, so this last
                             ' stop is partly transparent.
-                            cc2.Add(Color.FromArgb(100, c))
+                            itemColors.Add(Color.FromArgb(100, c))
                         End If
                         If Not objPrv Is Nothing Then objPrv.btnBackColor.BackColor = c
                     Case "BackColorMed"
                         argb = Val(udf.Value)
-                        ' BackColorMed goes in at index 1 of cc3, between the first grey and any
-                        ' BackColor appended later, whatever order the attributes come in.
-                        cc3.Insert(1, Color.FromArgb(argb))
-                        cc2.Add(Color.FromArgb(argb))
+                        ' BackColorMed goes in at index 1 of backColors, between the first grey and
+                        ' any BackColor appended later, whatever order the attributes come in.
+                        backColors.Insert(1, Color.FromArgb(argb))
+                        itemColors.Add(Color.FromArgb(argb))
                     Case "ForeColor"
                         argb = Val(udf.Value)
                         ' The fore colour is held in bc and applied only after the loop, and only
@@ -558,21 +558,21 @@ Public Class ObjectPreview
                         If Not objPrv Is Nothing Then objPrv.chkHideText.Checked = udf.Value
                 End Select
             Next
-            If cc3.Count = 2 Then cc3.Add(Color.FromArgb(189, 187, 192))
+            If backColors.Count = 2 Then backColors.Add(Color.FromArgb(189, 187, 192))
 checkColors:
             ' RemoveAt shifts the later entries down while the For bound stays fixed at the
             ' starting count, so the scan restarts from index 0 after each removal. Every
             ' Color.Empty entry is gone once a full pass finds none.
-            For i As Integer = 0 To cc3.Count - 1
-                If CType(cc3(i), Color) = Color.Empty Then
-                    cc3.RemoveAt(i)
+            For i As Integer = 0 To backColors.Count - 1
+                If CType(backColors(i), Color) = Color.Empty Then
+                    backColors.RemoveAt(i)
                     GoTo checkColors
                 End If
             Next
-            ' Item buttons take the cc2 palette in place of cc3. The empty-colour filtering above
-            ' applies only to cc3.
-            If isItem Then cc3 = cc2
-            btn.Parameters.UnCheckedColors.BackColors = cc3.ToArray(GetType(Color))
+            ' Item buttons take the itemColors palette in place of backColors. The empty-colour
+            ' filtering above applies only to backColors.
+            If isItem Then backColors = itemColors
+            btn.Parameters.UnCheckedColors.BackColors = backColors.ToArray(GetType(Color))
             If bc <> Color.Empty Then
                 btn.ForeColor = bc
                 btn.Parameters.UnCheckedColors.ForeColor = bc
@@ -603,13 +603,13 @@ checkColors:
         Dim ih As Integer, iw As Integer
         Try
             If Not objPrv Is Nothing Then objPrv.isreseting = True
-            Dim cc2 As New ArrayList
-            cc2.Add(Color.Wheat)
-            cc2.Add(Color.WhiteSmoke)
-            cc2.Add(Color.Wheat)
-            Dim cc3 As New ArrayList
-            cc3.Add(Color.FromArgb(245, 245, 245))
-            cc3.Add(Color.FromArgb(232, 232, 232))
+            Dim itemColors As New ArrayList
+            itemColors.Add(Color.Wheat)
+            itemColors.Add(Color.WhiteSmoke)
+            itemColors.Add(Color.Wheat)
+            Dim backColors As New ArrayList
+            backColors.Add(Color.FromArgb(245, 245, 245))
+            backColors.Add(Color.FromArgb(232, 232, 232))
             btn.Parameters.BorderWidth = 1
             btn.Parameters.Colors.BorderColor = Color.Gray
             Dim fC As Color
@@ -621,15 +621,15 @@ checkColors:
                     Case "BackColor"
                         c = Color.FromArgb(Val(udf.Value))
                         argb = Val(udf.Value)
-                        cc3.Add(c)
-                        cc2.Add(c)
+                        backColors.Add(c)
+                        itemColors.Add(c)
                         If Not objPrv Is Nothing Then
                             objPrv.btnBackColor.BackColor = c
                         End If
                     Case "BackColorMed"
                         argb = Val(udf.Value)
-                        cc3.Insert(1, Color.FromArgb(argb))
-                        cc2.Add(Color.FromArgb(argb))
+                        backColors.Insert(1, Color.FromArgb(argb))
+                        itemColors.Add(Color.FromArgb(argb))
                     Case "ForeColor"
                         fC = Color.FromArgb(Val(udf.Value))
                         argb = Val(udf.Value)
@@ -661,18 +661,18 @@ checkColors:
 
                 End Select
             Next
-            If cc3.Count = 2 Then cc3.Add(Color.FromArgb(189, 187, 192))
+            If backColors.Count = 2 Then backColors.Add(Color.FromArgb(189, 187, 192))
 checkColors:
-            For i As Integer = 0 To cc3.Count - 1
-                If CType(cc3(i), Color) = Color.Empty Then
-                    cc3.RemoveAt(i)
+            For i As Integer = 0 To backColors.Count - 1
+                If CType(backColors(i), Color) = Color.Empty Then
+                    backColors.RemoveAt(i)
                     GoTo checkColors
                 End If
             Next
 
-            If cc2.Count = 3 Then cc2.Add(Color.WhiteSmoke)
-            If isItem Then cc3 = cc2
-            btn.Parameters.Colors.BackColors = cc3.ToArray(GetType(Color))
+            If itemColors.Count = 3 Then itemColors.Add(Color.WhiteSmoke)
+            If isItem Then backColors = itemColors
+            btn.Parameters.Colors.BackColors = backColors.ToArray(GetType(Color))
             If btn.Image IsNot Nothing Then
                 If ih > mHeight Then
                     ih = mHeight

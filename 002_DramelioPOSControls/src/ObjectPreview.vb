@@ -547,7 +547,7 @@ Public Class ObjectPreview
                             ' Category buttons take their image from the cached database thumbnail
                             ' for the CategoryID, not from the stored file path. BrowseFile1 is
                             ' not updated in this branch.
-                            Dim img As DBImage = DbImageCollection.GetCachedImage(cb.CategoryID, DbImageType.Thumbnail, CType(22, Dramelio.Common.Caching.CacheItemStatusType))
+                            Dim img As DBImage = DbImageCollection.GetCachedImage(cb.CategoryID, DbImageType.Thumbnail, Dramelio.Common.Caching.CacheItemStatusType.CategoriesImages)
                             If Not img Is Nothing Then cb.Image = img.ToImage
                         Else
                             If System.IO.File.Exists(udf.Value) Then btn.Image = Drawing.Image.FromFile(udf.Value)

@@ -35,9 +35,9 @@ Partial Public Class BaseTableLayout
                 TempCS(i).Status = Dramelio.Common.ObjectStatus.Hold
             End If
             If Dramelio.Catalog.Station.IsDefaultItem(TempCS(i).LineItemID) Then
-                RetCase = CType(CurrentJob, Dramelio.Order.JobCase).Items.Add(TempCS(i), False)
+                RetCase = CurrentJob.Items.Add(TempCS(i), False)
             Else
-                RetCase = CType(CurrentJob, Dramelio.Order.JobCase).Items.Add(TempCS(i), True)
+                RetCase = CurrentJob.Items.Add(TempCS(i), True)
             End If
 
             ' Replaces the entry just handed to Items.Add with its Clone, with ID reset to 0
@@ -58,7 +58,7 @@ Partial Public Class BaseTableLayout
     End Sub
 
     Public Sub ChangeCurrentTableID(ByVal newTableID As Integer) Implements ITableHolder.ChangeCurrentTableID
-        CType(CurrentJob, Dramelio.Order.JobCase).TableID = newTableID
+        CurrentJob.TableID = newTableID
         ' The job is saved with the new table before the name is read from CurrentJob.Table.
         ' Setting TableName raises RefrehTableName.
         [this].UpdateCase(False)
@@ -592,14 +592,14 @@ Partial Public Class BaseTableLayout
             If CloseCase Then
                 ' The case is saved before it is closed.
                 UpdateCase(False)
-                CType(CurrentJob, Dramelio.Order.JobCase).SetStatus(Order.CaseStatus.Closed, "", Nothing)
+                CurrentJob.SetStatus(Order.CaseStatus.Closed, "", Nothing)
             End If
         Catch ex As Exception
             ' The status goes back to Active only for this exact message text, which includes
             ' PrintCaseTitle. Any other failure leaves the status as it was, and both cases
             ' rethrow.
             If ex.Message = "There is no credit card payments applied for this " & Dramelio.Common.GAApplicationSettings.PrintCaseTitle & "" Then
-                CType(CurrentJob, Dramelio.Order.JobCase).SetStatus(Order.CaseStatus.Active, "", Nothing)
+                CurrentJob.SetStatus(Order.CaseStatus.Active, "", Nothing)
             End If
             Throw
         Finally
@@ -618,7 +618,7 @@ Partial Public Class BaseTableLayout
         TempCS = New Dramelio.Order.OrderItems.CaseItemCollection(Nothing)
 
         If SpecificItem Is Nothing Then
-            For Each it As Dramelio.Order.OrderItems.CaseItem In CType(CurrentJob, Dramelio.Order.JobCase).Items
+            For Each it As Dramelio.Order.OrderItems.CaseItem In CurrentJob.Items
                 If it.Status = Dramelio.Common.ObjectStatus.Hold Then
                     TempCS.Add(it.Clone)
                     TempCS(TempCS.Count - 1).Status = Dramelio.Common.ObjectStatus.Active
@@ -628,7 +628,7 @@ Partial Public Class BaseTableLayout
                 ' True clears TempCS after sending. With CloseWindowAfterSend set, GoBack may
                 ' already have run before the save below.
                 [this].SendTempItems(True, False)
-                For Each it As Dramelio.Order.OrderItems.CaseItem In CType(CurrentJob, Dramelio.Order.JobCase).Items
+                For Each it As Dramelio.Order.OrderItems.CaseItem In CurrentJob.Items
                     it.Status = Dramelio.Common.ObjectStatus.Active
                 Next
                 ' Every job item is set Active here, not only the ones that were held. Nothing
@@ -670,20 +670,20 @@ Partial Public Class BaseTableLayout
                     If (Ca.ItemType = Dramelio.Catalog.CaseExpenseItemType.Tip OrElse r.Action <> Dramelio.ActionType.ChangeTip) AndAlso r.ObjectCode = GetType(Dramelio.Order.Expenses.CaseExpense).Name AndAlso r.Valid Then
                         ' The expense is toggled: a charged one is discharged, otherwise it is
                         ' charged.
-                        If CType(CurrentJob, Dramelio.Order.JobCase).Expenses.IsCharge(Ca.ItemType) Then
-                            CType(CurrentJob, Dramelio.Order.JobCase).Expenses.Discharge(Ca.ItemType)
+                        If CurrentJob.Expenses.IsCharge(Ca.ItemType) Then
+                            CurrentJob.Expenses.Discharge(Ca.ItemType)
                         Else
-                            CType(CurrentJob, Dramelio.Order.JobCase).Expenses.Charge(Ca.ItemType)
+                            CurrentJob.Expenses.Charge(Ca.ItemType)
                         End If
                         [this].UpdateCase(False)
                         ' Exit For stops a second matching role from toggling the charge
                         ' straight back.
                         Exit For
                     ElseIf Ca.ItemType = Dramelio.Catalog.CaseExpenseItemType.Tip AndAlso r.Action = Dramelio.ActionType.ChangeTip AndAlso r.ObjectCode = GetType(Dramelio.Order.Expenses.CaseExpense).Name AndAlso r.Valid Then
-                        If CType(CurrentJob, Dramelio.Order.JobCase).Expenses.IsCharge(Ca.ItemType) Then
-                            CType(CurrentJob, Dramelio.Order.JobCase).Expenses.Discharge(Ca.ItemType)
+                        If CurrentJob.Expenses.IsCharge(Ca.ItemType) Then
+                            CurrentJob.Expenses.Discharge(Ca.ItemType)
                         Else
-                            CType(CurrentJob, Dramelio.Order.JobCase).Expenses.Charge(Ca.ItemType)
+                            CurrentJob.Expenses.Charge(Ca.ItemType)
                         End If
                         [this].UpdateCase(False)
                         Exit For
@@ -757,11 +757,11 @@ Partial Public Class BaseTableLayout
         ' Each void removes one unit. A line with Qty 3 becomes 2, and a line with Qty 1 is
         ' removed.
         If VoidHandler.CaseItem.Qty <= 1 Then
-            CType(CurrentJob, Dramelio.Order.JobCase).Items.RemoveAt(ind)
+            CurrentJob.Items.RemoveAt(ind)
         Else
             VoidHandler.CaseItem.Qty -= 1
         End If
-        [this].ItemsBLK.CurrentItems = CType([this].CurrentJob, Dramelio.Order.JobCase).Items
+        [this].ItemsBLK.CurrentItems = [this].CurrentJob.Items
         If ind > [this].ItemsBLK.CurrentItems.Count - 1 Then
             [this].ItemsBLK.MoveDown()
         End If
@@ -815,10 +815,10 @@ Partial Public Class BaseTableLayout
                 End If
             Else
                 Dim ind As Integer = [this].ItemsBLK.SelectedIndex
-                If CType([this].CurrentJob, Dramelio.Order.JobCase).Items.Count() = 0 Then
+                If [this].CurrentJob.Items.Count() = 0 Then
                     Exit Sub
                 End If
-                Dim it As Dramelio.Order.OrderItems.CaseItem = CType([this].CurrentJob, Dramelio.Order.JobCase).Items(ind)
+                Dim it As Dramelio.Order.OrderItems.CaseItem = [this].CurrentJob.Items(ind)
                 VoidHandler.CaseItem = it
 
                 Dim e2 As New UI.CommonEvntArgs(ind)
@@ -843,11 +843,11 @@ Partial Public Class BaseTableLayout
                 ' Uses e.ItemID as the row index, with the same one-unit-per-void rule as
                 ' VoidHandler_itemVoided.
                 If it.Qty <= 1 Then
-                    CType([this].CurrentJob, Dramelio.Order.JobCase).Items.RemoveAt(e.ItemID)
+                    [this].CurrentJob.Items.RemoveAt(e.ItemID)
                 Else
                     it.Qty -= 1
                 End If
-                [this].ItemsBLK.CurrentItems = CType([this].CurrentJob, Dramelio.Order.JobCase).Items
+                [this].ItemsBLK.CurrentItems = [this].CurrentJob.Items
                 If e.ItemID > [this].ItemsBLK.CurrentItems.Count - 1 Then
                     [this].ItemsBLK.MoveDown()
                 End If

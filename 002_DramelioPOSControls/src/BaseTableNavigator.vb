@@ -294,8 +294,8 @@ Partial Public Class BaseTableNavigator
         If CaseSpliter Is Nothing OrElse CaseSpliter.IsDisposed Then CaseSpliter = New JobsHandler
         ' The first job is reloaded from storage by ID, so the splitter works on the stored order
         ' rather than the in-memory one. The second job starts as a new empty order.
-        CaseSpliter.Job1 = Tables.POSOrderDataSource.Load(CType(CurrentJob, Order.JobCase).ID, Nothing)
-        Dim tbl As Tables.Table = New POS.Tables.Table(CType(CurrentJob, Order.JobCase).TableID)
+        CaseSpliter.Job1 = Tables.POSOrderDataSource.Load(CurrentJob.ID, Nothing)
+        Dim tbl As Tables.Table = New POS.Tables.Table(CurrentJob.TableID)
         CaseSpliter.Job2 = New Tables.POSOrder
         CaseSpliter.ShowInMDIMaster(False)
     End Sub
@@ -305,7 +305,7 @@ Partial Public Class BaseTableNavigator
     ''' refreshed and the screen goes back.
     ''' </summary>
     Private Sub Split_Complete(ByVal sender As Object, ByVal e As UI.Forms.BaseControl.BaseControlFormClosedArgs) Handles CaseSpliter.FormClosed
-        ParentHolder.CurrentJob = Tables.POSOrderDataSource.Load(DirectCast(ParentHolder.CurrentJob, Order.JobCase).ID, Nothing)
+        ParentHolder.CurrentJob = Tables.POSOrderDataSource.Load(ParentHolder.CurrentJob.ID, Nothing)
         ParentHolder.RaiseReloadTables(sender, e)
         ParentHolder.GoBack()
     End Sub
@@ -313,7 +313,7 @@ Partial Public Class BaseTableNavigator
     Public Sub ViewLog(ByVal sender As Object, ByVal e As System.EventArgs) Implements ITableNavigator.ViewLog
         Dim logViewer As New Controls.Admin.UserLogViewer
         logViewer.LogForCheck = True
-        logViewer.CheckNum = CType(CurrentJob, Order.JobCase).ID
+        logViewer.CheckNum = CurrentJob.ID
         ' Shown modally, so the table screen waits until the log is closed.
         logViewer.ShowDialog()
     End Sub
@@ -330,9 +330,9 @@ Partial Public Class BaseTableNavigator
         ' A new job is created only when the entry is confirmed with OK and the keyed value is
         ' above zero; cancel or zero changes nothing.
         If cFrmNum.ShowDialog = MsgBoxResult.Ok AndAlso cFrmNum.KeyPad1.Value > 0 Then
-            Dim newJob As Tables.POSOrder = Tables.Table.GetNewJob(cFrmNum.KeyPad1.Value, CType(CurrentJob, Order.JobCase).TableID, cFrmNum.SelectedPriceListID, CurrentJob.Table.TableType, Nothing)
+            Dim newJob As Tables.POSOrder = Tables.Table.GetNewJob(cFrmNum.KeyPad1.Value, CurrentJob.TableID, cFrmNum.SelectedPriceListID, CurrentJob.Table.TableType, Nothing)
             ' The new job is marked by appending " New " to its table name.
-            CType(newJob, Order.JobCase).PersonName = newJob.TableName & " New "
+            newJob.PersonName = newJob.TableName & " New "
             ParentHolder.CurrentJob = newJob
             ' The item block and the header still show the previous job until they are refreshed.
             ParentHolder.ItemsBLK.RefreshTotals()

@@ -52,7 +52,7 @@ Public Class CCSignSlipBlock
             ' serviced and the screen closes.
             If CurrentPMT Is Nothing Then
                 ParentHolder.UpdateCase(False)
-                CType(ParentHolder.CurrentJob, Order.JobCase).SetStatus(Order.CaseStatus.Serviced, "", Nothing)
+                ParentHolder.CurrentJob.SetStatus(Order.CaseStatus.Serviced, "", Nothing)
                 ParentHolder.GoBack()
                 Exit Sub
             End If
@@ -61,7 +61,7 @@ Public Class CCSignSlipBlock
             ' adjusted; earlier ones just advance.
             If crIndex = pmts.Length - 1 Then
                 ParentHolder.UpdateCase(False)
-                CType(ParentHolder.CurrentJob, Order.JobCase).SetStatus(Order.CaseStatus.Serviced, "", Nothing)
+                ParentHolder.CurrentJob.SetStatus(Order.CaseStatus.Serviced, "", Nothing)
                 ParentHolder.GoBack()
                 thisMachineSettings.RecieptStation.OpenDrawer()
             Else
@@ -70,7 +70,7 @@ Public Class CCSignSlipBlock
         Catch ex As Exception
             ' Matches the full message text, so a change to that wording elsewhere stops this
             ' status change.
-            If ex.Message = "There is no credit card payments applied for this " & GAApplicationSettings.PrintCaseTitle & "" Then CType(ParentHolder.CurrentJob, Order.JobCase).SetStatus(Order.CaseStatus.Paid_Ready_To_Track, "", Nothing)
+            If ex.Message = "There is no credit card payments applied for this " & GAApplicationSettings.PrintCaseTitle & "" Then ParentHolder.CurrentJob.SetStatus(Order.CaseStatus.Paid_Ready_To_Track, "", Nothing)
 
             ' Rethrows so KPSign_EnterClicked shows the error after the status change.
             Throw
@@ -102,8 +102,8 @@ Public Class CCSignSlipBlock
                 If value > pmts.Length - 1 Then Exit Property
                 m_Crindex = value
 
-                lblSignCCAmount.Text = vbCrLf & vbCrLf & "Check # " & CType(ParentHolder.CurrentJob, Order.JobCase).DisplayID
-                lblSignCCAmount.Text &= vbCrLf & "Amount Due: " & CType(ParentHolder.CurrentJob, Order.JobCase).NetTotal & vbCrLf
+                lblSignCCAmount.Text = vbCrLf & vbCrLf & "Check # " & ParentHolder.CurrentJob.DisplayID
+                lblSignCCAmount.Text &= vbCrLf & "Amount Due: " & ParentHolder.CurrentJob.NetTotal & vbCrLf
                 lblSignCCAmount.Text &= "CC Amount: "
                 CurrentPMT = pmts(value)
                 lblSignCCAmount.Text &= CurrentPMT.Amount

@@ -45,7 +45,7 @@ Public Class NewtbItems
         If Job Is Nothing Then Exit Sub
         Try
             CaseItemsBindingSource.ResetBindings(False)
-            CaseItemsBindingSource.DataSource = CType(Job, JobCase).Items
+            CaseItemsBindingSource.DataSource = Job.Items
         Catch ex As Exception
             Throw
 
@@ -55,8 +55,8 @@ Public Class NewtbItems
 
     Public Sub RefreshInfo()
         ' The C format uses the current culture's currency symbol.
-        lblSubTotal.Text = "Sub Total " & String.Format("{0:C}", CType(Job, JobCase).Expenses.Subtotal)
-        lblTotal.Text = "Total " & String.Format("{0:C}", CType(Job, JobCase).Expenses.NetTotal)
+        lblSubTotal.Text = "Sub Total " & String.Format("{0:C}", Job.Expenses.Subtotal)
+        lblTotal.Text = "Total " & String.Format("{0:C}", Job.Expenses.NetTotal)
     End Sub
 
     Private Sub NewtbItems_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -181,9 +181,9 @@ Public Class NewtbItems
         ' The position goes back to the first line first: Mono moves the grid's current cell to the
         ' old position on the rebind and throws when it lies past the new check's last line.
         CaseItemsBindingSource.Position = 0
-        CaseItemsBindingSource.DataSource = CType(Job, JobCase).Items
+        CaseItemsBindingSource.DataSource = Job.Items
         CaseItemsBindingSource.ResetBindings(False)
-        gvTotals.SetExpense(CType(Job, JobCase).Expenses)
+        gvTotals.SetExpense(Job.Expenses)
         ' Taken together, these tests hide guest numbers only for TakeOut tables; every other
         ' table type shows them.
         If Not Job.Table.TableType = TableType.None And _

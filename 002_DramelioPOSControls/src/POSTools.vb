@@ -449,7 +449,7 @@ Public Class POSTools
         ElseIf tblBtn.TableType = TableType.TakeOut Then
             ' Take-out orders skip the guest prompt and always use a guest count of 1 and this
             ' machine's default price list.
-            ShowCase(CType(Table.GetNewJob(1, tblBtn.TableID, thisMachineSettings.DefaultPriceListID, tblBtn.TableType, Nothing), JobCase).ID, tblBtn.TableName, tblBtn)
+            ShowCase(Table.GetNewJob(1, tblBtn.TableID, thisMachineSettings.DefaultPriceListID, tblBtn.TableType, Nothing).ID, tblBtn.TableName, tblBtn)
         Else
             Using strchoice As New frmNumEntry
             strchoice.KeyPad1.ShowFooter = True
@@ -463,7 +463,7 @@ Public Class POSTools
                 ' A guest count of 0 or less throws to the caller, since nothing here catches
                 ' it; cancelling the keypad starts no order at all.
                 If strchoice.KeyPad1.Value > 0 Then
-                    ShowCase(CType(Table.GetNewJob(CInt(strchoice.KeyPad1.Value), tblBtn.TableID, strchoice.SelectedPriceListID, tblBtn.TableType, Nothing), JobCase).ID, tblBtn.TableName, tblBtn)
+                    ShowCase(Table.GetNewJob(CInt(strchoice.KeyPad1.Value), tblBtn.TableID, strchoice.SelectedPriceListID, tblBtn.TableType, Nothing).ID, tblBtn.TableName, tblBtn)
                 Else
                     Throw New Exception("Invalid Guest Count, please try again")
                 End If

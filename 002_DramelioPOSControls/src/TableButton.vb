@@ -444,7 +444,7 @@ Public Class TableButton
                                 Exit Sub
                             End If
                         ElseIf Me.TableType = TableType.Quick Then
-                            POSTools.ShowCase(CType(Table.GetNewJob(1, Me.TableID, Common.thisMachineSettings.DefaultPriceListID, Me.TableType, Nothing), Order.JobCase).ID, Me.TableName, Me)
+                            POSTools.ShowCase(Table.GetNewJob(1, Me.TableID, Common.thisMachineSettings.DefaultPriceListID, Me.TableType, Nothing).ID, Me.TableName, Me)
 
                         Else
                             Dim ic As New POS.UI.Forms.frmNumEntry
@@ -459,7 +459,7 @@ Public Class TableButton
                                 ' A guest count of zero or less is raised as an error, and the
                                 ' outer Catch shows it as a message.
                                 If ic.KeyPad1.Value > 0 Then
-                                    POSTools.ShowCase(CType(Table.GetNewJob(CType(ic.KeyPad1.Value, Integer), Me.TableID, ic.SelectedPriceListID, Me.TableType, Nothing), Order.JobCase).ID, Me.TableName, Me)
+                                    POSTools.ShowCase(Table.GetNewJob(CType(ic.KeyPad1.Value, Integer), Me.TableID, ic.SelectedPriceListID, Me.TableType, Nothing).ID, Me.TableName, Me)
                                 Else
                                     ic.Dispose()
                                     Throw New Exception("Invalid Guest Count, please try again")

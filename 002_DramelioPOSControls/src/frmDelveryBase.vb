@@ -23,7 +23,7 @@ Public Class frmDelveryBase
     Private Function SearchClients(ByVal PhoneNum As String) As Integer
         Try
             Dim res As Object
-            Dim Sql As String = "Select ItemID from AddressBook where ItemType=" & CInt(0) & " and Type=" & CInt(0)
+            Dim Sql As String = "Select ItemID from AddressBook where ItemType=" & CInt(ContactInfoType.Client) & " and Type=" & CInt(AddressType.Billing)
             ' Single quotes are doubled so the phone text stays one SQL literal. Rows with ItemID
             ' 0 are excluded, so a found client is never 0.
             Sql &= " And Phone ='" & Replace(PhoneNum, "'", "''") & "' And ItemID <> 0 "

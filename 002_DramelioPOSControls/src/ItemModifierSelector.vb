@@ -124,7 +124,7 @@ Public Class ItemModifierSelector
                 Btn = New gRadioButton()
                 Btn.Text = wrapText(subItm.Name, 10)
                 Btn.Font = New Font("Arial", 9, FontStyle.Bold)
-                CType(Btn, Control).Dock = DockStyle.Fill
+                Btn.Dock = DockStyle.Fill
                 Btn.BackColor = Color.Navy
                 Btn.Parameters.UnCheckedColors.BackColors = New Color() {Color.FromArgb(0, 57, 105)}
                 Btn.Parameters.UnCheckedColors.BackColors = New Color() {c, c2}
@@ -140,10 +140,10 @@ Public Class ItemModifierSelector
                 Btn.AutoSize = True
 
                 Btn.Width = 60
-                CType(Btn, RadioButton).ForeColor = Color.White
+                Btn.ForeColor = Color.White
 
-                CType(Btn, Control).Margin = New Padding(1, 0, 1, 0)
-                CType(Btn, Control).Tag = subItm.ID
+                Btn.Margin = New Padding(1, 0, 1, 0)
+                Btn.Tag = subItm.ID
 
                 ' Every button shares one handler, which reports the checked button's Tag.
                 AddHandler Btn.CheckedChanged, AddressOf Rd_SelectionChanged

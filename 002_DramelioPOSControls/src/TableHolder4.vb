@@ -460,7 +460,7 @@ Public Class TableHolder4
 
             payItem = New PaymentCalculator(CurrentJob.NetTotal, CType(Value, PaymentOptionType), True)
             Dim previousValue = CurrentJob.NetTotal
-            payItem.CreditPayment = CDec(Value)
+            payItem.CreditPayment = Value
             ' A shortfall stops the payment before anything is saved. For example, a GTotal of
             ' 42.50 with 40 in credit and no cash is rejected.
             If (payItem.CashPayment + payItem.CreditPayment) < payItem.GTotal Then

@@ -270,12 +270,12 @@ Public Class POSTools
                     Dim StaEditor As New StationEditBlock
                     StaEditor.ShowDialog()
                 Case CommonHeaderButtonType.chbtStationsEditor
-                    Dim TableSelector As New SelectorBLK
-                    TableSelector.AdminMode = True
-                    TableSelector.Type = SelectionListType.Stations
+                    Dim stationSelector As New SelectorBLK
+                    stationSelector.AdminMode = True
+                    stationSelector.Type = SelectionListType.Stations
                     ' The station editor opens only when a station is picked with OK.
-                    If TableSelector.ShowInform(True) = DialogResult.OK Then
-                        Dim StaEditor As New StationEditBlock(TableSelector.ItemID)
+                    If stationSelector.ShowInform(True) = DialogResult.OK Then
+                        Dim StaEditor As New StationEditBlock(stationSelector.ItemID)
                         StaEditor.ShowControlInForm()
                     End If
                 Case CommonHeaderButtonType.chbtTablesEditor
@@ -297,10 +297,10 @@ Public Class POSTools
                     InvCategory.ShowDialog()
 
                 Case CommonHeaderButtonType.chbtEmployeeSaleReport
-                    Dim InvCategory As New ItemsReportBlk
-                    InvCategory.ReportTitle = "Employees Sales Report"
-                    InvCategory.ItemsReportType = ReportType.SalesbyEMP
-                    InvCategory.ShowDialog()
+                    Dim employeesReport As New ItemsReportBlk
+                    employeesReport.ReportTitle = "Employees Sales Report"
+                    employeesReport.ItemsReportType = ReportType.SalesbyEMP
+                    employeesReport.ShowDialog()
 
                 Case CommonHeaderButtonType.chbtHourlyRep
                     Dim hourlysalesReport As New ItemsReportBlk
@@ -451,19 +451,19 @@ Public Class POSTools
             ' machine's default price list.
             ShowCase(Table.GetNewJob(1, tblBtn.TableID, thisMachineSettings.DefaultPriceListID, tblBtn.TableType, Nothing).ID, tblBtn.TableName, tblBtn)
         Else
-            Using strchoice As New frmNumEntry
-            strchoice.KeyPad1.ShowFooter = True
-            strchoice.KeyPad1.ShowCancel = True
-            strchoice.SetShorPriceList(New Table(tblBtn.TableID).PreferedPriceListID)
-            strchoice.KeyPad1.Text = ""
-            strchoice.KeyPad1.Format = StringFormatType.NumberFormat
-            strchoice.KeyPad1.Focus()
-            strchoice.KeyPad1.Dock = DockStyle.Top
-            If strchoice.ShowDialog() = MsgBoxResult.Ok Then
+            Using guestEntry As New frmNumEntry
+            guestEntry.KeyPad1.ShowFooter = True
+            guestEntry.KeyPad1.ShowCancel = True
+            guestEntry.SetShorPriceList(New Table(tblBtn.TableID).PreferedPriceListID)
+            guestEntry.KeyPad1.Text = ""
+            guestEntry.KeyPad1.Format = StringFormatType.NumberFormat
+            guestEntry.KeyPad1.Focus()
+            guestEntry.KeyPad1.Dock = DockStyle.Top
+            If guestEntry.ShowDialog() = MsgBoxResult.Ok Then
                 ' A guest count of 0 or less throws to the caller, since nothing here catches
                 ' it; cancelling the keypad starts no order at all.
-                If strchoice.KeyPad1.Value > 0 Then
-                    ShowCase(Table.GetNewJob(CInt(strchoice.KeyPad1.Value), tblBtn.TableID, strchoice.SelectedPriceListID, tblBtn.TableType, Nothing).ID, tblBtn.TableName, tblBtn)
+                If guestEntry.KeyPad1.Value > 0 Then
+                    ShowCase(Table.GetNewJob(CInt(guestEntry.KeyPad1.Value), tblBtn.TableID, guestEntry.SelectedPriceListID, tblBtn.TableType, Nothing).ID, tblBtn.TableName, tblBtn)
                 Else
                     Throw New Exception("Invalid Guest Count, please try again")
                 End If
@@ -533,14 +533,14 @@ Public Class POSTools
     Public Shared Function ShowItemEditor(ByVal ItemID As Integer, ByVal CategoryID As Integer, ByVal StationID As Integer, ByVal ItemBtn As ItemButton, ByVal isInventory As Boolean) As ItemEditBlock
         Dim Itemedr As ItemEditBlock = Nothing
         Dim idx As Integer = 0
-        Dim HasAvMl As Boolean = False
+        Dim hasFreeEditor As Boolean = False
         For Each Itemedr In ItemEditors
 
             If Not Itemedr.IsBusy AndAlso Not Itemedr.IsDisposed Then
                 If Not Itemedr.Visible Then
 
                 End If
-                HasAvMl = True
+                hasFreeEditor = True
                 Exit For
 
             End If
@@ -549,7 +549,7 @@ Public Class POSTools
         ' A For Each that ends without a match leaves Itemedr on the last editor in the list,
         ' so it is cleared here to force a new editor instead of reusing a busy or disposed
         ' one.
-        If Not HasAvMl Then
+        If Not hasFreeEditor Then
             Itemedr = Nothing
         End If
         If Itemedr Is Nothing Then
@@ -610,14 +610,14 @@ Public Class POSTools
 
         Dim ItemEdr As ChildItemEditor = Nothing
         Dim idx As Integer = 0
-        Dim HasAvMl As Boolean = False
+        Dim hasFreeEditor As Boolean = False
         For Each ItemEdr In ChildIteditors
             ' Unlike ShowItemEditor, a child editor is reused only while hidden, so one
             ' already on screen is never handed out a second time.
             If Not ItemEdr.IsBusy AndAlso Not ItemEdr.IsDisposed Then
                 If Not ItemEdr.Visible Then
 
-                    HasAvMl = True
+                    hasFreeEditor = True
                     Exit For
 
                 End If
@@ -626,7 +626,7 @@ Public Class POSTools
 
         ' As in ShowItemEditor, a loop that ends without a match leaves ItemEdr on the last
         ' list entry, so it is cleared to force a fresh editor.
-        If Not HasAvMl Then
+        If Not hasFreeEditor Then
             ItemEdr = Nothing
         End If
         If ItemEdr Is Nothing Then

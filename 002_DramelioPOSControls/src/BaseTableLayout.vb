@@ -29,7 +29,7 @@ Partial Public Class BaseTableLayout
             Dim curItem As Dramelio.Order.OrderItems.CaseItem = TempCS(i)
             Dim RetCase As Dramelio.Order.OrderItems.CaseItem
             Dim tmpQty As Integer = TempCS(i).Qty
-            Dim tmpStat As Integer = TempCS(i).CategoryID
+            Dim tmpCategoryID As Integer = TempCS(i).CategoryID
             ' Marking Hold before Items.Add puts the item into the job on hold.
             If IsOnHold Then
                 TempCS(i).Status = Dramelio.Common.ObjectStatus.Hold

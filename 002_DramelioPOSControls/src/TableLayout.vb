@@ -524,11 +524,11 @@ Imports Dramelio.POS.UI.Forms
             ' Case IDs are cleared first so a table with no open entry ends up empty. Entries
             ' sharing a TableID are concatenated, e.g. {3} and {7, 9} give {3, 7, 9}.
             t.CasesID = New Integer() {}
-            For Each tt As Table In opentables
-              If tt.TableID = t.TableID Then
+            For Each openTable As Table In opentables
+              If openTable.TableID = t.TableID Then
                 Dim cases As New List(Of Integer)()
                 cases.AddRange(t.CasesID)
-                cases.AddRange(tt.CasesID)
+                cases.AddRange(openTable.CasesID)
                 t.CasesID = cases.ToArray
               End If
             Next

@@ -811,12 +811,12 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
         If waitrefresh Then Exit Sub
         Try
             If PayType = Dramelio.Payments.PaymentOptionType.CashAndCreditCard Then
-                Dim tr As Decimal = CurrentJob.NetTotal - kp.Value
-                If tr < 0 Then
-                    tr = 0
+                Dim otherAmount As Decimal = CurrentJob.NetTotal - kp.Value
+                If otherAmount < 0 Then
+                    otherAmount = 0
                 End If
                 waitrefresh = True
-                kp.Text2 = tr
+                kp.Text2 = otherAmount
             End If
 
         Catch ex As Exception
@@ -839,12 +839,12 @@ PayType = Dramelio.Payments.PaymentOptionType.BankCheck Then
         If waitrefresh Then Exit Sub
         Try
             If PayType = Dramelio.Payments.PaymentOptionType.CashAndCreditCard Then
-                Dim tr As Decimal = CurrentJob.NetTotal - kp.Value2
-                If tr < 0 Then
-                    tr = 0
+                Dim otherAmount As Decimal = CurrentJob.NetTotal - kp.Value2
+                If otherAmount < 0 Then
+                    otherAmount = 0
                 End If
                 waitrefresh = True
-                kp.Text = tr
+                kp.Text = otherAmount
             End If
         Catch ex As Exception
             Dramelio.POS.UI.Forms.GAMsgBox.ShowMsgbox(ex)

@@ -532,7 +532,7 @@ Partial Public Class ItemsMenuBlock
             ' buttons.
             spNumsContainer.Panel2.Controls.Clear()
 
-            Dim t As Integer = 10
+            Dim numsHeight As Integer = 10
             ' Each button is docked Top and added after the previous one, so the last one added
             ' sits at the top of the column: 1 at the top down to 10 at the bottom.
             For i As Integer = 10 To 1 Step -1
@@ -550,10 +550,10 @@ Partial Public Class ItemsMenuBlock
 
                 AddHandler rdQty.Click, AddressOf NumButton_Clicked
                 spNumsContainer.Panel2.Controls.Add(rdQty)
-                ' t starts at 10 and grows by 38 per button (39 high, less 1), so ten buttons give
-                ' 390 and the splitter lands at 470.
-                t = t + rdQty.Height
-                t = t - 1
+                ' numsHeight starts at 10 and grows by 38 per button (39 high, less 1), so ten buttons
+                ' give 390 and the splitter lands at 470.
+                numsHeight = numsHeight + rdQty.Height
+                numsHeight = numsHeight - 1
             Next
 
             ' The Action styling applies only if Mode is Action when SetInerface runs, so the
@@ -592,7 +592,7 @@ Partial Public Class ItemsMenuBlock
 
 
             End If
-            spNums.SplitterDistance = t + 80
+            spNums.SplitterDistance = numsHeight + 80
             ' This applies the logged-in user's menu alignment. The id argument is not used.
             EmployeeChanged(0)
         Catch ex As Exception

@@ -686,8 +686,7 @@ Partial Public Class ItemsMenuBlock
             Else
 
                 If TypeOf sender Is ItemButton Then
-                    Dim tmp As ItemButton = sender
-                    m_PrevSelected = tmp
+                    m_PrevSelected = sender
 
                 End If
             End If

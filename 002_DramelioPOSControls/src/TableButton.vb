@@ -134,9 +134,7 @@ Public Class TableButton
     Private Function GetTableStatus() As Common.ObjectStatus
         If Me.TableID = 0 Then Return ObjectStatus.Available
         If Common.Services.ConnectionString = "" Then Exit Function
-        Dim objDBStatus As Object
-        objDBStatus = Data.Tools.DbTools.ExecuteScaller("Select Status from Tables where TableID =" & TableID, Nothing, Common.Services.GetConnectionString)
-        Return CType(objDBStatus, ObjectStatus)
+        Return CType(Data.Tools.DbTools.ExecuteScaller("Select Status from Tables where TableID =" & TableID, Nothing, Common.Services.GetConnectionString), ObjectStatus)
     End Function
 #Region "Properties"
 

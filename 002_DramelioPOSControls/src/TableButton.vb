@@ -642,10 +642,10 @@ Multi_Case:
             End If
         Next
 
-        Dim Mitems As New ToolStripMenuItem
-        Mitems.Text = "New Check"
-        mnuMultiCases.Items.Add(Mitems)
-        AddHandler Mitems.Click, AddressOf MultiCase_NewCase
+        Dim newCheckItem As New ToolStripMenuItem
+        newCheckItem.Text = "New Check"
+        mnuMultiCases.Items.Add(newCheckItem)
+        AddHandler newCheckItem.Click, AddressOf MultiCase_NewCase
     End Sub
 
     Private Sub MultiCase_ShowCase(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -391,7 +391,7 @@ Public Class ObjectPreview
     ''' Caps image size at 128 by 128 pixels.
     ''' </summary>
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As Dramelio.POS.UI.POSButton)
-        ApplyUDFStyle(value, btn, 128, 128)
+        ApplyUDFStyle(value, btn, MaxWidth, MaxHeight)
     End Sub
     ''' <summary>
     ''' Attributes are applied in collection order, and a later duplicate title overrides an earlier
@@ -470,13 +470,13 @@ Public Class ObjectPreview
         End Get
     End Property
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As gRadioButton)
-        ApplyUDFStyle(value, btn, 128, 128, False, Nothing)
+        ApplyUDFStyle(value, btn, MaxWidth, MaxHeight, False, Nothing)
     End Sub
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As gRadioButton, ByVal objPrv As ObjectPreview)
-        ApplyUDFStyle(value, btn, 128, 128, False, objPrv)
+        ApplyUDFStyle(value, btn, MaxWidth, MaxHeight, False, objPrv)
     End Sub
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As gRadioButton, ByVal isItem As Boolean, ByVal objPrv As ObjectPreview)
-        ApplyUDFStyle(value, btn, 128, 128, isItem, objPrv)
+        ApplyUDFStyle(value, btn, MaxWidth, MaxHeight, isItem, objPrv)
     End Sub
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As gRadioButton, ByVal mWidth As Integer, ByVal mHeight As Integer, ByVal isItem As Boolean, ByVal objPrv As ObjectPreview)
         Dim bc As Color = Drawing.Color.Empty
@@ -593,7 +593,7 @@ checkColors:
         ApplyUDFStyle(value, btn, False, objPrv)
     End Sub
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As gButton, ByVal isItem As Boolean, ByVal objPrv As ObjectPreview)
-        ApplyUDFStyle(value, btn, 128, 128, isItem, objPrv)
+        ApplyUDFStyle(value, btn, MaxWidth, MaxHeight, isItem, objPrv)
     End Sub
     ''' <summary>
     ''' Unlike the radio overload, the fore colour is applied as soon as it is read, and the border
@@ -694,7 +694,7 @@ checkColors:
         End Try
     End Sub
     Public Shared Sub ApplyUDFStyle(ByVal value As Dramelio.Interfaces.IUDF, ByRef btn As Dramelio.POS.UI.POSRadioButton)
-        ApplyUDFStyle(value, btn, 128, 128)
+        ApplyUDFStyle(value, btn, MaxWidth, MaxHeight)
     End Sub
     ''' <summary>
     ''' Numeric values go through CInt(Val()), so text without leading digits becomes 0. Example:

@@ -389,8 +389,8 @@ Public Class ItemsPages
 
             Dim rwCnt As Integer = 0
             Dim clCnt As Integer = 0
-            ' Keys values 65 to 90 are A to Z, so ToString gives the letter.
-            For i As Integer = 65 To 90
+            ' Keys.A to Keys.Z are 65 to 90, so ToString gives the letter.
+            For i As Integer = Keys.A To Keys.Z
                 Dim btn As New gButton
                 Dim ky As Keys = CType(i, Keys)
                 btn.Text = ky.ToString().Trim()

@@ -331,11 +331,11 @@ Public Class GASettings
 
     Private Sub gvBsItems_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles Me.RowPrePaint
 
-        Dim its As Templates.ItemObject = Me.Rows(e.RowIndex).DataBoundItem
-        If Not its Is Nothing Then
+        Dim rowItem As Templates.ItemObject = Me.Rows(e.RowIndex).DataBoundItem
+        If Not rowItem Is Nothing Then
             ' Only header rows are recoloured. Selection keeps the same colour so a selected
             ' header does not look clickable.
-            If its.theType = -1 Then
+            If rowItem.theType = -1 Then
                 Me.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.WhiteSmoke
                 Me.Rows(e.RowIndex).DefaultCellStyle.SelectionBackColor = Color.WhiteSmoke
             End If
@@ -349,9 +349,9 @@ Public Class GASettings
 
         ' Only the action column opens an editor. Clicks on the name or value column do nothing.
         If e.ColumnIndex = 2 Then
-            Dim its As Templates.ItemObject = Me.Rows(e.RowIndex).DataBoundItem
-            Dim c As Integer = its.theType
-            If c = 0 Then
+            Dim rowItem As Templates.ItemObject = Me.Rows(e.RowIndex).DataBoundItem
+            Dim rowCode As Integer = rowItem.theType
+            If rowCode = 0 Then
                 Dim f As New frmSelect
                 f.AdminMode = True
                 f.SelectionType = UI.SelectionListType.DrawerAccount
@@ -361,7 +361,7 @@ Public Class GASettings
                     common.thisMachineSettings.DrawerAccountid = f.ItemID
                     Me.ReLoad()
                 End If
-            ElseIf c = 1 Then
+            ElseIf rowCode = 1 Then
                 Dim f As New frmSelect
                 f.AdminMode = True
                 f.SelectionType = UI.SelectionListType.SafeAccount
@@ -369,7 +369,7 @@ Public Class GASettings
                     common.thisMachineSettings.SafeAccountid = f.ItemID
                     Me.ReLoad()
                 End If
-            ElseIf c = 7 Then
+            ElseIf rowCode = 7 Then
                 Dim f As New frmSelect
                 f.AdminMode = True
                 f.SelectionType = UI.SelectionListType.CCMachine
@@ -377,7 +377,7 @@ Public Class GASettings
                     common.thisMachineSettings.CCMachineAccountid = f.ItemID
                     Me.ReLoad()
                 End If
-            ElseIf c = 2 Then
+            ElseIf rowCode = 2 Then
                 Dim f As New frmSelect
                 f.AdminMode = True
                 f.SelectionType = UI.SelectionListType.PrinterLayout
@@ -389,47 +389,47 @@ Public Class GASettings
                     Me.ReLoad()
                 End If
 
-            ElseIf c = 3 Then
+            ElseIf rowCode = 3 Then
                 Dim ctrl As CaseExpenseTypeBLK
                 ' A row with no expense (its value reads "Not Set", its id 0) opens the editor for a
                 ' new expense of this kind. Otherwise the stored id in theValue3 is edited.
-                If CInt(its.theValue3) = 0 Then
+                If CInt(rowItem.theValue3) = 0 Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.ServiceChanrge)
                 Else
-                    ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
+                    ctrl = New CaseExpenseTypeBLK(CInt(rowItem.theValue3))
                 End If
 
                 If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If
 
-            ElseIf c = 4 Then
+            ElseIf rowCode = 4 Then
                 Dim ctrl As CaseExpenseTypeBLK
-                If CInt(its.theValue3) = 0 Then
+                If CInt(rowItem.theValue3) = 0 Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.SalesTax)
                 Else
-                    ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
+                    ctrl = New CaseExpenseTypeBLK(CInt(rowItem.theValue3))
                 End If
 
                 If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If
-            ElseIf c = 5 Then
+            ElseIf rowCode = 5 Then
                 Dim ctrl As CaseExpenseTypeBLK
-                If CInt(its.theValue3) = 0 Then
+                If CInt(rowItem.theValue3) = 0 Then
                     ctrl = New CaseExpenseTypeBLK(Catalog.CaseExpenseItemType.Delivery)
                 Else
-                    ctrl = New CaseExpenseTypeBLK(CInt(its.theValue3))
+                    ctrl = New CaseExpenseTypeBLK(CInt(rowItem.theValue3))
                 End If
 
                 If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If
-            ElseIf c = 6 Then
+            ElseIf rowCode = 6 Then
                 '' DISCOUNT RULE
                 '' WORK AROUND If theValue is nothing Then threat it as "Discount Item Not Created"
 
-                If its.theValue Is Nothing Then
+                If rowItem.theValue Is Nothing Then
                     ' When no discount record exists, one is created: manual base, amount type,
                     ' applied to all table types.
                     Dim disc As New Order.Expenses.CaseExpenseType
@@ -441,34 +441,34 @@ Public Class GASettings
                     disc.Save()
                     Me.ReLoad()
                 Else
-                    Dim discount As New Order.Expenses.CaseExpenseType(its.theValue3)
+                    Dim discount As New Order.Expenses.CaseExpenseType(rowItem.theValue3)
                     ' Flips the base between Manually and SpecificamountAxis. Any other stored
                     ' base becomes Manually.
                     discount.ExpenseCalcFrom = IIf(discount.ExpenseCalcFrom = dramelio.Inventory.CalculationFromType.Manually, Inventory.CalculationFromType.SpecificamountAxis, Inventory.CalculationFromType.Manually)
                     discount.Save()
                     Me.ReLoad()
                 End If
-            ElseIf c = -1 AndAlso CStr(its.theValue2) = "Add New Charge" Then
+            ElseIf rowCode = -1 AndAlso CStr(rowItem.theValue2) = "Add New Charge" Then
                 Dim ctrl As New CaseExpenseTypeBLK
                 If ctrl.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If
-            ElseIf c = -1 AndAlso CStr(its.theValue2) = "Add New Method" Then
+            ElseIf rowCode = -1 AndAlso CStr(rowItem.theValue2) = "Add New Method" Then
                 Dim sp As New POS.Controls.Admin.PaymentOptionBLK
                 If sp.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If
-            ElseIf c > 7 Then
+            ElseIf rowCode > 7 Then
                 '' PAYMENT CONFIG
-                Dim sp As New POS.Controls.Admin.PaymentOptionBLK(CInt(its.theValue3))
+                Dim sp As New POS.Controls.Admin.PaymentOptionBLK(CInt(rowItem.theValue3))
                 If sp.ShowControlInForm("", True) = DialogResult.OK Then
                     Me.ReLoad()
                 End If
             Else
                 Try
                     If e.ColumnIndex > 0 Then
-                        its = Me.Rows(e.RowIndex).DataBoundItem
-                        Dim type As Integer = its.theType
+                        rowItem = Me.Rows(e.RowIndex).DataBoundItem
+                        Dim type As Integer = rowItem.theType
                         If type = 0 Then
                             ' QuickBooks
                             Dim op As New OpenFileDialog
@@ -479,8 +479,8 @@ Public Class GASettings
                             End If
                         ElseIf type = -2 Then
                             Dim f As New UI.Forms.frmKeyboardEntry
-                            f.PosLabel1.Text = its.theName
-                            f.PosTextBox1.Text = its.theValue
+                            f.PosLabel1.Text = rowItem.theName
+                            f.PosTextBox1.Text = rowItem.theValue
                             If f.ShowDialog() = DialogResult.OK Then
                                 Data.Tools.DbTools.ExecuteNonQuery("Update Pref Set MailHost=@MailHost", Common.Services.GetConnectionString, {New SqlClient.SqlParameter("MailHost", f.PosTextBox1.Text)})
                                 Me.ReLoad()

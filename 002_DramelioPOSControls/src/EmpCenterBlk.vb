@@ -25,11 +25,11 @@ Public Class EmpCenterBlk
 
             ClockedInEmpsList = EmployeeCollection.GetClockedInEmployees
 
-            Dim cc As String
+            Dim discardedBalance As String
             ' Reads every Balance before binding, so whatever Balance computes runs on this pool
             ' thread rather than while the grid draws. The value itself is discarded.
             For c As Integer = 0 To ClockedInEmpsList.Count - 1
-                cc = ClockedInEmpsList(c).Balance
+                discardedBalance = ClockedInEmpsList(c).Balance
             Next
             Forms.BaseControl.SetDataSource(gvclockedin, ClockedInEmpsList, Nothing)
 
@@ -48,9 +48,9 @@ Public Class EmpCenterBlk
             EmpsList.Load(" Employees.Active=1")
 
 
-            Dim cc As String
+            Dim discardedBalance As String
             For c As Integer = 0 To EmpsList.Count - 1
-                cc = EmpsList(c).Balance
+                discardedBalance = EmpsList(c).Balance
             Next
             Forms.BaseControl.SetDataSource(gvBalances, EmpsList, EmployeeBindingSource)
         Catch ex As Exception
@@ -109,9 +109,9 @@ Public Class EmpCenterBlk
             EmpsList = New EmployeeCollection
             EmpsList.Load("")
 
-            Dim cc As String
+            Dim discardedBalance As String
             For c As Integer = 0 To EmpsList.Count - 1
-                cc = EmpsList(c).Balance
+                discardedBalance = EmpsList(c).Balance
             Next
             Forms.BaseControl.SetDataSource(gvEmps, EmpsList, BsAllEmps)
         Catch ex As Exception

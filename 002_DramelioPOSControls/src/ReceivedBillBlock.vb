@@ -184,7 +184,7 @@ Public Class ReceivedBillBlock
         ' A zero CheckID throws, which stops the whole payment loop in SaveME.
         If ChkID = 0 Then Throw New Exception("There is no Check with this #" & ChkID)
 
-        Dim TmpClass As New Check(ChkID)
+        Dim editedCheck As New Check(ChkID)
 
 
         ' Without Modify rights on "Expenses" the check is left unchanged and no message is shown.
@@ -194,32 +194,32 @@ Public Class ReceivedBillBlock
             EditForm.Mode = SpecialEntryBlock.SpecialEntryMode.EditExpense
 
 
-            EditForm.txtComment.Text = TmpClass.Memo
+            EditForm.txtComment.Text = editedCheck.Memo
 
-            EditForm.AccountID = TmpClass.ToAccount
-            EditForm.txtCheckNum.Text = TmpClass.CheckNum
-            EditForm.cboayType.SelectedValue = TmpClass.FromAccount
-            EditForm.txtPrice.Text = TmpClass.Value
+            EditForm.AccountID = editedCheck.ToAccount
+            EditForm.txtCheckNum.Text = editedCheck.CheckNum
+            EditForm.cboayType.SelectedValue = editedCheck.FromAccount
+            EditForm.txtPrice.Text = editedCheck.Value
 
             If EditForm.ShowDialog = DialogResult.OK Then
 
-                TmpClass.CheckNum = EditForm.CheckNum
+                editedCheck.CheckNum = EditForm.CheckNum
 
                 ' The vendor payment record is updated only for payment-type checks. Other checks
                 ' change only their own expenses.
-                If TmpClass.Type = CheckType.RecievePayment Or TmpClass.Type = CheckType.SendPayment Then
+                If editedCheck.Type = CheckType.RecievePayment Or editedCheck.Type = CheckType.SendPayment Then
 
-                    CrBill.Vendor.EditPayment(ChkID, CInt(EditForm.cboayType.SelectedValue), CrBill.BillID, EditForm.Price, EditForm.txtComment.Text, TmpClass.PrintDate, TmpClass.CheckNum)
+                    CrBill.Vendor.EditPayment(ChkID, CInt(EditForm.cboayType.SelectedValue), CrBill.BillID, EditForm.Price, EditForm.txtComment.Text, editedCheck.PrintDate, editedCheck.CheckNum)
 
                 End If
 
 
                 ' Each expense line gets its share of the new price in proportion to its old
                 ' amount. For example, lines of 40 and 60 with price 120 become 48 and 72.
-                TmpClass.Expenses.SpreadTotal(CDec(EditForm.Price))
-                TmpClass.Value = EditForm.Price
+                editedCheck.Expenses.SpreadTotal(CDec(EditForm.Price))
+                editedCheck.Value = EditForm.Price
 
-                TmpClass.Save()
+                editedCheck.Save()
             End If
 
 
@@ -249,10 +249,10 @@ Public Class ReceivedBillBlock
     End Sub
 
     Private Sub btnVoid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVoid.Click
-        Dim obj As BillItem = BillItemsViewer.BillItemsBindingSource.Current
-        If obj IsNot Nothing Then
-            obj.Delete()
-            BillItemsViewer.BillItemsBindingSource.Remove(obj)
+        Dim selectedItem As BillItem = BillItemsViewer.BillItemsBindingSource.Current
+        If selectedItem IsNot Nothing Then
+            selectedItem.Delete()
+            BillItemsViewer.BillItemsBindingSource.Remove(selectedItem)
         End If
         ' Refreshed even when no line was selected.
         BillItemsViewer.RefreshInfo()

@@ -216,7 +216,7 @@ Public Class ReceivedBillBlock
 
                 ' Each expense line gets its share of the new price in proportion to its old
                 ' amount. For example, lines of 40 and 60 with price 120 become 48 and 72.
-                editedCheck.Expenses.SpreadTotal(CDec(EditForm.Price))
+                editedCheck.Expenses.SpreadTotal(EditForm.Price)
                 editedCheck.Value = EditForm.Price
 
                 editedCheck.Save()

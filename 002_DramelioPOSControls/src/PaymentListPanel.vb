@@ -87,29 +87,29 @@ Public Class PaymentListPanel
             If Not paymentoptions Is Nothing Then
                 Dim i As Integer
                 For i = 0 To paymentoptions.Length - 1
-                    Dim ppall As New Dramelio.POS.UI.POSButton
-                    ppall.FadeApperance.IsFaded = True
-                    ppall.AutoSize = False
-                    ppall.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.Aqua_Dark
-                    ppall.Size = btnCashCredit.Size
-                    ppall.Font = btnCashCredit.Font
-                    Dim pp As PaymentOption = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(paymentoptions(i))
-                    ppall.Text = pp.Name
-                    ppall.CopyFrom(btnCashCredit)
+                    Dim optionButton As New Dramelio.POS.UI.POSButton
+                    optionButton.FadeApperance.IsFaded = True
+                    optionButton.AutoSize = False
+                    optionButton.FadeApperance.ColorStyle = Dramelio.Controls.FadedColorStyle.Aqua_Dark
+                    optionButton.Size = btnCashCredit.Size
+                    optionButton.Font = btnCashCredit.Font
+                    Dim payOption As PaymentOption = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(paymentoptions(i))
+                    optionButton.Text = payOption.Name
+                    optionButton.CopyFrom(btnCashCredit)
                     ' Assigned after CopyFrom so the button carries its own option type whatever
                     ' CopyFrom sets.
-                    ppall.Tag = paymentoptions(i)
-                    ppall.ImageAlign = ContentAlignment.MiddleLeft
-                    ppall.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+                    optionButton.Tag = paymentoptions(i)
+                    optionButton.ImageAlign = ContentAlignment.MiddleLeft
+                    optionButton.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
                     ' Types other than Cash and Credit get no image.
-                    If pp.PaymentType = PaymentOptionType.Cash Then
-                        ppall.Image = My.Resources.CAsh
-                    ElseIf pp.PaymentType = PaymentOptionType.Credit Then
-                        ppall.Image = My.Resources.CC
+                    If payOption.PaymentType = PaymentOptionType.Cash Then
+                        optionButton.Image = My.Resources.CAsh
+                    ElseIf payOption.PaymentType = PaymentOptionType.Credit Then
+                        optionButton.Image = My.Resources.CC
                     End If
 
-                    AddHandler ppall.Click, AddressOf SelectPayament_Click
-                    Me.Controls.Add(ppall)
+                    AddHandler optionButton.Click, AddressOf SelectPayament_Click
+                    Me.Controls.Add(optionButton)
                 Next
             End If
         End If

@@ -71,8 +71,8 @@ Public Class TablesReopenerBlk
     Private Sub btnReopen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReopen.Click
         ' Only the first selected row is reopened, and the list is then reloaded.
         For Each row As DataGridViewRow In gvClosedCases.SelectedRows
-            Dim oTable As POSOrder = CType(row.DataBoundItem, POSOrder)
-            oTable.SetStatus(Order.CaseStatus.NewOrder, "", Nothing)
+            Dim closedOrder As POSOrder = CType(row.DataBoundItem, POSOrder)
+            closedOrder.SetStatus(Order.CaseStatus.NewOrder, "", Nothing)
             bLoader.RunWorkerAsync()
             Exit For
         Next
@@ -89,9 +89,9 @@ Public Class TablesReopenerBlk
     Private Sub gvClosedCases_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gvClosedCases.SelectionChanged
         gvClosedCases.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.ColumnHeader
         ' The details show only the first selected row.
-        For Each dgView As DataGridViewRow In gvClosedCases.SelectedRows
-            Dim Tble As POSOrder = CType(dgView.DataBoundItem, POSOrder)
-            TableDetailsBlk1.SetJob(Tble)
+        For Each row As DataGridViewRow In gvClosedCases.SelectedRows
+            Dim selectedOrder As POSOrder = CType(row.DataBoundItem, POSOrder)
+            TableDetailsBlk1.SetJob(selectedOrder)
             Exit For
         Next
     End Sub

@@ -5,7 +5,7 @@ Imports Dramelio.POS.UI.Forms
 
 Public Class ReservationBook : Inherits POSBaseControl
 
-    Dim r As ReservationEntries
+    Dim reservations As ReservationEntries
     Dim LastDate As Date
     ''' <summary>
     ''' Starts True so the ValueChanged raised by setting txtDate in the constructor queues no load;
@@ -59,12 +59,12 @@ Public Class ReservationBook : Inherits POSBaseControl
             Me.Refresh()
             Try
 
-                r = New ReservationEntries
-                r.GetTodayReservation(currentDate)
+                reservations = New ReservationEntries
+                reservations.GetTodayReservation(currentDate)
                 SuspendLayout()
                 flow.SuspendLayout()
                 flow.iControls.Clear()
-                For Each ent In r
+                For Each ent In reservations
                     Dim rc As New ReservatinoTip
                     rc.Entry = ent
                     rc.ParentBook = Me
@@ -146,8 +146,8 @@ Public Class ReservationBook : Inherits POSBaseControl
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        ' r is Nothing until a load has run.
-        POSPrinter.PrintReservation(thisMachineSettings.RecieptStation, r)
+        ' reservations is Nothing until a load has run.
+        POSPrinter.PrintReservation(thisMachineSettings.RecieptStation, reservations)
     End Sub
 
 End Class

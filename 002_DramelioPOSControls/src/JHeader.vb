@@ -252,7 +252,7 @@ Public Class JHeader
         num.WindowState = FormWindowState.Normal
         num.Height = num.KeyPad1.Height * 1.1
         num.KeyPad1.ShowCancel = True
-        num.KeyPad1.Format = 0
+        num.KeyPad1.Format = Dramelio.Controls.StringFormatType.None
         num.KeyPad1.Text = CurrentJob.GuestCount
         num.AutoSize = True
         ' Cancel or a value of 0 or less leaves the guest count unchanged.

@@ -139,17 +139,17 @@ Public Class StationEditBlock
         Try
             Dim strFileName As String
             strFileName = Application.StartupPath & "\" & StationEditBlock.templateFilePath
-            Dim dtFood As DataTable
+            Dim dtTemplates As DataTable
             ' Dir returns "" when the file does not exist.
             If Not Dir(strFileName) = "" Then
-                dtFood = New DataTable
-                dtFood.ReadXml(strFileName)
-                Dim drRow As DataRow = dtFood.NewRow
+                dtTemplates = New DataTable
+                dtTemplates.ReadXml(strFileName)
+                Dim drRow As DataRow = dtTemplates.NewRow
                 ' The placeholder row has a null StationID, so cboTemps_SelectedIndexChanged
                 ' ignores it.
                 drRow("StationName") = "(Select Template)"
-                dtFood.Rows.InsertAt(drRow, 0)
-                cboTemps.DataSource = dtFood
+                dtTemplates.Rows.InsertAt(drRow, 0)
+                cboTemps.DataSource = dtTemplates
                 cboTemps.DisplayMember = "StationName"
                 cboTemps.ValueMember = "StationID"
                 cboTemps.SelectedIndex = 0
@@ -330,12 +330,12 @@ Public Class StationEditBlock
     End Sub
 
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
-        Dim dtFood As New DataTable("StationsTemplate")
+        Dim dtTemplates As New DataTable("StationsTemplate")
         Try
-            Dramelio.Data.Tools.DbTools.Fill(dtFood, "Select * from Stations ", ConnectionString)
+            Dramelio.Data.Tools.DbTools.Fill(dtTemplates, "Select * from Stations ", ConnectionString)
             ' WriteSchema lets ReadXml rebuild the columns. The template loader reads printer.ga,
             ' not this file name.
-            dtFood.WriteXml(Application.StartupPath & "\printer.ga.exp", XmlWriteMode.WriteSchema)
+            dtTemplates.WriteXml(Application.StartupPath & "\printer.ga.exp", XmlWriteMode.WriteSchema)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

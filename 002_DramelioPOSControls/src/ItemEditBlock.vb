@@ -186,10 +186,10 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
             If m_Ums Is Nothing Then
                 m_Ums = New UnitMeasures
                 m_Ums.Load("")
-                Dim tmp As New UnitMeasure
-                tmp.Name = "[None]"
+                Dim noneUnit As New UnitMeasure
+                noneUnit.Name = "[None]"
                 ' The "[None]" entry sits at index 0 so an item can be saved without a sale unit.
-                m_Ums.Insert(0, tmp)
+                m_Ums.Insert(0, noneUnit)
             End If
             Return m_Ums
         End Get
@@ -209,9 +209,9 @@ Public Class ItemEditBlock : Inherits BaseAdminControl
         ' makes when first asked; the editors are built before they are put on a form.
         cboCategory.BindingContext = Me.BindingContext
         If Me.cboCatStatus.Items.Count = 0 Then CommonPOSTools.GetEnumValues(GetType(ObjectStatus), Me.cboCatStatus)
-        Dim tmp As New CategoriesCollection
-        tmp.LoadLight("", "Name")
-        CategoriesBindingSource.DataSource = tmp
+        Dim categories As New CategoriesCollection
+        categories.LoadLight("", "Name")
+        CategoriesBindingSource.DataSource = categories
         ' loadCategories also runs on every cache reset, so the type list is cleared first to
         ' avoid duplicate entries.
         cboType.Items.Clear()

@@ -101,10 +101,10 @@ Public Class ItemOptionEditBlock
                 m_Ums = New Inventory.UnitMeasures
                 m_Ums.Load("")
 
-                Dim t As New Inventory.UnitMeasure
+                Dim noneUnit As New Inventory.UnitMeasure
 
-                t.Name = "[None]"
-                m_Ums.Insert(0, t)
+                noneUnit.Name = "[None]"
+                m_Ums.Insert(0, noneUnit)
             End If
             Return m_Ums
         End Get

@@ -568,8 +568,7 @@ Public Class TableHolder4
             ' CInt throws if the text is empty.
             Dim currentYr = CInt(dblk.cboYear.SelectedText)
             Dim mo = CInt(dblk.cboMonth.SelectedText)
-            Dim expirationDateValue = New DateTime(currentYr, mo, 1)
-            Return expirationDateValue
+            Return New DateTime(currentYr, mo, 1)
         End If
         ' Cancelling returns Nothing, which is the default Date.
         Return Nothing
@@ -584,8 +583,7 @@ Public Class TableHolder4
         If dblk.ShowControlInForm() = DialogResult.OK Then
             Dim currentYr = CInt(dblk.cboYear.SelectedText)
             Dim mo = CInt(dblk.cboMonth.SelectedText)
-            Dim expirationDateValue = New DateTime(currentYr, mo, 1)
-            e.ExpirationDate = expirationDateValue
+            e.ExpirationDate = New DateTime(currentYr, mo, 1)
 
         End If
     End Sub

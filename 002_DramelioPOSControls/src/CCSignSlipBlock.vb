@@ -136,9 +136,9 @@ Public Class CCSignSlipBlock
                 End If
                 ' Prefills the keypad with the tip already adjusted on this payment, left blank
                 ' when that amount is zero or less.
-                Dim cardID As Integer = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(PaymentOptionType.Tips_Adjustment).PaymentOptionID
+                Dim tipsOptionID As Integer = Dramelio.Payments.PaymentOptionCollection.GetPaymentOption(PaymentOptionType.Tips_Adjustment).PaymentOptionID
                 For Each pmt As CasePayment In CurrentPMT.Children
-                    If pmt.PaymentOptionID = cardID Then
+                    If pmt.PaymentOptionID = tipsOptionID Then
                         KPSign.Text = IIf(pmt.Amount > 0, pmt.Amount, "")
                         Exit For
                     End If

@@ -176,22 +176,22 @@ Public Class BaseTableItems
 
     Private Sub addingopenitem(ByVal sender As Object, ByVal e As System.EventArgs) Handles SpecialEntryForm.OkPressed
         Try
-            Dim Oi As New OrderItems.CaseItem(Job)
-            Dim OI2 As UI.Forms.SpecialEntryBlock
+            Dim openItem As New OrderItems.CaseItem(Job)
+            Dim entryForm As UI.Forms.SpecialEntryBlock
             ' The sender is expected to be the entry block raising OkPressed. Any other type fails
             ' the conversion here, before anything is added, and lands in the Catch.
-            OI2 = sender
-            Oi.LineItemID = OI2.LineItemID
-            Oi.Qty = CDec(OI2.Quantity)
-            Oi.DisplayName = OI2.itemDesc
-            Oi.ExtendedPrice = OI2.Price
+            entryForm = sender
+            openItem.LineItemID = entryForm.LineItemID
+            openItem.Qty = CDec(entryForm.Quantity)
+            openItem.DisplayName = entryForm.itemDesc
+            openItem.ExtendedPrice = entryForm.Price
             ' The current guest, as for items from the menu; the kitchen ticket ends a line after
             ' its guest number.
-            Oi.GuestNumber = ParentHolder.Header.CurrentGuestNumber
+            openItem.GuestNumber = ParentHolder.Header.CurrentGuestNumber
             ' Temp items are kept per order: a collection left over from another job, or none at
             ' all, is replaced so open items never mix across orders.
             If ParentHolder.TempCS Is Nothing OrElse ParentHolder.TempCS.CaseID <> Job.ID Then ParentHolder.TempCS = New OrderItems.CaseItemCollection(Job)
-            ParentHolder.TempCS.Add(Oi)
+            ParentHolder.TempCS.Add(openItem)
             ' Only the first open item switches to Split mode and reloads the items block's temp
             ' list. Later items just join the existing collection.
             If Mode <> ControlMode.Split Then
@@ -202,7 +202,7 @@ Public Class BaseTableItems
             RefreshTotals()
             ' Runs only after the item was added; any failure above skips it and leaves the entry
             ' form in its current mode.
-            OI2.Mode = UI.Forms.SpecialEntryBlock.SpecialEntryMode.AddingStop
+            entryForm.Mode = UI.Forms.SpecialEntryBlock.SpecialEntryMode.AddingStop
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -35,15 +35,15 @@ Public Class ItemPriceEditBlock
         pls = PriceListCollection.GetPriceListByType(pltp)
         Dim I As Integer
         For Each pl As PriceList In pls
-            Dim nu As New LabelTextBox
-            nu.Tag = pl
-            nu.Title = pl.Name
-            nu.Text = 0
-            nu.Numeric = True
-            nu.Margin = New Padding(1)
-            nu.Dock = DockStyle.Fill
-            If TitleWidth <> 0 Then nu.TitleWidth = TitleWidth
-            tblPriceBLock.Controls.Add(nu)
+            Dim priceBox As New LabelTextBox
+            priceBox.Tag = pl
+            priceBox.Title = pl.Name
+            priceBox.Text = 0
+            priceBox.Numeric = True
+            priceBox.Margin = New Padding(1)
+            priceBox.Dock = DockStyle.Fill
+            If TitleWidth <> 0 Then priceBox.TitleWidth = TitleWidth
+            tblPriceBLock.Controls.Add(priceBox)
 
             tblPriceBLock.RowStyles.Add(New RowStyle(SizeType.Absolute, 25))
             I += 1

@@ -15,10 +15,10 @@ Public Class AdminMenuMultiSelector
         Dim cats As New CategoriesCollection
         cats.LoadLight("", "Name")
 
-        Dim l As New Category
-        l.Name = "[All]"
+        Dim allCategory As New Category
+        allCategory.Name = "[All]"
         ' Inserting at index 0 keeps "[All]" first, which the ItemCheck handler relies on.
-        cats.Insert(0, l)
+        cats.Insert(0, allCategory)
 
         For Each cat As Category In cats
             cboCategory.Items.Add(cat)
@@ -60,12 +60,12 @@ Public Property ShowUOM() As Boolean
     <System.ComponentModel.Browsable(False)> _
    Public ReadOnly Property SelectedCategoryIDs() As Integer()
         Get
-            Dim items As New ArrayList
+            Dim categoryIDs As New ArrayList
             For Each c As Category In cboCategory.CheckedItems
-                If c IsNot cboCategory.Items(0) Then items.Add(c.CategoryID)
+                If c IsNot cboCategory.Items(0) Then categoryIDs.Add(c.CategoryID)
             Next
             ' With nothing ticked this returns an empty Integer array.
-            Return items.ToArray(GetType(Integer))
+            Return categoryIDs.ToArray(GetType(Integer))
         End Get
     End Property
 

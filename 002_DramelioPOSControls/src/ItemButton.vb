@@ -228,7 +228,7 @@ Public Class ItemButton
     End Property
 
 
-    Public Sub Button_Clicked(ByVal obj As Object, ByVal e As System.EventArgs) Handles Me.Click
+    Public Sub Button_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
 
         RaiseEvent Item_Clicked(Me, ItemID)
         ' Runs after every Item_Clicked handler has returned, because RaiseEvent is synchronous.

@@ -796,8 +796,8 @@ Multi_Case:
 
 #Region "ReLoadTable Event"
     Event ReloadTables(ByVal sender As Object, ByVal e As EventArgs)
-    Sub Tables_Reload(ByVal obj As Object, ByVal e As EventArgs)
-        RaiseEvent ReloadTables(obj, e)
+    Sub Tables_Reload(ByVal sender As Object, ByVal e As EventArgs)
+        RaiseEvent ReloadTables(sender, e)
     End Sub
 
 #End Region

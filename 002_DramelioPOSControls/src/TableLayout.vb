@@ -711,7 +711,7 @@ Imports Dramelio.POS.UI.Forms
       End If
     End SyncLock
   End Sub
-  Public Sub Tables_Reload(ByVal obj As Object, ByVal e As System.EventArgs)
+  Public Sub Tables_Reload(ByVal sender As Object, ByVal e As System.EventArgs)
     If Me.DesignMode Then Exit Sub
     BuildInterface()
   End Sub

@@ -18,10 +18,10 @@ Public Class VendorDetailSummary
                 ' reassigning the same vendor keeps them, so data already bound is not fetched
                 ' again.
                 If m_Vendor Is Nothing OrElse value.VendorID <> m_Vendor.VendorID Then
-                    flag1 = False
-                    flag2 = False
-                    flag3 = False
-                    flag4 = False
+                    billsLoaded = False
+                    checksLoaded = False
+                    infoLoaded = False
+                    unusedLoadFlag = False
                 End If
                 m_Vendor = value
                 Me.gvBills.IsLoadingMode = True
@@ -37,20 +37,20 @@ Public Class VendorDetailSummary
         End Set
     End Property
     ''' <summary>
-    ''' flag1 guards bills, flag2 guards checks and flag3 guards the info grid.
+    ''' billsLoaded guards bills, checksLoaded guards checks and infoLoaded guards the info grid.
     ''' </summary>
-    Private flag1 As Boolean = False
+    Private billsLoaded As Boolean = False
 
-    Private flag2 As Boolean = False
+    Private checksLoaded As Boolean = False
     Private Sub LoadBills()
-        If flag1 Then Exit Sub
+        If billsLoaded Then Exit Sub
         BillsBindingSource.DataSource = Vendor.GetBills(Today.AddDays(-90), Today)
-        flag1 = True
+        billsLoaded = True
     End Sub
 
-    Private flag3 As Boolean
+    Private infoLoaded As Boolean
     Private Sub LoadInfo()
-        If flag3 Then Exit Sub
+        If infoLoaded Then Exit Sub
 
         Dim items As New List(Of ItemObject)
         items.Add(New ItemObject("Balance", Vendor.Balance, "Phone: ", Vendor.Info.Phone, 0))
@@ -60,15 +60,15 @@ Public Class VendorDetailSummary
 
         ItemObjectBindingSource.DataSource = items
 
-        flag3 = True
+        infoLoaded = True
     End Sub
-    Private flag4 As Boolean
+    Private unusedLoadFlag As Boolean
     Private Sub LoadChecks()
-        If flag2 Then Exit Sub
+        If checksLoaded Then Exit Sub
         Dim checks As CheckCollection = Vendor.GetPaymentChecks
 
         ChecksBindingSource.DataSource = checks
-        flag2 = True
+        checksLoaded = True
     End Sub
     Private Delegate Sub workerDelg()
     Private Sub Loading()

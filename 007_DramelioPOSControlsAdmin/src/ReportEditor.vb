@@ -83,9 +83,9 @@ Public Class ReportEditor
         Try
             SaveMe()
             ' Runs after the save succeeds. A failed save sets Cancel and leaves this form open.
-            Dim tmp As New ReportEditor(0)
+            Dim newEditor As New ReportEditor(0)
             ParentForm.Dispose()
-            tmp.ShowKeyBoardForm()
+            newEditor.ShowKeyBoardForm()
         Catch ex As Exception
             Cancel = True
             GAMsgBox.ShowMsgbox(ex)
@@ -197,21 +197,21 @@ Public Class ReportEditor
                 If ends = -1 Then ends = txt.Length
                 If ends > -1 Then
                     Dim dr As DataRow = parmDt.NewRow
-                    Dim prom As String = txt.Substring(i, ends - i)
-                    prom = prom.Replace("@", "")
-                    prom = prom.Replace(",", "")
-                    prom = prom.Replace(")", "")
-                    If prom <> "companyid" AndAlso prom <> "startdate" AndAlso prom <> "enddate" Then
+                    Dim parmName As String = txt.Substring(i, ends - i)
+                    parmName = parmName.Replace("@", "")
+                    parmName = parmName.Replace(",", "")
+                    parmName = parmName.Replace(")", "")
+                    If parmName <> "companyid" AndAlso parmName <> "startdate" AndAlso parmName <> "enddate" Then
 
-                        dr(0) = prom
-                        Dim canadd As Boolean = False
-                        For Each dr2 As DataRow In parmDt.Rows
-                            If dr2(0).ToString.ToLower.Trim = prom Then
-                                canadd = True
+                        dr(0) = parmName
+                        Dim alreadyListed As Boolean = False
+                        For Each listedRow As DataRow In parmDt.Rows
+                            If listedRow(0).ToString.ToLower.Trim = parmName Then
+                                alreadyListed = True
                                 Exit For
                             End If
                         Next
-                        If canadd = False Then parmDt.Rows.Add(dr)
+                        If alreadyListed = False Then parmDt.Rows.Add(dr)
                     End If
                 End If
                 
@@ -296,11 +296,11 @@ Public Class ReportEditor
                 If TypeOf ctr Is Dramelio.Controls.GACheckBox Then
                     Dim chk As Dramelio.Controls.GACheckBox = ctr
                     If chk.Tag Is Nothing = False Then
-                        Dim prom As String = chk.Tag
-                        prom = prom.ToLower.Trim
+                        Dim tagText As String = chk.Tag
+                        tagText = tagText.ToLower.Trim
                         ' A box is checked when its tag appears anywhere in the properties text,
                         ' ignoring case.
-                        If wrd.IndexOf(prom) > -1 Then
+                        If wrd.IndexOf(tagText) > -1 Then
 
                             chk.Checked = True
                         Else

@@ -71,28 +71,28 @@ Public Class InvoiceExpensesBlk
             End Select
             ' Only shown lines are counted, so the striping alternates over visible rows.
             cnt += 1
-            Dim lbl1 As gLabel = New gLabel
+            Dim lblTitle As gLabel = New gLabel
             Dim lblValue As gLabel = New gLabel
-            lbl1.AutoSize = False
+            lblTitle.AutoSize = False
             lblValue.ImageAlign = ContentAlignment.MiddleRight
             lblValue.TextAlign = ContentAlignment.MiddleLeft
-            lbl1.TextAlign = ContentAlignment.MiddleLeft
+            lblTitle.TextAlign = ContentAlignment.MiddleLeft
             ' Only the value label carries the expense, and both Refresh and lbl_Click rely on
             ' that.
             lblValue.Tag = val
-            lbl1.Padding = New System.Windows.Forms.Padding(0)
-            lbl1.Margin = lbl1.Padding
-            lbl1.Font = New Font(lbl1.Font, FontStyle.Regular)
-            lblValue.Margin = lbl1.Padding
-            lblValue.Padding = lbl1.Padding
+            lblTitle.Padding = New System.Windows.Forms.Padding(0)
+            lblTitle.Margin = lblTitle.Padding
+            lblTitle.Font = New Font(lblTitle.Font, FontStyle.Regular)
+            lblValue.Margin = lblTitle.Padding
+            lblValue.Padding = lblTitle.Padding
             If cnt Mod 2 = 0 Then
-                lbl1.BackColor = Color.WhiteSmoke
-                lblValue.BackColor = lbl1.BackColor
+                lblTitle.BackColor = Color.WhiteSmoke
+                lblValue.BackColor = lblTitle.BackColor
             End If
             lblValue.TextImageRelation = TextImageRelation.TextBeforeImage
-            lbl1.Text = " " & val.Title
+            lblTitle.Text = " " & val.Title
             lblValue.Text = String.Format("{0:C}", val.Value)
-            lbl1.Dock = DockStyle.Fill
+            lblTitle.Dock = DockStyle.Fill
             lblValue.Dock = DockStyle.Fill
 
             ' This must stay in step with the icon choice in Refresh.
@@ -105,11 +105,11 @@ Public Class InvoiceExpensesBlk
             Else
                 lblValue.Image = My.Resources.Symbol_Add_16
             End If
-            AddHandler lbl1.Click, AddressOf lbl_Click
+            AddHandler lblTitle.Click, AddressOf lbl_Click
             AddHandler lblValue.Click, AddressOf lbl_Click
             ' Row height is taken from the hidden template label.
             tblExpenses.RowStyles.Add(New RowStyle(SizeType.Absolute, lblTemp.Height))
-            tblExpenses.Controls.Add(lbl1, 0, i)
+            tblExpenses.Controls.Add(lblTitle, 0, i)
             tblExpenses.Controls.Add(lblValue, 1, i)
             i += 1
             If ActWidth < lblValue.Width Then ActWidth = lblValue.Width

@@ -87,24 +87,24 @@ Public Class TableDetailsBlk
         Try
             If CurrentJob Is Nothing Then Return
             Dim sourceDt As System.Data.DataTable = New System.Data.DataTable()
-            Dim s As String = "Select LogActions.TDate [Date And Time] ,Emps.Name [Employee], ActionTypes.DisplayName Action , LogActions.Log , LogActions.MachineName  "
-            s &= " from LogActions "
-            s &= " Inner Join ActionTypes On EnumValue = LogActions.Action"
-            s &= " Inner Join Employees Emps on LogActions.UserID = Emps.ID "
-            s &= " And LogActions.CaseID = @CaseID"
-            Dim w As String = ""
+            Dim sql As String = "Select LogActions.TDate [Date And Time] ,Emps.Name [Employee], ActionTypes.DisplayName Action , LogActions.Log , LogActions.MachineName  "
+            sql &= " from LogActions "
+            sql &= " Inner Join ActionTypes On EnumValue = LogActions.Action"
+            sql &= " Inner Join Employees Emps on LogActions.UserID = Emps.ID "
+            sql &= " And LogActions.CaseID = @CaseID"
+            Dim whereClause As String = ""
             ' Old log entries are removed so a new check never shows the previous one's log.
             For i = gvLog.Controls.Count - 1 To 0 Step -1
                 If TypeOf gvLog.Controls(i) Is TbDetailLogItem Then gvLog.Controls(i).Dispose()
             Next
             gvLog.Controls.Clear()
-            If w <> "" Then
-                w = " where " & w
+            If whereClause <> "" Then
+                whereClause = " where " & whereClause
             End If
-            s &= w
+            sql &= whereClause
 
 
-            DbTools.Fill(sourceDt, s, Common.Services.GetConnectionString, New System.Data.SqlClient.SqlParameter() {New System.Data.SqlClient.SqlParameter("@CaseID", CurrentJob.ID)})
+            DbTools.Fill(sourceDt, sql, Common.Services.GetConnectionString, New System.Data.SqlClient.SqlParameter() {New System.Data.SqlClient.SqlParameter("@CaseID", CurrentJob.ID)})
 
             For Each dr As DataRow In sourceDt.Rows
                 Dim gLogItem = New TbDetailLogItem(dr)

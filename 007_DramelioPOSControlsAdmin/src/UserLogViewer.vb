@@ -73,21 +73,21 @@ Public Class UserLogViewer
 
             fields += " from LogActions "
 
-            Dim str As String = ""
+            Dim whereClause As String = ""
             fields += " Inner Join ActionTypes On EnumValue = LogActions.Action"
             fields += " Inner Join Employees Emps on LogActions.UserID = Emps.ID "
             ' The check filter sits in the join condition, so only log rows for that case survive
             ' the inner join.
             If LogForCheck AndAlso CheckNum > 0 Then fields += " And LogActions.CaseID = " & CheckNum
-            str = ""
+            whereClause = ""
             Dim type As ActionType
             Try
                 ' Enum.Parse throws when the text is not an ActionType name, for example while the
                 ' list is empty. The empty Catch then leaves actions unfiltered.
                 type = CType([Enum].Parse(GetType(ActionType), cboActionType.Text), ActionType)
                 If type <> ActionType.Null Then
-                    If str <> "" Then str += " and "
-                    str += " Action = " & CType(type, Integer)
+                    If whereClause <> "" Then whereClause += " and "
+                    whereClause += " Action = " & CType(type, Integer)
                 End If
             Catch ex As Exception
 
@@ -99,24 +99,24 @@ Public Class UserLogViewer
                     ' Only an employee ID above zero adds a filter. Otherwise all employees are
                     ' listed.
                     If CInt(cboEmployees.SelectedValue) > 0 Then
-                        If str <> "" Then str += " and "
-                        str += " UserID = " & CInt(cboEmployees.SelectedValue)
+                        If whereClause <> "" Then whereClause += " and "
+                        whereClause += " UserID = " & CInt(cboEmployees.SelectedValue)
                     End If
                 End If
 
 
-                If str <> "" Then str += " and "
+                If whereClause <> "" Then whereClause += " and "
 
-                str += " Tdate  between @StartDate And @EndDate "
+                whereClause += " Tdate  between @StartDate And @EndDate "
                 parameters = New SqlParameter() {New SqlParameter("StartDate", ReporterOptions1.StartDate), New SqlParameter("EndDate", ReporterOptions1.EndDate)}
             End If
-            If str <> "" Then str += " and "
+            If whereClause <> "" Then whereClause += " and "
             ' CompanyID is always appended, so the query always has a WHERE clause limited to the
             ' current company.
-            str += " CompanyID = " & Dramelio.Common.Services.CurrentCompanyID
-            If str <> "" Then str = " where " & str
+            whereClause += " CompanyID = " & Dramelio.Common.Services.CurrentCompanyID
+            If whereClause <> "" Then whereClause = " where " & whereClause
 
-            fields += str
+            fields += whereClause
             Dramelio.Data.Tools.DbTools.Fill(dt, fields, Services.GetConnectionString, parameters)
             gvLog.DataSource = dt
             For i As Integer = 0 To gvLog.Columns.Count - 1

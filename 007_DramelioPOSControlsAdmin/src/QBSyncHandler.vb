@@ -99,20 +99,20 @@ Public Class QbSyncHandler
         Try
 
             Dim QBs As InvoicesQB
-            Dim Clients As New ItemsQB
-            Clients.Load()
-            AddHandler Clients.SyncingItem, AddressOf Qb_ItemSync
+            Dim Items As New ItemsQB
+            Items.Load()
+            AddHandler Items.SyncingItem, AddressOf Qb_ItemSync
             BaseString = "Syncing Items "
             prog = New frmProgress
-            prog.ProgressBar1.Maximum = Clients.Count
+            prog.ProgressBar1.Maximum = Items.Count
             ' The label shows "1/" and the total until the first progress callback replaces it.
-            prog.lblMainEmployee.Text = "Syncing Items  1/" & Clients.Count
+            prog.lblMainEmployee.Text = "Syncing Items  1/" & Items.Count
             prog.Show()
             ' Items sync in both directions; the client-only sync below only imports.
-            Clients.SyncType = SyncType.Bidirectional
+            Items.SyncType = SyncType.Bidirectional
             ' A step that fails is logged, and the later steps are still sent.
             Try
-                Clients.SyncQB()
+                Items.SyncQB()
             Catch ex As Exception
                 LogItems.Add(ex.Message & " " & ex.StackTrace, ActionType.Eror)
             End Try
@@ -156,15 +156,15 @@ Public Class QbSyncHandler
 
     Private Shared Sub SyncingClients()
         Try
-            Dim Users As New ClientSync()
-            AddHandler Users.SyncingItem, AddressOf Qb_ItemSync
+            Dim Clients As New ClientSync()
+            AddHandler Clients.SyncingItem, AddressOf Qb_ItemSync
             BaseString = "Syncing Clients "
             prog = New frmProgress
-            prog.ProgressBar1.Maximum = Users.Count
-            prog.lblMainEmployee.Text = "Syncing Clients  1/" & Users.Count
+            prog.ProgressBar1.Maximum = Clients.Count
+            prog.lblMainEmployee.Text = "Syncing Clients  1/" & Clients.Count
             prog.Show()
-            Users.SyncType = SyncType.Import
-            Users.SyncQB()
+            Clients.SyncType = SyncType.Import
+            Clients.SyncQB()
             Return
 
         Catch ex As Exception

@@ -196,18 +196,18 @@ Public Class frmAdminPayroll
 
     Private Sub btnSelCash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelCash.Click
 
-        Dim item As New SelectorBLK
+        Dim sel As New SelectorBLK
 
-        item.AdminMode = True
-        item.Type = SelectionListType.SafeBox
+        sel.AdminMode = True
+        sel.Type = SelectionListType.SafeBox
 
-        If item.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If sel.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             ' The cash account goes only to employees not paid by check. Choose each employee's
             ' method before the account, because changing the method later keeps the old account.
-            For Each i As PayRollEmployee In CrPayroll.Employees
-                If i.PayByCheck = False Then
-                    i.PaymentAccountID = item.ItemID
+            For Each emp As PayRollEmployee In CrPayroll.Employees
+                If emp.PayByCheck = False Then
+                    emp.PaymentAccountID = sel.ItemID
                 End If
             Next
 
@@ -217,15 +217,15 @@ Public Class frmAdminPayroll
     End Sub
 
     Private Sub btnSelBank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelBank.Click
-        Dim item As New SelectorBLK
+        Dim sel As New SelectorBLK
 
-        item.AdminMode = True
-        item.Type = SelectionListType.Bank
+        sel.AdminMode = True
+        sel.Type = SelectionListType.Bank
 
-        If item.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            For Each i As PayRollEmployee In CrPayroll.Employees
-                If i.PayByCheck = True Then
-                    i.PaymentAccountID = item.ItemID
+        If sel.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            For Each emp As PayRollEmployee In CrPayroll.Employees
+                If emp.PayByCheck = True Then
+                    emp.PaymentAccountID = sel.ItemID
                 End If
             Next
         End If

@@ -57,8 +57,8 @@ Public Class CCtxnLog
                 ' A missing or non-numeric "eid" throws here, and the message box below shows the
                 ' error.
                 Dim id As Integer = CType(drv.Row("eid"), Integer)
-                Dim t As New CreditCards.ePaymentLog(id)
-                CreditCards.ePaymentFunctions.Void(t)
+                Dim paymentLog As New CreditCards.ePaymentLog(id)
+                CreditCards.ePaymentFunctions.Void(paymentLog)
                 POS.UI.Forms.GAMsgBox.ShowMsgbox("Transaction Voided", MsgBoxStyle.Information)
                 rptOptions.PreformSearch()
                 ' Only the first selected row is processed; the grid's MultiSelect is False, so
@@ -75,9 +75,9 @@ Public Class CCtxnLog
 
             For Each drx As DataGridViewRow In gvTxns.SelectedRows
                 Dim drv As DataRowView = CType(drx.DataBoundItem, DataRowView)
-                Dim t As New CreditCards.ePaymentLog(CType(drv.Row("eid"), Integer))
+                Dim paymentLog As New CreditCards.ePaymentLog(CType(drv.Row("eid"), Integer))
 
-                CreditCards.ePaymentFunctions.Settle(t)
+                CreditCards.ePaymentFunctions.Settle(paymentLog)
                 POS.UI.Forms.GAMsgBox.ShowMsgbox("Transaction Settled", MsgBoxStyle.Information)
                 rptOptions.PreformSearch()
                 Exit For

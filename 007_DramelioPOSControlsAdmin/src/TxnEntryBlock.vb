@@ -44,7 +44,7 @@ Public Class TxnEntryBlock
 
         End If
         Try
-            Dim ddd As Boolean = TxnsBindingSource.IsReadOnly
+            Dim sourceReadOnly As Boolean = TxnsBindingSource.IsReadOnly
         Catch ex As Exception
 
         End Try

@@ -68,7 +68,7 @@ Public Class VendorCenterBlk
             ' Reads every Balance on the loading thread before binding; the grid's Balance column
             ' shows this same property.
             For I = 0 To lstvendors.Count - 1
-                Dim x = lstvendors(I).Balance
+                Dim balance = lstvendors(I).Balance
             Next
             POS.UI.Forms.BaseControl.SetDataSource(gvVendors, lstvendors, VendorsBindingSource)
 

@@ -120,14 +120,14 @@ Public Class VendorEditBlk
     ''' <summary>
     ''' The saved vendor's form stays open with a blank vendor.
     ''' </summary>
-    Private Sub me_SaveNew(ByVal sender As Object, ByRef c As Boolean) Handles MyBase.SaveNew
+    Private Sub me_SaveNew(ByVal sender As Object, ByRef Cancel As Boolean) Handles MyBase.SaveNew
         Try
             Saving()
 
             CurrentVendor = New Vendor
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
-            c = True
+            Cancel = True
         End Try
     End Sub
 

@@ -50,14 +50,14 @@ Public Class AccDetailGrid
         ' Alternating row styles take precedence over column styles, so clearing it keeps the
         ' balance column's back color on every row.
         gvTxns.AlternatingRowsDefaultCellStyle = Nothing
-        Dim dc As Integer
+        Dim firstValueColumn As Integer
         Try
             ' The last three columns get currency styles and the final one the balance style; with
             ' nine columns, indices 6 and 7 get the value style and 8 the balance style. Column
             ' order comes from the bound table.
-            dc = gvTxns.Columns.Count - 3
+            firstValueColumn = gvTxns.Columns.Count - 3
             PrepareCellStyles()
-            For i As Integer = dc To gvTxns.Columns.Count - 1
+            For i As Integer = firstValueColumn To gvTxns.Columns.Count - 1
                 If i = gvTxns.Columns.Count - 1 Then
                     gvTxns.Columns(i).DefaultCellStyle = dgBalanceSt
                 Else

@@ -54,15 +54,15 @@ Public Class ItemBalanceTip
             m_Visible = value
             ' Hiding needs the window captured at the last Popup. Before any popup there is
             ' nothing to hide.
-            If value = False AndAlso p IsNot Nothing Then
-                Me.Hide(p)
+            If value = False AndAlso m_PopupWindow IsNot Nothing Then
+                Me.Hide(m_PopupWindow)
             End If
         End Set
     End Property
-    Dim p As IWin32Window
+    Dim m_PopupWindow As IWin32Window
     Private Sub ItemBalanceTip_Popup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles Me.Popup
         ' This is kept so that setting Visiblie to False can hide the tip from this window.
-        p = e.AssociatedWindow
+        m_PopupWindow = e.AssociatedWindow
 
     End Sub
 

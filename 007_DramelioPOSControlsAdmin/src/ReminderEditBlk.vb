@@ -140,7 +140,7 @@ Public Class ReminderEditBlk
     Private Sub btnRemoveEmp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveEmp.Click
         Dim lstIndices As New System.Collections.Generic.List(Of Integer)
         For Each objRow As Windows.Forms.DataGridViewRow In gvEmployees.SelectedRows
-            Dim m_ReminderEmp As ReminderEmployee = CType(objRow.DataBoundItem, ReminderEmployee)
+            Dim reminderEmp As ReminderEmployee = CType(objRow.DataBoundItem, ReminderEmployee)
             ' The grid row index must match the order of the Employees list.
             lstIndices.Add(objRow.Index)
         Next

@@ -33,7 +33,7 @@ Public Class TxnRegister
         InitializeComponent()
         ' Both search handlers query this report, so it must be loaded before the options control
         ' raises a search.
-        rpt = Reports.ReportCollection.GetReport(126, CType(7, Reports.CustomReportGroupType))
+        rpt = Reports.ReportCollection.GetReport(126, Reports.CustomReportGroupType.Transactions)
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub

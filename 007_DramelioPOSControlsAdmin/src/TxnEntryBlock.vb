@@ -16,8 +16,7 @@ Public Class TxnEntryBlock
                 Return
             End If
 
-            Dim Txncol As Dramelio.Financial.Txns.TxnCollection = CType(value, Dramelio.Financial.Txns.IJournalEntry).Transactions
-            TxnsBindingSource.DataSource = Txncol
+            TxnsBindingSource.DataSource = value.Transactions
             dgTxns.SelectionMode = DataGridViewSelectionMode.CellSelect
             End Set
     End Property

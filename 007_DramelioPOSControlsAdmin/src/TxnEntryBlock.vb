@@ -37,7 +37,7 @@ Public Class TxnEntryBlock
 
     End Sub
 
-    Private Sub DataGridView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgTxns.SelectionChanged
+    Private Sub dgTxns_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgTxns.SelectionChanged
 
         If dgTxns.CurrentCell IsNot Nothing AndAlso Me.dgTxns.CurrentCell.ReadOnly = False Then
 

@@ -117,7 +117,7 @@ Public Class VendorDetailSummary
     ''' Raised when the shown vendor was edited and saved, so the vendor list shows the change.
     ''' </summary>
     Public Event VendorSaved()
-    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditVendor.Click
+    Private Sub btnEditVendor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditVendor.Click
         Dim blk As New VendorEditBlk(Vendor.VendorID)
         Try
 

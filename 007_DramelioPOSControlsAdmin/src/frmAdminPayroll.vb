@@ -18,7 +18,7 @@ Public Class frmAdminPayroll
         End Try
     End Sub
 
-    Private Sub gvBsEmps_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvPayrollPreview.CellClick
+    Private Sub gvPayrollPreview_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gvPayrollPreview.CellClick
         ' Column 8 is the Adj. column of the preview grid, counting from 0, so reordering the grid
         ' columns breaks this check.
         If e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then

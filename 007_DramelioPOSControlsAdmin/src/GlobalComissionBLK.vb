@@ -10,10 +10,8 @@ Public Class GlobalComissionBLK
         ' Without a connection string nothing is loaded and both grids stay empty.
         If Dramelio.Common.Services.ConnectionString = "" Then Exit Sub
         'Carga las comisiones 
-        Dim gcc As Model.Employees.Commissions.GlobalComissionCollection
-        gcc = Dramelio.Model.Employees.Commissions.GlobalComissionCollection.GetComissions(False)
         ' The employee grid follows the selected plan (see EmployeeComissionBindingSource_CurrentChanged).
-        EmployeeComissionBindingSource.DataSource = gcc
+        EmployeeComissionBindingSource.DataSource = Dramelio.Model.Employees.Commissions.GlobalComissionCollection.GetComissions(False)
         EmployeeComissionBindingSource.ResetBindings(False)
 
         'Despliega los empleados

@@ -284,10 +284,10 @@ Public Class ReportEditor
     End Sub
 
     Private Sub Readtxt()
-        Dim wrd As String
+        Dim propertiesText As String
 
         Try
-            wrd = CurrentReport.ExtendedProperites.ToLower.Trim
+            propertiesText = CurrentReport.ExtendedProperites.ToLower.Trim
             ' Stops the CheckedChanged handler from rewriting the properties text while the boxes
             ' are being set.
             loading = True
@@ -300,7 +300,7 @@ Public Class ReportEditor
                         tagText = tagText.ToLower.Trim
                         ' A box is checked when its tag appears anywhere in the properties text,
                         ' ignoring case.
-                        If wrd.IndexOf(tagText) > -1 Then
+                        If propertiesText.IndexOf(tagText) > -1 Then
 
                             chk.Checked = True
                         Else

@@ -65,15 +65,15 @@ Public Class POSAdminTools
 
     ''' <summary>
     ''' Values return to the raiser through ByRef result and newitemid; unhandled types,
-    ''' including 22, leave both unchanged.
+    ''' including PriceLists, leave both unchanged.
     ''' </summary>
     Private Shared Sub Selector_AddNewItem(ByRef Sender As Object, ByVal type As Dramelio.POS.UI.SelectionListType, _
                                            ByRef result As Windows.Forms.DialogResult, ByRef newitemid As Integer)
         basePOSPreferences.ResetTimer()
         Select Case type
-            Case 22
+            Case SelectionListType.PriceLists
 
-            Case 19 'Guest Comment
+            Case SelectionListType.GuestComment
                 Dim frm As New GuestCommentBLK
                 result = frm.ShowControlInForm("", True)
                 ' Set whatever result the form returned, so the raiser must check result

@@ -32,7 +32,7 @@ Public Class CoPayments
         ' One row is added per available payment option; with none, the grid is simply empty.
         For n As Integer = 0 To PmtMethods.Length - 1
             Dim pmt As PaymentOption = PaymentOptionCollection.GetPaymentOption(PmtMethods(n))
-            pmtSettings.Add(New ItemObject("PMT:" & pmt.Name, pmt.PaymentType, "Click Here To Change ", pmt.PaymentOptionID, 3))
+            pmtSettings.Add(New ItemObject("PMT:" & pmt.Name, pmt.PaymentType, "Click Here To Change ", pmt.PaymentOptionID, SettingType.PaymentOption))
 
         Next
 

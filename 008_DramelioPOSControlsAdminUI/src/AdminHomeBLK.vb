@@ -34,7 +34,7 @@ Public Class AdminHomeBLK
 
     Dim sortList As Dramelio.Data.SortBList(Of ItemAnalysisItem)
     Dim itemssortList As Dramelio.Data.SortBList(Of ItemAnalysisItem)
-    Dim flag1, flag2, flag3, flag4, flag5 As Boolean
+    Dim flag1, dashBoardBuilt, flag3, flag4, flag5 As Boolean
 
     Private Delegate Sub Delg()
     Sub New()
@@ -96,12 +96,12 @@ Public Class AdminHomeBLK
     End Sub
 
     Private Sub BuildDashBoard()
-        ' flag2 makes the dashboard build once until ReBuildSndStage clears it.
-        If flag2 Then Exit Sub
+        ' dashBoardBuilt makes the dashboard build once until ReBuildSndStage clears it.
+        If dashBoardBuilt Then Exit Sub
         If IsDisposed Then Return
         Try
-            ' Called off the UI thread, the method re-runs itself through Invoke and sets flag2 on
-            ' the UI thread.
+            ' Called off the UI thread, the method re-runs itself through Invoke and sets
+            ' dashBoardBuilt on the UI thread.
             If DashBoardBlock1.InvokeRequired Then
                 Dim dl As New Delg(AddressOf BuildDashBoard)
                 If DashBoardBlock1.IsDisposed Then Exit Sub
@@ -112,7 +112,7 @@ Public Class AdminHomeBLK
                 End Try
                 Exit Sub
             Else
-                flag2 = True
+                dashBoardBuilt = True
             End If
         Catch ex As Exception
             LogItems.Add(ex.Message & " " & ex.StackTrace, ActionType.Error)
@@ -141,7 +141,7 @@ Public Class AdminHomeBLK
 
         Try
             flag5 = False
-            flag2 = False
+            dashBoardBuilt = False
             BuildDashBoard()
 
 

@@ -294,7 +294,6 @@ Partial Friend Class MyApplication
             Me.MainForm.ShowDialog()
 
         Catch ex As Exception
-            Dim Ent As System.Collections.IEnumerator = Nothing
             GAMsgBox.ShowMsgbox(ex.Message, MsgBoxStyle.Critical)
 
         End Try

@@ -129,22 +129,22 @@ Partial Friend Class MyApplication
 
         ShowProg("Initialize Cache ...")
 
-        Dim somet As Integer
+        Dim timeOut As Integer
         ShowProg("Loading Preferences ...")
 
         ' These properties are read only so they load while the splash is showing. The values are
         ' thrown away.
-        somet = Convert.ToInt32(basePOSPreferences.CloseTableTimeOut)
+        timeOut = Convert.ToInt32(basePOSPreferences.CloseTableTimeOut)
 
-        Dim other As String
-        other = basePOSPreferences.PrinterFontName
-        other = basePOSPreferences.PrinterFontSize
-        other = basePOSPreferences.PrintFooter1
-        other = basePOSPreferences.PrintFooter2
-        other = basePOSPreferences.PrintHeader1
-        other = basePOSPreferences.PrintHeader2
-        other = basePOSPreferences.PrintHeader3
-        other = basePOSPreferences.PrintHeader4
+        Dim printSetting As String
+        printSetting = basePOSPreferences.PrinterFontName
+        printSetting = basePOSPreferences.PrinterFontSize
+        printSetting = basePOSPreferences.PrintFooter1
+        printSetting = basePOSPreferences.PrintFooter2
+        printSetting = basePOSPreferences.PrintHeader1
+        printSetting = basePOSPreferences.PrintHeader2
+        printSetting = basePOSPreferences.PrintHeader3
+        printSetting = basePOSPreferences.PrintHeader4
 
 
         ' Val returns 0 for blank or non-numeric text, so values such as "" or "-3" are stored as

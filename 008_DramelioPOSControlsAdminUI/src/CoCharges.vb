@@ -34,7 +34,7 @@ Public Class CoCharges
         Me.Text = "Charges Settings"
         Dim casex As New CaseExpenseType
         Dim strText As String = Nothing
-        Dim strID As Integer = 0
+        Dim expenseTypeID As Integer = 0
         ' The Service Charge row is read from the ServiceCharge expense type. The Sales Tax row
         ' below is read from TaxGroup.
         casex = CaseExpenseTypeCollection.GetExpense(CaseExpenseItemType.ServiceCharge)
@@ -43,35 +43,35 @@ Public Class CoCharges
             ' adds " %  From " and the calculation base, for example "8.50 %  From Subtotal". Any
             ' other type adds only a space.
             strText = casex.Factor.ToString("##.00") & IIf(casex.ExpenseCalcType = CalculationType.percentage, " %  From " & casex.ExpenseCalcFrom.ToString, " ")
-            strID = casex.CaseExpenseTypeID
+            expenseTypeID = casex.CaseExpenseTypeID
         End If
-        lstCharges.Add(New ItemObject("Service Charge:", strText, "Click Here To Change ", strID, SettingType.ServiceCharge))
+        lstCharges.Add(New ItemObject("Service Charge:", strText, "Click Here To Change ", expenseTypeID, SettingType.ServiceCharge))
         ' Reset both values so that a missing expense leaves this row's text as Nothing and its ID
         ' as 0, instead of copying the previous row's values.
         strText = Nothing
-        strID = 0
+        expenseTypeID = 0
         casex = CaseExpenseTypeCollection.GetExpense(CaseExpenseItemType.TaxGroup)
         If Not casex Is Nothing Then
-            strID = casex.CaseExpenseTypeID
+            expenseTypeID = casex.CaseExpenseTypeID
             strText = casex.Factor.ToString("##.00") & IIf(casex.ExpenseCalcType = CalculationType.percentage, " %  From " & casex.ExpenseCalcFrom.ToString, " ")
         End If
-        lstCharges.Add(New ItemObject("Sales Tax:", strText, "Click Here To Change ", strID, SettingType.SalesTax))
+        lstCharges.Add(New ItemObject("Sales Tax:", strText, "Click Here To Change ", expenseTypeID, SettingType.SalesTax))
         strText = Nothing
-        strID = 0
+        expenseTypeID = 0
         casex = CaseExpenseTypeCollection.GetExpense(CaseExpenseItemType.Delivery)
         If Not casex Is Nothing Then
-            strID = casex.CaseExpenseTypeID
+            expenseTypeID = casex.CaseExpenseTypeID
             strText = casex.Factor.ToString("##.00") & IIf(casex.ExpenseCalcType = CalculationType.percentage, " %  From " & casex.ExpenseCalcFrom.ToString, " ")
         End If
-        lstCharges.Add(New ItemObject("Delivery Charge:", strText, "Click Here To Change ", strID, SettingType.DeliveryCharge))
+        lstCharges.Add(New ItemObject("Delivery Charge:", strText, "Click Here To Change ", expenseTypeID, SettingType.DeliveryCharge))
         strText = Nothing
-        strID = 0
+        expenseTypeID = 0
         casex = CaseExpenseTypeCollection.GetExpense(CaseExpenseItemType.Discount)
         If Not casex Is Nothing Then
-            strID = casex.CaseExpenseTypeID
+            expenseTypeID = casex.CaseExpenseTypeID
             strText = casex.ExpenseCalcFrom.ToString
         End If
-        lstCharges.Add(New ItemObject("Calc. Discount From:", strText, "Click Here To Toggle ", strID, SettingType.Discount))
+        lstCharges.Add(New ItemObject("Calc. Discount From:", strText, "Click Here To Toggle ", expenseTypeID, SettingType.Discount))
         ' The other charges (a tax of type Tax, one added as a new charge) follow, each opened by
         ' its id as the Service Charge row opens its own; the check's Sub Total and Net Total
         ' lines are no charges.

@@ -62,28 +62,28 @@ Public Class ChartDashBlock
             Case BaseDashBoardBlock.DashBordTemplate.TopItemsAmount
                 Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.OrderItemBuyFrequently, 10)
                 Me.ApplyCommonTasks(rpt2)
-                Dim C5 As New AdminChartProvider
-                C5.ReportList = rpt2.SortableReportList
-                Dim ItemsList3 As New Dramelio.Templates.ItemObjects
+                Dim C As New AdminChartProvider
+                C.ReportList = rpt2.SortableReportList
+                Dim itemsList As New Dramelio.Templates.ItemObjects
                 ' Each row becomes a point keyed by its order hour, which fits the "Hour" axis
                 ' title.
                 For Each item As Reports.ItemAnalysisItem In rpt2.ReportList
 
-                    ItemsList3.Add(New Dramelio.Templates.ItemObject(item.ItemName, item.Value, item.OrderHour, 0))
+                    itemsList.Add(New Dramelio.Templates.ItemObject(item.ItemName, item.Value, item.OrderHour, 0))
                 Next
-                C5.ItList = ItemsList3
-                C5.TitleX = "Hour"
-                C5.TitleY = "Amount $"
+                C.ItList = itemsList
+                C.TitleX = "Hour"
+                C.TitleY = "Amount $"
 
-                C5.CreateCurveItemsChart2(Me.Chart, 1, 0, ZedGraph.AxisType.Linear)
+                C.CreateCurveItemsChart2(Me.Chart, 1, 0, ZedGraph.AxisType.Linear)
 
             Case BaseDashBoardBlock.DashBordTemplate.TopSelling
                 Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.ItemSellingFrequently, 10)
                 Me.ApplyCommonTasks(rpt2)
 
-                Dim C1 As New ChartProvider
-                C1.ReportList = rpt2.SortableReportList
-                C1.GetPiePane(Me.Chart, False)
+                Dim C As New ChartProvider
+                C.ReportList = rpt2.SortableReportList
+                C.GetPiePane(Me.Chart, False)
 
             Case BaseDashBoardBlock.DashBordTemplate.TopVoiding
                 Dim rpt2 As New Dramelio.Reports.ItemsReport(Reports.ReportType.ItemVoidFrequently, 10)

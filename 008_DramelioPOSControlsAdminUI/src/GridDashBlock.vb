@@ -61,22 +61,22 @@ Public Class GridDashBlock
                 Case DashBordTemplate.ItemsBySold, DashBordTemplate.BestSellingItems
                     ' No Search is called here. The report object itself is handed to
                     ' SetDataSource.
-                    Dim Report1 As New Dramelio.Reports.ItemsReport(ReportType.SalesByItem, 10)
-                    Report1.MaxReturn = MaxReturn
-                    SetDataSource(Grid, Report1, Nothing)
+                    Dim itemsRpt As New Dramelio.Reports.ItemsReport(ReportType.SalesByItem, 10)
+                    itemsRpt.MaxReturn = MaxReturn
+                    SetDataSource(Grid, itemsRpt, Nothing)
                 Case DashBordTemplate.StaffBySales
-                    Dim Report1 As New Dramelio.Reports.ItemsReport(ReportType.SalesByEmployees, 10)
-                    Report1.MaxReturn = MaxReturn
-                    Report1.ArchiveID = 0
-                    Report1.Search()
-                    SetDataSource(Grid, Report1.SortableReportList, Nothing)
+                    Dim itemsRpt As New Dramelio.Reports.ItemsReport(ReportType.SalesByEmployees, 10)
+                    itemsRpt.MaxReturn = MaxReturn
+                    itemsRpt.ArchiveID = 0
+                    itemsRpt.Search()
+                    SetDataSource(Grid, itemsRpt.SortableReportList, Nothing)
                 Case DashBordTemplate.ItemSmallestReorder
-                    Dim Report1 As New Dramelio.Reports.ItemsReport(ReportType.ReorderLevel, 10)
-                    Report1.MaxReturn = MaxReturn
-                    Report1.Search()
+                    Dim itemsRpt As New Dramelio.Reports.ItemsReport(ReportType.ReorderLevel, 10)
+                    itemsRpt.MaxReturn = MaxReturn
+                    itemsRpt.Search()
                     ' The sorted list is kept only for the reorder template.
-                    sortList = Report1.SortableReportList
-                    SetDataSource(Grid, Report1.SortableReportList, Nothing)
+                    sortList = itemsRpt.SortableReportList
+                    SetDataSource(Grid, itemsRpt.SortableReportList, Nothing)
                 Case DashBordTemplate.CustomerBalance
                     report = ReportCollection.GetReport(CustomReportType.CustomersBalance, CustomReportGroupType.General)
                     If Not report Is Nothing Then

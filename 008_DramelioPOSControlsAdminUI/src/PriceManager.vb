@@ -31,10 +31,10 @@ Public Class PriceManager
                 Dim plis As New Dramelio.Data.SortBList(Of PriceListItem)(priceList.Items)
                 ' The price column keeps the highlighted style built in Load. It is reapplied on
                 ' every selection to both the column and its cell template.
-                If Not PriceFactorDataGridViewTextBoxColumn.DefaultCellStyle Is DataGridViewCellStyle5 Then
-                    PriceFactorDataGridViewTextBoxColumn.DefaultCellStyle = DataGridViewCellStyle5
+                If Not PriceFactorDataGridViewTextBoxColumn.DefaultCellStyle Is priceCellStyle Then
+                    PriceFactorDataGridViewTextBoxColumn.DefaultCellStyle = priceCellStyle
                 End If
-                PriceFactorDataGridViewTextBoxColumn.CellTemplate.Style = DataGridViewCellStyle5
+                PriceFactorDataGridViewTextBoxColumn.CellTemplate.Style = priceCellStyle
 
                 PriceListItemBindingSource.DataSource = plis
                 PriceListBindingSource.DataSource = priceList
@@ -125,18 +125,18 @@ Public Class PriceManager
     ''' <summary>
     ''' Created in Load and shared by the price column and its cell template.
     ''' </summary>
-    Private DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle
+    Private priceCellStyle As System.Windows.Forms.DataGridViewCellStyle
     Private Sub PriceManager_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         pLists = New PriceListCollection()
         pLists.Load()
 
-        DataGridViewCellStyle5 = New System.Windows.Forms.DataGridViewCellStyle
-        DataGridViewCellStyle5.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        DataGridViewCellStyle5.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Maroon
-        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        DataGridViewCellStyle5.SelectionForeColor = System.Drawing.Color.Red
-        PriceFactorDataGridViewTextBoxColumn.DefaultCellStyle = DataGridViewCellStyle5
+        priceCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        priceCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        priceCellStyle.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        priceCellStyle.ForeColor = System.Drawing.Color.Maroon
+        priceCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        priceCellStyle.SelectionForeColor = System.Drawing.Color.Red
+        PriceFactorDataGridViewTextBoxColumn.DefaultCellStyle = priceCellStyle
     End Sub
 
     Public Sub New()

@@ -141,14 +141,14 @@ Public Class AdjustmentBlk
         AdjForm = New POS.UI.Forms.frmNumEntry
 
         AdjForm.Text = "How much do you have?"
-        Dim pBTnEns As New POS.UI.POSButton
-        Dim nbtnNegPos As New POS.UI.POSButton
-        nbtnNegPos.Text = "Mins (-)"
-        pBTnEns.Text = "Plus (+)"
-        pBTnEns.Dock = DockStyle.Fill
-        nbtnNegPos.Dock = DockStyle.Fill
-        AddHandler pBTnEns.Click, AddressOf BtnNegPos_Click
-        AddHandler nbtnNegPos.Click, AddressOf BtnNegPos_Click
+        Dim btnPlus As New POS.UI.POSButton
+        Dim btnMinus As New POS.UI.POSButton
+        btnMinus.Text = "Mins (-)"
+        btnPlus.Text = "Plus (+)"
+        btnPlus.Dock = DockStyle.Fill
+        btnMinus.Dock = DockStyle.Fill
+        AddHandler btnPlus.Click, AddressOf BtnNegPos_Click
+        AddHandler btnMinus.Click, AddressOf BtnNegPos_Click
         AdjForm.KeyPad1.ShowEnter = True
         item = gvTxns.Rows(e.RowIndex).DataBoundItem
 

@@ -100,8 +100,7 @@ Public Class AHDetailReprtBLK
             BaseControl.SetDataSource(gvDrawers, ListExtension.AutoCast(Bnk, GetType(Dramelio.Interfaces.ISystemAccount)), DrawerBs)
             Dim rep As New POSReporter
             rep.Type = Reports.ReportType.Daily
-            Dim dt = rep.Search()
-            BaseControl.SetDataSource(gvExpenses, dt, ExpenseBS)
+            BaseControl.SetDataSource(gvExpenses, rep.Search(), ExpenseBS)
         Catch ex As Exception
             If Not Me.IsDisposed Then GAMsgBox.ShowMsgbox(ex)
         End Try

@@ -247,8 +247,7 @@ Public Class BaseGridEditor
             If Not Me.IsHandleCreated Then Exit Sub
             ' The combo text must be a SelectionListType name. A parse failure is shown in a
             ' message box instead of being thrown.
-            Dim mytype As SelectionListType = CType([Enum].Parse(GetType(SelectionListType), cbotest.Text), SelectionListType)
-            Me.Type = mytype
+            Me.Type = CType([Enum].Parse(GetType(SelectionListType), cbotest.Text), SelectionListType)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

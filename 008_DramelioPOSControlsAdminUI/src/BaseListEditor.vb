@@ -165,8 +165,7 @@ Public Class BaseListEditor
             If Not Me.IsHandleCreated Then Exit Sub
             ' The text must match an enum member name exactly. A parse failure goes to the message
             ' box, and Type is left unchanged.
-            Dim st As SelectionListType = [Enum].Parse(GetType(SelectionListType), cbotest.Text)
-            Type = st
+            Type = [Enum].Parse(GetType(SelectionListType), cbotest.Text)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)
         End Try

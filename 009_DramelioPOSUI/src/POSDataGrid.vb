@@ -66,7 +66,7 @@ Partial Public Class POSDataGrid
     ''' Set once Generate has sized, parented and wired the arrow buttons, so that setup and its
     ''' AddHandler calls run only once per grid.
     ''' </summary>
-    Private flag As Boolean = False
+    Private arrowsGenerated As Boolean = False
 
     Public Sub New()
         MyBase.New()
@@ -120,22 +120,22 @@ Partial Public Class POSDataGrid
 
     Private Sub InitRemoveCln()
         If m_DeleteItemCln Is Nothing Then
-            Dim DataGridViewCellStyle3_1 As New DataGridViewCellStyle()
+            Dim cellStyle As New DataGridViewCellStyle()
             m_DeleteItemCln = New DataGridViewImageColumn
             m_DeleteItemCln.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
 
-            DataGridViewCellStyle3_1.Alignment = DataGridViewContentAlignment.MiddleCenter
-            DataGridViewCellStyle3_1.BackColor = Color.FromArgb(CType(CType(89, Byte), Integer), CType(CType(105, Byte), Integer), CType(CType(122, Byte), Integer))
-            DataGridViewCellStyle3_1.ForeColor = Color.White
-            DataGridViewCellStyle3_1.SelectionBackColor = Color.LightSlateGray
-            DataGridViewCellStyle3_1.SelectionForeColor = Color.Yellow
+            cellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            cellStyle.BackColor = Color.FromArgb(CType(CType(89, Byte), Integer), CType(CType(105, Byte), Integer), CType(CType(122, Byte), Integer))
+            cellStyle.ForeColor = Color.White
+            cellStyle.SelectionBackColor = Color.LightSlateGray
+            cellStyle.SelectionForeColor = Color.Yellow
 
             ' The image is chosen from the row height when the column is first created. In virtual
             ' mode CellValueNeeded asks GetRemoveColumnImg again for each cell.
             m_DeleteItemCln.Image = GetRemoveColumnImg()
             m_DeleteItemCln.CellTemplate.Value = GetRemoveColumnImg()
             m_DeleteItemCln.Description = "Remove"
-            m_DeleteItemCln.DefaultCellStyle = DataGridViewCellStyle3_1
+            m_DeleteItemCln.DefaultCellStyle = cellStyle
             m_DeleteItemCln.HeaderText = ""
             m_DeleteItemCln.Name = "RemoveCln"
             m_DeleteItemCln.ReadOnly = True
@@ -248,17 +248,17 @@ Partial Public Class POSDataGrid
             Exit For
         Next
 
-        Dim DataGridViewCellStyle3_1 As New DataGridViewCellStyle()
+        Dim cellStyle As New DataGridViewCellStyle()
         cln.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
 
-        DataGridViewCellStyle3_1.Alignment = DataGridViewContentAlignment.MiddleCenter
+        cellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         ' C2 formats the value as currency with two decimals in the current culture.
-        DataGridViewCellStyle3_1.Format = "C2"
-        DataGridViewCellStyle3_1.Alignment = DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle3_1.Font = New Font(Me.Font, FontStyle.Bold)
+        cellStyle.Format = "C2"
+        cellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        cellStyle.Font = New Font(Me.Font, FontStyle.Bold)
 
         cln.CellTemplate.Value = GetRemoveColumnImg()
-        cln.DefaultCellStyle = DataGridViewCellStyle3_1
+        cln.DefaultCellStyle = cellStyle
         cln.HeaderText = ""
         cln.Name = "AutoTotalCln"
         cln.ReadOnly = True
@@ -678,7 +678,7 @@ Partial Public Class POSDataGrid
     End Function
     Private Sub Generate()
         If Me.IsDisposed Then Exit Sub
-        If Not flag Then
+        If Not arrowsGenerated Then
             Me.btnUp.Visible = False
             ' 40 by 30 replaces the designer's 80 by 55. Both buttons are hidden at the end;
             ' ShowUpdownArrows makes them visible afterwards.
@@ -702,7 +702,7 @@ Partial Public Class POSDataGrid
 
             AddHandler Me.btnDo.MouseEnter, AddressOf btnMoveDown_MouseEnter
             AddHandler Me.btnDo.MouseLeave, AddressOf btnMoveDown_MouseLeave
-            flag = True
+            arrowsGenerated = True
 
         End If
     End Sub
@@ -892,15 +892,15 @@ Partial Public Class POSDataGrid
                     ' measuring 52.3 with a space of 4 gives Ceiling(13.075) = 14.
                     Dim SpaceWidth As Decimal = PrinterFunctions.GetStringWidth(" ", strFnt)
                     ' Hidden columns get no entry, so entries line up with visible columns only.
-                    For i3 As Integer = 0 To Columns.Count - 1
-                        If Not Columns(i3).Visible Then Continue For
+                    For i As Integer = 0 To Columns.Count - 1
+                        If Not Columns(i).Visible Then Continue For
 
-                        Dim StrWidth As Single = PrinterFunctions.GetStringWidth(Columns(i3).HeaderText, strFnt)
+                        Dim StrWidth As Single = PrinterFunctions.GetStringWidth(Columns(i).HeaderText, strFnt)
 
                         For Each row As DataGridViewRow In Rows
                             Dim strRow As String = ""
-                            If Not (row.Cells(i3).Value Is Nothing) Then
-                                strRow = row.Cells(i3).Value.ToString
+                            If Not (row.Cells(i).Value Is Nothing) Then
+                                strRow = row.Cells(i).Value.ToString
                             End If
                             Dim tmpWidth As Single = PrinterFunctions.GetStringWidth(strRow, strFnt)
                             If (tmpWidth > StrWidth) Then
@@ -929,7 +929,7 @@ Partial Public Class POSDataGrid
 
 
                         Try
-                            Alignment = Columns(i3).DefaultCellStyle.Alignment
+                            Alignment = Columns(i).DefaultCellStyle.Alignment
                         Catch ex As Exception
 
                         End Try
@@ -938,11 +938,11 @@ Partial Public Class POSDataGrid
                         ' Any centre alignment prints centred, any right alignment prints right,
                         ' and everything else, including NotSet, prints left.
                         If Alignment = DataGridViewContentAlignment.BottomCenter Or Alignment = DataGridViewContentAlignment.TopCenter Or Alignment = DataGridViewContentAlignment.MiddleCenter Then
-                            m_PrintingColumns.Add(New GADataGridPrinterColumn(StrWidth, ColumnLineWidth, Columns(i3).HeaderText, HorizontalPrintAlignment.Center))
+                            m_PrintingColumns.Add(New GADataGridPrinterColumn(StrWidth, ColumnLineWidth, Columns(i).HeaderText, HorizontalPrintAlignment.Center))
                         ElseIf Alignment = DataGridViewContentAlignment.BottomRight Or Alignment = DataGridViewContentAlignment.TopRight Or Alignment = DataGridViewContentAlignment.MiddleRight Then
-                            m_PrintingColumns.Add(New GADataGridPrinterColumn(StrWidth, ColumnLineWidth, Columns(i3).HeaderText, HorizontalPrintAlignment.Right))
+                            m_PrintingColumns.Add(New GADataGridPrinterColumn(StrWidth, ColumnLineWidth, Columns(i).HeaderText, HorizontalPrintAlignment.Right))
                         Else
-                            m_PrintingColumns.Add(New GADataGridPrinterColumn(StrWidth, ColumnLineWidth, Columns(i3).HeaderText, HorizontalPrintAlignment.Left))
+                            m_PrintingColumns.Add(New GADataGridPrinterColumn(StrWidth, ColumnLineWidth, Columns(i).HeaderText, HorizontalPrintAlignment.Left))
                         End If
                     Next
                 Catch ex As Exception
@@ -971,13 +971,13 @@ Partial Public Class POSDataGrid
     Function GetPrinterString(ByVal PrintingStat As Catalog.Station) As String
         Dim StrReturn As String = ""
         Dim tmp As String = ""
-        Dim str1 As String = ""
+        Dim fullLine As String = ""
         ' PrintingColumns measures with this station only when the cache is empty. An earlier
         ' cache is kept until ResetPrintingColumns is called.
         Me.printingStation = PrintingStat
         ' A full line of LineWidth "N" characters, for example 42, is measured to get the
         ' printable width in the station font.
-        str1 = str1.PadLeft(PrintingStat.LineWidth, "N")
+        fullLine = fullLine.PadLeft(PrintingStat.LineWidth, "N")
 
         ' Arial 8 is used if constructing the station font throws.
         Dim strFnt As New Font("arial", 8)
@@ -988,7 +988,7 @@ Partial Public Class POSDataGrid
         Catch ex As Exception
 
         End Try
-        Dim StrWidth As Single = PrinterFunctions.GetStringWidth(str1, strFnt)
+        Dim StrWidth As Single = PrinterFunctions.GetStringWidth(fullLine, strFnt)
 
         If PrintingHeader <> "" Then
             StrReturn = PrinterFunctions.FormatString2(PrintingHeader, PrintingStat.LineWidth, HorizontalPrintAlignment.Left, strFnt) & vbCrLf & vbCrLf

@@ -199,15 +199,15 @@ Public Class POSRptDataGrid
             End If
         Next
 
-        Dim cln As DataGridViewCellStyle
-        cln = New DataGridViewCellStyle
+        Dim cellStyle As DataGridViewCellStyle
+        cellStyle = New DataGridViewCellStyle
         templateCln.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
-        cln.Alignment = DataGridViewContentAlignment.MiddleCenter
-        cln.Format = "C2"
-        cln.Alignment = DataGridViewContentAlignment.MiddleRight
-        cln.Font = New Font(Font, FontStyle.Bold)
+        cellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        cellStyle.Format = "C2"
+        cellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        cellStyle.Font = New Font(Font, FontStyle.Bold)
         templateCln.CellTemplate.Value = GetRemoveColumnImg()
-        templateCln.DefaultCellStyle = cln
+        templateCln.DefaultCellStyle = cellStyle
         templateCln.HeaderText = ""
         templateCln.Name = "AutoTotalCln"
         templateCln.ReadOnly = True
@@ -551,7 +551,7 @@ Public Class POSRptDataGrid
             ThemeController.ApplyTheme(Me)
         End Set
     End Property
-    Private flag As Boolean = False
+    Private arrowsGenerated As Boolean = False
 
     Public Shared Sub CurrentMoveUp()
         If Not CurrentGrid Is Nothing Then
@@ -671,12 +671,12 @@ Public Class POSRptDataGrid
         Return x
     End Function
     ''' <summary>
-    ''' One-time setup guarded by flag. These handlers are also bound through Handles, so each mouse
+    ''' One-time setup guarded by arrowsGenerated. These handlers are also bound through Handles, so each mouse
     ''' event reaches them twice; they only set flags.
     ''' </summary>
     Private Sub Generate()
         If Me.IsDisposed Then Exit Sub
-        If flag Then Exit Sub
+        If arrowsGenerated Then Exit Sub
 
         btnUp.Visible = False
         btnDo.Width = 40
@@ -696,7 +696,7 @@ Public Class POSRptDataGrid
 
         AddHandler btnDo.MouseEnter, AddressOf btnMoveDown_MouseEnter
         AddHandler btnDo.MouseLeave, AddressOf btnMoveDown_MouseLeave
-        flag = True
+        arrowsGenerated = True
     End Sub
     <ComponentModel.DefaultValue(""), _
     ComponentModel.BrowsableAttribute(False), _
@@ -731,8 +731,8 @@ Public Class POSRptDataGrid
             Exit Sub
         End If
 
-        Dim DoorsHeight As Integer = Rows.Count * RowTemplate.Height
-        If DoorsHeight < DisplayRectangle.Height Then
+        Dim rowsHeight As Integer = Rows.Count * RowTemplate.Height
+        If rowsHeight < DisplayRectangle.Height Then
             btnDo.Visible = False
             btnUp.Visible = False
             Exit Sub

@@ -75,12 +75,12 @@ Public Class ThemeController
     ''' <remarks></remarks>
     Public Sub Load(ByVal ThemeName As String)
         ' ThemeName is a file name with its extension, as returned by GetThemes.
-        Dim Thmeresialbx As String = Application.StartupPath & "\" & ThemesPath & "\" & ThemeName
+        Dim themeFilePath As String = Application.StartupPath & "\" & ThemesPath & "\" & ThemeName
         ' A missing file is ignored and the controller stays empty.
-        If Not IO.File.Exists(Thmeresialbx) Then
+        If Not IO.File.Exists(themeFilePath) Then
         Else
             Try
-                Dim fl As New IO.FileStream(Thmeresialbx, IO.FileMode.Open)
+                Dim fl As New IO.FileStream(themeFilePath, IO.FileMode.Open)
 
                 fl.Close()
 

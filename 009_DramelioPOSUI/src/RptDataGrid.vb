@@ -137,8 +137,7 @@ Public Class RptDataGrid
     Private ReadOnly Property PageStartIndex() As Integer
         Get
             ' With PageSize 100 and PageIndex 2, start is 200 and PageEndIndex is 300, exclusive.
-            Dim startIndex As Integer = (PageSize * (PageIndex))
-            Return startIndex
+            Return (PageSize * (PageIndex))
 
         End Get
     End Property

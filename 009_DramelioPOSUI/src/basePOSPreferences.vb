@@ -374,18 +374,18 @@ Public Class basePOSPreferences
 
     Public Shared ReadOnly Property DefaultLighterBackColor() As System.Drawing.Color
         Get
-            Return System.Drawing.Color.FromArgb(CType(((CType(78, Integer))), Byte), CType(((CType(105, Integer))), Byte), CType(((CType(131, Integer))), Byte))
+            Return System.Drawing.Color.FromArgb(CType(78, Byte), CType(105, Byte), CType(131, Byte))
         End Get
     End Property
     Public Shared ReadOnly Property DefaultSelLighterBackColor() As System.Drawing.Color
         Get
-            Return System.Drawing.Color.FromArgb(CType(((CType(61, Integer))), Byte), CType(((CType(104, Integer))), Byte), CType(((CType(147, Integer))), Byte))
+            Return System.Drawing.Color.FromArgb(CType(61, Byte), CType(104, Byte), CType(147, Byte))
         End Get
     End Property
 
     Public Shared ReadOnly Property DefaultBackColor() As System.Drawing.Color
         Get
-            Return System.Drawing.Color.FromArgb(CType(((CType(89, Integer))), Byte), CType(((CType(105, Integer))), Byte), CType(((CType(122, Integer))), Byte))
+            Return System.Drawing.Color.FromArgb(CType(89, Byte), CType(105, Byte), CType(122, Byte))
         End Get
     End Property
     Public Shared ReadOnly Property DefaultForeColor() As System.Drawing.Color

@@ -43,7 +43,7 @@ Public Class POSLabel
                 CommonPOSTools.RaiseRequestLabelKeyBoardValue(Me.KeyboardFormTitle, Me, txt)
                 ' "NAN" keeps the current text. Any other result replaces it, and a result of
                 ' Nothing leaves the label empty.
-                If Not txt = "NAN" Then Me.Text = txt
+                If Not txt = CommonPOSTools.KeyBoardNoValue Then Me.Text = txt
             Catch ex As Exception
             Finally
                 ' The flag is reset even after an exception, so later clicks can open the keyboard

@@ -50,8 +50,7 @@ Partial Public Class BaseControl
     End Property
     Protected ReadOnly Property DefaultMargin As Padding
         Get
-            Dim nP As New Padding(0)
-            Return nP
+            Return New Padding(0)
         End Get
     End Property
     Private m_IsModal As Boolean

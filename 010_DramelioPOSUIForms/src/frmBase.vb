@@ -35,7 +35,7 @@ Public Class frmBase
 
         ' Tracking applies only inside a frmBaseMDI parent. Any other form is simply shown.
         If IsMdiChild AndAlso TypeOf Me.MdiParent Is frmBaseMDI Then
-            Dim t As frmBaseMDI = Me.MdiParent
+            Dim parentMdi As frmBaseMDI = Me.MdiParent
 
             If Me.MdiParent.ActiveMdiChild IsNot Nothing AndAlso Me.MdiParent.ActiveMdiChild IsNot Me Then
                 Dim activeChild As Form = Me.MdiParent.ActiveMdiChild
@@ -45,19 +45,19 @@ Public Class frmBase
                 End If
             End If
 
-            If t.CurrentForm IsNot Me AndAlso t.CurrentForm IsNot Nothing AndAlso Not t.CurrentForm.IsDisposed Then
+            If parentMdi.CurrentForm IsNot Me AndAlso parentMdi.CurrentForm IsNot Nothing AndAlso Not parentMdi.CurrentForm.IsDisposed Then
 
                 ' An excluded form opens over the current screen without replacing it, so the
                 ' current screen is kept visible. A listed form hides the current screen instead.
                 If Me.ExcludeFromList Then
-                    If Not t.CurrentForm.Visible Then
+                    If Not parentMdi.CurrentForm.Visible Then
                         ' baseShow and baseHide go straight to the Form methods, so the other
                         ' form's shadowed Show/Hide logic, including EnsureFormVisible, is not
                         ' re-entered.
-                        t.CurrentForm.baseShow()
+                        parentMdi.CurrentForm.baseShow()
                     End If
                 Else
-                    t.CurrentForm.baseHide()
+                    parentMdi.CurrentForm.baseHide()
                 End If
             End If
 
@@ -73,11 +73,11 @@ Public Class frmBase
 
             ' CurrentForm must be read before it is reassigned. PreviousForm changes even for
             ' excluded forms, but only listed forms become CurrentForm.
-            If t.CurrentForm IsNot Me Then
-                t.PreviousForm = t.CurrentForm
+            If parentMdi.CurrentForm IsNot Me Then
+                parentMdi.PreviousForm = parentMdi.CurrentForm
             End If
             If Not Me.ExcludeFromList Then
-                t.CurrentForm = Me
+                parentMdi.CurrentForm = Me
             End If
 
         Else

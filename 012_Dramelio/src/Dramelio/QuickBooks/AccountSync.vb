@@ -231,8 +231,7 @@ Public Class AccountSync
             If Not ResList Is Nothing Then
                 ' Only one request is sent per message set, so only the first response is read.
                 ' Status code 0 means the add succeeded.
-                Dim aa As Integer = ResList.GetAt(0).StatusCode
-                If aa = 0 Then
+                If ResList.GetAt(0).StatusCode = 0 Then
                     m_SyncedItems += 1
                 Else
                     SyncLog &= ResList.GetAt(0).StatusMessage

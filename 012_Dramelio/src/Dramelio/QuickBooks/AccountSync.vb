@@ -134,8 +134,8 @@ Public Class AccountSync
         Return Nothing
     End Function
 
-    Private Function AddQBObject(ByVal DbVendor As IFinancialAccount) As Object
-        If DbVendor Is Nothing Then Return Nothing
+    Private Function AddQBObject(ByVal DbAccount As IFinancialAccount) As Object
+        If DbAccount Is Nothing Then Return Nothing
         Dim AccPrefix As String
         Dim msgSetRequest As IMsgSetRequest = Common.QbServices.getLatestMsgSetRequest(QBManger)
         ClearErrorRecovery()
@@ -144,24 +144,24 @@ Public Class AccountSync
         Try
             Dim AccAdd As IAccountAdd = msgSetRequest.AppendAccountAddRq()
 
-            AccAdd.Name.SetValue(DbVendor.Account.Name)
+            AccAdd.Name.SetValue(DbAccount.Account.Name)
             AccAdd.IsActive.SetValue(True)
-            If DbVendor.ParentID > 0 Then
-                Dim Parent As IFinancialAccount = New Account(DbVendor.ParentID)
+            If DbAccount.ParentID > 0 Then
+                Dim Parent As IFinancialAccount = New Account(DbAccount.ParentID)
                 ' Syncs the parent first so it can exist in QuickBooks before the child names it
                 ' in ParentRef. This call replaces CrAcc with the parent, and nothing later in
                 ' this method reads CrAcc.
                 SyncDBObject(QBManger, Parent)
                 ' A child account takes its parent's type, replacing its own, before the type
                 ' mapping below.
-                DbVendor.ChartAccountType = Parent.ChartAccountType
+                DbAccount.ChartAccountType = Parent.ChartAccountType
                 AccAdd.ParentRef.FullName.SetValue(Parent.Account.Name)
                 AccPrefix = Parent.Account.AccountID.ToString.Substring(0, 2)
             End If
 
             ' Several database types map to the same QuickBooks type. A type with no Case here
             ' leaves AccountType unset on the request.
-            Select Case DbVendor.ChartAccountType
+            Select Case DbAccount.ChartAccountType
                 Case ChartAccountType.Non_Current_Asset
                     AccAdd.AccountType.SetValue(ENAccountType.atFixedAsset)
                 Case ChartAccountType.Bank
@@ -213,21 +213,21 @@ Public Class AccountSync
                 Case ChartAccountType.Capital
                     AccAdd.AccountType.SetValue(ENAccountType.atOtherIncome)
             End Select
-            If DbVendor.AccountNumber.Length > 0 Then
+            If DbAccount.AccountNumber.Length > 0 Then
                 ' Takes the first two characters of the database number plus the AccountID. For
                 ' number "4010" and ID 57, this gives "4057". A number of one character makes
                 ' Substring throw, and the catch below only logs it.
-                AccPrefix = DbVendor.AccountNumber.Substring(0, 2) & CStr(DbVendor.Account.AccountID)
+                AccPrefix = DbAccount.AccountNumber.Substring(0, 2) & CStr(DbAccount.Account.AccountID)
                 AccAdd.AccountNumber.SetValue(AccPrefix)
             End If
-            AccAdd.OpenBalance.SetValue(DbVendor.Account.OpenBalance)
+            AccAdd.OpenBalance.SetValue(DbAccount.Account.OpenBalance)
             ' The opening balance is always dated on the day the sync runs.
             AccAdd.OpenBalanceDate.SetValue(Today)
             AccAdd.IncludeRetElementList.Add("FullName")
 
             Dim msgSetResponse As IMsgSetResponse = QBManger.DoRequests(msgSetRequest)
             Dim ResList As IResponseList = msgSetResponse.ResponseList
-            Dim qbvend As IAccountRet
+            Dim qbAccount As IAccountRet
             If Not ResList Is Nothing Then
                 ' Only one request is sent per message set, so only the first response is read.
                 ' Status code 0 means the add succeeded.
@@ -237,7 +237,7 @@ Public Class AccountSync
                     SyncLog &= ResList.GetAt(0).StatusMessage
                     m_FailedItems += 1
                 End If
-                If Not ResList.GetAt(0).Detail Is Nothing Then qbvend = ResList.GetAt(0).Detail
+                If Not ResList.GetAt(0).Detail Is Nothing Then qbAccount = ResList.GetAt(0).Detail
             End If
         Catch ex As Exception
             SyncLog &= ex.Message & " " & ex.StackTrace

@@ -225,9 +225,7 @@ Namespace Dramelio.Commerce.Invoicing
                 If responseList.StatusCode <> 0 Then
                     Throw New Exception(responseList.StatusMessage)
                 End If
-                Dim acctRetListOut As IInvoiceRetList
-                acctRetListOut = responseList.Detail
-                Return acctRetListOut
+                Return responseList.Detail
 
             Catch ex As Exception
                 Throw

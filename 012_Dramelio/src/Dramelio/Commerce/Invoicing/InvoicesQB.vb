@@ -166,14 +166,14 @@ Namespace Dramelio.Commerce.Invoicing
                 End If
                 Return Nothing
             End If
-            Dim acctRetListOut As IInvoiceRetList
-            acctRetListOut = responseList.Detail
+            Dim invRetList As IInvoiceRetList
+            invRetList = responseList.Detail
             Dim coll As New ArrayList
             Dim icount As Object
-            For icount = 0 To acctRetListOut.Count - 1
+            For icount = 0 To invRetList.Count - 1
             Next icount
-            If acctRetListOut.Count > 1 Then
-                For icount = 1 To acctRetListOut.Count - 1
+            If invRetList.Count > 1 Then
+                For icount = 1 To invRetList.Count - 1
                 Next icount
             End If
             If Not invRetListOut Is Nothing Then

@@ -96,9 +96,9 @@ Public Class InvoiceQB
 
             response = sm.DoRequests(Request)
 
-            Dim responseCustomer1 As IResponse = response.ResponseList.GetAt(0)
-            If Not responseCustomer1.StatusCode = 0 Then
-                Me.Log = responseCustomer1.StatusMessage
+            Dim modResponse As IResponse = response.ResponseList.GetAt(0)
+            If Not modResponse.StatusCode = 0 Then
+                Me.Log = modResponse.StatusMessage
                 Return False
             End If
             Return True
@@ -354,10 +354,10 @@ Public Class InvoiceQB
             Dim Lresponse As IMsgSetResponse
             Lresponse = SM.DoRequests(requestMsgSet)
 
-            Dim responseCustomer1 As IResponse = Lresponse.ResponseList.GetAt(0)
+            Dim modResponse As IResponse = Lresponse.ResponseList.GetAt(0)
 
-            If Not responseCustomer1.StatusCode = 0 Then
-                sInv.Log = responseCustomer1.StatusMessage
+            If Not modResponse.StatusCode = 0 Then
+                sInv.Log = modResponse.StatusMessage
                 Return False
             End If
 
@@ -419,10 +419,10 @@ Public Class InvoiceQB
             Dim Lresponse As IMsgSetResponse
             Lresponse = SM.DoRequests(requestMsgSet)
 
-            Dim responseCustomer1 As IResponse = Lresponse.ResponseList.GetAt(0)
+            Dim modResponse As IResponse = Lresponse.ResponseList.GetAt(0)
 
-            If Not responseCustomer1.StatusCode = 0 Then
-                Me.Log = responseCustomer1.StatusMessage
+            If Not modResponse.StatusCode = 0 Then
+                Me.Log = modResponse.StatusMessage
                 Return False
             End If
             Return True
@@ -877,22 +877,22 @@ Public Class InvoiceQB
 
 
             '<QBFC Note> The response is also a request message set.
-            Dim responseCustomer1 As IResponse = Lresponse.ResponseList.GetAt(0)
-            Dim InvRessponseStatusCode As Integer = responseCustomer1.StatusCode
+            Dim addResponse As IResponse = Lresponse.ResponseList.GetAt(0)
+            Dim InvRessponseStatusCode As Integer = addResponse.StatusCode
             Dim mTrLog As String = ""
             Dim invRet As IInvoiceRet
             ' Only status 0 counts as success. The new TxnID is stored on the invoice and the
             ' invoice is marked synced.
             If InvRessponseStatusCode = 0 Then
-                invRet = responseCustomer1.Detail
+                invRet = addResponse.Detail
                 Inv.TxnID = invRet.TxnID.GetValue
                 mTrLog += " Creating New Invoice Successfully # " & Inv.ID & " For Case " & Inv.CaseID
                 Inv.MarkSync(Nothing, True)
             Else
                 ' On failure, LastError holds the status message followed by a new line and the
                 ' numeric status code.
-                Inv.LastError = responseCustomer1.StatusMessage
-                Inv.LastError += vbCrLf & responseCustomer1.StatusCode
+                Inv.LastError = addResponse.StatusMessage
+                Inv.LastError += vbCrLf & addResponse.StatusCode
                 Inv.Log = Inv.LastError
                 Return False
             End If
@@ -1081,18 +1081,18 @@ Public Class InvoiceQB
 
 
             '<QBFC Note> The response is also a request message set.
-            Dim responseCustomer1 As IResponse = Lresponse.ResponseList.GetAt(0)
-            Dim InvRessponseStatusCode As Integer = responseCustomer1.StatusCode
+            Dim addResponse As IResponse = Lresponse.ResponseList.GetAt(0)
+            Dim InvRessponseStatusCode As Integer = addResponse.StatusCode
             Dim mTrLog As String = ""
             Dim invRet As IInvoiceRet
             If InvRessponseStatusCode = 0 Then
-                invRet = responseCustomer1.Detail
+                invRet = addResponse.Detail
                 Me.TxnID = invRet.TxnID.GetValue
                 mTrLog += " Creating New Invoice Successfully # " & ID & " For Case " & CaseID
                 MarkSync(Nothing, True)
             Else
-                Me.LastError = responseCustomer1.StatusMessage
-                Me.LastError += vbCrLf & responseCustomer1.StatusCode
+                Me.LastError = addResponse.StatusMessage
+                Me.LastError += vbCrLf & addResponse.StatusCode
                 Me.Log = Me.LastError
                 Return False
             End If

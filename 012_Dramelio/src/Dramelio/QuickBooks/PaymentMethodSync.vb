@@ -41,7 +41,7 @@ Namespace Dramelio.QuickBooks
         Public Function GetQbObjects(ByVal Sm As QBFC7Lib.QBSessionManager) As IPaymentMethodRetList
             Try
                 Dim msgSet As IMsgSetRequest = QbServices.getLatestMsgSetRequest(QBManger)
-                Dim acctAdd As IPaymentMethodQuery = msgSet.AppendPaymentMethodQueryRq
+                Dim methodQuery As IPaymentMethodQuery = msgSet.AppendPaymentMethodQueryRq
                 Dim responseSet As IMsgSetResponse = QBManger.DoRequests(msgSet)
                 If ((responseSet.ResponseList Is Nothing = False) AndAlso (responseSet.ResponseList.Count > 0) AndAlso (responseSet.ResponseList.GetAt(0).StatusCode = 0)) Then
                     Dim response As IResponse = responseSet.ResponseList.GetAt(0)

@@ -32,7 +32,7 @@ Namespace Dramelio.QuickBooks
 			' Looks up a bill whose QuickBooks RefNumber equals the bill's ID as text, and returns
 			' the first match or Nothing.
 			Dim MessageSetRequest As QBFC7Lib.IMsgSetRequest
-			Dim ItemQueryRq As QBFC7Lib.IBillQuery
+			Dim BillQueryRq As QBFC7Lib.IBillQuery
 			' Any error here is swallowed, including when QBManger has not been set yet, so SyncQB
 			' sets the field before calling this.
 			ClearErrorRecovery()
@@ -40,12 +40,12 @@ Namespace Dramelio.QuickBooks
 			' Clearing the set leaves only this query in it, so GetAt(0) below is this query's
 			' response.
 			MessageSetRequest.ClearRequests()
-			ItemQueryRq = MessageSetRequest.AppendBillQueryRq()
+			BillQueryRq = MessageSetRequest.AppendBillQueryRq()
 			' Only existence is checked here, so line items are not fetched.
-			ItemQueryRq.IncludeLineItems.SetValue(False)
+			BillQueryRq.IncludeLineItems.SetValue(False)
 			' This must stay the same text that AddQBBill writes to RefNumber, or added bills will
 			' not be found and will be added again.
-			ItemQueryRq.ORBillQuery.RefNumberList.Add(CStr(ChkBill.BillID))
+			BillQueryRq.ORBillQuery.RefNumberList.Add(CStr(ChkBill.BillID))
 			Dim MessageSetResponse As QBFC7Lib.IMsgSetResponse = Sm.DoRequests(MessageSetRequest)
 			Dim ItemResponseList As QBFC7Lib.IResponseList = MessageSetResponse.ResponseList
 

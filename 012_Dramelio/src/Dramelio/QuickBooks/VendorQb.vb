@@ -58,7 +58,7 @@ Namespace Dramelio.QuickBooks
 			Dim MessageSetRequest As QBFC7Lib.IMsgSetRequest = QbServices.getLatestMsgSetRequest(Sm)
 			ClearErrorRecovery()
 			MessageSetRequest.ClearRequests()
-			Dim EmployeeQueryRq As QBFC7Lib.IVendorQuery = MessageSetRequest.AppendVendorQueryRq()
+			Dim VendorQueryRq As QBFC7Lib.IVendorQuery = MessageSetRequest.AppendVendorQueryRq()
 			Dim MessageSetResponse As QBFC7Lib.IMsgSetResponse = Sm.DoRequests(MessageSetRequest)
 
 			Dim ItemResponseList As QBFC7Lib.IResponseList = MessageSetResponse.ResponseList
@@ -307,11 +307,11 @@ Namespace Dramelio.QuickBooks
 			Me.QBManger = SM
 			' The list is fetched once, so vendors added during the loop are not in it.
 			Me.QBVendors = Me.GetQbObjects(SM)
-			For Each curEmployee As Inventory.Vendor In DBVendors
-				SyncDBObject(SM, curEmployee)
+			For Each curVendor As Inventory.Vendor In DBVendors
+				SyncDBObject(SM, curVendor)
 				' The progress total counts both lists, for example 3 database vendors and 5
 				' QuickBooks vendors give 8. Database vendors report positions 0 to 2.
-				RaiseEvent SyncingItem(curEmployee, Me.DBVendors.IndexOf(curEmployee), DBVendors.Count + If(QBVendors Is Nothing, 0, QBVendors.Count), "Syncing Vendor")
+				RaiseEvent SyncingItem(curVendor, Me.DBVendors.IndexOf(curVendor), DBVendors.Count + If(QBVendors Is Nothing, 0, QBVendors.Count), "Syncing Vendor")
 			Next
 			' For DBMaster, the QuickBooks vendors are not visited.
 			If Me.SyncType = SyncType.DBMaster Then

@@ -85,23 +85,23 @@ Namespace Dramelio.QuickBooks
 
 
             ' True whenever an object is passed in, whatever its type.
-            Dim IsReckon As Boolean = CBool(IIf(QbSyncObject Is Nothing, False, True))
+            Dim hasQbObject As Boolean = CBool(IIf(QbSyncObject Is Nothing, False, True))
             Select Case SyncType
                 Case SyncType.DeleteQuickBooks
-                    If Not IsReckon Then
+                    If Not hasQbObject Then
                     Else
                     End If
                 Case SyncType.ModifyQuickBooks
-                    If IsReckon Then
+                    If hasQbObject Then
                     Else
                     End If
 
                 Case SyncType.FromQbToGA
-                    If IsReckon Then
+                    If hasQbObject Then
                     Else
                     End If
                 Case SyncType.AddQuickbooks
-                    If IsReckon Then
+                    If hasQbObject Then
                     Else
                     End If
             End Select

@@ -61,17 +61,17 @@ Public Class PaymentSync
     Public Event SyncStart As IQBSyncObject.SyncStartEventHandler Implements IQBSyncObject.SyncStart
     Public Sub SyncQBObject(ByVal SM As QBFC7Lib.QBSessionManager, ByVal QbSyncObject As QBFC7Lib.IQBBase)
 
-        Dim IsEnabled As Boolean = IIf(QbSyncObject Is Nothing, False, True)
+        Dim hasQbObject As Boolean = IIf(QbSyncObject Is Nothing, False, True)
         Select Case Me.SyncType
             Case Dramelio.QuickBooks.SyncType.DeActive
-                If Not IsEnabled Then
+                If Not hasQbObject Then
 
                 Else
 
                 End If
             Case Dramelio.QuickBooks.SyncType.Both
 
-                If IsEnabled Then
+                If hasQbObject Then
 
                 Else
 
@@ -80,7 +80,7 @@ Public Class PaymentSync
 
             Case Dramelio.QuickBooks.SyncType.which_Update
 
-                If IsEnabled Then
+                If hasQbObject Then
 
                 Else
 
@@ -88,7 +88,7 @@ Public Class PaymentSync
 
             Case Dramelio.QuickBooks.SyncType.AddNew
 
-                If IsEnabled Then
+                If hasQbObject Then
 
                 Else
 

@@ -227,7 +227,7 @@ Public Class ClientSync
             RaiseEvent SyncStart(Nothing, 10)
 
             If SM Is Nothing Then
-                Dim ff As New Guid("FC3C4882-C13E-46E7-96F1-CEE3133207B7")
+                Dim sessionManagerGuid As New Guid("FC3C4882-C13E-46E7-96F1-CEE3133207B7")
                 ' When no session manager is passed in, one (the class with this class ID) is
                 ' created and opened here.
                 SM = New QBFC7Lib.QBSessionManager

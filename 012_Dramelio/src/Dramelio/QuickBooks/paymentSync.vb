@@ -222,8 +222,8 @@ Public Class PaymentSync
 
             ' The payment method is matched by the payment option's name, so the name must exist
             ' as a payment method in the accounting file.
-            Dim COJB As New Dramelio.Payments.PaymentOption(PaymentOptionID)
-            RcPmtRq.PaymentMethodRef.FullName.SetValue(COJB.Name)
+            Dim payOption As New Dramelio.Payments.PaymentOption(PaymentOptionID)
+            RcPmtRq.PaymentMethodRef.FullName.SetValue(payOption.Name)
             RcPmtRq.Memo.SetValue(CaseID)
             If IsCard() Then
                 RcPmtRq.CreditCardTxnInfo.CreditCardTxnInputInfo.CreditCardNumber.SetValue("ab")

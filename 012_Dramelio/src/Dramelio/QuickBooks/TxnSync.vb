@@ -125,9 +125,9 @@ Public Class TxnSync
         del.TxnDelType.SetValue(type)
         del.TxnID.SetValue(txnID)
         Try
-            Dim strResponse As IMsgSetResponse = QBManger.DoRequests(qbMSgSet)
-            If strResponse.ResponseList.GetAt(0).StatusCode <> 0 Then
-                Throw New Exception(strResponse.ResponseList.GetAt(0).StatusMessage)
+            Dim msgSetResponse As IMsgSetResponse = QBManger.DoRequests(qbMSgSet)
+            If msgSetResponse.ResponseList.GetAt(0).StatusCode <> 0 Then
+                Throw New Exception(msgSetResponse.ResponseList.GetAt(0).StatusMessage)
             End If
             Return True
         Catch ex As Exception
@@ -304,24 +304,24 @@ Public Class TxnSync
                 TxnQuery.ORTransactionQuery.TransactionFilter.TransactionPaidStatusFilter.SetValue(ENTransactionPaidStatusFilter.tpsffEither)
         End Select
         Try
-            Dim strResponse As IMsgSetResponse = QBManger.DoRequests(qbMsgSet)
+            Dim msgSetResponse As IMsgSetResponse = QBManger.DoRequests(qbMsgSet)
             ' If ResponseList is Nothing, execution falls through to Return Nothing, so callers
             ' must handle a Nothing result as well as exceptions.
-            If strResponse.ResponseList IsNot Nothing Then
+            If msgSetResponse.ResponseList IsNot Nothing Then
 
                 ' An empty result never arrives as an empty list. Status 1 is raised as "No
                 ' Matches", and any other non-zero status is raised with the QuickBooks message.
-                If strResponse.ResponseList.GetAt(0).StatusCode <> 0 Then
-                    Select Case strResponse.ResponseList.GetAt(0).StatusCode
+                If msgSetResponse.ResponseList.GetAt(0).StatusCode <> 0 Then
+                    Select Case msgSetResponse.ResponseList.GetAt(0).StatusCode
                         Case 1
                             Throw New Exception("No Matches")
                         Case Else
-                            Throw New Exception(strResponse.ResponseList.GetAt(0).StatusMessage)
+                            Throw New Exception(msgSetResponse.ResponseList.GetAt(0).StatusMessage)
                     End Select
                 End If
                 ' Only the first response is read. The method appends one query, so that response
                 ' belongs to it.
-                Dim retList As ITransactionRetList = strResponse.ResponseList.GetAt(0).Detail
+                Dim retList As ITransactionRetList = msgSetResponse.ResponseList.GetAt(0).Detail
                 Return retList
             End If
         Catch ex As Exception

@@ -354,8 +354,7 @@ Namespace Dramelio.Commerce
                     If response.StatusCode >= 1000 Or response.StatusCode = 1 Then
                         Return Nothing
                     Else
-                        Dim invList As IInvoiceRetList = response.Detail
-                        Return invList
+                        Return response.Detail
 
                     End If
                 End If

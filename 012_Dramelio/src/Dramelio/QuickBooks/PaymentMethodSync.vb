@@ -46,8 +46,7 @@ Namespace Dramelio.QuickBooks
                 If ((responseSet.ResponseList Is Nothing = False) AndAlso (responseSet.ResponseList.Count > 0) AndAlso (responseSet.ResponseList.GetAt(0).StatusCode = 0)) Then
                     Dim response As IResponse = responseSet.ResponseList.GetAt(0)
                     If (response.Type.GetValue = ENResponseType.rtPaymentMethodQueryRs) Then
-                        Dim qValues As IPaymentMethodRetList = response.Detail
-                        Return qValues
+                        Return response.Detail
                     End If
                 Else
                     Return Nothing

@@ -321,8 +321,7 @@ Public Class TxnSync
                 End If
                 ' Only the first response is read. The method appends one query, so that response
                 ' belongs to it.
-                Dim retList As ITransactionRetList = msgSetResponse.ResponseList.GetAt(0).Detail
-                Return retList
+                Return msgSetResponse.ResponseList.GetAt(0).Detail
             End If
         Catch ex As Exception
             Throw

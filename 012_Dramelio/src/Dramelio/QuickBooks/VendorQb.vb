@@ -65,8 +65,7 @@ Namespace Dramelio.QuickBooks
 
 			If Not ItemResponseList Is Nothing AndAlso ItemResponseList.Count > 0 AndAlso ItemResponseList.GetAt(0).StatusCode = 0 Then
 				Dim ItemResponse As QBFC7Lib.IResponse = ItemResponseList.GetAt(0)
-				Dim RetList As QBFC7Lib.IVendorRetList = ItemResponse.Detail
-				Return RetList
+				Return ItemResponse.Detail
 			Else
 				Return Nothing
 			End If

@@ -397,10 +397,10 @@ Namespace Dramelio.LineItemsModal
 
                     Next
                     ind = 0
-                    For Each ItDb As QBFC7Lib.IORItemRet In ItemsQbNotInDb
+                    For Each QbOnlyItem As QBFC7Lib.IORItemRet In ItemsQbNotInDb
                         ind = ind + 1
                         RaiseEvent SyncingItem(Nothing, ind, ItemsQbNotInDb.Count, "Updating Qb Item")
-                        Dim Item = GetItemFromQBItem(ItDb)
+                        Dim Item = GetItemFromQBItem(QbOnlyItem)
                         If Item Is Nothing Then Continue For
                         Item.SyncType = SyncType
                         Item.Save()
@@ -453,10 +453,10 @@ Namespace Dramelio.LineItemsModal
                         Next
 
                         ind = 0
-                        For Each ItDb As QBFC7Lib.IORItemRet In ItemsQbNotInDb
+                        For Each QbOnlyItem As QBFC7Lib.IORItemRet In ItemsQbNotInDb
                             ind = ind + 1
                             RaiseEvent SyncingItem(Nothing, ind, ItemsQbNotInDb.Count, "Updating Qb Item")
-                            Dim Item = GetItemFromQBItem(ItDb)
+                            Dim Item = GetItemFromQBItem(QbOnlyItem)
                             If Item Is Nothing Then Continue For
                             Item.SyncType = SyncType
                             Item.Save()

@@ -750,32 +750,32 @@ Public Class ItemSync
         If Not QBAccountExist(requestMsgSet, SM, LaborAccount1.Account.Name) Then
             Me.QBAddAccount(requestMsgSet, SM, LaborAccount1.Account.Name, Nothing, LaborAccount1.AccountNumber, LaborAccount1.Account.OpenBalance, CreateDate, QBFC7Lib.ENAccountType.atExpense)
         End If
-        Dim itemService As QBFC7Lib.IItemDiscountAdd
+        Dim itemDis As QBFC7Lib.IItemDiscountAdd
         ClearErrorRecovery(SM)
         ' The set is cleared so the account query or add issued above is not sent again with the
         ' discount add.
         requestMsgSet.ClearRequests()
-        itemService = requestMsgSet.AppendItemDiscountAddRq()
+        itemDis = requestMsgSet.AppendItemDiscountAddRq()
 
 
         ' Discount items post to the default "other labor" cost account, which is created above if
         ' it is missing.
-        itemService.AccountRef.FullName.SetValue(LaborAccount1.Account.Name)
-        itemService.Name.SetValue(Name)
-        itemService.IsActive.SetValue(True)
-        itemService.ItemDesc.SetValue(Description)
-        itemService.SalesTaxCodeRef.FullName.SetValue("NON")
+        itemDis.AccountRef.FullName.SetValue(LaborAccount1.Account.Name)
+        itemDis.Name.SetValue(Name)
+        itemDis.IsActive.SetValue(True)
+        itemDis.ItemDesc.SetValue(Description)
+        itemDis.SalesTaxCodeRef.FullName.SetValue("NON")
         Dim ISalesOrPurchase As String
         ISalesOrPurchase = "DiscountRate"
 
         Select Case ISalesOrPurchase
 
             Case "DiscountRate"
-                itemService.ORDiscountRate.DiscountRate.SetValue(BasePrice)
+                itemDis.ORDiscountRate.DiscountRate.SetValue(BasePrice)
 
             Case "DiscountRatePercent"
 
-                itemService.ORDiscountRate.DiscountRatePercent.SetValue(20)
+                itemDis.ORDiscountRate.DiscountRatePercent.SetValue(20)
 
         End Select
 
@@ -785,7 +785,7 @@ Public Class ItemSync
         'returned in the XML response to those that are actually
         ' required by your application. 
         '-----------------------------------------------------
-        itemService.IncludeRetElementList.Add(Name)
+        itemDis.IncludeRetElementList.Add(Name)
     End Sub
 
     Public Sub QBAddItem(ByVal requestMsgSet As QBFC7Lib.IMsgSetRequest, ByVal SM As QBFC7Lib.QBSessionManager, ByVal Itm As Dramelio.Catalog.LineItem)

@@ -30,32 +30,32 @@ Namespace Dramelio.Commerce
                 ' added and the case stays unexported until that info is cleared. GetQBinvoices
                 ' clears it.
                 If SM.IsErrorRecoveryInfo Then
-                    Dim m As QBFC7Lib.IMsgSetResponse = SM.GetErrorRecoveryStatus
-                    If m.Attributes.MessageSetStatusCode.Equals("600") Then
+                    Dim recoveryStatus As QBFC7Lib.IMsgSetResponse = SM.GetErrorRecoveryStatus
+                    If recoveryStatus.Attributes.MessageSetStatusCode.Equals("600") Then
                         ' There's a mismatch between new messageset id and old one
                         ' If user wants the stored responses, use this error code to
                         ' catch it and be sure to call ClearErrorRecovery if we get it
                         Throw New System.Exception("Invalid checksum , The newMessageSetID ")
-                    ElseIf m.Attributes.MessageSetStatusCode.EndsWith("9001") Then
+                    ElseIf recoveryStatus.Attributes.MessageSetStatusCode.EndsWith("9001") Then
                         ' This error is returned when the newMessageSetID matches the last
                         ' stored one, but the request info checksum doesn't match the
                         ' one that is stored.
                         Throw New System.Exception("Invalid checksum. The newMessageSetID specified, matches the currently stored ID, but checksum fails. ")
-                    ElseIf m.Attributes.MessageSetStatusCode.Equals("9002") Then
+                    ElseIf recoveryStatus.Attributes.MessageSetStatusCode.Equals("9002") Then
                         ' No stored response was found
                         Throw New System.Exception("No stored response was found.")
-                    ElseIf m.Attributes.MessageSetStatusCode.Equals("9004") Then
+                    ElseIf recoveryStatus.Attributes.MessageSetStatusCode.Equals("9004") Then
                         ' The newMessageSetID passed in to enable error recovery is bad
                         ' (Usually this error will only happen if the app generates
                         ' IDS that are greater than 24 characters long).
                         Throw New System.Exception("Invalid MessageSetID, greater than 24 character was given.")
-                    ElseIf m.Attributes.MessageSetStatusCode.Equals("9005") Then
+                    ElseIf recoveryStatus.Attributes.MessageSetStatusCode.Equals("9005") Then
                         Throw New System.Exception("Unable to store response.")
                     End If
 
                     ' The request set built here holds a single InvoiceAdd, so only the first
                     ' stored response is checked.
-                    Dim TpResponse As QBFC7Lib.IResponse = m.ResponseList.GetAt(0)
+                    Dim TpResponse As QBFC7Lib.IResponse = recoveryStatus.ResponseList.GetAt(0)
                     Select Case (TpResponse.StatusCode)
                         Case 0 'there is no error       
                             ' Even a confirmed earlier success is raised as an exception here. The
@@ -134,7 +134,7 @@ Namespace Dramelio.Commerce
                     End If
 
                 End If
-                Dim orl_iir As IORInvoiceLineRetList = CrRet.ORInvoiceLineRetList
+                Dim invLineRetList As IORInvoiceLineRetList = CrRet.ORInvoiceLineRetList
                 Dim sQBItemName As String = ""
                 Dim sfQBDesc As String = ""
                 Dim dbQBRate As Decimal
@@ -142,7 +142,7 @@ Namespace Dramelio.Commerce
                 Dim dbQBAmt As Decimal
                 ' The line variables are declared outside the loop and read errors are swallowed,
                 ' so a line that fails part-way reports values left over from the previous line.
-                For i As Integer = 0 To orl_iir.Count - 1
+                For i As Integer = 0 To invLineRetList.Count - 1
 
                     ' A read error on one line is swallowed, so the summary still gets an entry
                     ' for every returned line.

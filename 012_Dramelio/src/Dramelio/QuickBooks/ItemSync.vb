@@ -667,10 +667,10 @@ Public Class ItemSync
 
         Dim AcctAsset, AcctCOGS As Dramelio.Interfaces.ISystemAccount
         AcctAsset = Dramelio.Financial.Accounts.Accountant.GetDefaultSysAccount(Financial.Accounts.DefaultAccountType.INVENTORY_ASSETS)
-        Dim AcctAsset1 As Dramelio.Interfaces.IFinancialAccount
-        AcctAsset1 = CType(AcctAsset, Interfaces.IFinancialAccount)
-        If Not QBAccountExist(requestMsgSet, SM, AcctAsset1.Account.Name) Then
-            Me.QBAddAccount(requestMsgSet, SM, AcctAsset1.Account.Name, Nothing, AcctAsset1.AccountNumber, AcctAsset1.Account.OpenBalance, AcctAsset.Account.CreateDate, QBFC7Lib.ENAccountType.atOtherAsset)
+        Dim AssetAcc As Dramelio.Interfaces.IFinancialAccount
+        AssetAcc = CType(AcctAsset, Interfaces.IFinancialAccount)
+        If Not QBAccountExist(requestMsgSet, SM, AssetAcc.Account.Name) Then
+            Me.QBAddAccount(requestMsgSet, SM, AssetAcc.Account.Name, Nothing, AssetAcc.AccountNumber, AssetAcc.Account.OpenBalance, AcctAsset.Account.CreateDate, QBFC7Lib.ENAccountType.atOtherAsset)
         End If
 
         AcctCOGS = Dramelio.Financial.Accounts.Accountant.GetDefaultSysAccount(Financial.Accounts.DefaultAccountType.COSTOFGOODSSOLD)
@@ -687,7 +687,7 @@ Public Class ItemSync
 
         InvAddRq.Name.SetValue(Name)
         InvAddRq.IsActive.SetValue(True)
-        InvAddRq.AssetAccountRef.FullName.SetValue(AcctAsset1.Account.Name)
+        InvAddRq.AssetAccountRef.FullName.SetValue(AssetAcc.Account.Name)
         InvAddRq.COGSAccountRef.FullName.SetValue(COGSAcc.Account.Name)
         ' The income account is set only for categorized items and is referenced by the category
         ' name.
@@ -705,10 +705,10 @@ Public Class ItemSync
     Private Sub QbAddSalesTaxItem(ByRef requestMsgSet As QBFC7Lib.IMsgSetRequest, ByVal SM As QBFC7Lib.QBSessionManager)
         Dim TaxAccount As Dramelio.Interfaces.ISystemAccount
         TaxAccount = Financial.Accounts.Accountant.GetDefaultSysAccount(Financial.Accounts.DefaultAccountType.SALES_TAX)
-        Dim TaxAccount1 As Interfaces.IFinancialAccount = CType(TaxAccount, Interfaces.IFinancialAccount)
+        Dim TaxAcc As Interfaces.IFinancialAccount = CType(TaxAccount, Interfaces.IFinancialAccount)
         Dim CreateDate As Date = TaxAccount.Account.CreateDate
-        If Not QBAccountExist(requestMsgSet, SM, TaxAccount1.Account.Name) Then
-            Me.QBAddAccount(requestMsgSet, SM, TaxAccount1.Account.Name, Nothing, TaxAccount1.AccountNumber, TaxAccount1.Account.OpenBalance, CreateDate, QBFC7Lib.ENAccountType.atExpense)
+        If Not QBAccountExist(requestMsgSet, SM, TaxAcc.Account.Name) Then
+            Me.QBAddAccount(requestMsgSet, SM, TaxAcc.Account.Name, Nothing, TaxAcc.AccountNumber, TaxAcc.Account.OpenBalance, CreateDate, QBFC7Lib.ENAccountType.atExpense)
         End If
         Dim itemTax As QBFC7Lib.IItemSalesTaxAdd
         ClearErrorRecovery(SM)
@@ -745,10 +745,10 @@ Public Class ItemSync
     Private Sub QbAddDiscountItem(ByRef requestMsgSet As QBFC7Lib.IMsgSetRequest, ByVal SM As QBFC7Lib.QBSessionManager)
         Dim LaborAccount As Dramelio.Interfaces.ISystemAccount
         LaborAccount = Dramelio.Financial.Accounts.Accountant.GetDefaultSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.COST_OTHER_LABOR)
-        Dim LaborAccount1 As Interfaces.IFinancialAccount = CType(LaborAccount, Interfaces.IFinancialAccount)
+        Dim LaborAcc As Interfaces.IFinancialAccount = CType(LaborAccount, Interfaces.IFinancialAccount)
         Dim CreateDate As Date = LaborAccount.Account.CreateDate
-        If Not QBAccountExist(requestMsgSet, SM, LaborAccount1.Account.Name) Then
-            Me.QBAddAccount(requestMsgSet, SM, LaborAccount1.Account.Name, Nothing, LaborAccount1.AccountNumber, LaborAccount1.Account.OpenBalance, CreateDate, QBFC7Lib.ENAccountType.atExpense)
+        If Not QBAccountExist(requestMsgSet, SM, LaborAcc.Account.Name) Then
+            Me.QBAddAccount(requestMsgSet, SM, LaborAcc.Account.Name, Nothing, LaborAcc.AccountNumber, LaborAcc.Account.OpenBalance, CreateDate, QBFC7Lib.ENAccountType.atExpense)
         End If
         Dim itemDis As QBFC7Lib.IItemDiscountAdd
         ClearErrorRecovery(SM)
@@ -760,7 +760,7 @@ Public Class ItemSync
 
         ' Discount items post to the default "other labor" cost account, which is created above if
         ' it is missing.
-        itemDis.AccountRef.FullName.SetValue(LaborAccount1.Account.Name)
+        itemDis.AccountRef.FullName.SetValue(LaborAcc.Account.Name)
         itemDis.Name.SetValue(Name)
         itemDis.IsActive.SetValue(True)
         itemDis.ItemDesc.SetValue(Description)

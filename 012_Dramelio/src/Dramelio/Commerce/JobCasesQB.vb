@@ -54,12 +54,12 @@ Public Class JobCasesQB
         newdate = Bill.InvDate.ToString("MM dd yyyy")
 
         'cover date
-        Dim trt As New Dramelio.Templates.BaseTemplate(1)
+        Dim headingTemplate As New Dramelio.Templates.BaseTemplate(1)
         ' The centred heading is rendered from a template holding the case, in place of the fixed
         ' letterhead that PrintCoverFax draws.
-        trt.InnerObjects.Add(crCase)
+        headingTemplate.InnerObjects.Add(crCase)
 
-        TC.AddText(290, y, trt.ToString(), 18, "H1", Align.Center)
+        TC.AddText(290, y, headingTemplate.ToString(), 18, "H1", Align.Center)
 
         ' These steps add 20+20+20+15+90 = 165, the same total as the letterhead lines in
         ' PrintCoverFax, so every later field lands at the same height in both cover layouts.
@@ -227,8 +227,8 @@ Public Class JobCasesQB
 
 
         'Fonts bellow
-        Dim f4 As New Formating.FontDict
-        Dim f5 As New Formating.FontDict
+        Dim fontT1 As New Formating.FontDict
+        Dim fontT2 As New Formating.FontDict
 
 
         Dim info As New InfoDict(), strDate As String
@@ -247,8 +247,8 @@ Public Class JobCasesQB
         fontH2.CreateFontDict("H2", "Times-Bold")
         fontH3.CreateFontDict("H3", "Times-Roman")
 
-        f4.CreateFontDict("T1", "Times-Roman")
-        f5.CreateFontDict("T2", "Times-Bold")
+        fontT1.CreateFontDict("T1", "Times-Roman")
+        fontT2.CreateFontDict("T2", "Times-Bold")
         fontT3.CreateFontDict("T3", "Times-Italic")
         fontT4.CreateFontDict("T4", "Times-Roman")
 
@@ -290,8 +290,8 @@ Public Class JobCasesQB
 
                     ' Cover pages register the H fonts as well as the T fonts. The bill page below
                     ' registers only T fonts, which covers everything PrintInv draws with.
-                    CoverPage.AddResource(f4, cCover.objectNum)
-                    CoverPage.AddResource(f5, cCover.objectNum)
+                    CoverPage.AddResource(fontT1, cCover.objectNum)
+                    CoverPage.AddResource(fontT2, cCover.objectNum)
 
                     CoverPage.AddResource(fontT4, cCover.objectNum)
                     CoverPage.AddResource(fontT3, cCover.objectNum)
@@ -318,8 +318,8 @@ Public Class JobCasesQB
                     Dim PSJuris As New PageSize(612, 792)
                     PSJuris.SetMargins(10, 10, 10, 10)
                     MainPage.CreatePage(tree.objectNum, PSJuris)
-                    MainPage.AddResource(f4, cMain.objectNum)
-                    MainPage.AddResource(f5, cMain.objectNum)
+                    MainPage.AddResource(fontT1, cMain.objectNum)
+                    MainPage.AddResource(fontT2, cMain.objectNum)
                     MainPage.AddResource(fontT4, cMain.objectNum)
                     MainPage.AddResource(fontT3, cMain.objectNum)
                     tree.AddPage(MainPage.objectNum)
@@ -353,7 +353,7 @@ Public Class JobCasesQB
         fs.Write(tree.GetPageTree(fs.Length, TotalLengthc), 0, TotalLengthc)
 
         ' Each font dictionary is written once, for all pages, whether or not any page used it.
-        fs.Write(f4.GetFontDict(fs.Length, TotalLengthc), 0, TotalLengthc)
+        fs.Write(fontT1.GetFontDict(fs.Length, TotalLengthc), 0, TotalLengthc)
 
         fs.Write(fontH1.GetFontDict(fs.Length, TotalLengthc), 0, TotalLengthc)
         fs.Write(fontH2.GetFontDict(fs.Length, TotalLengthc), 0, TotalLengthc)
@@ -363,7 +363,7 @@ Public Class JobCasesQB
 
         fs.Write(fontH3.GetFontDict(fs.Length, TotalLengthc), 0, TotalLengthc)
 
-        fs.Write(f5.GetFontDict(fs.Length, TotalLengthc), 0, TotalLengthc)
+        fs.Write(fontT2.GetFontDict(fs.Length, TotalLengthc), 0, TotalLengthc)
 
         fs.Write(info.GetInfoDict(fs.Length, TotalLengthc), 0, TotalLengthc)
         ' The xref table must follow every object, since it is built at the current end of the
@@ -670,15 +670,15 @@ Public Class JobCasesQB
 
         ' The payment footer sits at a fixed height (710 to 755 on a 792-high page), no matter how
         ' far Y or the table has grown.
-        Dim y1 As Integer = 700
-        y1 = y1 + 10
-        TC.AddText(55, y1, "Please make payment to :    Contoso Ltd ", 12, "T2", Align.Left)
-        y1 = y1 + 15
-        TC.AddText(200, y1, "100 Example Street", 12, "T2", Align.Left)
-        y1 = y1 + 15
-        TC.AddText(200, y1, "Suite 200", 12, "T2", Align.Left)
-        y1 = y1 + 15
-        TC.AddText(200, y1, "Springfield, ST 00000", 12, "T2", Align.Left)
+        Dim footerY As Integer = 700
+        footerY = footerY + 10
+        TC.AddText(55, footerY, "Please make payment to :    Contoso Ltd ", 12, "T2", Align.Left)
+        footerY = footerY + 15
+        TC.AddText(200, footerY, "100 Example Street", 12, "T2", Align.Left)
+        footerY = footerY + 15
+        TC.AddText(200, footerY, "Suite 200", 12, "T2", Align.Left)
+        footerY = footerY + 15
+        TC.AddText(200, footerY, "Springfield, ST 00000", 12, "T2", Align.Left)
 
 
         ' There is one alignment per table column, and the three matches the three cells passed to

@@ -324,8 +324,7 @@ Partial Public Class POSDataGrid
     Public Sub ApplyTotalReportColumnsAtt(ByVal rpt As Report, ByVal gvTot As POSDataGrid)
         ' Applies TotalColumnsAtt to gvTot, which is this grid when the one-argument overload is
         ' used. If either argument is Nothing, nothing happens.
-        Dim flag As Boolean = (gvTot IsNot Nothing AndAlso rpt IsNot Nothing)
-        If Not flag Then Exit Sub
+        If Not (gvTot IsNot Nothing AndAlso rpt IsNot Nothing) Then Exit Sub
         For Each kv In rpt.TotalColumnsAtt
             If kv.Key <= gvTot.ColumnCount - 1 Then
                 Dim cln As DataGridViewColumn = gvTot.Columns(kv.Key)

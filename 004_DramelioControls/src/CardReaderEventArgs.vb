@@ -410,7 +410,7 @@ Public Class CardReaderEventArgs
     Private Sub ParseISOCreditCardData(ByVal Tk1 As String, ByVal Tk2 As String, ByVal Tk3 As String)
         Try
             If Tk1 Is Nothing OrElse Tk1 = "" Then
-                Throw New Exception("Error reading creadit card, Invalid track 1 data " & vbNewLine & RawBase)
+                Throw New Exception("Error reading creadit card, Invalid track 1 data")
             End If
             m_Notes = RawTk1 & "?"
             Dim Delimter As String = "^"
@@ -471,7 +471,7 @@ Public Class CardReaderEventArgs
             Throw
         End Try
         If m_CreditCardNumber = "" Then
-            Throw New Exception("Error Reading the credit card" & vbNewLine & Me.RawBase)
+            Throw New Exception("Error Reading the credit card")
         End If
 
 

@@ -31,6 +31,12 @@ Public Class ControlsCardReaderTests
                     Assert.Equal("JOHN", e.FirstName)
                     Assert.Equal(New Date(2049, 12, 31), e.ExpirationDate)
                     Assert.Single(errors)
+                    ' Neither a swipe with no card number nor one with an empty track 1 puts the tracks
+                    ' in the message, which the reader also writes to its log.
+                    Swipe(f, "%B?;4111111111111111=4912101000?")
+                    Assert.Equal(2, errors.Count)
+                    Assert.DoesNotContain("DOE/JOHN", errors(0))
+                    Assert.DoesNotContain("4111111111111111", errors(1))
 
                     Swipe(f, "%B6011111111111117^DOE/JOHN^4912101000?;6011111111111117=4912101000?")
                     Assert.Equal(CardReader.CreditCardType.Discover, swiped(1).CreditCardType)

@@ -308,7 +308,7 @@ namespace Dramelio.Data
         }
         protected void UpdateField(string fieldName, object value, DataCon dcn)
         {
-            var stat = "Update " + gType.Table.TableName + " Set " + fieldName + " = " + value + "";
+            var stat = "Update " + gType.Table.TableName + " Set " + fieldName + " = @" + fieldName + "";
             stat += " Where ";
             string where = null;
             foreach (DBField pr in gType.KeyFields )
@@ -320,10 +320,12 @@ namespace Dramelio.Data
             if (where == null)
                 throw new Exception("The Key Field of the object is not set to update the " + fieldName + " with the value " + value);
             stat += where;
-            if (dcn == null) DbTools.ExecuteNonQuery(stat, DataCon.ConnectionString);
+            if (dcn == null) DbTools.ExecuteNonQuery(stat, DataCon.ConnectionString, new[] { DBLayer.GetParameter("@" + fieldName, value) });
             else
             {
                 dcn.CommandText = stat;
+                dcn.Parameters.Clear();
+                dcn.Parameters.AddWithValue("@" + fieldName, value);
                 dcn.Open(IsolationLevel.ReadCommitted);
                 dcn.ExecuteNonQuery();
             }

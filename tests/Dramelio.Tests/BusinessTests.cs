@@ -83,6 +83,8 @@ namespace Dramelio.Tests
             loaded.Name = Unique("renamed");
             loaded.Save();
             Assert.Equal(loaded.Name, new Warehouse(w.WareHouseID).Name);
+            loaded.UpdateField("Name", "Back Store");
+            Assert.Equal("Back Store", new Warehouse(w.WareHouseID).Name);
 
             loaded.Delete(null, "");
             Assert.False(new Warehouse().Load(w.WareHouseID));

@@ -219,7 +219,7 @@ namespace Dramelio.Financial.Accounts
             acc.Save(dcn);
             // Rewrites the stored number as "<AccountID>-<suffix>", e.g. ID 57 with suffix "C"
             // gives "57-C"; the in-memory copy below is kept in step.
-            acc.UpdateField("accountnumber", "'"+ acc.AccountID + "-" + accountSuffix + "'", dcn);
+            acc.UpdateField("accountnumber", acc.AccountID + "-" + accountSuffix, dcn);
             acc.AccountNumber =  acc.AccountID +"-" + accountSuffix;
             // Runs on the same DataCon as Save, so the company link is written through the
             // connection the caller passed in.

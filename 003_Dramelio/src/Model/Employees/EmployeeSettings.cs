@@ -189,9 +189,8 @@ namespace Dramelio.Model.Employees
                 if (item.SettingName.ToLower() == settingName.Trim().ToLower())
                 {
                     item.SettingValue = SettingValue;
-                    // Queues the value as a quoted SQL literal with single quotes doubled: O'Neil
-                    // becomes 'O''Neil'. A null value is stored as ''.
-                    item.UpdateField("SettingValue", "'" + (SettingValue == null ? "" : SettingValue.Replace("'", "''")) + "'");
+                    // A null value is stored as ''.
+                    item.UpdateField("SettingValue", SettingValue == null ? "" : SettingValue);
                     item.Save(); 
                     return; 
                 }

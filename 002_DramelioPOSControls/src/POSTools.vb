@@ -332,7 +332,7 @@ Public Class POSTools
         ' as the caller passed it.
         If Services.ConnectionString = "" Then
 
-            str = "Data Source=10.10.10.10;Initial Catalog=pos;Persist Security Info=True;User ID=sa;Password=YOUR_PASSWORD;Enlist=false;timeout=500;"
+            str = My.Settings.ConnectionString
             Services.ConnectionString = str
             Data.DataCon.ConnectionString = Services.ConnectionString
         End If

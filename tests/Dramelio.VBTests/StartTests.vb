@@ -57,6 +57,23 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
+    ''' With no connection string set, POSTools' fallback gives its part's setting (empty as
+    ''' shipped), not a server written in the code.
+    ''' </summary>
+    <Fact>
+    Public Sub WithNoConnectionStringTheFallbackGivesItsSetting()
+        Dim kept = Dramelio.Common.Services.ConnectionString, keptData = Dramelio.Data.DataCon.ConnectionString
+        Try
+            Dramelio.Common.Services.ConnectionString = ""
+            GetType(POSTools).GetMethod("GetConnectionstring", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Nothing, ""})
+            Assert.Equal("", Dramelio.Common.Services.ConnectionString)
+        Finally
+            Dramelio.Common.Services.ConnectionString = kept
+            Dramelio.Data.DataCon.ConnectionString = keptData
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Runs the start on a UI thread of its own, which goes on handling window messages for the
     ''' screens' workers that report back to it; a screen left waiting on a dialog nobody answers
     ''' fails the test instead of hanging the run.

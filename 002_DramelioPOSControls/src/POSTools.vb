@@ -225,7 +225,7 @@ Public Class POSTools
         End Select
     End Sub
     Public Shared Sub SetDebugConnectionString()
-        Services.ConnectionString = "   Data Source=10.10.2.20;Initial Catalog=pos;Integrated Security=false;User Id=sa;password=YOUR_PASSWORD;"
+        Services.ConnectionString = My.Settings.DebugConnectionString
         Services.CurrentCompanyID = 1002
 
     End Sub

@@ -57,19 +57,24 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' With no connection string set, POSTools' fallback gives its part's setting (empty as
+    ''' With no connection string set, POSTools' fallbacks give their part's settings (empty as
     ''' shipped), not a server written in the code.
     ''' </summary>
     <Fact>
-    Public Sub WithNoConnectionStringTheFallbackGivesItsSetting()
+    Public Sub WithNoConnectionStringTheFallbacksGiveTheirSettings()
         Dim kept = Dramelio.Common.Services.ConnectionString, keptData = Dramelio.Data.DataCon.ConnectionString
+        Dim company = GetType(Dramelio.Common.Services).GetField("_CurrentCompanyID", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim keptCompany = company.GetValue(Nothing)
         Try
             Dramelio.Common.Services.ConnectionString = ""
             GetType(POSTools).GetMethod("GetConnectionstring", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Nothing, ""})
             Assert.Equal("", Dramelio.Common.Services.ConnectionString)
+            POSTools.SetDebugConnectionString()
+            Assert.Equal("", Dramelio.Common.Services.ConnectionString)
         Finally
             Dramelio.Common.Services.ConnectionString = kept
             Dramelio.Data.DataCon.ConnectionString = keptData
+            company.SetValue(Nothing, keptCompany)
         End Try
     End Sub
 

@@ -5,8 +5,9 @@ Option Explicit On
 Namespace My
 
     ''' <summary>
-    ''' The database POSTools falls back on (GetConnectionstring while none is set), read from the
-    ''' program's .exe.config where a user sets it; empty until then.
+    ''' The databases POSTools falls back on (GetConnectionstring while none is set,
+    ''' SetDebugConnectionString), read from the program's .exe.config where a user sets them; empty
+    ''' until then.
     ''' </summary>
     <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(), _
      Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
@@ -27,6 +28,15 @@ Namespace My
         Public ReadOnly Property ConnectionString() As String
             Get
                 Return CType(Me("ConnectionString"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public ReadOnly Property DebugConnectionString() As String
+            Get
+                Return CType(Me("DebugConnectionString"), String)
             End Get
         End Property
     End Class

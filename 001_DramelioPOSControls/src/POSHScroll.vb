@@ -179,17 +179,17 @@ Public Partial Class POSHScroll
     End Sub
 
     Private Sub btnMoveDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMoveDown.Click
-        ' The grid row moves first, then this control's value follows by one in the same direction
-        ' as the row.
+        ' The grid row moves first, then this control's value steps down by one, so Scrolling
+        ' reports a move down as the row's.
         Dramelio.POS.UI.POSDataGrid.CurrentMoveDown()
 
-        Me.CurrentValue += 1
+        Me.CurrentValue -= 1
     End Sub
 
     Private Sub btnMoveUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMoveUp.Click
         Dramelio.POS.UI.POSDataGrid.CurrentMoveUp()
 
-        Me.CurrentValue -= 1
+        Me.CurrentValue += 1
     End Sub
 
 #End Region

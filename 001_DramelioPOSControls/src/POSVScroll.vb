@@ -85,12 +85,12 @@ Public Partial Class POSVScroll
     Private Sub btnMoveDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMoveDown.Click
         ' Same order as in POSHScroll: move the grid row, then step CurrentValue by one to match.
         Dramelio.POS.UI.POSDataGrid.CurrentMoveDown()
-        Me.CurrentValue += 1
+        Me.CurrentValue -= 1
     End Sub
 
     Private Sub btnMoveUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMoveUp.Click
         Dramelio.POS.UI.POSDataGrid.CurrentMoveUp()
-        Me.CurrentValue -= 1
+        Me.CurrentValue += 1
     End Sub
 
 #End Region

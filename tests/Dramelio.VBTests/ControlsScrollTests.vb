@@ -20,4 +20,17 @@ Public Class ControlsScrollTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub MoveDownButtonReportsAMoveDownAndMoveUpAMoveUp()
+        OnUiThread(Sub()
+                Dim sc As New Dramelio.POS.Controls.POSHScroll With {.Max = 5, .Min = 0, .CurrentValue = 2}
+                Dim movingUp As New List(Of Boolean)
+                AddHandler sc.Scrolling, Sub(value, isUp) movingUp.Add(isUp)
+                Raise(sc.Controls("btnMoveDown"), "OnClick", EventArgs.Empty)
+                Raise(sc.Controls("btnMoveUp"), "OnClick", EventArgs.Empty)
+                Assert.Equal(New Boolean() {False, True}, movingUp)
+                sc.Dispose()
+            End Sub)
+    End Sub
 End Class

@@ -179,10 +179,10 @@ Public Class EmpCenterBlk
             EmpDetail.Employee = New Employee(EmpDetail.Employee.ID, True)
         End If
 
-        ' PreLoad only reloads the clocked-in list, even though both grids are put into loading
-        ' mode above.
+        ' PreLoad reloads the clocked-in list; the Active list is queued for reloading beside it.
         Dim T As Threading.Thread = Common.Services.GetNewThread(AddressOf PreLoad)
         T.Start()
+        AsyLoadActiveEmployees()
     End Sub
 
 

@@ -280,4 +280,23 @@ Public Class AdminEmployeeTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AfterAnAdjustmentTheActiveListIsLoadedAgainAndLeftOutOfLoading()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim center As New Dramelio.POS.Controls.EmpCenterBlk
+                Using f As Form = ShowOnForm(center)
+                    Dim active = AdminAccountingTests.Part(Of Dramelio.POS.UI.POSDataGrid)(center, "gvBalances")
+                    ' As an adjustment or a check refreshes the center.
+                    center.RefreshReports()
+                    Dim until As Date = Now.AddSeconds(20)
+                    While active.IsLoadingMode AndAlso Now < until
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Assert.False(active.IsLoadingMode)
+                End Using
+            End Sub)
+    End Sub
 End Class

@@ -190,6 +190,7 @@ Public Class GASettings
             sTax = "Not Set"
         End If
         its.Add(New Templates.ItemObject("Delivery Charge:", sTax, "Click Here To Change ", expenseID, 5))
+        expenseID = Nothing
 
         '' LOADING DISCOUNT Settings -----------------------------------------
 
@@ -427,9 +428,9 @@ Public Class GASettings
                 End If
             ElseIf rowCode = 6 Then
                 '' DISCOUNT RULE
-                '' WORK AROUND If theValue is nothing Then threat it as "Discount Item Not Created"
+                '' WORK AROUND If theValue3 is 0 Then threat it as "Discount Item Not Created"
 
-                If rowItem.theValue Is Nothing Then
+                If CInt(rowItem.theValue3) = 0 Then
                     ' When no discount record exists, one is created: manual base, amount type,
                     ' applied to all table types.
                     Dim disc As New Order.Expenses.CaseExpenseType

@@ -45,9 +45,9 @@ Public Class frmDelveryBase
                 Throw New Dramelio.Exceptions.TORVARAExecption("You must enter a phone number")
             End If
             ClientID = SearchClients(PhoneNumber)
-            ' orders is set only by SearchLoader_DoWork, so this branch depends on the background
-            ' search having finished.
-            If orders.Count = 0 AndAlso ClientID = 0 Then
+            ' orders is set only by SearchLoader_DoWork; before the background search has finished
+            ' it is Nothing and counts as no orders.
+            If (orders Is Nothing OrElse orders.Count = 0) AndAlso ClientID = 0 Then
                 If IsReservation Then
                     DialogResult = Windows.Forms.DialogResult.OK
 

@@ -92,6 +92,29 @@ Public Class PosFrontDeskTests
                 Assert.Equal(job.ClientID, POSOrderDataSource.Load(Holder().CurrentJob.ID).ClientID)
                 Assert.Equal("History (1 Order(s))", history)
                 Assert.Equal({MenuItem.Name}, items)
+
+                ' The number put in at once, as a recent-number button does, and Enter pressed before
+                ' the search it starts has read the client's orders (held until then: set again, the
+                ' worker runs the form's handler after this one, and ends before the pad is closed): the
+                ' client is found all the same.
+                WhenOpen(Of frmDelveryBase)(Sub(f)
+                                                Dim loader = GetType(frmDelveryBase).GetProperty("SearchLoader", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                Dim search = CType(loader.GetValue(f), System.ComponentModel.BackgroundWorker)
+                                                Dim entered As New Threading.ManualResetEvent(False)
+                                                AddHandler search.DoWork, Sub(s, e) entered.WaitOne()
+                                                loader.SetValue(f, search)
+                                                Dim kp = Named(Of gKeyPad)(f, "KPPhone")
+                                                kp.Text = phone
+                                                Raise(KeyOf(Of gKeyboardButton)(kp, "enter"), "OnClick", EventArgs.Empty)
+                                                entered.Set()
+                                                Do While search.IsBusy
+                                                    Application.DoEvents()
+                                                Loop
+                                                If f.DialogResult = DialogResult.None Then Raise(KeyOf(Of gKeyboardButton)(kp, "cancel"), "OnClick", EventArgs.Empty)
+                                            End Sub)
+                Dim third = NewTable(Dramelio.TableType.Delivery, 7)
+                Click(ButtonOf(third))
+                Assert.Equal(job.ClientID, Table.GetCurrentJobs(third.TableID).Cast(Of POSOrder).Single().ClientID)
                 Assert.Empty(Messages)
             End Sub)
     End Sub

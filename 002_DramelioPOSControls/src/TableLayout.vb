@@ -517,8 +517,8 @@ Imports Dramelio.POS.UI.Forms
           If POSTools.SuspendTimers = True Then Exit Sub
           opentables = Tables.Tables.GetOpenTables()
 
-          ' Loaded on the first call and kept for the life of the control; later calls only
-          ' refresh each table's case IDs.
+          ' Loaded on the first call and again after a table cache reset (CacheReset); other
+          ' calls only refresh each table's case IDs.
           If Me.tablesList Is Nothing Then Me.tablesList = Tables.Tables.GetTables(ObjectStatus.Active, True)
           For Each t As Table In Me.tablesList
             ' Case IDs are cleared first so a table with no open entry ends up empty. Entries

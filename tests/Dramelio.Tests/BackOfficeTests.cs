@@ -220,6 +220,24 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void PayrollAdditionWithCentsIsPaidToTheCent()
+        {
+            var safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBoxAccount);
+            safe.Name = Unique("s");
+            safe.Account.OpenBalance = 500;
+            Accountant.SaveAccount(safe);
+            var agency = new Agency { AgencyName = Unique("a"), Type = AgencyType.Payroll };
+            agency.Save(null);
+            var payroll = new Payroll { Name = Unique("p") };
+            payroll.Items.Add(new PayrollItem { ItemType = PayrollItemType.Addition, FactorType = CalculationType.Fixed, Factor = 7.5m, AgencyID = agency.AgencyID });
+            payroll.Employees.Add(new PayRollEmployee(payroll) { EmployeeID = NewEmployee().ID, Adjustment = 20, PaymentAccountID = safe.AccountID });
+            payroll.ProceedPayroll(null);
+
+            // No hours worked: the adjustment plus the 7.50 addition.
+            Assert.Equal(472.5m, Accountant.GetAccountBalance(safe.AccountID));
+        }
+
+        [Fact]
         public void TaskAndMessageAreSavedAndFoundAgain()
         {
             Employee emp = NewEmployee();

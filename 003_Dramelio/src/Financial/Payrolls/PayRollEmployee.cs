@@ -304,7 +304,7 @@ namespace Dramelio.Financial.Payrolls
             get
             {
                 if (_Additions == -1)
-                { _Additions =(decimal) AConv.ToInt(ParentPayroll.GetAddition(Amount).ToString("##.##")); }
+                { _Additions = AConv.ToDecimal(ParentPayroll.GetAddition(Amount).ToString("##.##")); }
                 return _Additions;
             }
         }

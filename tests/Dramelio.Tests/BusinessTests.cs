@@ -110,6 +110,17 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ClientWithoutCasesIsDeletedWithItsAddress()
+        {
+            var client = new Dramelio.Clients.Client { Name = Unique("cl") };
+            client.Phone = "555-0101";
+            client.Save();
+            Assert.True(client.Delete());
+            Assert.Equal(0, AConv.ToInt(Scalar("Select Count(*) from Clients Where ID=@p0", client.ID)));
+            Assert.Equal(0, AConv.ToInt(Scalar("Select Count(*) from addressBook Where ItemID=@p0 and ItemType=@p1", client.ID, (int)ContactInfoType.Client)));
+        }
+
+        [Fact]
         public void ItemKeepsAnOptionGivenOnlyItsNameAndPrice()
         {
             // As the modifier editor's Add New Option makes it.

@@ -294,7 +294,7 @@ namespace Dramelio.Clients
                 try
                 {
                     mc.Init("select Id from addressbook where id =0 ");
-                    mc.CommandText = "Delete from AddressBook where (ItemID=" + this.ID + " ANd ItemType=" + ContactInfoType.Client + " )";
+                    mc.CommandText = "Delete from AddressBook where (ItemID=" + this.ID + " ANd ItemType=" + (int)ContactInfoType.Client + " )";
                     mc.ExecuteNonQuery();
 
                     mc.CommandText = "Delete from CC where (ClientID=" + this.ID + ")";

@@ -238,6 +238,17 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void PayrollAgencyIsListedByItsTypeGivenWithOrWithoutWhere()
+        {
+            var agency = new Agency { AgencyName = Unique("a"), Type = AgencyType.Payroll };
+            agency.Save(null);
+            Assert.Contains(Agencies.GetAgency(AgencyType.Payroll), a => a.AgencyID == agency.AgencyID);
+            var listed = new Agencies();
+            listed.Load(" Where Type=" + (int)AgencyType.Payroll);
+            Assert.Contains(listed, a => a.AgencyID == agency.AgencyID);
+        }
+
+        [Fact]
         public void TaskAndMessageAreSavedAndFoundAgain()
         {
             Employee emp = NewEmployee();

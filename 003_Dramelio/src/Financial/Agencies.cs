@@ -26,7 +26,7 @@ namespace Dramelio.Financial
                 if (Condition.ToLower().IndexOf("where ") == -1)
                     Query = Query + " and " + Condition;
                 else
-                    Query = Query + Condition;
+                    Query = "Select * from Agencies " + Condition + " and " + Sqls.CompanyConstraint;
 
             }
 

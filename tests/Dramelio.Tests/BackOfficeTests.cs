@@ -110,6 +110,15 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void SavingAChangedBillLineReportsTheRowItWrote()
+        {
+            var line = new BillItem(new Bill()) { UnitCost = 2, Qty = 10 };
+            // Save is internal to the part, so the test reaches it by reflection.
+            var save = typeof(BillItem).GetMethod("Save", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic, null, Type.EmptyTypes, null);
+            Assert.Equal(1, save.Invoke(line, null));
+        }
+
+        [Fact]
         public void WarehouseDetailAddsUpTheQuantitiesItsBillsBroughtIn()
         {
             var item = new LineItem { Name = Unique("w"), Type = LineItemType.InventoryItem };

@@ -383,7 +383,7 @@ namespace Dramelio.Inventory
                 LineItemTxn.UnitMeasureID = UnitMeasureID;
                 LineItemTxn.Save(dcon);
             }
-            return res;
+            return saved;
         }
 
         // Columns are read by position: 0 BillItemID, 1 BillID, 2 LineItemID, 3 Qty, 4 UnitCost, 5

@@ -282,6 +282,15 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ChangingOnlyAnInstanceTheReminderIsNotDueAtIsRefused()
+        {
+            var r = new Reminder { ReminderName = Unique("r"), Frequently = DateFrequentlyType.Weekly, StartDate = new DateTime(DateTime.Today.Year, 12, 20) };
+            r.Save();
+            r.CurrentDateTime = r.StartDate.AddDays(1);
+            Assert.Throws<TORVARAExecption>(() => r.Save());
+        }
+
+        [Fact]
         public void ABurstOfLoggedActionsLeavesThePoolFreeForTheScreensLoads()
         {
             // The log is saved in the background, some ten seconds after the actions.

@@ -520,9 +520,11 @@ namespace Dramelio.Reminders
                
                 // With a CurrentDateTime on a stored reminder, only the occurrence due at that
                 // moment changes: it takes StartDate as its new due date and the reminder's
-                // Description. The Reminders row, employees and sheet are left as they are.
+                // Description. The Reminders row, employees and sheet are left as they are. With no
+                // occurrence due at that moment the save is refused.
                 if (CurrentDateTime != DateTime.MinValue && ReminderID > 0)
                 {
+                    if (CurrentItem == null) throw new TORVARAExecption("No reminder instance is due at " + CurrentDateTime);
                     CurrentItem.DueDate = StartDate;
                     CurrentItem.Description = Description;
                     CurrentItem.Save(dcon);

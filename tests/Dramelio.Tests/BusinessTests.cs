@@ -215,6 +215,12 @@ namespace Dramelio.Tests
             Assert.Equal(50, row.SalesQty);
             Assert.Equal(200m, row.Value);
             Assert.Equal(report.ReportList.Max(i => i.SalesQty), report.ReportList[0].SalesQty);
+            foreach (ReportType type in new[] { ReportType.BestSellingItems, ReportType.SlowSellingItems })
+            {
+                var txnReport = new TxnReoprt(type, 0);
+                txnReport.Search(null);
+                Assert.Equal(50, txnReport.ReportList.Single(i => i.ItemID == top.ID).SalesQty);
+            }
 
             var hourly = new ItemsReport(ReportType.BestSellingTime, 0);
             hourly.Search(null);

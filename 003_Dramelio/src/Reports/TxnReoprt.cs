@@ -13,12 +13,12 @@ namespace Dramelio.Reports
 {
     /// <summary>
     /// Builds sales reports from SalesItems for the current Type. Each report query fills rows
-    /// through Clear and a reader loop; results are not added to ReportList in the code here.
+    /// through Clear and a reader loop, adding each row to ReportList.
     /// </summary>
     public class TxnReoprt : Reporter, IReporter
     {
 
-        private List<Financial.Txns.Txn> _ReportList;
+        private List<ItemAnalysisItem> _ReportList;
 
         /// <summary>
         /// MaxReturn becomes a SQL "Top" clause; 0 means no row limit.
@@ -37,12 +37,12 @@ namespace Dramelio.Reports
         /// <summary>
         /// Created lazily, so the getter never returns null, even before any search.
         /// </summary>
-        public virtual   List<Financial.Txns.Txn> ReportList
+        public virtual   List<ItemAnalysisItem> ReportList
         {
             get
             {
                 if (_ReportList == null)
-                    _ReportList = new List<Financial.Txns.Txn>();
+                    _ReportList = new List<ItemAnalysisItem>();
                 return _ReportList;
             }
         }
@@ -51,11 +51,11 @@ namespace Dramelio.Reports
         /// A new SortBList is built on every read, so sorting one instance does not carry over to
         /// the next read.
         /// </summary>
-        public virtual   SortBList<Financial.Txns.Txn> SortableReportList
+        public virtual   SortBList<ItemAnalysisItem> SortableReportList
         {
             get 
             {
-                SortBList<Txn> srt = new SortBList<Txn>(ReportList);
+                SortBList<ItemAnalysisItem> srt = new SortBList<ItemAnalysisItem>(ReportList);
                 return srt;
             }
         }
@@ -196,6 +196,7 @@ namespace Dramelio.Reports
                     {
                         item.OrderHour = reader.GetInt32(4);
                     }
+                    this.ReportList.Add(item);
                 }
             }
         }
@@ -238,6 +239,7 @@ namespace Dramelio.Reports
                     {
                         item.ItemID = reader.GetInt32(6);
                     }
+                    this.ReportList.Add(item);
 
                 }
             }
@@ -426,6 +428,7 @@ namespace Dramelio.Reports
                     {
                         item.OrderHour = reader.GetInt32(4);
                     }
+                    this.ReportList.Add(item);
 
                 }
             }

@@ -174,6 +174,30 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ACardTipCapturedByItsAdjustmentIsNotChangedByASecondOne()
+        {
+            PrefItem.saveValue("x_url", Environment.GetEnvironmentVariable("CARD_GATEWAY_URL") ?? "http://127.0.0.1:8765/", Services.CurrentCompanyID);
+            if (PaymentOptionCollection.GetPaymentOption(PaymentOptionType.TipCard) == null)
+                new PaymentOption { Name = "Card Tips", PaymentType = PaymentOptionType.TipCard }.Save();
+            POSOrder order = NewOrder(NewItem(10), 1);
+            Invoice bill = order.BillCase();
+            var card = new CreditCard { CCno = "4111111111111111", ExpDate = DateTime.Today.AddYears(2), ClientID = order.ClientID };
+            card.Save();
+            CasePayment pmt = Payment(order, bill, 8, PaymentOptionType.OtherCreditCard);
+            // Authorized with half again over the payment for tips.
+            decimal allowance = GAApplicationSettings.CCTipsPrecentage;
+            GAApplicationSettings.CCTipsPrecentage = 50;
+            try { pmt.ChargeCard(card, bill.ID, ePTransactionType.AUTH_ONLY); }
+            finally { GAApplicationSettings.CCTipsPrecentage = allowance; }
+            order.Save();
+
+            // The first adjustment captures 8 and the tip of 1; the processor takes no second capture.
+            order.AppliedPayments.AdjustCCTips(1);
+            Assert.Throws<Dramelio.Exceptions.TORVARAExecption>(() => order.AppliedPayments.AdjustCCTips(2));
+            Assert.Equal(1m, order.AppliedPayments.GetPMTTotal(PaymentOptionType.TipCard));
+        }
+
+        [Fact]
         public void GiftCardPaymentIsDebitedToTheCardsAccount()
         {
             var card = new GiftCard { Code = Unique("g"), OpenBalance = 50 };

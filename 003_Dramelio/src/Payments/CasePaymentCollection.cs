@@ -216,6 +216,9 @@ namespace Dramelio.Payments
 				// if No Tip PMT on the list , then add one				
 				if (curPMT.PaymentOptionID == TipPmtOptID) // There must be only one tip payment in every caseinvoice							
 				{
+					// A tip added below was captured with the authorization it carries, and a
+					// captured authorization takes no second capture.
+					if (curPMT.ePaymentID > 0) throw new TORVARAExecption("The tips of this card payment were captured already");
 					curPMT.Amount = NewAmount;						 
 					found = true ; 							
 					break;			

@@ -65,6 +65,18 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void RoleAttributeTakenOutIsGoneAfterSaveAndReload()
+        {
+            var role = new Role { RoleName = Unique("r"), Active = true };
+            role.Attributes.Add(new RoleAttribute { Action = ActionType.Print, ObjectCode = "POSOrder", Valid = true });
+            role.Attributes.Add(new RoleAttribute { Action = ActionType.Delete, ObjectCode = "POSOrder", Valid = true });
+            role.Save();
+            role.Attributes.RemoveAt(1);
+            role.Save();
+            Assert.Equal(ActionType.Print, new Role(role.RoleID).Attributes.Single().Action);
+        }
+
+        [Fact]
         public void SeededAdministratorMayOpenTheRoleEditorAndCloseTheDay()
         {
             Assert.True(Admin.IsAuthorized(ActionType.ChangeSettings, typeof(EmployeeCollection).Name));

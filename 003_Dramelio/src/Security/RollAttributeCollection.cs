@@ -64,8 +64,9 @@ namespace Dramelio.Security
             // if filling fails.
             IDataReader reader = Dramelio.Data.Tools.DbTools.ExecuteReader("Select * from SecuirtyRoleAttributes where RoleID=" + RoleID);
             // Base Clear is called here, so reloading does not record the old attributes as
-            // removed.
+            // removed, and removals made before the reload are dropped with them.
             base.Clear();
+            removedList.Clear();
             using (reader)
             {
 
@@ -135,6 +136,11 @@ namespace Dramelio.Security
             }
 
             try {
+                // Attributes taken out by Remove, RemoveAt or Clear are deleted first.
+                foreach (RoleAttribute pa in removedList)
+                    if (pa.AttributeID > 0) pa.Delete(dcn, "");
+                removedList.Clear();
+
                 foreach (RoleAttribute pa in this)
                 {
                     // Each attribute takes the parent role's id before saving, so attributes

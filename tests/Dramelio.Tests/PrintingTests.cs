@@ -5,6 +5,7 @@ using Dramelio.Catalog;
 using Dramelio.Data;
 using Dramelio.Order.OrderItems;
 using Dramelio.POS.Tables;
+using Dramelio.Templates;
 using Xunit;
 
 namespace Dramelio.Tests
@@ -77,6 +78,13 @@ namespace Dramelio.Tests
             Station.CodeItem slip = read.CCCodesList.Single();
             Assert.Equal("1B", slip.Code);
             Assert.Equal(PrinterCodeType.Hex, slip.Type);
+        }
+
+        [Fact]
+        public void TemplateBodyLeavesOutItsSections()
+        {
+            var template = new BaseTemplate { Content = "<title>Bill</title>Dear<section name=lines type=Invoice><field name=Qty></section>Thanks" };
+            Assert.Equal("<title>Bill</title>DearThanks", template.Body);
         }
     }
 }

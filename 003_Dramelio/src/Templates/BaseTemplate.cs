@@ -272,11 +272,10 @@ namespace Dramelio.Templates
             {
                 string  body = Content;
 
-                // BodySections holds BodySection objects, so casting its items to key-value pairs
-                // throws once any section exists.
-                foreach (KeyValuePair<string, string> myPair in BodySections)
+                // Each section's whole text, from "<section" through "</section>", is taken out.
+                foreach (BodySection mySection in BodySections)
                 {
-                    body = body.Replace(myPair.Value, "");
+                    body = body.Replace(mySection.@base, "");
                 }
                 return body;
             }

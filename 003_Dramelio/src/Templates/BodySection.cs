@@ -55,7 +55,7 @@ namespace Dramelio.Templates
 
         readonly BaseTemplate Parent;
 
-        readonly string @base;
+        internal readonly string @base;
 
         private string _BaseName;
 

@@ -199,6 +199,18 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void FinanceAccountsAreListedByTheirDocumentType()
+        {
+            var bank = new Account { AccountName = Unique("b"), DocumentType = DocumentType.Bank, ChartAccountType = ChartAccountType.FinanceAccount };
+            bank.Save();
+            var card = new Account { AccountName = Unique("c"), DocumentType = DocumentType.CreditCard, ChartAccountType = ChartAccountType.FinanceAccount };
+            card.Save();
+            AccountCollection banks = AccountCollection.GetAccountsByType(DocumentType.Bank, false);
+            Assert.Contains(banks, a => a.Account.AccountID == bank.AccountID);
+            Assert.DoesNotContain(banks, a => a.Account.AccountID == card.AccountID);
+        }
+
+        [Fact]
         public void BestSellingItemsReportSumsAndRanksTheOpenShiftSales()
         {
             var top = new LineItem { Name = Unique("top"), BasePrice = 4, Type = LineItemType.NonInventoryItem };

@@ -231,19 +231,19 @@ namespace Dramelio.Financial.Accounts
         }
 
         /// <summary>
-        /// Filters on the FinanceAccount chart type; ordering by account number applies only when
-        /// ParentOnly is set.
+        /// Filters on the given document type and the FinanceAccount chart type; ordering by
+        /// account number applies only when ParentOnly is set.
         /// </summary>
         public static AccountCollection GetAccountsByType(DocumentType accountType ,bool ParentOnly)
         {
             AccountCollection Ac = new AccountCollection ();
             string s = "Select * from Accounts where " ;
-                    s += " ChartAccountType= " + (int)ChartAccountType.FinanceAccount ;
+                    s += " ChartAccountType= " + (int)ChartAccountType.FinanceAccount + " And DocumentType=@docType";
 
             if (ParentOnly)
                 s += " And ParentID is Null order by accountnumber ";
 
-            using (var DataReader = DbTools.ExecuteReader(s, null , DataCon.ConnectionString))
+            using (var DataReader = DbTools.ExecuteReader(s, new SqlParameter[] { new SqlParameter("docType", (int)accountType) }, DataCon.ConnectionString))
             {
                 while (DataReader.Read())
                 {

@@ -182,6 +182,20 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void CategoryFieldValueIsFoundWhenTheCategoriesAreListed()
+        {
+            var category = new Category { Name = Unique("c"), Code = Unique("k"), Type = CategoryType.SalesItems };
+            category.Save(null);
+            category = new Category(category.CategoryID);
+            category.Attributes.Add("ForeColor", "-16777216");
+            category.Save(null);
+            // As the order screen's CatalogCategoryViewer lists the categories.
+            var listed = new CategoriesCollection();
+            listed.Load("categories.ID=" + category.CategoryID, "");
+            Assert.Equal("-16777216", listed.Cast<Category>().Single().Attributes["ForeColor"]?.Value);
+        }
+
+        [Fact]
         public void EmployeeAndExpenseTypeQueriesFindTheirRows()
         {
             var emp = new Employee { Name = Unique("e") };

@@ -90,7 +90,7 @@ namespace Dramelio.Financial.Payrolls
             protected set { _Employees = value; }
         }
 
-        [DBField("Name", SqlDbType.Int, false, false)]
+        [DBField("Name", SqlDbType.NVarChar, false, false)]
         public virtual string Name
         {
             get { return _Name; }

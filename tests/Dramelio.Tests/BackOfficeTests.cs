@@ -212,6 +212,38 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void EmployeeCommissionRuleOnAShiftOfTwoPaysOnlyItsEmployeeOnHisOwnOrders()
+        {
+            Employee a = NewEmployee(), b = NewEmployee();
+            int subTotal = CaseExpenseTypeCollection.GetExpense(CaseExpenseItemType.SubTotal).CaseExpenseTypeID;
+            var rule = new EmployeeComission { EmployeeID = a.ID, ExpenseTypeID = subTotal, Type = ComissionType.HisOrders, FactorType = ComissionFactorType.Percentage, Factor = 50 };
+            rule.Save();
+            try
+            {
+                Dramelio.Common.Caching.CacheStorage.ResetItem(Dramelio.Common.Caching.CacheItemStatusType.CaseExpenses);
+                var item = new LineItem { Name = Unique("i"), BasePrice = 1, Type = LineItemType.NonInventoryItem };
+                item.Save();
+                var check = new JobCase();
+                check.Employees.Add(a.ID, true);
+                check.Employees.Add(b.ID, false);
+                check.Items.Add(item.ID, 0, 1, 30m, false, 0).CreatorID = a.ID;
+                check.Items.Add(item.ID, 0, 1, 70m, false, 0).CreatorID = b.ID;
+                // A 10 % charge on the sub total, the charge that the rule pays on.
+                var charge = new CaseExpense(check) { CaseExpenseTypeID = subTotal, ExpenseCalcType = CalculationType.Precentage, ExpenseCalcFrom = CalculationFromType.SubTotal, Factor = 10 };
+                charge.ProcessExpense(100, 100);
+                check.Expenses.Clear();
+                check.Expenses.Add(charge);
+                bool changed = false;
+                new System.Collections.Generic.List<EmployeeComission>().Apply(ref changed, check, 0);
+                // Half of the charge on the 30 that a rang up, 1.5; b's 70 earns a nothing under a's rule.
+                CaseCommission paid = check.Commissions.Single();
+                Assert.Equal(a.ID, paid.EmployeeID);
+                Assert.Equal(1.5m, paid.Value);
+            }
+            finally { rule.Delete(); }
+        }
+
+        [Fact]
         public void PayrollRunTakesCashFromTheSafeAndTheCheckFromTheBankAndOwesTheAgencyBothDeductions()
         {
             var safe = Accountant.CreateNewSysAccount(DefaultAccountType.SafeBoxAccount);

@@ -86,14 +86,15 @@ namespace Dramelio.Model.Employees.Commissions
         }
 
         /// <summary>
-        /// For every employee on the case, works out the rule's amount from the current expense, or
-        /// the current payment when no expense is set. Only positive amounts are stored, and they
-        /// are stored under the rule's EmployeeID, not under the looped employee.
+        /// For the rule's own employee, when he is on the case, works out the rule's amount from
+        /// the current expense, or the current payment when no expense is set. Only a positive
+        /// amount is stored.
         /// </summary>
         private static void ApplyComission(this EmployeeComission Item)
         {
             foreach (var emp in c_ComCase.Employees)
             {
+                if (emp.EmployeeID != Item.EmployeeID) continue;
                 var jb = new decimal(0);
                 if (c_CExp != null)
                 {

@@ -103,6 +103,21 @@ namespace Dramelio.Tests
             order.Expenses.ChangeDiscount("4", false);
             Assert.Equal(36m, order.NetTotal);
         }
+
+        [Fact]
+        public void PercentageDiscountLineStaysItsPercentOfTheOtherLinesOnEveryChangeAndReload()
+        {
+            POSOrder order = NewOrder(NewItem(10), 5);
+            var tenPercent = new LineItem { Name = Unique("d"), BasePrice = 10, Type = LineItemType.Discount };
+            tenPercent.Save();
+            CaseItem line = order.Items.Add(new CaseItem(order) { LineItemID = tenPercent.ID, Qty = 1, ExtendedPrice = 10, ExtraDesc = "Precentage Discount" });
+            // 10 % of the 40 of goods, however often the list changes.
+            Assert.Equal(4m, line.ExtendedPrice);
+            order.Items.Add(NewItem(10).ID, 0, 1, 20m, false, 0);
+            Assert.Equal(6m, line.ExtendedPrice);
+            order.Save();
+            Assert.Equal(6m, POSOrderDataSource.Load(order.ID).Items.Single(i => i.LineItemID == tenPercent.ID).ExtendedPrice);
+        }
         static CasePayment Payment(POSOrder order, Invoice bill, decimal amount, PaymentOptionType type)
         {
             PaymentOption option = PaymentOptionCollection.GetPaymentOption(type);

@@ -989,11 +989,11 @@ namespace Dramelio.Order.OrderItems
 				DiscountIItem.ExtraDesc = "";
 				return;
 			}
-			// A percentage discount stores its percent in ExtendedPrice and is overwritten here
-			// with the amount. This assignment feeds back into SubTotal, so every rebuild applies
-			// the percentage again. For example, 10 against a subtotal of 200 becomes 20 on the
-			// first pass.
-			DiscountIItem.ExtendedPrice = AConv.ToDecimal(DiscountIItem.ExtendedPrice) * this.SubTotal / 100;
+			// A percentage discount takes its percent from its item's price and holds the amount
+			// in ExtendedPrice, worked out on the sub total of the other lines, so every rebuild
+			// and reload gives the same amount. For example, 10 against lines of 200 gives 20.
+			DiscountIItem.ExtendedPrice = 0;
+			DiscountIItem.ExtendedPrice = DiscountIItem.BasePrice * this.SubTotal / 100;
 		}
 		#endregion
 	}

@@ -110,6 +110,23 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void PriceListLoadedRenamedAndSavedKeepsItsClients()
+        {
+            var client = new Dramelio.Clients.Client { Name = Unique("cl") };
+            client.Save();
+            var list = new Dramelio.Pricing.PriceList { Name = Unique("p"), AssignedTo = Dramelio.Pricing.PriceListAssignType.Clients };
+            list.Clients.Add(new Dramelio.Pricing.PriceListClient { ClientID = client.ID });
+            list.Save();
+            // As the Price Manager loads the lists and saves them on Save and Close.
+            var lists = new Dramelio.Pricing.PriceListCollection();
+            lists.Load();
+            var loaded = lists.GetPriceListByID(list.PriceListID);
+            loaded.Name = Unique("renamed");
+            loaded.Save();
+            Assert.Equal(client.ID, AConv.ToInt(Scalar("Select ClientID from ClientPriceLists Where PriceListID=@p0", list.PriceListID)));
+        }
+
+        [Fact]
         public void ClientWithoutCasesIsDeletedWithItsAddress()
         {
             var client = new Dramelio.Clients.Client { Name = Unique("cl") };

@@ -192,10 +192,11 @@ namespace Dramelio.Pricing
         private void SaveClients(DataCon dcn)
         {
             // The client links are replaced as a whole. Every row for this list is deleted, then
-            // one row is inserted for each entry in _Clients. A null _Clients leaves no rows.
-            DbTools.ExecuteNonQuery("Delete from CLientPriceLists where PriceListID=" + this.PriceListID.ToString() , DataCon.ConnectionString, null, dcn);
+            // one row is inserted for each entry in _Clients. A null _Clients (never read or set)
+            // leaves the stored rows as they are.
             if (_Clients == null )
                 return;
+            DbTools.ExecuteNonQuery("Delete from CLientPriceLists where PriceListID=" + this.PriceListID.ToString() , DataCon.ConnectionString, null, dcn);
 
             for (int i = 0; i <= _Clients.Count-1 ; i++)
             {
@@ -239,7 +240,8 @@ namespace Dramelio.Pricing
                         _Scd.Save(dcn);
                     }
                 }
-                // Client links are saved even when the list itself is not dirty.
+                // Client links that were read or set are saved even when the list itself is not
+                // dirty.
                 SaveClients(dcn);
                 // Items and minimum charges are saved only if their collections were built through
                 // the getters or setters.

@@ -124,6 +124,12 @@ namespace Dramelio.Tests
             loaded.Name = Unique("renamed");
             loaded.Save();
             Assert.Equal(client.ID, AConv.ToInt(Scalar("Select ClientID from ClientPriceLists Where PriceListID=@p0", list.PriceListID)));
+            // Its clients, once read, hold the stored one, so a client added joins it.
+            var second = new Dramelio.Clients.Client { Name = Unique("cl") };
+            second.Save();
+            loaded.Clients.Add(new Dramelio.Pricing.PriceListClient { ClientID = second.ID });
+            loaded.Save();
+            Assert.Equal(2, AConv.ToInt(Scalar("Select Count(*) from ClientPriceLists Where PriceListID=@p0", list.PriceListID)));
         }
 
         [Fact]

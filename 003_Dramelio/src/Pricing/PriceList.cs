@@ -50,9 +50,13 @@ namespace Dramelio.Pricing
         {
             get
             {
-                // The collection is created empty on first access and is never null for callers.
+                // The collection is created on first access, holding a stored list's client links,
+                // and is never null for callers.
                 if (_Clients == null)
+                {
                     _Clients = new GList<PriceListClient>();
+                    if (PriceListID != 0) LoadClients();
+                }
                 return _Clients;
             }
             protected set { _Clients = value; }

@@ -130,6 +130,10 @@ namespace Dramelio.Tests
             loaded.Clients.Add(new Dramelio.Pricing.PriceListClient { ClientID = second.ID });
             loaded.Save();
             Assert.Equal(2, AConv.ToInt(Scalar("Select Count(*) from ClientPriceLists Where PriceListID=@p0", list.PriceListID)));
+            // Read by its ID, it is no default list either.
+            var byID = new Dramelio.Pricing.PriceList(list.PriceListID, true) { Name = Unique("byID") };
+            byID.Save();
+            Assert.Equal(byID.Name, Scalar("Select Name from PriceLists Where PriceListID=@p0", list.PriceListID));
         }
 
         [Fact]

@@ -152,7 +152,8 @@ namespace Dramelio.Pricing
             if (priceLID != 0 && fetch)
             {
                 this.PriceListID = priceLID;
-                this.Load(" priceListID=" + priceLID);
+                // Read through Fill, which keeps the assignment and status that Save checks.
+                this.load(priceLID);
             }
         }
 

@@ -183,7 +183,7 @@ Public Class Painter
             Case TextImageRelation.Overlay
 
             Case TextImageRelation.TextBeforeImage
-                recf.Height -= e.ImageRectangle.Height
+                recf.Width -= e.ImageRectangle.Width
 
         End Select
     End Sub
@@ -209,7 +209,7 @@ Public Class Painter
                 Case TextImageRelation.Overlay
 
                 Case TextImageRelation.TextBeforeImage
-                    recf.Height -= e.FadeApperance.Image.Height
+                    recf.Width -= e.FadeApperance.Image.Width
             End Select
         End If
 

@@ -39,4 +39,25 @@ Public Class ControlsKeyBoardTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AKeysTextBeforeItsImageStopsShortOfTheImage()
+        OnUiThread(Sub()
+                Dim k As New KeyBoatdButton With {.Text = "WW", .Size = New Size(120, 60), .Image = New Bitmap(32, 32), .ImageAlign = ContentAlignment.MiddleRight,
+                    .TextAlign = ContentAlignment.MiddleRight, .TextImageRelation = TextImageRelation.TextBeforeImage, .BackColor = Color.White, .ForeColor = Color.Black}
+                Using f As Form = ShowOnForm(k), bmp As New Bitmap(120, 60)
+                    k.DrawToBitmap(bmp, New Rectangle(0, 0, 120, 60))
+                    Dim ink As New List(Of Point)
+                    For y = 0 To 59
+                        For x = 0 To 119
+                            Dim c As Color = bmp.GetPixel(x, y)
+                            If c.R + CInt(c.G) + c.B < 300 Then ink.Add(New Point(x, y))
+                        Next
+                    Next
+                    ' The text keeps to the left of the 32 px image, in the middle of the key's height.
+                    Assert.NotEmpty(ink)
+                    Assert.All(ink, Sub(p) Assert.True(p.X < 88 AndAlso p.Y > 15 AndAlso p.Y < 45, p.ToString()))
+                End Using
+            End Sub)
+    End Sub
 End Class

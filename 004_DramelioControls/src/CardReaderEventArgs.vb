@@ -40,10 +40,11 @@ Public Class CardReaderEventArgs
         Dim Delimter As String
 
         ' An "E" in the first four characters selects ';' splitting, and both tracks take the
-        ' second segment. Input shorter than four characters throws here.
+        ' second segment; without one they stay unset and the swipe is refused below. Input
+        ' shorter than four characters throws here.
         If RawBase.Substring(0, 4).IndexOf("E") > -1 Then
             Dim TkItems() As String = RawData.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
-            If TkItems.Length >= 1 Then
+            If TkItems.Length >= 2 Then
                 Tk1 = TkItems(1)
                 Tk2 = TkItems(1)
             End If
@@ -93,7 +94,7 @@ Public Class CardReaderEventArgs
         Dim Delimter As String
         If RawBase.Substring(0, 4).IndexOf("E") > -1 Then
             Dim TkItems() As String = RawData.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
-            If TkItems.Length >= 1 Then
+            If TkItems.Length >= 2 Then
                 Tk1 = TkItems(1)
                 Tk2 = TkItems(1)
             End If

@@ -40,6 +40,9 @@ Public Class ControlsCardReaderTests
 
                     Swipe(f, "%B6011111111111117^DOE/JOHN^4912101000?;6011111111111117=4912101000?")
                     Assert.Equal(CardReader.CreditCardType.Discover, swiped(1).CreditCardType)
+                    ' A read error on both tracks leaves no segment after the ';': a bad track, not an index error.
+                    Swipe(f, "%E?")
+                    Assert.Equal("Error reading creadit card, Invalid track 1 data", errors(2))
 
                     ' A reader closed while its form stays open lets go of the form's keys.
                     cr.Dispose()

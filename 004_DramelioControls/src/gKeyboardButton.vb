@@ -281,14 +281,15 @@ Public Class gKeyboardButton
         If Not Tag Is Nothing AndAlso Tag.ToString <> "" Then
             curText = Tag.ToString.Trim.ToLower
         End If
-        ' After an attached key is sent to its label or text box, it still continues to the
-        ' SendKeys step below.
+        ' An attached key is sent to its label or text box; one that types there stops here, and
+        ' only the others (Clear, Enter, Escape, the modifiers) continue to the SendKeys step below.
         If Style = gKeyPad.ControlAttachType.Attached Then
             If UseLabels Then
                 gLabel.SendToLabel(Me, Me.KeyCode)
             Else
                 GATextBox.SendToTextBox(Me, Me.KeyCode)
             End If
+            If Me.KeyCode = Keys.Back OrElse KeyTarget.KeyText(Me, Me.KeyCode) <> "" Then Return
         ElseIf UseLabels Then
             If Not (EnterKeywords.Contains(curText) OrElse CancelKeywords.Contains(curText)) Then
                 gLabel.SendToLabel(Me, Me.KeyCode)

@@ -311,8 +311,8 @@ Public Class PriceManager
     End Sub
 
     Private Sub cboTblType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTblType.SelectedIndexChanged
-        If Not CurrentMinCharge Is Nothing AndAlso Not busybinding Then
-            CurrentMinCharge.TableType = CType(cboTblType.SelectedIndex, TableType)
+        If Not CurrentMinCharge Is Nothing AndAlso Not busybinding AndAlso Not cboTblType.SelectedItem Is Nothing Then
+            CurrentMinCharge.TableType = System.Enum.Parse(GetType(TableType), cboTblType.SelectedItem.ToString())
         End If
     End Sub
 

@@ -31,4 +31,26 @@ Public Class AdminPriceTests
                 Assert.Equal(8.5D, New PriceList(pl.PriceListID, True).Items.Single.PriceFactor)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ATableTypePickedForAMinChargeIsTheOneSaved()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim pl As New PriceList With {.Name = "mc" & Guid.NewGuid.ToString("N").Substring(0, 6), .AssignedTo = PriceListAssignType.Everyone}
+                pl.MinCharges.Add(New PriceListMinCharge With {.TableType = Dramelio.TableType.DinnerInHouse, .MinCharge = 5})
+                pl.Save()
+                Dim pm As New PriceManager
+                Using f As Form = ShowOnForm(pm)
+                    AdminAccountingTests.Part(Of Dramelio.POS.Controls.SelectorBLK)(pm, "SelectorBLK1").butn_clicked(New Button With {.Tag = pl.PriceListID}, EventArgs.Empty)
+                    ' Mono's BindingSource drops the designer's MinCharges member when its list source is set after
+                    ' it, so the min charges of the list picked are bound here as the designer binds them.
+                    Dim field = Function(name As String) DirectCast(GetType(PriceManager).GetField("_" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(pm), BindingSource)
+                    field("MinChargesBindingSource").DataSource = DirectCast(field("PriceListBindingSource").Current, PriceList).MinCharges
+                    ' A type listed after the entry the combo leaves out.
+                    AdminAccountingTests.Part(Of ComboBox)(pm, "cboTblType").SelectedItem = Dramelio.TableType.Delivery.ToString()
+                    Raise(AdminAccountingTests.Part(Of Control)(pm, "btnSaveClose"), "OnClick", EventArgs.Empty)
+                End Using
+                Assert.Equal(Dramelio.TableType.Delivery, New PriceList(pl.PriceListID, True).MinCharges.Single.TableType)
+            End Sub)
+    End Sub
 End Class

@@ -216,6 +216,19 @@ Public Class QuickBooksSyncTests
         Assert.Contains("Cash", Enumerable.Range(0, methods.Count).Select(Function(i) CStr(methods.GetAt(i).Name.GetValue())))
     End Sub
 
+    <Fact>
+    Public Sub ACheckItemLineIsSentWithTheItemsAccountAmountAndMemo()
+        Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 4, .Type = LineItemType.Service}
+        item.Save()
+        Dim sm As QBFC7Lib.QBSessionManager = Nothing
+        QbServices.OpenQBSession(sm)
+        Dim rq = QbServices.getLatestMsgSetRequest(sm)
+        Dim line As New Dramelio.Financial.Checks.CheckItem With {.AccountID = item.ID, .Amount = 12.5D, .Memo = "paper"}
+        GetType(CheckSync).GetMethod("AddItem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(New CheckSync, {rq.AppendCheckAddRq, line})
+        sm.EndSession()
+        Assert.Contains("<ItemLineAdd><ItemRef><FullName>" & Dramelio.Financial.Accounts.Accountant.GetAccountFullName(item.ID) & "</FullName></ItemRef><Desc>paper</Desc><Amount>12.5</Amount></ItemLineAdd>", rq.ToXMLString)
+    End Sub
+
     Private Shared Function SourceDir(<Runtime.CompilerServices.CallerFilePath> Optional ByVal file As String = "") As String
         Return IO.Path.GetDirectoryName(file)
     End Function

@@ -159,21 +159,11 @@ Namespace Dramelio.QuickBooks
             ItemLine = CheckAddRq.ORItemLineAddList.Append
             Dim variable As String = "ItemLineAdd"
             If variable = "ItemLineAdd" Then
+                ' The line's account, amount and memo, the account named as AddExpense names it.
                 With ItemLine.ItemLineAdd
-                    .ItemRef.ListID.SetValue("200000-1011023419")
-                    .ItemRef.FullName.SetValue("ab")
-                    .Desc.SetValue("ab")
-                    .Quantity.SetValue(2)
-                    .UnitOfMeasure.SetValue("ab")
-                    .Cost.SetValue(15.65)
-                    .Amount.SetValue(10.01)
-                    .CustomerRef.ListID.SetValue("200000-1011023419")
-                    .CustomerRef.FullName.SetValue("ab")
-                    .ClassRef.ListID.SetValue("200000-1011023419")
-                    .ClassRef.FullName.SetValue("ab")
-                    .BillableStatus.SetValue(ENBillableStatus.bsBillable)
-                    .OverrideItemAccountRef.ListID.SetValue("200000-1011023419")
-                    .OverrideItemAccountRef.FullName.SetValue("ab")
+                    .ItemRef.FullName.SetValue(Financial.Accounts.Accountant.GetAccountFullName(item.AccountID))
+                    .Desc.SetValue(item.Memo)
+                    .Amount.SetValue(item.Amount)
                 End With
             End If
             If variable = "ItemGroupLineAdd" Then

@@ -229,6 +229,28 @@ Public Class QuickBooksSyncTests
         Assert.Contains("<ItemLineAdd><ItemRef><FullName>" & Dramelio.Financial.Accounts.Accountant.GetAccountFullName(item.ID) & "</FullName></ItemRef><Desc>paper</Desc><Amount>12.5</Amount></ItemLineAdd>", rq.ToXMLString)
     End Sub
 
+    <Fact>
+    Public Sub AJournalEntryIsSentWithTheDebitAndCreditOfItsLines()
+        ' A check's entry credits the bank account it is drawn on and debits the account paid.
+        Dim bank = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
+        Dim paid = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.Expense)
+        Dim chk As New Dramelio.Financial.Checks.Check(bank.Account.AccountID, paid.Account.AccountID, 25D, Dramelio.CheckType.OtherCheck, "rent", Today, Today)
+        chk.Save()
+        Dim entry As New JournalEntrySync
+        entry.Load(CInt(DbTools.ExecuteScaller("Select EntryID from TxnEntries Where CheckID=" & chk.CheckID)))
+        Dim sm As QBFC7Lib.QBSessionManager = Nothing
+        QbServices.OpenQBSession(sm)
+        entry.SyncQB(sm)
+        entry.RefNumbers.Add(CStr(entry.EntryID))
+        ' The entry QuickBooks holds, as the stand-in keeps it.
+        Dim held As Object = Runtime.Remoting.RemotingServices.GetRealProxy(entry.Search(JournalEntrySync.JournalSearchType.RefNumberList, 0, 0))
+        sm.EndSession()
+        Dim lines = DirectCast(held.Descendants(), IEnumerable).Cast(Of Object)
+        Dim account = Function(side As String) CStr(lines.Single(Function(l) l.Name = side).Kid("AccountRef").ValueOf("FullName"))
+        Assert.Equal({Dramelio.Financial.Accounts.Accountant.GetAccountName(paid.Account.AccountID), Dramelio.Financial.Accounts.Accountant.GetAccountName(bank.Account.AccountID)},
+                     {account("JournalDebitLine"), account("JournalCreditLine")})
+    End Sub
+
     Private Shared Function SourceDir(<Runtime.CompilerServices.CallerFilePath> Optional ByVal file As String = "") As String
         Return IO.Path.GetDirectoryName(file)
     End Function

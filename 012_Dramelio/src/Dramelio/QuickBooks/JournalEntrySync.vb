@@ -394,13 +394,13 @@ Public Class JournalEntrySync
         Dim ToAccName As String = Nothing
         Dim Value As Decimal = Me.TotalCredit
         For Each item As Txn In Me.TxnList
-            ' The debit line's account becomes FromAccName, which CreateEntry credits. The credit
+            ' The credit line's account becomes FromAccName, which CreateEntry credits. The debit
             ' line's account becomes ToAccName, which CreateEntry debits.
             If item.Debit > 0 Then
-                FromAccName = item.AccountName
+                ToAccName = item.AccountName
             End If
             If item.Credit > 0 Then
-                ToAccName = item.AccountName
+                FromAccName = item.AccountName
             End If
         Next
 

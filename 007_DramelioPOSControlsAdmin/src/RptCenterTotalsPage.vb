@@ -9,8 +9,9 @@ Public Class RptCenterTotalsPage
         Try
             Dim theItem As Dramelio.Templates.ItemObject = DirectCast(gvExpenses.Rows(e.RowIndex).DataBoundItem,  _
             Dramelio.Templates.ItemObject)
-            ' Only a row whose theName is exactly "Total" (case-sensitive) is drawn bold.
-            If theItem.theName = "Total" Then
+            ' Only a row whose theName is exactly "Total" (case-sensitive) is drawn bold. Its bold font
+            ' is made once: setting the style again would paint the row again.
+            If theItem.theName = "Total" AndAlso gvExpenses.Rows(e.RowIndex).DefaultCellStyle.Font Is Nothing Then
                 gvExpenses.Rows(e.RowIndex).DefaultCellStyle.Font = New Font(gvExpenses.DefaultCellStyle.Font, FontStyle.Bold)
             End If
         Catch ex As Exception

@@ -233,6 +233,23 @@ Public Class AdminReportTests
     End Sub
 
     <Fact>
+    Public Sub ADaysTotalExpenseRowKeepsOneBoldFontFromPaintToPaint()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim page As New RptCenterTotalsPage
+                Using f As Form = ShowOnForm(page)
+                    Dim grid = AdminAccountingTests.Part(Of DataGridView)(page, "gvExpenses")
+                    grid.DataSource = New Dramelio.Templates.ItemObjects From {New Dramelio.Templates.ItemObject("Total", 10)}
+                    grid.Refresh()
+                    Dim bold As Font = grid.Rows(0).DefaultCellStyle.Font
+                    grid.Refresh()
+                    Assert.True(bold.Bold)
+                    Assert.Same(bold, grid.Rows(0).DefaultCellStyle.Font)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnAdminPanelsPreviewShowsItsRowsAndPrintsThemOnTheReceiptPrinter()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

@@ -333,7 +333,7 @@ Public Class KeyBoatdButton : Inherits GAButton
         If (Not Me.Tag Is Nothing AndAlso Me.Tag.ToString <> "") Then
             Text = Me.Tag.ToString.Trim.ToLower
         End If
-        ' In Attached style the key goes to the text box or label; one that types there stops
+        ' In Attached style the key goes to the text box or label; one that it typed stops
         ' here, and only the others (Clear, Enter, Escape, the modifiers) continue to SendKeys
         ' below. Otherwise, labels receive the key and nothing is sent as a keystroke.
         If Style = gKeyPad.ControlAttachType.Attached Then
@@ -342,7 +342,7 @@ Public Class KeyBoatdButton : Inherits GAButton
             Else
                 GATextBox.SendToTextBox(Me, Me.KeyCode)
             End If
-            If Me.KeyCode = Keys.Back OrElse KeyTarget.KeyText(Me, Me.KeyCode) <> "" Then Exit Sub
+            If (Me.KeyCode = Keys.Back OrElse KeyTarget.KeyText(Me, Me.KeyCode) <> "") AndAlso If(UseLabels, TypeOf KeyTarget.FocusedControl(Me) Is gLabel, TypeOf KeyTarget.FocusedControl(Me) Is GATextBox) Then Exit Sub
 
         Else
             If UseLabels Then

@@ -281,7 +281,7 @@ Public Class gKeyboardButton
         If Not Tag Is Nothing AndAlso Tag.ToString <> "" Then
             curText = Tag.ToString.Trim.ToLower
         End If
-        ' An attached key is sent to its label or text box; one that types there stops here, and
+        ' An attached key is sent to its label or text box; one that it typed stops here, and
         ' only the others (Clear, Enter, Escape, the modifiers) continue to the SendKeys step below.
         If Style = gKeyPad.ControlAttachType.Attached Then
             If UseLabels Then
@@ -289,7 +289,7 @@ Public Class gKeyboardButton
             Else
                 GATextBox.SendToTextBox(Me, Me.KeyCode)
             End If
-            If Me.KeyCode = Keys.Back OrElse KeyTarget.KeyText(Me, Me.KeyCode) <> "" Then Return
+            If (Me.KeyCode = Keys.Back OrElse KeyTarget.KeyText(Me, Me.KeyCode) <> "") AndAlso If(UseLabels, TypeOf KeyTarget.FocusedControl(Me) Is gLabel, TypeOf KeyTarget.FocusedControl(Me) Is GATextBox) Then Return
         ElseIf UseLabels Then
             If Not (EnterKeywords.Contains(curText) OrElse CancelKeywords.Contains(curText)) Then
                 gLabel.SendToLabel(Me, Me.KeyCode)

@@ -117,6 +117,12 @@ namespace Dramelio.Tests
             Assert.Equal(6m, line.ExtendedPrice);
             order.Save();
             Assert.Equal(6m, POSOrderDataSource.Load(order.ID).Items.Single(i => i.LineItemID == tenPercent.ID).ExtendedPrice);
+            // One more of the first line, merged into it (as the order screen adds a pick).
+            order.Items.Add(order.Items[0].LineItemID, 0, 1, 8m, true, 0);
+            Assert.Equal(6m, order.Items[0].Qty);
+            Assert.Equal(6.8m, line.ExtendedPrice);
+            order.Save();
+            Assert.Equal(6.8m, POSOrderDataSource.Load(order.ID).Items.Single(i => i.LineItemID == tenPercent.ID).ExtendedPrice);
         }
         static CasePayment Payment(POSOrder order, Invoice bill, decimal amount, PaymentOptionType type)
         {

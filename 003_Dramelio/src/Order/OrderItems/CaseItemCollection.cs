@@ -464,6 +464,7 @@ namespace Dramelio.Order.OrderItems
 					{
                         foundItem.Qty = foundItem.Qty + addCaseItem.Qty;
                         RaiseValueChangedEvent(foundItem);
+                        ReBuildSystemItems();
 						return foundItem;
 					}
 				}
@@ -972,8 +973,8 @@ namespace Dramelio.Order.OrderItems
 		private void ReBuildSystemItems()
 		{
 			// Loaders set waitLoading so that no recalculation runs on a half-filled list. Each
-			// loader calls this again after clearing the flag, except LoadChildrensItems, which
-			// calls it while the flag is still set.
+			// loader calls this while the flag is still set, so a load keeps the stored amounts;
+			// each change of the lines (an add, a merged add, a removal) works them out again.
 			if (this.waitLoading) return;
 			CaseItem DiscountIItem = null;
 			for (int i = 0; i <= this.Count - 1; i++)

@@ -209,6 +209,22 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ACategorysItemsOfEveryStatusAreOnlyTheCurrentCompanys()
+        {
+            var category = new Category { Name = Unique("c"), Code = Unique("k"), Type = CategoryType.SalesItems };
+            category.Save(null);
+            var item = new LineItem { Name = Unique("i"), BasePrice = 3, CategoryID = category.CategoryID, Type = LineItemType.NonInventoryItem };
+            item.Save();
+            // An item of the same category that belongs to company 2 (an item takes the logged-in user's company).
+            var other = new LineItem { Name = Unique("i"), BasePrice = 3, CategoryID = category.CategoryID, Type = LineItemType.NonInventoryItem };
+            other.Save();
+            Scalar("Update CompaniesAccounts Set CompanyID=2 Where CompanyAccountID=@p0", other.ID);
+
+            Assert.Equal(item.ID, ItemsCollection.GetItems(ObjectStatus.Unspesified, category.CategoryID, "").Cast<LineItem>().Single().ID);
+            Assert.Equal(item.ID, ItemsCollection.GetItems(ObjectStatus.Active, category.CategoryID, "").Cast<LineItem>().Single().ID);
+        }
+
+        [Fact]
         public void CategoryFieldValueIsFoundWhenTheCategoriesAreListed()
         {
             var category = new Category { Name = Unique("c"), Code = Unique("k"), Type = CategoryType.SalesItems };

@@ -301,7 +301,7 @@ namespace Dramelio.Catalog
             String AndTxt = "";
             if (Status != ObjectStatus.Unspesified )
             {
-                AndTxt = "Active=" + (int)Status + " And CompanyID=" + Services.CurrentCompanyID;
+                AndTxt = "Active=" + (int)Status;
             }
 
             DataTable SItemsTable = new DataTable();
@@ -328,6 +328,8 @@ namespace Dramelio.Catalog
                 SQL = SQL + (String.IsNullOrEmpty(AndTxt) ? "" : " and LI." + AndTxt);
             else
                 SQL = SQL + (String.IsNullOrEmpty(AndTxt) ? "" : " and LineItems." + AndTxt);
+            // Every status keeps to the current company's items; the relation query has no company column.
+            SQL = SQL + " And CompanyID=" + Services.CurrentCompanyID;
 
 
 

@@ -77,6 +77,18 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void RoleObjectTakenOutIsGoneAfterSave()
+        {
+            var role = new Role { RoleName = Unique("r"), Active = true };
+            string code = new Random().Next(100000000, 999999999).ToString();
+            role.Objects.Add(new GAObject { ObjectCode = code, ObjectName = Unique("o") });
+            role.Objects.Save();
+            role.Objects.RemoveAt(0);
+            role.Objects.Save();
+            Assert.Equal(0, AConv.ToInt(Scalar("Select Count(*) from SecuirtyObjects Where ObjectCode=@p0", code)));
+        }
+
+        [Fact]
         public void SeededAdministratorMayOpenTheRoleEditorAndCloseTheDay()
         {
             Assert.True(Admin.IsAuthorized(ActionType.ChangeSettings, typeof(EmployeeCollection).Name));

@@ -140,13 +140,15 @@ namespace Dramelio.Security
 
         /// <summary>
         /// The role ID is concatenated into the SQL as an int. base.Clear bypasses the overridden
-        /// Clear, so reloading does not fill removedList. Each object runs its own query.
+        /// Clear, so reloading does not fill removedList, and removals made before the reload are
+        /// dropped with it. Each object runs its own query.
         /// </summary>
         public void Load(int SecuirtyRoleID)
         {
             DataTable dt = new DataTable();
             DbTools.Fill(ref dt, "Select ObjectID from SecuirtyRoles where RoleID=" + SecuirtyRoleID, DataCon.ConnectionString);
             base.Clear();
+            removedList.Clear();
             foreach (DataRow dr in dt.Rows)
             {
                 GAObject _gaobj = new GAObject();
@@ -160,7 +162,8 @@ namespace Dramelio.Security
 
         /// <summary>
         /// All saves share one DataCon and are committed together. Any failure skips Commit and
-        /// rethrows, and the connection is always closed. Removed items are not processed here.
+        /// rethrows, and the connection is always closed. Objects taken out by Remove, RemoveAt or
+        /// Clear are deleted first.
         /// </summary>
         public void Save()
         {
@@ -168,6 +171,10 @@ namespace Dramelio.Security
             try
             {
                 try {
+                    foreach (GAObject item in removedList)
+                        item.Delete(dc, "");
+                    removedList.Clear();
+
                     foreach (GAObject item in this)
                     {
                         item.Save(dc);

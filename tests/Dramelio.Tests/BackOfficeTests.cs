@@ -338,6 +338,16 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void ReminderListHoldsTheSavedReminder()
+        {
+            var r = new Reminder { ReminderName = Unique("r"), Frequently = DateFrequentlyType.Weekly, StartDate = new DateTime(DateTime.Today.Year, 12, 20) };
+            r.Save();
+            var list = new ReminderCollection();
+            list.Load("ReminderID=" + r.ReminderID);
+            Assert.Equal(r.ReminderName, list.Single().ReminderName);
+        }
+
+        [Fact]
         public void ChangingOnlyAnInstanceTheReminderIsNotDueAtIsRefused()
         {
             var r = new Reminder { ReminderName = Unique("r"), Frequently = DateFrequentlyType.Weekly, StartDate = new DateTime(DateTime.Today.Year, 12, 20) };

@@ -3,6 +3,7 @@ using System;
 using System.Data;
 using Dramelio.Data.Tools;
 using Dramelio.Data;
+using Dramelio.Common.SQLS;
 namespace Dramelio.Reminders
 {
 public class ReminderCollection: List<Reminder>
@@ -11,7 +12,7 @@ public class ReminderCollection: List<Reminder>
 /// <param name="Condition">不要把Where包含进去</param>
 public void Load(string Condition)
 {
-    string sql="Select * from ReminderSheet";
+    string sql=Sqls.GetIt(SQPE.ReminderBase);
     if (!string.IsNullOrEmpty(Condition.Trim()))
     {
         if (Condition.ToLower().IndexOf("where ") == -1)

@@ -225,7 +225,7 @@ namespace Dramelio.UserDefinedFields
                 // The connection may carry parameters from an earlier command in the same
                 // transaction, so they are cleared before this statement's own are added.
                 dcon.Parameters.Clear();
-                dcon.Parameters.AddRange(new[] { new SqlParameter("type", this.ObjectCode), new SqlParameter("value", this.Value), new SqlParameter("UDFID", this.UDfID), new SqlParameter("objectId", this.ObjectID) });
+                dcon.Parameters.AddRange(new[] { new SqlParameter("type", this.ObjectCode), new SqlParameter("value", (object)this.Value ?? DBNull.Value), new SqlParameter("UDFID", this.UDfID), new SqlParameter("objectId", this.ObjectID) });
                 dcon.ExecuteNonQuery();
 
                 CommitDbTxn();

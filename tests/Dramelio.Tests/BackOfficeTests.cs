@@ -282,6 +282,8 @@ namespace Dramelio.Tests
             Assert.Equal(15m, Accountant.GetAccountBalance(agency.AgencyID));
             Assert.Equal(0m, Accountant.GetAccountBalance(byCash.ID));
             Assert.Equal(0m, Accountant.GetAccountBalance(byCheck.ID));
+            // The safe's opening 500 is a debit: its debits less its credits are its balance.
+            Assert.Equal(487.5m, Accountant.GetAccountDebit(safe.AccountID, 0) - Accountant.GetAccountCredit(safe.AccountID, 0));
         }
 
         [Fact]

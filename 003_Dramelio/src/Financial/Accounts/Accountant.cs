@@ -445,8 +445,9 @@ namespace Dramelio.Financial.Accounts
 
         /// <summary>
         /// Sums credits over the account and its descendants up to five levels deep, then adds the
-        /// account's own opening balance. An ArchiveID of zero means entries that are not archived.
-        /// Only the top account's OpenBalance is added, not the children's.
+        /// account's own opening balance when it is a credit (below zero, as a balance is the
+        /// opening balance plus debits less credits). An ArchiveID of zero means entries that are
+        /// not archived. Only the top account's OpenBalance is added, not the children's.
         /// </summary>
         public static decimal GetAccountCredit(int AccountID, int ArchiveID)
         {
@@ -468,13 +469,13 @@ namespace Dramelio.Financial.Accounts
             if (AConv.IsDBNull(value)) { value = 0; }
             object openbal = DbTools.ExecuteScaller("select OpenBalance From Accounts Where AccountID = " + AccountID, null, DataCon.ConnectionString);
             if (AConv.IsDBNull(openbal)) { openbal = 0; }
-            decimal amnt = Convert.ToDecimal(value) + Convert.ToDecimal(openbal);
+            decimal amnt = Convert.ToDecimal(value) - Math.Min(Convert.ToDecimal(openbal), 0);
             return amnt;
         }
 
         /// <summary>
-        /// Mirrors GetAccountCredit for debits, and it also adds the account's opening balance. The
-        /// opening balance is therefore counted on both sides when the two are compared.
+        /// Mirrors GetAccountCredit for debits, and adds the account's opening balance when it is a
+        /// debit (above zero), so the debits less the credits give the balance.
         /// </summary>
         public static decimal GetAccountDebit(int AccountID, int ArchiveID)
         {
@@ -494,7 +495,7 @@ namespace Dramelio.Financial.Accounts
             if (AConv.IsDBNull(value)) { value = 0; }
             object openbal = DbTools.ExecuteScaller("select OpenBalance From Accounts Where AccountID = " + AccountID, null, DataCon.ConnectionString);
             if (AConv.IsDBNull(openbal)) { openbal = 0; }
-            decimal amnt = AConv.ToDecimal(value) + AConv.ToDecimal(openbal);           
+            decimal amnt = AConv.ToDecimal(value) + Math.Max(AConv.ToDecimal(openbal), 0);           
             return amnt;
         }
         #endregion

@@ -134,6 +134,18 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void VendorBillsAskedForADateRangeAreOnlyThoseDatedInIt()
+        {
+            var vendor = new Vendor { Name = Unique("v") };
+            vendor.Save();
+            var older = new Bill { VendorID = vendor.VendorID, BillDate = DateTime.Today.AddDays(-10) };
+            older.Save();
+            var today = new Bill { VendorID = vendor.VendorID };
+            today.Save();
+            Assert.Equal(today.BillID, new VendorAnalyzer(vendor.VendorID).GetBills(DateTime.Today, DateTime.Today).Single().BillID);
+        }
+
+        [Fact]
         public void SavingAChangedBillLineReportsTheRowItWrote()
         {
             var line = new BillItem(new Bill()) { UnitCost = 2, Qty = 10 };

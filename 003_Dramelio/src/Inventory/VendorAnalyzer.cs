@@ -99,6 +99,7 @@ namespace Dramelio.Inventory
         {
             Bills Bills = new Bills();
             Bills.Load(" VendorID=" + VendorID);
+            Bills.RemoveAll(b => b.BillDate < FromDate.Date || b.BillDate >= toDate.Date.AddDays(1));
             return Bills;
         }
         #endregion

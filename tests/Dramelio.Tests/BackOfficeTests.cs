@@ -171,6 +171,19 @@ namespace Dramelio.Tests
         }
 
         [Fact]
+        public void WarehouseBillsAskedForADateRangeAreOnlyThoseDatedInIt()
+        {
+            var w = new Warehouse { Name = Unique("w"), Code = Unique("c") };
+            w.Save();
+            var vendor = new Vendor { Name = Unique("v") };
+            vendor.Save();
+            new Bill { VendorID = vendor.VendorID, WareHouseID = w.WareHouseID, BillDate = DateTime.Today.AddDays(-10) }.Save();
+            var today = new Bill { VendorID = vendor.VendorID, WareHouseID = w.WareHouseID };
+            today.Save();
+            Assert.Equal(today.BillID, new WarehouseAnalyzer { WareHouseID = w.WareHouseID }.GetBills(DateTime.Today, DateTime.Today).Single().BillID);
+        }
+
+        [Fact]
         public void StockTransferredInKilogramsLeavesOneWarehouseAndReachesTheOther()
         {
             var kg = new UnitMeasure { Name = Unique("kg"), BaseUnitCount = 1000, Unit = 1 };

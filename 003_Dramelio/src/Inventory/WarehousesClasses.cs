@@ -88,12 +88,13 @@ namespace Dramelio.Inventory
         #region public methods
 
         /// <summary>
-        /// FromDate and toDate are not used in the filter; every bill for this warehouse is loaded.
+        /// The bills of this warehouse dated from FromDate to the end of toDate.
         /// </summary>
         public Bills GetBills(DateTime FromDate, DateTime toDate)
         {
             Bills bl = new Bills();
             bl.Load(" WareHouseID=" + WareHouseID);
+            bl.RemoveAll(b => b.BillDate < FromDate.Date || b.BillDate >= toDate.Date.AddDays(1));
             return bl;
         }
 

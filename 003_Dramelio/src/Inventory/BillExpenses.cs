@@ -149,7 +149,7 @@ namespace Dramelio.Inventory
                     {
                         if (item.ItemType == BillExpenseItemType.NetTotal) { nTot = (BillExpense)item.Clone(); break; }
                     }
-                    this.Add(nTot);
+                    if (nTot != null) { this.Add(nTot); }
                 }
                 if (nTot != null) { break; }
                 this.CreateDefaults();

@@ -211,7 +211,7 @@ Partial Public Class BarReaderEventArgs
             If (System.Text.RegularExpressions.Regex.IsMatch(cardNumber, "^(6011)") AndAlso cardNumber.Length = 16) Then
                 Return CardReader.CreditCardType.Discover
             End If
-            If (System.Text.RegularExpressions.Regex.IsMatch(cardNumber, "^(3)") AndAlso cardNumber.Length = 13) Then
+            If (System.Text.RegularExpressions.Regex.IsMatch(cardNumber, "^(3)") AndAlso cardNumber.Length = 16) Then
                 Return CardReader.CreditCardType.JCB
             End If
             If (System.Text.RegularExpressions.Regex.IsMatch(cardNumber, "^(2131|1800)") AndAlso cardNumber.Length = 15) Then

@@ -575,7 +575,7 @@ Public Class CardReaderEventArgs
             If Regex.IsMatch(cardNumber, "^(6011)") And cardNumber.Length = 16 Then
                 Return CardReader.CreditCardType.Discover
             End If
-            If Regex.IsMatch(cardNumber, "^(3)") And cardNumber.Length = 13 Then
+            If Regex.IsMatch(cardNumber, "^(3)") And cardNumber.Length = 16 Then
                 Return CardReader.CreditCardType.JCB
             End If
             If Regex.IsMatch(cardNumber, "^(2131|1800)") And cardNumber.Length = 15 Then

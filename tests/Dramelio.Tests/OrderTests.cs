@@ -164,6 +164,9 @@ namespace Dramelio.Tests
             var discover = new CreditCard { CCno = "6011000000000004", ExpDate = DateTime.Today.AddYears(2), ClientID = order.ClientID };
             discover.Save();
             Assert.Equal(CreditCardType.Discover, new CreditCard(discover.ID).Type);
+            var jcb = new CreditCard { CCno = "3530111333300000", ExpDate = DateTime.Today.AddYears(2), ClientID = order.ClientID };
+            jcb.Save();
+            Assert.Equal(CreditCardType.JCB, new CreditCard(jcb.ID).Type);
 
             // An expired card is declined and its payment taken off the check.
             var expired = new CreditCard { CCno = "4111111111111111", ExpDate = DateTime.Today.AddYears(-1), ClientID = order.ClientID };

@@ -40,6 +40,8 @@ Public Class ControlsCardReaderTests
 
                     Swipe(f, "%B6011111111111117^DOE/JOHN^4912101000?;6011111111111117=4912101000?")
                     Assert.Equal(CardReader.CreditCardType.Discover, swiped(1).CreditCardType)
+                    Swipe(f, "%B3530111333300000^DOE/JOHN^4912101000?;3530111333300000=4912101000?")
+                    Assert.Equal(CardReader.CreditCardType.JCB, swiped(2).CreditCardType)
                     ' A read error on both tracks leaves no segment after the ';': a bad track, not an index error.
                     Swipe(f, "%E?")
                     Assert.Equal("Error reading creadit card, Invalid track 1 data", errors(2))
@@ -47,7 +49,7 @@ Public Class ControlsCardReaderTests
                     ' A reader closed while its form stays open lets go of the form's keys.
                     cr.Dispose()
                     Swipe(f, "%B4111111111111111^DOE/JOHN^4912101000?;4111111111111111=4912101000?")
-                    Assert.Equal(2, swiped.Count)
+                    Assert.Equal(3, swiped.Count)
                     Assert.False(f.KeyPreview)
                 End Using
             End Sub)

@@ -67,9 +67,9 @@ namespace Dramelio.Common
             if (Regex.IsMatch(cardNumber, "^(6011)") & (cardNumber.Length == 16))
                 return CreditCardType.Discover;
 
-            // This runs after the Amex and DinersClub rules, so it only catches 13-digit numbers
+            // This runs after the Amex and DinersClub rules, so it only catches 16-digit numbers
             // that start with 3 and none of the earlier prefixes.
-            if (Regex.IsMatch(cardNumber, "^(3)") & (cardNumber.Length == 13))
+            if (Regex.IsMatch(cardNumber, "^(3)") & (cardNumber.Length == 16))
                 return CreditCardType.JCB;
 
             if (Regex.IsMatch(cardNumber, "^(2131|1800)") & (cardNumber.Length == 15))

@@ -321,6 +321,9 @@ namespace Dramelio.Tests
             thisMachineSettings.WareHouseID = warehouse.WareHouseID;
             thisMachineSettings.RecieptStationID = -1;
             Assert.False(SetupChecker.IsAllGood());
+            // The station as an earlier run stored it on this machine, not yet read by this one.
+            Microsoft.VisualBasic.Interaction.SaveSetting("welteVelPos", "General", "RecieptStationID", station.StationID.ToString());
+            Assert.False(thisMachineSettings.NotSet);
             thisMachineSettings.RecieptStationID = station.StationID;
             try { Assert.True(SetupChecker.IsAllGood()); }
             finally { thisMachineSettings.DrawerAccountID = thisMachineSettings.SafeAccountID = thisMachineSettings.RecieptStationID = -1; }

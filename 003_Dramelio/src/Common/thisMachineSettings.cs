@@ -387,8 +387,8 @@ namespace Dramelio.Common
         }
 
         /// <summary>
-        /// True when any of reciept station, safe or drawer is -1. It reads only the cached fields,
-        /// so it reflects what the getters last loaded, not the registry itself.
+        /// True when any of reciept station, safe or drawer is -1. It reads each through its getter,
+        /// so it reflects the registry, not only what was last loaded.
         /// </summary>
         public static bool NotSet
         {
@@ -396,21 +396,21 @@ namespace Dramelio.Common
             {
                 int iCallType;
 
-                if (_RecieptStationID == -1)
+                if (RecieptStationID == -1)
                     iCallType = 1;
                 else
                     iCallType = 0;
 
                 if (iCallType <= 0)
                 {
-                    if (_SaveAccountID == -1)
+                    if (SafeAccountID == -1)
                         iCallType = 1;
                     else
                         iCallType = 0;
 
                     if (iCallType <= 0)
                     {
-                        iCallType = _DrawerAccountID == -1 ? 1 : 0;
+                        iCallType = DrawerAccountID == -1 ? 1 : 0;
                     }
                 }
 

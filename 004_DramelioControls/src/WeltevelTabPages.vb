@@ -200,9 +200,11 @@ Partial Public Class WeltevelTabPages
                 If DelP.CanIClose Then Exit Sub
                 Navigator.Items.Remove(frm.NavButton)
                 Controls.Remove(frm.Page)
+                Pages.Remove(DelP)
                 frm.Page.Dispose()
                 frm.NavButton.Dispose()
                 RaiseEvent PageClosed(Me, New EventArgs)
+                Exit For
             End If
         Next
         ' Re-activates a remaining tab. The "X" close button and any item named "listbutton" are
@@ -257,8 +259,8 @@ Partial Public Class WeltevelTabPages
     ''' </summary>
     Function CloseAllTabs() As Boolean
         Try
-            For Each frm As FormalPage In Pages
-                CloseTab(frm.Page)
+            For Each frm As WeltevelPage In Pages.Pages
+                CloseTab(frm)
             Next
             Return True
         Catch ex As Exception

@@ -33,4 +33,23 @@ Public Class ControlsScrollTests
                 sc.Dispose()
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ATabClosedOnceIsNotClosedAgainWithTheRest()
+        OnUiThread(Sub()
+                Dim tabs As New WeltevelTabPages With {.Dock = DockStyle.Fill}
+                Dim first As New WeltevelPage With {.EnableMultiInstances = True}, second As New WeltevelPage With {.EnableMultiInstances = True}
+                Dim closed As Integer = 0
+                AddHandler tabs.PageClosed, Sub(s, e) closed += 1
+                Using f As Form = ShowOnForm(tabs)
+                    tabs.CreateNewTab(first)
+                    tabs.CreateNewTab(second)
+                    tabs.CloseTab(first)
+                    Assert.Equal(1, tabs.Pages.Count)
+                    Assert.True(tabs.CloseAllTabs())
+                    Assert.Equal(2, closed)
+                    Assert.Equal(0, tabs.Pages.Count)
+                End Using
+            End Sub)
+    End Sub
 End Class

@@ -35,7 +35,7 @@ Public Class RptCenterTotalsPage
             ' Keeps the grid's own cell tooltip from showing alongside the balloon.
             gvExpenses.ShowCellToolTips = False
             Dim tipPoint As Point = Me.ParentForm.PointToScreen(New Point(Cursor.Position.X, Cursor.Position.Y))
-            tipPoint = New Point(Cursor.Position.X, Cursor.Position.Y)
+            tipPoint = gvExpenses.PointToClient(Cursor.Position)
             ReportTip.Show(dataline, gvExpenses, tipPoint.X, tipPoint.Y, 2000)
         Catch ex As Exception
             GAMsgBox.ShowMsgbox(ex)

@@ -250,6 +250,29 @@ Public Class AdminReportTests
     End Sub
 
     <Fact>
+    Public Sub AClickOnAnExpenseRowShowsItsBalloonAtTheMouseOnAFormAwayFromTheCorner()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim page As New RptCenterTotalsPage
+                Using f As Form = ShowOnForm(page)
+                    f.Location = New Point(200, 150)
+                    Application.DoEvents()
+                    Dim grid = AdminAccountingTests.Part(Of DataGridView)(page, "gvExpenses")
+                    grid.DataSource = New Dramelio.Templates.ItemObjects From {New Dramelio.Templates.ItemObject("Rent", 150)}
+                    Dim cell As Rectangle = grid.GetCellDisplayRectangle(0, 0, False)
+                    Cursor.Position = grid.PointToScreen(New Point(cell.X + 5, cell.Y + 5))
+                    Application.DoEvents()
+                    Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+                    ' Mono's ToolTip shows its balloon in a window of its own.
+                    Dim tipTool = DirectCast(page.GetType().GetProperty("ReportTip", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(page), ToolTip)
+                    Dim balloon = DirectCast(GetType(ToolTip).GetField("tooltip_window", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(tipTool), Control)
+                    Assert.Equal(Cursor.Position, balloon.Location)
+                    tipTool.Hide(grid)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnAdminPanelsPreviewShowsItsRowsAndPrintsThemOnTheReceiptPrinter()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

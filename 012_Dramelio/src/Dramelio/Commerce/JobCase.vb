@@ -27,8 +27,8 @@ Namespace Dramelio.Commerce
                 SM.EnableErrorRecovery = True ' Turn error recovery ON
                 SM.SaveAllMsgSetRequestInfo = True ' Save all Request info
                 ' When stored recovery info exists, every path below throws, so no new invoice is
-                ' added and the case stays unexported until that info is cleared. GetQBinvoices
-                ' clears it.
+                ' added and the case stays unexported until that info is cleared. A successful
+                ' send clears it below; GetQBinvoices clears it too.
                 If SM.IsErrorRecoveryInfo Then
                     Dim recoveryStatus As QBFC7Lib.IMsgSetResponse = SM.GetErrorRecoveryStatus
                     If recoveryStatus.Attributes.MessageSetStatusCode.Equals("600") Then
@@ -249,6 +249,7 @@ Namespace Dramelio.Commerce
             ' are set, so the check at the top blocks a resend in this object and in later loads.
             Common.Services.ExecuteQuery("Update Cases Set Exported=1 Where (ID=" & ID & ")")
             Exported = True
+            SM.ClearErrorRecovery()
             Return True
         End Function
     End Class

@@ -251,6 +251,24 @@ Public Class QuickBooksSyncTests
                      {account("JournalDebitLine"), account("JournalCreditLine")})
     End Sub
 
+    <Fact>
+    Public Sub AJournalEntryIsSentWithItsOwnDate()
+        ' A check printed three days ago posts its entry on that day, not on the day of the sync.
+        Dim bank = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
+        Dim paid = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.Expense)
+        Dim chk As New Dramelio.Financial.Checks.Check(bank.Account.AccountID, paid.Account.AccountID, 40D, Dramelio.CheckType.OtherCheck, "gas", Today, Today) With {.PrintDate = Today.AddDays(-3)}
+        chk.Save()
+        Dim entry As New JournalEntrySync
+        entry.Load(CInt(DbTools.ExecuteScaller("Select EntryID from TxnEntries Where CheckID=" & chk.CheckID)))
+        Dim sm As QBFC7Lib.QBSessionManager = Nothing
+        QbServices.OpenQBSession(sm)
+        entry.SyncQB(sm)
+        entry.RefNumbers.Add(CStr(entry.EntryID))
+        Dim held As Object = Runtime.Remoting.RemotingServices.GetRealProxy(entry.Search(JournalEntrySync.JournalSearchType.RefNumberList, 0, 0))
+        sm.EndSession()
+        Assert.Equal(Today.AddDays(-3), CDate(DirectCast(held.Kids, IEnumerable).Cast(Of Object).Single().ValueOf("TxnDate")))
+    End Sub
+
     Private Shared Function SourceDir(<Runtime.CompilerServices.CallerFilePath> Optional ByVal file As String = "") As String
         Return IO.Path.GetDirectoryName(file)
     End Function

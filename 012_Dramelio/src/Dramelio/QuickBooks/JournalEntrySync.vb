@@ -326,7 +326,7 @@ Public Class JournalEntrySync
             ' holds one.
             MsgRequest.Attributes.OnError = ENRqOnError.roeContinue
             Dim Entry As IJournalEntryAdd = MsgRequest.AppendJournalEntryAddRq
-            Entry.TxnDate.SetValue(Today)
+            Entry.TxnDate.SetValue(EntryDate)
             Entry.RefNumber.SetValue(refNumber)
             Entry.IsAdjustment.SetValue(True)
             Dim ji As IORJournalLine = Nothing

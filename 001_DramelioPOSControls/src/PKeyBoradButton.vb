@@ -43,8 +43,8 @@ Public Class PKeyBoradButton
 
     Private Sub TextKeyBoradButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
 
-        ' LBOX is used without a null check, so LabelBox must be set before the button is clicked.
-        Dim result As String = GetKeyboardValue(m_KeyboardFormTitle, Me.LabelBox)
+        ' A button linked only to a text box opens the keyboard on the text box's text.
+        Dim result As String = GetKeyboardValue(m_KeyboardFormTitle, If(Me.LabelBox, New Dramelio.Controls.gLabel With {.Text = m_TextBox.Text}))
         ' Both linked controls are updated when both are set. On cancel, neither is changed.
         If result <> KeyBoardNoValue Then
             If Not m_TextBox Is Nothing Then

@@ -41,6 +41,24 @@ Public Class ControlsKeyBoardTests
     End Sub
 
     <Fact>
+    Public Sub AKeyboardButtonLinkedOnlyToATextBoxFillsIt()
+        OnUiThread(Sub()
+                Dim tb As New gTextBox With {.Text = "old", .Size = New Size(200, 30)}
+                Dim btn As New Dramelio.POS.Controls.PKeyBoradButton With {.TextBox = tb, .Size = New Size(60, 40), .Location = New Point(0, 40)}
+                Using f As Form = ShowOnForm(tb, btn)
+                    Dim shown As String = Nothing
+                    AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.frmKeyboardEntry)(Sub(k)
+                                                                                                 shown = k.Value
+                                                                                                 k.Value = "new"
+                                                                                                 k.DialogResult = DialogResult.OK
+                                                                                             End Sub)
+                    Raise(btn, "OnClick", EventArgs.Empty)
+                    Assert.Equal({"old", "new"}, {shown, tb.Text})
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AKeysTextBeforeItsImageStopsShortOfTheImage()
         OnUiThread(Sub()
                 Dim k As New KeyBoatdButton With {.Text = "WW", .Size = New Size(120, 60), .Image = New Bitmap(32, 32), .ImageAlign = ContentAlignment.MiddleRight,

@@ -65,7 +65,7 @@ Partial Public Class BaseAdminControl
     End Set
   End Property
 
-  Private m_ShowCalc As Boolean
+  Private m_ShowCalc As Boolean = True
 
   <ComponentModel.DefaultValue(True), Browsable(True)> _
   Public Property ShowCalc() As Boolean
@@ -77,7 +77,7 @@ Partial Public Class BaseAdminControl
     End Set
   End Property
 
-  Private m_ShowMenu As Boolean
+  Private m_ShowMenu As Boolean = True
 
   <ComponentModel.DefaultValue(True), Browsable(True)> _
   Public Property ShowMenu() As Boolean

@@ -158,6 +158,20 @@ Public Class AdminEditorTests
     End Sub
 
     <Fact>
+    Public Sub AnEditorsCalculatorAndMenuTurnedOnInTheDesignerStayOn()
+        ' The designer writes a property only where it differs from its declared default, so a value
+        ' it leaves out must be the one a new control starts with.
+        OnUiThread(Sub()
+                For Each name In {"ShowCalc", "ShowMenu"}
+                    Dim edited As New BaseAdminControl
+                    Dim prop = System.ComponentModel.TypeDescriptor.GetProperties(edited)(name)
+                    prop.SetValue(edited, True)
+                    Assert.True(prop.ShouldSerializeValue(edited) OrElse CBool(prop.GetValue(New BaseAdminControl)), name)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheRoleListShowsARoleTheRoleEditorSaved()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

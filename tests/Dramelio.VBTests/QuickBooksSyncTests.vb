@@ -116,6 +116,32 @@ Public Class QuickBooksSyncTests
         Assert.NotEmpty(CStr(DbTools.ExecuteScaller("Select TxnID from Bills where ID=" & bill.ID)))
     End Sub
 
+    <Fact>
+    Public Sub ACaseSentToQuickBooksIsFoundByItsNumber()
+        Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 10, .Type = LineItemType.NonInventoryItem}
+        item.Save()
+        Dim table As New Table With {.Name = Unique("t"), .TableType = TableType.DinnerInHouse}
+        table.Save()
+        Dim client = NewClient(ClientType.WalkIn)
+        Dim order = Table.GetNewJob(2, table.TableID, 0, TableType.DinnerInHouse, client.ID, Nothing, Nothing)
+        order.Items.Add(item.ID, 0, 2, False, 0)
+        order.Save()
+        Dim sent As New Dramelio.Commerce.JobCaseQB
+        sent.Load(order.ID, Nothing)
+        Dim sm As QBFC7Lib.QBSessionManager = Nothing
+        QbServices.OpenQBSession(sm)
+        ' QuickBooks takes an invoice only for a customer it holds.
+        Dim rq = QbServices.getLatestMsgSetRequest(sm)
+        rq.AppendCustomerAddRq().Name.SetValue(sent.ClientName)
+        sm.DoRequests(rq)
+        Assert.True(CBool(GetType(Dramelio.Commerce.JobCaseQB).GetMethod("SendToQB", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sent, {sm})), sent.LastError)
+        ' The case search reads the invoice back by the case's number.
+        Dim found = New Dramelio.Commerce.JobCaseSearchQBParms().QBInvExist(QbServices.getLatestMsgSetRequest(sm), sm, CStr(order.ID), Today, Today)
+        sm.EndSession()
+        Assert.NotNull(found)
+        Assert.Contains(CStr(order.ID), Enumerable.Range(0, found.Count).Select(Function(i) found.GetAt(i).RefNumber.GetValue()))
+    End Sub
+
     ''' <summary>Runs the admin center's "Sync. QuickBooks" to its end.</summary>
     Private Shared Sub SyncAll()
         Dramelio.POS.Controls.Admin.QbSyncHandler.StartSyncItems()

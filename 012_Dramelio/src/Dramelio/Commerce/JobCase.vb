@@ -82,7 +82,7 @@ Namespace Dramelio.Commerce
                 InvoiceAddRequest.TxnDate.SetValue(Today)
 
                 ' Provide a Customer Address
-                InvoiceAddRequest.RefNumber.SetValue(334)
+                InvoiceAddRequest.RefNumber.SetValue(ID)
                 InvoiceAddRequest.BillAddress.Addr1.SetValue(BInfo.Addr1)
                 InvoiceAddRequest.BillAddress.Addr2.SetValue(BInfo.Addr2)
                 InvoiceAddRequest.BillAddress.Addr3.SetValue(BInfo.Addr3)

@@ -199,29 +199,20 @@ namespace Dramelio.Tests
             category.Save(null);
             var item = new LineItem { Name = Unique("i"), BasePrice = 3, CategoryID = category.CategoryID, Type = LineItemType.NonInventoryItem };
             item.Save();
-            var station = new Station { StationName = Unique("s"), PrinterPath = Unique("p"), LineWidth = 40 };
-            station.Save();
-
-            Assert.Contains(ItemsCollection.GetItems(true).Cast<LineItem>(), i => i.ID == item.ID);
-            Assert.Contains(CategoriesCollection.GetAll(true, CategoryType.SalesItems).Cast<Category>(), c => c.CategoryID == category.CategoryID);
-            Assert.DoesNotContain(CategoriesCollection.GetAll(true, CategoryType.BuyingItems).Cast<Category>(), c => c.CategoryID == category.CategoryID);
-            Assert.Equal(station.StationID, Stations.GetStationByPrinter(station.PrinterPath).Cast<Station>().Single().StationID);
-        }
-
-        [Fact]
-        public void ACategorysItemsOfEveryStatusAreOnlyTheCurrentCompanys()
-        {
-            var category = new Category { Name = Unique("c"), Code = Unique("k"), Type = CategoryType.SalesItems };
-            category.Save(null);
-            var item = new LineItem { Name = Unique("i"), BasePrice = 3, CategoryID = category.CategoryID, Type = LineItemType.NonInventoryItem };
-            item.Save();
             // An item of the same category that belongs to company 2 (an item takes the logged-in user's company).
             var other = new LineItem { Name = Unique("i"), BasePrice = 3, CategoryID = category.CategoryID, Type = LineItemType.NonInventoryItem };
             other.Save();
             Scalar("Update CompaniesAccounts Set CompanyID=2 Where CompanyAccountID=@p0", other.ID);
+            var station = new Station { StationName = Unique("s"), PrinterPath = Unique("p"), LineWidth = 40 };
+            station.Save();
 
+            Assert.Contains(ItemsCollection.GetItems(true).Cast<LineItem>(), i => i.ID == item.ID);
+            // A category's items of every status, or of one, are only the current company's.
             Assert.Equal(item.ID, ItemsCollection.GetItems(ObjectStatus.Unspesified, category.CategoryID, "").Cast<LineItem>().Single().ID);
             Assert.Equal(item.ID, ItemsCollection.GetItems(ObjectStatus.Active, category.CategoryID, "").Cast<LineItem>().Single().ID);
+            Assert.Contains(CategoriesCollection.GetAll(true, CategoryType.SalesItems).Cast<Category>(), c => c.CategoryID == category.CategoryID);
+            Assert.DoesNotContain(CategoriesCollection.GetAll(true, CategoryType.BuyingItems).Cast<Category>(), c => c.CategoryID == category.CategoryID);
+            Assert.Equal(station.StationID, Stations.GetStationByPrinter(station.PrinterPath).Cast<Station>().Single().StationID);
         }
 
         [Fact]

@@ -257,10 +257,11 @@ Public Class QuickBooksSyncTests
 
     <Fact>
     Public Sub AJournalEntryIsSentWithTheDebitAndCreditOfItsLines()
-        ' A check's entry credits the bank account it is drawn on and debits the account paid.
+        ' A check's entry credits the bank account it is drawn on and debits the account paid, and
+        ' a check printed three days ago posts its entry on that day, not on the day of the sync.
         Dim bank = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
         Dim paid = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.Expense)
-        Dim chk As New Dramelio.Financial.Checks.Check(bank.Account.AccountID, paid.Account.AccountID, 25D, Dramelio.CheckType.OtherCheck, "rent", Today, Today)
+        Dim chk As New Dramelio.Financial.Checks.Check(bank.Account.AccountID, paid.Account.AccountID, 25D, Dramelio.CheckType.OtherCheck, "rent", Today, Today) With {.PrintDate = Today.AddDays(-3)}
         chk.Save()
         Dim entry As New JournalEntrySync
         entry.Load(CInt(DbTools.ExecuteScaller("Select EntryID from TxnEntries Where CheckID=" & chk.CheckID)))
@@ -275,23 +276,6 @@ Public Class QuickBooksSyncTests
         Dim account = Function(side As String) CStr(lines.Single(Function(l) l.Name = side).Kid("AccountRef").ValueOf("FullName"))
         Assert.Equal({Dramelio.Financial.Accounts.Accountant.GetAccountName(paid.Account.AccountID), Dramelio.Financial.Accounts.Accountant.GetAccountName(bank.Account.AccountID)},
                      {account("JournalDebitLine"), account("JournalCreditLine")})
-    End Sub
-
-    <Fact>
-    Public Sub AJournalEntryIsSentWithItsOwnDate()
-        ' A check printed three days ago posts its entry on that day, not on the day of the sync.
-        Dim bank = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.BankAccount)
-        Dim paid = AdminAccountingTests.NewSysAccount(Dramelio.Financial.Accounts.DefaultAccountType.Expense)
-        Dim chk As New Dramelio.Financial.Checks.Check(bank.Account.AccountID, paid.Account.AccountID, 40D, Dramelio.CheckType.OtherCheck, "gas", Today, Today) With {.PrintDate = Today.AddDays(-3)}
-        chk.Save()
-        Dim entry As New JournalEntrySync
-        entry.Load(CInt(DbTools.ExecuteScaller("Select EntryID from TxnEntries Where CheckID=" & chk.CheckID)))
-        Dim sm As QBFC7Lib.QBSessionManager = Nothing
-        QbServices.OpenQBSession(sm)
-        entry.SyncQB(sm)
-        entry.RefNumbers.Add(CStr(entry.EntryID))
-        Dim held As Object = Runtime.Remoting.RemotingServices.GetRealProxy(entry.Search(JournalEntrySync.JournalSearchType.RefNumberList, 0, 0))
-        sm.EndSession()
         Assert.Equal(Today.AddDays(-3), CDate(DirectCast(held.Kids, IEnumerable).Cast(Of Object).Single().ValueOf("TxnDate")))
     End Sub
 

@@ -408,12 +408,11 @@ Public Class ChartProvider
 
             pane.Chart.Fill = New Fill(Color.White, Color.FromArgb(255, 255, 166), 45.0F)
             pane.XAxis.Type = AxisType.Date
-            ' The padding is 0.1% of the day number itself, not of the plotted span. A day number
-            ' near 45000 gets about 45 days added at each end. With an empty list both bounds stay
-            ' 0.
-            LMax1 = LMax1 + (LMax1 * 0.1 / 100)
+            ' A day is added at each end, so the first and last bars show whole however few days
+            ' the chart covers. With an empty list the minimum stays 0.
+            LMax1 = LMax1 + 1
             pane.XAxis.Scale.Max = LMax1
-            If LMin1 > 0 Then LMin1 = LMin1 - (LMin1 * 0.1 / 100)
+            If LMin1 > 0 Then LMin1 = LMin1 - 1
             pane.XAxis.Scale.Min = LMin1
 
             pane.BarSettings.Base = BarBase.X
@@ -499,9 +498,9 @@ Public Class ChartProvider
 
             pane.Chart.Fill = New Fill(Color.White, Color.FromArgb(255, 255, 166), 45.0F)
             pane.XAxis.Type = AxisType.Date
-            LMax1 = LMax1 + (LMax1 * 0.1 / 100)
+            LMax1 = LMax1 + 1
             pane.XAxis.Scale.Max = LMax1
-            If LMin1 > 0 Then LMin1 = LMin1 - (LMin1 * 0.1 / 100)
+            If LMin1 > 0 Then LMin1 = LMin1 - 1
             pane.XAxis.Scale.Min = LMin1
 
             pane.BarSettings.Base = BarBase.X
@@ -659,9 +658,9 @@ Public Class ChartProvider
             myCurve2.Label.IsVisible = False
             pane.Chart.Fill = New Fill(Color.White, Color.FromArgb(255, 255, 166), 45.0F)
             pane.XAxis.Type = AxisType.Date
-            LMax1 = LMax1 + (LMax1 * 0.1 / 100)
+            LMax1 = LMax1 + 1
             pane.XAxis.Scale.Max = LMax1
-            If LMin1 > 0 Then LMin1 = LMin1 - (LMin1 * 0.1 / 100)
+            If LMin1 > 0 Then LMin1 = LMin1 - 1
             pane.XAxis.Scale.Min = LMin1
 
             pane.BarSettings.Base = BarBase.X

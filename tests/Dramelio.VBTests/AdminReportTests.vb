@@ -182,6 +182,38 @@ Public Class AdminReportTests
     End Sub
 
     <Fact>
+    Public Sub ADateChartOfAFewDaysSpansThoseDaysAndADayEachSide()
+        OnUiThread(Sub()
+                ' Sales of three days, as the dashboard's sales by day tile, a chart of items and a
+                ' line of day numbers plot them.
+                Dim first As Date = #12/14/2026#
+                Dim days As New DataTable, line As New DataTable
+                days.Columns.Add("Tickets", GetType(Integer)) : days.Columns.Add("Sales", GetType(Decimal)) : days.Columns.Add("BusinessDate", GetType(Date))
+                line.Columns.Add("Day", GetType(Double)) : line.Columns.Add("Sales", GetType(Double))
+                Dim items As New Dramelio.Templates.ItemObjects
+                For d = 0 To 2
+                    days.Rows.Add(1, 10D * (d + 1), first.AddDays(d))
+                    line.Rows.Add(CDbl(New ZedGraph.XDate(first.AddDays(d))), 10 * (d + 1))
+                    items.Add(New Dramelio.Templates.ItemObject("day" & d, 10D * (d + 1), Nothing, first.AddDays(d), 0))
+                Next
+                Dim C As New Dramelio.POS.Controls.ChartProvider With {.Table = days, .ItList = items}
+                Dim charts As New List(Of Action(Of ZedGraph.ZedGraphControl)) From {
+                    Sub(z) C.CreateTableDateChart(z, 2, 1), Sub(z) C.CreateItemsDateChart(z),
+                    Sub(z)
+                        C.Table = line
+                        C.CreateCurveTableChart(z, 0, 1)
+                    End Sub}
+                Dim day0 As Double = New ZedGraph.XDate(first)
+                For Each draw In charts
+                    Using z As New ZedGraph.ZedGraphControl
+                        draw(z)
+                        Assert.Equal({day0 - 1, day0 + 3}, {z.GraphPane.XAxis.Scale.Min, z.GraphPane.XAxis.Scale.Max})
+                    End Using
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AReportRowOpenedInTheReportPrinterPrintsAPdfPage()
         OnUiThread(Sub()
                 AdminAccountingTests.UseDatabase()

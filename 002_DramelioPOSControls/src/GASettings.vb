@@ -275,8 +275,9 @@ Public Class GASettings
     End Sub
 
     Private Sub LoadQBSettings()
+        ' -3 makes CellClick open the file picker; 0 is the drawer's row.
         its.Add(New Templates.ItemObject("Quick Books File Path :", common.QbServices.GetCompanyFilePath(), _
-                                         0))
+                                         -3))
         ' The host the sync's error mail is sent through; -2 makes CellClick ask for it.
         its.Add(New Templates.ItemObject("Mail Host :", common.Services.GetMailHost(), "Click Here To Change ", -2))
     End Sub
@@ -470,7 +471,7 @@ Public Class GASettings
                     If e.ColumnIndex > 0 Then
                         rowItem = Me.Rows(e.RowIndex).DataBoundItem
                         Dim type As Integer = rowItem.theType
-                        If type = 0 Then
+                        If type = -3 Then
                             ' QuickBooks
                             Dim op As New OpenFileDialog
                             op.Filter = "QuickBooks File|*.QBW"

@@ -339,6 +339,29 @@ Public Class QuickBooksSyncTests
     End Sub
 
     <Fact>
+    Public Sub TheQuickBooksFileRowOfTheSettingsOpensAFilePicker()
+        Dim opened As Form = Nothing
+        OnUiThread(Sub()
+                       Dim settings As New Dramelio.POS.Controls.GASettings With {.LoadQB = True}
+                       Using f As Form = ShowOnForm(settings)
+                           ' The dialog that a tap on the row's action cell opens is kept and cancelled.
+                           Dim t As Timer = UiThread.Later(300)
+                           AddHandler t.Tick, Sub()
+                                                  opened = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                                                  If opened Is Nothing Then Exit Sub
+                                                  t.Stop()
+                                                  opened.DialogResult = DialogResult.Cancel
+                                              End Sub
+                           t.Start()
+                           Dim row = settings.Rows.Cast(Of DataGridViewRow).Single(Function(r) DirectCast(r.DataBoundItem, Dramelio.Templates.ItemObject).theName = "Quick Books File Path :")
+                           Raise(settings, "OnCellClick", New DataGridViewCellEventArgs(2, row.Index))
+                       End Using
+                   End Sub)
+        ' The file picker (Mono's is a CommonDialog form titled Open), not the drawer picker.
+        Assert.Equal("Open", opened.Text)
+    End Sub
+
+    <Fact>
     Public Sub HostOfferingOnlyQbXml10IsRefused()
         Dim versions = QBFC7Lib.QBCompany.SupportedVersions
         QBFC7Lib.QBCompany.SupportedVersions = New List(Of String) From {"1.0"}

@@ -299,4 +299,52 @@ Public Class AdminEmployeeTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnAdjustmentTheDatabaseRefusesIsShownAsFailed()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim emp As New Employee With {.Name = "aj" & Guid.NewGuid.ToString("N").Substring(0, 6)}
+                emp.Save()
+                ' A database server that is not there: a port that no one listens on.
+                Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                free.Start()
+                Dim refusing As New System.Data.SqlClient.SqlConnectionStringBuilder(Dramelio.Data.DataCon.ConnectionString) With {
+                    .DataSource = "127.0.0.1," & CType(free.LocalEndpoint, Net.IPEndPoint).Port, .ConnectTimeout = 2}
+                free.Stop()
+                Dim center As New Dramelio.POS.Controls.EmpCenterBlk
+                Using f As Form = ShowOnForm(center)
+                    Dim clockedIn = AdminAccountingTests.Part(Of Dramelio.POS.UI.POSDataGrid)(center, "gvclockedin")
+                    AdminReportTests.WaitFor(Function() Not clockedIn.IsLoadingMode)
+                    AdminAccountingTests.Part(Of Dramelio.POS.Controls.Admin.EmployeeDetailReportsBlock)(center, "EmpDetail").Employee = emp
+                    For Each choice In {"Add"}
+                        Dim shown As String = Nothing
+                        AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.frmNumEntry)(
+                            Sub(ne)
+                                ne.KeyPad1.Value = 5D
+                                ' The message box that the failure shows is read and answered.
+                                Dim box As New Timer With {.Interval = 100}
+                                AddHandler box.Tick, Sub()
+                                                         If Not Dramelio.POS.UI.Forms.GAMsgBox.this.Visible Then Exit Sub
+                                                         box.Stop()
+                                                         shown = Dramelio.POS.UI.Forms.GAMsgBox.this.Message
+                                                         Raise(FindAll(Of Dramelio.Controls.gButton)(Dramelio.POS.UI.Forms.GAMsgBox.this).First(Function(b) b.Visible AndAlso b.Text.Trim.Equals("OK", StringComparison.OrdinalIgnoreCase)), "OnClick", EventArgs.Empty)
+                                                     End Sub
+                                box.Start()
+                                Dim good As String = Dramelio.Data.DataCon.ConnectionString
+                                Dramelio.Data.DataCon.ConnectionString = refusing.ConnectionString
+                                Try
+                                    Raise(FindAll(Of Dramelio.POS.UI.POSButton)(ne).Single(Function(b) b.Text = choice), "OnClick", EventArgs.Empty)
+                                Finally
+                                    Dramelio.Data.DataCon.ConnectionString = good
+                                    box.Dispose()
+                                End Try
+                                ne.DialogResult = DialogResult.Cancel
+                            End Sub)
+                        Raise(AdminAccountingTests.Part(Of Control)(center, "btnAdjust"), "OnClick", EventArgs.Empty)
+                        Assert.False(String.IsNullOrEmpty(shown), choice & ": the adjustment failed and nothing said so")
+                    Next
+                End Using
+            End Sub)
+    End Sub
 End Class

@@ -312,6 +312,7 @@ Public Class EmpCenterBlk
             fAjdust.Dispose()
             RefreshReports()
         Catch ex As Exception
+            Forms.GAMsgBox.ShowMsgbox(ex)
         Finally
             POSPreferences.HideProgress()
         End Try

@@ -317,7 +317,7 @@ Public Class AdminEmployeeTests
                     Dim clockedIn = AdminAccountingTests.Part(Of Dramelio.POS.UI.POSDataGrid)(center, "gvclockedin")
                     AdminReportTests.WaitFor(Function() Not clockedIn.IsLoadingMode)
                     AdminAccountingTests.Part(Of Dramelio.POS.Controls.Admin.EmployeeDetailReportsBlock)(center, "EmpDetail").Employee = emp
-                    For Each choice In {"Add"}
+                    For Each choice In {"Add", "Subtract"}
                         Dim shown As String = Nothing
                         AdminAccountingTests.WhenShown(Of Dramelio.POS.UI.Forms.frmNumEntry)(
                             Sub(ne)

@@ -309,6 +309,14 @@ namespace Dramelio.Tests
             Assert.Equal(0m, Accountant.GetAccountBalance(byCheck.ID));
             // The safe's opening 500 is a debit: its debits less its credits are its balance.
             Assert.Equal(487.5m, Accountant.GetAccountDebit(safe.AccountID, 0) - Accountant.GetAccountCredit(safe.AccountID, 0));
+
+            // Paid 10 of an adjustment of 30 by check: the check is written for the 10 paid.
+            Employee partly = NewEmployee();
+            var next = new Payroll { Name = Unique("p") };
+            next.Employees.Add(new PayRollEmployee(next) { EmployeeID = partly.ID, Adjustment = 30, PayByCheck = true, PaymentAccountID = bank.AccountID, PaymentAmount = 10 });
+            next.ProceedPayroll(null);
+            Assert.Equal(1967.5m, Accountant.GetAccountBalance(bank.AccountID));
+            Assert.Equal(0m, Accountant.GetAccountBalance(partly.ID));
         }
 
         [Fact]

@@ -379,16 +379,16 @@ namespace Dramelio.Financial.Payrolls
             // Guards against issuing a second check. GetPaymentItem with PayByCheck set therefore
             // throws if it is called again after a check was made.
             if (CheckID != 0) throw new Exception("The payroll item already have a check");
-            // The check is written for TotalAmount, not PaymentAmount.
-            Check Chk = CheckCollection.CreateCheck(PaymentAccountID, EmployeeID, TotalAmount, CheckType.PayrollPayCheck, EmployeeName, DueDate, expireDate, dcn);
+            // The check is written for PaymentAmount, the amount paid, which may be less than TotalAmount.
+            Check Chk = CheckCollection.CreateCheck(PaymentAccountID, EmployeeID, PaymentAmount, CheckType.PayrollPayCheck, EmployeeName, DueDate, expireDate, dcn);
             CheckID = Chk.CheckID;
         }
         public virtual void UpdateCheck(int FromAccount, DateTime DueDate, DateTime expireDate)
         {
             if (CheckID == 0) throw new Exception("The payroll item does not have a check");
-            // Only the value is refreshed from TotalAmount. The account and date arguments are not
+            // Only the value is refreshed from PaymentAmount. The account and date arguments are not
             // applied.
-            PayCheck.Value =TotalAmount;
+            PayCheck.Value =PaymentAmount;
             PayCheck.Save();
         }
 

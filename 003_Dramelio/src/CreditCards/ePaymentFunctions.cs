@@ -419,9 +419,8 @@ namespace Dramelio.CreditCards
                 {
                     try
                     {
-                        // The status change, reopening and payment update share one transaction. A
-                        // failure is rolled back but not rethrown, so the approved credit log is
-                        // still returned.
+                        // The status change, reopening and payment update share one transaction; a
+                        // failure rolls them all back and rethrows.
                         authLog.ChangeStatus(ePaymentStatus.Refunded, ResponseType.Waiting, dc);
                         CPMT.ParentCase.SetStatus(CaseStatus.Opened, "", dc);
                         CasePayment pMT = CPMT.ParentCase.AppliedPayments.GetPMT(PaymentOptionType.AnyCreditDebitPMT);
@@ -434,6 +433,7 @@ namespace Dramelio.CreditCards
                     catch (Exception)
                     {
                         dc.RollBack();
+                        throw;
                     }
                 }
                 finally

@@ -8,6 +8,7 @@ Partial Class MouseLocator
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        If disposing Then aTimer.Dispose()
         MyBase.Dispose(disposing)
     End Sub
 

@@ -52,4 +52,24 @@ Public Class ControlsScrollTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AMouseLocatorStartedOnAClosedFormRaisesNoMoreActions()
+        OnUiThread(Sub()
+                Dim ml As New MouseLocator With {.ActionSecs = 1, .Visible = False}
+                Dim actions As Integer = 0
+                AddHandler ml.Action, Sub(s, e) Threading.Interlocked.Increment(actions)
+                Dim f As Form = ShowOnForm(ml)
+                ml.Start()
+                f.Close()
+                Assert.True(ml.IsDisposed)
+                ' The locator ticks every 5 s, and each tick raises Action at this threshold.
+                Dim until As Date = Now.AddSeconds(6)
+                While Now < until
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(50)
+                End While
+                Assert.Equal(0, actions)
+            End Sub)
+    End Sub
 End Class

@@ -530,14 +530,14 @@ Namespace Reporting
             Dim taSql As String = Nothing
             Dim taSqlClose As String = Nothing
             CaseTableName = " Cases"
+            csItemsTb = "CaseItems"
+            csExpTb = "CasesExpenses"
             If StartDate > Date.MinValue AndAlso EndDate > Date.MinValue Then
                 ' This list filters on the cases' ArchiveDate column, while the per-employee sums
                 ' filter on Archives.BusinessDate.
                 taSqlClose = " And ArchiveDate Between @StartDate And @EndDate  "
             ElseIf ArchiveID = 0 Then
-                ' These fields are instance state. csItemsTb and csExpTb are never set back, so
-                ' they keep the CurrentCase* tables for later reports on this instance.
-                ' CaseTableName is reset above on every call.
+                ' These fields are instance state, set back above on every call.
                 CaseTableName = " CurrentCases"
                 csItemsTb = "CurrentCaseItems"
                 csExpTb = "CurrentCasesExpenses"

@@ -8,12 +8,13 @@ Public Class ItemBalanceLabel
     Private m_ItemID As Integer
     ''' <summary>
     ''' This runs on a pool thread and reposts itself, so the balance query itself runs on the UI
-    ''' thread.
+    ''' thread. Before the handle exists it cannot repost: it runs again when the handle is made.
     ''' </summary>
     Private Sub LoadData()
 
         ' With no connection string, the label keeps its text and visibility.
         If Services.ConnectionString = "" Then Exit Sub
+        If Not Me.IsHandleCreated Then Exit Sub
         If Me.InvokeRequired Then
             Dim d As New POS.UI.Forms.BaseControl.CommonDelegate(AddressOf LoadData)
             Me.BeginInvoke(d)
@@ -23,6 +24,10 @@ Public Class ItemBalanceLabel
             Me.Text = Prefix & Dramelio.Catalog.LineItem.GetItemBalance(ItemID)
             Me.Visible = True
         End If
+    End Sub
+
+    Private Sub ItemBalanceLabel_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
+        LoadData()
     End Sub
 
     Public Property ItemID As Integer

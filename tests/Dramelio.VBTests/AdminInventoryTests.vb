@@ -40,6 +40,25 @@ Public Class AdminInventoryTests
                 Assert.Equal(0D, bill.UnPaidAmount)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnItemsBalanceSetBeforeItsLabelIsShownIsWrittenOnTheScreensThread()
+        OnUiThread(Sub()
+                AdminAccountingTests.UseDatabase()
+                Dim item As New LineItem With {.Name = Unique("salt"), .BasePrice = 1, .Type = LineItemType.InventoryItem}
+                item.Save()
+                ' As a bill line's options form sets it, before the label has a handle.
+                Dim lbl As New Dramelio.POS.Controls.Admin.ItemBalanceLabel
+                Dim writers As New Concurrent.ConcurrentBag(Of Integer)
+                AddHandler lbl.TextChanged, Sub() writers.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+                lbl.ItemID = item.ID
+                Threading.Thread.Sleep(2000)
+                Using f As Form = ShowOnForm(lbl)
+                    AdminReportTests.WaitFor(Function() lbl.Text = "On Hand Qty: " & LineItem.GetItemBalance(item.ID))
+                End Using
+                Assert.All(writers, Sub(t) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, t))
+            End Sub)
+    End Sub
     <Fact>
     Public Sub AUnitSavedAfterTheItemEditorWasOpenedIsOfferedByIt()
         OnUiThread(Sub()

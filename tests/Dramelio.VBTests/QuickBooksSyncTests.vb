@@ -117,6 +117,24 @@ Public Class QuickBooksSyncTests
     End Sub
 
     <Fact>
+    Public Sub AClientUpdateThatFailsIsLogged()
+        Dim client = NewClient(ClientType.WalkIn)
+        Dim sm As QBFC7Lib.QBSessionManager = Nothing
+        QbServices.OpenQBSession(sm)
+        Dim rq = QbServices.getLatestMsgSetRequest(sm)
+        rq.AppendCustomerAddRq().Name.SetValue(client.Name)
+        sm.DoRequests(rq)
+        ' The customer QuickBooks holds, read late-bound as QbItemCount reads its items.
+        Dim found As Object = GetType(ClientSync).GetMethod("QbClientExist").Invoke(Nothing, {client.Name, "", QbServices.getLatestMsgSetRequest(sm), sm})
+        ' QuickBooks' session ends before the client's update is sent.
+        sm.EndSession()
+        Dim sync As New ClientSync
+        GetType(ClientSync).GetField("QBManger", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(sync, sm)
+        GetType(ClientSync).GetMethod("UpdateQB").Invoke(sync, {client, found.GetAt(0)})
+        Assert.Contains("session", sync.SyncLog)
+    End Sub
+
+    <Fact>
     Public Sub ACaseSentToQuickBooksIsFoundByItsNumber()
         Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 10, .Type = LineItemType.NonInventoryItem}
         item.Save()

@@ -571,7 +571,7 @@ Finished2:
 
             End If
         Catch ex As Exception
-
+            Me.SyncLog &= ex.Message & " " & ex.StackTrace
         End Try
     End Sub
 

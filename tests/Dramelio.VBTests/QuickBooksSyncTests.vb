@@ -135,6 +135,22 @@ Public Class QuickBooksSyncTests
     End Sub
 
     <Fact>
+    Public Sub AChildAccountWhoseParentHasASingleDigitIDGoesToQuickBooks()
+        ' Petty cash, one of the first accounts of a new database.
+        Dim parentID = CInt(DbTools.ExecuteScaller("Select AccountID from DefaultAccounts Where EnumValue=11"))
+        Assert.InRange(parentID, 1, 9)
+        Dim child As New Dramelio.Financial.Accounts.Account With {.AccountName = Unique("a"), .ParentID = parentID, .AccountNumber = "7"}
+        Dim sm As QBFC7Lib.QBSessionManager = Nothing
+        QbServices.OpenQBSession(sm)
+        Dim sync As New AccountSync With {.SyncType = SyncType.DBMaster}
+        GetType(AccountSync).GetField("QBManger", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(sync, sm)
+        GetType(AccountSync).GetMethod("AddQBObject", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sync, {child})
+        Dim held = sync.GetQbObjects(sm)
+        sm.EndSession()
+        Assert.Contains(child.AccountName, Enumerable.Range(0, held.Count).Select(Function(i) CStr(held.GetAt(i).Name.GetValue())))
+    End Sub
+
+    <Fact>
     Public Sub ACaseSentToQuickBooksIsFoundByItsNumber()
         Dim item As New LineItem With {.Name = Unique("i"), .BasePrice = 10, .Type = LineItemType.NonInventoryItem}
         item.Save()

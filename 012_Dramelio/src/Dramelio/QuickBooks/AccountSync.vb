@@ -156,7 +156,7 @@ Public Class AccountSync
                 ' mapping below.
                 DbAccount.ChartAccountType = Parent.ChartAccountType
                 AccAdd.ParentRef.FullName.SetValue(Parent.Account.Name)
-                AccPrefix = Parent.Account.AccountID.ToString.Substring(0, 2)
+                AccPrefix = Left(Parent.Account.AccountID.ToString, 2)
             End If
 
             ' Several database types map to the same QuickBooks type. A type with no Case here
@@ -215,9 +215,9 @@ Public Class AccountSync
             End Select
             If DbAccount.AccountNumber.Length > 0 Then
                 ' Takes the first two characters of the database number plus the AccountID. For
-                ' number "4010" and ID 57, this gives "4057". A number of one character makes
-                ' Substring throw, and the catch below only logs it.
-                AccPrefix = DbAccount.AccountNumber.Substring(0, 2) & CStr(DbAccount.Account.AccountID)
+                ' number "4010" and ID 57, this gives "4057"; a number of one character is kept
+                ' whole.
+                AccPrefix = Left(DbAccount.AccountNumber, 2) & CStr(DbAccount.Account.AccountID)
                 AccAdd.AccountNumber.SetValue(AccPrefix)
             End If
             AccAdd.OpenBalance.SetValue(DbAccount.Account.OpenBalance)

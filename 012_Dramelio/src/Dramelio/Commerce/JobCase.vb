@@ -116,10 +116,11 @@ Namespace Dramelio.Commerce
 
                 Dim statusCode As Integer = Response.StatusCode
                 Dim CrRet As IInvoiceRet = Nothing
-                ' Only status 0 fills CrRet. Any other status, warnings included, makes the
-                ' line-list read below fail. The outer Catch then returns False and the case is
-                ' not marked exported.
-                If statusCode = 0 Then
+                ' Status 0 and warnings (codes below 1000, as QBInvExist reads them) fill CrRet:
+                ' the invoice was added. An error leaves it Nothing, which makes the line-list
+                ' read below fail. The outer Catch then returns False and the case is not marked
+                ' exported.
+                If statusCode < 1000 Then
                     'Display the response 
                     'set the invoice exported
                     CrRet = Response.Detail
